@@ -1,0 +1,35 @@
+''' <summary>
+''' Members are read-only; only InvalidateCache changes state, by dropping the shared cached list.
+''' </summary>
+Public Interface IInfo
+    ''' <summary>
+    ''' Get Code for unique search
+    ''' </summary>
+    ''' <value></value>
+    ''' <returns>Return Code value</returns>
+    ''' <remarks></remarks>
+    ReadOnly Property Code() As String
+
+    ''' <summary>
+    ''' Get LookUp for CSLA LookUp 
+    ''' </summary>
+    ''' <value></value>
+    ''' <returns>Return LookUp value</returns>
+    ''' <remarks></remarks>
+    ReadOnly Property LookUp() As String
+
+    ''' <summary>
+    ''' Get Description for tooltip
+    ''' </summary>
+    ''' <value></value>
+    ''' <returns> Return Description</returns>
+    ''' <remarks></remarks>
+    ReadOnly Property Description() As String
+
+    ''' <summary>
+    ''' Invalidate Global list cache
+    ''' </summary>
+    ''' <remarks></remarks>
+    Sub InvalidateCache()
+
+End Interface

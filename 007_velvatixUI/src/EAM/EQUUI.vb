@@ -1,0 +1,6 @@
+Namespace EAM
+Partial Public Class EQUUI
+    Inherits velvatix.UI.UIGenPart
+
+End Class
+End Namespace

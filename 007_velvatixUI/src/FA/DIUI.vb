@@ -1,0 +1,175 @@
+Imports System.Drawing
+Imports Gizmox.WebGUI.Forms
+Imports velvatix.BO
+Imports velvatix.BO.FA
+Imports velvatix.Helper
+
+Namespace FA
+''' <summary>
+''' Grid screen for picking disposable assets in the current ledger and opening the disposal dialog
+''' for the checked rows.
+''' </summary>
+Public Class DIUI
+    Inherits UISheetDGV
+
+#Region "OVERRIDE"
+    Public Overrides Function GetIdValue() As Object
+        Return "DisposeAssets"
+    End Function
+
+    Public Overrides ReadOnly Property PartTitle As String
+        Get
+            Return SatResourceProxy.ResStr("Dispose Asset")
+        End Get
+    End Property
+
+    Public Overrides ReadOnly Property Image As Gizmox.WebGUI.Common.Resources.ResourceHandle
+        Get
+            Return velvatixRes.ResImg("DIUI")
+        End Get
+    End Property
+
+    Public Overrides ReadOnly Property IsolatedFileName As String
+        Get
+            Return "DisposeAssets"
+        End Get
+    End Property
+#End Region
+#Region "UI"
+    ''' <summary>
+    ''' Shared with the depreciation screen, so any change to these columns shows on both. The three
+    ''' base amounts are summed in the finance-amount format; the other amounts are hidden by
+    ''' default and use the business-value format. Both net columns are tinted yellow.
+    ''' </summary>
+    Public Shared ReadOnly GridExCol_DI As GridExCol() = New GridExCol() {New GridExCol("AssetCode"), _
+                                        New GridExCol("LookUp"), _
+                                        New GridExCol("Description"), _
+                                        New GridExCol("LiveStatus"), _
+                                        New GridExCol("StartPerd"), _
+                                        New GridExCol("EndPerd"), _
+                                        New GridExCol("LastPerd"),
+                                        New GridExCol("BaseGross", String.Empty, velvatix.Helper.Context.velvatixContext.FormatStr_FinanceAmount, AggregateFunction.Sum), _
+                                        New GridExCol("BaseDep", String.Empty, velvatix.Helper.Context.velvatixContext.FormatStr_FinanceAmount, AggregateFunction.Sum), _
+                                        New GridExCol("BaseNet", String.Empty, velvatix.Helper.Context.velvatixContext.FormatStr_FinanceAmount, AggregateFunction.Sum) With {._ColorBG = Color.LightYellow}, _
+                                        New GridExCol("OtherGros", String.Empty, velvatix.Helper.Context.velvatixContext.FormatStr_BusinessValue, AggregateFunction.Sum) With {._hide = True}, _
+                                        New GridExCol("OtherDep", String.Empty, velvatix.Helper.Context.velvatixContext.FormatStr_BusinessValue, AggregateFunction.Sum) With {._hide = True}, _
+                                        New GridExCol("OtherNet", String.Empty, velvatix.Helper.Context.velvatixContext.FormatStr_BusinessValue, AggregateFunction.Sum) With {._hide = True, ._ColorBG = Color.LightYellow}, _
+                                        New GridExCol("AnalF0"), _
+                                        New GridExCol("AnalF1"), _
+                                        New GridExCol("AnalF2"), _
+                                        New GridExCol("AnalF3"), _
+                                        New GridExCol("AnalF4"), _
+                                        New GridExCol("AnalF5"), _
+                                        New GridExCol("AnalF6"), _
+                                        New GridExCol("AnalF7"), _
+                                        New GridExCol("AnalF8"), _
+                                        New GridExCol("AnalF9")}
+
+    Private Sub DIUI_Load(sender As Object, e As EventArgs)
+        '--Laod the grid layout info from 3 levels, ensure user will seem the same layout from last time
+        Try
+            Me.GridEX1.LoadLayout(Me.IsolatedFileName)
+            Me.GridEX1.DecorateMeWithLayout(DIUI.GridExCol_DI)
+        Catch ex As Exception
+            Try
+                ' If the saved layout cannot be loaded, the grid is rebuilt from GridExCol_DI; a
+                ' failure here is only logged so the screen still opens.
+                Me.GridEX1.SetGridGlobalProperties()
+                Me.GridEX1.ArrangeMyColumnsWithLayout(DIUI.GridExCol_DI)
+                Localize(Me.GridEX1)
+                Me.GridEX1.DecorateMeWithLayout(DIUI.GridExCol_DI)
+            Catch ex2 As Exception
+                TextLogger.Log(ex2)
+            End Try
+        End Try
+
+        '--Set CurrentCell to a valid cell to avoid exception thrown out in DIUI
+        '--when user click on the UISheetDgv and then click on UIViewNavigationBar
+        Me.GridEX1.SetFirstCurrentCell
+
+        Me._specButtons.btnQuery.Visible = False
+        LoadcmdButtons()
+    End Sub
+    Private Sub LoadcmdButtons()
+        Try
+            ' The command name must match the Case in RouteCommand.
+            Me.ActionBar1.Cmds = New String() {"Dispose"}
+            Me.ActionBar1.MakeupMyButtons()
+        Catch ex As Exception
+            SendMsg(ex.Message)
+        End Try
+    End Sub
+#End Region
+#Region "CONTROLLER"
+    Public Overrides Sub RefreshUIPart()
+        ' A ledger of "H" is kept; any other ledger is replaced with the current one.
+        If Not Me._LDG.Equals(velvatix.Helper.Context.velvatixContext.CurrentLDG) AndAlso Not Me._LDG.Equals("H") Then Me._LDG = velvatix.Helper.Context.velvatixContext.CurrentLDG
+
+        '--Re-load the BO data into _List
+        If Me._LDG.Equals("A") Then
+            ' Only assets that can still be disposed are listed; the asset record cache is cleared
+            ' in both branches.
+            ARInfoList.InvalidateCache()
+            Me._List = ARInfoList.GetDisposableList(Me._assetIds)
+        Else
+            ARInfoList.InvalidateCache()
+            ABInfoList.InvalidateCache()
+            Me._List = ABInfoList.GetDisposableListByLedgerCode(Me._LDG, Me._assetIds)
+        End If
+
+        '--Bind Namecard to what we have in _List now
+        Me.BindBO()
+
+        '--Set CurrentCell to avoid exception thrown out
+        '--when user click on the UISheetDgv and then click on UIViewNavigationBar
+        Me.GridEX1.SetFirstCurrentCell
+
+        Me.UIReset()
+
+        Me.Cursor = Cursors.Arrow
+    End Sub
+
+    Protected Overrides Sub RouteCommand(ByVal cmd As String)
+        Try
+            Select Case cmd
+                Case "Dispose"
+                    '--Get all selected BOs from the grid
+                    Dim assetCodeList As New List(Of String)
+
+                    For Each dr As DataGridViewRow In DGVExtension.GetCheckedRows(Me.GridEX1)
+                        ' Any row whose data is an IAssetInfo is accepted, whichever list it came
+                        ' from.
+                        If dr IsNot Nothing AndAlso DGVExtension.DataRow(dr) IsNot Nothing _
+                            AndAlso TypeOf DGVExtension.DataRow(dr) Is IAssetInfo Then
+
+                            assetCodeList.Add(DirectCast(DGVExtension.DataRow(dr), IAssetInfo).Code)
+                        End If
+                    Next dr
+
+                    If assetCodeList.Count = 0 Then
+                        Me.SendMsg("Please select asset(s) you want to dispose")
+                        Exit Select
+                    End If
+
+                    ' The disposal template depends on the ledger shown in the grid.
+                    Dim diTemplate As DI = DI.GetDITemplate(_LDG)
+
+                    Using frm As New DisposeAsset(diTemplate, assetCodeList)
+                        ' This class does not override DialogClosed, so the base handler deals
+                        ' with the closed dialog.
+                        AddHandler frm.FormClosing, AddressOf Me.DialogClosed
+                        frm.ShowDialog()
+                    End Using
+
+                Case Else
+                    MyBase.RouteCommand(cmd)
+            End Select
+        Catch ex As Exception
+            SendMsg(ex)
+        End Try
+        Me.Cursor = Cursors.Arrow
+    End Sub
+#End Region
+
+End Class
+End Namespace

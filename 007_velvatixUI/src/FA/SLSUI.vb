@@ -1,0 +1,38 @@
+Imports velvatix.BO
+Imports velvatix.Helper
+
+Namespace FA
+Public Class SLSUI
+    Inherits UIQueryPart
+    Public Overrides Function GetIdValue() As Object
+        Return "SLSUI"
+    End Function
+
+    Public Overrides ReadOnly Property Image As Gizmox.WebGUI.Common.Resources.ResourceHandle
+        Get
+            Return velvatixRes.ResImg("AR")
+        End Get
+    End Property
+    Public Overrides ReadOnly Property PartTitle As String
+        Get
+            Return SatResourceProxy.ResStr("Asset Listing - Selection")
+        End Get
+    End Property
+
+    Private Sub SLSUI_Load(sender As Object, e As EventArgs)
+
+    End Sub
+
+    Protected Overrides Sub FlexcelOutput_Asked(cmd As String, _templateId As String)
+        ' An empty template id means the template choice was cancelled, so no data is fetched.
+        If String.IsNullOrEmpty(_templateId) Then
+            Me.SendMsg(SatResourceProxy.ResStr("Cancel preview report"))
+            Exit Sub
+        End If
+
+        ' The listing data comes from the current query definition, under the table name "data".
+        Dim datalist As List(Of DataTable) = DataSetFactory.GetSLDataset(_QD, "data")
+        Me.FlexcelOuput_WithData(datalist, cmd, _templateId)
+    End Sub
+End Class
+End Namespace

@@ -1,0 +1,29 @@
+Namespace HR
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class ADHIUI
+    Inherits velvatix.UI.TransImportUI
+
+    'UserControl overrides dispose to clean up the component list.
+    <Global.System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <Global.System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.SuspendLayout()
+        ' 
+        ' RQHIUI
+        '
+        Me.Name = "RQHIUI"
+        Me.PerformLayout()
+
+    End Sub
+End Class
+End Namespace

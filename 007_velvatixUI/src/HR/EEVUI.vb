@@ -1,0 +1,10 @@
+Namespace HR
+
+''' <summary>
+''' Employee event entry screen; fields write to EEV only on validation.
+''' </summary>
+Public Class EEVUI
+
+End Class
+
+End Namespace

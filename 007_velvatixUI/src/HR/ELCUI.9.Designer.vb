@@ -1,0 +1,5 @@
+Namespace HR
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class ELCUI
+End Class
+End Namespace

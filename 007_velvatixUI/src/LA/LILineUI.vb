@@ -1,0 +1,8 @@
+Namespace LA
+''' <summary>
+''' Controls, tabs and record bindings are all built in InitializeComponent.
+''' </summary>
+Public Class LILineUI
+
+End Class
+End Namespace

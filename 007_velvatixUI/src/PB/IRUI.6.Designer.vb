@@ -1,0 +1,9 @@
+Namespace PB
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class IRUI
+    Inherits velvatix.UI.UIGenPart
+
+    Friend WithEvents CheckBox1 As Gizmox.WebGUI.Forms.CheckBox
+
+End Class
+End Namespace

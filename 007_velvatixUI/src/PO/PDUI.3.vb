@@ -1,0 +1,5 @@
+Namespace PO
+Partial Class PDUI
+
+End Class
+End Namespace

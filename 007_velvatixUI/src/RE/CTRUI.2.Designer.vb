@@ -1,0 +1,97 @@
+Namespace RE
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Public Class CTRUI
+    Inherits UIGenPart
+
+    Friend WithEvents ContractIdKryptonTextBox As Gizmox.WebGUI.Forms.TextBox
+    Friend WithEvents CTRBindingSource As Gizmox.WebGUI.Forms.BindingSource
+    Friend WithEvents key As Gizmox.WebGUI.Forms.Panel
+    Friend WithEvents TitleKryptonTextBox As Gizmox.WebGUI.Forms.TextBox
+    Friend WithEvents EndDateKryptonTextBox As Gizmox.WebGUI.Forms.TextBox
+    Friend WithEvents StartDateKryptonTextBox As Gizmox.WebGUI.Forms.TextBox
+    Friend WithEvents SignedByKryptonTextBox As Gizmox.WebGUI.Forms.TextBox
+    Friend WithEvents EmplIdKryptonTextBox As Gizmox.WebGUI.Forms.TextBox
+    Friend WithEvents ClientIdKryptonTextBox As Gizmox.WebGUI.Forms.TextBox
+    Friend WithEvents ExtDesc10KryptonTextBox As Gizmox.WebGUI.Forms.TextBox
+    Friend WithEvents ExtDesc09KryptonTextBox As Gizmox.WebGUI.Forms.TextBox
+    Friend WithEvents ExtDesc08KryptonTextBox As Gizmox.WebGUI.Forms.TextBox
+    Friend WithEvents ExtDesc07KryptonTextBox As Gizmox.WebGUI.Forms.TextBox
+    Friend WithEvents ExtDesc06KryptonTextBox As Gizmox.WebGUI.Forms.TextBox
+    Friend WithEvents ExtDesc05KryptonTextBox As Gizmox.WebGUI.Forms.TextBox
+    Friend WithEvents ExtDesc04KryptonTextBox As Gizmox.WebGUI.Forms.TextBox
+    Friend WithEvents ExtDesc03KryptonTextBox As Gizmox.WebGUI.Forms.TextBox
+    Friend WithEvents ExtDesc02KryptonTextBox As Gizmox.WebGUI.Forms.TextBox
+    Friend WithEvents ExtDesc01KryptonTextBox As Gizmox.WebGUI.Forms.TextBox
+    Friend WithEvents NotesKryptonTextBox As Gizmox.WebGUI.Forms.TextBox
+    Friend WithEvents PaymtTermsKryptonTextBox As Gizmox.WebGUI.Forms.TextBox
+    Friend WithEvents ContrTemplateKryptonTextBox As Gizmox.WebGUI.Forms.TextBox
+    Friend WithEvents AnnualRevDateKryptonTextBox As Gizmox.WebGUI.Forms.TextBox
+    Friend WithEvents NotifyDaysKryptonTextBox As Gizmox.WebGUI.Forms.TextBox
+    Friend WithEvents BindingSourceRefresh1 As Csla.Windows.BindingSourceRefresh
+    Friend WithEvents lnkClient As velvatix.UI.QueryLink
+    Friend WithEvents lnkSignedBy As velvatix.UI.QueryLink
+    Friend WithEvents lnkEmpl As velvatix.UI.QueryLink
+    Friend WithEvents lnkPaymntTerm As velvatix.UI.QueryLink
+    Friend WithEvents lnkCTRTemplate As velvatix.UI.QueryLink
+    Friend WithEvents CalendarLink3 As velvatix.UI.CalendarLink
+    Friend WithEvents CalendarLink2 As velvatix.UI.CalendarLink
+    Friend WithEvents CalendarLink1 As velvatix.UI.CalendarLink
+    Friend WithEvents CTRNavigator As Gizmox.WebGUI.Forms.TabControl
+    Friend WithEvents navGeneral As Gizmox.WebGUI.Forms.TabPage
+    Friend WithEvents navExtendedInfo As Gizmox.WebGUI.Forms.TabPage
+    Friend WithEvents Panel1 As Gizmox.WebGUI.Forms.Panel
+    Friend WithEvents PropertyIdKryptonTextBox As Gizmox.WebGUI.Forms.TextBox
+    Friend WithEvents lnkPRO As velvatix.UI.QueryLink
+    Friend WithEvents AmountKryptonTextBox As Gizmox.WebGUI.Forms.TextBox
+    Friend WithEvents ConvCodeKryptonTextBox As Gizmox.WebGUI.Forms.TextBox
+    Friend WithEvents QueryLink1 As velvatix.UI.QueryLink
+    Friend WithEvents ContrDateKryptonTextBox As Gizmox.WebGUI.Forms.TextBox
+    Friend WithEvents CalendarLink4 As velvatix.UI.CalendarLink
+    Friend WithEvents navAnalysis As Gizmox.WebGUI.Forms.TabPage
+    Friend WithEvents AnalO9KryptonTextBox As Gizmox.WebGUI.Forms.TextBox
+    Friend WithEvents AnalO8KryptonTextBox As Gizmox.WebGUI.Forms.TextBox
+    Friend WithEvents AnalO7KryptonTextBox As Gizmox.WebGUI.Forms.TextBox
+    Friend WithEvents AnalO6KryptonTextBox As Gizmox.WebGUI.Forms.TextBox
+    Friend WithEvents AnalO5KryptonTextBox As Gizmox.WebGUI.Forms.TextBox
+    Friend WithEvents AnalO4KryptonTextBox As Gizmox.WebGUI.Forms.TextBox
+    Friend WithEvents AnalO3KryptonTextBox As Gizmox.WebGUI.Forms.TextBox
+    Friend WithEvents AnalO2KryptonTextBox As Gizmox.WebGUI.Forms.TextBox
+    Friend WithEvents AnalO1KryptonTextBox As Gizmox.WebGUI.Forms.TextBox
+    Friend WithEvents AnalO0KryptonTextBox As Gizmox.WebGUI.Forms.TextBox
+    Friend WithEvents QueryLink2 As velvatix.UI.QueryLink
+    Friend WithEvents QueryLink11 As velvatix.UI.QueryLink
+    Friend WithEvents QueryLink10 As velvatix.UI.QueryLink
+    Friend WithEvents QueryLink9 As velvatix.UI.QueryLink
+    Friend WithEvents QueryLink8 As velvatix.UI.QueryLink
+    Friend WithEvents QueryLink7 As velvatix.UI.QueryLink
+    Friend WithEvents QueryLink6 As velvatix.UI.QueryLink
+    Friend WithEvents QueryLink5 As velvatix.UI.QueryLink
+    Friend WithEvents QueryLink4 As velvatix.UI.QueryLink
+    Friend WithEvents QueryLink3 As velvatix.UI.QueryLink
+    Friend WithEvents TaxRateKryptonTextBox As Gizmox.WebGUI.Forms.TextBox
+    Friend WithEvents DagKryptonTextBox As Gizmox.WebGUI.Forms.TextBox
+    Friend WithEvents QueryLink12 As velvatix.UI.QueryLink
+    Friend WithEvents ExtDesc01Label As Gizmox.WebGUI.Forms.Label
+    Friend WithEvents ExtDesc02Label As Gizmox.WebGUI.Forms.Label
+    Friend WithEvents ExtDesc03Label As Gizmox.WebGUI.Forms.Label
+    Friend WithEvents ExtDesc04Label As Gizmox.WebGUI.Forms.Label
+    Friend WithEvents ExtDesc05Label As Gizmox.WebGUI.Forms.Label
+    Friend WithEvents ExtDesc06Label As Gizmox.WebGUI.Forms.Label
+    Friend WithEvents ExtDesc07Label As Gizmox.WebGUI.Forms.Label
+    Friend WithEvents ExtDesc10Label As Gizmox.WebGUI.Forms.Label
+    Friend WithEvents ExtDesc08Label As Gizmox.WebGUI.Forms.Label
+    Friend WithEvents ExtDesc09Label As Gizmox.WebGUI.Forms.Label
+    Friend WithEvents DagLabel As Gizmox.WebGUI.Forms.Label
+    Friend WithEvents TaxRateLabel As Gizmox.WebGUI.Forms.Label
+    Friend WithEvents ContrDateLabel As Gizmox.WebGUI.Forms.Label
+    Friend WithEvents ConvCodeLabel As Gizmox.WebGUI.Forms.Label
+    Friend WithEvents AmountLabel As Gizmox.WebGUI.Forms.Label
+    Friend WithEvents PropertyIdLabel As Gizmox.WebGUI.Forms.Label
+    Friend WithEvents ClientIdLabel As Gizmox.WebGUI.Forms.Label
+    Friend WithEvents EmplIdLabel As Gizmox.WebGUI.Forms.Label
+    Friend WithEvents SignedByLabel As Gizmox.WebGUI.Forms.Label
+    Friend WithEvents KryptonLabel3 As Gizmox.WebGUI.Forms.Label
+    Friend WithEvents StartDateLabel As Gizmox.WebGUI.Forms.Label
+
+End Class
+End Namespace

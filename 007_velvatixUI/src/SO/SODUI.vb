@@ -1,0 +1,6 @@
+Namespace SO
+Partial Public Class SODUI
+    Inherits velvatix.UI.UIGenPart
+
+End Class
+End Namespace

@@ -1,0 +1,28 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class TemplateView
+  Inherits UIListView
+
+  'NOTE: The following procedure is required by the WebGUI Form Designer
+  'It can be modified using the WebGUI Form Designer.  
+  'Do not modify it using the code editor.
+  <Global.System.Diagnostics.DebuggerNonUserCode()> _
+  Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+    If disposing AndAlso components IsNot Nothing Then
+      components.Dispose()
+    End If
+    MyBase.Dispose(disposing)
+  End Sub
+
+  'NOTE: The following procedure is required by the WebGUI Form Designer
+  'It can be modified using the WebGUI Form Designer.  
+  'Do not modify it using the code editor.
+  <Global.System.Diagnostics.DebuggerStepThrough()> _
+  Private Sub InitializeComponent()
+    ' 
+    ' TemplateView
+    ' 
+    Me.Name = "TemplateView"
+
+  End Sub
+
+End Class

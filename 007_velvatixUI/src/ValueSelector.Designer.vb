@@ -1,0 +1,162 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class ValueSelector
+    Inherits Gizmox.WebGUI.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing Then
+            If components IsNot Nothing Then
+                components.Dispose()
+            End If
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    Private components As System.ComponentModel.IContainer
+
+    'Part Designer uses this procedure to construct Part's visual appearance
+    'It can be modified using the part designer
+    'Do not modify the content of this procedure using the code editor
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        components = New System.ComponentModel.Container()
+        Me.Panel1 = New Gizmox.WebGUI.Forms.Panel()
+        Me.SearchTextBox1 = New Gizmox.WebGUI.Forms.SearchTextBox()
+        Me.btsRefresh = New Gizmox.WebGUI.Forms.Button()
+        Me.btnSelectAll = New Gizmox.WebGUI.Forms.Button()
+        Me.btnCreate = New Gizmox.WebGUI.Forms.Button()
+        Me.btnOK = New Gizmox.WebGUI.Forms.Button()
+        Me.btnCancel = New Gizmox.WebGUI.Forms.Button()
+        Me.ListView1 = New Gizmox.WebGUI.Forms.ListView()
+        Me.CmsListView1 = New velvatix.UI.cmsListView(Me.components)
+        Me.Panel1.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'Panel1
+        '
+        Me.Panel1.AllowDrop = true
+        Me.Panel1.BackColor = System.Drawing.Color.Transparent
+        Me.Panel1.Controls.Add(Me.SearchTextBox1)
+        Me.Panel1.Controls.Add(Me.btsRefresh)
+        Me.Panel1.Controls.Add(Me.btnSelectAll)
+        Me.Panel1.Controls.Add(Me.btnCreate)
+        Me.Panel1.Controls.Add(Me.btnOK)
+        Me.Panel1.Controls.Add(Me.btnCancel)
+        Me.Panel1.Dock = Gizmox.WebGUI.Forms.DockStyle.Top
+        Me.Panel1.DockPadding.Bottom = 2
+        Me.Panel1.DockPadding.Left = 5
+        Me.Panel1.DockPadding.Right = 5
+        Me.Panel1.DockPadding.Top = 2
+        Me.Panel1.Location = New System.Drawing.Point(2, 2)
+        Me.Panel1.Name = "Panel1"
+        Me.Panel1.Padding = New Gizmox.WebGUI.Forms.Padding(5, 2, 5, 2)
+        Me.Panel1.Size = New System.Drawing.Size(884, 36)
+        Me.Panel1.TabIndex = 1
+        '
+        'SearchTextBox1
+        '
+        Me.SearchTextBox1.BackColor = System.Drawing.Color.Transparent
+        Me.SearchTextBox1.BorderColor = New Gizmox.WebGUI.Forms.BorderColor(System.Drawing.Color.Gray)
+        Me.SearchTextBox1.BorderStyle = Gizmox.WebGUI.Forms.BorderStyle.Dotted
+        Me.SearchTextBox1.CustomStyle = "STB"
+        Me.SearchTextBox1.Dock = Gizmox.WebGUI.Forms.DockStyle.Fill
+        Me.SearchTextBox1.Location = New System.Drawing.Point(66, 2)
+        Me.SearchTextBox1.Name = "SearchTextBox1"
+        Me.SearchTextBox1.Size = New System.Drawing.Size(432, 32)
+        Me.SearchTextBox1.TabIndex = 8
+        '
+        'btsRefresh
+        '
+        Me.btsRefresh.CustomStyle = "F"
+        Me.btsRefresh.Dock = Gizmox.WebGUI.Forms.DockStyle.Right
+        Me.btsRefresh.FlatStyle = Gizmox.WebGUI.Forms.FlatStyle.Flat
+        Me.btsRefresh.Location = New System.Drawing.Point(498, 2)
+        Me.btsRefresh.Margin = New Gizmox.WebGUI.Forms.Padding(1)
+        Me.btsRefresh.Name = "btsRefresh"
+        Me.btsRefresh.Size = New System.Drawing.Size(38, 32)
+        Me.btsRefresh.TabIndex = 7
+        '
+        'btnSelectAll
+        '
+        Me.btnSelectAll.Dock = Gizmox.WebGUI.Forms.DockStyle.Right
+        Me.btnSelectAll.Location = New System.Drawing.Point(536, 2)
+        Me.btnSelectAll.Margin = New Gizmox.WebGUI.Forms.Padding(1)
+        Me.btnSelectAll.Name = "btnSelectAll"
+        Me.btnSelectAll.Size = New System.Drawing.Size(121, 32)
+        Me.btnSelectAll.TabIndex = 7
+        Me.btnSelectAll.Text = "Select All"
+        '
+        'btnCreate
+        '
+        Me.btnCreate.CustomStyle = "F"
+        Me.btnCreate.Dock = Gizmox.WebGUI.Forms.DockStyle.Left
+        Me.btnCreate.FlatStyle = Gizmox.WebGUI.Forms.FlatStyle.Flat
+        Me.btnCreate.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.btnCreate.Location = New System.Drawing.Point(5, 2)
+        Me.btnCreate.Margin = New Gizmox.WebGUI.Forms.Padding(1)
+        Me.btnCreate.Name = "btnCreate"
+        Me.btnCreate.Size = New System.Drawing.Size(61, 32)
+        Me.btnCreate.TabIndex = 7
+        '
+        'btnOK
+        '
+        Me.btnOK.Dock = Gizmox.WebGUI.Forms.DockStyle.Right
+        Me.btnOK.Location = New System.Drawing.Point(657, 2)
+        Me.btnOK.Margin = New Gizmox.WebGUI.Forms.Padding(1)
+        Me.btnOK.Name = "btnOK"
+        Me.btnOK.Size = New System.Drawing.Size(117, 32)
+        Me.btnOK.TabIndex = 7
+        Me.btnOK.Text = "OK"
+        '
+        'btnCancel
+        '
+        Me.btnCancel.Dock = Gizmox.WebGUI.Forms.DockStyle.Right
+        Me.btnCancel.Location = New System.Drawing.Point(774, 2)
+        Me.btnCancel.Margin = New Gizmox.WebGUI.Forms.Padding(1)
+        Me.btnCancel.Name = "btnCancel"
+        Me.btnCancel.Size = New System.Drawing.Size(105, 32)
+        Me.btnCancel.TabIndex = 7
+        Me.btnCancel.Text = "Cancel"
+        '
+        'ListView1
+        '
+        Me.ListView1.AllowColumnReorder = true
+        Me.ListView1.AllowDrop = true
+        Me.ListView1.BackColor = System.Drawing.Color.Transparent
+        Me.ListView1.DataMember = Nothing
+        Me.ListView1.Dock = Gizmox.WebGUI.Forms.DockStyle.Fill
+        Me.ListView1.Location = New System.Drawing.Point(2, 38)
+        Me.ListView1.MultiSelect = false
+        Me.ListView1.Name = "ListView1"
+        Me.ListView1.Size = New System.Drawing.Size(884, 388)
+        Me.ListView1.TabIndex = 2
+
+        '
+        'CmsListView1
+        '
+        Me.CmsListView1.TargetList = Nothing
+        '
+        'ValueSelector
+        '
+        Me.BackColor = System.Drawing.Color.Transparent
+        Me.Controls.Add(Me.ListView1)
+        Me.Controls.Add(Me.Panel1)
+        Me.DockPadding.All = 2
+        Me.Margin = New Gizmox.WebGUI.Forms.Padding(4)
+        Me.Padding = New Gizmox.WebGUI.Forms.Padding(2)
+        Me.Size = New System.Drawing.Size(888, 428)
+        Me.Text = "Selector"
+        Me.Panel1.ResumeLayout(false)
+        Me.ResumeLayout(false)
+
+End Sub
+    Friend WithEvents Panel1 As Gizmox.WebGUI.Forms.Panel
+    Friend WithEvents ListView1 As Gizmox.WebGUI.Forms.ListView
+    Friend WithEvents btsRefresh As Gizmox.WebGUI.Forms.Button
+    Friend WithEvents SearchTextBox1 As Gizmox.WebGUI.Forms.SearchTextBox
+    Friend WithEvents btnOK As Gizmox.WebGUI.Forms.Button
+    Friend WithEvents btnCancel As Gizmox.WebGUI.Forms.Button
+    Friend WithEvents CmsListView1 As velvatix.UI.cmsListView
+    Friend WithEvents btnCreate As Gizmox.WebGUI.Forms.Button
+    Friend WithEvents btnSelectAll As Gizmox.WebGUI.Forms.Button
+End Class

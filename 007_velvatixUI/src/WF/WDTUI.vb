@@ -1,0 +1,6 @@
+Namespace WF
+Partial Public Class WDTUI
+    Inherits UIGenPart
+End Class
+
+End Namespace

@@ -1,0 +1,31 @@
+Namespace HR
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class EAHIUI
+    Inherits velvatix.UI.TransImportUI
+
+    'Note: The following procedure is required by the WebGUI Form Designer
+    'It can be modified using the WebGUI Form Designer.
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'NOTE: The following procedure is required by the WebGUI Form Designer
+    'It can be modified using the WebGUI Form Designer.
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        '
+        'RQHIUI
+        '
+        Me.SuspendLayout()
+        MyBase.Name = "RQHIUI"
+        Me.PerformLayout()
+
+    End Sub
+End Class
+End Namespace
