@@ -1,0 +1,9 @@
+#!/bin/bash
+# Builds everything in the root build and runs the tests under Mono (and Xvfb, for the tests
+# that make controls). Results: tests/bin/results.xml.
+set -e
+cd "$(dirname "$0")"
+dotnet build velvatix.sln -nologo -v q -clp:ErrorsOnly
+export MONO_IOMAP=all
+RUNNER="$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
+xvfb-run -a mono "$RUNNER" tests/bin/Debug/velvatix.Tests.dll -xml tests/bin/results.xml -parallel none "$@"
