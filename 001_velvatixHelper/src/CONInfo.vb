@@ -196,6 +196,24 @@ Public Class CONInfo
         End Get
     End Property
 
+    Public Function Key() As String Implements IInfo.Key
+        Return _conKey
+    End Function
+
+    Public ReadOnly Property Group() As String Implements IInfo.Group
+        Get
+            Return String.Empty
+        End Get
+    End Property
+
+    Public ReadOnly Property GroupName() As String Implements IInfo.GroupName
+        Get
+            Return String.Empty
+        End Get
+    End Property
+
+    Public Property URLCommand() As String Implements IInfo.URLCommand
+
     ''' <summary>
     ''' The key, not the connection string, is the display text.
     ''' </summary>

@@ -15,7 +15,7 @@ Public Class Connections
         If System.Web.HttpContext.Current Is Nothing Then
             Try
                 ' get Registry-key for constr
-                Dim reg = My.Computer.Registry.CurrentUser.OpenSubKey("Software\BrameZo\Lanletec\Cons", False)
+                Dim reg = My.Computer.Registry.CurrentUser.OpenSubKey("Software\SPC-Technology\Lanletec\Cons", False)
                 For Each k As String In reg.GetValueNames
                     If Not String.IsNullOrEmpty(k) Then
                         Dim con As New CONInfo(k, Crypto.DecryptBytes(DirectCast(reg.GetValue(k), Byte())), False)

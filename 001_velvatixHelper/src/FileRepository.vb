@@ -394,6 +394,10 @@ Public Class FileRepository
         End Try
     End Sub
 
+    Public Function DataExists(ByVal key As String) As Boolean Implements IRepository.DataExists
+        Return My.Computer.FileSystem.FileExists(Me.GetFullFileName(key))
+    End Function
+
     Public Sub DeleteRepositoryEntry(ByVal Key As String)
         Try
             With My.Computer.FileSystem

@@ -14,5 +14,10 @@ Public Enum FileRepositorySubFolder
     LocalDatabase
     Images
     Tile
+    ''' <summary>
+    ''' Other names of Tile, as FileRepository and the tile repository call it.
+    ''' </summary>
+    Tiles = Tile
+    TileFiles = Tile
 
 End Enum

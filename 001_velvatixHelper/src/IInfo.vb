@@ -32,4 +32,20 @@ Public Interface IInfo
     ''' <remarks></remarks>
     Sub InvalidateCache()
 
+    ''' <summary>
+    ''' Key for lookups and caches.
+    ''' </summary>
+    Function Key() As String
+
+    ''' <summary>
+    ''' Code and name of the group the item belongs to.
+    ''' </summary>
+    ReadOnly Property Group() As String
+    ReadOnly Property GroupName() As String
+
+    ''' <summary>
+    ''' Command (velvatixCmdArgs text) that opens the item.
+    ''' </summary>
+    Property URLCommand() As String
+
 End Interface

@@ -7,4 +7,10 @@ Public Enum InfoStatus
     Open
     Close
     Suspense
+    ''' <summary>
+    ''' Other names of the same three values.
+    ''' </summary>
+    Active = Open
+    Cancel = Close
+    Suspend = Suspense
 End Enum

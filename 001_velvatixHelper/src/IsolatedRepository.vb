@@ -39,6 +39,10 @@ Public Class IsolatedRepository
         Return val_str
     End Function
 
+    Public Function DataExists(ByVal key As String) As Boolean Implements IRepository.DataExists
+        Return IsolatedStorageFile.GetStore(IsolatedStorageScope.Assembly Or IsolatedStorageScope.User, Nothing, Nothing).FileExists(key)
+    End Function
+
     Public Sub SaveToRepository(ByVal Key As String, ByVal value As String, Optional ByVal Encrypt As Boolean = False) Implements IRepository.SaveToRepository
         Try
             Dim fileStore As IsolatedStorageFile = IsolatedStorageFile.GetStore(IsolatedStorageScope.Assembly Or IsolatedStorageScope.User, Nothing, Nothing)

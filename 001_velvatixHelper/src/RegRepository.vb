@@ -18,6 +18,11 @@ Public Class RegRepository
 
 #Region " Load current values "
 
+    Public Function DataExists(ByVal key As String) As Boolean Implements IRepository.DataExists
+        Dim myKey As RegistryKey = My.Computer.Registry.CurrentUser.OpenSubKey(_regHive & ProductCode, False)
+        Return myKey IsNot Nothing AndAlso myKey.GetValue(key) IsNot Nothing
+    End Function
+
     Public Function LoadFromRepository(ByVal key As String, Optional ByVal decrypt As Boolean = False) As String Implements IRepository.LoadFromRepository
         Dim valueStr As String = String.Empty
         Try

@@ -160,6 +160,7 @@ Public Module StrUtilities
         Return sb.ToString()
     End Function
 
+    <System.Runtime.CompilerServices.Extension()> _
     Public Function Nz(ByVal source As String, ByVal valueIfEmpty As String) As String
         ' An empty string is replaced just like Nothing.
         If String.IsNullOrEmpty(source) Then
@@ -206,6 +207,7 @@ Public Module StrUtilities
         Return Str.PadRight(len, filler).Substring(0, len)
     End Function
 
+    <System.Runtime.CompilerServices.Extension()> _
     Public Function FitRight(ByVal Str As String, ByVal len As Integer, Optional ByVal filler As Char = " "c) As String
         Return Str.PadRight(len, filler).Substring(0, len)
     End Function

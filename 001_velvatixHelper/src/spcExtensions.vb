@@ -87,6 +87,7 @@ Public Module spcExtensions
         Dim RNValue As String = Regex.Match(nodeCode.Trim(), Regex_Family).ToString.Trim
         Return RNValue
     End Function
+    <System.Runtime.CompilerServices.Extension()> _
     Public Function hasFamily(action As String) As Boolean
         Return Not String.IsNullOrEmpty(Family(action))
     End Function
@@ -117,6 +118,7 @@ Public Module spcExtensions
     Public Function RemoveBoxBracket(original As String) As String
         Return Regex.Replace(original, "^\[|\]$", String.Empty)
     End Function
+    <System.Runtime.CompilerServices.Extension()> _
     Public Function InsideBoxBracket(original As String) As Boolean
         If String.IsNullOrEmpty(original) Then Return False
 
@@ -208,6 +210,7 @@ Public Module spcExtensions
     ''' <param name="para"></param>
     ''' <returns></returns>
     ''' <remarks>If LowerKey = True, all para Keys will turn into lower case</remarks>
+    <System.Runtime.CompilerServices.Extension()> _
     Public Function SplitToParaDic(para As String, Optional ByVal LowerKey As Boolean = True) As Dictionary(Of String, String)
         Dim RN As New Dictionary(Of String, String)
 
@@ -365,12 +368,13 @@ Public Module spcExtensions
         Return Original
     End Function
 
+    <System.Runtime.CompilerServices.Extension()> _
     Public Function GetBoxedVariables(Original As String, Optional CurlyBoxing As Boolean = False) As List(Of String)
         Dim RN As List(Of String)
         Dim Regex As String = "(?<=\[)[^\]]+"
         If CurlyBoxing Then Regex = "(?<=\{)[^\}]+"
 
-        RN = Text.RegularExpressions.Regex.Matches(Original, Regex).Cast(Of Match).Select(Function(_m) _m.Value).Distinct.ToList
+        RN = System.Text.RegularExpressions.Regex.Matches(Original, Regex).Cast(Of Match).Select(Function(_m) _m.Value).Distinct.ToList
         If RN Is Nothing Then RN = New List(Of String)
 
         Return RN
@@ -382,6 +386,7 @@ Public Module spcExtensions
     ''' <param name="ex"></param>
     ''' <returns></returns>
     ''' <remarks></remarks>
+    <System.Runtime.CompilerServices.Extension()> _
     Public Function CreateVelvatixCmdArg(ex As Exception) As velvatixCmdArgs
         Dim Exception_Msg As String = String.Empty
         Dump(ex, Exception_Msg)
@@ -399,6 +404,7 @@ Public Module spcExtensions
     ''' <param name="ex"></param>
     ''' <param name="msg"></param>
     ''' <remarks></remarks>
+    <System.Runtime.CompilerServices.Extension()> _
     Public Sub Dump(ex As Exception, ByRef msg As String)
         If ex Is Nothing Then
             Exit Sub
@@ -408,6 +414,7 @@ Public Module spcExtensions
         Dump(ex.InnerException, msg)
     End Sub
 
+    <System.Runtime.CompilerServices.Extension()> _
     Public Function Dump(ex As Csla.Validation.BrokenRulesCollection) As String
         If ex.Count = 0 Then Return String.Empty
 
@@ -416,14 +423,17 @@ Public Module spcExtensions
         Return String.Join(Environment.NewLine, stringArray)
     End Function
 
+    <System.Runtime.CompilerServices.Extension()> _
     Public Function ToSunPeriod(_Date As Date) As String
         Return String.Format("{0:0000}0{1:00}", _Date.Year, _Date.Month)
     End Function
 
+    <System.Runtime.CompilerServices.Extension()> _
     Public Function ToSunDate(_Date As Date) As String
         Return String.Format("{0:0000}{1:00}{2:00}", _Date.Year, _Date.Month, _Date.Day)
     End Function
 
+    <System.Runtime.CompilerServices.Extension()> _
     Public Function ToDateTimeString(_Date As Date) As String
         Return String.Format("{0:yyyyMMddHHmmss}", _Date)
     End Function
@@ -432,9 +442,11 @@ Public Module spcExtensions
         Return String.Format("{0:HHmmss}", _Date)
     End Function
 
+    <System.Runtime.CompilerServices.Extension()> _
     Public Function ToFinancialAmountStr(dec As Decimal) As String
         Return String.Format("{0:" & Helper.Context.velvatixContext.FormatStr_FinanceAmount & "}", dec)
     End Function
+    <System.Runtime.CompilerServices.Extension()> _
     Public Function ToBusinessAmountStr(dec As Decimal) As String
         Return String.Format("{0:" & Helper.Context.velvatixContext.FormatStr_BusinessValue & "}", dec)
     End Function
@@ -450,6 +462,7 @@ Public Module spcExtensions
     ''' <param name="DecPlace">3</param>
     ''' <returns></returns>
     ''' <remarks></remarks>
+    <System.Runtime.CompilerServices.Extension()> _
     Public Function ToFormatedStr(dec As Decimal, Optional DecPlace As Byte = 2) As String
         DecPlace = Math.Min(DecPlace, 5)
         Return String.Format("{0:#,##0." & StrUtilities.FitRight("0", DecPlace, "0"c) & "}", dec)
@@ -482,6 +495,7 @@ Public Module spcExtensions
         Return String.Format("{0:#,##0." & StrUtilities.FitRight("0", DecPlace, "0"c) & "}", dec)
     End Function
 
+    <System.Runtime.CompilerServices.Extension()> _
     Public Function ToUnicode(VNIString As String) As String
         If UsingUnicode Then
             Return VNIString
@@ -490,6 +504,7 @@ Public Module spcExtensions
         End If
     End Function
 
+    <System.Runtime.CompilerServices.Extension()> _
     Public Function PascalConv(DBColumnName As String) As String
         If Regex.Matches(DBColumnName, "[a-z]").Count > 0 Then Return DBColumnName
 
@@ -528,12 +543,14 @@ Public Module spcExtensions
     ''' <param name="IntStr"></param>
     ''' <returns></returns>
     ''' <remarks></remarks>
+    <System.Runtime.CompilerServices.Extension()> _
     Public Function isInteger(IntStr As String) As Boolean
         If String.IsNullOrEmpty(IntStr) Then Return False
         Return Regex.IsMatch(IntStr, "^\-[0-9]+$|^\+[0-9]+$|^[0-9]+$")
     End Function
 
 
+    <System.Runtime.CompilerServices.Extension()> _
     Public Function ToInteger(IntStr As String) As Integer
         If String.IsNullOrEmpty(IntStr) Then Return 0
         Dim RN As Integer
@@ -545,6 +562,7 @@ Public Module spcExtensions
         Return RN
     End Function
 
+    <System.Runtime.CompilerServices.Extension()> _
     Public Function ToBoolean(BooleanStr As String) As Boolean
         If String.IsNullOrEmpty(BooleanStr) Then Return False
         Return MatchesRegExp(BooleanStr.Trim, "^Y$|^True$|^1$")
@@ -561,6 +579,7 @@ Public Module spcExtensions
         Return Regex.IsMatch(IntStr, "^[0-9,\.,\,]+$|^\-[0-9,\.,\,]+$|^\+[0-9,\.,\,]+$")
     End Function
 
+    <System.Runtime.CompilerServices.Extension()> _
     Public Function ToDecimal(DecStr As String) As Decimal
         Dim RN As Decimal
         If String.IsNullOrEmpty(DecStr) Then Return 0
@@ -574,6 +593,7 @@ Public Module spcExtensions
 
     End Function
 
+    <System.Runtime.CompilerServices.Extension()> _
     Public Function ToDouble(DecStr As String) As Double
         Dim RN As Double
         If String.IsNullOrEmpty(DecStr) Then Return 0
@@ -586,16 +606,19 @@ Public Module spcExtensions
 
     End Function
 
+    <System.Runtime.CompilerServices.Extension()> _
     Public Function ToClassSchemaName(ClassType As Type) As String
         Return Regex.Replace(ClassType.ToString(), "Info$", String.Empty, RegexOptions.IgnoreCase).ToUpper
     End Function
 
+    <System.Runtime.CompilerServices.Extension()> _
     Public Function ToText(f As Font) As String
         If f Is Nothing Then Return String.Empty
 
         Dim TC As TypeConverter = TypeDescriptor.GetConverter(GetType(Font))
         Return TC.ConvertToString(f)
     End Function
+    <System.Runtime.CompilerServices.Extension()> _
     Public Function ToFont(fontString As String) As Font
         If String.IsNullOrEmpty(fontString) Then Return Nothing
 
@@ -609,6 +632,7 @@ Public Module spcExtensions
     ''' <param name="ControlName"></param>
     ''' <returns></returns>
     ''' <remarks></remarks>
+    <System.Runtime.CompilerServices.Extension()> _
     Public Function RemoveSuffixOfControl(ControlName As String)
         Return Regex.Replace(ControlName, "^btn|^cmn|^txt|^bts|^lb|^mnu|^mn|^tab|^img|^nav|Label[0-9]*$|KryptonLabel[0-9]*$|KryptonTextBox[0-9]*$|TextBox[0-9]*$", String.Empty, RegexOptions.IgnoreCase).Trim
     End Function
@@ -636,6 +660,7 @@ Public Module spcExtensions
     ''' <param name="ChildNode">New Childnode with Unchanged Property Values</param>
     ''' <returns></returns>
     ''' <remarks></remarks>
+    <System.Runtime.CompilerServices.Extension()> _
     Public Function InsertUpdate(ParentNode As XElement, ChildNode As XElement) As XElement
         Dim UpdatOK As Boolean = False
 
@@ -665,6 +690,7 @@ Public Module spcExtensions
             Return RN
         End Using
     End Function
+    <System.Runtime.CompilerServices.Extension()> _
     Public Function Base64Serializer(obj As Object) As String
         Using ms As New MemoryStream()
             Dim bf As New BinaryFormatter()
@@ -675,6 +701,7 @@ Public Module spcExtensions
         End Using
     End Function
 
+    <System.Runtime.CompilerServices.Extension()> _
     Public Function Base64DeSerializer(Base64Str As String) As Object
         Dim bytes As Byte() = Compressor.Decompress2Bytes(Base64Str)
         If bytes Is Nothing Then Return Nothing
