@@ -15,8 +15,10 @@ Public Enum FileRepositorySubFolder
     Images
     Tile
     ''' <summary>
-    ''' Other names of Tile, as FileRepository and the tile repository call it.
+    ''' Other names of Layouts and Tile, as the user form, FileRepository and the tile repository
+    ''' call them.
     ''' </summary>
+    Layout = Layouts
     Tiles = Tile
     TileFiles = Tile
 

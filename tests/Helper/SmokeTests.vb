@@ -1,6 +1,0 @@
-Public Class SmokeTests
-    <Fact>
-    Public Sub Smoke()
-        Assert.Equal(1, 1)
-    End Sub
-End Class
