@@ -59,5 +59,20 @@ Namespace Helper
             End Try
             Assert.Equal("", CONInfo.Get_Connection(""))
         End Sub
+
+        <Fact>
+        Public Sub CONInfo_FallsBackToOdbcDataSources()
+            Dim dsn = "HelperTestDsn"
+            Dim sources = Registry.CurrentUser.CreateSubKey("Software\ODBC\ODBC.INI\ODBC Data Sources")
+            Try
+                sources.SetValue(dsn, "SQL Server")
+                Assert.Equal("dsn=" & dsn, CONInfo.Get_Connection(dsn))
+                Assert.Contains(ODBCs.GetDsn(), Function(c) c.Code = dsn AndAlso c.LookUp = "ODBC Connection")
+            Finally
+                sources.DeleteValue(dsn, False)
+            End Try
+            Dim e = Assert.Throws(Of LanletecException)(Function() CONInfo.Get_Connection("NoSuchConnection"))
+            Assert.Contains("NoSuchConnection", e.Message)
+        End Sub
     End Class
 End Namespace

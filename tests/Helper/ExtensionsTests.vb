@@ -12,7 +12,6 @@ Namespace Helper
             Dim culture = Thread.CurrentThread.CurrentCulture
             Try
                 Thread.CurrentThread.CurrentCulture = New CultureInfo("en-US")
-                Csla.ApplicationContext.ClientContext("BF") = "#,##0.00;(#,##0.00)"
                 Assert.Equal(42, "42".ToInteger())
                 Assert.Equal(0, "forty".ToInteger())
                 Assert.Equal(1234.5D, "1,234.50".ToDecimal())
@@ -21,14 +20,15 @@ Namespace Helper
                 Assert.Equal("20240115", #1/15/2024#.ToSunDate())
                 Assert.Equal("2024001", #1/15/2024#.ToSunPeriod())
                 Assert.Equal("1,234.57", 1234.567D.ToFormatedStr())
-                Assert.Equal("(1,234.50)", (-1234.5D).ToFinancialAmountStr())
+                Using New ClientContextScope("BF", "#,##0.00;(#,##0.00)")
+                    Assert.Equal("(1,234.50)", (-1234.5D).ToFinancialAmountStr())
+                End Using
                 Assert.Equal("c", "a.b.c".Leaf())
                 Assert.Equal("a.b", "a.b.c".Family())
                 Assert.Equal("CustomerName", "CUSTOMER_NAME".PascalConv())
                 Assert.Equal("Việt Nam", "Vieät Nam".ToUnicode())
                 Assert.Equal("Vieät Nam", StrUtilities.Uni2Vni("Việt Nam"))
             Finally
-                Csla.ApplicationContext.ClientContext.Remove("BF")
                 Thread.CurrentThread.CurrentCulture = culture
             End Try
         End Sub

@@ -1,6 +1,5 @@
 Imports System.IO
 Imports velvatix.Helper
-Imports velvatix.Helper.Context
 
 Namespace Helper
     ''' <summary>
@@ -10,33 +9,29 @@ Namespace Helper
     Public Class ResourceAndLogTests
         <Fact>
         Public Sub ResStr_TranslatesFromTheUserVocabulary()
-            Dim context = Csla.ApplicationContext.ClientContext
-            Try
-                context("_Vocabulary_") = New Dictionary(Of String, String) From {{"Save", "Lưu"}, {"cmd_Close", "Đóng"}}
+            Dim vocabulary As New Dictionary(Of String, String) From {{"Save", "Lưu"}, {"cmd_Close", "Đóng"}}
+            Using New ClientContextScope("_Vocabulary_", vocabulary, "_DebugMode_", False)
                 Assert.Equal("Lưu", SatResourceProxy.ResStr("Save"))
                 Assert.Equal("Lưu", SatResourceProxy.ResStr("cmd_Save"))
                 Assert.Equal("Đóng", SatResourceProxy.ResStr("cmd_Close"))
                 ' Keys not in the vocabulary lose their control prefix.
                 Assert.Equal("Print", SatResourceProxy.ResStr("btnPrint"))
-            Finally
-                context.Remove("_Vocabulary_")
-            End Try
+            End Using
         End Sub
 
         <Fact>
         Public Sub ResStr_Rules()
-            Assert.Equal("", SatResourceProxy.ResStr(""))
-            Assert.Equal("Total", SatResourceProxy.ResStr("lbTotal"))
-            Assert.Equal("Customer", SatResourceProxy.ResStr("CustomerLabel2"))
-            Assert.Equal("table", SatResourceProxy.ResStr("table"))
-            Assert.Equal("_Amount", SatResourceProxy.ResStr("SAmount"))
-            Assert.Equal("Analysis A1", SatResourceProxy.ResStr("ANAL_A1"))
-            Try
-                velvatixContext.DebugMode = True
+            Using scope As New ClientContextScope("_Vocabulary_", Nothing, "_DebugMode_", False)
+                Assert.Equal("", SatResourceProxy.ResStr(""))
+                Assert.Equal("Total", SatResourceProxy.ResStr("lbTotal"))
+                Assert.Equal("Customer", SatResourceProxy.ResStr("CustomerLabel2"))
+                Assert.Equal("table", SatResourceProxy.ResStr("table"))
+                Assert.Equal("_Amount", SatResourceProxy.ResStr("SAmount"))
+                Assert.Equal("Analysis A1", SatResourceProxy.ResStr("ANAL_A1"))
+                ' In debug mode keys come back as they are.
+                scope.Set("_DebugMode_", True)
                 Assert.Equal("lbTotal", SatResourceProxy.ResStr("lbTotal"))
-            Finally
-                velvatixContext.DebugMode = False
-            End Try
+            End Using
         End Sub
 
         <Fact>
@@ -60,16 +55,14 @@ Namespace Helper
         <Fact>
         Public Sub TextLogger_DebugOnlyInDebugMode()
             Dim marker = "HelperTest " & Guid.NewGuid().ToString("N")
-            TextLogger.Debug(marker)
-            Assert.DoesNotContain(marker, TextLogger.Text())
-            Try
-                velvatixContext.DebugMode = True
+            Using scope As New ClientContextScope("_DebugMode_", False)
+                TextLogger.Debug(marker)
+                Assert.DoesNotContain(marker, TextLogger.Text())
+                scope.Set("_DebugMode_", True)
                 TextLogger.Debug(marker)
                 Assert.Contains(marker, TextLogger.Text())
-            Finally
-                velvatixContext.DebugMode = False
-                TextLogger.Flush()
-            End Try
+            End Using
+            TextLogger.Flush()
         End Sub
     End Class
 End Namespace

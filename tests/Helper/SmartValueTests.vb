@@ -7,10 +7,12 @@ Namespace Helper
     Public Class SmartValueTests
         <Fact>
         Public Sub SmartDate_ReadsUserTextAndGivesDBValue()
-            Assert.Equal("20240115", New SmartDate("20240115").DBValue)
-            Assert.Equal("20240115", New SmartDate("2024-01-15").DBValue)
-            Assert.Equal("20240115", New SmartDate("15/01/2024").DBValue)
-            Assert.Equal(Today.ToString("yyyyMMdd"), New SmartDate("T").DBValue)
+            Using New ClientContextScope("DF", "dd/MM/yyyy")
+                Assert.Equal("20240115", New SmartDate("20240115").DBValue)
+                Assert.Equal("20240115", New SmartDate("2024-01-15").DBValue)
+                Assert.Equal("20240115", New SmartDate("15/01/2024").DBValue)
+                Assert.Equal(Today.ToString("yyyyMMdd"), New SmartDate("T").DBValue)
+            End Using
         End Sub
 
         <Fact>
@@ -45,15 +47,11 @@ Namespace Helper
 
         <Fact>
         Public Sub SmartDate_FollowsTheContextDateFormat()
-            Dim context = Csla.ApplicationContext.ClientContext
-            Try
-                context("DF") = "MM/dd/yyyy"
+            Using scope As New ClientContextScope("DF", "MM/dd/yyyy")
                 Assert.Equal("20240115", New SmartDate("01/15/2024").DBValue)
-                context("DF") = "yyyy/MM/dd"
+                scope.Set("DF", "yyyy/MM/dd")
                 Assert.Equal("20240115", New SmartDate("2024 1 15x").DBValue)
-            Finally
-                context.Remove("DF")
-            End Try
+            End Using
         End Sub
 
         <Fact>
@@ -97,20 +95,16 @@ Namespace Helper
 
         <Fact>
         Public Sub SmartPeriod_RelativeToTheCurrentPeriod()
-            Dim context = Csla.ApplicationContext.ClientContext
-            Try
-                context("CP") = "2015012"
+            Using scope As New ClientContextScope("CP", "2015012", "MNP", 12)
                 Assert.Equal(2016001, New SmartPeriod("+1").DBValue)
                 Assert.Equal(2015009, New SmartPeriod("-3").DBValue)
                 Assert.Equal(2015001, New SmartPeriod("F").DBValue)
-                context("MNP") = 13
+                scope.Set("MNP", 13)
                 Assert.Equal(2015013, New SmartPeriod("L").DBValue)
-            Finally
-                context.Remove("CP")
-                context.Remove("MNP")
-            End Try
-            ' With no current period set, the current one is today's month.
-            Assert.Equal(Today.Year * 1000 + Today.Month, SmartPeriod.CurrentPeriod().DBValue)
+                ' With no current period set, the current one is today's month.
+                scope.Set("CP", Nothing)
+                Assert.Equal(Today.Year * 1000 + Today.Month, SmartPeriod.CurrentPeriod().DBValue)
+            End Using
         End Sub
 
         <Fact>
