@@ -51,6 +51,7 @@ Public Module SatResourceProxy
     ''' <param name="Key">Name of the resource</param>
     ''' <returns>Translated text (if exists) or original. Original captions (names) are returned in debug mode</returns>
     ''' <remarks>Look at ResourcesProxy class for detail description </remarks>
+    <System.Runtime.CompilerServices.Extension()> _
     Public Function ResStr(ByVal Key As String) As String
         'if key is empty - do nothing
         If String.IsNullOrEmpty(Key) Then

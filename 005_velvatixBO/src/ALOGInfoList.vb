@@ -51,7 +51,7 @@ Public Class ALOGInfoList
                 table.Columns.Add(xattr.Name.ToString)
             Next
             Dim newRow As DataRow
-            For Each item In temp
+            For Each item As ALOGInfo In temp
                 newRow = table.NewRow
                 newRow("TimeStamp") = item.TimeStamp
                 newRow("Operator") = item.Operator

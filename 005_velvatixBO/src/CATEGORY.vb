@@ -640,6 +640,14 @@ Public Class CATEGORYInfo
     Implements IComparable
     Implements velvatix.Helper.IInfo
 
+    ''' <summary>The item's key (its ToString); it belongs to no group.</summary>
+    Public Function Key() As String Implements IInfo.Key
+        Return ToString()
+    End Function
+    Private ReadOnly Property Group As String = String.Empty Implements IInfo.Group
+    Private ReadOnly Property GroupName As String = String.Empty Implements IInfo.GroupName
+    Private Property URLCommand As String Implements IInfo.URLCommand
+
 #Region " Business Methods "
 
     'Data field declarations
@@ -773,7 +781,7 @@ Public Class CATEGORYInfo
             Return _infoStatus
         End Get
     End Property
-    Public Sub InvalidateCache()
+    Public Sub InvalidateCache() Implements velvatix.Helper.IInfo.InvalidateCache
         CATEGORYInfoList.InvalidateCache()
     End Sub
 #Region "Factory"

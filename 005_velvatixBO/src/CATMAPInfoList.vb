@@ -9,6 +9,14 @@ Public Class CATMAPInfo
     Implements IComparable
     Implements Helper.IInfo
 
+    ''' <summary>The item's key (its ToString); it belongs to no group.</summary>
+    Public Function Key() As String Implements Helper.IInfo.Key
+        Return ToString()
+    End Function
+    Private ReadOnly Property Group As String = String.Empty Implements Helper.IInfo.Group
+    Private ReadOnly Property GroupName As String = String.Empty Implements Helper.IInfo.GroupName
+    Private Property URLCommand As String Implements Helper.IInfo.URLCommand
+
 #Region " Properties "
 
     Private _fieldId As String = String.Empty
@@ -109,7 +117,7 @@ Public Class CATMAPInfo
         End Get
     End Property
 
-    Public ReadOnly Property LookUp() As String
+    Public ReadOnly Property LookUp() As String Implements Helper.IInfo.LookUp
         Get
             Return _lookupCategory
         End Get
@@ -125,7 +133,7 @@ Public Class CATMAPInfo
         End Get
     End Property
 
-    Public Sub InvalidateCache()
+    Public Sub InvalidateCache() Implements Helper.IInfo.InvalidateCache
         CATMAPInfoList.InvalidateCache()
     End Sub
 

@@ -5,7 +5,7 @@ Imports velvatix.Helper
 ''' </summary>
 Public Class INSTALRepository
     Implements velvatix.Helper.IRepository
-    Public Property ProductCode() As String = "Lanletec"
+    Public Property ProductCode() As String = "Lanletec" Implements IRepository.ProductCode
 #Region " Members "
     Private Const _TBL As String = "PRT"
 #End Region

@@ -125,6 +125,10 @@ Public ReadOnly Property DAG() As String Implements INavigatorItem.DAG
         Return _dag
     End Get
 End Property
+''' <summary>The item's key (its ToString).</summary>
+Public Function Key() As String Implements IInfo.Key
+    Return ToString()
+End Function
 Protected Overrides Function GetIdValue() As Object
     ' The ID has the form "Category:Code", both trimmed, for example "A:01".
     Return String.Format("{0}:{1}", _lookupCategory.Trim, _code.Trim)
@@ -161,7 +165,7 @@ End Function
 ''' <value></value>
 ''' <returns></returns>
 ''' <remarks></remarks>
-Public ReadOnly Property LookUp() As String
+Public ReadOnly Property LookUp() As String Implements IInfo.LookUp
     Get
         Return Me.LookupAlt
     End Get
@@ -177,7 +181,7 @@ Public ReadOnly Property Description() As String Implements IInfo.Description, I
         Return Me.Descriptn
     End Get
 End Property
-Public Sub InvalidateCache()
+Public Sub InvalidateCache() Implements IInfo.InvalidateCache
     Dim catinfo As CATEGORYInfo = CATEGORYInfoList.GetCATEGORYInfo(_lookupCategory)
     ' Categories backed by a saved query clear only the query cache. Any other category clears
     ' every cache.
@@ -222,8 +226,8 @@ Private Sub New(ByVal dr As Csla.Data.SafeDataReader)
     ' The STATUS column holds both the data access group and the status. Both are split out of
     ' the same value.
     Dim s As String = dr.GetString("STATUS").TrimEnd
-    _dag = LOOKUP.GetSubData("_dag", s).Trim
-    _status = LOOKUP.GetSubData("_status", s).Trim
+    _dag = BusinessRules.ClassSchema(Of velvatix.BO.LOOKUP).GetSubData("_dag", s).Trim
+    _status = BusinessRules.ClassSchema(Of velvatix.BO.LOOKUP).GetSubData("_status", s).Trim
 End Sub
 Private Sub New(cat As CATEGORYInfo, row As DataRow, cols As Dictionary(Of String, Integer))
     _lookupCategory = cat.LookupCategory

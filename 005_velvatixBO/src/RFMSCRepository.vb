@@ -126,7 +126,7 @@ END
     ''' <summary>
     ''' True when one or more rows match the entity, table code and key.
     ''' </summary>
-    Public Function DataExists(ByVal key As String) As Boolean
+    Public Function DataExists(ByVal key As String) As Boolean Implements IRepository.DataExists
         Dim strSql As String = <Script>SELECT count(*) FROM [dbo].velvatix_RFMSC WHERE [VELVATIX_DB] = '<%= _DTB %>' AND [VELVATIX_TB] = '<%= TBL %>' AND [KEY_FIELDS] = '<%= SqlStr(key) %>'</Script>.Value
         Dim Count As Integer = SQLCommander.GetScalarInteger(strSql, "")
         Return (Count > 0)

@@ -15,6 +15,9 @@ Public Class SimpleInfo
     Function Key() As String Implements IInfo.Key
         Return _Code
     End Function
+    Private ReadOnly Property Group As String = String.Empty Implements IInfo.Group
+    Private ReadOnly Property GroupName As String = String.Empty Implements IInfo.GroupName
+    Private Property URLCommand As String Implements IInfo.URLCommand
 
     Public ReadOnly Property Code() As String Implements IInfo.Code
         Get
@@ -28,7 +31,7 @@ Public Class SimpleInfo
         End Get
     End Property
 
-    Public ReadOnly Property LookUp() As String
+    Public ReadOnly Property LookUp() As String Implements IInfo.LookUp
         Get
             Return _LookUp
         End Get
@@ -40,7 +43,7 @@ Public Class SimpleInfo
         End Get
     End Property
 
-    Public ReadOnly Property Status() As InfoStatus Implements IInfoStatus.Status
+    Public ReadOnly Property Status() As Byte Implements IInfoStatus.Status
         Get
             ' Case and surrounding spaces are ignored. Anything other than C or S, including
             ' empty, counts as Active.
@@ -71,7 +74,7 @@ Public Class SimpleInfo
         Return _Code
     End Function
 
-    Public Sub InvalidateCache()
+    Public Sub InvalidateCache() Implements IInfo.InvalidateCache
 
     End Sub
 

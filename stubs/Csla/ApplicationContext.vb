@@ -1,6 +1,7 @@
 ' Stand-in for CSLA .NET's ApplicationContext: the client, global and local context dictionaries
 ' and the current principal. ClientContext lives for the session (the web session where there
-' is one, else the process); LocalContext belongs to the thread.
+' is one, else the process); LocalContext belongs to the thread. ExecutionLocation is Server while
+' the data portal runs a business object's data portal code, Client elsewhere.
 Imports System.Collections.Specialized
 Imports System.Security.Principal
 
@@ -40,6 +41,17 @@ Namespace Csla
             Get
                 If _local Is Nothing Then _local = New HybridDictionary()
                 Return _local
+            End Get
+        End Property
+
+        Public Enum ExecutionLocations
+            Client
+            Server
+        End Enum
+
+        Public Shared ReadOnly Property ExecutionLocation As ExecutionLocations
+            Get
+                Return If(DataPortal.InPortal, ExecutionLocations.Server, ExecutionLocations.Client)
             End Get
         End Property
 

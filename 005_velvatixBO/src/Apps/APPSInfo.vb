@@ -13,6 +13,14 @@ Public Class APPSInfo
     Implements velvatix.Helper.IInfo
     Implements IDocLink
 
+    ''' <summary>The item's key (its ToString); it belongs to no group.</summary>
+    Public Function Key() As String Implements IInfo.Key
+        Return ToString()
+    End Function
+    Private ReadOnly Property Group As String = String.Empty Implements IInfo.Group
+    Private ReadOnly Property GroupName As String = String.Empty Implements IInfo.GroupName
+    Private Property URLCommand As String Implements IInfo.URLCommand
+
 #Region " Business Comparison Methods "
 
     ''' <summary>

@@ -81,7 +81,7 @@ Public Class APPSInfoList
 
 #Region " MyReportDataset overriden function "
 
-  Public Shared Function GetMyReportDataset() As List(Of Data.DataTable)
+  Public Shared Function GetMyReportDataset() As List(Of System.Data.DataTable)
     ' Dropping the cache first makes the report read current data.
     APPSInfoList.InvalidateCache()
 #If Not Silverlight Then

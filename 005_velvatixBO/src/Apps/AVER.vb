@@ -458,7 +458,7 @@ Public Class AVER
   End Function
 
   Public Function myCommands() As String() Implements IGenPartObject.myCommands
-    Return StandardReferenceCommands()
+    Return Action.StandardReferenceCommands()
   End Function
 
   Public Function myFullName() As String Implements IGenPartObject.myFullName

@@ -16,6 +16,14 @@ Public Class AVERInfo
   Implements IInfo
   Implements IDocLink
 
+  ''' <summary>The item's key (its ToString); it belongs to no group.</summary>
+  Public Function Key() As String Implements IInfo.Key
+    Return ToString()
+  End Function
+  Private ReadOnly Property Group As String = String.Empty Implements IInfo.Group
+  Private ReadOnly Property GroupName As String = String.Empty Implements IInfo.GroupName
+  Private Property URLCommand As String Implements IInfo.URLCommand
+
 #Region " Business Methods "
 
   Private _lineNo As Integer

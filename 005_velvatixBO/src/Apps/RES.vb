@@ -339,7 +339,7 @@ Namespace Apps
             Dim mc As MatchCollection = Regex.Matches(str, "(?<=[\:])[^\:]*|^[^\:]*")
             Dim _resourceType As String = mc.Item(0).Value.Trim
             Dim _code As String = mc.Item(1).Value.Trim
-            Return Apps.RES.KeyDuplicated(_resourceType, _code)
+            Return RES.KeyDuplicated(_resourceType, _code)
         End Function
         Public Shared Function KeyDuplicated(ByVal pResourceType As String, ByVal pCode As String) As Boolean
             Dim sql As String
@@ -399,6 +399,14 @@ Namespace Apps
         Implements IComparable
         Implements IInfo
         Implements IGalleryItem
+
+        ''' <summary>The item's key (its ToString); it belongs to no group.</summary>
+        Public Function Key() As String Implements IInfo.Key
+            Return ToString()
+        End Function
+        Private ReadOnly Property Group As String = String.Empty Implements IInfo.Group
+        Private ReadOnly Property GroupName As String = String.Empty Implements IInfo.GroupName
+        Private Property URLCommand As String Implements IInfo.URLCommand
 
 #Region "Attributes and Properties"
         Private _code As String = String.Empty

@@ -35,6 +35,10 @@ Public Class ResourceRepository
         p.Save()
     End Sub
 
+    Public Function DataExists(key As String) As Boolean Implements IRepository.DataExists
+        Return RES.KeyDuplicated(ProductCode, key)
+    End Function
+
     Private _resourceType As ResType = ResType.Image
     Public Shared Sub UploadImage(pKey As String, pImg As Image)
         ' Stores the image as Base64 PNG text, then writes a local copy. Any failure is only

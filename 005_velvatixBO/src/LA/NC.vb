@@ -149,6 +149,13 @@ Public Class NC
         Return String.Format("{0}:{1}", _category, _code)
     End Function
 
+    ''' <summary>
+    ''' Queries of this instance are scoped to the business entity current when it is made.
+    ''' </summary>
+    Private Sub New()
+        _DTB = Context.velvatixContext.CurrentBECode
+    End Sub
+
     Private Sub AddSharedCommonRules()
         ValidationRules.AddRule(AddressOf Csla.Validation.CommonRules.StringRequired, "Category")
         ValidationRules.AddRule(AddressOf CommonRules.StringMaxLength, _
@@ -428,6 +435,14 @@ End Class
     Inherits Csla.ReadOnlyBase(Of NCInfo)
     Implements IInfo, IInfoStatus, IComparable
 
+    ''' <summary>The item's key (its ToString); it belongs to no group.</summary>
+    Public Function Key() As String Implements IInfo.Key
+        Return ToString()
+    End Function
+    Private ReadOnly Property Group As String = String.Empty Implements IInfo.Group
+    Private ReadOnly Property GroupName As String = String.Empty Implements IInfo.GroupName
+    Private Property URLCommand As String Implements IInfo.URLCommand
+
 #Region " Business Properties "
 
     Private _category As String = String.Empty
@@ -484,6 +499,14 @@ End Class
         End Get
 
     End Property
+    ''' <summary>
+    ''' The values of Status, numbered as InfoStatus numbers them.
+    ''' </summary>
+    Public Enum LiveStatus As Byte
+        Open
+        Closed
+        Suspended
+    End Enum
     Public ReadOnly Property Status() As Byte Implements IInfoStatus.Status
         Get
             ' Unlike NCInfo.BudgetStop, this test ignores case and surrounding spaces. "y" gives

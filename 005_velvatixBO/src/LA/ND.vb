@@ -41,7 +41,7 @@ Public Class ND
             Return _category
         End Get
     End Property
-    Private _category As String
+    Private _category As String = String.Empty
 
     <DataObjectField(True, False)> _
     Public ReadOnly Property SubCategory() As String
@@ -49,7 +49,7 @@ Public Class ND
             Return _subCategory
         End Get
     End Property
-    Private _subCategory As String
+    Private _subCategory As String = String.Empty
     Public Property LookUp() As String
         Get
             Return _lookUp
@@ -67,7 +67,7 @@ Public Class ND
 
     End Property
 
-    Private _lookUp As String
+    Private _lookUp As String = String.Empty
     Public Property Description() As String
         Get
             Return _description
@@ -81,7 +81,7 @@ Public Class ND
             End If
         End Set
     End Property
-    Private _description As String
+    Private _description As String = String.Empty
     Public Property ShortDesc() As String
         Get
             Return _shortDesc
@@ -95,7 +95,7 @@ Public Class ND
             End If
         End Set
     End Property
-    Private _shortDesc As String
+    Private _shortDesc As String = String.Empty
     Public Property Mask() As String
         Get
             Return _mask
@@ -109,7 +109,7 @@ Public Class ND
             End If
         End Set
     End Property
-    Private _mask As String
+    Private _mask As String = String.Empty
     Public Property NonValidated() As Boolean
         Get
             ' The True argument makes an unauthorised read throw instead of returning False.
@@ -129,7 +129,7 @@ Public Class ND
             End If
         End Set
     End Property
-    Private _nonValidated As String
+    Private _nonValidated As String = String.Empty
 
     Public Property Amendable() As Boolean
         Get
@@ -148,7 +148,7 @@ Public Class ND
             End If
         End Set
     End Property
-    Private _amendable As String
+    Private _amendable As String = String.Empty
 
     Private _updated As Helper.SmartDate
     ''' <summary>
@@ -171,6 +171,12 @@ Public Class ND
         ' The "category:subCategory" form that NewBO, GetBO, CloneBO and Exists(ID) parse back.
         Return String.Format("{0}:{1}", _category, _subCategory)
     End Function
+    ''' <summary>
+    ''' Queries of this instance are scoped to the business entity current when it is made.
+    ''' </summary>
+    Private Sub New()
+        _DTB = Context.velvatixContext.CurrentBECode
+    End Sub
     Private Sub AddSharedCommonRules()
         ' Category must be one uppercase letter followed by a digit, such as "A1".
         ValidationRules.AddRule(AddressOf CommonRules.RegExMatch, _
@@ -402,7 +408,7 @@ Public Class ND
     End Function
 
     Public Function myCommands() As String() Implements Helper.IGenPartObject.myCommands
-        Return Action.StandardReferenceCommands()
+        Return Helper.Action.StandardReferenceCommands()
     End Function
 
     Public Function myFullName() As String Implements Helper.IGenPartObject.myFullName

@@ -6,7 +6,7 @@ Imports Csla
 Namespace PS
 Public Class FieldAuthorizators
     Inherits List(Of FieldAuthorizator)
-    Implements velvatix.Helper.IQueryWorkSheet
+    Implements IQueryWorkSheet
 
 #Region "Constructor"
     ''' <summary>
@@ -123,35 +123,35 @@ Public Class FieldAuthorizators
     End Function
 
 #Region "IQueryWorkSheet"
-    Public Function CommandOf(ByVal shortcut As String) As String Implements Helper.IQueryWorkSheet.CommandOf
+    Public Function CommandOf(ByVal shortcut As String) As String Implements IQueryWorkSheet.CommandOf
         Return velvatix.Helper.Action.CommandOf(shortcut)
     End Function
 
-    Public Function ExtendedDescriptn() As String Implements Helper.IQueryWorkSheet.ExtendedDescriptn
+    Public Function ExtendedDescriptn() As String Implements IQueryWorkSheet.ExtendedDescriptn
         Return String.Format(SatResourceProxy.ResStr("For operator group: {0}"), _OG)
     End Function
 
-    Public Function IconName() As String Implements Helper.IQueryWorkSheet.IconName
+    Public Function IconName() As String Implements IQueryWorkSheet.IconName
         Return "OP"
     End Function
 
-    Public Function IsolatedFileName() As String Implements Helper.IQueryWorkSheet.IsolatedFileName
+    Public Function IsolatedFileName() As String Implements IQueryWorkSheet.IsolatedFileName
         Return String.Empty
     End Function
 
-    Public Function myCommands() As String() Implements Helper.IQueryWorkSheet.myCommands
+    Public Function myCommands() As String() Implements IQueryWorkSheet.myCommands
         Return {"Amend", "SaveQD"}
     End Function
 
-    Public Function myFullName() As String Implements Helper.IQueryWorkSheet.myFullName
+    Public Function myFullName() As String Implements IQueryWorkSheet.myFullName
         Return "velvatix.BO.PS.FLDA"
     End Function
 
-    Public Function PostRevision(Optional zPostOption As Boolean = False) As Object Implements Helper.IQueryWorkSheet.PostRevision
+    Public Function PostRevision(Optional zPostOption As Boolean = False) As Object Implements IQueryWorkSheet.PostRevision
         Return Save()
     End Function
 
-    Public Sub UnlockAll() Implements Helper.IQueryWorkSheet.UnlockAll
+    Public Sub UnlockAll() Implements IQueryWorkSheet.UnlockAll
 
     End Sub
 #End Region

@@ -52,6 +52,32 @@ Namespace Csla.Validation
         Public Overloads Overrides Function ToString() As String
             Return ToString(Environment.NewLine)
         End Function
+
+        Public Overloads Function ToString(severity As RuleSeverity) As String
+            Return String.Join(Environment.NewLine, Me.Where(Function(r) r.Severity = severity).Select(Function(r) r.Description).ToArray())
+        End Function
+
+        Public ReadOnly Property ErrorCount As Integer
+            Get
+                Return Me.Where(Function(r) r.Severity = RuleSeverity.Error).Count()
+            End Get
+        End Property
+
+        Public Function GetFirstBrokenRule(propertyName As String) As BrokenRule
+            Return Me.FirstOrDefault(Function(r) r.Property = propertyName)
+        End Function
+
+        ''' <summary>Records a failed rule once, with the description and severity the rule set.</summary>
+        Friend Overloads Sub Add(ruleName As String, args As RuleArgs)
+            Remove(ruleName)
+            Add(New BrokenRule(ruleName, args.Description, args.PropertyName, args.Severity))
+        End Sub
+
+        Friend Overloads Sub Remove(ruleName As String)
+            For i = Count - 1 To 0 Step -1
+                If Me(i).RuleName = ruleName Then RemoveAt(i)
+            Next
+        End Sub
     End Class
 
     <Serializable()>
