@@ -22,7 +22,7 @@ Public Class ListViewColumnSorter : Implements IComparer
         ColumnToSort = 0
 
         ' Initialize the sort order to 'none'. 
-        OrderOfSort = SortOrder.None
+        OrderOfSort = Forms.SortOrder.None
 
         ' Initialize the CaseInsensitiveComparer object. 
         ObjectCompare = New CaseInsensitiveComparer()
@@ -46,10 +46,10 @@ Public Class ListViewColumnSorter : Implements IComparer
         IntReturnValue = ObjectCompare.Compare(ListViewItemX.SubItems(ColumnToSort).Text, ListViewItemY.SubItems(ColumnToSort).Text)
 
         ' Determine the sort order. 
-        If (OrderOfSort = SortOrder.Ascending) Then
+        If (OrderOfSort = Forms.SortOrder.Ascending) Then
             ' Return the result of the compare function. 
             Return IntReturnValue
-        ElseIf (OrderOfSort = SortOrder.Descending) Then
+        ElseIf (OrderOfSort = Forms.SortOrder.Descending) Then
             ' Invert the value returned by Compare.
             Return -IntReturnValue
         Else
