@@ -308,10 +308,10 @@ Public Module TreeViewExtension
                         ' The new node takes the relative's position, and the relative moves one
                         ' place down.
                         objTreeNode.Insert(objRelative.Index, New TreeNode(strText))
-                        objReturn = objTreeNode(objRelative.Index)
+                        objReturn = objTreeNode(objRelative.Index - 1)
                     Else
                         objRelative.Parent.Nodes.Insert(objRelative.Index, New TreeNode(strText))
-                        objReturn = objRelative.Parent.Nodes(objRelative.Index)
+                        objReturn = objRelative.Parent.Nodes(objRelative.Index - 1)
                     End If
                     objReturn.Name = strKey
             End Select

@@ -566,26 +566,20 @@ Namespace Gizmox.WebGUI.Forms
             End Get
             Set(value As IComparer)
                 mobjSorter = value
-                NativeList.ListViewItemSorter = If(value Is Nothing, Nothing, New ItemComparer(value))
+                Sort()
             End Set
         End Property
 
+        ''' <summary>Puts the items in the sorter's order (whether or not the list is on screen yet).</summary>
         Public Sub Sort()
-            NativeList.Sort()
+            If mobjSorter Is Nothing Then Return
+            Dim colItems = mobjItems.Cast(Of ListViewItem)().ToList()
+            Dim arrSorted = colItems.OrderBy(Function(i) i, Comparer(Of ListViewItem).Create(Function(x, y) mobjSorter.Compare(x, y))).ToArray()
+            NativeList.BeginUpdate()
+            NativeList.Items.Clear()
+            NativeList.Items.AddRange(arrSorted.Select(Function(i) i.Native).ToArray())
+            NativeList.EndUpdate()
         End Sub
-
-        Private Class ItemComparer
-            Implements IComparer
-            Private ReadOnly mobjComparer As IComparer
-
-            Public Sub New(objComparer As IComparer)
-                mobjComparer = objComparer
-            End Sub
-
-            Public Function Compare(x As Object, y As Object) As Integer Implements IComparer.Compare
-                Return mobjComparer.Compare(ListViewItem.FromNative(DirectCast(x, SWF.ListViewItem)), ListViewItem.FromNative(DirectCast(y, SWF.ListViewItem)))
-            End Function
-        End Class
 
         Public Property View As View
             Get

@@ -1,0 +1,46 @@
+Imports Gizmox.WebGUI.Forms
+Imports Gizmox.WebGUI.VisualBasic.Compatibility.VB6
+
+Namespace Compat
+    ''' <summary>
+    ''' Control arrays (003): one handler on the array hears every control's event, and the
+    ''' index tells which control raised it.
+    ''' </summary>
+    Public Class ControlArrayTests
+        <Fact>
+        Public Sub ArrayEventCarriesTheIndexOfItsControl()
+            Dim cmdPick As New ButtonArray()
+            Dim picked As New List(Of Integer)
+            AddHandler cmdPick.Click, Sub(sender, e) picked.Add(cmdPick.GetIndex(DirectCast(sender, Button)))
+            Dim buttons = {New Button(), New Button(), New Button()}
+            CType(cmdPick, ComponentModel.ISupportInitialize).BeginInit()
+            For i = 0 To 2
+                cmdPick.SetIndex(buttons(i), i + 1)
+            Next
+            CType(cmdPick, ComponentModel.ISupportInitialize).EndInit()
+
+            buttons(2).PerformClick()
+            buttons(0).PerformClick()
+
+            Assert.Equal({3, 1}, picked)
+            Assert.Same(buttons(1), cmdPick(2))
+            Assert.Null(cmdPick(9))
+            Assert.Equal(-1, cmdPick.GetIndex(New Button()))
+        End Sub
+
+        <Fact>
+        Public Sub AnIndexBelongsToOneControlAndAResetFreesIt()
+            Dim chkOption As New CheckBoxArray()
+            Dim first As New CheckBox(), second As New CheckBox()
+            chkOption.SetIndex(first, 0)
+
+            Assert.Throws(Of ArgumentException)(Sub() chkOption.SetIndex(second, 0))
+
+            chkOption.ResetIndex(first)
+            chkOption.SetIndex(second, 0)
+            Assert.Same(second, chkOption(0))
+            Assert.False(chkOption.ShouldSerializeIndex(first))
+            Assert.False(chkOption.CanExtend(New Button()))
+        End Sub
+    End Class
+End Namespace
