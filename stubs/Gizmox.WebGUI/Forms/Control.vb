@@ -40,8 +40,14 @@ Namespace Gizmox.WebGUI.Forms
         ''' <summary>Visual WebGUI sends text changes in batches; here they come with TextChanged.</summary>
         Public Event TextChangedQueued As EventHandler
 
+        Private Shared mlngLastID As Long
+
         Public Sub New()
+            ID = Threading.Interlocked.Increment(mlngLastID)
         End Sub
+
+        ''' <summary>The number the browser knows the control by (Visual WebGUI).</summary>
+        Public ReadOnly Property ID As Long
 
 #Region " The native control underneath "
 

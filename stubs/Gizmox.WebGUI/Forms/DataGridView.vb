@@ -2,7 +2,12 @@
 ' columns, rows, cells and styles, over the Windows Forms grid. Each Gizmox part stands for one
 ' native part; the native grid binds, edits, sorts and paints. A native part the grid made on
 ' its own (a generated column, a new row) gets its Gizmox twin when it is first asked for.
+' A Gizmox text box or combo cell (and a program's subclass of one) stands on a native bridge
+' cell: the grid clones the bridge for each row, the clone gets a twin of the program's cell
+' class, and the bridge asks that twin for the cell's value and calls its render hooks before
+' painting (Visual WebGUI's renderer calls them when it writes the cell).
 Imports SWF = System.Windows.Forms
+Imports Gizmox.WebGUI.Common.Interfaces
 Imports System.Runtime.CompilerServices
 
 Namespace Gizmox.WebGUI.Forms
@@ -264,12 +269,21 @@ Namespace Gizmox.WebGUI.Forms
 
         Public Shared Function Cell(objNative As SWF.DataGridViewCell) As DataGridViewCell
             If objNative Is Nothing Then Return Nothing
+            Dim objBridge = TryCast(objNative, INativeCell)
+            If objBridge IsNot Nothing AndAlso objBridge.Owner IsNot Nothing Then Return objBridge.Owner
             Return mobjCells.GetValue(objNative, Function(n) DataGridViewCell.Wrap(n))
         End Function
     End Class
 
     Public MustInherit Class DataGridViewElement
         Public MustOverride ReadOnly Property DataGridView As DataGridView
+
+        ''' <summary>Raises the grid's CellClick (for this cell where no arguments are given).</summary>
+        Protected Sub RaiseCellClick(e As DataGridViewCellEventArgs)
+            Dim objCell = TryCast(Me, DataGridViewCell)
+            If e Is Nothing AndAlso objCell IsNot Nothing Then e = New DataGridViewCellEventArgs(objCell.ColumnIndex, objCell.RowIndex)
+            If DataGridView IsNot Nothing AndAlso e IsNot Nothing Then DataGridView.OnCellClick(e)
+        End Sub
     End Class
 
     Public MustInherit Class DataGridViewBand
@@ -277,6 +291,83 @@ Namespace Gizmox.WebGUI.Forms
 
         Public Property Tag As Object
         Public MustOverride ReadOnly Property Index As Integer
+        ''' <summary>The type of the band's header cell; the native grid draws its own headers.</summary>
+        Public Property DefaultHeaderCellType As Type
+    End Class
+
+    ''' <summary>Writes the attributes of a cell for the renderer: here they are kept by name.</summary>
+    Friend Class AttributeWriter
+        Implements IAttributeWriter
+        Public ReadOnly Attributes As New Dictionary(Of String, String)
+
+        Public Sub WriteAttributeString(name As String, value As String) Implements IAttributeWriter.WriteAttributeString
+            Attributes(name) = value
+        End Sub
+    End Class
+
+    ''' <summary>A native cell that stands for a Gizmox cell: it hands the value and the render hooks to it.</summary>
+    Friend Interface INativeCell
+        Property Owner As DataGridViewCell
+        Function BaseGetValue(rowIndex As Integer) As Object
+    End Interface
+
+    Friend Class NativeTextBoxCell
+        Inherits SWF.DataGridViewTextBoxCell
+        Implements INativeCell
+
+        Public Property Owner As DataGridViewCell Implements INativeCell.Owner
+
+        Public Function BaseGetValue(rowIndex As Integer) As Object Implements INativeCell.BaseGetValue
+            Return MyBase.GetValue(rowIndex)
+        End Function
+
+        Protected Overrides Function GetValue(rowIndex As Integer) As Object
+            Return If(Owner Is Nothing, MyBase.GetValue(rowIndex), Owner.GetValueCore(rowIndex))
+        End Function
+
+        Public Overrides Function Clone() As Object
+            Return DataGridViewCell.CloneTwin(Owner, DirectCast(MyBase.Clone(), INativeCell))
+        End Function
+
+        Protected Overrides Sub Paint(graphics As Graphics, clipBounds As Rectangle, cellBounds As Rectangle, rowIndex As Integer, cellState As SWF.DataGridViewElementStates, value As Object, formattedValue As Object, errorText As String, cellStyle As SWF.DataGridViewCellStyle, advancedBorderStyle As SWF.DataGridViewAdvancedBorderStyle, paintParts As SWF.DataGridViewPaintParts)
+            If Owner IsNot Nothing Then Owner.RenderCore(cellStyle, formattedValue)
+            MyBase.Paint(graphics, clipBounds, cellBounds, rowIndex, cellState, value, formattedValue, errorText, cellStyle, advancedBorderStyle, paintParts)
+        End Sub
+    End Class
+
+    Friend Class NativeComboBoxCell
+        Inherits SWF.DataGridViewComboBoxCell
+        Implements INativeCell
+
+        Public Property Owner As DataGridViewCell Implements INativeCell.Owner
+
+        Public Function BaseGetValue(rowIndex As Integer) As Object Implements INativeCell.BaseGetValue
+            Return MyBase.GetValue(rowIndex)
+        End Function
+
+        Protected Overrides Function GetValue(rowIndex As Integer) As Object
+            Return If(Owner Is Nothing, MyBase.GetValue(rowIndex), Owner.GetValueCore(rowIndex))
+        End Function
+
+        Public Overrides Function Clone() As Object
+            Return DataGridViewCell.CloneTwin(Owner, DirectCast(MyBase.Clone(), INativeCell))
+        End Function
+
+        Protected Overrides Sub Paint(graphics As Graphics, clipBounds As Rectangle, cellBounds As Rectangle, rowIndex As Integer, cellState As SWF.DataGridViewElementStates, value As Object, formattedValue As Object, errorText As String, cellStyle As SWF.DataGridViewCellStyle, advancedBorderStyle As SWF.DataGridViewAdvancedBorderStyle, paintParts As SWF.DataGridViewPaintParts)
+            If Owner IsNot Nothing Then Owner.RenderCore(cellStyle, formattedValue)
+            MyBase.Paint(graphics, clipBounds, cellBounds, rowIndex, cellState, value, formattedValue, errorText, cellStyle, advancedBorderStyle, paintParts)
+        End Sub
+    End Class
+
+    ''' <summary>The panel a cell hosts controls on (Visual WebGUI); the native grid does not show it.</summary>
+    Public Class DataGridViewCellPanel
+        Inherits Panel
+
+        Public Sub New(ownerCell As DataGridViewCell)
+            Me.OwnerCell = ownerCell
+        End Sub
+
+        Public ReadOnly Property OwnerCell As DataGridViewCell
     End Class
 
     Public Class DataGridViewColumn
@@ -470,6 +561,7 @@ Namespace Gizmox.WebGUI.Forms
 
         Public Sub New()
             MyBase.New(New SWF.DataGridViewTextBoxColumn())
+            CellTemplate = New DataGridViewTextBoxCell()
         End Sub
 
         Friend Sub New(objNative As SWF.DataGridViewColumn)
@@ -503,6 +595,7 @@ Namespace Gizmox.WebGUI.Forms
 
         Public Sub New()
             MyBase.New(New SWF.DataGridViewComboBoxColumn())
+            CellTemplate = New DataGridViewComboBoxCell()
         End Sub
 
         Friend Sub New(objNative As SWF.DataGridViewColumn)
@@ -666,12 +759,66 @@ Namespace Gizmox.WebGUI.Forms
 
     Public Class DataGridViewCell
         Inherits DataGridViewElement
-        Private ReadOnly mobjNative As SWF.DataGridViewCell
+        Private mobjNative As SWF.DataGridViewCell
+        Private mobjPanel As DataGridViewCellPanel
 
         Friend Sub New(objNative As SWF.DataGridViewCell)
-            mobjNative = objNative
-            GridTwins.Register(objNative, Me)
+            Bind(objNative)
         End Sub
+
+        Private Sub Bind(objNative As SWF.DataGridViewCell)
+            mobjNative = objNative
+            Dim objBridge = TryCast(objNative, INativeCell)
+            If objBridge IsNot Nothing Then objBridge.Owner = Me Else GridTwins.Register(objNative, Me)
+        End Sub
+
+        ''' <summary>Gives a clone of a bridge cell a twin of the Gizmox cell's own class.</summary>
+        Friend Shared Function CloneTwin(objOwner As DataGridViewCell, objClone As INativeCell) As Object
+            If objOwner IsNot Nothing Then DirectCast(Activator.CreateInstance(objOwner.GetType()), DataGridViewCell).Bind(DirectCast(objClone, SWF.DataGridViewCell))
+            Return objClone
+        End Function
+
+        ''' <summary>The cell's value in a row (overridable, as the grid reads it).</summary>
+        Protected Overridable Function GetValue(rowIndex As Integer) As Object
+            Dim objBridge = TryCast(mobjNative, INativeCell)
+            Return If(objBridge Is Nothing, mobjNative.Value, objBridge.BaseGetValue(rowIndex))
+        End Function
+
+        Friend Function GetValueCore(rowIndex As Integer) As Object
+            Return GetValue(rowIndex)
+        End Function
+
+        ''' <summary>Calls the render hooks, as the renderer does before it writes the cell.</summary>
+        Friend Sub RenderCore(objStyle As SWF.DataGridViewCellStyle, objFormattedValue As Object)
+            Dim objWriter As New AttributeWriter()
+            RenderReadOnlyAttribute(objWriter)
+            RenderForeColorAttribute(objWriter, New DataGridViewCellStyle(objStyle))
+            RenderCellValue(VWGContext.Current, objWriter, objFormattedValue)
+        End Sub
+
+        Protected Overridable Sub RenderReadOnlyAttribute(objWriter As IAttributeWriter)
+            If [ReadOnly] Then objWriter.WriteAttributeString("ReadOnly", "1")
+        End Sub
+
+        Protected Overridable Sub RenderForeColorAttribute(objWriter As IAttributeWriter, objInheritedCellStyle As DataGridViewCellStyle)
+            objWriter.WriteAttributeString("ForeColor", ColorTranslator.ToHtml(objInheritedCellStyle.ForeColor))
+        End Sub
+
+        Protected Overridable Sub RenderCellValue(objContext As IContext, objWriter As IAttributeWriter, objFormatedValue As Object)
+            objWriter.WriteAttributeString("Value", Convert.ToString(objFormatedValue))
+        End Sub
+
+        ''' <summary>The panel the cell hosts controls on (Visual WebGUI).</summary>
+        Public ReadOnly Property Panel As DataGridViewCellPanel
+            Get
+                If mobjPanel Is Nothing Then mobjPanel = New DataGridViewCellPanel(Me)
+                Return mobjPanel
+            End Get
+        End Property
+
+        ''' <summary>The columns and rows the cell spans (Visual WebGUI); the native grid shows one each.</summary>
+        Public Property Colspan As Integer = 1
+        Public Property Rowspan As Integer = 1
 
         Friend Shared Function Wrap(objNative As SWF.DataGridViewCell) As DataGridViewCell
             If TypeOf objNative Is SWF.DataGridViewColumnHeaderCell Then Return New DataGridViewColumnHeaderCell(objNative)
@@ -781,7 +928,7 @@ Namespace Gizmox.WebGUI.Forms
         Inherits DataGridViewCell
 
         Public Sub New()
-            MyBase.New(New SWF.DataGridViewTextBoxCell())
+            MyBase.New(New NativeTextBoxCell())
         End Sub
 
         Friend Sub New(objNative As SWF.DataGridViewCell)
@@ -793,8 +940,34 @@ Namespace Gizmox.WebGUI.Forms
         Inherits DataGridViewCell
 
         Public Sub New()
-            MyBase.New(New SWF.DataGridViewComboBoxCell())
+            MyBase.New(New NativeComboBoxCell())
         End Sub
+
+        ''' <summary>The text the cell shows for its value (Visual WebGUI).</summary>
+        Public ReadOnly Property ValueText As String
+            Get
+                Return Convert.ToString(FormattedValue)
+            End Get
+        End Property
+
+        ''' <summary>Whether a form of the program stands in for the drop-down list (Visual WebGUI).</summary>
+        Protected Overridable ReadOnly Property IsCustomDropDown As Boolean
+            Get
+                Return False
+            End Get
+        End Property
+
+        Protected Overridable Function GetCustomDropDown() As Form
+            Return Nothing
+        End Function
+
+        ''' <summary>Shows the program's drop-down form where the cell has one; False where it has none.</summary>
+        Friend Function ShowCustomDropDown() As Boolean
+            If Not IsCustomDropDown Then Return False
+            Dim objDropDown = GetCustomDropDown()
+            If objDropDown IsNot Nothing Then objDropDown.Show()
+            Return True
+        End Function
 
         Friend Sub New(objNative As SWF.DataGridViewCell)
             MyBase.New(objNative)
@@ -1149,7 +1322,8 @@ Namespace Gizmox.WebGUI.Forms
             MyBase.New(New SWF.DataGridView())
             AddHandler NativeGrid.DataError, AddressOf NativeGrid_DataError
             AddHandler NativeGrid.CellFormatting, Sub(s, e) RaiseEvent CellFormatting(Me, New DataGridViewCellFormattingEventArgs(e))
-            AddHandler NativeGrid.CellClick, Sub(s, e) RaiseEvent CellClick(Me, New DataGridViewCellEventArgs(e.ColumnIndex, e.RowIndex))
+            AddHandler NativeGrid.CellClick, Sub(s, e) OnCellClick(New DataGridViewCellEventArgs(e.ColumnIndex, e.RowIndex))
+            AddHandler NativeGrid.CellBeginEdit, AddressOf NativeGrid_CellBeginEdit
             AddHandler NativeGrid.CellDoubleClick, Sub(s, e) RaiseEvent CellDoubleClick(Me, New DataGridViewCellEventArgs(e.ColumnIndex, e.RowIndex))
             AddHandler NativeGrid.CellContentClick, Sub(s, e) RaiseEvent CellContentClick(Me, New DataGridViewCellEventArgs(e.ColumnIndex, e.RowIndex))
             AddHandler NativeGrid.CellValueChanged, Sub(s, e) RaiseEvent CellValueChanged(Me, New DataGridViewCellEventArgs(e.ColumnIndex, e.RowIndex))
@@ -1166,6 +1340,17 @@ Namespace Gizmox.WebGUI.Forms
                 Return DirectCast(Native, SWF.DataGridView)
             End Get
         End Property
+
+        Friend Overridable Sub OnCellClick(e As DataGridViewCellEventArgs)
+            RaiseEvent CellClick(Me, e)
+        End Sub
+
+        ''' <summary>A combo cell with a drop-down form of the program opens that form instead of editing.</summary>
+        Private Sub NativeGrid_CellBeginEdit(sender As Object, e As SWF.DataGridViewCellCancelEventArgs)
+            If e.RowIndex < 0 OrElse e.ColumnIndex < 0 Then Return
+            Dim objCell = TryCast(GridTwins.Cell(NativeGrid(e.ColumnIndex, e.RowIndex)), DataGridViewComboBoxCell)
+            If objCell IsNot Nothing AndAlso objCell.ShowCustomDropDown() Then e.Cancel = True
+        End Sub
 
         Private Sub NativeGrid_DataError(sender As Object, e As SWF.DataGridViewDataErrorEventArgs)
             Dim objArgs As New DataGridViewDataErrorEventArgs(e.Exception, e.ColumnIndex, e.RowIndex) With {.Cancel = e.Cancel}

@@ -1284,18 +1284,12 @@ Namespace Gizmox.WebGUI.Forms
     ''' </summary>
     Public Class HtmlBox
         Inherits LeafControl
-        Private Shared mintLastID As Long
         Private mstrHtml As String
         Private mstrUrl As String
 
         Public Sub New()
             MyBase.New(New SWF.Label() With {.AutoEllipsis = True})
-            mintLastID += 1
-            ID = mintLastID
         End Sub
-
-        ''' <summary>The number the browser knows the box by.</summary>
-        Public ReadOnly Property ID As Long
 
         Public Property Html As String
             Get
