@@ -13,6 +13,7 @@ Namespace Gizmox.WebGUI.Forms
 
     Partial Public Class Control
         Inherits SWF.Control
+        Implements IMenuClickTarget
 
         Private mobjNative As SWF.Control
         Private mblnNativeIsLeaf As Boolean
@@ -39,6 +40,8 @@ Namespace Gizmox.WebGUI.Forms
         Public Shadows Event ControlRemoved As ControlEventHandler
         ''' <summary>Visual WebGUI sends text changes in batches; here they come with TextChanged.</summary>
         Public Event TextChangedQueued As EventHandler
+        ''' <summary>A click on an item of the control's context menu (Visual WebGUI).</summary>
+        Public Event MenuClick As MenuEventHandler
 
         Private Shared mlngLastID As Long
 
@@ -530,6 +533,10 @@ Namespace Gizmox.WebGUI.Forms
             Dim objArgs As New HelpEventArgs(hevent.MousePos)
             RaiseEvent HelpRequested(Me, objArgs)
             hevent.Handled = objArgs.Handled
+        End Sub
+
+        Private Sub OnMenuClick(e As MenuItemEventArgs) Implements IMenuClickTarget.OnMenuClick
+            RaiseEvent MenuClick(Me, e)
         End Sub
 
         Protected Overrides Sub OnTextChanged(e As EventArgs)

@@ -864,10 +864,26 @@ Namespace Gizmox.WebGUI.Forms
             End Set
         End Property
 
-        ''' <summary>The member that gives each item's colour (Visual WebGUI); kept, not drawn.</summary>
+        ''' <summary>The member that gives each item's colour, and the one that gives its image (Visual WebGUI).</summary>
         Public Property ColorMember As String
-        ''' <summary>The member that gives each item's image (Visual WebGUI); kept, not drawn.</summary>
         Public Property ImageMember As String
+
+        ''' <summary>An item's colour: its ColorMember's value (Visual WebGUI draws the item in it).</summary>
+        Public Overridable Function GetItemColor(objItem As Object) As Color
+            Dim objValue = ItemMember(objItem, ColorMember)
+            Return If(TypeOf objValue Is Color, DirectCast(objValue, Color), Color.Empty)
+        End Function
+
+        ''' <summary>An item's image: its ImageMember's value (Visual WebGUI shows it beside the item).</summary>
+        Public Overridable Function GetItemImage(objItem As Object) As ResourceHandle
+            Return TryCast(ItemMember(objItem, ImageMember), ResourceHandle)
+        End Function
+
+        Private Shared Function ItemMember(objItem As Object, strMember As String) As Object
+            If objItem Is Nothing OrElse String.IsNullOrEmpty(strMember) Then Return Nothing
+            Dim objProperty = TypeDescriptor.GetProperties(objItem).Find(strMember, True)
+            Return If(objProperty Is Nothing, Nothing, objProperty.GetValue(objItem))
+        End Function
     End Class
 
     Public Class ListBox

@@ -447,7 +447,6 @@ Namespace Gizmox.WebGUI.Forms
 
     Public Class ListView
         Inherits LeafControl
-        Implements IMenuClickTarget
         Private ReadOnly mobjColumns As ColumnHeaderCollection
         Private ReadOnly mobjItems As ListViewItemCollection
         Private ReadOnly mobjGroups As ListViewGroupCollection
@@ -463,8 +462,6 @@ Namespace Gizmox.WebGUI.Forms
         Public Event ItemCheck As ItemCheckEventHandler
         ''' <summary>Lets a handler style each item as it is shown (Visual WebGUI).</summary>
         Public Event ItemFormatting As ListViewItemFormattingEventHandler
-        ''' <summary>A click on an item of the list's context menu (Visual WebGUI).</summary>
-        Public Event MenuClick As MenuEventHandler
 
         Public Sub New()
             MyBase.New(New SWF.ListView() With {.View = SWF.View.Details})
@@ -495,10 +492,6 @@ Namespace Gizmox.WebGUI.Forms
             Dim objArgs As New ItemCheckEventArgs(e.Index, CType(e.NewValue, CheckState), CType(e.CurrentValue, CheckState))
             RaiseEvent ItemCheck(Me, objArgs)
             e.NewValue = CType(objArgs.NewValue, SWF.CheckState)
-        End Sub
-
-        Private Sub OnMenuClick(e As MenuItemEventArgs) Implements IMenuClickTarget.OnMenuClick
-            RaiseEvent MenuClick(Me, e)
         End Sub
 
         ''' <summary>Raises ItemFormatting for an item and gives it the colours and font the handlers chose.</summary>
