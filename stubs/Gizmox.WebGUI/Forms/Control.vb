@@ -47,6 +47,7 @@ Namespace Gizmox.WebGUI.Forms
 
         Public Sub New()
             ID = Threading.Interlocked.Increment(mlngLastID)
+            SetStyle(SWF.ControlStyles.SupportsTransparentBackColor, True)
         End Sub
 
         ''' <summary>The number the browser knows the control by (Visual WebGUI).</summary>
@@ -305,7 +306,12 @@ Namespace Gizmox.WebGUI.Forms
             End Get
             Set(value As Color)
                 MyBase.BackColor = value
-                If Leaf IsNot Nothing Then Leaf.BackColor = value
+                If Leaf Is Nothing Then Return
+                Try
+                    Leaf.BackColor = value
+                Catch ex As ArgumentException
+                    ' A see-through colour, which a browser shows and this native control cannot.
+                End Try
             End Set
         End Property
 
