@@ -202,6 +202,13 @@ Namespace Gizmox.WebGUI.Forms
         Public Sub New(container As IContainer)
             MyBase.New(container)
         End Sub
+
+        ''' <summary>Gives a control its tip, and the native control it wraps too (which the mouse is over).</summary>
+        Public Shadows Sub SetToolTip(control As SWF.Control, caption As String)
+            MyBase.SetToolTip(control, caption)
+            Dim objGizmox = TryCast(control, Control)
+            If objGizmox IsNot Nothing AndAlso objGizmox.Native IsNot Nothing Then MyBase.SetToolTip(objGizmox.Native, caption)
+        End Sub
     End Class
 
     Public Class Timer

@@ -314,6 +314,7 @@ Namespace Gizmox.WebGUI.Forms
         ''' <summary>Shows the main form of the session and runs its message loop until it closes.</summary>
         Public Shared Sub Run(mainForm As Form)
             VWGContext.Current.MainForm = mainForm
+            VWGContext.Current.ActiveForm = mainForm
             SWF.Application.Run(mainForm.Window)
         End Sub
 

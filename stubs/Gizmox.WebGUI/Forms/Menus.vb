@@ -192,6 +192,7 @@ Namespace Gizmox.WebGUI.Forms
         Public Sub New()
             MyBase.New(New NativeContextMenu())
             DirectCast(NativeMenu, NativeContextMenu).Owner = Me
+            AddHandler DirectCast(NativeMenu, SWF.ContextMenu).Popup, Sub(s, e) RaiseEvent Popup(Me, e)
         End Sub
 
         Public Sub New(container As IContainer)
@@ -208,7 +209,6 @@ Namespace Gizmox.WebGUI.Forms
         End Sub
 
         Public Sub Show(control As Control, pos As Point)
-            RaiseEvent Popup(Me, EventArgs.Empty)
             DirectCast(NativeMenu, SWF.ContextMenu).Show(control, pos)
         End Sub
     End Class
