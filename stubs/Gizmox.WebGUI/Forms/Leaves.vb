@@ -10,9 +10,21 @@ Namespace Gizmox.WebGUI.Forms
     ''' <summary>What the leaf controls share: a native control underneath, and sizing to it.</summary>
     Public MustInherit Class LeafControl
         Inherits Control
+        Implements ISupportInitialize
 
         Protected Sub New(objNative As SWF.Control)
             SetNative(objNative, True)
+        End Sub
+
+        ''' <summary>The designer's BeginInit and EndInit, handed to the native control where it takes them.</summary>
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+            Dim objInit = TryCast(Native, ISupportInitialize)
+            If objInit IsNot Nothing Then objInit.BeginInit()
+        End Sub
+
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+            Dim objInit = TryCast(Native, ISupportInitialize)
+            If objInit IsNot Nothing Then objInit.EndInit()
         End Sub
 
         Public Overrides Function GetPreferredSize(proposedSize As Size) As Size
