@@ -65,6 +65,21 @@ Namespace Compat
         End Sub
 
         <Fact>
+        Public Sub SortedAndFilteredViewsMoveAndDeleteTheirOwnRows()
+            Dim rs = Staff()
+            rs.Filter("Code <= 20")
+            rs.MoveLast()
+            Assert.False(rs.EOF)
+            Assert.Equal("Binh", rs.CurrentRow()("Name"))
+
+            rs.Filter("")
+            rs.Sort("Name")
+            rs.MoveFirst()
+            rs.Delete()
+            Assert.Equal({"Cuong", "Binh"}, rs.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("Name"))))
+        End Sub
+
+        <Fact>
         Public Sub MovesPastTheEndsAndBadBookmarksFail()
             Dim rs = Staff()
             rs.MoveLast()

@@ -75,7 +75,7 @@ Namespace Extensions
             End If
 
             ' Move cursor to the last row
-            objDataTableDefinitions.Index = objDataTable.Rows.Count
+            objDataTableDefinitions.Index = objDataTable.RecordCount
 
             If objDataTable.RecordCount = 0 Then
                 objDataTableDefinitions.mintAbsolutePosition = -3
@@ -424,8 +424,8 @@ Namespace Extensions
             'Allow operating on last row after a delete
             objDataTableDefinitions.Index = objDataTableDefinitions.Index - 1
             ' The cursor was just decremented, so it now equals the 0-based index of the row being
-            ' removed.
-            objDataTable.Rows.RemoveAt(objDataTableDefinitions.Index)
+            ' removed (in the view, where there is one).
+            objDataTable.Rows.Remove(If(objDataTableDefinitions.View Is Nothing, objDataTable.Rows(objDataTableDefinitions.Index), objDataTableDefinitions.View(objDataTableDefinitions.Index).Row))
             ' This flag blocks Bookmark, AbsolutePosition and a second Delete. It also lets moves
             ' run on a table that Delete has emptied.
             objDataTableDefinitions.Deleted = True
