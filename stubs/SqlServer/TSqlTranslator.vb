@@ -80,7 +80,8 @@ Namespace SqlServer
 
             Public Overrides Sub Visit(node As SchemaObjectName)
                 ' dbo.name, [dbo].[name]: the MariaDB database is the catalog itself.
-                If node.SchemaIdentifier IsNot Nothing AndAlso node.BaseIdentifier IsNot Nothing Then
+                If node.SchemaIdentifier IsNot Nothing AndAlso node.BaseIdentifier IsNot Nothing AndAlso
+                    String.Equals(node.SchemaIdentifier.Value, "dbo", StringComparison.OrdinalIgnoreCase) Then
                     Remove(node.FirstTokenIndex, node.BaseIdentifier.FirstTokenIndex - 1)
                 End If
             End Sub
@@ -274,6 +275,9 @@ Namespace SqlServer
                     Return "FLOAT"
                 Case SqlDataTypeOption.UniqueIdentifier
                     Return "CHAR(36)"
+                Case SqlDataTypeOption.Rowversion, SqlDataTypeOption.Timestamp
+                    ' Changes with every write of the row, as SQL Server's row version does.
+                    Return "TIMESTAMP(6) DEFAULT CURRENT_TIMESTAMP(6) ON UPDATE CURRENT_TIMESTAMP(6)"
             End Select
             Return Nothing
         End Function

@@ -1,0 +1,82 @@
+Imports System.Data.SqlClient
+Imports velvatix.Helper
+Imports velvatix.Helper.Context
+
+''' <summary>
+''' The database objects the business objects need: the shared tables and stored procedures
+''' (Schema.SystemObjects) and those each business entity has of its own
+''' (Schema.EntityObjects). Each is looked up by name and created from its script when missing;
+''' an object that exists is left as it is. Every function returns the text of what it installed.
+''' </summary>
+Public Module DBO
+
+    ''' <summary>
+    ''' The shared objects, then those of the current entity and of every entity installed before
+    ''' (found by its velvatix_RESOURCES_ table).
+    ''' </summary>
+    Public Function VerifyingAndRepair_All_DBOs() As String
+        Dim msg As String = InstallMissing(Schema.SystemObjects.Tables, Schema.SystemObjects.Procedures)
+        Dim entities As New List(Of String)
+        If IsEntity(velvatixContext.CurrentBECode) Then entities.Add(velvatixContext.CurrentBECode)
+        For Each row As DataRow In SQLCommander.Extract("SELECT TABLE_NAME FROM INFORMATION_SCHEMA.TABLES WHERE TABLE_NAME LIKE 'velvatix!_RESOURCES!_%' ESCAPE '!'", "").Rows
+            Dim entity As String = CStr(row(0)).Substring("velvatix_RESOURCES_".Length)
+            If Not entities.Contains(entity, StringComparer.OrdinalIgnoreCase) Then entities.Add(entity)
+        Next
+        For Each entity As String In entities
+            msg &= Install_Entity_DBOs_If_Needed(entity)
+        Next
+        If String.IsNullOrEmpty(msg) Then Return SatResourceProxy.ResStr("All database objects are in place.")
+        Return msg
+    End Function
+
+    ''' <summary>
+    ''' The shared objects and those of the current entity; "***" (no entity chosen) has none.
+    ''' </summary>
+    Public Function VerifyAndRepair_CurrentEntity() As String
+        Dim msg As String = InstallMissing(Schema.SystemObjects.Tables, Schema.SystemObjects.Procedures)
+        If IsEntity(velvatixContext.CurrentBECode) Then msg &= Install_Entity_DBOs_If_Needed(velvatixContext.CurrentBECode)
+        Return msg
+    End Function
+
+    Public Function Install_Entity_DBOs_If_Needed(ByVal entity As String) As String
+        Return InstallMissing(Schema.EntityObjects.Tables(entity), Schema.EntityObjects.Procedures(entity))
+    End Function
+
+    Private Function IsEntity(ByVal code As String) As Boolean
+        Return Not String.IsNullOrEmpty(code) AndAlso code <> Database.SystemDTB
+    End Function
+
+    Private Function InstallMissing(ByVal tables As Dictionary(Of String, String), ByVal procedures As Dictionary(Of String, String)) As String
+        Dim msg As New Text.StringBuilder
+        Using cn As New SqlConnection(Database.LanletecConnection)
+            cn.Open()
+            For Each table In tables
+                If Not Exists(cn, "SELECT COUNT(*) FROM INFORMATION_SCHEMA.TABLES WHERE TABLE_NAME = @NAME", table.Key) Then
+                    Install(cn, table.Value)
+                    msg.AppendLine(String.Format(SatResourceProxy.ResStr("Table {0} installed"), table.Key))
+                End If
+            Next
+            For Each procedure In procedures
+                If Not Exists(cn, "SELECT COUNT(*) FROM INFORMATION_SCHEMA.ROUTINES WHERE ROUTINE_TYPE = 'PROCEDURE' AND ROUTINE_NAME = @NAME", procedure.Key) Then
+                    Install(cn, procedure.Value)
+                    msg.AppendLine(String.Format(SatResourceProxy.ResStr("Procedure {0} installed"), procedure.Key))
+                End If
+            Next
+        End Using
+        Return msg.ToString
+    End Function
+
+    Private Function Exists(ByVal cn As SqlConnection, ByVal sqlText As String, ByVal name As String) As Boolean
+        Using cm As New SqlCommand(sqlText, cn)
+            cm.Parameters.AddWithValue("@NAME", name)
+            Return CInt(cm.ExecuteScalar()) > 0
+        End Using
+    End Function
+
+    Private Sub Install(ByVal cn As SqlConnection, ByVal script As String)
+        Using cm As New SqlCommand(script, cn)
+            cm.ExecuteNonQuery()
+        End Using
+    End Sub
+
+End Module
