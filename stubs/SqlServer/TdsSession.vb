@@ -539,7 +539,7 @@ Namespace SqlServer
                         data = r.ReadBytes(size)
                     End If
                     If type.TypeId = TdsType.BIGVARBIN OrElse type.TypeId = TdsType.BIGBINARY Then Return data
-                    If type.IsString AndAlso (type.TypeId = TdsType.BIGVARCHR OrElse type.TypeId = TdsType.BIGCHAR) Then Return Encoding.GetEncoding(28591).GetString(data)
+                    If type.TypeId = TdsType.BIGVARCHR OrElse type.TypeId = TdsType.BIGCHAR Then Return Encoding.GetEncoding(28591).GetString(data)
                     Return Encoding.Unicode.GetString(data)
             End Select
             Dim length = r.ReadByte

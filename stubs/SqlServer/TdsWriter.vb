@@ -40,12 +40,6 @@ Namespace SqlServer
             Me.Scale = scale
         End Sub
 
-        Public ReadOnly Property IsString As Boolean
-            Get
-                Return TypeId = NVARCHAR OrElse TypeId = NCHAR OrElse TypeId = BIGVARCHR OrElse TypeId = BIGCHAR
-            End Get
-        End Property
-
         ''' <summary>
         ''' The type SQL Server gives a result column of this CLR type. A computed BIGINT (COUNT(*),
         ''' which MariaDB counts in 64 bits) goes back as int, as SQL Server's COUNT does.
