@@ -1,5 +1,6 @@
 Imports System.IO
 Imports System.Security.Principal
+Imports FlexCel.XlsAdapter
 Imports NPOI.HSSF.UserModel
 Imports velvatix.BO
 Imports velvatix.Helper
@@ -53,6 +54,30 @@ Namespace Templates
             Assert.Equal({1, 2, 3}, {range.SheetIndex, range.Top, range.Left})
             Assert.Equal("O'Brien", loaded.GetCellValue(range.SheetIndex, range.Top, range.Left, 0))
             Assert.Equal(written.ToSunDate() & written.ToString("HHmmss"), repository.GetTimeStamp("FXTEST"))
+        End Sub
+
+        <Fact>
+        Public Sub Template_missing_on_disk_comes_from_the_database_else_from_the_default_with_a_sheet_added()
+            Dim stored = FlexcelRepository.GetTemplateName("FXSTORED")
+            Dim unknown = FlexcelRepository.GetTemplateName("FXNONE")
+            Dim xls As New XlsFile(True)
+            xls.SetCellValue(1, 1, 1, "stored")
+            Dim repository As New FlexcelRepository()
+            repository.SaveTemplate(xls, "FXSTORED")
+            repository.DeleteTemplate("FXNONE")
+            Try
+                Assert.Equal(stored, FlexcelRepository.CreateTemplateIfNotExists("FXSTORED"))
+                Dim fromDatabase As New XlsFile()
+                fromDatabase.Open(stored)
+                Assert.Equal("stored", fromDatabase.GetCellValue(1, 1, 1, 0))
+                Dim fromDefault As New XlsFile()
+                fromDefault.Open(FlexcelRepository.CreateTemplateIfNotExists("FXNONE"))
+                ' The built-in default template holds one sheet.
+                Assert.Equal(2, fromDefault.SheetCount)
+            Finally
+                IO.File.Delete(stored)
+                IO.File.Delete(unknown)
+            End Try
         End Sub
     End Class
 End Namespace
