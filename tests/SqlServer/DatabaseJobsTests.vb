@@ -77,11 +77,11 @@ Namespace SqlServer
                 dimension.Save()
             End If
             If NC.KeyDuplicated("A1", "1001") Then NC.DeleteNC("A1", "1001")
-            Dim account = NC.NewNC("A1", "1001")
+            Dim account = NC.NewBO("A1:1001")
             account.Name = "Cash"
             account.BudgetCheck = "C"
             account.Save()
-            Dim fetched = NC.GetNC("A1", "1001")
+            Dim fetched = NC.GetBO("A1:1001:X")
             Assert.Equal("Cash", fetched.Name)
             Assert.Equal("C", fetched.BudgetCheck)
             Assert.Equal(Today, Date.Parse(fetched.Updated, Globalization.CultureInfo.InvariantCulture))
