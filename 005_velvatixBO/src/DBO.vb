@@ -47,36 +47,26 @@ Public Module DBO
     End Function
 
     Private Function InstallMissing(ByVal tables As Dictionary(Of String, String), ByVal procedures As Dictionary(Of String, String)) As String
+        Return InstallMissing(tables, "SELECT COUNT(*) FROM INFORMATION_SCHEMA.TABLES WHERE TABLE_NAME = @NAME", "Table {0} installed") &
+            InstallMissing(procedures, "SELECT COUNT(*) FROM INFORMATION_SCHEMA.ROUTINES WHERE ROUTINE_TYPE = 'PROCEDURE' AND ROUTINE_NAME = @NAME", "Procedure {0} installed")
+    End Function
+
+    ''' <summary>
+    ''' Runs the script of each object that the existence query (its name as @NAME) does not find.
+    ''' </summary>
+    Private Function InstallMissing(ByVal objects As Dictionary(Of String, String), ByVal existsSql As String, ByVal installedMsg As String) As String
         Dim msg As New Text.StringBuilder
-        Using cn As New SqlConnection(Database.LanletecConnection)
-            cn.Open()
-            For Each table In tables
-                If Not Exists(cn, "SELECT COUNT(*) FROM INFORMATION_SCHEMA.TABLES WHERE TABLE_NAME = @NAME", table.Key) Then
-                    Install(cn, table.Value)
-                    msg.AppendLine(String.Format(SatResourceProxy.ResStr("Table {0} installed"), table.Key))
-                End If
-            Next
-            For Each procedure In procedures
-                If Not Exists(cn, "SELECT COUNT(*) FROM INFORMATION_SCHEMA.ROUTINES WHERE ROUTINE_TYPE = 'PROCEDURE' AND ROUTINE_NAME = @NAME", procedure.Key) Then
-                    Install(cn, procedure.Value)
-                    msg.AppendLine(String.Format(SatResourceProxy.ResStr("Procedure {0} installed"), procedure.Key))
-                End If
+        Using cn As ConnectionManager = ConnectionManager.GetManager()
+            For Each item In objects
+                Using cm As New SqlCommand(existsSql, cn.Connection)
+                    cm.Parameters.AddWithValue("@NAME", item.Key)
+                    If CInt(cm.ExecuteScalar()) > 0 Then Continue For
+                End Using
+                SQLCommander.RunInsertUpdate(item.Value, String.Empty)
+                msg.AppendLine(String.Format(SatResourceProxy.ResStr(installedMsg), item.Key))
             Next
         End Using
         Return msg.ToString
     End Function
-
-    Private Function Exists(ByVal cn As SqlConnection, ByVal sqlText As String, ByVal name As String) As Boolean
-        Using cm As New SqlCommand(sqlText, cn)
-            cm.Parameters.AddWithValue("@NAME", name)
-            Return CInt(cm.ExecuteScalar()) > 0
-        End Using
-    End Function
-
-    Private Sub Install(ByVal cn As SqlConnection, ByVal script As String)
-        Using cm As New SqlCommand(script, cn)
-            cm.ExecuteNonQuery()
-        End Using
-    End Sub
 
 End Module
