@@ -43,6 +43,11 @@ Namespace Csla
             Return obj
         End Function
 
+        ''' <summary>An editable list's save: its own update runs inside the portal.</summary>
+        Friend Shared Sub UpdateList(list As Object, update As Action)
+            Invoke(list, update)
+        End Sub
+
         Private Shared Function NewObject(objectType As Type) As Object
             Return Activator.CreateInstance(objectType, True)
         End Function

@@ -313,6 +313,10 @@ Namespace Csla.Core
         Friend Sub PortalMarkNew()
             MarkNew()
         End Sub
+
+        Friend Sub PortalMarkDeleted()
+            MarkDeleted()
+        End Sub
 #End Region
 
         Public Overrides Function ToString() As String
