@@ -18,8 +18,8 @@ Public MustInherit Class LedgerLine(Of T As LedgerLine(Of T))
 
 #Region " Business Properties "
 
-    Protected _DTB As String = String.Empty
-    Protected _ledger As String = String.Empty
+    Protected Friend _DTB As String = String.Empty
+    Protected Friend _ledger As String = String.Empty
     Protected _jrnalNo As Integer
     Protected _jrnalLine As Integer
     Protected _accntCode As String = String.Empty
@@ -739,14 +739,14 @@ Public MustInherit Class LedgerLine(Of T As LedgerLine(Of T))
         End Get
     End Property
 
-    Public ReadOnly Property Debit() As Decimal
+    Public Overridable ReadOnly Property Debit() As Decimal
         Get
             If _dC = "D" Then Return _amount
             Return 0D
         End Get
     End Property
 
-    Public ReadOnly Property Credit() As Decimal
+    Public Overridable ReadOnly Property Credit() As Decimal
         Get
             If _dC = "C" Then Return _amount
             Return 0D
