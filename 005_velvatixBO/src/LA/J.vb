@@ -671,23 +671,10 @@ Public Class J
         ApplyEdit()
         RecalculateBalance()
         If Not MyBase.IsValid Then ExceptionThower.BusinessRuleStop(BrokenRulesMsg)
-        LedgerPosting.CheckPostable(_lines, mLDG, rough, checkPermission, _recalledFrom)
         Dim confirmationAsked As Boolean = IsNew OrElse _recalledFrom <> 0
-        Dim number As Integer = LedgerPosting.WriteJournal(_lines, mLDG, _recalledFrom, rough, String.Empty)
-        For i As Integer = 0 To _lines.Count - 1
-            Dim texts As ESR = _lines(i).EsrForPosting
-            If texts IsNot Nothing Then
-                Dim kept As ESR = ESR.NewESR(_lines(i).AccntCode, _lines(i).Treference, number, i + 1)
-                For n As Integer = 1 To 6
-                    CallByName(kept, "ExtDescriptn" & n, CallType.Let, CallByName(texts, "ExtDescriptn" & n, CallType.Get))
-                Next
-                kept.AssignSDDInfo(SDDInfoList.GetSDDInfo(_lines(i).GetMyESRTemplateCode))
-                kept.Save()
-            End If
-        Next
+        Dim number As Integer = LedgerPosting.PostLines(_lines, mLDG, rough, audit, checkPermission, _recalledFrom)
         If _isHeld Then DeleteHoldJournal(_jrnalNo)
         If _recalledFrom <> 0 Then LOCK.UnLockUser(Context.velvatixContext.CurrentUserCode, LedgerPosting.JournalLockClass)
-        If audit Then ALOG.Log("Journal", number.ToString, Treference, If(rough, "PostRough", "Post"))
         _jrnalNo = number
         _isHeld = False
         _recalledFrom = 0

@@ -81,7 +81,7 @@ Public Class JLine
 
 #Region " Factory Methods "
 
-    Private Sub New()
+    Protected Sub New()
     End Sub
 
     Friend Shared Function NewJLine() As JLine
@@ -134,6 +134,13 @@ Public Class JLine
         Dim convCode As String = AccntInfo.ConvCode
         If String.IsNullOrEmpty(convCode) Then Return
         Me.ConvCode = convCode
+        SetRateOfCurrency()
+    End Sub
+
+    ''' <summary>Takes the rate of the line's currency, as SetConvByAccountCode does.</summary>
+    Friend Sub SetRateOfCurrency()
+        Dim convCode As String = _convCode
+        If String.IsNullOrEmpty(convCode) Then Return
         Dim currency As CNInfo = CNInfoList.GetCNInfo(convCode)
         Dim rate As Decimal
         Dim rateOperator As String = "*"

@@ -184,6 +184,31 @@ Public Module LedgerPosting
 #Region " Writing "
 
     ''' <summary>
+    ''' Checks the lines (CheckPostable), writes them to the ledger (WriteJournal), keeps the
+    ''' extended descriptions of the lines under the journal's number and, when audit is set,
+    ''' writes the posting to the audit log. Gives the journal number.
+    ''' </summary>
+    Friend Function PostLines(ByVal lines As IList(Of JLine), ByVal ledger As String, ByVal rough As Boolean, ByVal audit As Boolean,
+                              ByVal checkPermission As Boolean, ByVal replacing As Integer) As Integer
+        CheckPostable(lines, ledger, rough, checkPermission, replacing)
+        Dim number As Integer = WriteJournal(lines, ledger, replacing, rough, String.Empty)
+        For i As Integer = 0 To lines.Count - 1
+            Dim texts As ESR = lines(i).EsrForPosting
+            If texts IsNot Nothing Then
+                If ESR.KeyDuplicated(lines(i).AccntCode, lines(i).Treference, number, i + 1, ledger) Then ESR.DeleteESR(lines(i).AccntCode, lines(i).Treference, number, i + 1, ledger)
+                Dim kept As ESR = ESR.NewESR(lines(i).AccntCode, lines(i).Treference, number, i + 1, ledger)
+                For n As Integer = 1 To 6
+                    CallByName(kept, "ExtDescriptn" & n, CallType.Let, CallByName(texts, "ExtDescriptn" & n, CallType.Get))
+                Next
+                kept.AssignSDDInfo(SDDInfoList.GetSDDInfo(lines(i).GetMyESRTemplateCode))
+                kept.Save()
+            End If
+        Next
+        If audit Then ALOG.Log("Journal", number.ToString, lines(0).Treference, If(rough, "PostRough", "Post"))
+        Return number
+    End Function
+
+    ''' <summary>
     ''' Writes checked lines to a ledger through the posting work table, in one transaction, and
     ''' gives the journal number: the next one of the ledger, or journalNo when it is not 0 (the
     ''' lines of that journal are replaced). The lines are numbered 1, 2, ... in their order.
