@@ -119,6 +119,17 @@ Namespace FlexCel.Core
         End Function
     End Class
 
+    ''' <summary>A cell's link: the address it opens (Text) and the tip shown for it.</summary>
+    Public Class THyperLink
+        Public Property Text As String = String.Empty
+        Public Property Description As String = String.Empty
+
+        Public Sub New(ByVal text As String, ByVal description As String)
+            Me.Text = text
+            Me.Description = description
+        End Sub
+    End Class
+
     Public Class TFlxFont
         Public Property Name As String = "Arial"
         ''' <summary>Size in twentieths of a point.</summary>

@@ -147,9 +147,27 @@ Namespace FlexCel.XlsAdapter
             End Set
         End Property
 
-        Public ReadOnly Property SheetName As String
+        Public Property SheetName As String
             Get
                 Return _book.GetSheetName(_activeSheet - 1)
+            End Get
+            Set(ByVal value As String)
+                _book.SetSheetName(_activeSheet - 1, value)
+            End Set
+        End Property
+
+        ''' <summary>The last row of the active sheet that holds anything; 0 for an empty sheet.</summary>
+        Public ReadOnly Property RowCount As Integer
+            Get
+                Dim sheet = SheetAt(_activeSheet)
+                Return If(sheet.PhysicalNumberOfRows = 0, 0, sheet.LastRowNum + 1)
+            End Get
+        End Property
+
+        ''' <summary>The last column used on any row of the active sheet.</summary>
+        Public ReadOnly Property ColCount As Integer
+            Get
+                Return UsedColumns(SheetAt(_activeSheet))
             End Get
         End Property
 
@@ -376,6 +394,39 @@ Namespace FlexCel.XlsAdapter
             Return If(found Is Nothing, Nothing, ToNamedRange(found))
         End Function
 
+        Public ReadOnly Property NamedRangeCount As Integer
+            Get
+                Return _book.NumberOfNames
+            End Get
+        End Property
+
+        ''' <summary>The defined name at that position, counting from 1.</summary>
+        Public Function GetNamedRange(ByVal index As Integer) As TXlsNamedRange
+            Return ToNamedRange(_book.GetNameAt(index - 1))
+        End Function
+
+        ''' <summary>
+        ''' Adds a workbook-wide name, or points an existing one elsewhere: at RangeFormula when it
+        ''' is given, else at the block Top, Left, Bottom, Right of sheet SheetIndex.
+        ''' </summary>
+        Public Sub SetNamedRange(ByVal range As TXlsNamedRange)
+            Dim target As IName = Nothing
+            For Each n As IName In _book.GetAllNames()
+                If n.SheetIndex < 0 AndAlso String.Equals(n.NameName, range.Name, StringComparison.OrdinalIgnoreCase) Then target = n
+            Next
+            If target Is Nothing Then
+                target = _book.CreateName()
+                target.NameName = range.Name
+            End If
+            If Not String.IsNullOrEmpty(range.RangeFormula) Then
+                target.RefersToFormula = range.RangeFormula.TrimStart("="c)
+            Else
+                Dim first As New CellReference(range.Top - 1, range.Left - 1, True, True)
+                Dim last As New CellReference(range.Bottom - 1, range.Right - 1, True, True)
+                target.RefersToFormula = "'" & _book.GetSheetName(range.SheetIndex - 1).Replace("'", "''") & "'!" & first.FormatAsString() & ":" & last.FormatAsString()
+            End If
+        End Sub
+
         Private Function ToNamedRange(ByVal n As IName) As TXlsNamedRange
             Dim formula As String = n.RefersToFormula
             Dim sheet As Integer = If(n.SheetIndex >= 0, n.SheetIndex + 1, _activeSheet)
@@ -390,6 +441,21 @@ Namespace FlexCel.XlsAdapter
             End Try
             Return New TXlsNamedRange(n.NameName, sheet, 0, 0, 0, 0, formula)
         End Function
+
+        ''' <summary>Gives every cell of the range on the active sheet a link to the address in link.Text.</summary>
+        Public Sub AddHyperLink(ByVal range As TXlsCellRange, ByVal link As THyperLink)
+            Dim sheet = SheetAt(_activeSheet)
+            For r As Integer = range.Top To range.Bottom
+                Dim row = If(sheet.GetRow(r - 1), sheet.CreateRow(r - 1))
+                For c As Integer = range.Left To range.Right
+                    Dim cell = If(row.GetCell(c - 1), row.CreateCell(c - 1))
+                    Dim target = _book.GetCreationHelper().CreateHyperlink(HyperlinkType.Url)
+                    target.Address = link.Text
+                    target.Label = link.Description
+                    cell.Hyperlink = target
+                Next
+            Next
+        End Sub
 
         ''' <summary>The cell format with index XF, as GetCellValue gives it.</summary>
         Public Function GetFormat(ByVal XF As Integer) As TFlxFormat

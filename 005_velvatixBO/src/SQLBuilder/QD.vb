@@ -3,23 +3,26 @@ Imports Csla
 Imports Csla.Data
 Imports velvatix.Helper
 Imports velvatix.Helper.Context
+Imports System.Text.RegularExpressions
 
 Namespace SQLBuilder
 ''' <summary>
 ''' A saved query: a velvatix_RFMSC row of the current entity with table code QD, whose
 ''' KEY_FIELDS is the query id and PSM_DATA its SQL text. This holds what
-''' the business objects use; the query designer adds its fields and filters.
+''' the business objects use; the query designer adds its fields and filters. The SQL text may
+''' name parameters (@P1); Parameters holds their values for Extract.
 ''' </summary>
 <Serializable()> _
 Public Class QD
-    Inherits BusinessBase(Of QD)
+    Inherits QueryDefinition
 
     Friend Const VELVATIX_TB As String = "QD"
     Private _DTB As String = String.Empty
     Private _qdId As String = String.Empty
     Private _sqlText As String = String.Empty
+    Private _parameters As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
 
-    Public ReadOnly Property QdId() As String
+    Public Overrides ReadOnly Property QdId() As String
         Get
             Return _qdId
         End Get
@@ -28,6 +31,15 @@ Public Class QD
     Public ReadOnly Property SQLText() As String
         Get
             Return _sqlText
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' The values of the parameters the SQL text names, by name without the @.
+    ''' </summary>
+    Public ReadOnly Property Parameters() As Dictionary(Of String, String)
+        Get
+            Return _parameters
         End Get
     End Property
 
@@ -64,8 +76,19 @@ Public Class QD
     ''' named tableName, or the query id when that is empty.
     ''' </summary>
     Public Function Extract(ByVal connection As String, ByVal tableName As String) As DataTable
-        Dim table As DataTable = SQLCommander.Extract(_sqlText, connection)
-        table.TableName = If(String.IsNullOrEmpty(tableName), _qdId, tableName)
+        Dim table As New DataTable(If(String.IsNullOrEmpty(tableName), _qdId, tableName))
+        Using cn As ConnectionManager = If(String.IsNullOrEmpty(connection), ConnectionManager.GetManager(), ConnectionManager.GetManager(connection))
+            Using cm As SqlCommand = cn.Connection.CreateCommand
+                cm.CommandType = CommandType.Text
+                cm.CommandText = _sqlText
+                For Each p As KeyValuePair(Of String, String) In _parameters
+                    If Regex.IsMatch(_sqlText, "@" & Regex.Escape(p.Key) & "\b", RegexOptions.IgnoreCase) Then cm.Parameters.AddWithValue("@" & p.Key, p.Value)
+                Next
+                Using dr As SqlDataReader = cm.ExecuteReader()
+                    table.Load(dr)
+                End Using
+            End Using
+        End Using
         Return table
     End Function
 
