@@ -259,6 +259,8 @@ Namespace FlexCel.XlsAdapter
             Dim r = If(target.GetRow(row - 1), target.CreateRow(row - 1))
             Dim cell = If(r.GetCell(col - 1), r.CreateCell(col - 1))
             If XF >= 0 Then cell.CellStyle = _book.GetCellStyleAt(XF)
+            ' A value written over a formula replaces it (NPOI would keep it and store the value as its result).
+            If cell.CellType = CellType.Formula AndAlso Not TypeOf value Is TFormula Then cell.SetBlank()
             If value Is Nothing OrElse TypeOf value Is DBNull Then
                 cell.SetBlank()
             ElseIf TypeOf value Is TFormula Then
