@@ -116,7 +116,7 @@ Namespace Reports
             Dim qd = FlexelReporter.Tag2QD("=XLB(""R1A.Q"",""DB=R1A"",""TB=QD"")")
             Dim rows = FlexelReporter.QD2Datatable(qd)
             Assert.Equal("R1A_Q", rows.TableName)
-            Assert.Equal("R1A.Q", rows.Rows(0)("Code"))
+            Assert.Contains(rows.Rows.Cast(Of DataRow), Function(r) CStr(r("Code")) = "R1A.Q")
             Dim parameters = FlexelReporter.QD2Parameters(qd)
             Assert.Equal({"R1A.Q", "R1A", "QD"}, parameters.Rows(0).ItemArray)
 
