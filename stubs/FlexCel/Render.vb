@@ -5,6 +5,7 @@
 ' workbook are not drawn.
 Imports System.Drawing.Drawing2D
 Imports System.Drawing.Printing
+Imports System.Text.RegularExpressions
 Imports System.Xml
 Imports FlexCel.Core
 Imports FlexCel.XlsAdapter
@@ -145,7 +146,17 @@ Namespace FlexCel.Render
         ''' </summary>
         Friend Function ToHtml(ByVal sheetExport As THtmlSheetExport, ByVal separator As String, ByVal wholeDocument As Boolean) As String
             Dim converter As New ExcelToHtmlConverter With {.OutputColumnHeaders = False, .OutputRowNumbers = False, .OutputHiddenColumns = False, .OutputHiddenRows = False}
-            converter.ProcessWorkbook(Workbook.Book)
+            Dim links As New List(Of String)
+            converter.ProcessWorkbook(MarkedCopy(links))
+            ' A linked cell's text comes back marked with its link's number; it becomes a link.
+            For Each node As XmlNode In converter.Document.SelectNodes("//text()")
+                Dim m = Regex.Match(node.Value, ChrW(&HE000) & "(\d+)" & ChrW(&HE001) & "(.*)", RegexOptions.Singleline)
+                If Not m.Success Then Continue For
+                Dim anchor = converter.Document.CreateElement("a")
+                anchor.SetAttribute("href", links(CInt(m.Groups(1).Value)))
+                anchor.InnerText = m.Groups(2).Value
+                node.ParentNode.ReplaceChild(anchor, node)
+            Next
             ' The converter writes each sheet as a heading with its name, then its table.
             Dim tables As New Dictionary(Of String, String)
             Dim sheetName As String = String.Empty
@@ -163,6 +174,28 @@ Namespace FlexCel.Render
             Dim body = String.Join(If(separator, String.Empty), parts)
             If Not wholeDocument Then Return style & body
             Return "<html><head><meta http-equiv=""Content-Type"" content=""text/html; charset=UTF-8"" />" & style & "</head><body>" & body & "</body></html>"
+        End Function
+
+        ''' <summary>A copy of the workbook whose linked cells hold their text behind the number of their link.</summary>
+        Private Function MarkedCopy(ByVal links As List(Of String)) As IWorkbook
+            Dim copy As IWorkbook
+            Using ms As New MemoryStream()
+                Workbook.Book.Write(ms, True)
+                ms.Position = 0
+                copy = WorkbookFactory.Create(ms)
+            End Using
+            For s As Integer = 0 To copy.NumberOfSheets - 1
+                For Each row As IRow In copy.GetSheetAt(s)
+                    For Each cell As ICell In row
+                        If cell.Hyperlink Is Nothing OrElse String.IsNullOrEmpty(cell.Hyperlink.Address) Then Continue For
+                        Dim text As String = Workbook.DisplayText(cell)
+                        links.Add(cell.Hyperlink.Address)
+                        If cell.CellType = CellType.Formula Then cell.SetBlank()
+                        cell.SetCellValue(ChrW(&HE000) & (links.Count - 1) & ChrW(&HE001) & text)
+                    Next
+                Next
+            Next
+            Return copy
         End Function
     End Class
 

@@ -105,7 +105,7 @@ Namespace Reports
         End Sub
 
         <Fact>
-        Public Sub XLB_formulas_become_links_drill_downs_or_values_and_navigation_tags_links()
+        Public Sub XLB_formulas_become_links_drill_downs_or_values_and_navigation_tags_links_also_in_HTML()
             Dim book As New HSSFWorkbook()
             book.AddToolPack(New DefaultUDFFinder({"XLB"}, {New XlbFunction()}))
             Dim sheet = book.CreateSheet("Chart")
@@ -131,6 +131,9 @@ Namespace Reports
             FlexelReporter.ConvertXLBFormula2Value(xls)
             Assert.Equal(42.0, xls.GetCellValue(1, 2, 1, 0))
             Assert.Equal("Smith", xls.GetCellValue(1, 1, 2, 0))
+            Dim html = Path.Combine(_folder, "chart.htm")
+            Call New FlexCel.Render.FlexCelHtmlExport(xls, True).Export(html, _folder)
+            Assert.Contains("<a href=""lanletec://EMP?id=7"">Smith</a>", IO.File.ReadAllText(html))
             xls.Save(file)
 
             Using stream As New FileStream(file, FileMode.Open)
