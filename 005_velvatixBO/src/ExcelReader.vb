@@ -15,7 +15,7 @@ Imports velvatix.Helper
 ''' </summary>
 Public Class ExcelReader
 
-    Public Const MapPrefix As String = "map_"
+    Private Const MapPrefix As String = "map_"
     Public _burnDownFormula As Boolean = True
     Private ReadOnly _xls As XlsFile
     Private _recalculated As Boolean

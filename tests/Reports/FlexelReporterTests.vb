@@ -74,6 +74,14 @@ Namespace Reports
         End Sub
 
         <Fact>
+        Public Sub PDF_report_is_written_from_the_filled_template()
+            StoreTemplate("R1APDF", "Orders of")
+            Dim fileName = FlexelReporter.CreatePDFReport(New List(Of DataTable) From {Orders({"A1", 10D})}, "R1APDF", Nothing)
+            Assert.EndsWith(".pdf", fileName)
+            Assert.Equal("%PDF", Text.Encoding.ASCII.GetString(File.ReadAllBytes(fileName), 0, 4))
+        End Sub
+
+        <Fact>
         Public Sub Empty_table_removes_its_band_and_a_missing_template_is_made_from_the_data()
             StoreTemplate("R1AEMPTY", "None")
             Dim xls As XlsFile = Nothing
