@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Names of the groups of lookup lists that a screen is opened on. A module's members are reached
-''' through the namespace, so velvatix.BO.SECTION names the group of the lookup lists kept per
-''' section (unit codes, reject codes) that UIPartFactory hands to UNIUI.
+''' through the namespace: velvatix.BO.SECTION is the group UIPartFactory hands to UNIUI with the
+''' unit code (UNI) and reject code (REJ) lists.
 ''' </summary>
 Public Module LookupSections
     Public Const SECTION As String = "SECTION"

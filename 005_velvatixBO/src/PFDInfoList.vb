@@ -10,6 +10,7 @@ Imports velvatix.Helper
 <Serializable()> _
 Public Class PFDInfoList
     Inherits ReadOnlyListBase(Of PFDInfoList, PFDInfo)
+    Implements IQueryWorkSheet
 
     Private Sub New()
     End Sub
@@ -48,5 +49,44 @@ Public Class PFDInfoList
         End Using
         Return PFDInfo.EmptyPFDInfo()
     End Function
+
+#Region " IQueryWorkSheet "
+
+    Public Function myFullName() As String Implements IQueryWorkSheet.myFullName
+        Return GetType(PFD).ToString
+    End Function
+
+    ''' <summary>The commands of a list of documents; the form's own actions are added to them.</summary>
+    Public Function myCommands() As String() Implements IQueryWorkSheet.myCommands
+        Return {"Create", "Amend", "Copy", "Delete", "Seperator", "Print", "Excel", "TransferIn", "UnLock", "Seperator", "Submit", "Workflow"}
+    End Function
+
+    Public Function CommandOf(ByVal shortcut As String) As String Implements IQueryWorkSheet.CommandOf
+        Return velvatix.Helper.Action.CommandOf(shortcut)
+    End Function
+
+    ''' <summary>The forms whose documents the list holds.</summary>
+    Public Function ExtendedDescriptn() As String Implements IQueryWorkSheet.ExtendedDescriptn
+        Return String.Join(", ", (From d In Me Select d.PbfCode).Distinct)
+    End Function
+
+    Public Function IconName() As String Implements IQueryWorkSheet.IconName
+        Return "UserForm"
+    End Function
+
+    Public Function IsolatedFileName() As String Implements IQueryWorkSheet.IsolatedFileName
+        Return "PFD_Browser"
+    End Function
+
+    ''' <summary>Documents are not posted; none is.</summary>
+    Public Function PostRevision(Optional ByVal zPostOption As Boolean = False) As Object Implements IQueryWorkSheet.PostRevision
+        Return 0
+    End Function
+
+    ''' <summary>Checking a document in the list takes no lock, so there is none to release.</summary>
+    Public Sub UnlockAll() Implements IQueryWorkSheet.UnlockAll
+    End Sub
+
+#End Region
 
 End Class
