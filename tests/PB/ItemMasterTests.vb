@@ -46,6 +46,7 @@ Namespace PB
 
         <Fact>
         Public Sub LO_saved_fetched_changed_deleted_and_listed()
+            MasterData.Ensure()
             If LO.KeyDuplicated("LX") Then LO.DeleteLO("LX")
             Dim location = LO.NewBO("LX")
             location.Descriptn = "Back store"

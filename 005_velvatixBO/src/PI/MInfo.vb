@@ -73,7 +73,7 @@ Public Class MInfo
         info._mvmntDate.Text = dr.GetString("MVMNT_DATE")
         info._period = dr.GetInt32("PERIOD")
         info._heldBy = dr.GetString("HELD_BY").Trim
-        info._lines = dr.GetInt32("LINES")
+        info._lines = dr.GetInt32("LINE_COUNT")
         Return info
     End Function
 End Class

@@ -32,7 +32,7 @@ Public Class MInfoList
             Using cm As SqlCommand = cn.Connection.CreateCommand
                 cm.CommandText = <Script>
 SELECT h.BATCH_NO, h.MVMNT_TYPE, h.MVMNT_REF, h.MVMNT_DATE, h.PERIOD, h.HELD_BY,
-       (SELECT COUNT(*) FROM velvatix_PI_MHL l WHERE l.DTB = h.DTB AND l.BATCH_NO = h.BATCH_NO) AS LINES
+       (SELECT COUNT(*) FROM velvatix_PI_MHL l WHERE l.DTB = h.DTB AND l.BATCH_NO = h.BATCH_NO) AS LINE_COUNT
 FROM velvatix_PI_MH h WHERE h.DTB = @DTB ORDER BY h.BATCH_NO</Script>.Value.Trim
                 cm.Parameters.AddWithValue("@DTB", criteria.DTB)
                 Using dr As New SafeDataReader(cm.ExecuteReader())

@@ -310,6 +310,30 @@ Public Class MPInfo
         End Get
     End Property
 
+    ''' <summary>
+    ''' Gives a new movement line the preset values of its movement type: each preset that is not
+    ''' empty (or 0) replaces the line's value. Cost 1 presets the line's cost, costs 2 and 3 its
+    ''' second and third values (Val04, Val05). The type of an empty preset (EmptyMPInfo) presets
+    ''' nothing.
+    ''' </summary>
+    Public Sub ApplyPreset(ByVal line As MLine)
+        Dim texts As New Dictionary(Of String, String) From {
+            {"MvmntRef", _mvmntRef}, {"MvmntDate", _mvmntDate}, {"Period", _period}, {"AuditDate", _auditDate},
+            {"ItemCode", _itemCode}, {"Location", _location}, {"ToLocation", _toLocation},
+            {"AccntCode", _accntCode}, {"AssetCode", _assetCode}, {"RecptRef", _recptRef}}
+        For i As Integer = 0 To 9
+            texts.Add("AnalM" & i, CStr(CallByName(Me, "AnalM" & i, CallType.Get)))
+            texts.Add("ToAnalM" & i, CStr(CallByName(Me, "ToAnalM" & i, CallType.Get)))
+        Next
+        For Each preset As KeyValuePair(Of String, String) In texts
+            If preset.Value.Length > 0 Then CallByName(line, preset.Key, CallType.Let, preset.Value)
+        Next
+        If _quantity <> 0 Then line.Quantity = _quantity
+        If _cost1 <> 0 Then line.Cost = _cost1
+        If _cost2 <> 0 Then line.Val04 = _cost2
+        If _cost3 <> 0 Then line.Val05 = _cost3
+    End Sub
+
     Public Sub InvalidateCache() Implements IInfo.InvalidateCache
         MPInfoList.InvalidateCache()
     End Sub

@@ -58,6 +58,13 @@ Public Class MPInfoList
         Return True
     End Function
 
+    ''' <summary>The presets of the movement type, or empty ones (presetting nothing) for a type without.</summary>
+    Public Shared Function GetMPInfo(ByVal movementType As String) As MPInfo
+        Dim info As MPInfo = Nothing
+        If ContainsCode(If(movementType, String.Empty).Trim, info) Then Return info
+        Return MPInfo.EmptyMPInfo()
+    End Function
+
     <Serializable()> _
     Private Class FilterCriteria
         Public DTB As String

@@ -4,8 +4,9 @@ Imports velvatix.Helper
 Namespace PI
 ''' <summary>
 ''' The movement references posted, one row a reference (MVMNT_REF, with its first movement type,
-''' first and last date and number of lines), for the movement inquiry to pick one from. The
-''' table is cached for the process until the entity changes or InvalidateCache is called.
+''' first and last date and its last line number, LINE_COUNT), for the movement inquiry to pick
+''' one from. The table is cached for the process until the entity changes or InvalidateCache is
+''' called.
 ''' </summary>
 Public NotInheritable Class MQSelector
     Private Shared _table As DataTable
@@ -24,7 +25,7 @@ Public NotInheritable Class MQSelector
                     Using cm As SqlCommand = cn.Connection.CreateCommand
                         cm.CommandText = <Script>
 SELECT MVMNT_REF, MIN(MVMNT_TYPE) AS MVMNT_TYPE, MIN(MVMNT_DATE) AS FIRST_DATE, MAX(MVMNT_DATE) AS LAST_DATE,
-       MAX(MVMNT_LINE) AS LINES
+       MAX(MVMNT_LINE) AS LINE_COUNT
 FROM velvatix_PI_ME WHERE DTB = @DTB GROUP BY MVMNT_REF ORDER BY MVMNT_REF</Script>.Value.Trim
                         cm.Parameters.AddWithValue("@DTB", _DTB)
                         Using dr As SqlDataReader = cm.ExecuteReader()
