@@ -224,7 +224,12 @@ Namespace PI
             Assert.Equal(batch.ToString, held.BatchNo)
             Assert.Equal(2, held.Lines)
             Assert.Equal("TESTER", held.HeldBy)
+            ' The lines' rules read the item and location lists, which load on first use.
+            IRInfoList.InvalidateCache()
+            LOInfoList.InvalidateCache()
+            MDInfoList.InvalidateCache()
             Dim fetched = M.GetHoldMovement(held.BatchNo)
+            Assert.True(fetched.IsValid)
             Assert.Equal(2D, fetched.Mlines(0).Quantity)
             fetched.Mlines.RemoveAt(1)
             AddLine(fetched, "PI-C", "L2", 3, 1)

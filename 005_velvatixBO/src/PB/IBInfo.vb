@@ -254,11 +254,6 @@ WHERE e.DTB = @DTB AND e.ITEM_CODE = @ITEM_CODE AND e.LOCATION = @LOCATION</Scri
         Return New IBInfo(dr)
     End Function
 
-    ''' <summary>Placeholder for a missing code: every field empty.</summary>
-    Friend Shared Function EmptyIBInfo() As IBInfo
-        Return New IBInfo()
-    End Function
-
     Private Sub New()
         ' require use of factory methods
     End Sub

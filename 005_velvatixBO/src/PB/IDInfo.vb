@@ -77,11 +77,6 @@ Public Class IDInfo
         Return New IDInfo(dr)
     End Function
 
-    ''' <summary>Placeholder for a missing code: every field empty.</summary>
-    Friend Shared Function EmptyIDInfo() As IDInfo
-        Return New IDInfo()
-    End Function
-
     Private Sub New()
         ' require use of factory methods
     End Sub

@@ -442,11 +442,6 @@ Public Class IRInfo
         Return New IRInfo(dr)
     End Function
 
-    ''' <summary>Placeholder for a missing code: every field empty.</summary>
-    Friend Shared Function EmptyIRInfo() As IRInfo
-        Return New IRInfo()
-    End Function
-
     Private Sub New()
         ' require use of factory methods
     End Sub

@@ -365,11 +365,6 @@ Public Class IRTInfo
         Return New IRTInfo(dr)
     End Function
 
-    ''' <summary>Placeholder for a missing code: every field empty.</summary>
-    Friend Shared Function EmptyIRTInfo() As IRTInfo
-        Return New IRTInfo()
-    End Function
-
     Private Sub New()
         ' require use of factory methods
     End Sub

@@ -112,11 +112,6 @@ Public Class LOInfo
         Return New LOInfo(dr)
     End Function
 
-    ''' <summary>Placeholder for a missing code: every field empty.</summary>
-    Friend Shared Function EmptyLOInfo() As LOInfo
-        Return New LOInfo()
-    End Function
-
     Private Sub New()
         ' require use of factory methods
     End Sub

@@ -86,11 +86,6 @@ Public Class UCInfo
         Return New UCInfo(dr)
     End Function
 
-    ''' <summary>Placeholder for a missing code: every field empty.</summary>
-    Friend Shared Function EmptyUCInfo() As UCInfo
-        Return New UCInfo()
-    End Function
-
     Private Sub New()
         ' require use of factory methods
     End Sub

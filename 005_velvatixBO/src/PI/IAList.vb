@@ -108,7 +108,7 @@ Public Class IAList
 #Region " IQueryWorkSheet "
     ''' <summary>Saves the amended, split and removed rows; returns how many were written.</summary>
     Public Function PostRevision(Optional ByVal zPostOption As Boolean = False) As Object Implements IQueryWorkSheet.PostRevision
-        Dim written As Integer = DeletedList.Count + Enumerable.Count(Me, Function(row) row.IsDirty AndAlso Not row.IsTotalLine)
+        Dim written As Integer = Enumerable.Count(DeletedList, Function(row) Not row.IsTotalLine) + Enumerable.Count(Me, Function(row) row.IsDirty AndAlso Not row.IsTotalLine)
         Save()
         Return written
     End Function

@@ -783,6 +783,9 @@ Public Class M
         End Using
         MarkOld()
         ValidationRules.CheckRules()
+        For Each line As MLine In _mlines
+            line.CheckRules()
+        Next
     End Sub
 
     Private Sub DataPortal_Delete(ByVal criteria As Criteria)

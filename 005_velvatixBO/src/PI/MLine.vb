@@ -863,6 +863,13 @@ Public Class MLine
         _amount = dr.GetDecimal("AMOUNT")
         _convRate = dr.GetDecimal("CONV_RATE")
         MarkOld()
+    End Sub
+
+    ''' <summary>
+    ''' Checks every rule of a fetched line. The rules read the cached item, location and type
+    ''' lists, which may load from the database, so this runs once the line's reader is closed.
+    ''' </summary>
+    Friend Sub CheckRules()
         ValidationRules.CheckRules()
     End Sub
 
