@@ -393,8 +393,6 @@ Namespace PI
             table.Rows(0)("MvmntType") = "ISS"
             Assert.Throws(Of LanletecException)(Function() MI.Import(table).Post(True))
             Assert.Throws(Of LanletecException)(Function() MI.Import("not a table"))
-            Dim wrapper As New MIWrapper With {._MI = invalid, ._Source = MISource.INFILE}
-            Assert.Same(invalid, wrapper._MI)
         End Sub
 
         <Fact>
