@@ -49,6 +49,13 @@ Namespace Csla
             End While
         End Sub
 
+        ''' <summary>Keeps the changes of every child's open edit.</summary>
+        Public Sub ApplyEdit()
+            For Each child In Me
+                child.ApplyEdit()
+            Next
+        End Sub
+
         ''' <summary>Refuses a list with an invalid child; an unchanged list comes back as it is.</summary>
         Public Overridable Function Save() As T
             If Not IsValid Then Throw New Validation.ValidationException("The object is not valid and can not be saved")

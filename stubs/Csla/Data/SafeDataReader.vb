@@ -39,6 +39,12 @@ Namespace Csla.Data
             Return Convert.ToInt32(_reader.GetValue(i))
         End Function
 
+        Public Function GetDecimal(name As String) As Decimal
+            Dim i = _reader.GetOrdinal(name)
+            If _reader.IsDBNull(i) Then Return 0D
+            Return Convert.ToDecimal(_reader.GetValue(i))
+        End Function
+
         Public Function GetDateTime(name As String) As DateTime
             Dim i = _reader.GetOrdinal(name)
             If _reader.IsDBNull(i) Then Return DateTime.MinValue
