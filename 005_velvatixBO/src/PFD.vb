@@ -565,11 +565,6 @@ Public Class PFD
         End Using
     End Function
 
-    Friend Shared Function DecimalOf(ByVal dr As SafeDataReader, ByVal name As String) As Decimal
-        Dim value As Object = dr.Item(name)
-        Return If(IsDBNull(value), 0D, Convert.ToDecimal(value))
-    End Function
-
     ''' <summary>Locks or unlocks a stored document.</summary>
     Friend Shared Sub SetLocked(ByVal pFormDataId As Integer, ByVal pLocked As Boolean)
         Using cn As ConnectionManager = ConnectionManager.GetManager
@@ -603,11 +598,11 @@ Public Class PFD
                         _descriptn = dr.GetString("DESCRIPTN").TrimEnd()
                         _status = dr.GetString("STATUS").TrimEnd()
                         _locked = dr.GetString("LOCKED").TrimEnd()
-                        _docValue1 = DecimalOf(dr, "DOC_VALUE1")
-                        _docValue2 = DecimalOf(dr, "DOC_VALUE2")
-                        _docValue3 = DecimalOf(dr, "DOC_VALUE3")
-                        _docValue4 = DecimalOf(dr, "DOC_VALUE4")
-                        _docValue5 = DecimalOf(dr, "DOC_VALUE5")
+                        _docValue1 = dr.GetDecimal("DOC_VALUE1")
+                        _docValue2 = dr.GetDecimal("DOC_VALUE2")
+                        _docValue3 = dr.GetDecimal("DOC_VALUE3")
+                        _docValue4 = dr.GetDecimal("DOC_VALUE4")
+                        _docValue5 = dr.GetDecimal("DOC_VALUE5")
                         _flag1 = dr.GetString("FLAG1").TrimEnd()
                         _flag2 = dr.GetString("FLAG2").TrimEnd()
                         _flag3 = dr.GetString("FLAG3").TrimEnd()
