@@ -1,143 +1,249 @@
+Imports System.ComponentModel
 Imports System.Data.SqlClient
 Imports Csla
 Imports Csla.Data
 Imports velvatix.BO
 Imports velvatix.Helper
-Imports velvatix.Helper.Context
 
 Namespace Global.velvatix.UsrMan
 ''' <summary>
-''' Read-only copy of one data access group: a velvatix_RFMSC row of the server (empty VELVATIX_DB)
-''' with table code DA, whose KEY_FIELDS is the group id, LOOKUP its name and PSM_DATA the roles
-''' that may see its items, separated by commas.
+''' A data access group: a row of velvatix_DA. Items that name the group are seen by the operator
+''' groups it lists (Ei "I", include) or by all but those (Ei "E", exclude); the listed roles are
+''' kept in ROLES, separated by commas.
 ''' </summary>
 <Serializable()> _
-Public Class DAInfo
-    Inherits ReadOnlyBase(Of DAInfo)
+Public Class DA
+    Inherits BusinessBase(Of DA)
+    Implements IGenPartObject
 
     Private _dagId As String = String.Empty
     Private _name As String = String.Empty
+    Private _ei As String = "I"
     Private _roles As String = String.Empty
 
+    <DataObjectField(True, False)> _
     Public ReadOnly Property DagId() As String
         Get
             Return _dagId
         End Get
     End Property
 
-    Public ReadOnly Property Name() As String
+    Public Property Name() As String
         Get
             Return _name
         End Get
+        Set(ByVal value As String)
+            If value Is Nothing Then value = String.Empty
+            If Not _name.Equals(value) Then
+                _name = value
+                PropertyHasChanged("Name")
+            End If
+        End Set
     End Property
 
     ''' <summary>
-    ''' True when the role is one of the group's roles.
+    ''' "I" when the listed groups are the ones that see the items, "E" when they are the ones that
+    ''' do not.
     ''' </summary>
-    Public Function HasRole(ByVal pRoleId As String) As Boolean
-        For Each role As String In _roles.Split(","c)
-            If role.Trim.Equals(pRoleId, StringComparison.OrdinalIgnoreCase) Then Return True
-        Next
-        Return False
+    Public Property Ei() As String
+        Get
+            Return _ei
+        End Get
+        Set(ByVal value As String)
+            If value Is Nothing Then value = String.Empty
+            value = value.Trim.ToUpper
+            If Not _ei.Equals(value) Then
+                _ei = value
+                PropertyHasChanged("Ei")
+            End If
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' The operator groups the group lists, as OGInfoList has them (a group no longer defined
+    ''' shows only its id).
+    ''' </summary>
+    Public ReadOnly Property Og() As List(Of OGInfo)
+        Get
+            Return RoleList(_roles).Select(Function(role) OGInfoList.GetOGInfo(role)).ToList
+        End Get
+    End Property
+
+    Public Sub AddDAOG(ByVal pRoleId As String)
+        If String.IsNullOrEmpty(pRoleId) OrElse String.IsNullOrEmpty(pRoleId.Trim) Then Exit Sub
+        Dim roles As List(Of String) = RoleList(_roles)
+        If roles.Contains(pRoleId.Trim, StringComparer.OrdinalIgnoreCase) Then Exit Sub
+        roles.Add(pRoleId.Trim)
+        _roles = String.Join(",", roles)
+        PropertyHasChanged("Og")
+    End Sub
+
+    Public Sub RemoveDAOG(ByVal pRoleId As String)
+        Dim roles As List(Of String) = RoleList(_roles)
+        If roles.RemoveAll(Function(role) role.Equals(If(pRoleId, String.Empty).Trim, StringComparison.OrdinalIgnoreCase)) = 0 Then Exit Sub
+        _roles = String.Join(",", roles)
+        PropertyHasChanged("Og")
+    End Sub
+
+    Friend Shared Function RoleList(ByVal pRoles As String) As List(Of String)
+        Return If(pRoles, String.Empty).Split(","c).Select(Function(role) role.Trim).Where(Function(role) role.Length > 0).ToList
     End Function
 
     Protected Overrides Function GetIdValue() As Object
         Return _dagId
     End Function
 
-    Friend Shared Function GetDAInfo(ByVal dr As SafeDataReader) As DAInfo
-        Return New DAInfo() With {._dagId = dr.GetString("KEY_FIELDS").Trim, ._name = dr.GetString("LOOKUP").Trim, ._roles = dr.GetString("PSM_DATA").Trim}
-    End Function
-
-    Private Sub New()
-        ' require use of factory methods
+    Protected Overrides Sub AddBusinessRules()
+        ValidationRules.AddRule(AddressOf CommonRules.StringRequired, "DagId")
+        ValidationRules.AddRule(AddressOf CommonRules.StringMaxLength, New CommonRules.MaxLengthRuleArgs("DagId", 20))
+        ValidationRules.AddRule(AddressOf CommonRules.RegExMatch, New CommonRules.RegExRuleArgs("Ei", "^[IE]$"))
     End Sub
-End Class
 
-''' <summary>
-''' The data access groups, cached in a shared field until InvalidateCache.
-''' </summary>
-<Serializable()> _
-Public Class DAInfoList
-    Inherits ReadOnlyListBase(Of DAInfoList, DAInfo)
-
-    Friend Const VELVATIX_TB As String = "DA"
-    Private Shared _list As DAInfoList
-    Private Shared _lockObj As New Object
-
+#Region " Factory Methods "
     Private Sub New()
         ' require use of factory methods
     End Sub
 
-    Public Shared Function GetDAInfoList() As DAInfoList
-        If _list Is Nothing Then _list = DataPortal.Fetch(Of DAInfoList)(New FilterCriteria())
-        Return _list
+    Public Shared Function BlankDA() As DA
+        Dim item As New DA
+        item.ValidationRules.CheckRules()
+        Return item
     End Function
 
-    Public Shared Sub InvalidateCache()
-        _list = Nothing
+    Public Shared Function NewDA(ByVal pDagId As String) As DA
+        If KeyDuplicated(pDagId) Then ExceptionThower.BusinessRuleStop(SatResourceProxy.ResStr("NOACCESS"), pDagId)
+        Return DataPortal.Create(Of DA)(New Criteria(pDagId))
+    End Function
+
+    Public Shared Function GetDA(ByVal pDagId As String) As DA
+        Return DataPortal.Fetch(Of DA)(New Criteria(pDagId))
+    End Function
+
+    Public Shared Sub DeleteDA(ByVal pDagId As String)
+        DataPortal.Delete(New Criteria(pDagId))
+        DAInfoList.InvalidateCache()
     End Sub
 
-    Public Shared Function ContainsCode(ByVal pDagId As String, Optional ByRef RetInfo As DAInfo = Nothing) As Boolean
-        For Each info As DAInfo In GetDAInfoList()
-            If info.DagId.Equals(If(pDagId, String.Empty).Trim, StringComparison.OrdinalIgnoreCase) Then
-                RetInfo = info
-                Return True
-            End If
-        Next
-        Return False
+    Public Shared Function Exists(ByVal pDagId As String) As Boolean
+        Return DAInfoList.ContainsCode(pDagId)
     End Function
 
-    ''' <summary>
-    ''' Validation rule: an empty group passes; any other must be a defined group.
-    ''' </summary>
-    Public Shared Function ContainsDAG(ByVal Target As Object, ByVal e As Csla.Validation.RuleArgs) As Boolean
-        Dim value As String = CStr(CallByName(Target, e.PropertyName, CallType.Get))
-        If String.IsNullOrEmpty(value) OrElse ContainsCode(value) Then Return True
-        e.Description = String.Format(SatResourceProxy.ResStr("NOSUCHITEM"), SatResourceProxy.ResStr("DAG"), value)
-        Return False
+    Public Shared Function KeyDuplicated(ByVal pDagId As String) As Boolean
+        Using cn As ConnectionManager = ConnectionManager.GetManager
+            Using cm As SqlCommand = cn.Connection.CreateCommand
+                cm.CommandText = "SELECT COUNT(*) FROM velvatix_DA WHERE DAG_ID=@DAG_ID"
+                cm.Parameters.AddWithValue("@DAG_ID", If(pDagId, String.Empty).Trim)
+                Return CInt(cm.ExecuteScalar) > 0
+            End Using
+        End Using
     End Function
 
+    Public Overrides Function Save() As DA
+        Save = MyBase.Save()
+        DAInfoList.InvalidateCache()
+    End Function
+
+    Public Function CloneDA(ByVal pDagId As String) As DA
+        If KeyDuplicated(pDagId) Then ExceptionThower.BusinessRuleStop(SatResourceProxy.ResStr("NOACCESS"), pDagId)
+        CloneDA = Clone()
+        CloneDA._dagId = pDagId
+        CloneDA.MarkNew()
+        CloneDA.ValidationRules.CheckRules()
+    End Function
+#End Region
+
+#Region " IGenPartObject "
+    Public Function myCommands() As String() Implements IGenPartObject.myCommands
+        Return Action.StandardReferenceCommands()
+    End Function
+
+    Public Function myName() As String Implements IGenPartObject.myName
+        Return "DA"
+    End Function
+
+    Public Function myFullName() As String Implements IGenPartObject.myFullName
+        Return Me.GetType.ToString
+    End Function
+
+    Public Function myQueryList() As System.Collections.IList Implements IGenPartObject.myQueryList
+        Return DAInfoList.GetDAInfoList
+    End Function
+
+    Public Function GetBO(ByVal id As String) As Object Implements IGenPartObject.GetBO
+        Return GetDA(id)
+    End Function
+
+    Public Function CloneBO(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
+        Return CloneDA(newId)
+    End Function
+#End Region
+
+#Region " Data Access "
     <Serializable()> _
-    Private Class FilterCriteria
+    Private Class Criteria
+        Public DagId As String
+        Public Sub New(ByVal pDagId As String)
+            DagId = If(pDagId, String.Empty).Trim
+        End Sub
     End Class
 
-    Private Overloads Sub DataPortal_Fetch(ByVal criteria As FilterCriteria)
-        SyncLock _lockObj
-            RaiseListChangedEvents = False
-            IsReadOnly = False
-            Using cn As ConnectionManager = ConnectionManager.GetManager()
-                Using cm As SqlCommand = cn.Connection.CreateCommand
-                    cm.CommandType = CommandType.Text
-                    cm.CommandText = "SELECT * FROM velvatix_RFMSC WHERE VELVATIX_DB=@VELVATIX_DB AND VELVATIX_TB=@VELVATIX_TB"
-                    cm.Parameters.AddWithValue("@VELVATIX_DB", String.Empty)
-                    cm.Parameters.AddWithValue("@VELVATIX_TB", VELVATIX_TB)
-                    Using dr As New SafeDataReader(cm.ExecuteReader)
-                        While dr.Read
-                            Add(DAInfo.GetDAInfo(dr))
-                        End While
-                    End Using
+    <RunLocal()> _
+    Private Overloads Sub DataPortal_Create(ByVal criteria As Criteria)
+        _dagId = criteria.DagId
+        ValidationRules.CheckRules()
+    End Sub
+
+    ' A group that is not stored comes back new, with only its id.
+    Private Overloads Sub DataPortal_Fetch(ByVal criteria As Criteria)
+        _dagId = criteria.DagId
+        Using cn As ConnectionManager = ConnectionManager.GetManager
+            Using cm As SqlCommand = cn.Connection.CreateCommand
+                cm.CommandText = "SELECT * FROM velvatix_DA WHERE DAG_ID=@DAG_ID"
+                cm.Parameters.AddWithValue("@DAG_ID", criteria.DagId)
+                Using dr As New SafeDataReader(cm.ExecuteReader)
+                    If dr.Read Then
+                        _name = dr.GetString("NAME").Trim
+                        _ei = dr.GetString("EI").Trim
+                        _roles = dr.GetString("ROLES").Trim
+                        MarkOld()
+                    End If
                 End Using
             End Using
-            IsReadOnly = True
-            RaiseListChangedEvents = True
-        End SyncLock
+        End Using
+        ValidationRules.CheckRules()
     End Sub
-End Class
 
-''' <summary>
-''' Data access check of the current user.
-''' </summary>
-Public Module DAG
-    ''' <summary>
-    ''' An item with no group, or with a group that is not defined, is seen by everyone; a defined
-    ''' group's items are seen by the roles the group lists.
-    ''' </summary>
-    Public Function CanAccess(ByVal pDag As String) As Boolean
-        If String.IsNullOrEmpty(pDag) OrElse String.IsNullOrEmpty(pDag.Trim) Then Return True
-        Dim info As DAInfo = Nothing
-        If Not DAInfoList.ContainsCode(pDag, info) Then Return True
-        Return info.HasRole(ODInfoList.GetODInfo(velvatixContext.CurrentUserCode).RoleId)
-    End Function
-End Module
+    Protected Overrides Sub DataPortal_Insert()
+        Using cn As ConnectionManager = ConnectionManager.GetManager
+            Using cm As SqlCommand = cn.Connection.CreateCommand
+                cm.CommandType = CommandType.StoredProcedure
+                cm.CommandText = "velvatix_DA_InsertUpdate"
+                cm.Parameters.AddWithValue("@DAG_ID", _dagId.Trim)
+                cm.Parameters.AddWithValue("@NAME", _name.Trim)
+                cm.Parameters.AddWithValue("@EI", _ei)
+                cm.Parameters.AddWithValue("@ROLES", _roles)
+                cm.ExecuteNonQuery()
+            End Using
+        End Using
+    End Sub
+
+    Protected Overrides Sub DataPortal_Update()
+        DataPortal_Insert()
+    End Sub
+
+    Protected Overrides Sub DataPortal_DeleteSelf()
+        DataPortal_Delete(New Criteria(_dagId))
+    End Sub
+
+    Private Overloads Sub DataPortal_Delete(ByVal criteria As Criteria)
+        Using cn As ConnectionManager = ConnectionManager.GetManager
+            Using cm As SqlCommand = cn.Connection.CreateCommand
+                cm.CommandText = "DELETE FROM velvatix_DA WHERE DAG_ID=@DAG_ID"
+                cm.Parameters.AddWithValue("@DAG_ID", criteria.DagId)
+                cm.ExecuteNonQuery()
+            End Using
+        End Using
+    End Sub
+#End Region
+End Class
 End Namespace

@@ -1,3 +1,4 @@
+Imports System.Data.SqlClient
 Imports Csla
 Imports velvatix.BO
 Imports velvatix.Helper
@@ -5,29 +6,32 @@ Imports velvatix.Helper.Context
 
 Namespace Global.velvatix.UsrMan
 ''' <summary>
-''' Permission check of the current user's role. A role's refusals are kept as FieldAuthorizator
-''' keeps its rules: in the repository of the current entity under the role fitted to five
-''' characters followed by _Permission, compressed, as fa elements whose k is the permission
-''' name and v is Y or N. A name the role does not list is permitted.
+''' Permission check of the current user: the OP of the user's operator group in the current
+''' business entity decides. A key with a line of "Y" or "N" takes it, any other key the OP's
+''' default; a group with no OP in the entity, and the super user, may do everything.
 ''' </summary>
 Public Module Permission
     Private Const CacheKey As String = "__permissionDic_"
+    Private Const DefaultKey As String = "*"
 
     Public Function isPermited(ByVal pPermission As String) As Boolean
+        If Database.SuperUser.Equals(velvatixContext.CurrentUserCode, StringComparison.OrdinalIgnoreCase) Then Return True
+        Dim permissions As Dictionary(Of String, String) = GetPermissionDic()
         Dim v As String = Nothing
-        If Not GetPermissionDic().TryGetValue(pPermission, v) Then Return True
-        Return Not v.MatchesRegExp("N", True)
+        If Not permissions.TryGetValue(If(pPermission, String.Empty).Trim, v) Then permissions.TryGetValue(DefaultKey, v)
+        Return Not "N".Equals(v)
     End Function
 
     ''' <summary>
-    ''' The next check reads the role's permissions again.
+    ''' The next check reads the permissions again.
     ''' </summary>
     Public Sub InvalidateCache()
         ApplicationContext.ClientContext(CacheKey) = Nothing
     End Sub
 
     ''' <summary>
-    ''' Kept per client, and read again when the entity or the role has changed.
+    ''' The lines of the OP by key, and its default under "*"; kept per client, and read again when
+    ''' the entity or the role has changed.
     ''' </summary>
     Private Function GetPermissionDic() As Dictionary(Of String, String)
         Dim role As String = ODInfoList.GetODInfo(velvatixContext.CurrentUserCode).RoleId
@@ -35,14 +39,28 @@ Public Module Permission
         Dim cached = TryCast(ApplicationContext.ClientContext(CacheKey), Dictionary(Of String, String))
         If cached IsNot Nothing AndAlso key.Equals(ApplicationContext.ClientContext(CacheKey & "For")) Then Return cached
 
-        Dim dic As New Dictionary(Of String, String)
-        Dim raw As String = New RFMSCRepository().LoadFromRepository(StrUtilities.FitRight(role, 5, " "c) & "_Permission", False)
-        If Not String.IsNullOrEmpty(raw) Then
-            For Each item As XElement In XElement.Parse(Compressor.Decompress(raw))...<fa>
-                Dim k As String = DNz(item.@k, String.Empty)
-                If Not String.IsNullOrEmpty(k) AndAlso Not dic.ContainsKey(k) Then dic.Add(k, DNz(item.@v, String.Empty))
-            Next
-        End If
+        Dim dic As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
+        Using cn As ConnectionManager = ConnectionManager.GetManager
+            Using cm As SqlCommand = cn.Connection.CreateCommand
+                cm.CommandText = "SELECT DEFAULT_PERMISSION FROM velvatix_OP WHERE ROLE_ID=@ROLE_ID AND DTB=@DTB"
+                cm.Parameters.AddWithValue("@ROLE_ID", role)
+                cm.Parameters.AddWithValue("@DTB", velvatixContext.CurrentBECode)
+                Dim found As Object = cm.ExecuteScalar
+                If found IsNot Nothing Then dic(DefaultKey) = StrUtilities.DNz(found, String.Empty).ToString.Trim
+            End Using
+            If dic.ContainsKey(DefaultKey) Then
+                Using cm As SqlCommand = cn.Connection.CreateCommand
+                    cm.CommandText = "SELECT PERMISSION_KEY, PERMISSION FROM velvatix_OPD WHERE ROLE_ID=@ROLE_ID AND DTB=@DTB"
+                    cm.Parameters.AddWithValue("@ROLE_ID", role)
+                    cm.Parameters.AddWithValue("@DTB", velvatixContext.CurrentBECode)
+                    Using dr As New Csla.Data.SafeDataReader(cm.ExecuteReader)
+                        While dr.Read
+                            dic(dr.GetString("PERMISSION_KEY").Trim) = dr.GetString("PERMISSION").Trim
+                        End While
+                    End Using
+                End Using
+            End If
+        End Using
         ApplicationContext.ClientContext(CacheKey) = dic
         ApplicationContext.ClientContext(CacheKey & "For") = key
         Return dic
