@@ -151,12 +151,12 @@ Public Class OG
         OGInfoList.InvalidateCache()
     End Function
 
-    Public Function Cloneog(ByVal pRoleId As String) As OG
+    Public Function CloneOG(ByVal pRoleId As String) As OG
         If KeyDuplicated(pRoleId) Then ExceptionThower.BusinessRuleStop(SatResourceProxy.ResStr("NOACCESS"), pRoleId)
-        Cloneog = Clone()
-        Cloneog._roleId = pRoleId
-        Cloneog.MarkNew()
-        Cloneog.ValidationRules.CheckRules()
+        CloneOG = Clone()
+        CloneOG._roleId = pRoleId
+        CloneOG.MarkNew()
+        CloneOG.ValidationRules.CheckRules()
     End Function
 #End Region
 
@@ -182,7 +182,7 @@ Public Class OG
     End Function
 
     Public Function CloneBO(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
-        Return Cloneog(newId)
+        Return CloneOG(newId)
     End Function
 #End Region
 
