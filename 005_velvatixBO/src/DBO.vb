@@ -48,7 +48,7 @@ Public Module DBO
     ''' The scripts of that name from every Schema module: the shared ones (a field) when entity is
     ''' Nothing, else those of the entity (a function of the entity code).
     ''' </summary>
-    Private Function Scripts(ByVal name As String, ByVal entity As String) As Dictionary(Of String, String)
+    Friend Function Scripts(ByVal name As String, ByVal entity As String) As Dictionary(Of String, String)
         Dim all As New Dictionary(Of String, String)
         For Each part As Type In GetType(DBO).Assembly.GetTypes().Where(Function(t) t.Namespace = GetType(DBO).Namespace & ".Schema")
             Dim field = part.GetField(name), method = part.GetMethod(name, {GetType(String)})

@@ -210,12 +210,8 @@ Public Module BR
                 End While
             End Using
         End Using
-        For Each module_ As Type In GetType(DBO).Assembly.GetTypes().Where(Function(t) t.Namespace = GetType(DBO).Namespace & ".Schema")
-            Dim tables = module_.GetMethod("Tables", {GetType(String)})
-            If tables Is Nothing Then Continue For
-            For Each name As String In CType(tables.Invoke(Nothing, {EntityMark}), Dictionary(Of String, String)).Keys
-                found.Add(New Part With {.Group = "BUS", .Table = name})
-            Next
+        For Each name As String In DBO.Scripts("Tables", EntityMark).Keys
+            found.Add(New Part With {.Group = "BUS", .Table = name})
         Next
         Return found
     End Function
