@@ -298,10 +298,10 @@ Namespace LA
         Public Sub Hold_journal_audit_follows_the_audit_trail_set_up()
             Dim repo As New RFMSCRepository()
             repo.SaveToRepository("Auditing", Compressor.Compress(<Auditing><aud t=<%= GetType(J).ToClassSchemaName %> a="Y"/></Auditing>.ToString))
-            PS.AuditList.InvalidateCache()
+            velvatix.BO.PS.AuditList.InvalidateCache()
             Assert.True(AUDInfo.GetAUDInfo.AudHoldJournal)
             repo.SaveToRepository("Auditing", Compressor.Compress(<Auditing/>.ToString))
-            PS.AuditList.InvalidateCache()
+            velvatix.BO.PS.AuditList.InvalidateCache()
             Assert.False(AUDInfo.GetAUDInfo.AudHoldJournal)
         End Sub
     End Class

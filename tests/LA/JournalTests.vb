@@ -139,6 +139,7 @@ Namespace LA
 
             Dim recalled = J.Recall(number)
             Assert.True(recalled.IsNew)
+            Assert.Equal(velvatix.UsrMan.JOrigin.RECNo, recalled.MyOrigin)
             recalled.Lines(0).Amount = 35D
             recalled.Lines(1).Amount = 35D
             Assert.Equal(number, recalled.Post())

@@ -79,6 +79,14 @@ Public Class J
         End Get
     End Property
 
+    ''' <summary>Where the journal comes from: RECNo once it is recalled from the ledger.</summary>
+    Public ReadOnly Property MyOrigin() As UsrMan.JOrigin
+        Get
+            If _recalledFrom <> 0 Then Return UsrMan.JOrigin.RECNo
+            Return UsrMan.JOrigin.None
+        End Get
+    End Property
+
     Public Property JrnalType() As String
         Get
             Return _jrnalType
