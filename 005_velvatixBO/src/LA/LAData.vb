@@ -2,19 +2,9 @@ Imports System.Runtime.CompilerServices
 
 Namespace LA
 ''' <summary>
-''' Reading helpers the ledger objects share.
+''' Rules the ledger objects share.
 ''' </summary>
 Friend Module LAData
-
-    ''' <summary>
-    ''' The column as a Decimal; a database null reads as 0, as SafeDataReader reads its other types.
-    ''' </summary>
-    <Extension()> _
-    Friend Function GetDecimal(ByVal dr As SafeDataReader, ByVal name As String) As Decimal
-        Dim value As Object = dr(name)
-        If value Is Nothing OrElse TypeOf value Is DBNull Then Return 0D
-        Return Convert.ToDecimal(value)
-    End Function
 
     ''' <summary>
     ''' Validation rule of an analysis value (e must be an AnalRuleArg): empty passes, so only the
