@@ -6,8 +6,9 @@ Imports velvatix.Helper.Context
 
 ''' <summary>
 ''' The database (business entity) the user works in. Its code is the client context's DTB, which
-''' every business object reads. A user's default entity is kept in INSTALRepository under
-''' "DefaultDB:" and the user code, where the Change Database screen stores it.
+''' every business object reads; its definition (PS.DBInfo) is the client context's DTBInfo. A
+''' user's default entity is kept in INSTALRepository under "DefaultDB:" and the user code, where
+''' the Change Database screen stores it; else it is the default entity of the user's group (OG).
 ''' </summary>
 Public Module CD
 
@@ -15,22 +16,39 @@ Public Module CD
         Return "DefaultDB:" & velvatixContext.CurrentUserCode
     End Function
 
-    ''' <summary>The current user's default entity; empty when none is kept.</summary>
+    ''' <summary>The current user's default entity, else that of the user's group; empty when neither has one.</summary>
     Public Function GetMyDefaultDatabaseCode() As String
-        Return New INSTALRepository().LoadFromRepository(DefaultKey()).Trim
+        Dim code As String = New INSTALRepository().LoadFromRepository(DefaultKey()).Trim
+        If code.Length > 0 Then Return code
+        Return UsrMan.OGInfoList.GetOGInfo(UsrMan.ODInfoList.GetODInfo(velvatixContext.CurrentUserCode).RoleId).DefaultEntity.Trim
     End Function
 
     ''' <summary>
-    ''' Makes pDbCode the current entity: the cached lists of the one before are dropped, and with
-    ''' pKeepAsDefault the code becomes the user's default. Returns a note for the user: empty when
-    ''' the entity's own tables are there, else that they are not installed yet (DBO installs them).
+    ''' Makes pDbCode the current entity: the cached lists of the one before are dropped, its
+    ''' definition becomes DTBInfo (only its code where the user may not see it or it is not
+    ''' defined), with its decimal places, date format and primary budget where it is defined; the
+    ''' session's periods become those of its current ledger (LA.BD), and with pKeepAsDefault the
+    ''' code becomes the user's default. Returns a note for the user: empty when the entity's own
+    ''' tables are there, else that they are not installed yet (DBO installs them).
     ''' </summary>
     Public Function ChangeDB(ByVal pDbCode As String, ByVal pKeepAsDefault As Boolean) As String
         pDbCode = If(pDbCode, String.Empty).Trim
         If pDbCode.Length = 0 Then ExceptionThower.BusinessRuleStop(SatResourceProxy.ResStr("Database code is empty"))
         ApplicationContext.ClientContext(Database.DTB) = pDbCode
-        ApplicationContext.ClientContext(Database.DTBInfo) = Nothing
         InvalidateCache()
+        Dim info As PS.DBInfo = Nothing
+        Dim defined As Boolean = PS.DBInfoList.ContainsCode(pDbCode, info)
+        ApplicationContext.ClientContext(Database.DTBInfo) = info
+        For Each key As String In {Database.Dec, Database.BDec, Database.Format_Date, Database.PRIMARYBUDGET}
+            ApplicationContext.ClientContext.Remove(key)
+        Next
+        If defined Then
+            ApplicationContext.ClientContext(Database.Dec) = info.DecimalPlaces
+            ApplicationContext.ClientContext(Database.BDec) = info.SunbusinessDecimalPlaces
+            ApplicationContext.ClientContext(Database.Format_Date) = info.DateFormat
+            ApplicationContext.ClientContext(Database.PRIMARYBUDGET) = info.PrimaryBudget
+        End If
+        LA.BD.PutPeriodsIntoContext()
         If pKeepAsDefault Then Call New INSTALRepository().SaveToRepository(DefaultKey(), pDbCode, False)
 
         Using cn As ConnectionManager = ConnectionManager.GetManager()

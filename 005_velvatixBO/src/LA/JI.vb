@@ -60,9 +60,10 @@ Public Class JI
 
     ''' <summary>
     ''' The journal of a table, a line a row: each column sets the line property of its name, as
-    ''' the property (AccntCode) or as the ledger column (ACCNT_CODE) names it; a column LDG or
-    ''' Ledger names the target ledger. With autoConvert, a line with a currency but no rate takes
-    ''' the rate of its day or period, and its base amount from it.
+    ''' the property (AccntCode) or as the ledger column (ACCNT_CODE) names it, a date (a workbook's
+    ''' date cell) as the date's text; a column LDG or Ledger names the target ledger. With
+    ''' autoConvert, a line with a currency but no rate takes the rate of its day or period, and its
+    ''' base amount from it.
     ''' </summary>
     Public Shared Function Import(ByVal table As DataTable, Optional ByVal autoConvert As Boolean = True) As JI
         Dim journal As New JI
@@ -82,6 +83,7 @@ Public Class JI
                 End If
                 Dim target As PropertyInfo = Nothing
                 If Not settable.TryGetValue(name, target) AndAlso Not settable.TryGetValue(If(name.ToUpper = "D_C", "D_C", name.PascalConv), target) Then Continue For
+                If TypeOf value Is Date Then value = New Helper.SmartDate(CDate(value)).Text
                 target.SetValue(line, Convert.ChangeType(value, target.PropertyType, Globalization.CultureInfo.InvariantCulture), Nothing)
             Next
             If autoConvert AndAlso line.ConvCode.Length > 0 AndAlso line.ConvRate = 0 Then line.SetRateOfCurrency()
@@ -95,6 +97,14 @@ Public Class JI
         data.ReadXml(fileName)
         If data.Tables.Count = 0 Then Return New JI
         Return Import(data.Tables(0), autoConvert)
+    End Function
+
+    ''' <summary>
+    ''' The journal of a workbook: its mapping names (map_AccntCode, map_Amount ...) read side by
+    ''' side into a table, a line a row down.
+    ''' </summary>
+    Public Shared Function ImportFromExcelFile(ByVal fileName As String, Optional ByVal autoConvert As Boolean = True) As JI
+        Return Import(New ExcelReader(fileName).ReadMappingRanges(String.Empty), autoConvert)
     End Function
 
 #End Region

@@ -554,8 +554,9 @@ Public Class LD
     End Sub
 
     ''' <summary>
-    ''' Refuses an unchanged or invalid definition. After the save the cached definition is dropped,
-    ''' and the session takes the current period and period count of its own ledger.
+    ''' Refuses an unchanged or invalid definition. After the save the cached definition and ledger
+    ''' names are dropped, and the session takes the current period and period count of its own
+    ''' ledger.
     ''' </summary>
     Public Overrides Function Save() As LD
         If Not IsDirty Then
@@ -567,6 +568,7 @@ Public Class LD
         ApplyEdit()
         Save = MyBase.Save()
         LDInfo.InvalidateCache()
+        BDInfoList.InvalidateCache()
         If _DTB = Context.velvatixContext.CurrentBECode AndAlso _ledger = Context.velvatixContext.CurrentLDG Then BD.PutPeriodsIntoContext()
     End Function
 
