@@ -12,6 +12,15 @@ Public Class ALOGInfoList
 
     Private Shared _DTB As String = String.Empty
 
+    ''' <summary>
+    ''' The audit report's data: one table for each class whose records the list holds, named
+    ''' after the class.
+    ''' </summary>
+    Public Function GetMyReportDataset() As List(Of DataTable)
+        Return (From source In (From entity As ALOGInfo In Me Select entity.Source).Distinct
+                Select GetReportDatasetOf(source)).ToList
+    End Function
+
     Public Function GetReportDatasetOf(pClassName As String, Optional tableName As String = "") As DataTable
         Dim temp As List(Of ALOGInfo) =
             (From entity As ALOGInfo In Me

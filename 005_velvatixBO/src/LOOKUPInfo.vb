@@ -27,6 +27,13 @@ Public ReadOnly Property Group() As String Implements IInfo.Group, INavigatorIte
     End Get
 End Property
 Private _lookupCategory As String = String.Empty
+
+''' <summary>The category the entry belongs to (its Group).</summary>
+Public ReadOnly Property LookupCategory() As String
+    Get
+        Return _lookupCategory
+    End Get
+End Property
 ' 碼.
 ' 格式 "XXXXXXXXXX"
 ''' <summary>

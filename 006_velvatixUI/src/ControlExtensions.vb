@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Searches over a control tree that always return a list, never Nothing.
 ''' </summary>
-Public Module ControlExtensions
+Partial Public Module ControlExtensions
     ''' <summary>
     ''' Returns all pControls' children (but deeply) which are TextBox
     ''' </summary>

@@ -7,4 +7,33 @@ Public Enum PartStages
     ''' Ready is 0, so an unset PartStages value reads as Ready.
     ''' </summary>
     Ready = 0
+    ' The stages the screens of 007 mark.
+    PartView = 3
+    ViewStage = 4
+    Normal = 5
+    View = 6
+    UIAmended = 7
+    Running = 8
+    StartEdit = 9
+    Dirty = 10
+    Amending = 11
+    TabShown = 12
+    Selecting = 13
+    Reset = 14
+    PartContent = 15
+    None = 16
+    [New] = 17
+    Final = 18
+    Filter = 19
+    EditStage = 20
+    Edit = 21
+    DtlDataBindingCompleted = 22
+    Draft = 23
+    DataLoaded = 24
+    DataEntry = 25
+    Data = 26
+    ContentLayoutChanging = 27
+    BindedData = 28
+    BO = 29
+    AmendStage = 30
 End Enum

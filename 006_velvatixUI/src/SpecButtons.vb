@@ -84,7 +84,7 @@ Public Class SpecButtons
         Me.ExtendedDesc.Width = 300
 
         Me.BackColor = Color.Transparent
-        Me.BorderStyle = Forms.BorderStyle.None
+        Me.BorderStyle = Gizmox.WebGUI.Forms.BorderStyle.None
 
         btnFirst.Visible = _displayNav
         btnLast.Visible = _displayNav

@@ -12,6 +12,8 @@ Public Enum ModalityMode
     Main = 1      'No parent
     Dialog = 2    'Show dialog with parent
     Popup = 3     'Popup non-dialog form linked to parent
+    Modeless = 4  'Own window, the host goes on
+    Modal = 5     'Own window, the host waits
 End Enum
 
 ''' <summary>

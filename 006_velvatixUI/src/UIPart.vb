@@ -272,7 +272,7 @@ Public Class UIPart
         ' SendCmd has run.
         If _host Is Nothing Then _host = Gizmox.WebGUI.Forms.VWGContext.Current.MainForm
         If _host IsNot Nothing Then
-            _host.LaunchCmd(CmdShortCut)
+            _host.LaunchCmd(CmdShortCut, Nothing)
         End If
     End Sub
 

@@ -4,6 +4,19 @@ Imports Gizmox.WebGUI.Common.Resources
 ''' image folder. Keys may carry a btn, bts, mnu or cmn prefix.
 ''' </summary>
 Public Class velvatixRes
+    ''' <summary>The names of the icons the dialogs show.</summary>
+    Public NotInheritable Class IcoConst
+        Public Const Range As String = "Range"
+        Public Const Question As String = "icoQuestion"
+    End Class
+
+    ''' <summary>The icon of the dialogs that ask the user for a value.</summary>
+    Public Shared ReadOnly Property IcoQuestion As ResourceHandle
+        Get
+            Return ResIco(IcoConst.Question)
+        End Get
+    End Property
+
     Public Shared Function ReportImagePath() As String
         Return velvatix.BO.FlexcelRepository.GetReportImageFolder()
     End Function

@@ -16,6 +16,18 @@ Imports System.Data
 Partial Public Class CATEGORYUI
     Inherits UIGenPart
 
+    ''' <summary>
+    ''' Opens on the category the arguments name, else on a blank one.
+    ''' </summary>
+    Public Sub New(args As velvatixCmdArgs)
+        InitializeComponent()
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then
+            _CATEGORY = BO.CATEGORY.GetCATEGORY(args.ID)
+        Else
+            _CATEGORY = BO.CATEGORY.BlankCATEGORY
+        End If
+    End Sub
+
     Public Overrides ReadOnly Property PartTitle As String
         Get
             Return SatResourceProxy.ResStr("LookUpCategories")
@@ -30,7 +42,7 @@ Partial Public Class CATEGORYUI
 
 #Region "GUI Events"
 
-    Private Sub CATEGORYUI_Load(sender As Object, e As EventArgs)
+    Private Sub CATEGORYUI_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         ActionBar1.AddCommand("Test")
 

@@ -3,6 +3,18 @@ Imports velvatix.Helper
 
 Public Class CATMAPUI
 
+    ''' <summary>
+    ''' Opens on the field mapping the arguments name, else on a blank one.
+    ''' </summary>
+    Public Sub New(args As velvatixCmdArgs)
+        InitializeComponent()
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then
+            _CATMAP = BO.CATMAP.GetCATMAP(args.ID)
+        Else
+            _CATMAP = BO.CATMAP.BlankCATMAP
+        End If
+    End Sub
+
     Public Overrides ReadOnly Property PartTitle() As String
         Get
             Return SatResourceProxy.ResStr("CATMAP")
@@ -18,7 +30,7 @@ Public Class CATMAPUI
         End Set
     End Property
 
-    Private Sub CATMAPUI_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CATMAPUI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         BindBO()
         UIReset()
     End Sub

@@ -8,7 +8,7 @@ Imports velvatix.Helper
 ''' This module encapsulates extension methods
 ''' </summary>
 ''' <remarks></remarks>
-Public Module ControlExtensions
+Partial Public Module ControlExtensions
 #Region "Specific Control Extensions"
     ''' <summary>
     ''' This extension method is used to allow a TextBox control to display as readonly
@@ -436,6 +436,20 @@ Public Module ControlExtensions
         Next
         Return QLDic
     End Function
+    ''' <summary>
+    ''' Gives the text boxes of the control's query links the lookup category that the field
+    ''' mapping (CATMAP) keeps for this part's field ("&lt;part id&gt;.&lt;field&gt;"): the
+    ''' category goes into the text box's Tag, where the query link reads its override.
+    ''' </summary>
+    <Runtime.CompilerServices.Extension()> _
+    Public Sub SetCatMappingLink(pControl As Control, part As UIPart)
+        For Each kvp As KeyValuePair(Of String, QueryLink) In pControl.MyQueryLinksDic
+            Dim info As BO.CATMAPInfo = Nothing
+            If BO.CATMAPInfoList.ContainsCode(String.Format("{0}.{1}", part.GetIdValue, kvp.Key), info) Then
+                kvp.Value.LinkTextBox.Tag = info.LookupCategory
+            End If
+        Next
+    End Sub
     ''' <summary>
     ''' This function returns the list of query links found on a control
     ''' </summary>

@@ -36,4 +36,8 @@ Public Class CookieRepository
         End Try
     End Sub
 
+    Public Function DataExists(key As String) As Boolean Implements IRepository.DataExists
+        Return VWGContext.Current.Cookies(String.Format("{0}_{1}", ProductCode, key)) IsNot Nothing
+    End Function
+
 End Class

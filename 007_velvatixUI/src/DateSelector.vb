@@ -7,6 +7,17 @@ Imports velvatix.Helper
 Partial Public Class DateSelector
 
     ''' <summary>
+    ''' Opens on the given date (today where it is empty); Esc and Enter typed on the form act as
+    ''' on the calendar.
+    ''' </summary>
+    Public Sub New(selectStart As Date)
+        InitializeComponent()
+        _SelectStart = New SmartDate(selectStart)
+        AddHandler Load, AddressOf Calendar_Load
+        AddHandler KeyPress, AddressOf Calendar_KeyDown
+    End Sub
+
+    ''' <summary>
     ''' Opaque caller data, set only by the first SelectValue overload and handed back unchanged
     ''' through these getters. The string and integer getters fall back to an empty string and 0.
     ''' </summary>

@@ -67,7 +67,7 @@ Public Class DepreciateAsset
 
     Private Sub DisposeAsset_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Localize(Me)
-        ToEditMode(Me.KryptonPanel)
+        Me.KryptonPanel.ToEditMode()
         DepnPeriodKryptonTextBox.Focus()
 
     End Sub

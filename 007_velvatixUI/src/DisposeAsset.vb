@@ -50,10 +50,10 @@ Public Class DisposeAsset
     Private Sub GenerateJrnal_KeyDown(ByVal sender As Object, ByVal e As Gizmox.WebGUI.Forms.KeyPressEventArgs) Handles Me.KeyPress
         Select Case e.KeyChar
             ' F7 acts the same as the Run button.
-            Case ChrW(Keys.F7)
+            Case ChrW(Gizmox.WebGUI.Forms.Keys.F7)
                 ' Send the key to the Ok Button
                 RouteCommand("Run")
-            Case ChrW(Keys.Escape)
+            Case ChrW(Gizmox.WebGUI.Forms.Keys.Escape)
                 ' Send the key to the Cancel button
                 Me.DialogResult = Gizmox.WebGUI.Forms.DialogResult.Cancel
                 Me.Close()

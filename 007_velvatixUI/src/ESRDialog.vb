@@ -36,7 +36,7 @@ Partial Public Class ESRDialog
             End If
         End If
         Me.Text = velvatix.Helper.SatResourceProxy.ResStr("Extended Description")
-        Me.Icon = velvatix.Helper.velvatixRes.ResIco("SDD", False)
+        Me.Icon = velvatix.UI.velvatixRes.ResIco("SDD", False)
 
     End Sub
 #End Region

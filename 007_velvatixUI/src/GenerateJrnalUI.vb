@@ -5,7 +5,20 @@ Imports velvatix.BO.LA
 Public Class GenerateJrnalUI
 
 #Region "Private Variables"
+    ''' <summary>The adjustment line the user completes, and the difference it makes up.</summary>
+    Private _SLT As BO.LA.SimpleLedgerTrans
+    Private _offsetAmount As Decimal
+    Private _DialogResult As DialogResult = DialogResult.None
 #End Region
+
+    ''' <summary>Opens on the adjustment line prepared for the difference.</summary>
+    Public Sub New(slt As BO.LA.SimpleLedgerTrans)
+        InitializeComponent()
+        _SLT = slt
+        _offsetAmount = slt.Amount
+        AddHandler Load, AddressOf GenerateJrnal_Load
+        AddHandler KeyPress, AddressOf GenerateJrnal_KeyDown
+    End Sub
 
 #Region "Public Properties"
 

@@ -77,6 +77,21 @@ Public Class GetUserInputValue
     ''' <summary>
     ''' Both buttons share this handler and are told apart by control Name.
     ''' </summary>
+    ''' <summary>
+    ''' Asks modally for a text matching the rule, the question as title and the tips shown where
+    ''' the text does not match; gives the text, or the default where the user cancels.
+    ''' </summary>
+    Public Shared Function GetStringMatchRegex(ByVal RegexRule As String, ByVal Tips As String, ByVal question As String, ByVal defaultValue As String) As String
+        Using p = New GetUserInputValue
+            p._question = question
+            p._regex = RegexRule
+            p._tips = Tips
+            p.TextBox1.Text = defaultValue
+            If p.ShowDialog() = DialogResult.OK Then Return p.TextBox1.Text
+            Return defaultValue
+        End Using
+    End Function
+
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click, btnCancel.Click
         RouteCommand(DirectCast(sender, Button).Name)
     End Sub

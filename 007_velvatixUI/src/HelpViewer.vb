@@ -65,7 +65,7 @@ Public Class HelpViewer
 #End Region ' Form Management ---------------------------------------------------------
 
     Private Sub HelpViewer_KeyDown(ByVal sender As System.Object, ByVal e As Gizmox.WebGUI.Forms.KeyPressEventArgs) Handles Me.KeyPress
-        If e.KeyChar = ControlChars.Esc Then
+        If e.KeyChar = ChrW(27) Then
             Me.Close()
         End If
     End Sub

@@ -35,7 +35,7 @@ Public Class HtmlViewer
     ''' Esc closes the window; it is handled on KeyPress.
     ''' </summary>
     Private Sub HtmlViewer_KeyDown(ByVal sender As System.Object, ByVal e As Gizmox.WebGUI.Forms.KeyPressEventArgs) Handles Me.KeyPress
-        If e.KeyChar = ControlChars.Esc Then
+        If e.KeyChar = ChrW(27) Then
             Me.Close()
         End If
     End Sub

@@ -3,6 +3,25 @@ Imports velvatix.BO
 
 Public Class LOOKUPUI
     Inherits UIGenPart
+
+    ''' <summary>The category whose entries the screen keeps.</summary>
+    Private _currentCategory As String = String.Empty
+
+    ''' <summary>
+    ''' Opens on the entry the arguments name ("category:code"), else on a new entry of the
+    ''' category they name (how a list's Create opens it).
+    ''' </summary>
+    Public Sub New(args As velvatixCmdArgs)
+        InitializeComponent()
+        miniCategory = New Gizmox.WebGUI.Forms.Button With {.Name = "miniCategory"}
+        Dim id As String = If(args Is Nothing, String.Empty, StrUtilities.Nz(args.ID, String.Empty))
+        If id.Contains(":") Then
+            _LOOKUP = LOOKUP.GetBO(id)
+        Else
+            _currentCategory = id
+            _LOOKUP = LOOKUP.BlankLOOKUP(id)
+        End If
+    End Sub
   
     Public Overrides Function GetIdValue() As Object
         Return "LOOKUPUI"
@@ -42,7 +61,7 @@ Public Class LOOKUPUI
         End Set
     End Property
 
-    Private Sub LOOKUPUI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub LOOKUPUI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Inserting at 0 puts the category button first among the special buttons.
         Me._specButtons.insert(0, miniCategory)
         miniCategory.Text = "Select Employee"

@@ -10,6 +10,7 @@ Module LQListExtension
     ''' Nothing or empty. Visible is only ever set to False here, so a column hidden by an earlier
     ''' call stays hidden even after its label is configured.
     ''' </summary>
+    <System.Runtime.CompilerServices.Extension()> _
     Public Sub Decorate_LQ_EXT_Labels(ByVal GridEX1 As Gizmox.WebGUI.Forms.ListView)
 
         ' Any failure is logged and swallowed, including a column name missing from the header map

@@ -13,6 +13,16 @@ Public Class LQSplitDialog
     Private _amount As SmartFloat
     Private _otherAmt As SmartFloat
     Public msg As String
+
+    ''' <summary>A base amount rounded to the ledger's decimal places.</summary>
+    Private Shared Function RoundBA(value As Decimal) As Decimal
+        Return Math.Round(value, Helper.Context.velvatixContext.DecimalPlaces())
+    End Function
+
+    ''' <summary>An amount in another currency (convCode) rounded as other amounts show: two places.</summary>
+    Private Shared Function RoundOA(value As Decimal, convCode As String) As Decimal
+        Return Math.Round(value, 2)
+    End Function
     ''' <summary>
     ''' Bound to txtAmount; shows the absolute base amount rounded by RoundBA, and blank for zero.
     ''' </summary>
@@ -134,7 +144,7 @@ Public Class LQSplitDialog
         End If
     End Sub
 
-    Private Sub LQSplitDialog_KeyDown(ByVal sender As System.Object, ByVal e As Gizmox.WebGUI.Forms.KeyPressEventArgs) Handles MyBase.KeyDown
+    Private Sub LQSplitDialog_KeyDown(ByVal sender As System.Object, ByVal e As Gizmox.WebGUI.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         If e.KeyChar = ChrW(Gizmox.WebGUI.Forms.Keys.Escape) Then
             Me.DialogResult = DialogResult.Cancel
             Me.Close()

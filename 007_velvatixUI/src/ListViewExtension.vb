@@ -323,7 +323,7 @@ Public Module ListViewExtension
                                 ' starts with Nc or NC and ends in a digit: AnalA1 gives A1, and
                                 ' NcCost5 gives NcCost5. No match leaves the caption as it was.
                                 If Not String.IsNullOrEmpty(s) Then
-                                    Dim ndInfo = LA.NDInfoList.GetNDInfo(s)
+                                    Dim ndInfo = BO.LA.NDInfoList.GetNDInfo(s)
                                     If ndInfo.Category <> "" Then
                                         col.Text = ndInfo.Description
                                     Else
@@ -438,11 +438,11 @@ Public Module ListViewExtension
                 Else
                     anal = Regex.Match(selector, "(?<=ANAL_)[A-Z][0-9]$|(?<=ANAL)[A-Z][0-9]$|(?<=Anal)[A-Z][0-9]$|(?<=[\\\/])[A-Z][0-9](?=[\\\/]+)|(?<=[\\\/])[A-Z][0-9]$|^Nc.+[0-9]$|^NC.+[0-9]$|(?<=AnalDesc)[A-Z][0-9]$").ToString
                     If Not String.IsNullOrEmpty(anal) Then
-                        If LA.NDInfoList.ContainsCode(anal) Then
+                        If BO.LA.NDInfoList.ContainsCode(anal) Then
                             ' Known codes are made visible only when show is True. Unknown codes
                             ' are hidden either way.
                             If show Then c.Visible = True
-                            c.Text = LA.NDInfoList.GetDescription(anal)
+                            c.Text = BO.LA.NDInfoList.GetDescription(anal)
                         Else
                             c.Visible = False
                         End If

@@ -8,6 +8,7 @@ Public Class PartHostingForm
     Implements IPartHost
 
     Public _retObject As Object
+    Private _part As UIPart
     Friend _dialogMode As Boolean
 
     Private _cmd As String = String.Empty
@@ -253,14 +254,14 @@ Public Class PartHostingForm
 
     End Sub
 
-    Public Sub Alert(ByVal Args As velvatixCmdArgs)
+    Public Sub Alert(ByVal Args As velvatixCmdArgs) Implements IPartHost.Alert
         DisplayMsg(Args._AlertText)
     End Sub
 
     ''' <summary>
     ''' The modality follows the DialogMode passed to ShowPart.
     ''' </summary>
-    Public Function GetModality() As ModalityMode
+    Public Function GetModality() As ModalityMode Implements IPartHost.GetModality
         If Not Me._dialogMode Then
             Return ModalityMode.Modeless
         End If
@@ -311,7 +312,7 @@ Public Class PartHostingForm
         ShowPartForm(part, True, action, FormClosingHandler)
     End Sub
 
-    Public Sub DialogClosed(ByVal Sender As Object, ByVal e As FormClosingEventArgs)
+    Public Sub DialogClosed(ByVal Sender As Object, ByVal e As FormClosingEventArgs) Implements IPartHost.DialogClosed
         If Sender Is Nothing Then Exit Sub
 
         If TypeOf (Sender) Is CommandBox Then

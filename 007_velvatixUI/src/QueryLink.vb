@@ -23,7 +23,6 @@ Public Class QueryLink
 
     Public Sub New()
         InitializeComponent()
-        AddHandler _linkTextBox.KeyPress, AddressOf _linkTextBox_KeyDown
     End Sub
 
 #Region " Property Filters "
@@ -425,6 +424,12 @@ Public Class QueryLink
         If Me._linkTextBox IsNot Nothing Then
             Me._linkTextBox.Select()
         End If
+    End Sub
+    ''' <summary>
+    ''' Enter in the linked text box while it is empty opens the list to pick from.
+    ''' </summary>
+    Private Sub _linkTextBox_KeyDown(ByVal sender As Object, ByVal e As Gizmox.WebGUI.Forms.KeyPressEventArgs) Handles _linkTextBox.KeyPress
+        If e.KeyChar = ControlChars.Cr AndAlso String.IsNullOrEmpty(_linkTextBox.Text) Then Me.RouteCommand("Query")
     End Sub
     Private Sub _linkTextBox_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles _linkTextBox.Resize
         If Me.DesignMode Then Exit Sub

@@ -176,6 +176,68 @@ Public Class RangeSelector
 
     End Sub
 
+    ''' <summary>
+    ''' The selector's commands. Select closes with OK and keeps the range in _returnCode
+    ''' ("from..to", or the one code where both ends are the same); Exit closes with Cancel.
+    ''' Refresh lets the caller drop its cached list and shows every row again; Search keeps the
+    ''' rows that match the search text and ClearSearch shows every row. The layout commands
+    ''' save or reset the columns.
+    ''' </summary>
+    Private Sub RouteCommand(ByVal cmd As String)
+        Try
+            Select Case cmd
+                Case "Select"
+                    _returnCode = If(txtFrom.Text = txtTo.Text, txtFrom.Text, String.Format("{0}..{1}", txtFrom.Text, txtTo.Text))
+                    Me.DialogResult = Gizmox.WebGUI.Forms.DialogResult.OK
+                    Me.Close()
+                Case "Exit"
+                    Me.DialogResult = Gizmox.WebGUI.Forms.DialogResult.Cancel
+                    Me.Close()
+                Case "Refresh"
+                    If _invalidateSub IsNot Nothing Then _invalidateSub.Invoke()
+                    SearchTextBox1.Text = String.Empty
+                    Search(String.Empty)
+                Case "Search"
+                    Search(SearchTextBox1.Text)
+                Case "ClearSearch"
+                    Search(String.Empty)
+                Case "cmnSaveLayout"
+                    ListViewExtension.SaveLayout(ListView1, Nothing)
+                Case "cmnResetLayout"
+                    _resetLayout = True
+                    ListViewExtension.ResetLayout(ListView1, Nothing)
+            End Select
+        Catch ex As Exception
+            TextLogger.Log(ex)
+            ConfirmDialog.ShowError(ex)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Every search starts again from all the rows, kept aside at the first search.
+    ''' </summary>
+    Private Sub Search(ByVal searchingtext As String)
+        If _originalListView Is Nothing Then
+            _originalListView = New List(Of Gizmox.WebGUI.Forms.ListViewItem)
+            For Each item As Gizmox.WebGUI.Forms.ListViewItem In ListView1.Items
+                _originalListView.Add(item)
+            Next
+        End If
+        ListView1.Items.Clear()
+        For Each item As Gizmox.WebGUI.Forms.ListViewItem In _originalListView
+            ListView1.Items.Add(item)
+        Next
+        If Not String.IsNullOrEmpty(searchingtext) Then ListViewExtension.Search(ListView1, searchingtext)
+    End Sub
+
+    ''' <summary>
+    ''' Opens the selector on the list that a link source code names (LinkSources), the given
+    ''' range filled in; the choice comes back through the target's DialogClosed.
+    ''' </summary>
+    Public Shared Sub SelectRange(sourceCode As String, ByRef Target As IDialogClosing, pFrom As String, pto As String, Optional prompt As String = "", Optional filter As String = "")
+        SelectRangeFromInfoList(TryCast(velvatix.BO.LinkSources.DetectInfoListBySourceCode(sourceCode), IEnumerable), Target, pFrom, pto, prompt, filter)
+    End Sub
+
     Private Sub btnOK_Click(sender As Object, e As EventArgs) Handles btnOK.Click
         RouteCommand("Select")
     End Sub

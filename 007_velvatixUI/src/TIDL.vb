@@ -224,6 +224,28 @@ Public Class TIDL(Of T As Csla.BusinessBase(Of T))
         End Try
         Me.Cursor = Cursors.Arrow
     End Sub
+    ''' <summary>
+    ''' Saves the records read from the file whose rules hold and that carry a change; they leave
+    ''' the list. A record its rules refuse stays listed (red), and one whose save fails stays with
+    ''' the error in the status bar. The status bar then tells how many were saved.
+    ''' </summary>
+    Private Sub btnImport_Click(sender As System.Object, e As System.EventArgs)
+        Dim saved As Integer = 0
+        For Each bo As T In _list.ToList
+            Try
+                If bo.IsValid AndAlso bo.IsDirty Then
+                    bo.Save()
+                    _list.Remove(bo)
+                    saved += 1
+                End If
+            Catch ex As Exception
+                TextLogger.Log(ex)
+                StatusStrip1.Text = String.Format(".:|{0}|:.", Regex.Match(ex.Message, "[^\n\r]+").Value)
+            End Try
+        Next
+        BindBO()
+        If saved > 0 OrElse _list.Count = 0 Then StatusStrip1.Text = String.Format(SatResourceProxy.ResStr("{0} record(s) imported"), saved)
+    End Sub
     Private Sub btnReadClipboard_Click(sender As System.Object, e As System.EventArgs)
         'Disable due to uncompatibility with GWEBUI v4
         Return
@@ -231,7 +253,7 @@ Public Class TIDL(Of T As Csla.BusinessBase(Of T))
     End Sub
     Private Sub ReadDataTable(pTable As DataTable)
         ' dung ApplyToUIData thi no chi co apply cho cot ChiNho
-        PS.FieldAuthorizatorInfo.ApplyToDataTableBeforeWrite(pTable, GetType(T).ToString)
+        BO.PS.FieldAuthorizatorInfo.ApplyToDataTableBeforeWrite(pTable, GetType(T).ToString)
         If Not chkUpdate.Checked AndAlso Not chkInsert.Checked Then
             ConfirmDialog.ShowError(SatResourceProxy.ResStr("You must select Insert or/and Update option"))
             Return

@@ -8,6 +8,15 @@ Imports System.ComponentModel
 Imports Csla.Validation
 Partial Public Class TransImportUI
     Inherits UIListView
+
+    ''' <summary>The import's name in the title and the layout key.</summary>
+    Protected _customTitle As String = String.Empty
+    ''' <summary>"PreviewOnly" (no import), "Preview", "External_Data" or empty.</summary>
+    Protected _workingMode As String = String.Empty
+    ''' <summary>Data handed over by another screen instead of a file.</summary>
+    Protected _dataset As MasterDetailSet
+    ''' <summary>The full type name of the business object imported (commands, file attaching).</summary>
+    Protected _commandContext As String = String.Empty
     Public Overridable Function GridExCol_Master() As GridExCol()
         Return New GridExCol() {New GridExCol("OrderNo", "", "", AggregateFunction.Count, False), _
                              New GridExCol("CustCode", False), _
@@ -60,7 +69,7 @@ Partial Public Class TransImportUI
         End Try
        
     End Sub
-    Private Sub TransImportUI_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TransImportUI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If Me.DesignMode Then
             Return
         End If

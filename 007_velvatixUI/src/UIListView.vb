@@ -9,6 +9,11 @@ Public Class UIListView
     Inherits cmdUIPart
     Protected WithEvents _List As IQueryWorkSheet
     Protected _originalListView As List(Of ListViewItem)
+    ''' <summary>The document reference of the current row, told once as it changes.</summary>
+    Private _currentReference As String = String.Empty
+    Private _EnableDocLinkTracker As Boolean
+    ''' <summary>Whether closing keeps the list's layout; a reset or clear-down drops it.</summary>
+    Private _SaveLayoutOnClose As Boolean = True
 
 
     Public Overrides ReadOnly Property PartTitle() As String

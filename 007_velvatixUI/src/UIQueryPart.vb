@@ -12,12 +12,34 @@ Imports velvatix.Helper
 Public Class UIQueryPart
     Inherits cmdUIPart
 
+    ''' <summary>The query the user fills in, and as it was before the ad hoc parameters (Reset).</summary>
+    Protected _QD As QD
+    Protected _originalQD As QD
+    ''' <summary>The report template last used, and the layout type its templates are of.</summary>
+    Protected _templateID As String = String.Empty
+    Protected _ReportLayoutType As String = String.Empty
+    ''' <summary>The saved query to open once the user's queries are listed.</summary>
+    Protected _selectedID As String = String.Empty
+    Protected _workingMode As WorkingMode
+    ''' <summary>The user's own queries of the same kind.</summary>
+    Private _myInfoList As New List(Of QDinfo)
+
+    ''' <summary>
+    ''' Fills the template (the query's own where none is given) with the query's result and keeps
+    ''' it as a PDF file; gives the file's name.
+    ''' </summary>
+    Protected Function CreatePDFReport(qd As QD, templateID As String, vars As Dictionary(Of String, String)) As String
+        Dim xls As FlexCel.XlsAdapter.XlsFile = Nothing
+        FlexelReporter.CreateReportInMemory(xls, qd, templateID, vars)
+        Return xls.SaveAsPdf(If(String.IsNullOrEmpty(templateID), qd.QdId, templateID), String.Empty)
+    End Function
+
     Public Overrides Function isPermited() As Boolean
         Return True
     End Function
 
 
-    Private Sub UI_Load(sender As Object, e As EventArgs)
+    Private Sub UI_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         If Me.DesignMode Then Exit Sub
 
         ActionBar1.BOFullName = Me.SecurityKey
@@ -205,7 +227,7 @@ Public Class UIQueryPart
                     ' the save. SaveQD_As_SYSTM returns the object that replaces _QD. An existing
                     ' query is saved only when dirty.
                     If _QD.IsNew Then
-                        Dim text As String = velvatix.UI.ModalDialog.GetUserInputValue.GetStringMatchRegex(String.Empty, "", SatResourceProxy.ResStr("Enter query description"), "")
+                        Dim text As String = velvatix.UI.GetUserInputValue.GetStringMatchRegex(String.Empty, "", SatResourceProxy.ResStr("Enter query description"), "")
                         If String.IsNullOrEmpty(text) Then Exit Select
                         _QD = _QD.SaveQD_As_SYSTM(text)
                         BindQD()

@@ -16,6 +16,17 @@ Public Class UISheetDGV
 
     Private WithEvents cmsDGV As cmsDataGridView
 
+    ''' <summary>The query the sheet shows, which the filter dialog edits.</summary>
+    Protected _qd As BO.SQLBuilder.QD
+    ''' <summary>The layout key where it is not the list's own.</summary>
+    Protected _layoutCode As String = String.Empty
+    ''' <summary>The document reference of the current row, told once as it changes.</summary>
+    Private _currentReference As String = String.Empty
+    Private _EnableDocLinkTracker As Boolean
+    Private _commandInitialized As Boolean
+    ''' <summary>Whether closing keeps the grid's layout; a reset or clear-down drops it.</summary>
+    Private _SaveLayoutOnClose As Boolean = True
+
 #Region "vars"
     '---------------------------------------------------
 
@@ -93,7 +104,7 @@ Public Class UISheetDGV
 
                 QueryWorkSheetBindingSource.DataSource = _List
 
-                RetrieveStructure(GridEX1)
+                DGVExtension.RetrieveStructure(GridEX1)
 
                 SetGridGlobalProperties(GridEX1)
 
@@ -294,10 +305,10 @@ Public Class UISheetDGV
                 Case "NoFilter"
 
                 Case "cmnSaveLayout"
-                    SaveLayout(GridEX1, IsolatedFileName)
+                    DGVExtension.SaveLayout(GridEX1, IsolatedFileName)
 
                 Case "cmnResetLayout"
-                    ResetLayout(GridEX1, IsolatedFileName)
+                    DGVExtension.ResetLayout(GridEX1, IsolatedFileName)
                     ' Clears the save-on-close flag after the reset.
                     _SaveLayoutOnClose = False
 

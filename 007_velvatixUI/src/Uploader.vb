@@ -175,7 +175,7 @@ Public Class Uploader
             TextLogger.Flush()
             While i < openDialog.Files.Count
                 Try
-                    Dim folder As String = DM.DMD.GetDMDInfo.StorageLoc
+                    Dim folder As String = BO.DM.DMD.GetDMDInfo.StorageLoc
                     If Not My.Computer.FileSystem.DirectoryExists(folder) Then
                         My.Computer.FileSystem.CreateDirectory(folder)
                     End If
@@ -185,13 +185,13 @@ Public Class Uploader
                         My.Computer.FileSystem.RenameFile(upFileName, upFileName.ShortFileName(True) & Now.ToDateTimeString & ".old")
                     End If
                     openDialog.Files(i).SaveAs(upFileName)
-                    Dim newDoc As DM.DOC = DM.DOC.NewDOC
+                    Dim newDoc As BO.DM.DOC = BO.DM.DOC.NewDOC
                     newDoc.Url = upFileName
                     newDoc.Save()
-                    Dim docLink As DM.DOL = DM.DOL.NewDOL(True)
+                    Dim docLink As BO.DM.DOL = BO.DM.DOL.NewDOL(True)
                     Try
                         If Not String.IsNullOrEmpty(linkRef) Then
-                            If Not DM.DOL.Exists(newDoc.Id, linkRef) Then
+                            If Not BO.DM.DOL.Exists(newDoc.Id, linkRef) Then
                                 docLink.Reference = linkRef
                                 docLink.TransType = StrUtilities.DNz(openDialog.Tag, String.Empty)
                                 docLink.TransType = StrUtilities.DNz(docLink.TransType, System.Text.RegularExpressions.Regex.Match(linkRef, "^[^#\|]+#").Value.Replace("#", String.Empty))

@@ -302,6 +302,62 @@ Public Class ValueSelector
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The selector's commands. Select hands the current row back (its code, description, key,
+    ''' position and object; the code also into the target control) and closes with OK; with no
+    ''' current row the selector stays open. Exit closes with Cancel. Refresh lets the caller drop
+    ''' its cached list and shows every row again; Search keeps the rows that match the search
+    ''' text, ClearSearch shows every row. Create opens the list's own screen for a new entry,
+    ''' which comes back as the choice. The layout commands save or reset the columns.
+    ''' </summary>
+    Protected Overridable Sub RouteCommand(ByVal cmd As String)
+        Try
+            Select Case cmd
+                Case "Select"
+                    Dim row As ListViewItem = ListView1.CurrentRow
+                    Dim r As Object = row.DataRow(_list)
+                    If r Is Nothing Then Exit Sub
+                    RetObj = r
+                    RetIndex = row.DataItemIndex
+                    If TypeOf r Is IInfo Then
+                        Dim info = DirectCast(r, IInfo)
+                        Code = info.Code
+                        LookUp = info.LookUp
+                        Description = info.Description
+                    ElseIf TypeOf r Is DataRow Then
+                        Code = DirectCast(r, DataRow).Item(0).ToString
+                    Else
+                        Code = r.ToString
+                    End If
+                    ReturnID = If(TypeOf r Is DataRow, Code, r.ToString)
+                    FillReturnValue(Code)
+                    Me.DialogResult = Gizmox.WebGUI.Forms.DialogResult.OK
+                    Me.Close()
+                Case "Exit"
+                    Me.DialogResult = Gizmox.WebGUI.Forms.DialogResult.Cancel
+                    Me.Close()
+                Case "Refresh"
+                    If _invalidateSub IsNot Nothing Then _invalidateSub.Invoke()
+                    SearchTextBox1.Text = String.Empty
+                    Search(String.Empty)
+                Case "Search"
+                    Search(SearchTextBox1.Text)
+                Case "ClearSearch"
+                    Search(String.Empty)
+                Case "Create"
+                    PartHostingForm.LaunchDialog(InfoListShortCommand, New velvatixCmdArgs With {._shortCut = InfoListShortCommand, .ID = _commandParam}, AddressOf CreateNewDialog_Closing)
+                Case "cmnSaveLayout"
+                    ListViewExtension.SaveLayout(ListView1, GetMyLayoutCode)
+                Case "cmnResetLayout"
+                    _resetLayout = True
+                    ListViewExtension.ResetLayout(ListView1, GetMyLayoutCode)
+            End Select
+        Catch ex As Exception
+            TextLogger.Log(ex)
+            ConfirmDialog.ShowError(ex)
+        End Try
+    End Sub
+
     Private Sub GridEX1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListView1.DoubleClick
         RouteCommand("Select")
     End Sub

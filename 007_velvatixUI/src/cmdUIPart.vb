@@ -13,6 +13,11 @@ Imports velvatix.Helper.Context
 Public Class cmdUIPart
     Inherits UIPart
 
+    ''' <summary>The file the user uploaded last, kept on the server (import, document upload).</summary>
+    Protected _IFileName As String = String.Empty
+    ''' <summary>The part's own variables, given to the templates and commands it runs.</summary>
+    Protected _partVariables As Dictionary(Of String, String)
+
     Protected Overridable Sub UIAmend()
     End Sub
 
@@ -1402,7 +1407,7 @@ Public Class cmdUIPart
             ConfirmDialog.Confirm("Image upload is used for designing in windows client apps only")
         ElseIf (cmd).MatchesRegExp("^mail$", True) Then
             If Params.ContainsKey("show") AndAlso Params("show").MatchesRegExp("^N|^0", True) Then
-                Dim mcd As Mail.MCDInfo = Mail.MCDInfoList.GetMCDInfo(Params.DefaultValue)
+                Dim mcd As BO.Mail.MCDInfo = BO.Mail.MCDInfoList.GetMCDInfo(Params.DefaultValue)
                 Dim dt As DataTable = obj
                 Dim ack = mcd.Run(Params, dt)
                 SendMsg(SatResourceProxy.ResStr("SendMailResult: {0}"), ack)
@@ -1658,11 +1663,11 @@ Public Class cmdUIPart
     Protected Sub LaunchJImport(ByVal obj As Object, ByVal triggerRefresh As Boolean, ByVal dic As Dictionary(Of String, String))
         If Not dic Is Nothing AndAlso dic.ContainsKey("show") AndAlso dic("show").MatchesRegExp("N|0", True) Then
             Dim postMode = "PostRough"
-            If LA.LDInfo.GetLDInfo.RoughMode.ToInteger = 0 Then postMode = "Post"
+            If BO.LA.LDInfo.GetLDInfo.RoughMode.ToInteger = 0 Then postMode = "Post"
             If dic.ContainsKey("post") AndAlso dic("post").MatchesRegExp("y|1", True) Then postMode = "Post"
             If dic.ContainsKey("hold") AndAlso dic("hold").MatchesRegExp("y|1", True) Then postMode = "Hold"
             If dic.ContainsKey("rough") AndAlso dic("rough").MatchesRegExp("y|1", True) Then postMode = "PostRough"
-            Dim _j As LA.JI = LA.JI.Import(obj)
+            Dim _j As BO.LA.JI = BO.LA.JI.Import(obj)
             If Not (postMode = "Hold") AndAlso dic.ContainsKey("ledger") AndAlso dic("ledger").Trim.Length > 0 _
                 AndAlso (dic("ledger").Trim.ToUpper <> _j.LDG) Then
                 ExceptionThower.BusinessRuleStop(SatResourceProxy.ResStr("Journal is targeted for Ledger {0}. You can not post it to current ledger {1}"), _
@@ -1706,7 +1711,7 @@ Public Class cmdUIPart
                 TextLogger.Log(SatResourceProxy.ResStr("Journal is not valid, run in visible mode"))
                 Dim jiwrapper = New LA.JIWrapper
                 jiwrapper._JI = _j
-                jiwrapper._Source = LA.JISource.INFILE
+                jiwrapper._Source = BO.LA.JISource.INFILE
                 SendCmd(New velvatixCmdArgs With {._shortCut = "JIUI", ._bo = jiwrapper, ._RelatedData = dic}, Nothing)
             End If
         Else
@@ -1719,7 +1724,7 @@ Public Class cmdUIPart
     End Sub
     Private Sub LaunchJI_Confirm(ByVal data As Object)
         Dim postMode As String = data.postMode
-        Dim _j As LA.JI = data.ret
+        Dim _j As BO.LA.JI = data.ret
         Dim dic As Dictionary(Of String, String) = data.dic
         Dim triggerRefresh As Boolean = data.triggerRefresh
         Select Case postMode
@@ -1961,7 +1966,7 @@ Public Class cmdUIPart
                 TextLogger.Log(SatResourceProxy.ResStr("Quotation is not valid, run in visible mode"))
                 SendCmd(New velvatixCmdArgs("RQHI", String.Empty) With {._bo = obj, ._RelatedData = dic}, Nothing)
             Else
-                Dim confirmText As String = dic.GetValueByKey("pfconfirmation")
+                Dim confirmText As String = dic.GetValueByKey("pfconfirmation", String.Empty)
                 If Not String.IsNullOrEmpty(confirmText) Then
                     If ConfirmDialog.Confirm(confirmText) <> Gizmox.WebGUI.Forms.DialogResult.OK Then
                         TextLogger.Log(SatResourceProxy.ResStr("Answer No to confirmation request"))
@@ -1997,7 +2002,7 @@ Public Class cmdUIPart
                 TextLogger.Log(SatResourceProxy.ResStr("Advance is not valid, run in visible mode"))
                 SendCmd(New velvatixCmdArgs("ADHI", String.Empty) With {._bo = obj, ._RelatedData = dic}, Nothing)
             Else
-                Dim confirmText As String = dic.GetValueByKey("pfconfirmation")
+                Dim confirmText As String = dic.GetValueByKey("pfconfirmation", String.Empty)
                 If Not String.IsNullOrEmpty(confirmText) Then
                     If ConfirmDialog.Confirm(confirmText) <> Gizmox.WebGUI.Forms.DialogResult.OK Then
                         TextLogger.Log(SatResourceProxy.ResStr("Answer No to confirmation request"))
@@ -2033,7 +2038,7 @@ Public Class cmdUIPart
                 TextLogger.Log(SatResourceProxy.ResStr("Appraisal is not valid, run in visible mode"))
                 SendCmd(New velvatixCmdArgs("EAHI", String.Empty) With {._bo = obj, ._RelatedData = dic}, Nothing)
             Else
-                Dim confirmText As String = dic.GetValueByKey("pfconfirmation")
+                Dim confirmText As String = dic.GetValueByKey("pfconfirmation", String.Empty)
                 If Not String.IsNullOrEmpty(confirmText) Then
                     If ConfirmDialog.Confirm(confirmText) <> Gizmox.WebGUI.Forms.DialogResult.OK Then
                         TextLogger.Log(SatResourceProxy.ResStr("Answer No to confirmation request"))
@@ -2113,7 +2118,7 @@ Public Class cmdUIPart
             SendMsg(SatResourceProxy.ResStr("Please provide Document Reference for uploading documents"))
             Exit Sub
         End If
-        Dim _links = DM.DOC.SubmitFile(dic, filenames)
+        Dim _links = BO.DM.DOC.SubmitFile(dic, filenames)
         If _links.Count > 0 Then
             _links.Insert(0, String.Format(SatResourceProxy.ResStr("Uploaded {0} files:"), _links.Count))
             _links.Add(String.Format(SatResourceProxy.ResStr("Link uploaded documents to {0}"), dic.ToParametersString))
@@ -2169,16 +2174,16 @@ Public Class cmdUIPart
             Dim _dataId As Integer
             With My.Computer.FileSystem
                 If .FileExists(_IFileName) Then
-                    Dim ow = DM.DMD.GetDMDInfo.Overwrite
-                    Dim cs = DM.DMD.GetDMDInfo.ClearSource
-                    _dataId = DM.DOC.SubmitFile(_IFileName, ow, cs)
+                    Dim ow = BO.DM.DMD.GetDMDInfo.Overwrite
+                    Dim cs = BO.DM.DMD.GetDMDInfo.ClearSource
+                    _dataId = BO.DM.DOC.SubmitFile(_IFileName, ow, cs)
                     Try
                         If _dataId > 0 Then
                             TextLogger.Log(SatResourceProxy.ResStr("File {0} has been submitted to storage location"), _IFileName)
                         End If
                         For Each Ref In Refs
                             If Not String.IsNullOrEmpty(Ref) Then
-                                Dim c As DM.DOL = DM.DOL.NewDOL(True)
+                                Dim c As BO.DM.DOL = BO.DM.DOL.NewDOL(True)
                                 c.Reference = Ref
                                 c.TransType = pTransType
                                 c.DocId = _dataId

@@ -57,7 +57,7 @@ Partial Public Class cmsListView
         End Set
     End Property
 
-    Private Sub ColumnHeaderMenu_Popup(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ColumnHeaderMenu_Popup(ByVal sender As Object, ByVal e As System.EventArgs) Handles ColumnHeaderMenu.Popup
         For Each mi As MenuItem In ColumnHeaderMenu.MenuItems
             If mi.Tag IsNot Nothing Then mi.Text = SatResourceProxy.ResStr(mi.Tag.ToString)
         Next

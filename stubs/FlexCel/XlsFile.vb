@@ -376,6 +376,18 @@ Namespace FlexCel.XlsAdapter
             Return If(found Is Nothing, Nothing, ToNamedRange(found))
         End Function
 
+        ''' <summary>How many names the workbook defines, workbook-wide and of its sheets.</summary>
+        Public ReadOnly Property NamedRangeCount As Integer
+            Get
+                Return _book.NumberOfNames
+            End Get
+        End Property
+
+        ''' <summary>The index-th defined name (from 1), as GetNamedRange by name gives it.</summary>
+        Public Function GetNamedRange(ByVal index As Integer) As TXlsNamedRange
+            Return ToNamedRange(_book.GetNameAt(index - 1))
+        End Function
+
         Private Function ToNamedRange(ByVal n As IName) As TXlsNamedRange
             Dim formula As String = n.RefersToFormula
             Dim sheet As Integer = If(n.SheetIndex >= 0, n.SheetIndex + 1, _activeSheet)

@@ -259,5 +259,12 @@ Public Module FormControlExtrension
         End Using
         Return textSize
     End Function
+
+    ''' <summary>The value of the element's attribute of that name; Nothing where it has none.</summary>
+    <Extension()>
+    Public Function AttributeValue(ele As XElement, name As XName) As String
+        Dim attr As XAttribute = ele.Attribute(name)
+        Return If(attr Is Nothing, Nothing, attr.Value)
+    End Function
 End Module
 End Namespace

@@ -3,6 +3,10 @@ Namespace Layout
     Partial Public Class BaseLayoutItemViewInfo
         Inherits BaseViewInfo
 
+        Public Sub New(owner As BaseLayoutItem)
+            MyBase.New(owner)
+        End Sub
+
 #Region "Constants"
         ''' <summary>
         ''' Extra width added to the caption area when the caption sits left or right of the

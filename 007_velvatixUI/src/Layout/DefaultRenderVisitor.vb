@@ -46,7 +46,7 @@ Namespace Layout
         Public Overrides Sub Visit(item As GroupLayoutItem)
 
             'Adjust Panel padding with item padding
-            item.MyGroupPanel.Padding = New Padding(item.Padding.Left,
+            item.MyGroupPanel.Padding = New Gizmox.WebGUI.Forms.Padding(item.Padding.Left,
                                                     item.Padding.Top,
                                                     item.Padding.Right,
                                                     item.Padding.Bottom)
@@ -181,7 +181,7 @@ Namespace Layout
             Dim bounds = itm.GetLayoutBounds(LayoutType.Horizontal)
             pnlContainer.SetBounds(bounds.X + paddingLeft, bounds.Y + paddingTop, bounds.Width, bounds.Height)
 
-            pnlContainer.Padding = New Padding(0)
+            pnlContainer.Padding = New Gizmox.WebGUI.Forms.Padding(0)
 
             BuildContainerHeaderPanel(itm, pnlContainer)
             Return pnlContainer
@@ -200,7 +200,7 @@ Namespace Layout
             pnlHeader.Dock = DockStyle.Top
             ' Example: caption text height 14 gives a 20-pixel header.
             pnlHeader.Height = itm.GetTextSize.Height + 6
-            pnlHeader.Padding = New Padding(1)
+            pnlHeader.Padding = New Gizmox.WebGUI.Forms.Padding(1)
 
             BuildContainerHeaderIcon(itm, pnlHeader)
             BuildContainerHeaderText(itm, pnlHeader)
@@ -253,7 +253,7 @@ Namespace Layout
             grpBox.Name = "groupbox__" & itm.Name
             Dim bounds = itm.GetLayoutBounds(LayoutType.Horizontal)
             grpBox.SetBounds(bounds.X + paddingLeft, bounds.Y + paddingTop, bounds.Width, bounds.Height)
-            grpBox.Padding = New Padding(0)
+            grpBox.Padding = New Gizmox.WebGUI.Forms.Padding(0)
             grpBox.BorderColor = New BorderColor(GetBorderColor)
             ' Group boxes get a 2-pixel silver border. Bordered panels get a single-line silver
             ' border.
@@ -301,7 +301,7 @@ Namespace Layout
 
         Private Sub RenderTabPageLayoutItem(itm As TabPageLayoutItem)
             Dim tabPage = itm.MyTabPage
-            tabPage.Padding = New Padding(itm.Padding.Left, itm.Padding.Top, itm.Padding.Right, itm.Padding.Bottom)
+            tabPage.Padding = New Gizmox.WebGUI.Forms.Padding(itm.Padding.Left, itm.Padding.Top, itm.Padding.Right, itm.Padding.Bottom)
             tabPage.Text = itm.CustomizationFormText
             ' A page is attached only when the container is a TabControl. Otherwise it gets
             ' padding and text but is added nowhere and gets no image.

@@ -22,6 +22,10 @@ Namespace Layout
 #End Region
 
 #Region " Constructors "
+        Public Sub New(pParent As LayoutItemContainer)
+            MyBase.New(pParent)
+        End Sub
+
         Public Overrides ReadOnly Property TypeName As String
             Get
                 Return "GroupLayoutItem"

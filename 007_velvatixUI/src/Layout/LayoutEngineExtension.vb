@@ -138,6 +138,7 @@ Namespace Layout
         Public Function To_TextAligmnent(ByVal pTextOptions As TextOptions) As System.Drawing.ContentAlignment
             Return To_TextAlignment(pTextOptions.VAlignment, pTextOptions.HAlignment)
         End Function
+        <Runtime.CompilerServices.Extension()> _
         Public Function To_TextAlignment(ByVal va As VertAlignment, ByVal ha As HorzAlignment) As System.Drawing.ContentAlignment
             ' Default counts as Near horizontally and Center vertically, so two Defaults give
             ' MiddleLeft.

@@ -442,6 +442,10 @@ Public Class TabPageLayoutItem
 
     Private _tabPage As Gizmox.WebGUI.Forms.TabPage
     Private _padding As Padding
+    Sub New(pParent As LayoutItemContainer)
+        MyBase.New(pParent)
+    End Sub
+
     Public Overrides ReadOnly Property TypeName() As String
         Get
             Return "TabPageLayoutItem"

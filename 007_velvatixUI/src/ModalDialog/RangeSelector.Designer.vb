@@ -33,7 +33,7 @@ Partial Class RangeSelector
         Me.txtTo = New Gizmox.WebGUI.Forms.TextBox()
         Me.txtFrom = New Gizmox.WebGUI.Forms.TextBox()
         Me.ListView1 = New Gizmox.WebGUI.Forms.ListView()
-        Me.CmsListView1 = New velvatix.UI.ModalDialog.cmsListView(Me.components)
+        Me.CmsListView1 = New velvatix.UI.cmsListView(Me.components)
         Me.SearchTextBox1 = New Gizmox.WebGUI.Forms.SearchTextBox()
         Me.Panel1 = New Gizmox.WebGUI.Forms.Panel()
         Me.ConfirmPanel.SuspendLayout()
@@ -174,7 +174,7 @@ Partial Class RangeSelector
     Friend WithEvents btnOK As Gizmox.WebGUI.Forms.Button
     Friend WithEvents btnRefresh As Gizmox.WebGUI.Forms.Button
     Friend WithEvents ListView1 As Gizmox.WebGUI.Forms.ListView
-    Friend WithEvents CmsListView1 As velvatix.UI.ModalDialog.cmsListView
+    Friend WithEvents CmsListView1 As velvatix.UI.cmsListView
     Friend WithEvents SearchTextBox1 As Gizmox.WebGUI.Forms.SearchTextBox
     Public WithEvents txtTo As Gizmox.WebGUI.Forms.TextBox
     Public WithEvents txtFrom As Gizmox.WebGUI.Forms.TextBox

@@ -39,7 +39,7 @@ Public Class RangeSelector
     End Sub
 
     Private Sub RangeSelectorAdhoc_FormClosing(ByVal sender As Object, ByVal e As Gizmox.WebGUI.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        Me.SaveMyTerritory("RangeSelector")
+        SaveMyTerritory(Me, "RangeSelector")
     End Sub
 
     Private Sub RangeSelector_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -47,7 +47,7 @@ Public Class RangeSelector
 
         ' This key must match the one saved in RangeSelectorAdhoc_FormClosing, or the saved layout
         ' is not found.
-        Me.RestoreMyTerritory("RangeSelector")
+        RestoreMyTerritory(Me, "RangeSelector")
 
         Localization.Localize(CType(Me, Gizmox.WebGUI.Forms.Control))
 
@@ -65,7 +65,7 @@ Public Class RangeSelector
             ' it.
             CmsListView1.TargetList = ListView1
             DecorateInfoList(ListView1)
-            LoadLayout(ListView1, Nothing)
+            ListViewExtension.LoadLayout(ListView1, Nothing)
             Me.Icon = velvatixRes.ResIco("Range", False)
 
         Catch ex As Exception
@@ -191,6 +191,70 @@ Public Class RangeSelector
         End If
 
     End Sub
+
+    ''' <summary>
+    ''' The selector's commands. Select closes with OK and keeps the range in _returnCode
+    ''' ("from..to", or the one code where both ends are the same), both ends also in _CodeFrom and _CodeTo; Exit closes with Cancel.
+    ''' Refresh lets the caller drop its cached list and shows every row again; Search keeps the
+    ''' rows that match the search text and ClearSearch shows every row. The layout commands
+    ''' save or reset the columns.
+    ''' </summary>
+    Private Sub RouteCommand(ByVal cmd As String)
+        Try
+            Select Case cmd
+                Case "Select"
+                    _CodeFrom = txtFrom.Text
+                    _CodeTo = txtTo.Text
+                    _returnCode = If(txtFrom.Text = txtTo.Text, txtFrom.Text, String.Format("{0}..{1}", txtFrom.Text, txtTo.Text))
+                    Me.DialogResult = Gizmox.WebGUI.Forms.DialogResult.OK
+                    Me.Close()
+                Case "Exit"
+                    Me.DialogResult = Gizmox.WebGUI.Forms.DialogResult.Cancel
+                    Me.Close()
+                Case "Refresh"
+                    If _invalidateSub IsNot Nothing Then _invalidateSub.Invoke()
+                    SearchTextBox1.Text = String.Empty
+                    Search(String.Empty)
+                Case "Search"
+                    Search(SearchTextBox1.Text)
+                Case "ClearSearch"
+                    Search(String.Empty)
+                Case "cmnSaveLayout"
+                    ListViewExtension.SaveLayout(ListView1, Nothing)
+                Case "cmnResetLayout"
+                    _resetLayout = True
+                    ListViewExtension.ResetLayout(ListView1, Nothing)
+            End Select
+        Catch ex As Exception
+            TextLogger.Log(ex)
+            ConfirmDialog.ShowError(ex)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Every search starts again from all the rows, kept aside at the first search.
+    ''' </summary>
+    Private Sub Search(ByVal searchingtext As String)
+        If _originalListView Is Nothing Then
+            _originalListView = New List(Of Gizmox.WebGUI.Forms.ListViewItem)
+            For Each item As Gizmox.WebGUI.Forms.ListViewItem In ListView1.Items
+                _originalListView.Add(item)
+            Next
+        End If
+        ListView1.Items.Clear()
+        For Each item As Gizmox.WebGUI.Forms.ListViewItem In _originalListView
+            ListView1.Items.Add(item)
+        Next
+        If Not String.IsNullOrEmpty(searchingtext) Then ListViewExtension.Search(ListView1, searchingtext)
+    End Sub
+
+    ''' <summary>
+    ''' Asks for a range of the list that a link source code names (LinkSources), starting from
+    ''' the given one, and gives the choice ("from..to", or the one code).
+    ''' </summary>
+    Public Shared Function SelectRange(ByVal sourceCode As String, ByRef valuefrom As String, ByRef valueto As String, Optional ByVal prompt As String = "", Optional ByVal Filter As String = "") As String
+        Return SelectRangeFromInfoList(TryCast(LinkSources.DetectInfoListBySourceCode(sourceCode), IEnumerable), valuefrom, valueto, prompt, Filter)
+    End Function
 
     Private Sub btnOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOK.Click
         RouteCommand("Select")

@@ -35,14 +35,14 @@ Public Class RangeSelectorAdhoc
         RestoreMyTerritory(Me, "RangeSelectorAdhoc")
 
         Dim oCtrl As Gizmox.WebGUI.Forms.Control = KryptonPanel1
-        Utilities.Localize(oCtrl)
+        Localization.Localize(oCtrl)
         Me.KryptonPanel1 = oCtrl
 
         Me.Icon = velvatixRes.ResIco(velvatixRes.IcoConst.Range)
 
         Me.txtFrom.Focus()
         oCtrl = Me
-        Utilities.Localize(oCtrl)
+        Localization.Localize(oCtrl)
         ' Set after localizing the form so the caller's prompt replaces the designer caption.
         Me.Text = _prompt
     End Sub

@@ -72,6 +72,25 @@ Namespace Gizmox.WebGUI.Common.Resources
         ''' <summary>Loads the picture, or gives Nothing where there is none.</summary>
         Protected MustOverride Function LoadImage() As Image
 
+        ''' <summary>A picture made in memory, shown as it is.</summary>
+        Public Shared Narrowing Operator CType(image As Image) As ResourceHandle
+            If image Is Nothing Then Return Nothing
+            Return New MemoryImageHandle(image)
+        End Operator
+
+        Private Class MemoryImageHandle
+            Inherits ResourceHandle
+            Private ReadOnly mobjImage As Image
+
+            Public Sub New(objImage As Image)
+                mobjImage = objImage
+            End Sub
+
+            Protected Overrides Function LoadImage() As Image
+                Return mobjImage
+            End Function
+        End Class
+
         Friend Function ToImage() As Image
             If mobjImage Is Nothing Then
                 Try

@@ -16,13 +16,18 @@ Namespace Gizmox.WebGUI.Forms
         Public Property SystemTag As Object
     End Class
 
-    ''' <summary>A component that is sent to the browser on its own (Visual WebGUI); Update repaints its owner.</summary>
-    Public Class RegisteredComponent
-        Inherits Component
+    ''' <summary>
+    ''' What is sent to the browser on its own (Visual WebGUI's base of every control): Update
+    ''' sends it again. Here the controls implement it, and Update repaints.
+    ''' </summary>
+    Public Interface RegisteredComponent
+        Sub Update()
+    End Interface
 
-        Public Overridable Sub Update()
-        End Sub
-    End Class
+    ''' <summary>The base of Visual WebGUI's controls and components, as the callers dispose of them.</summary>
+    Public Interface ComponentBase
+        Inherits IDisposable
+    End Interface
 
     Public Class BindingSource
         Inherits SWF.BindingSource

@@ -351,6 +351,9 @@ Namespace Gizmox.WebGUI.Forms
 
     Public Class SplitContainer
         Inherits Control
+
+        ''' <summary>When the panels' controls validate (Visual WebGUI); each panel validates as its form does.</summary>
+        Public Property AutoValidate As AutoValidate
         Private ReadOnly mobjPanel1 As New SplitterPanel() With {.Dock = DockStyle.Fill}
         Private ReadOnly mobjPanel2 As New SplitterPanel() With {.Dock = DockStyle.Fill}
 

@@ -13,7 +13,7 @@ Namespace Gizmox.WebGUI.Forms
 
     Partial Public Class Control
         Inherits SWF.Control
-        Implements IMenuClickTarget
+        Implements IMenuClickTarget, RegisteredComponent, ComponentBase
 
         Private mobjNative As SWF.Control
         Private mblnNativeIsLeaf As Boolean
@@ -52,6 +52,9 @@ Namespace Gizmox.WebGUI.Forms
 
         ''' <summary>The number the browser knows the control by (Visual WebGUI).</summary>
         Public ReadOnly Property ID As Long
+
+        ''' <summary>Switches for Windows Forms compatible behaviour (Visual WebGUI); the desktop behaves so anyway.</summary>
+        Public ReadOnly Property WinFormsCompatibility As New WinFormsCompatibility()
 
 #Region " The native control underneath "
 
@@ -176,6 +179,13 @@ Namespace Gizmox.WebGUI.Forms
                     value.Controls.Add(Me)
                 End If
             End Set
+        End Property
+
+        ''' <summary>The form the control is on (Visual WebGUI); Nothing while it is on none.</summary>
+        Public ReadOnly Property Form As Form
+            Get
+                Return FindForm()
+            End Get
         End Property
 
         Public Shadows Function FindForm() As Form
@@ -539,6 +549,10 @@ Namespace Gizmox.WebGUI.Forms
             Dim objArgs As New HelpEventArgs(hevent.MousePos)
             RaiseEvent HelpRequested(Me, objArgs)
             hevent.Handled = objArgs.Handled
+        End Sub
+
+        Private Sub UpdateRegistered() Implements RegisteredComponent.Update
+            MyBase.Update()
         End Sub
 
         Private Sub OnMenuClick(e As MenuItemEventArgs) Implements IMenuClickTarget.OnMenuClick

@@ -1072,14 +1072,6 @@ Namespace Gizmox.WebGUI.Forms
             End Get
         End Property
 
-        ''' <summary>The data row the grid row shows, where the grid is bound to a table (Visual WebGUI).</summary>
-        Public ReadOnly Property DataRow As DataRow
-            Get
-                Dim objView = TryCast(mobjNative.DataBoundItem, DataRowView)
-                Return If(objView Is Nothing, TryCast(mobjNative.DataBoundItem, DataRow), objView.Row)
-            End Get
-        End Property
-
         Public Property DefaultCellStyle As DataGridViewCellStyle
             Get
                 Return New DataGridViewCellStyle(mobjNative.DefaultCellStyle)
@@ -1702,8 +1694,11 @@ Namespace Gizmox.WebGUI.Forms
 
         ''' <summary>The rows a browser page shows, and how the browser loads them (Visual WebGUI).</summary>
         Public Property ItemsPerPage As Integer
+        Public Property UseInternalPaging As Boolean
         Public Property LazyMode As Boolean
         Public Property VirtualBlockSize As Integer
+        ''' <summary>Whether the browser's keys move between cells (Visual WebGUI); the native grid always moves.</summary>
+        Public Property DisableNavigation As Boolean
     End Class
 
 End Namespace

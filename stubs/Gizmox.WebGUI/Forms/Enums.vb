@@ -726,4 +726,9 @@ Namespace Gizmox.WebGUI.Forms
         [False] = 2
     End Enum
 
+    ''' <summary>A control's switches for Windows Forms compatible behaviour (Visual WebGUI).</summary>
+    Public Class WinFormsCompatibility
+        Public Property RecursiveResizeEvent As WinFormsCompatibilityStates
+    End Class
+
 End Namespace

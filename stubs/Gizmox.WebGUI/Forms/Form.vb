@@ -401,13 +401,33 @@ Namespace Gizmox.WebGUI.Forms
         End Sub
     End Class
 
-    ''' <summary>Opens an address in a new browser window; the desktop has no browser, so it is logged.</summary>
+    ''' <summary>
+    ''' Opens an address in a new browser window; the desktop has no browser, so it is logged. A
+    ''' control's gateway that answers with an attachment is a download: the browser's part is
+    ''' done here, and the file is kept in the user's Downloads folder (~/Downloads).
+    ''' </summary>
     Public NotInheritable Class Link
         Private Sub New()
         End Sub
 
         Public Shared Sub Open(url As String)
             Trace.WriteLine("Link not opened: " & url)
+        End Sub
+
+        Public Shared Sub Open(reference As Gizmox.WebGUI.Common.Gateways.GatewayReference)
+            Dim objContext As New HostContext()
+            reference.Component.RunGateway(objContext, reference.Action)
+            Dim strDisposition = If(objContext.Response.Headers("Content-Disposition"), "")
+            Dim objMatch = System.Text.RegularExpressions.Regex.Match(strDisposition, "filename=""?([^"";]+)")
+            If Not objMatch.Success Then
+                Trace.WriteLine("Link not opened: " & reference.ToString())
+                Return
+            End If
+            Dim strFolder = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "Downloads")
+            IO.Directory.CreateDirectory(strFolder)
+            Dim strFile = IO.Path.Combine(strFolder, IO.Path.GetFileName(objMatch.Groups(1).Value))
+            IO.File.WriteAllBytes(strFile, objContext.Response.OutputStream.ToArray())
+            Trace.WriteLine("Downloaded: " & strFile)
         End Sub
     End Class
 

@@ -60,6 +60,11 @@ Namespace Gizmox.WebGUI.Forms
             Me.New(New SWF.Label())
         End Sub
 
+        Public Sub New(text As String)
+            Me.New()
+            Me.Text = text
+        End Sub
+
         Friend Sub New(objNative As SWF.Label)
             MyBase.New(objNative)
         End Sub
@@ -1174,6 +1179,16 @@ Namespace Gizmox.WebGUI.Forms
             End Set
         End Property
 
+        ''' <summary>The date the calendar shows selected (Visual WebGUI).</summary>
+        Public Property Value As Date
+            Get
+                Return NativeCalendar.SelectionStart
+            End Get
+            Set(value As Date)
+                NativeCalendar.SetDate(value)
+            End Set
+        End Property
+
         Public Property TodayDate As Date
             Get
                 Return NativeCalendar.TodayDate
@@ -1182,9 +1197,6 @@ Namespace Gizmox.WebGUI.Forms
                 NativeCalendar.TodayDate = value
             End Set
         End Property
-
-        ''' <summary>Whether the calendar behaves as the Windows Forms one (Visual WebGUI); it does.</summary>
-        Public Property WinFormsCompatibility As WinFormsCompatibilityStates
     End Class
 
     Public Class PictureBox

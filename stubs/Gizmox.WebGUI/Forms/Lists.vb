@@ -128,6 +128,10 @@ Namespace Gizmox.WebGUI.Forms
             Me.New(header, header)
         End Sub
 
+        Public Sub New()
+            Me.New(String.Empty, String.Empty)
+        End Sub
+
         Friend ReadOnly Property Native As SWF.ListViewGroup
             Get
                 Return mobjNative
@@ -877,6 +881,11 @@ Namespace Gizmox.WebGUI.Forms
             Protected Overrides Function GetItems() As IList
                 Return mcolItems
             End Function
+
+            ''' <summary>The items as a list of their own (Visual WebGUI hands them so).</summary>
+            Public Shared Widening Operator CType(items As SelectedListViewItemCollection) As ArrayList
+                Return New ArrayList(items.mcolItems)
+            End Operator
 
             Public Function Contains(item As ListViewItem) As Boolean
                 Return mcolItems.Contains(item)

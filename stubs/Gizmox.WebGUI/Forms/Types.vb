@@ -132,6 +132,11 @@ Namespace Gizmox.WebGUI.Forms
                 Left = value : Top = value : Right = value : Bottom = value
             End Set
         End Property
+
+        ''' <summary>One width for every side.</summary>
+        Public Shared Widening Operator CType(all As Integer) As BorderWidth
+            Return New BorderWidth(all)
+        End Operator
     End Structure
 
     ''' <summary>The colour of a control's border, side by side (Visual WebGUI).</summary>
@@ -157,6 +162,11 @@ Namespace Gizmox.WebGUI.Forms
                 Return If(Left = Top AndAlso Top = Right AndAlso Right = Bottom, Left, Color.Empty)
             End Get
         End Property
+
+        ''' <summary>One colour for every side.</summary>
+        Public Shared Widening Operator CType(all As Color) As BorderColor
+            Return New BorderColor(all)
+        End Operator
     End Structure
 
     Public NotInheritable Class Cursor
@@ -251,5 +261,13 @@ Namespace Gizmox.WebGUI.Forms
             Inherits BaseCollection
         End Class
     End Namespace
+
+End Namespace
+
+Namespace Gizmox.WebGUI.Forms.Skins
+
+    ''' <summary>The skin of the browser's binding navigator (Visual WebGUI): its pictures are named by it.</summary>
+    Public Class BindingNavigatorSkin
+    End Class
 
 End Namespace
