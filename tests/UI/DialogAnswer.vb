@@ -1,0 +1,36 @@
+Imports SWF = System.Windows.Forms
+
+Namespace UI
+    ''' <summary>
+    ''' Answers the next modal dialog of a type once it waits for the user: the dialog's modal loop
+    ''' goes idle, the answer runs on it (type, click), as a user would.
+    ''' </summary>
+    Friend NotInheritable Class DialogAnswer
+        Private Sub New()
+        End Sub
+
+        Public Shared Sub [Next](Of T As Gizmox.WebGUI.Forms.Form)(answer As Action(Of T))
+            Dim handler As EventHandler = Nothing
+            handler = Sub(s, e)
+                          For Each window As SWF.Form In SWF.Application.OpenForms.Cast(Of SWF.Form)().ToList()
+                              Dim dialog = window.Controls.OfType(Of T)().FirstOrDefault()
+                              If dialog Is Nothing OrElse Not window.Visible Then Continue For
+                              RemoveHandler SWF.Application.Idle, handler
+                              answer(dialog)
+                              Return
+                          Next
+                      End Sub
+            AddHandler SWF.Application.Idle, handler
+        End Sub
+
+        ''' <summary>The control of that name anywhere on the form.</summary>
+        Public Shared Function Find(Of TControl As Gizmox.WebGUI.Forms.Control)(form As Gizmox.WebGUI.Forms.Control, name As String) As TControl
+            For Each child As Gizmox.WebGUI.Forms.Control In form.Controls
+                If child.Name = name AndAlso TypeOf child Is TControl Then Return DirectCast(child, TControl)
+                Dim found = Find(Of TControl)(child, name)
+                If found IsNot Nothing Then Return found
+            Next
+            Return Nothing
+        End Function
+    End Class
+End Namespace

@@ -1,0 +1,68 @@
+Imports System.IO
+Imports Gizmox.WebGUI.Forms
+Imports velvatix.UI
+
+Namespace UI
+    ''' <summary>
+    ''' The dialogs of the base layer: a choice coming back to the caller through DialogClosed,
+    ''' the input rule refusing a value, and a file handed to the user's browser as a download.
+    ''' </summary>
+    Public Class DialogTests
+        Private Class Caller
+            Implements IDialogClosing
+            Public Closed As Form
+            Public Value As String
+
+            Public Sub DialogClosed(Sender As Object, e As FormClosingEventArgs) Implements IDialogClosing.DialogClosed
+                Closed = DirectCast(Sender, Form)
+                Value = DialogAnswer.Find(Of TextBox)(Closed, "TextBox1").Text
+            End Sub
+        End Class
+
+        <Fact>
+        Public Sub TheInputDialogHandsTheValueToItsCaller()
+            Dim target As New Caller()
+            DialogAnswer.Next(Of GetUserInputValue)(
+                Sub(d)
+                    DialogAnswer.Find(Of TextBox)(d, "TextBox1").Text = "AB12"
+                    DialogAnswer.Find(Of Button)(d, "btnOK").PerformClick()
+                End Sub)
+            GetUserInputValue.GetStringMatchRegex("Code", target, "^[A-Z]{2}[0-9]{2}$")
+
+            Assert.Equal("Code", target.Closed.Name)
+            Assert.Equal(DialogResult.OK, target.Closed.DialogResult)
+            Assert.Equal("AB12", target.Value)
+        End Sub
+
+        <Fact>
+        Public Sub AValueAgainstTheRuleIsRefused()
+            Dim target As New Caller()
+            Dim stayedOpen As Boolean
+            DialogAnswer.Next(Of GetUserInputValue)(
+                Sub(d)
+                    DialogAnswer.Find(Of TextBox)(d, "TextBox1").Text = "ab"
+                    DialogAnswer.Find(Of Button)(d, "btnOK").PerformClick()
+                    stayedOpen = d.Visible
+                    DialogAnswer.Find(Of Button)(d, "btnCancel").PerformClick()
+                End Sub)
+            GetUserInputValue.GetStringMatchRegex("Code", target, "^[A-Z]{2}[0-9]{2}$")
+
+            Assert.True(stayedOpen)
+            Assert.Equal(DialogResult.Cancel, target.Closed.DialogResult)
+        End Sub
+
+        <Fact>
+        Public Sub ADownloadReachesTheUser()
+            Dim downloads = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "Downloads")
+            Dim source = Path.Combine(Path.GetTempPath(), "UI1_report.csv")
+            File.WriteAllText(source, "LKU;Lookup")
+            DownloadGateway.Start(source, New Panel())
+            Assert.Equal("LKU;Lookup", File.ReadAllText(Path.Combine(downloads, "UI1_report.csv")))
+
+            Using content As New MemoryStream(Text.Encoding.UTF8.GetBytes("CAT"))
+                DownloadGateway.Start(content, "UI1_sheet.xls", New Panel())
+            End Using
+            Assert.Equal("CAT", File.ReadAllText(Path.Combine(downloads, "UI1_sheet.xls")))
+        End Sub
+    End Class
+End Namespace
