@@ -8,7 +8,7 @@ Imports velvatix.Helper
 
 Public Class DepreciateAsset
 
-    Public _cdProfile As CD
+    Public _cdProfile As BO.FA.CD
     Private _selectedAssets As New List(Of String)
 
     ''' <summary>
@@ -31,7 +31,7 @@ Public Class DepreciateAsset
 
     End Sub
 
-    Sub New(ByVal pCDProfile As CD, Assets As List(Of String))
+    Sub New(ByVal pCDProfile As BO.FA.CD, Assets As List(Of String))
 
         ' This call is required by the Windows Form Designer.
         InitializeComponent()
