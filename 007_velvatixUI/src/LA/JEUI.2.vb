@@ -139,7 +139,7 @@ Partial Public Class JEUI
 #Region "Create Junorunl Definition IN_UIGRIDEX"
         
 
-    Private Shared GridExCol_JE() As GridExCol = {
+    Friend Shared GridExCol_JE() As GridExCol = {
         New GridExCol("JrnalLine", String.Empty, "000;000;-", AggregateFunction.Count),
         New GridExCol("Treference", False),
         New GridExCol("Period", False),

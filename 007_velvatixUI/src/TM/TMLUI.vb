@@ -4,6 +4,8 @@ Namespace TM
 Partial Public Class TMLUI
     Inherits UIGenPart
 
+    Private Shared GridExCol_TML() As GridExCol
+
     Shared Sub New()
         ' Runs once per type, so every TMLUI instance shares this column list. Only SourceAmount
         ' and RatioValue get a Sum aggregate with the finance amount format. TransDate uses the
