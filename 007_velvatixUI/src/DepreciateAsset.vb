@@ -38,7 +38,7 @@ Public Class DepreciateAsset
 
         ' With no profile, the saved template supplies the starting values.
         If pCDProfile Is Nothing Then
-            pCDProfile = CD.GetCDTemplate
+            pCDProfile = BO.FA.CD.GetCDTemplate
         End If
         _selectedAssets = Assets
         _cdProfile = pCDProfile
