@@ -1,0 +1,100 @@
+Imports System.Data.SqlClient
+Imports Csla
+Imports velvatix.Helper
+
+Namespace HR
+''' <summary>
+''' Read-only list of the current business entity's ESN entries. One full list is cached for the
+''' process and reloaded when the entity changes or InvalidateCache is called.
+''' </summary>
+<Serializable()> _
+Public Class ESNInfoList
+    Inherits HRInfoListBase(Of ESNInfoList, ESNInfo)
+
+    Private Shared _list As ESNInfoList
+    Private Shared _DTB As String = String.Empty
+    Private Shared _lockObj As New Object
+
+    Private Sub New()
+    End Sub
+
+    Protected Overrides ReadOnly Property BOType() As Type
+        Get
+            Return GetType(ESN)
+        End Get
+    End Property
+
+    Public Shared Function GetESNInfoList() As ESNInfoList
+        If _list Is Nothing OrElse _DTB <> Context.velvatixContext.CurrentBECode Then
+            SyncLock _lockObj
+                _DTB = Context.velvatixContext.CurrentBECode
+                _list = DataPortal.Fetch(Of ESNInfoList)(New FilterCriteria(_DTB))
+            End SyncLock
+        End If
+        Return _list
+    End Function
+
+    Public Shared Sub InvalidateCache()
+        _list = Nothing
+    End Sub
+
+    ''' <summary>
+    ''' A missing ESN gives an empty entry that holds only the key, never Nothing.
+    ''' </summary>
+    Public Shared Function GetESNInfo(ByVal lineNo As Integer) As ESNInfo
+        Dim item As ESNInfo = Nothing
+        If ContainsCode(lineNo, item) Then Return item
+        Return ESNInfo.EmptyESNInfo(lineNo)
+    End Function
+
+    Public Shared Function ContainsCode(ByVal lineNo As Integer, Optional ByRef retInfo As ESNInfo = Nothing) As Boolean
+        For Each info As ESNInfo In GetESNInfoList()
+            If info.LineNo = lineNo Then
+                retInfo = info
+                Return True
+            End If
+        Next
+        Return False
+    End Function
+
+    Public Shared Function GetMyReportDataset() As List(Of DataTable)
+        InvalidateCache()
+        Return GetESNInfoList().GetDataset()
+    End Function
+
+    ''' <summary>
+    ''' The entries of one employee, in a list of their own.
+    ''' </summary>
+    Public Shared Function GetESNInfoListByEmpl(ByVal emplCode As String) As ESNInfoList
+        Return Build(From info In GetESNInfoList() Where info.EmplCode.Equals(If(emplCode, String.Empty).Trim, StringComparison.OrdinalIgnoreCase))
+    End Function
+
+    <Serializable()> _
+    Private Class FilterCriteria
+        Public _DTB As String
+        Public Sub New(ByVal dtb As String)
+            _DTB = dtb
+        End Sub
+    End Class
+
+    Private Overloads Sub DataPortal_Fetch(ByVal criteria As FilterCriteria)
+        RaiseListChangedEvents = False
+        IsReadOnly = False
+        Using cn As ConnectionManager = ConnectionManager.GetManager
+            Using cm As SqlCommand = cn.Connection.CreateCommand
+                cm.CommandType = CommandType.Text
+                cm.CommandText = "SELECT * FROM velvatix_ESN WHERE DTB=@DTB ORDER BY LINE_NO"
+                cm.Parameters.AddWithValue("@DTB", criteria._DTB)
+                Using dr As New Csla.Data.SafeDataReader(cm.ExecuteReader)
+                    While dr.Read
+                        Add(ESNInfo.GetESNInfo(dr))
+                    End While
+                End Using
+            End Using
+        End Using
+        IsReadOnly = True
+        RaiseListChangedEvents = True
+    End Sub
+
+End Class
+End Namespace
