@@ -29,7 +29,10 @@ Namespace HR
             _context.Dispose()
         End Sub
 
-        ''' <summary>Empties the tables a test writes, so each starts from nothing.</summary>
+        ''' <summary>
+        ''' Empties the tables a test writes, so each starts from nothing, and drops the cached lists of
+        ''' velvatix.BO.HR that may still hold their rows.
+        ''' </summary>
         Protected Shared Sub Clear(ParamArray tables() As String)
             Using cn As New SqlConnection(Database.LanletecConnection)
                 cn.Open()
@@ -39,6 +42,10 @@ Namespace HR
                     cm.ExecuteNonQuery()
                 Next
             End Using
+            For Each list In GetType(velvatix.BO.HR.EMP).Assembly.GetTypes().Where(Function(t) t.Namespace = "velvatix.BO.HR")
+                Dim invalidate = list.GetMethod("InvalidateCache", Reflection.BindingFlags.Public Or Reflection.BindingFlags.Static, Nothing, Type.EmptyTypes, Nothing)
+                If invalidate IsNot Nothing Then invalidate.Invoke(Nothing, Nothing)
+            Next
         End Sub
     End Class
 End Namespace

@@ -142,7 +142,7 @@ Public Class EAS
     ''' <summary>
     ''' The line number is given by the database when the EAS is first saved.
     ''' </summary>
-    Public Shared Function NewEAS(ByVal lineId As Integer) As EAS
+    Public Shared Function NewEAS(ByVal lineId As String) As EAS
         Return DataPortal.Create(Of EAS)(New Criteria(0))
     End Function
 
@@ -170,7 +170,7 @@ Public Class EAS
     ''' <summary>
     ''' The copy is a new line: the database numbers it when it is saved.
     ''' </summary>
-    Public Function CloneEAS(ByVal lineId As Integer) As EAS
+    Public Function CloneEAS(ByVal lineId As String) As EAS
         Dim copy As EAS = MyBase.Clone
         copy._lineId = 0
         copy.MarkNew()

@@ -186,7 +186,7 @@ Public Class ECV
     ''' <summary>
     ''' The line number is given by the database when the ECV is first saved.
     ''' </summary>
-    Public Shared Function NewECV(ByVal pageNo As Integer) As ECV
+    Public Shared Function NewECV(ByVal pageNo As String) As ECV
         Return DataPortal.Create(Of ECV)(New Criteria(0))
     End Function
 
@@ -214,7 +214,7 @@ Public Class ECV
     ''' <summary>
     ''' The copy is a new line: the database numbers it when it is saved.
     ''' </summary>
-    Public Function CloneECV(ByVal pageNo As Integer) As ECV
+    Public Function CloneECV(ByVal pageNo As String) As ECV
         Dim copy As ECV = MyBase.Clone
         copy._pageNo = 0
         copy.MarkNew()

@@ -665,7 +665,7 @@ Public Class EEV
     ''' <summary>
     ''' The line number is given by the database when the EEV is first saved.
     ''' </summary>
-    Public Shared Function NewEEV(ByVal lineNo As Integer) As EEV
+    Public Shared Function NewEEV(ByVal lineNo As String) As EEV
         Return DataPortal.Create(Of EEV)(New Criteria(0))
     End Function
 
@@ -693,7 +693,7 @@ Public Class EEV
     ''' <summary>
     ''' The copy is a new line: the database numbers it when it is saved.
     ''' </summary>
-    Public Function CloneEEV(ByVal lineNo As Integer) As EEV
+    Public Function CloneEEV(ByVal lineNo As String) As EEV
         Dim copy As EEV = MyBase.Clone
         copy._lineNo = 0
         copy.MarkNew()

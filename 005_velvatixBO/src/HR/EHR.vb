@@ -473,7 +473,7 @@ Public Class EHR
     ''' <summary>
     ''' The line number is given by the database when the EHR is first saved.
     ''' </summary>
-    Public Shared Function NewEHR(ByVal pageNo As Integer) As EHR
+    Public Shared Function NewEHR(ByVal pageNo As String) As EHR
         Return DataPortal.Create(Of EHR)(New Criteria(0))
     End Function
 
@@ -501,7 +501,7 @@ Public Class EHR
     ''' <summary>
     ''' The copy is a new line: the database numbers it when it is saved.
     ''' </summary>
-    Public Function CloneEHR(ByVal pageNo As Integer) As EHR
+    Public Function CloneEHR(ByVal pageNo As String) As EHR
         Dim copy As EHR = MyBase.Clone
         copy._pageNo = 0
         copy.MarkNew()

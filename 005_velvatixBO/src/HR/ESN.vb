@@ -274,7 +274,7 @@ Public Class ESN
     ''' <summary>
     ''' The line number is given by the database when the ESN is first saved.
     ''' </summary>
-    Public Shared Function NewESN(ByVal lineNo As Integer) As ESN
+    Public Shared Function NewESN(ByVal lineNo As String) As ESN
         Return DataPortal.Create(Of ESN)(New Criteria(0))
     End Function
 
@@ -302,7 +302,7 @@ Public Class ESN
     ''' <summary>
     ''' The copy is a new line: the database numbers it when it is saved.
     ''' </summary>
-    Public Function CloneESN(ByVal lineNo As Integer) As ESN
+    Public Function CloneESN(ByVal lineNo As String) As ESN
         Dim copy As ESN = MyBase.Clone
         copy._lineNo = 0
         copy.MarkNew()

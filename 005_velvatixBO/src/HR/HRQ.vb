@@ -405,7 +405,7 @@ Public Class HRQ
     ''' <summary>
     ''' The line number is given by the database when the HRQ is first saved.
     ''' </summary>
-    Public Shared Function NewHRQ(ByVal reqId As Integer) As HRQ
+    Public Shared Function NewHRQ(ByVal reqId As String) As HRQ
         Return DataPortal.Create(Of HRQ)(New Criteria(0))
     End Function
 
@@ -434,7 +434,7 @@ Public Class HRQ
     ''' <summary>
     ''' The copy is a new line: the database numbers it when it is saved.
     ''' </summary>
-    Public Function CloneHRQ(ByVal reqId As Integer) As HRQ
+    Public Function CloneHRQ(ByVal reqId As String) As HRQ
         Dim copy As HRQ = MyBase.Clone
         copy._reqId = 0
         copy.MarkNew()

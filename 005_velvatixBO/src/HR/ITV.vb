@@ -398,7 +398,7 @@ Public Class ITV
     ''' <summary>
     ''' The line number is given by the database when the ITV is first saved.
     ''' </summary>
-    Public Shared Function NewITV(ByVal lineNo As Integer) As ITV
+    Public Shared Function NewITV(ByVal lineNo As String) As ITV
         Return DataPortal.Create(Of ITV)(New Criteria(0))
     End Function
 
@@ -426,7 +426,7 @@ Public Class ITV
     ''' <summary>
     ''' The copy is a new line: the database numbers it when it is saved.
     ''' </summary>
-    Public Function CloneITV(ByVal lineNo As Integer) As ITV
+    Public Function CloneITV(ByVal lineNo As String) As ITV
         Dim copy As ITV = MyBase.Clone
         copy._lineNo = 0
         copy.MarkNew()

@@ -283,7 +283,7 @@ Public Class IVD
     ''' <summary>
     ''' The line number is given by the database when the IVD is first saved.
     ''' </summary>
-    Public Shared Function NewIVD(ByVal lineNo As Integer) As IVD
+    Public Shared Function NewIVD(ByVal lineNo As String) As IVD
         Return DataPortal.Create(Of IVD)(New Criteria(0))
     End Function
 
@@ -311,7 +311,7 @@ Public Class IVD
     ''' <summary>
     ''' The copy is a new line: the database numbers it when it is saved.
     ''' </summary>
-    Public Function CloneIVD(ByVal lineNo As Integer) As IVD
+    Public Function CloneIVD(ByVal lineNo As String) As IVD
         Dim copy As IVD = MyBase.Clone
         copy._lineNo = 0
         copy.MarkNew()

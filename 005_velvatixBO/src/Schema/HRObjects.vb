@@ -580,6 +580,276 @@ CREATE TABLE velvatix_EPH (
     SUSPEND nvarchar(1) NULL,
     CONSTRAINT PK_velvatix_EPH PRIMARY KEY (DTB, EPH_CODE, EPH_SUB),
     CONSTRAINT UQ_velvatix_EPH UNIQUE (EPH_ID)
+)</Script>.Value},
+            {"velvatix_TPH", <Script>
+CREATE TABLE velvatix_TPH (
+    DTB nvarchar(10) NOT NULL,
+    PRESET_CODE nvarchar(20) NOT NULL,
+    DESCRIPTN nvarchar(100) NULL,
+    EMPL_CODE nvarchar(20) NULL,
+    WLO nvarchar(20) NULL,
+    DAG nvarchar(20) NULL,
+    SUSPEND nvarchar(1) NULL,
+    CONSTRAINT PK_velvatix_TPH PRIMARY KEY (DTB, PRESET_CODE)
+)</Script>.Value},
+            {"velvatix_TPD", <Script>
+CREATE TABLE velvatix_TPD (
+    DTB nvarchar(10) NOT NULL,
+    PRESET_CODE nvarchar(20) NOT NULL,
+    LINE_NO int NOT NULL,
+    DESCRIPTN nvarchar(250) NULL,
+    TS0 nvarchar(15) NULL,
+    TS1 nvarchar(15) NULL,
+    TS2 nvarchar(15) NULL,
+    TS3 nvarchar(15) NULL,
+    TS4 nvarchar(15) NULL,
+    TS5 nvarchar(15) NULL,
+    TS6 nvarchar(15) NULL,
+    TS7 nvarchar(15) NULL,
+    TS8 nvarchar(15) NULL,
+    TS9 nvarchar(15) NULL,
+    UNIT nvarchar(10) NULL,
+    CONSTRAINT PK_velvatix_TPD PRIMARY KEY (DTB, PRESET_CODE, LINE_NO)
+)</Script>.Value},
+            {"velvatix_ALW", <Script>
+CREATE TABLE velvatix_ALW (
+    DTB nvarchar(10) NOT NULL,
+    CTR_NO nvarchar(20) NOT NULL,
+    ALLOWANCE_CODE nvarchar(20) NOT NULL,
+    DESCRIPTN nvarchar(100) NULL,
+    LOOKUP nvarchar(50) NULL,
+    APPLY_DATE datetime NULL,
+    SUBMIT_DATE datetime NULL,
+    EXPIRY_DATE datetime NULL,
+    ALW_VALUE1 decimal(19,4) NULL,
+    ALW_VALUE2 decimal(19,4) NULL,
+    ALW_VALUE3 decimal(19,4) NULL,
+    ALW_VALUE4 decimal(19,4) NULL,
+    ALW_VALUE5 decimal(19,4) NULL,
+    SUSPEND nvarchar(1) NULL,
+    CONSTRAINT PK_velvatix_ALW PRIMARY KEY (DTB, CTR_NO, ALLOWANCE_CODE)
+)</Script>.Value},
+            {"velvatix_EAW", <Script>
+CREATE TABLE velvatix_EAW (
+    DTB nvarchar(10) NOT NULL,
+    LINE_ID int IDENTITY(1,1) NOT NULL,
+    EMPL_CODE nvarchar(20) NULL,
+    WLO_ID nvarchar(20) NULL,
+    DESCRIPTN nvarchar(250) NULL,
+    MVMNT_DATE datetime NULL,
+    EFFECTIVE_DATE datetime NULL,
+    EXPIRY_DATE datetime NULL,
+    REFERENCE nvarchar(50) NULL,
+    CONCURRENT nvarchar(1) NULL,
+    SUSPEND nvarchar(1) NULL,
+    CONSTRAINT PK_velvatix_EAW PRIMARY KEY (LINE_ID)
+)</Script>.Value},
+            {"velvatix_EAH", <Script>
+CREATE TABLE velvatix_EAH (
+    DTB nvarchar(10) NOT NULL,
+    APPRAISAL_NO int IDENTITY(1,1) NOT NULL,
+    EMPL_CODE nvarchar(20) NULL,
+    APPRAISAL_TYPE nvarchar(20) NULL,
+    APPRAISAL_DATE datetime NULL,
+    DUE_DATE datetime NULL,
+    PERFORMANCE_REVIEW_CYCLE nvarchar(20) NULL,
+    WLO_ID nvarchar(20) NULL,
+    YEAR_IN_POSITION nvarchar(10) NULL,
+    SUPERIOR nvarchar(20) NULL,
+    SUPERIOR_WLO_ID nvarchar(20) NULL,
+    SUPERIOR_POSITION nvarchar(50) NULL,
+    APPR_STATUS nvarchar(10) NULL,
+    USER_DATA nvarchar(max) NULL,
+    CONSTRAINT PK_velvatix_EAH PRIMARY KEY (APPRAISAL_NO)
+)</Script>.Value},
+            {"velvatix_EAD", <Script>
+CREATE TABLE velvatix_EAD (
+    DTB nvarchar(10) NOT NULL,
+    LINE_NO int IDENTITY(1,1) NOT NULL,
+    APPRAISAL_NO int NULL,
+    CODE nvarchar(20) NULL,
+    DESCRIPTN nvarchar(250) NULL,
+    DESCRIPTN1 nvarchar(250) NULL,
+    RATING nvarchar(20) NULL,
+    SUPERVISOR_RATING nvarchar(20) NULL,
+    ACTION_BY nvarchar(50) NULL,
+    APR_DATE1 datetime NULL,
+    APR_DATE2 datetime NULL,
+    APR_DATE3 datetime NULL,
+    APR_DATE4 datetime NULL,
+    APR_DATE5 datetime NULL,
+    APR_RESULT1 nvarchar(50) NULL,
+    APR_RESULT2 nvarchar(50) NULL,
+    APR_RESULT3 nvarchar(50) NULL,
+    APR_RESULT4 nvarchar(50) NULL,
+    APR_RESULT5 nvarchar(50) NULL,
+    APR_COMMENT1 nvarchar(max) NULL,
+    APR_COMMENT2 nvarchar(max) NULL,
+    APR_COMMENT3 nvarchar(max) NULL,
+    APR_COMMENT4 nvarchar(max) NULL,
+    APR_COMMENT5 nvarchar(max) NULL,
+    NOTES nvarchar(max) NULL,
+    UPDATED datetime NULL,
+    UPDATED_BY nvarchar(50) NULL,
+    STATUS nvarchar(10) NULL,
+    CONSTRAINT PK_velvatix_EAD PRIMARY KEY (LINE_NO)
+)</Script>.Value},
+            {"velvatix_ADH", <Script>
+CREATE TABLE velvatix_ADH (
+    DTB nvarchar(10) NOT NULL,
+    ADV_NO nvarchar(20) NOT NULL,
+    ADV_DATE datetime NULL,
+    EMPL_CODE nvarchar(20) NULL,
+    PERIOD int NULL,
+    PURPOSE nvarchar(250) NULL,
+    RECEIVED_BY nvarchar(50) NULL,
+    SUBMIT_BY nvarchar(50) NULL,
+    SUBMIT_DATE datetime NULL,
+    VERIFIED_BY nvarchar(50) NULL,
+    VERIFIED_DATE datetime NULL,
+    APPROVED_BY nvarchar(50) NULL,
+    APPROVED_DATE datetime NULL,
+    VALUE1 decimal(19,4) NULL,
+    VALUE2 decimal(19,4) NULL,
+    VALUE3 decimal(19,4) NULL,
+    VALUE4 decimal(19,4) NULL,
+    VALUE5 decimal(19,4) NULL,
+    EXT_DESC1 nvarchar(100) NULL,
+    EXT_DESC2 nvarchar(100) NULL,
+    EXT_DESC3 nvarchar(100) NULL,
+    CONSTRAINT PK_velvatix_ADH PRIMARY KEY (DTB, ADV_NO)
+)</Script>.Value},
+            {"velvatix_ADE", <Script>
+CREATE TABLE velvatix_ADE (
+    DTB nvarchar(10) NOT NULL,
+    LINE_NO int IDENTITY(1,1) NOT NULL,
+    ADV_NO nvarchar(20) NULL,
+    EXP_DATE datetime NULL,
+    EXP_DOC nvarchar(30) NULL,
+    PURPOSE_OF_EXP nvarchar(250) NULL,
+    TXN_AMOUNT decimal(19,4) NULL,
+    CONV_CODE nvarchar(10) NULL,
+    CONV_RATE decimal(19,4) NULL,
+    AMOUNT decimal(19,4) NULL,
+    MEMO_AMT decimal(19,4) NULL,
+    BUDGET_CODE nvarchar(20) NULL,
+    DR_ACCNT nvarchar(20) NULL,
+    CR_ACCNT nvarchar(20) NULL,
+    NC_AD0 nvarchar(15) NULL,
+    NC_AD1 nvarchar(15) NULL,
+    NC_AD2 nvarchar(15) NULL,
+    NC_AD3 nvarchar(15) NULL,
+    NC_AD4 nvarchar(15) NULL,
+    NC_AD5 nvarchar(15) NULL,
+    NC_AD6 nvarchar(15) NULL,
+    NC_AD7 nvarchar(15) NULL,
+    NC_AD8 nvarchar(15) NULL,
+    NC_AD9 nvarchar(15) NULL,
+    NOTES nvarchar(max) NULL,
+    CONSTRAINT PK_velvatix_ADE PRIMARY KEY (LINE_NO)
+)</Script>.Value},
+            {"velvatix_TSH", <Script>
+CREATE TABLE velvatix_TSH (
+    DTB nvarchar(10) NOT NULL,
+    LINE_NO int IDENTITY(1,1) NOT NULL,
+    EMPL_CODE nvarchar(20) NULL,
+    TIMESHEET_NO nvarchar(30) NULL,
+    TIMESHEET_DATE datetime NULL,
+    PERIOD int NULL,
+    DESCRIPTN nvarchar(250) NULL,
+    QTY decimal(19,4) NULL,
+    UNIT nvarchar(10) NULL,
+    TS0 nvarchar(15) NULL,
+    TS1 nvarchar(15) NULL,
+    TS2 nvarchar(15) NULL,
+    TS3 nvarchar(15) NULL,
+    TS4 nvarchar(15) NULL,
+    TS5 nvarchar(15) NULL,
+    TS6 nvarchar(15) NULL,
+    TS7 nvarchar(15) NULL,
+    TS8 nvarchar(15) NULL,
+    TS9 nvarchar(15) NULL,
+    VALUE1 decimal(19,4) NULL,
+    VALUE2 decimal(19,4) NULL,
+    VALUE3 decimal(19,4) NULL,
+    VALUE4 decimal(19,4) NULL,
+    VALUE5 decimal(19,4) NULL,
+    TS_STATUS nvarchar(20) NULL,
+    APPR_BY nvarchar(50) NULL,
+    APPR_DATE datetime NULL,
+    APPR_NOTES nvarchar(max) NULL,
+    LOCKED nvarchar(1) NULL,
+    CONSTRAINT PK_velvatix_TSH PRIMARY KEY (LINE_NO)
+)</Script>.Value},
+            {"velvatix_EPR", <Script>
+CREATE TABLE velvatix_EPR (
+    DTB nvarchar(10) NOT NULL,
+    JRNAL_NO int NOT NULL,
+    JRNAL_LINE int NOT NULL,
+    EMPL_CODE nvarchar(20) NULL,
+    TREFERENCE nvarchar(30) NULL,
+    PERIOD int NULL,
+    TRANS_DATE datetime NULL,
+    DESCRIPTN nvarchar(250) NULL,
+    BASE_SALARY decimal(19,4) NULL,
+    VALUE01 decimal(19,4) NULL,
+    VALUE02 decimal(19,4) NULL,
+    VALUE03 decimal(19,4) NULL,
+    VALUE04 decimal(19,4) NULL,
+    VALUE05 decimal(19,4) NULL,
+    VALUE06 decimal(19,4) NULL,
+    VALUE07 decimal(19,4) NULL,
+    VALUE08 decimal(19,4) NULL,
+    VALUE09 decimal(19,4) NULL,
+    VALUE10 decimal(19,4) NULL,
+    VALUE11 decimal(19,4) NULL,
+    VALUE12 decimal(19,4) NULL,
+    VALUE13 decimal(19,4) NULL,
+    VALUE14 decimal(19,4) NULL,
+    VALUE15 decimal(19,4) NULL,
+    VALUE16 decimal(19,4) NULL,
+    VALUE17 decimal(19,4) NULL,
+    VALUE18 decimal(19,4) NULL,
+    VALUE19 decimal(19,4) NULL,
+    VALUE20 decimal(19,4) NULL,
+    VALUE21 decimal(19,4) NULL,
+    VALUE22 decimal(19,4) NULL,
+    VALUE23 decimal(19,4) NULL,
+    VALUE24 decimal(19,4) NULL,
+    VALUE25 decimal(19,4) NULL,
+    VALUE26 decimal(19,4) NULL,
+    VALUE27 decimal(19,4) NULL,
+    VALUE28 decimal(19,4) NULL,
+    VALUE29 decimal(19,4) NULL,
+    VALUE30 decimal(19,4) NULL,
+    CONV_CODE nvarchar(10) NULL,
+    ANAL_Y0 nvarchar(15) NULL,
+    ANAL_Y1 nvarchar(15) NULL,
+    ANAL_Y2 nvarchar(15) NULL,
+    ANAL_Y3 nvarchar(15) NULL,
+    ANAL_Y4 nvarchar(15) NULL,
+    ANAL_Y5 nvarchar(15) NULL,
+    ANAL_Y6 nvarchar(15) NULL,
+    ANAL_Y7 nvarchar(15) NULL,
+    ANAL_Y8 nvarchar(15) NULL,
+    ANAL_Y9 nvarchar(15) NULL,
+    EXT_DATE1 datetime NULL,
+    EXT_DATE2 datetime NULL,
+    EXT_DATE3 datetime NULL,
+    EXT_DATE4 datetime NULL,
+    EXT_DATE5 datetime NULL,
+    EXT_DESC1 nvarchar(100) NULL,
+    EXT_DESC2 nvarchar(100) NULL,
+    EXT_DESC3 nvarchar(100) NULL,
+    EXT_DESC4 nvarchar(100) NULL,
+    EXT_DESC5 nvarchar(100) NULL,
+    APPROVED_BY nvarchar(50) NULL,
+    APPROVED_DATE datetime NULL,
+    APPROVAL_NOTES nvarchar(max) NULL,
+    POSTED_BY nvarchar(50) NULL,
+    POSTED_DATE datetime NULL,
+    POSTING_NOTES nvarchar(max) NULL,
+    CONSTRAINT PK_velvatix_EPR PRIMARY KEY (DTB, JRNAL_NO, JRNAL_LINE)
 )</Script>.Value}
         }
 
@@ -1047,6 +1317,240 @@ BEGIN
     VALUES (@DTB, @EPH_CODE, @EPH_SUB, @DESCRIPTN, @EVENT_TYPE, @TARGET_OBJ, @AUTO_KEY, @EDIT_MODE, @DAG, @SUSPEND)
     SET @EPH_ID = @@IDENTITY
 END
+</Script>.Value},
+            {"velvatix_TPH_InsertUpdate", <Script>
+CREATE PROCEDURE velvatix_TPH_InsertUpdate
+    @DTB nvarchar(10), @PRESET_CODE nvarchar(20), @DESCRIPTN nvarchar(100), @EMPL_CODE nvarchar(20),
+    @WLO nvarchar(20), @DAG nvarchar(20), @SUSPEND nvarchar(1)
+AS
+IF EXISTS (SELECT * FROM velvatix_TPH WHERE DTB = @DTB AND PRESET_CODE = @PRESET_CODE)
+    UPDATE velvatix_TPH SET
+        DESCRIPTN = @DESCRIPTN, EMPL_CODE = @EMPL_CODE, WLO = @WLO, DAG = @DAG, SUSPEND = @SUSPEND
+    WHERE DTB = @DTB AND PRESET_CODE = @PRESET_CODE
+ELSE
+    INSERT INTO velvatix_TPH (DTB, PRESET_CODE, DESCRIPTN, EMPL_CODE, WLO, DAG, SUSPEND)
+    VALUES (@DTB, @PRESET_CODE, @DESCRIPTN, @EMPL_CODE, @WLO, @DAG, @SUSPEND)
+</Script>.Value},
+            {"velvatix_TPD_InsertUpdate", <Script>
+CREATE PROCEDURE velvatix_TPD_InsertUpdate
+    @DTB nvarchar(10), @PRESET_CODE nvarchar(20), @LINE_NO int, @DESCRIPTN nvarchar(250), @TS0 nvarchar(15),
+    @TS1 nvarchar(15), @TS2 nvarchar(15), @TS3 nvarchar(15), @TS4 nvarchar(15), @TS5 nvarchar(15),
+    @TS6 nvarchar(15), @TS7 nvarchar(15), @TS8 nvarchar(15), @TS9 nvarchar(15), @UNIT nvarchar(10)
+AS
+IF EXISTS (SELECT * FROM velvatix_TPD WHERE DTB = @DTB AND PRESET_CODE = @PRESET_CODE AND LINE_NO = @LINE_NO)
+    UPDATE velvatix_TPD SET
+        DESCRIPTN = @DESCRIPTN, TS0 = @TS0, TS1 = @TS1, TS2 = @TS2, TS3 = @TS3, TS4 = @TS4, TS5 = @TS5,
+        TS6 = @TS6, TS7 = @TS7, TS8 = @TS8, TS9 = @TS9, UNIT = @UNIT
+    WHERE DTB = @DTB AND PRESET_CODE = @PRESET_CODE AND LINE_NO = @LINE_NO
+ELSE
+    INSERT INTO velvatix_TPD (DTB, PRESET_CODE, LINE_NO, DESCRIPTN, TS0, TS1, TS2, TS3, TS4, TS5, TS6, TS7, TS8, TS9, UNIT)
+    VALUES (@DTB, @PRESET_CODE, @LINE_NO, @DESCRIPTN, @TS0, @TS1, @TS2, @TS3, @TS4, @TS5, @TS6, @TS7, @TS8, @TS9, @UNIT)
+</Script>.Value},
+            {"velvatix_ALW_InsertUpdate", <Script>
+CREATE PROCEDURE velvatix_ALW_InsertUpdate
+    @DTB nvarchar(10), @CTR_NO nvarchar(20), @ALLOWANCE_CODE nvarchar(20), @DESCRIPTN nvarchar(100),
+    @LOOKUP nvarchar(50), @APPLY_DATE datetime, @SUBMIT_DATE datetime, @EXPIRY_DATE datetime,
+    @ALW_VALUE1 decimal(19,4), @ALW_VALUE2 decimal(19,4), @ALW_VALUE3 decimal(19,4),
+    @ALW_VALUE4 decimal(19,4), @ALW_VALUE5 decimal(19,4), @SUSPEND nvarchar(1)
+AS
+IF EXISTS (SELECT * FROM velvatix_ALW WHERE DTB = @DTB AND CTR_NO = @CTR_NO AND ALLOWANCE_CODE = @ALLOWANCE_CODE)
+    UPDATE velvatix_ALW SET
+        DESCRIPTN = @DESCRIPTN, LOOKUP = @LOOKUP, APPLY_DATE = @APPLY_DATE, SUBMIT_DATE = @SUBMIT_DATE,
+        EXPIRY_DATE = @EXPIRY_DATE, ALW_VALUE1 = @ALW_VALUE1, ALW_VALUE2 = @ALW_VALUE2,
+        ALW_VALUE3 = @ALW_VALUE3, ALW_VALUE4 = @ALW_VALUE4, ALW_VALUE5 = @ALW_VALUE5, SUSPEND = @SUSPEND
+    WHERE DTB = @DTB AND CTR_NO = @CTR_NO AND ALLOWANCE_CODE = @ALLOWANCE_CODE
+ELSE
+    INSERT INTO velvatix_ALW (DTB, CTR_NO, ALLOWANCE_CODE, DESCRIPTN, LOOKUP, APPLY_DATE, SUBMIT_DATE, EXPIRY_DATE, ALW_VALUE1, ALW_VALUE2, ALW_VALUE3, ALW_VALUE4, ALW_VALUE5, SUSPEND)
+    VALUES (@DTB, @CTR_NO, @ALLOWANCE_CODE, @DESCRIPTN, @LOOKUP, @APPLY_DATE, @SUBMIT_DATE, @EXPIRY_DATE, @ALW_VALUE1, @ALW_VALUE2, @ALW_VALUE3, @ALW_VALUE4, @ALW_VALUE5, @SUSPEND)
+</Script>.Value},
+            {"velvatix_EAW_InsertUpdate", <Script>
+CREATE PROCEDURE velvatix_EAW_InsertUpdate
+    @DTB nvarchar(10), @LINE_ID int OUTPUT, @EMPL_CODE nvarchar(20), @WLO_ID nvarchar(20),
+    @DESCRIPTN nvarchar(250), @MVMNT_DATE datetime, @EFFECTIVE_DATE datetime, @EXPIRY_DATE datetime,
+    @REFERENCE nvarchar(50), @CONCURRENT nvarchar(1), @SUSPEND nvarchar(1)
+AS
+IF EXISTS (SELECT * FROM velvatix_EAW WHERE LINE_ID = @LINE_ID)
+    UPDATE velvatix_EAW SET
+        EMPL_CODE = @EMPL_CODE, WLO_ID = @WLO_ID, DESCRIPTN = @DESCRIPTN, MVMNT_DATE = @MVMNT_DATE,
+        EFFECTIVE_DATE = @EFFECTIVE_DATE, EXPIRY_DATE = @EXPIRY_DATE, REFERENCE = @REFERENCE,
+        CONCURRENT = @CONCURRENT, SUSPEND = @SUSPEND
+    WHERE LINE_ID = @LINE_ID
+ELSE
+BEGIN
+    INSERT INTO velvatix_EAW (DTB, EMPL_CODE, WLO_ID, DESCRIPTN, MVMNT_DATE, EFFECTIVE_DATE, EXPIRY_DATE, REFERENCE, CONCURRENT, SUSPEND)
+    VALUES (@DTB, @EMPL_CODE, @WLO_ID, @DESCRIPTN, @MVMNT_DATE, @EFFECTIVE_DATE, @EXPIRY_DATE, @REFERENCE, @CONCURRENT, @SUSPEND)
+    SET @LINE_ID = @@IDENTITY
+END
+</Script>.Value},
+            {"velvatix_EAH_InsertUpdate", <Script>
+CREATE PROCEDURE velvatix_EAH_InsertUpdate
+    @DTB nvarchar(10), @APPRAISAL_NO int OUTPUT, @EMPL_CODE nvarchar(20), @APPRAISAL_TYPE nvarchar(20),
+    @APPRAISAL_DATE datetime, @DUE_DATE datetime, @PERFORMANCE_REVIEW_CYCLE nvarchar(20),
+    @WLO_ID nvarchar(20), @YEAR_IN_POSITION nvarchar(10), @SUPERIOR nvarchar(20),
+    @SUPERIOR_WLO_ID nvarchar(20), @SUPERIOR_POSITION nvarchar(50), @APPR_STATUS nvarchar(10),
+    @USER_DATA nvarchar(max)
+AS
+IF EXISTS (SELECT * FROM velvatix_EAH WHERE APPRAISAL_NO = @APPRAISAL_NO)
+    UPDATE velvatix_EAH SET
+        EMPL_CODE = @EMPL_CODE, APPRAISAL_TYPE = @APPRAISAL_TYPE, APPRAISAL_DATE = @APPRAISAL_DATE,
+        DUE_DATE = @DUE_DATE, PERFORMANCE_REVIEW_CYCLE = @PERFORMANCE_REVIEW_CYCLE, WLO_ID = @WLO_ID,
+        YEAR_IN_POSITION = @YEAR_IN_POSITION, SUPERIOR = @SUPERIOR, SUPERIOR_WLO_ID = @SUPERIOR_WLO_ID,
+        SUPERIOR_POSITION = @SUPERIOR_POSITION, APPR_STATUS = @APPR_STATUS, USER_DATA = @USER_DATA
+    WHERE APPRAISAL_NO = @APPRAISAL_NO
+ELSE
+BEGIN
+    INSERT INTO velvatix_EAH (DTB, EMPL_CODE, APPRAISAL_TYPE, APPRAISAL_DATE, DUE_DATE, PERFORMANCE_REVIEW_CYCLE, WLO_ID, YEAR_IN_POSITION, SUPERIOR, SUPERIOR_WLO_ID, SUPERIOR_POSITION, APPR_STATUS, USER_DATA)
+    VALUES (@DTB, @EMPL_CODE, @APPRAISAL_TYPE, @APPRAISAL_DATE, @DUE_DATE, @PERFORMANCE_REVIEW_CYCLE, @WLO_ID, @YEAR_IN_POSITION, @SUPERIOR, @SUPERIOR_WLO_ID, @SUPERIOR_POSITION, @APPR_STATUS, @USER_DATA)
+    SET @APPRAISAL_NO = @@IDENTITY
+END
+</Script>.Value},
+            {"velvatix_EAD_InsertUpdate", <Script>
+CREATE PROCEDURE velvatix_EAD_InsertUpdate
+    @DTB nvarchar(10), @LINE_NO int OUTPUT, @APPRAISAL_NO int, @CODE nvarchar(20), @DESCRIPTN nvarchar(250),
+    @DESCRIPTN1 nvarchar(250), @RATING nvarchar(20), @SUPERVISOR_RATING nvarchar(20),
+    @ACTION_BY nvarchar(50), @APR_DATE1 datetime, @APR_DATE2 datetime, @APR_DATE3 datetime,
+    @APR_DATE4 datetime, @APR_DATE5 datetime, @APR_RESULT1 nvarchar(50), @APR_RESULT2 nvarchar(50),
+    @APR_RESULT3 nvarchar(50), @APR_RESULT4 nvarchar(50), @APR_RESULT5 nvarchar(50),
+    @APR_COMMENT1 nvarchar(max), @APR_COMMENT2 nvarchar(max), @APR_COMMENT3 nvarchar(max),
+    @APR_COMMENT4 nvarchar(max), @APR_COMMENT5 nvarchar(max), @NOTES nvarchar(max), @UPDATED datetime,
+    @UPDATED_BY nvarchar(50), @STATUS nvarchar(10)
+AS
+IF EXISTS (SELECT * FROM velvatix_EAD WHERE LINE_NO = @LINE_NO)
+    UPDATE velvatix_EAD SET
+        APPRAISAL_NO = @APPRAISAL_NO, CODE = @CODE, DESCRIPTN = @DESCRIPTN, DESCRIPTN1 = @DESCRIPTN1,
+        RATING = @RATING, SUPERVISOR_RATING = @SUPERVISOR_RATING, ACTION_BY = @ACTION_BY,
+        APR_DATE1 = @APR_DATE1, APR_DATE2 = @APR_DATE2, APR_DATE3 = @APR_DATE3, APR_DATE4 = @APR_DATE4,
+        APR_DATE5 = @APR_DATE5, APR_RESULT1 = @APR_RESULT1, APR_RESULT2 = @APR_RESULT2,
+        APR_RESULT3 = @APR_RESULT3, APR_RESULT4 = @APR_RESULT4, APR_RESULT5 = @APR_RESULT5,
+        APR_COMMENT1 = @APR_COMMENT1, APR_COMMENT2 = @APR_COMMENT2, APR_COMMENT3 = @APR_COMMENT3,
+        APR_COMMENT4 = @APR_COMMENT4, APR_COMMENT5 = @APR_COMMENT5, NOTES = @NOTES, UPDATED = @UPDATED,
+        UPDATED_BY = @UPDATED_BY, STATUS = @STATUS
+    WHERE LINE_NO = @LINE_NO
+ELSE
+BEGIN
+    INSERT INTO velvatix_EAD (DTB, APPRAISAL_NO, CODE, DESCRIPTN, DESCRIPTN1, RATING, SUPERVISOR_RATING, ACTION_BY, APR_DATE1, APR_DATE2, APR_DATE3, APR_DATE4, APR_DATE5, APR_RESULT1, APR_RESULT2, APR_RESULT3, APR_RESULT4, APR_RESULT5, APR_COMMENT1, APR_COMMENT2, APR_COMMENT3, APR_COMMENT4, APR_COMMENT5, NOTES, UPDATED, UPDATED_BY, STATUS)
+    VALUES (@DTB, @APPRAISAL_NO, @CODE, @DESCRIPTN, @DESCRIPTN1, @RATING, @SUPERVISOR_RATING, @ACTION_BY, @APR_DATE1, @APR_DATE2, @APR_DATE3, @APR_DATE4, @APR_DATE5, @APR_RESULT1, @APR_RESULT2, @APR_RESULT3, @APR_RESULT4, @APR_RESULT5, @APR_COMMENT1, @APR_COMMENT2, @APR_COMMENT3, @APR_COMMENT4, @APR_COMMENT5, @NOTES, @UPDATED, @UPDATED_BY, @STATUS)
+    SET @LINE_NO = @@IDENTITY
+END
+</Script>.Value},
+            {"velvatix_ADH_InsertUpdate", <Script>
+CREATE PROCEDURE velvatix_ADH_InsertUpdate
+    @DTB nvarchar(10), @ADV_NO nvarchar(20), @ADV_DATE datetime, @EMPL_CODE nvarchar(20), @PERIOD int,
+    @PURPOSE nvarchar(250), @RECEIVED_BY nvarchar(50), @SUBMIT_BY nvarchar(50), @SUBMIT_DATE datetime,
+    @VERIFIED_BY nvarchar(50), @VERIFIED_DATE datetime, @APPROVED_BY nvarchar(50), @APPROVED_DATE datetime,
+    @VALUE1 decimal(19,4), @VALUE2 decimal(19,4), @VALUE3 decimal(19,4), @VALUE4 decimal(19,4),
+    @VALUE5 decimal(19,4), @EXT_DESC1 nvarchar(100), @EXT_DESC2 nvarchar(100), @EXT_DESC3 nvarchar(100)
+AS
+IF EXISTS (SELECT * FROM velvatix_ADH WHERE DTB = @DTB AND ADV_NO = @ADV_NO)
+    UPDATE velvatix_ADH SET
+        ADV_DATE = @ADV_DATE, EMPL_CODE = @EMPL_CODE, PERIOD = @PERIOD, PURPOSE = @PURPOSE,
+        RECEIVED_BY = @RECEIVED_BY, SUBMIT_BY = @SUBMIT_BY, SUBMIT_DATE = @SUBMIT_DATE,
+        VERIFIED_BY = @VERIFIED_BY, VERIFIED_DATE = @VERIFIED_DATE, APPROVED_BY = @APPROVED_BY,
+        APPROVED_DATE = @APPROVED_DATE, VALUE1 = @VALUE1, VALUE2 = @VALUE2, VALUE3 = @VALUE3,
+        VALUE4 = @VALUE4, VALUE5 = @VALUE5, EXT_DESC1 = @EXT_DESC1, EXT_DESC2 = @EXT_DESC2,
+        EXT_DESC3 = @EXT_DESC3
+    WHERE DTB = @DTB AND ADV_NO = @ADV_NO
+ELSE
+    INSERT INTO velvatix_ADH (DTB, ADV_NO, ADV_DATE, EMPL_CODE, PERIOD, PURPOSE, RECEIVED_BY, SUBMIT_BY, SUBMIT_DATE, VERIFIED_BY, VERIFIED_DATE, APPROVED_BY, APPROVED_DATE, VALUE1, VALUE2, VALUE3, VALUE4, VALUE5, EXT_DESC1, EXT_DESC2, EXT_DESC3)
+    VALUES (@DTB, @ADV_NO, @ADV_DATE, @EMPL_CODE, @PERIOD, @PURPOSE, @RECEIVED_BY, @SUBMIT_BY, @SUBMIT_DATE, @VERIFIED_BY, @VERIFIED_DATE, @APPROVED_BY, @APPROVED_DATE, @VALUE1, @VALUE2, @VALUE3, @VALUE4, @VALUE5, @EXT_DESC1, @EXT_DESC2, @EXT_DESC3)
+</Script>.Value},
+            {"velvatix_ADE_InsertUpdate", <Script>
+CREATE PROCEDURE velvatix_ADE_InsertUpdate
+    @DTB nvarchar(10), @LINE_NO int OUTPUT, @ADV_NO nvarchar(20), @EXP_DATE datetime, @EXP_DOC nvarchar(30),
+    @PURPOSE_OF_EXP nvarchar(250), @TXN_AMOUNT decimal(19,4), @CONV_CODE nvarchar(10),
+    @CONV_RATE decimal(19,4), @AMOUNT decimal(19,4), @MEMO_AMT decimal(19,4), @BUDGET_CODE nvarchar(20),
+    @DR_ACCNT nvarchar(20), @CR_ACCNT nvarchar(20), @NC_AD0 nvarchar(15), @NC_AD1 nvarchar(15),
+    @NC_AD2 nvarchar(15), @NC_AD3 nvarchar(15), @NC_AD4 nvarchar(15), @NC_AD5 nvarchar(15),
+    @NC_AD6 nvarchar(15), @NC_AD7 nvarchar(15), @NC_AD8 nvarchar(15), @NC_AD9 nvarchar(15),
+    @NOTES nvarchar(max)
+AS
+IF EXISTS (SELECT * FROM velvatix_ADE WHERE LINE_NO = @LINE_NO)
+    UPDATE velvatix_ADE SET
+        ADV_NO = @ADV_NO, EXP_DATE = @EXP_DATE, EXP_DOC = @EXP_DOC, PURPOSE_OF_EXP = @PURPOSE_OF_EXP,
+        TXN_AMOUNT = @TXN_AMOUNT, CONV_CODE = @CONV_CODE, CONV_RATE = @CONV_RATE, AMOUNT = @AMOUNT,
+        MEMO_AMT = @MEMO_AMT, BUDGET_CODE = @BUDGET_CODE, DR_ACCNT = @DR_ACCNT, CR_ACCNT = @CR_ACCNT,
+        NC_AD0 = @NC_AD0, NC_AD1 = @NC_AD1, NC_AD2 = @NC_AD2, NC_AD3 = @NC_AD3, NC_AD4 = @NC_AD4,
+        NC_AD5 = @NC_AD5, NC_AD6 = @NC_AD6, NC_AD7 = @NC_AD7, NC_AD8 = @NC_AD8, NC_AD9 = @NC_AD9,
+        NOTES = @NOTES
+    WHERE LINE_NO = @LINE_NO
+ELSE
+BEGIN
+    INSERT INTO velvatix_ADE (DTB, ADV_NO, EXP_DATE, EXP_DOC, PURPOSE_OF_EXP, TXN_AMOUNT, CONV_CODE, CONV_RATE, AMOUNT, MEMO_AMT, BUDGET_CODE, DR_ACCNT, CR_ACCNT, NC_AD0, NC_AD1, NC_AD2, NC_AD3, NC_AD4, NC_AD5, NC_AD6, NC_AD7, NC_AD8, NC_AD9, NOTES)
+    VALUES (@DTB, @ADV_NO, @EXP_DATE, @EXP_DOC, @PURPOSE_OF_EXP, @TXN_AMOUNT, @CONV_CODE, @CONV_RATE, @AMOUNT, @MEMO_AMT, @BUDGET_CODE, @DR_ACCNT, @CR_ACCNT, @NC_AD0, @NC_AD1, @NC_AD2, @NC_AD3, @NC_AD4, @NC_AD5, @NC_AD6, @NC_AD7, @NC_AD8, @NC_AD9, @NOTES)
+    SET @LINE_NO = @@IDENTITY
+END
+</Script>.Value},
+            {"velvatix_TSH_InsertUpdate", <Script>
+CREATE PROCEDURE velvatix_TSH_InsertUpdate
+    @DTB nvarchar(10), @LINE_NO int OUTPUT, @EMPL_CODE nvarchar(20), @TIMESHEET_NO nvarchar(30),
+    @TIMESHEET_DATE datetime, @PERIOD int, @DESCRIPTN nvarchar(250), @QTY decimal(19,4), @UNIT nvarchar(10),
+    @TS0 nvarchar(15), @TS1 nvarchar(15), @TS2 nvarchar(15), @TS3 nvarchar(15), @TS4 nvarchar(15),
+    @TS5 nvarchar(15), @TS6 nvarchar(15), @TS7 nvarchar(15), @TS8 nvarchar(15), @TS9 nvarchar(15),
+    @VALUE1 decimal(19,4), @VALUE2 decimal(19,4), @VALUE3 decimal(19,4), @VALUE4 decimal(19,4),
+    @VALUE5 decimal(19,4), @TS_STATUS nvarchar(20), @APPR_BY nvarchar(50), @APPR_DATE datetime,
+    @APPR_NOTES nvarchar(max), @LOCKED nvarchar(1)
+AS
+IF EXISTS (SELECT * FROM velvatix_TSH WHERE LINE_NO = @LINE_NO)
+    UPDATE velvatix_TSH SET
+        EMPL_CODE = @EMPL_CODE, TIMESHEET_NO = @TIMESHEET_NO, TIMESHEET_DATE = @TIMESHEET_DATE,
+        PERIOD = @PERIOD, DESCRIPTN = @DESCRIPTN, QTY = @QTY, UNIT = @UNIT, TS0 = @TS0, TS1 = @TS1,
+        TS2 = @TS2, TS3 = @TS3, TS4 = @TS4, TS5 = @TS5, TS6 = @TS6, TS7 = @TS7, TS8 = @TS8, TS9 = @TS9,
+        VALUE1 = @VALUE1, VALUE2 = @VALUE2, VALUE3 = @VALUE3, VALUE4 = @VALUE4, VALUE5 = @VALUE5,
+        TS_STATUS = @TS_STATUS, APPR_BY = @APPR_BY, APPR_DATE = @APPR_DATE, APPR_NOTES = @APPR_NOTES,
+        LOCKED = @LOCKED
+    WHERE LINE_NO = @LINE_NO
+ELSE
+BEGIN
+    INSERT INTO velvatix_TSH (DTB, EMPL_CODE, TIMESHEET_NO, TIMESHEET_DATE, PERIOD, DESCRIPTN, QTY, UNIT, TS0, TS1, TS2, TS3, TS4, TS5, TS6, TS7, TS8, TS9, VALUE1, VALUE2, VALUE3, VALUE4, VALUE5, TS_STATUS, APPR_BY, APPR_DATE, APPR_NOTES, LOCKED)
+    VALUES (@DTB, @EMPL_CODE, @TIMESHEET_NO, @TIMESHEET_DATE, @PERIOD, @DESCRIPTN, @QTY, @UNIT, @TS0, @TS1, @TS2, @TS3, @TS4, @TS5, @TS6, @TS7, @TS8, @TS9, @VALUE1, @VALUE2, @VALUE3, @VALUE4, @VALUE5, @TS_STATUS, @APPR_BY, @APPR_DATE, @APPR_NOTES, @LOCKED)
+    SET @LINE_NO = @@IDENTITY
+END
+</Script>.Value},
+            {"velvatix_EPR_InsertUpdate", <Script>
+CREATE PROCEDURE velvatix_EPR_InsertUpdate
+    @DTB nvarchar(10), @JRNAL_NO int OUTPUT, @JRNAL_LINE int OUTPUT, @EMPL_CODE nvarchar(20), @TREFERENCE nvarchar(30),
+    @PERIOD int, @TRANS_DATE datetime, @DESCRIPTN nvarchar(250), @BASE_SALARY decimal(19,4),
+    @VALUE01 decimal(19,4), @VALUE02 decimal(19,4), @VALUE03 decimal(19,4), @VALUE04 decimal(19,4),
+    @VALUE05 decimal(19,4), @VALUE06 decimal(19,4), @VALUE07 decimal(19,4), @VALUE08 decimal(19,4),
+    @VALUE09 decimal(19,4), @VALUE10 decimal(19,4), @VALUE11 decimal(19,4), @VALUE12 decimal(19,4),
+    @VALUE13 decimal(19,4), @VALUE14 decimal(19,4), @VALUE15 decimal(19,4), @VALUE16 decimal(19,4),
+    @VALUE17 decimal(19,4), @VALUE18 decimal(19,4), @VALUE19 decimal(19,4), @VALUE20 decimal(19,4),
+    @VALUE21 decimal(19,4), @VALUE22 decimal(19,4), @VALUE23 decimal(19,4), @VALUE24 decimal(19,4),
+    @VALUE25 decimal(19,4), @VALUE26 decimal(19,4), @VALUE27 decimal(19,4), @VALUE28 decimal(19,4),
+    @VALUE29 decimal(19,4), @VALUE30 decimal(19,4), @CONV_CODE nvarchar(10), @ANAL_Y0 nvarchar(15),
+    @ANAL_Y1 nvarchar(15), @ANAL_Y2 nvarchar(15), @ANAL_Y3 nvarchar(15), @ANAL_Y4 nvarchar(15),
+    @ANAL_Y5 nvarchar(15), @ANAL_Y6 nvarchar(15), @ANAL_Y7 nvarchar(15), @ANAL_Y8 nvarchar(15),
+    @ANAL_Y9 nvarchar(15), @EXT_DATE1 datetime, @EXT_DATE2 datetime, @EXT_DATE3 datetime,
+    @EXT_DATE4 datetime, @EXT_DATE5 datetime, @EXT_DESC1 nvarchar(100), @EXT_DESC2 nvarchar(100),
+    @EXT_DESC3 nvarchar(100), @EXT_DESC4 nvarchar(100), @EXT_DESC5 nvarchar(100), @APPROVED_BY nvarchar(50),
+    @APPROVED_DATE datetime, @APPROVAL_NOTES nvarchar(max), @POSTED_BY nvarchar(50), @POSTED_DATE datetime,
+    @POSTING_NOTES nvarchar(max)
+AS
+IF @JRNAL_NO = 0
+    SET @JRNAL_NO = (SELECT COALESCE(MAX(JRNAL_NO), 0) + 1 FROM velvatix_EPR WHERE DTB = @DTB)
+IF @JRNAL_LINE = 0
+    SET @JRNAL_LINE = (SELECT COALESCE(MAX(JRNAL_LINE), 0) + 1 FROM velvatix_EPR WHERE DTB = @DTB AND JRNAL_NO = @JRNAL_NO)
+IF EXISTS (SELECT * FROM velvatix_EPR WHERE DTB = @DTB AND JRNAL_NO = @JRNAL_NO AND JRNAL_LINE = @JRNAL_LINE)
+    UPDATE velvatix_EPR SET
+        EMPL_CODE = @EMPL_CODE, TREFERENCE = @TREFERENCE, PERIOD = @PERIOD, TRANS_DATE = @TRANS_DATE,
+        DESCRIPTN = @DESCRIPTN, BASE_SALARY = @BASE_SALARY, VALUE01 = @VALUE01, VALUE02 = @VALUE02,
+        VALUE03 = @VALUE03, VALUE04 = @VALUE04, VALUE05 = @VALUE05, VALUE06 = @VALUE06, VALUE07 = @VALUE07,
+        VALUE08 = @VALUE08, VALUE09 = @VALUE09, VALUE10 = @VALUE10, VALUE11 = @VALUE11, VALUE12 = @VALUE12,
+        VALUE13 = @VALUE13, VALUE14 = @VALUE14, VALUE15 = @VALUE15, VALUE16 = @VALUE16, VALUE17 = @VALUE17,
+        VALUE18 = @VALUE18, VALUE19 = @VALUE19, VALUE20 = @VALUE20, VALUE21 = @VALUE21, VALUE22 = @VALUE22,
+        VALUE23 = @VALUE23, VALUE24 = @VALUE24, VALUE25 = @VALUE25, VALUE26 = @VALUE26, VALUE27 = @VALUE27,
+        VALUE28 = @VALUE28, VALUE29 = @VALUE29, VALUE30 = @VALUE30, CONV_CODE = @CONV_CODE,
+        ANAL_Y0 = @ANAL_Y0, ANAL_Y1 = @ANAL_Y1, ANAL_Y2 = @ANAL_Y2, ANAL_Y3 = @ANAL_Y3, ANAL_Y4 = @ANAL_Y4,
+        ANAL_Y5 = @ANAL_Y5, ANAL_Y6 = @ANAL_Y6, ANAL_Y7 = @ANAL_Y7, ANAL_Y8 = @ANAL_Y8, ANAL_Y9 = @ANAL_Y9,
+        EXT_DATE1 = @EXT_DATE1, EXT_DATE2 = @EXT_DATE2, EXT_DATE3 = @EXT_DATE3, EXT_DATE4 = @EXT_DATE4,
+        EXT_DATE5 = @EXT_DATE5, EXT_DESC1 = @EXT_DESC1, EXT_DESC2 = @EXT_DESC2, EXT_DESC3 = @EXT_DESC3,
+        EXT_DESC4 = @EXT_DESC4, EXT_DESC5 = @EXT_DESC5, APPROVED_BY = @APPROVED_BY,
+        APPROVED_DATE = @APPROVED_DATE, APPROVAL_NOTES = @APPROVAL_NOTES, POSTED_BY = @POSTED_BY,
+        POSTED_DATE = @POSTED_DATE, POSTING_NOTES = @POSTING_NOTES
+    WHERE DTB = @DTB AND JRNAL_NO = @JRNAL_NO AND JRNAL_LINE = @JRNAL_LINE
+ELSE
+    INSERT INTO velvatix_EPR (DTB, JRNAL_NO, JRNAL_LINE, EMPL_CODE, TREFERENCE, PERIOD, TRANS_DATE, DESCRIPTN, BASE_SALARY, VALUE01, VALUE02, VALUE03, VALUE04, VALUE05, VALUE06, VALUE07, VALUE08, VALUE09, VALUE10, VALUE11, VALUE12, VALUE13, VALUE14, VALUE15, VALUE16, VALUE17, VALUE18, VALUE19, VALUE20, VALUE21, VALUE22, VALUE23, VALUE24, VALUE25, VALUE26, VALUE27, VALUE28, VALUE29, VALUE30, CONV_CODE, ANAL_Y0, ANAL_Y1, ANAL_Y2, ANAL_Y3, ANAL_Y4, ANAL_Y5, ANAL_Y6, ANAL_Y7, ANAL_Y8, ANAL_Y9, EXT_DATE1, EXT_DATE2, EXT_DATE3, EXT_DATE4, EXT_DATE5, EXT_DESC1, EXT_DESC2, EXT_DESC3, EXT_DESC4, EXT_DESC5, APPROVED_BY, APPROVED_DATE, APPROVAL_NOTES, POSTED_BY, POSTED_DATE, POSTING_NOTES)
+    VALUES (@DTB, @JRNAL_NO, @JRNAL_LINE, @EMPL_CODE, @TREFERENCE, @PERIOD, @TRANS_DATE, @DESCRIPTN, @BASE_SALARY, @VALUE01, @VALUE02, @VALUE03, @VALUE04, @VALUE05, @VALUE06, @VALUE07, @VALUE08, @VALUE09, @VALUE10, @VALUE11, @VALUE12, @VALUE13, @VALUE14, @VALUE15, @VALUE16, @VALUE17, @VALUE18, @VALUE19, @VALUE20, @VALUE21, @VALUE22, @VALUE23, @VALUE24, @VALUE25, @VALUE26, @VALUE27, @VALUE28, @VALUE29, @VALUE30, @CONV_CODE, @ANAL_Y0, @ANAL_Y1, @ANAL_Y2, @ANAL_Y3, @ANAL_Y4, @ANAL_Y5, @ANAL_Y6, @ANAL_Y7, @ANAL_Y8, @ANAL_Y9, @EXT_DATE1, @EXT_DATE2, @EXT_DATE3, @EXT_DATE4, @EXT_DATE5, @EXT_DESC1, @EXT_DESC2, @EXT_DESC3, @EXT_DESC4, @EXT_DESC5, @APPROVED_BY, @APPROVED_DATE, @APPROVAL_NOTES, @POSTED_BY, @POSTED_DATE, @POSTING_NOTES)
 </Script>.Value}
         }
 

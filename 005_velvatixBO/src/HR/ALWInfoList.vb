@@ -1,0 +1,85 @@
+Imports System.Data.SqlClient
+Imports Csla
+Imports velvatix.Helper
+
+Namespace HR
+''' <summary>
+''' Read-only list of the current business entity's ALW entries. One full list is cached for the
+''' process and reloaded when the entity changes or InvalidateCache is called.
+''' </summary>
+<Serializable()> _
+Public Class ALWInfoList
+    Inherits HRInfoListBase(Of ALWInfoList, ALWInfo)
+
+    Private Shared _list As ALWInfoList
+    Private Shared _DTB As String = String.Empty
+    Private Shared _lockObj As New Object
+
+    Private Sub New()
+    End Sub
+
+    Protected Overrides ReadOnly Property BOType() As Type
+        Get
+            Return GetType(ALW)
+        End Get
+    End Property
+
+    Public Shared Function GetALWInfoList() As ALWInfoList
+        If _list Is Nothing OrElse _DTB <> Context.velvatixContext.CurrentBECode Then
+            SyncLock _lockObj
+                _DTB = Context.velvatixContext.CurrentBECode
+                _list = DataPortal.Fetch(Of ALWInfoList)(New FilterCriteria(_DTB))
+            End SyncLock
+        End If
+        Return _list
+    End Function
+
+    Public Shared Sub InvalidateCache()
+        _list = Nothing
+    End Sub
+
+    Public Shared Function GetMyReportDataset() As List(Of DataTable)
+        InvalidateCache()
+        Return GetALWInfoList().GetDataset()
+    End Function
+
+    Public Shared Function ContainsCode(ByVal ctrNo As String, ByVal allowanceCode As String, Optional ByRef retInfo As ALWInfo = Nothing) As Boolean
+        For Each info As ALWInfo In GetALWInfoList()
+            If info.CtrNo.Equals(If(ctrNo, String.Empty).Trim, StringComparison.OrdinalIgnoreCase) AndAlso _
+               info.AllowanceCode.Equals(If(allowanceCode, String.Empty).Trim, StringComparison.OrdinalIgnoreCase) Then
+                retInfo = info
+                Return True
+            End If
+        Next
+        Return False
+    End Function
+
+    <Serializable()> _
+    Private Class FilterCriteria
+        Public _DTB As String
+        Public Sub New(ByVal dtb As String)
+            _DTB = dtb
+        End Sub
+    End Class
+
+    Private Overloads Sub DataPortal_Fetch(ByVal criteria As FilterCriteria)
+        RaiseListChangedEvents = False
+        IsReadOnly = False
+        Using cn As ConnectionManager = ConnectionManager.GetManager
+            Using cm As SqlCommand = cn.Connection.CreateCommand
+                cm.CommandType = CommandType.Text
+                cm.CommandText = "SELECT * FROM velvatix_ALW WHERE DTB=@DTB ORDER BY CTR_NO, ALLOWANCE_CODE"
+                cm.Parameters.AddWithValue("@DTB", criteria._DTB)
+                Using dr As New Csla.Data.SafeDataReader(cm.ExecuteReader)
+                    While dr.Read
+                        Add(ALWInfo.GetALWInfo(dr))
+                    End While
+                End Using
+            End Using
+        End Using
+        IsReadOnly = True
+        RaiseListChangedEvents = True
+    End Sub
+
+End Class
+End Namespace
