@@ -134,6 +134,7 @@ Namespace HR
             Assert.Equal("from event", made.Notes)
             EPH.DeleteEPH("TOESN", String.Empty)
             Assert.False(EPH.Exists("TOESN:"))
+            Assert.Empty(EPDInfoList.GetEPDInfoListByEph(processor.EphId))
         End Sub
 
         <Fact>

@@ -111,6 +111,7 @@ Namespace HR
             Assert.Equal(2, report(1).Rows.Count)
             ADH.DeleteADH("A-1")
             Assert.False(ADH.Exists("A-1"))
+            Assert.Empty(ADEInfoList.GetADEInfoListByADH_No("A-1"))
         End Sub
 
         <Fact>
@@ -175,6 +176,7 @@ Namespace HR
             EAH.GetEAH(appraisal.AppraisalNo).MarkedAsUnDone()
             EAH.DeleteEAH(appraisal.AppraisalNo)
             Assert.Empty(EAHInfoList.GetEAHInfoListByEmpl("E1"))
+            Assert.Empty(EADInfoList.GetEADInfoListByAppraisalNo(appraisal.AppraisalNo))
         End Sub
 
         <Fact>
@@ -191,7 +193,7 @@ Namespace HR
             Assert.Equal(5D, found.AlwValue2)
             Assert.Throws(Of LanletecException)(Function() alw1.CloneALW("C1:MEAL"))
             ALW.DeleteALW("C1", "MEAL")
-            Assert.False(ALW.Exists("C1:MEAL"))
+            Assert.False(ALWInfoList.ContainsCode("C1", "MEAL"))
 
             Dim location = WLO.NewWLO("HQ")
             location.Descriptn = "Head office"
@@ -219,7 +221,10 @@ Namespace HR
             copy.Save()
             Assert.Equal({"WORK", "WORK"}, TPDInfoList.GetTPDInfoList.Select(Function(l) l.Ts0))
             Assert.Throws(Of LanletecException)(Function() TPD.GetTPD("P1", "1").CloneTPD("P1", "2"))
-            TPH.GetTPH("P1").Suspend = "Y"
+            Dim tph1 = TPH.GetTPH("P1")
+            tph1.Suspend = "Y"
+            tph1.Save()
+            Assert.Equal("Y", TPHInfoList.GetTPHInfo("P1").Suspend)
             TPD.DeleteTPD("P1", "2")
             Assert.False(TPD.KeyDuplicated("P1", "2"))
             TPH.DeleteTPH("P1")

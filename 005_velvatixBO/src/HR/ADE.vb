@@ -5,8 +5,8 @@ Imports velvatix.Helper
 
 Namespace HR
 ''' <summary>
-''' An expense line of an employee advance (ADH): the document, the amount in its currency and converted,
-''' and its accounts and analysis.
+''' An expense line of an employee advance (ADH): the document, the amount in its currency and
+''' converted, and its accounts and analysis.
 ''' </summary>
 <Serializable()> _
 Public Class ADE
@@ -405,7 +405,7 @@ Public Class ADE
     End Function
 
     ''' <summary>
-    ''' The line number is given by the database when the ADE is first saved.
+    ''' The number is given by the database when it is first saved.
     ''' </summary>
     Public Shared Function NewADE(ByVal lineNo As String) As ADE
         Return DataPortal.Create(Of ADE)(New Criteria(0))

@@ -3,7 +3,7 @@ Imports velvatix.Helper
 
 Namespace HR
 ''' <summary>
-''' Read-only entry of ADEInfoList: one ADE.
+''' Read-only entry of ADEInfoList: one of the advance expense lines.
 ''' </summary>
 <Serializable()> _
 Public Class ADEInfo

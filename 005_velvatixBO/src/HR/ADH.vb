@@ -564,8 +564,16 @@ Public Class ADH
                 cm.Parameters.AddWithValue("@ADV_NO", criteria._advNo)
                 cm.ExecuteNonQuery()
             End Using
+            ' The expense lines go with it.
+            Using cm As SqlCommand = cn.Connection.CreateCommand
+                cm.CommandText = "DELETE FROM velvatix_ADE WHERE DTB=@DTB AND ADV_NO=@ADV_NO"
+                cm.Parameters.AddWithValue("@DTB", _DTB)
+                cm.Parameters.AddWithValue("@ADV_NO", criteria._advNo)
+                cm.ExecuteNonQuery()
+            End Using
         End Using
         ADHInfoList.InvalidateCache()
+        ADEInfoList.InvalidateCache()
     End Sub
 
 #End Region

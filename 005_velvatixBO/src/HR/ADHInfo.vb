@@ -3,7 +3,7 @@ Imports velvatix.Helper
 
 Namespace HR
 ''' <summary>
-''' Read-only entry of ADHInfoList: one ADH.
+''' Read-only entry of ADHInfoList: one of the employee advances.
 ''' </summary>
 <Serializable()> _
 Public Class ADHInfo

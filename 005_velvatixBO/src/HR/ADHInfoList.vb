@@ -4,7 +4,7 @@ Imports velvatix.Helper
 
 Namespace HR
 ''' <summary>
-''' Read-only list of the current business entity's ADH entries. One full list is cached for the
+''' Read-only list of the current business entity's employee advances. One full list is cached for the
 ''' process and reloaded when the entity changes or InvalidateCache is called.
 ''' </summary>
 <Serializable()> _
@@ -64,13 +64,6 @@ Public Class ADHInfoList
         Dim numbers As List(Of String) = advances.Select(Function(a) a.AdvNo).ToList
         Return New List(Of DataTable) From {headers.Shred(advances, Nothing, LoadOption.OverwriteChanges), _
                                             lines.Shred(ADEInfoList.GetADEInfoList.Where(Function(l) numbers.Contains(l.AdvNo)), Nothing, LoadOption.OverwriteChanges)}
-    End Function
-
-    ''' <summary>
-    ''' The entries of one employee, in a list of their own.
-    ''' </summary>
-    Public Shared Function GetADHInfoListByEmpl(ByVal emplCode As String) As ADHInfoList
-        Return Build(From info In GetADHInfoList() Where info.EmplCode.Equals(If(emplCode, String.Empty).Trim, StringComparison.OrdinalIgnoreCase))
     End Function
 
     <Serializable()> _

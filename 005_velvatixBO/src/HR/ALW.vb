@@ -230,14 +230,6 @@ Public Class ALW
         DataPortal.Delete(New Criteria(ctrNo, allowanceCode))
     End Sub
 
-    ''' <summary>
-    ''' The id is the key as "CtrNo:AllowanceCode".
-    ''' </summary>
-    Public Shared Function Exists(ByVal id As String) As Boolean
-        Dim parts As String() = SplitId(id)
-        Return KeyDuplicated(parts(0), parts(1))
-    End Function
-
     Private Shared Function SplitId(ByVal id As String) As String()
         Dim parts As String() = If(id, String.Empty).Split(":"c)
         Return {parts(0).Trim, If(parts.Length > 1, parts(1).Trim, String.Empty)}

@@ -3,7 +3,7 @@ Imports velvatix.Helper
 
 Namespace HR
 ''' <summary>
-''' Read-only entry of ALWInfoList: one ALW.
+''' Read-only entry of ALWInfoList: one of the contract allowances.
 ''' </summary>
 <Serializable()> _
 Public Class ALWInfo

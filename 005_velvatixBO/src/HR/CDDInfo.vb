@@ -3,7 +3,7 @@ Imports velvatix.Helper
 
 Namespace HR
 ''' <summary>
-''' Read-only entry of CDDInfoList: one CDD.
+''' Read-only entry of CDDInfoList: one of the recruitment candidates.
 ''' </summary>
 <Serializable()> _
 Public Class CDDInfo

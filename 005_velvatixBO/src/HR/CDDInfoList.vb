@@ -4,8 +4,8 @@ Imports velvatix.Helper
 
 Namespace HR
 ''' <summary>
-''' Read-only list of the current business entity's CDD entries. One full list is cached for the
-''' process and reloaded when the entity changes or InvalidateCache is called.
+''' Read-only list of the current business entity's recruitment candidates. One full list is cached
+''' for the process and reloaded when the entity changes or InvalidateCache is called.
 ''' </summary>
 <Serializable()> _
 Public Class CDDInfoList

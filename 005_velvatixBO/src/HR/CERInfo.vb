@@ -3,7 +3,7 @@ Imports velvatix.Helper
 
 Namespace HR
 ''' <summary>
-''' Read-only entry of CERInfoList: one CER.
+''' Read-only entry of CERInfoList: one of the employee certificates.
 ''' </summary>
 <Serializable()> _
 Public Class CERInfo

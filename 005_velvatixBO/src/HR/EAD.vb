@@ -462,7 +462,7 @@ Public Class EAD
     End Function
 
     ''' <summary>
-    ''' The line number is given by the database when the EAD is first saved.
+    ''' The number is given by the database when it is first saved.
     ''' </summary>
     Public Shared Function NewEAD(ByVal lineNo As String) As EAD
         Return DataPortal.Create(Of EAD)(New Criteria(0))

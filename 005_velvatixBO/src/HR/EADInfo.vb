@@ -3,7 +3,7 @@ Imports velvatix.Helper
 
 Namespace HR
 ''' <summary>
-''' Read-only entry of EADInfoList: one EAD.
+''' Read-only entry of EADInfoList: one of the appraisal topics.
 ''' </summary>
 <Serializable()> _
 Public Class EADInfo

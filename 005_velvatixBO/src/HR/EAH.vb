@@ -6,8 +6,8 @@ Imports velvatix.Helper
 
 Namespace HR
 ''' <summary>
-''' An appraisal of an employee: its type (the form its topics come from), dates, superior and status; its
-''' topics are the appraisal lines (EAD).
+''' An appraisal of an employee: its type (the form its topics come from), dates, superior and
+''' status; its topics are the appraisal lines (EAD).
 ''' </summary>
 <Serializable()> _
 Public Class EAH
@@ -327,7 +327,7 @@ Public Class EAH
     End Function
 
     ''' <summary>
-    ''' The line number is given by the database when the EAH is first saved.
+    ''' The number is given by the database when it is first saved.
     ''' </summary>
     Public Shared Function NewEAH(ByVal appraisalNo As String) As EAH
         Return DataPortal.Create(Of EAH)(New Criteria(0))
@@ -460,8 +460,16 @@ Public Class EAH
                 cm.Parameters.AddWithValue("@APPRAISAL_NO", criteria._appraisalNo)
                 cm.ExecuteNonQuery()
             End Using
+            ' The topics go with it.
+            Using cm As SqlCommand = cn.Connection.CreateCommand
+                cm.CommandText = "DELETE FROM velvatix_EAD WHERE DTB=@DTB AND APPRAISAL_NO=@APPRAISAL_NO"
+                cm.Parameters.AddWithValue("@DTB", _DTB)
+                cm.Parameters.AddWithValue("@APPRAISAL_NO", criteria._appraisalNo)
+                cm.ExecuteNonQuery()
+            End Using
         End Using
         EAHInfoList.InvalidateCache()
+        EADInfoList.InvalidateCache()
     End Sub
 
 #End Region

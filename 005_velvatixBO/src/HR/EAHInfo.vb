@@ -3,7 +3,7 @@ Imports velvatix.Helper
 
 Namespace HR
 ''' <summary>
-''' Read-only entry of EAHInfoList: one EAH.
+''' Read-only entry of EAHInfoList: one of the employee appraisals.
 ''' </summary>
 <Serializable()> _
 Public Class EAHInfo

@@ -140,7 +140,7 @@ Public Class EAS
     End Function
 
     ''' <summary>
-    ''' The line number is given by the database when the EAS is first saved.
+    ''' The number is given by the database when it is first saved.
     ''' </summary>
     Public Shared Function NewEAS(ByVal lineId As String) As EAS
         Return DataPortal.Create(Of EAS)(New Criteria(0))

@@ -3,7 +3,7 @@ Imports velvatix.Helper
 
 Namespace HR
 ''' <summary>
-''' Read-only entry of EASInfoList: one EAS.
+''' Read-only entry of EASInfoList: one of the assets held by employees.
 ''' </summary>
 <Serializable()> _
 Public Class EASInfo

@@ -192,7 +192,7 @@ Public Class EAW
     End Function
 
     ''' <summary>
-    ''' The line number is given by the database when the EAW is first saved.
+    ''' The number is given by the database when it is first saved.
     ''' </summary>
     Public Shared Function NewEAW(ByVal lineId As String) As EAW
         Return DataPortal.Create(Of EAW)(New Criteria(0))

@@ -3,7 +3,7 @@ Imports velvatix.Helper
 
 Namespace HR
 ''' <summary>
-''' Read-only entry of EAWInfoList: one EAW.
+''' Read-only entry of EAWInfoList: one of the assignments to working locations.
 ''' </summary>
 <Serializable()> _
 Public Class EAWInfo

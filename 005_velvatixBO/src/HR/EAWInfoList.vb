@@ -4,8 +4,8 @@ Imports velvatix.Helper
 
 Namespace HR
 ''' <summary>
-''' Read-only list of the current business entity's EAW entries. One full list is cached for the
-''' process and reloaded when the entity changes or InvalidateCache is called.
+''' Read-only list of the current business entity's assignments to working locations. One full list
+''' is cached for the process and reloaded when the entity changes or InvalidateCache is called.
 ''' </summary>
 <Serializable()> _
 Public Class EAWInfoList
@@ -60,13 +60,6 @@ Public Class EAWInfoList
     Public Shared Function GetMyReportDataset() As List(Of DataTable)
         InvalidateCache()
         Return GetEAWInfoList().GetDataset()
-    End Function
-
-    ''' <summary>
-    ''' The entries of one employee, in a list of their own.
-    ''' </summary>
-    Public Shared Function GetEAWInfoListByEmpl(ByVal emplCode As String) As EAWInfoList
-        Return Build(From info In GetEAWInfoList() Where info.EmplCode.Equals(If(emplCode, String.Empty).Trim, StringComparison.OrdinalIgnoreCase))
     End Function
 
     ''' <summary>The assignments to one working location.</summary>

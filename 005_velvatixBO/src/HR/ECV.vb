@@ -184,7 +184,7 @@ Public Class ECV
     End Function
 
     ''' <summary>
-    ''' The line number is given by the database when the ECV is first saved.
+    ''' The number is given by the database when it is first saved.
     ''' </summary>
     Public Shared Function NewECV(ByVal pageNo As String) As ECV
         Return DataPortal.Create(Of ECV)(New Criteria(0))

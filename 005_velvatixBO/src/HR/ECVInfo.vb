@@ -3,7 +3,7 @@ Imports velvatix.Helper
 
 Namespace HR
 ''' <summary>
-''' Read-only entry of ECVInfoList: one ECV.
+''' Read-only entry of ECVInfoList: one of the employee CV pages.
 ''' </summary>
 <Serializable()> _
 Public Class ECVInfo

@@ -663,7 +663,7 @@ Public Class EEV
     End Function
 
     ''' <summary>
-    ''' The line number is given by the database when the EEV is first saved.
+    ''' The number is given by the database when it is first saved.
     ''' </summary>
     Public Shared Function NewEEV(ByVal lineNo As String) As EEV
         Return DataPortal.Create(Of EEV)(New Criteria(0))

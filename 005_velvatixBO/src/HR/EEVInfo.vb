@@ -3,7 +3,7 @@ Imports velvatix.Helper
 
 Namespace HR
 ''' <summary>
-''' Read-only entry of EEVInfoList: one EEV.
+''' Read-only entry of EEVInfoList: one of the employee events.
 ''' </summary>
 <Serializable()> _
 Public Class EEVInfo

@@ -471,7 +471,7 @@ Public Class EHR
     End Function
 
     ''' <summary>
-    ''' The line number is given by the database when the EHR is first saved.
+    ''' The number is given by the database when it is first saved.
     ''' </summary>
     Public Shared Function NewEHR(ByVal pageNo As String) As EHR
         Return DataPortal.Create(Of EHR)(New Criteria(0))

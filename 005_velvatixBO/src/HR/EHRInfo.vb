@@ -3,7 +3,7 @@ Imports velvatix.Helper
 
 Namespace HR
 ''' <summary>
-''' Read-only entry of EHRInfoList: one EHR.
+''' Read-only entry of EHRInfoList: one of the employee health record pages.
 ''' </summary>
 <Serializable()> _
 Public Class EHRInfo

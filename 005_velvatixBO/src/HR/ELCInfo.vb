@@ -3,7 +3,7 @@ Imports velvatix.Helper
 
 Namespace HR
 ''' <summary>
-''' Read-only entry of ELCInfoList: one ELC.
+''' Read-only entry of ELCInfoList: one labour contract, as its latest version.
 ''' </summary>
 <Serializable()> _
 Public Class ELCInfo

@@ -4,8 +4,9 @@ Imports velvatix.Helper
 
 Namespace HR
 ''' <summary>
-''' Read-only list of the current business entity's labour contracts, each as its latest version. One full list is cached for the
-''' process and reloaded when the entity changes or InvalidateCache is called.
+''' Read-only list of the current business entity's labour contracts, each as its latest version.
+''' One full list is cached for the process and reloaded when the entity changes or InvalidateCache
+''' is called.
 ''' </summary>
 <Serializable()> _
 Public Class ELCInfoList

@@ -5,8 +5,8 @@ Imports velvatix.Helper
 
 Namespace HR
 ''' <summary>
-''' An employee of the current business entity: personal data, addresses, the ten employee analysis codes
-''' (categories E0 to E9) and free extension fields.
+''' An employee of the current business entity: personal data, addresses, the ten employee analysis
+''' codes (categories E0 to E9) and free extension fields.
 ''' </summary>
 <Serializable()> _
 Public Class EMP

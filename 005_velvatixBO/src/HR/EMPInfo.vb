@@ -3,7 +3,7 @@ Imports velvatix.Helper
 
 Namespace HR
 ''' <summary>
-''' Read-only entry of EMPInfoList: one EMP.
+''' Read-only entry of EMPInfoList: one employee.
 ''' </summary>
 <Serializable()> _
 Public Class EMPInfo

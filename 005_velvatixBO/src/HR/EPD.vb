@@ -5,8 +5,8 @@ Imports velvatix.Helper
 
 Namespace HR
 ''' <summary>
-''' A line of an event processor (EPH): the property of the event (EEVInfo) whose value goes to a property
-''' of the processor's target object.
+''' A line of an event processor (EPH): the property of the event (EEVInfo) whose value goes to a
+''' property of the processor's target object.
 ''' </summary>
 <Serializable()> _
 Public Class EPD

@@ -3,7 +3,7 @@ Imports velvatix.Helper
 
 Namespace HR
 ''' <summary>
-''' Read-only entry of EPDInfoList: one EPD.
+''' Read-only entry of EPDInfoList: one of the event processor lines.
 ''' </summary>
 <Serializable()> _
 Public Class EPDInfo

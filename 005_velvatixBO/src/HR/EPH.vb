@@ -334,6 +334,14 @@ Public Class EPH
 
     Private Overloads Sub DataPortal_Delete(ByVal criteria As Criteria)
         Using cn As ConnectionManager = ConnectionManager.GetManager
+            ' The processor's lines go with it.
+            Using cm As SqlCommand = cn.Connection.CreateCommand
+                cm.CommandText = "DELETE FROM velvatix_EPD WHERE DTB=@DTB AND EPH_ID IN (SELECT EPH_ID FROM velvatix_EPH WHERE DTB=@DTB AND EPH_CODE=@EPH_CODE AND EPH_SUB=@EPH_SUB)"
+                cm.Parameters.AddWithValue("@DTB", _DTB)
+                cm.Parameters.AddWithValue("@EPH_CODE", criteria._ephCode)
+                cm.Parameters.AddWithValue("@EPH_SUB", criteria._ephSub)
+                cm.ExecuteNonQuery()
+            End Using
             Using cm As SqlCommand = cn.Connection.CreateCommand
                 cm.CommandType = CommandType.Text
                 cm.CommandText = "DELETE FROM velvatix_EPH WHERE DTB=@DTB AND EPH_CODE=@EPH_CODE AND EPH_SUB=@EPH_SUB"
@@ -344,6 +352,7 @@ Public Class EPH
             End Using
         End Using
         EPHInfoList.InvalidateCache()
+        EPDInfoList.InvalidateCache()
     End Sub
 
 #End Region

@@ -4,7 +4,7 @@ Imports velvatix.Helper
 
 Namespace HR
 ''' <summary>
-''' Read-only entry of EPHInfoList: one EPH.
+''' Read-only entry of EPHInfoList: one of the event processors.
 ''' </summary>
 <Serializable()> _
 Public Class EPHInfo

@@ -4,7 +4,7 @@ Imports velvatix.Helper
 
 Namespace HR
 ''' <summary>
-''' Read-only list of the current business entity's EPH entries. One full list is cached for the
+''' Read-only list of the current business entity's event processors. One full list is cached for the
 ''' process and reloaded when the entity changes or InvalidateCache is called.
 ''' </summary>
 <Serializable()> _

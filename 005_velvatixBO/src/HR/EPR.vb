@@ -5,8 +5,8 @@ Imports velvatix.Helper
 
 Namespace HR
 ''' <summary>
-''' A payroll entry: an employee's salary for a period, line JrnalLine of payroll journal JrnalNo, with up
-''' to thirty payroll values (their captions are HRLAB's EprValue01 to EprValue30).
+''' A payroll entry: an employee's salary for a period, line JrnalLine of payroll journal JrnalNo,
+''' with up to thirty payroll values (their captions are HRLAB's EprValue01 to EprValue30).
 ''' </summary>
 <Serializable()> _
 Public Class EPR
@@ -1098,12 +1098,6 @@ Public Class EPR
         _DTB = Context.velvatixContext.CurrentBECode
     End Sub
 
-    Public Shared Function BlankEPR() As EPR
-        Dim item As New EPR
-        item.ValidationRules.CheckRules()
-        Return item
-    End Function
-
     Public Shared Function NewEPR(ByVal jrnalNo As Integer, ByVal jrnalLine As Integer) As EPR
         If KeyDuplicated(jrnalNo, jrnalLine) Then
             ExceptionThower.BusinessRuleStop("{0} {1} exists already", SatResourceProxy.ResStr("EPR"), jrnalNo & ":" & jrnalLine)
@@ -1118,14 +1112,6 @@ Public Class EPR
     Public Shared Sub DeleteEPR(ByVal jrnalNo As Integer, ByVal jrnalLine As Integer)
         DataPortal.Delete(New Criteria(jrnalNo, jrnalLine))
     End Sub
-
-    ''' <summary>
-    ''' The id is the key as "JrnalNo:JrnalLine".
-    ''' </summary>
-    Public Shared Function Exists(ByVal id As String) As Boolean
-        Dim parts As String() = SplitId(id)
-        Return KeyDuplicated(parts(0), parts(1))
-    End Function
 
     Private Shared Function SplitId(ByVal id As String) As String()
         Dim parts As String() = If(id, String.Empty).Split(":"c)

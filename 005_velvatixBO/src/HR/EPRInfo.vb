@@ -3,7 +3,7 @@ Imports velvatix.Helper
 
 Namespace HR
 ''' <summary>
-''' Read-only entry of EPRInfoList: one EPR.
+''' Read-only entry of EPRInfoList: one of the payroll entries.
 ''' </summary>
 <Serializable()> _
 Public Class EPRInfo

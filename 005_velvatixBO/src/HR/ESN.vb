@@ -272,7 +272,7 @@ Public Class ESN
     End Function
 
     ''' <summary>
-    ''' The line number is given by the database when the ESN is first saved.
+    ''' The number is given by the database when it is first saved.
     ''' </summary>
     Public Shared Function NewESN(ByVal lineNo As String) As ESN
         Return DataPortal.Create(Of ESN)(New Criteria(0))

@@ -3,7 +3,7 @@ Imports velvatix.Helper
 
 Namespace HR
 ''' <summary>
-''' Read-only entry of ESNInfoList: one ESN.
+''' Read-only entry of ESNInfoList: one of the employee relatives and contacts.
 ''' </summary>
 <Serializable()> _
 Public Class ESNInfo

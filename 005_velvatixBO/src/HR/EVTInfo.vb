@@ -3,7 +3,7 @@ Imports velvatix.Helper
 
 Namespace HR
 ''' <summary>
-''' Read-only entry of EVTInfoList: one EVT.
+''' Read-only entry of EVTInfoList: one of the employee event types.
 ''' </summary>
 <Serializable()> _
 Public Class EVTInfo

@@ -403,7 +403,7 @@ Public Class HRQ
     End Function
 
     ''' <summary>
-    ''' The line number is given by the database when the HRQ is first saved.
+    ''' The number is given by the database when it is first saved.
     ''' </summary>
     Public Shared Function NewHRQ(ByVal reqId As String) As HRQ
         Return DataPortal.Create(Of HRQ)(New Criteria(0))

@@ -3,7 +3,7 @@ Imports velvatix.Helper
 
 Namespace HR
 ''' <summary>
-''' Read-only entry of HRQInfoList: one HRQ.
+''' Read-only entry of HRQInfoList: one of the recruitment requests.
 ''' </summary>
 <Serializable()> _
 Public Class HRQInfo

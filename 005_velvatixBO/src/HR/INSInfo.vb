@@ -3,7 +3,7 @@ Imports velvatix.Helper
 
 Namespace HR
 ''' <summary>
-''' Read-only entry of INSInfoList: one INS.
+''' Read-only entry of INSInfoList: one of the employee insurances.
 ''' </summary>
 <Serializable()> _
 Public Class INSInfo

@@ -396,7 +396,7 @@ Public Class ITV
     End Function
 
     ''' <summary>
-    ''' The line number is given by the database when the ITV is first saved.
+    ''' The number is given by the database when it is first saved.
     ''' </summary>
     Public Shared Function NewITV(ByVal lineNo As String) As ITV
         Return DataPortal.Create(Of ITV)(New Criteria(0))
@@ -551,8 +551,16 @@ Public Class ITV
                 cm.Parameters.AddWithValue("@LINE_NO", criteria._lineNo)
                 cm.ExecuteNonQuery()
             End Using
+            ' The rounds go with it.
+            Using cm As SqlCommand = cn.Connection.CreateCommand
+                cm.CommandText = "DELETE FROM velvatix_IVD WHERE DTB=@DTB AND ITV_NO=@ITV_NO"
+                cm.Parameters.AddWithValue("@DTB", _DTB)
+                cm.Parameters.AddWithValue("@ITV_NO", criteria._lineNo)
+                cm.ExecuteNonQuery()
+            End Using
         End Using
         ITVInfoList.InvalidateCache()
+        IVDInfoList.InvalidateCache()
     End Sub
 
 #End Region

@@ -3,7 +3,7 @@ Imports velvatix.Helper
 
 Namespace HR
 ''' <summary>
-''' Read-only entry of ITVInfoList: one ITV.
+''' Read-only entry of ITVInfoList: one of the candidate interviews.
 ''' </summary>
 <Serializable()> _
 Public Class ITVInfo

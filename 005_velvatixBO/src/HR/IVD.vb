@@ -281,7 +281,7 @@ Public Class IVD
     End Function
 
     ''' <summary>
-    ''' The line number is given by the database when the IVD is first saved.
+    ''' The number is given by the database when it is first saved.
     ''' </summary>
     Public Shared Function NewIVD(ByVal lineNo As String) As IVD
         Return DataPortal.Create(Of IVD)(New Criteria(0))

@@ -3,7 +3,7 @@ Imports velvatix.Helper
 
 Namespace HR
 ''' <summary>
-''' Read-only entry of IVDInfoList: one IVD.
+''' Read-only entry of IVDInfoList: one of the interview rounds.
 ''' </summary>
 <Serializable()> _
 Public Class IVDInfo

@@ -3,7 +3,7 @@ Imports velvatix.Helper
 
 Namespace HR
 ''' <summary>
-''' Read-only entry of TPDInfoList: one TPD.
+''' Read-only entry of TPDInfoList: one of the timesheet preset lines.
 ''' </summary>
 <Serializable()> _
 Public Class TPDInfo

@@ -261,8 +261,16 @@ Public Class TPH
                 cm.Parameters.AddWithValue("@PRESET_CODE", criteria._presetCode)
                 cm.ExecuteNonQuery()
             End Using
+            ' The lines go with it.
+            Using cm As SqlCommand = cn.Connection.CreateCommand
+                cm.CommandText = "DELETE FROM velvatix_TPD WHERE DTB=@DTB AND PRESET_CODE=@PRESET_CODE"
+                cm.Parameters.AddWithValue("@DTB", _DTB)
+                cm.Parameters.AddWithValue("@PRESET_CODE", criteria._presetCode)
+                cm.ExecuteNonQuery()
+            End Using
         End Using
         TPHInfoList.InvalidateCache()
+        TPDInfoList.InvalidateCache()
     End Sub
 
 #End Region

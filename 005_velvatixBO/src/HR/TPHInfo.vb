@@ -3,7 +3,7 @@ Imports velvatix.Helper
 
 Namespace HR
 ''' <summary>
-''' Read-only entry of TPHInfoList: one TPH.
+''' Read-only entry of TPHInfoList: one of the timesheet presets.
 ''' </summary>
 <Serializable()> _
 Public Class TPHInfo

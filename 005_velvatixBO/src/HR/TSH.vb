@@ -488,7 +488,7 @@ Public Class TSH
     End Function
 
     ''' <summary>
-    ''' The line number is given by the database when the TSH is first saved.
+    ''' The number is given by the database when it is first saved.
     ''' </summary>
     Public Shared Function NewTSH(ByVal lineNo As String) As TSH
         Return DataPortal.Create(Of TSH)(New Criteria(0))

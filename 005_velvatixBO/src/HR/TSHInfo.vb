@@ -3,7 +3,7 @@ Imports velvatix.Helper
 
 Namespace HR
 ''' <summary>
-''' Read-only entry of TSHInfoList: one TSH.
+''' Read-only entry of TSHInfoList: one of the timesheet entries.
 ''' </summary>
 <Serializable()> _
 Public Class TSHInfo

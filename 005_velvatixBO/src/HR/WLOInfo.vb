@@ -3,7 +3,7 @@ Imports velvatix.Helper
 
 Namespace HR
 ''' <summary>
-''' Read-only entry of WLOInfoList: one WLO.
+''' Read-only entry of WLOInfoList: one of the working locations.
 ''' </summary>
 <Serializable()> _
 Public Class WLOInfo
