@@ -1,3 +1,6 @@
+Imports System.IO
+Imports FlexCel.Core
+Imports FlexCel.XlsAdapter
 Imports velvatix.BO.HR
 Imports velvatix.Helper
 Imports velvatix.Tests.Helper
@@ -132,7 +135,11 @@ Namespace HR
             Dim timesheet = TSMs.GetTSMs("E1", "2024003")
             Assert.Equal(New Date(2024, 3, 1), timesheet.StartDate)
             Assert.True(timesheet.IsShowColumn(31))
+            velvatix.BO.WorkingDay.SaveWeekend(New List(Of DayOfWeek) From {DayOfWeek.Saturday, DayOfWeek.Sunday})
+            velvatix.BO.WorkingDay.SaveHolidays(New List(Of velvatix.BO.Holiday) From {New velvatix.BO.Holiday With {.Day = "8", .Month = "3"}})
             Assert.False(timesheet.IsWorkingDay(2))
+            Assert.False(timesheet.IsWorkingDay(8))
+            Assert.True(timesheet.IsWorkingDay(7))
             Dim work = timesheet.Single
             Assert.Equal("Working day", work.Descriptn)
             Assert.Equal("WD", work.D01)
@@ -211,6 +218,37 @@ Namespace HR
                 definition.TsStartDate = String.Empty
                 definition.Save()
             End Try
+        End Sub
+
+        <Fact>
+        Public Sub Workbook_imports_give_a_timesheet_an_employee_and_advances_with_their_lines()
+            Clear("velvatix_TSH", "velvatix_ADH", "velvatix_ADE")
+            Dim folder = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "Lanletec", "hr-import")
+            Directory.CreateDirectory(folder)
+            Dim xls As New XlsFile(True)
+            Dim cells = {New Object() {"E1", "WORK", 8, "A-1", 10}, New Object() {"E1", "LEAVE", 4, "A-1", 15}, New Object() {"E2", "WORK", 6, "A-2", 7}}
+            For r = 0 To 2
+                For c = 0 To 4
+                    xls.SetCellValue(1, r + 2, c + 1, cells(r)(c))
+                Next
+            Next
+            Dim column = 1
+            For Each field In {"EmplCode", "Ts0", "D01", "AdvNo", "TxnAmount"}
+                xls.SetNamedRange(New TXlsNamedRange("map_" & field, 1, 2, column, 4, column, String.Empty))
+                column += 1
+            Next
+            Dim file = Path.Combine(folder, "import.xls")
+            xls.Save(file)
+
+            Dim timesheets = TSMs.Import(file, "2024003")
+            Assert.Equal({"E1", "E2"}, timesheets.Keys.OrderBy(Function(k) k))
+            Assert.Equal(2, timesheets("E1").Count)
+            timesheets("E1").Save()
+            Assert.Equal(12D, TSHInfoList.GetTSHInfosByEmpl("E1").Sum(Function(e) e.Qty))
+
+            Dim advances = ADH.ImportFromExcelFile(file)
+            Assert.Equal({"A-1", "A-2"}, advances.Select(Function(a) a.AdvNo))
+            Assert.Equal(25D, advances(0).TxnAmount)
         End Sub
     End Class
 End Namespace

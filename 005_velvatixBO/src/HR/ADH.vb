@@ -375,6 +375,12 @@ Public Class ADH
         Return result
     End Function
 
+    ''' <summary>Advances from a workbook whose mapping names give the expense lines, each with its advance's fields.</summary>
+    Public Shared Function ImportFromExcelFile(ByVal fileName As String) As ADHList
+        Dim lines As DataTable = HRImport.ReadWorkbook(fileName)
+        Return ImportFromDataTable(HRImport.FirstRowPer(lines, "AdvNo"), lines)
+    End Function
+
     ''' <summary>Saves the advance, then the expense lines an import brought for it.</summary>
     Friend Function PostWithLines() As ADH
         Dim saved As ADH = Save()

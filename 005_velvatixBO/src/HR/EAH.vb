@@ -298,6 +298,12 @@ Public Class EAH
         Return result
     End Function
 
+    ''' <summary>Appraisals from a workbook whose mapping names give the topics, each with its appraisal's fields.</summary>
+    Public Shared Function ImportFromExcelFile(ByVal fileName As String) As EAHList
+        Dim topics As DataTable = HRImport.ReadWorkbook(fileName)
+        Return ImportFromDataTable(HRImport.FirstRowPer(topics, "AppraisalNo"), topics)
+    End Function
+
     ''' <summary>Saves the appraisal, then the topics an import brought for it, under its new number.</summary>
     Friend Function PostWithTopics() As EAH
         Dim saved As EAH = Save()

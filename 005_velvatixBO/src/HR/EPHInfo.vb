@@ -106,7 +106,7 @@ Public Class EPHInfo
     ''' </summary>
     Public Function Process(ByVal source As EEVInfo) As Object
         Dim row As DataRow = Transform(source).Rows(0)
-        Dim targetType As Type = GetType(EPHInfo).Assembly.GetType(_targetObj, False, True)
+        Dim targetType As Type = BOFactory.GetBOType(_targetObj)
         If targetType Is Nothing Then
             ExceptionThower.BusinessRuleStop(SatResourceProxy.ResStr("NOSUCHITEM"), SatResourceProxy.ResStr("TargetObj"), _targetObj)
         End If

@@ -48,6 +48,19 @@ Public Class EPRList
         Return list
     End Function
 
+    ''' <summary>New payroll entries from a workbook, a mapping name (map_Field) a property.</summary>
+    Public Shared Function ImportFromExcelFile(ByVal fileName As String) As EPRList
+        Return Import(HRImport.ReadWorkbook(fileName))
+    End Function
+
+    ''' <summary>New payroll entries from an XML data file, as the payroll sheet exports them.</summary>
+    Public Shared Function Import(ByVal fileName As String) As EPRList
+        Dim data As New DataSet
+        data.ReadXml(fileName)
+        If data.Tables.Count = 0 Then Return New EPRList
+        Return Import(data.Tables(0))
+    End Function
+
     ''' <summary>
     ''' Saves the changed entries that are valid and gives back how many were saved. New entries
     ''' without a journal all go to the journal the first of them opens.

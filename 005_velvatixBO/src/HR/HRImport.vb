@@ -32,6 +32,24 @@ Friend Module HRImport
         Return String.Empty
     End Function
 
+    ''' <summary>
+    ''' The table a workbook's mapping names (map_Field) hold: a column a field, a row a line. A header
+    ''' and its lines come in one table, the header's fields repeated on each line.
+    ''' </summary>
+    Public Function ReadWorkbook(ByVal fileName As String) As DataTable
+        Return New ExcelReader(fileName).ReadMappingRanges()
+    End Function
+
+    ''' <summary>The first row of each value of a key column: the headers of a table of lines.</summary>
+    Public Function FirstRowPer(ByVal lines As DataTable, ByVal keyProperty As String) As DataTable
+        Dim headers As DataTable = lines.Clone
+        Dim seen As New HashSet(Of String)
+        For Each row As DataRow In lines.Rows
+            If seen.Add(CellText(row, keyProperty)) Then headers.ImportRow(row)
+        Next
+        Return headers
+    End Function
+
     Private Function FindProperty(ByVal type As Type, ByVal columnName As String) As PropertyInfo
         Return type.GetProperties(BindingFlags.Public Or BindingFlags.Instance).FirstOrDefault(Function(p) Matches(columnName, p.Name))
     End Function

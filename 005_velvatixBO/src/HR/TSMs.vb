@@ -188,6 +188,24 @@ Public Class TSMs
         Return list
     End Function
 
+    ''' <summary>
+    ''' The timesheets of a period from a workbook whose mapping names give lines of several employees
+    ''' (EmplCode, the codes Ts0 to Ts9 and the cells D01 to D31), by employee; none is saved.
+    ''' </summary>
+    Public Shared Function Import(ByVal fileName As String, ByVal period As String) As Dictionary(Of String, TSMs)
+        Dim lines As DataTable = HRImport.ReadWorkbook(fileName)
+        Dim result As New Dictionary(Of String, TSMs)(StringComparer.OrdinalIgnoreCase)
+        For Each employee In lines.Rows.Cast(Of DataRow).GroupBy(Function(row) HRImport.CellText(row, "EmplCode"), StringComparer.OrdinalIgnoreCase)
+            If employee.Key.Length = 0 Then Continue For
+            Dim table As DataTable = lines.Clone
+            For Each row As DataRow In employee
+                table.ImportRow(row)
+            Next
+            result.Add(employee.Key, table.Build_TSMs(employee.Key, period))
+        Next
+        Return result
+    End Function
+
     ''' <summary>The first period (yyyyppp) in which the employee has entries; empty when there is none.</summary>
     Public Shared Function GetFirstPeriodOf(ByVal emplCode As String) As String
         Dim periods = TSHInfoList.GetTSHInfosByEmpl(emplCode).Select(Function(e) e._period).Where(Function(p) p > 0).ToList

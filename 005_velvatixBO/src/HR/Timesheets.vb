@@ -50,9 +50,10 @@ Friend Module Timesheets
         Return quantity.ToString("0.####")
     End Function
 
-    ''' <summary>Saturdays and Sundays are the days off.</summary>
+    ''' <summary>A day that is neither a weekend day nor a holiday of the entity's working calendar.</summary>
     Friend Function IsWorkingDay(ByVal day As Date) As Boolean
-        Return day.DayOfWeek <> DayOfWeek.Saturday AndAlso day.DayOfWeek <> DayOfWeek.Sunday
+        If BO.WorkingDay.GetWeekEnd().Contains(day.DayOfWeek) Then Return False
+        Return Not BO.WorkingDay.LoadHolidays().Any(Function(h) CInt(h.Day) = day.Day AndAlso CInt(h.Month) = day.Month)
     End Function
 
     ''' <summary>
