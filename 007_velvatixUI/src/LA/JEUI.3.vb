@@ -9,7 +9,6 @@ Imports velvatix.Helper.Context
 Imports velvatix.UsrMan
 
 Namespace LA
-<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class JEUI
     Inherits cmdUIPart
 

@@ -1,7 +1,6 @@
 Imports Gizmox.WebGUI.Forms
 
 Namespace LA
-<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Class JEUI
     Inherits velvatix.UI.cmdUIPart
 

@@ -1,5 +1,4 @@
 Namespace LA
-<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class LILineUI
     Inherits velvatix.UI.UIGenPart
 

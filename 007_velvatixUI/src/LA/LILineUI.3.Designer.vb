@@ -1,7 +1,6 @@
 Imports Gizmox.WebGUI.Forms
 
 Namespace LA
-<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class LILineUI
     Inherits velvatix.UI.UIGenPart
 

@@ -7,7 +7,6 @@ Imports velvatix.BO.LA.WIP
 Imports velvatix.BO.LA.TX
 
 Namespace LA
-<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Public Class LILineUI
     Inherits UIGenPart
 

@@ -2,7 +2,7 @@ Namespace LA
 ''' <summary>
 ''' Controls, tabs and record bindings are all built in InitializeComponent.
 ''' </summary>
-Public Class LILineUI
+Partial Public Class LILineUI
 
 End Class
 End Namespace

@@ -1,6 +1,6 @@
 Namespace LA
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Public Class SNUI
+Partial Public Class SNUI
     Inherits velvatix.UI.UIGenPart
 
     'Form overrides dispose to clean up the component list.

@@ -4,7 +4,7 @@ Imports velvatix.Helper
 Imports velvatix.BO
 
 Namespace LA
-Public Class SNUI
+Partial Public Class SNUI
 
     Public Overrides ReadOnly Property PartTitle As String
         Get
