@@ -11,6 +11,7 @@ Namespace LA
 <Serializable()> _
 Public Class BK
     Inherits Csla.BusinessBase(Of BK)
+    Implements IGenPartObject
 
 #Region " Business Properties "
 
@@ -371,6 +372,37 @@ Public Class BK
             End Using
         End Using
     End Sub
+
+#Region " IGenPartObject "
+    Public Function myCommands() As String() Implements IGenPartObject.myCommands
+        Return velvatix.Helper.Action.StandardReferenceCommands()
+    End Function
+
+    Public Function myName() As String Implements IGenPartObject.myName
+        Return "BK"
+    End Function
+
+    Public Function myFullName() As String Implements IGenPartObject.myFullName
+        Return Me.GetType.ToString
+    End Function
+
+    Public Function myQueryList() As System.Collections.IList Implements IGenPartObject.myQueryList
+        Return BKInfoList.GetBKInfoList
+    End Function
+
+    ''' <summary>
+    ''' The id is the key as ToString writes it, its parts separated by ":".
+    ''' </summary>
+    Public Function GetBO(ByVal id As String) As Object Implements IGenPartObject.GetBO
+        Dim k() As String = id.Split(":"c)
+        Return GetBK(k(0), k(1))
+    End Function
+
+    Public Function CloneBO(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
+        Dim k() As String = newId.Split(":"c)
+        Return CloneBK(k(0), k(1))
+    End Function
+#End Region
 
     <Serializable()> _
     Private Class Criteria

@@ -12,6 +12,7 @@ Namespace LA
 <Serializable()> _
 Public Class CA
     Inherits Csla.BusinessBase(Of CA)
+    Implements IGenPartObject
 
 #Region " Business Properties "
 
@@ -855,6 +856,35 @@ Public Class CA
             End Using
         End Using
     End Sub
+
+#Region " IGenPartObject "
+    Public Function myCommands() As String() Implements IGenPartObject.myCommands
+        Return velvatix.Helper.Action.StandardReferenceCommands()
+    End Function
+
+    Public Function myName() As String Implements IGenPartObject.myName
+        Return "CA"
+    End Function
+
+    Public Function myFullName() As String Implements IGenPartObject.myFullName
+        Return Me.GetType.ToString
+    End Function
+
+    Public Function myQueryList() As System.Collections.IList Implements IGenPartObject.myQueryList
+        Return CAInfoList.GetCAInfoList
+    End Function
+
+    ''' <summary>
+    ''' The id is the key as ToString writes it.
+    ''' </summary>
+    Public Function GetBO(ByVal id As String) As Object Implements IGenPartObject.GetBO
+        Return GetCA(id)
+    End Function
+
+    Public Function CloneBO(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
+        Return CloneCA(newId)
+    End Function
+#End Region
 
     <Serializable()> _
     Private Class Criteria

@@ -11,6 +11,7 @@ Namespace LA
 <Serializable()> _
 Public Class CN
     Inherits Csla.BusinessBase(Of CN)
+    Implements IGenPartObject
 
 #Region " Business Properties "
 
@@ -401,6 +402,35 @@ Public Class CN
             End Using
         End Using
     End Sub
+
+#Region " IGenPartObject "
+    Public Function myCommands() As String() Implements IGenPartObject.myCommands
+        Return velvatix.Helper.Action.StandardReferenceCommands()
+    End Function
+
+    Public Function myName() As String Implements IGenPartObject.myName
+        Return "CN"
+    End Function
+
+    Public Function myFullName() As String Implements IGenPartObject.myFullName
+        Return Me.GetType.ToString
+    End Function
+
+    Public Function myQueryList() As System.Collections.IList Implements IGenPartObject.myQueryList
+        Return CNInfoList.GetCNInfoList
+    End Function
+
+    ''' <summary>
+    ''' The id is the key as ToString writes it.
+    ''' </summary>
+    Public Function GetBO(ByVal id As String) As Object Implements IGenPartObject.GetBO
+        Return GetCN(id)
+    End Function
+
+    Public Function CloneBO(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
+        Return CloneCN(newId)
+    End Function
+#End Region
 
     <Serializable()> _
     Private Class Criteria

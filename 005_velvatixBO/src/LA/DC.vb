@@ -10,6 +10,7 @@ Namespace LA
 <Serializable()> _
 Public Class DC
     Inherits Csla.BusinessBase(Of DC)
+    Implements IGenPartObject
 
 #Region " Business Properties "
 
@@ -338,6 +339,37 @@ Public Class DC
             End Using
         End Using
     End Sub
+
+#Region " IGenPartObject "
+    Public Function myCommands() As String() Implements IGenPartObject.myCommands
+        Return velvatix.Helper.Action.StandardReferenceCommands()
+    End Function
+
+    Public Function myName() As String Implements IGenPartObject.myName
+        Return "DC"
+    End Function
+
+    Public Function myFullName() As String Implements IGenPartObject.myFullName
+        Return Me.GetType.ToString
+    End Function
+
+    Public Function myQueryList() As System.Collections.IList Implements IGenPartObject.myQueryList
+        Return DCInfoList.GetDCInfoList
+    End Function
+
+    ''' <summary>
+    ''' The id is the key as ToString writes it, its parts separated by ":".
+    ''' </summary>
+    Public Function GetBO(ByVal id As String) As Object Implements IGenPartObject.GetBO
+        Dim k() As String = id.Split(":"c)
+        Return GetDC(k(0), k(1), k(2), k(3))
+    End Function
+
+    Public Function CloneBO(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
+        Dim k() As String = newId.Split(":"c)
+        Return CloneDC(k(0), k(1), k(2), k(3))
+    End Function
+#End Region
 
     <Serializable()> _
     Private Class Criteria

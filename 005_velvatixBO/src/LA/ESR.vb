@@ -11,6 +11,7 @@ Namespace LA
 <Serializable()> _
 Public Class ESR
     Inherits Csla.BusinessBase(Of ESR)
+    Implements IGenPartObject
 
 #Region " Business Properties "
 
@@ -402,6 +403,37 @@ Public Class ESR
             End Using
         End Using
     End Sub
+
+#Region " IGenPartObject "
+    Public Function myCommands() As String() Implements IGenPartObject.myCommands
+        Return velvatix.Helper.Action.StandardReferenceCommands()
+    End Function
+
+    Public Function myName() As String Implements IGenPartObject.myName
+        Return "ESR"
+    End Function
+
+    Public Function myFullName() As String Implements IGenPartObject.myFullName
+        Return Me.GetType.ToString
+    End Function
+
+    Public Function myQueryList() As System.Collections.IList Implements IGenPartObject.myQueryList
+        Return ESRInfoList.GetESRInfoList
+    End Function
+
+    ''' <summary>
+    ''' The id is the key as ToString writes it, its parts separated by ":".
+    ''' </summary>
+    Public Function GetBO(ByVal id As String) As Object Implements IGenPartObject.GetBO
+        Dim k() As String = id.Split(":"c)
+        Return GetESR(k(0), k(1), CInt(k(2)), CInt(k(3)), k(4))
+    End Function
+
+    Public Function CloneBO(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
+        Dim k() As String = newId.Split(":"c)
+        Return CloneESR(k(0), k(1), CInt(k(2)), CInt(k(3)), k(4))
+    End Function
+#End Region
 
     <Serializable()> _
     Private Class Criteria

@@ -11,6 +11,7 @@ Namespace LA
 <Serializable()> _
 Public Class JP
     Inherits Csla.BusinessBase(Of JP)
+    Implements IGenPartObject
 
 #Region " Business Properties "
 
@@ -669,6 +670,37 @@ Public Class JP
             End Using
         End Using
     End Sub
+
+#Region " IGenPartObject "
+    Public Function myCommands() As String() Implements IGenPartObject.myCommands
+        Return velvatix.Helper.Action.StandardReferenceCommands()
+    End Function
+
+    Public Function myName() As String Implements IGenPartObject.myName
+        Return "JP"
+    End Function
+
+    Public Function myFullName() As String Implements IGenPartObject.myFullName
+        Return Me.GetType.ToString
+    End Function
+
+    Public Function myQueryList() As System.Collections.IList Implements IGenPartObject.myQueryList
+        Return JPInfoList.GetJPInfoList
+    End Function
+
+    ''' <summary>
+    ''' The id is the key as ToString writes it, its parts separated by ":".
+    ''' </summary>
+    Public Function GetBO(ByVal id As String) As Object Implements IGenPartObject.GetBO
+        Dim k() As String = id.Split(":"c)
+        Return GetJP(k(0), CInt(k(1)))
+    End Function
+
+    Public Function CloneBO(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
+        Dim k() As String = newId.Split(":"c)
+        Return CloneJP(k(0), CInt(k(1)))
+    End Function
+#End Region
 
     <Serializable()> _
     Private Class Criteria

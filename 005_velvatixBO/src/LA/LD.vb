@@ -14,6 +14,7 @@ Namespace LA
 <Serializable()> _
 Public Class LD
     Inherits Csla.BusinessBase(Of LD)
+    Implements IGenPartObject
 
 #Region " Business Properties "
 
@@ -693,6 +694,36 @@ Public Class LD
     Protected Overrides Sub DataPortal_Update()
         DataPortal_Insert()
     End Sub
+
+#Region " IGenPartObject "
+    ''' <summary>
+    ''' One definition a ledger: it is amended, never created beside another, copied or listed.
+    ''' </summary>
+    Public Function myCommands() As String() Implements IGenPartObject.myCommands
+        Return {velvatix.Helper.Action._Amend}
+    End Function
+
+    Public Function myName() As String Implements IGenPartObject.myName
+        Return "LD"
+    End Function
+
+    Public Function myFullName() As String Implements IGenPartObject.myFullName
+        Return Me.GetType.ToString
+    End Function
+
+    Public Function myQueryList() As System.Collections.IList Implements IGenPartObject.myQueryList
+        Return Nothing
+    End Function
+
+    Public Function GetBO(ByVal id As String) As Object Implements IGenPartObject.GetBO
+        Return GetLD()
+    End Function
+
+    Public Function CloneBO(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
+        ExceptionThower.BusinessRuleStop(SatResourceProxy.ResStr("NOACCESS"), newId)
+        Return Nothing
+    End Function
+#End Region
 
     <Serializable()> _
     Private Class Criteria

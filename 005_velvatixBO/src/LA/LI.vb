@@ -11,6 +11,7 @@ Namespace LA
 <Serializable()> _
 Public Class LI
     Inherits Csla.BusinessBase(Of LI)
+    Implements IGenPartObject
 
 #Region " Business Properties "
 
@@ -251,6 +252,35 @@ Public Class LI
             End Using
         End Using
     End Sub
+
+#Region " IGenPartObject "
+    Public Function myCommands() As String() Implements IGenPartObject.myCommands
+        Return velvatix.Helper.Action.StandardReferenceCommands()
+    End Function
+
+    Public Function myName() As String Implements IGenPartObject.myName
+        Return "LI"
+    End Function
+
+    Public Function myFullName() As String Implements IGenPartObject.myFullName
+        Return Me.GetType.ToString
+    End Function
+
+    Public Function myQueryList() As System.Collections.IList Implements IGenPartObject.myQueryList
+        Return LIInfoList.GetLIInfoList
+    End Function
+
+    ''' <summary>
+    ''' The id is the key as ToString writes it.
+    ''' </summary>
+    Public Function GetBO(ByVal id As String) As Object Implements IGenPartObject.GetBO
+        Return GetLI(id)
+    End Function
+
+    Public Function CloneBO(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
+        Return CloneLI(newId)
+    End Function
+#End Region
 
     <Serializable()> _
     Private Class Criteria

@@ -10,6 +10,7 @@ Namespace LA
 <Serializable()> _
 Public Class LILine
     Inherits Csla.BusinessBase(Of LILine)
+    Implements IGenPartObject
 
 #Region " Business Properties "
 
@@ -1105,6 +1106,37 @@ Public Class LILine
             End Using
         End Using
     End Sub
+
+#Region " IGenPartObject "
+    Public Function myCommands() As String() Implements IGenPartObject.myCommands
+        Return velvatix.Helper.Action.StandardReferenceCommands()
+    End Function
+
+    Public Function myName() As String Implements IGenPartObject.myName
+        Return "LILine"
+    End Function
+
+    Public Function myFullName() As String Implements IGenPartObject.myFullName
+        Return Me.GetType.ToString
+    End Function
+
+    Public Function myQueryList() As System.Collections.IList Implements IGenPartObject.myQueryList
+        Return LILineInfoList.GetLILineInfoList
+    End Function
+
+    ''' <summary>
+    ''' The id is the key as ToString writes it, its parts separated by a space.
+    ''' </summary>
+    Public Function GetBO(ByVal id As String) As Object Implements IGenPartObject.GetBO
+        Dim k() As String = id.Split(" "c)
+        Return GetLILine(k(0), CInt(k(1)))
+    End Function
+
+    Public Function CloneBO(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
+        Dim k() As String = newId.Split(" "c)
+        Return CloneLILine(k(0), CInt(k(1)))
+    End Function
+#End Region
 
     <Serializable()> _
     Private Class Criteria

@@ -11,6 +11,7 @@ Namespace LA
 <Serializable()> _
 Public Class LTN
     Inherits Csla.BusinessBase(Of LTN)
+    Implements IGenPartObject
 
 #Region " Business Properties "
 
@@ -811,6 +812,35 @@ Public Class LTN
             End Using
         End Using
     End Sub
+
+#Region " IGenPartObject "
+    Public Function myCommands() As String() Implements IGenPartObject.myCommands
+        Return velvatix.Helper.Action.StandardReferenceCommands()
+    End Function
+
+    Public Function myName() As String Implements IGenPartObject.myName
+        Return "LTN"
+    End Function
+
+    Public Function myFullName() As String Implements IGenPartObject.myFullName
+        Return Me.GetType.ToString
+    End Function
+
+    Public Function myQueryList() As System.Collections.IList Implements IGenPartObject.myQueryList
+        Return LTNInfoList.GetLTNInfoList
+    End Function
+
+    ''' <summary>
+    ''' The id is the key as ToString writes it.
+    ''' </summary>
+    Public Function GetBO(ByVal id As String) As Object Implements IGenPartObject.GetBO
+        Return GetLTN(CInt(id))
+    End Function
+
+    Public Function CloneBO(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
+        Return CloneLTN(CInt(newId))
+    End Function
+#End Region
 
     <Serializable()> _
     Private Class Criteria

@@ -10,6 +10,7 @@ Namespace LA
 <Serializable()> _
 Public Class NA
     Inherits Csla.BusinessBase(Of NA)
+    Implements IGenPartObject
 
 #Region " Business Properties "
 
@@ -428,6 +429,35 @@ Public Class NA
             End Using
         End Using
     End Sub
+
+#Region " IGenPartObject "
+    Public Function myCommands() As String() Implements IGenPartObject.myCommands
+        Return velvatix.Helper.Action.StandardReferenceCommands()
+    End Function
+
+    Public Function myName() As String Implements IGenPartObject.myName
+        Return "NA"
+    End Function
+
+    Public Function myFullName() As String Implements IGenPartObject.myFullName
+        Return Me.GetType.ToString
+    End Function
+
+    Public Function myQueryList() As System.Collections.IList Implements IGenPartObject.myQueryList
+        Return NAInfoList.GetNAInfoList
+    End Function
+
+    ''' <summary>
+    ''' The id is the key as ToString writes it.
+    ''' </summary>
+    Public Function GetBO(ByVal id As String) As Object Implements IGenPartObject.GetBO
+        Return GetNA(id)
+    End Function
+
+    Public Function CloneBO(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
+        Return CloneNA(newId)
+    End Function
+#End Region
 
     <Serializable()> _
     Private Class Criteria

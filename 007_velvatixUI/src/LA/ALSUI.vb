@@ -19,7 +19,7 @@ Public Class ALSUI
         End Get
     End Property
 
-    Private Sub ALSUI_Load(sender As Object, e As EventArgs)
+    Private Sub ALSUI_Load(sender As Object, e As EventArgs) Handles Me.Load
     End Sub
 
     Protected Overrides Sub FlexcelOuput(cmd As String)

@@ -14,6 +14,19 @@ Public Class BKUI
         End Get
     End Property
 
+    Public Sub New(ByVal args As velvatix.Helper.velvatixCmdArgs)
+        InitializeComponent()
+        _BK = velvatix.BO.LA.BK.BlankBK()
+        ' An id among the arguments opens that record; one not found leaves the blank record.
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then
+            Try
+                _BK = _BK.GetBO(args.ID)
+            Catch ex As Exception
+                velvatix.Helper.TextLogger.Log(ex)
+            End Try
+        End If
+    End Sub
+
     Private Property _BK() As BK
         Get
             Return CType(_obj, BK)
@@ -23,7 +36,7 @@ Public Class BKUI
         End Set
     End Property
 
-    Private Sub BKUI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BKUI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
         BindBO()
         UIReset()
@@ -46,7 +59,7 @@ Public Class BKUI
 
 #Region "BOHandling"
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
 
         Dim tag As Object = WP.Tag
 

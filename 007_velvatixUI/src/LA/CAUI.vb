@@ -4,6 +4,19 @@ Public Class CAUI
 
     Private WithEvents _currentCA As velvatix.BO.LA.CA
 
+    Public Sub New(ByVal args As velvatix.Helper.velvatixCmdArgs)
+        InitializeComponent()
+        _CA = velvatix.BO.LA.CA.BlankCA()
+        ' An id among the arguments opens that record; one not found leaves the blank record.
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then
+            Try
+                _CA = _CA.GetBO(args.ID)
+            Catch ex As Exception
+                velvatix.Helper.TextLogger.Log(ex)
+            End Try
+        End If
+    End Sub
+
     ''' <summary>
     ''' The setter writes both the base _obj and the WithEvents field so that PropertyChanged
     ''' handling follows whichever account was assigned last. Reads always come from _obj.
@@ -62,7 +75,7 @@ Public Class CAUI
         If e.PropertyName = "AccntType" Then DecorateAddressPanel()
     End Sub
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
         Dim cmd As Object = WP.Tag
         ' In DataAccept state the command completes only when the save succeeds. In any other
         ' state the command runs directly.

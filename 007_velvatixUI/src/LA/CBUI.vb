@@ -50,7 +50,7 @@ Public Class CBUI
         End Select
     End Sub
 
-  Private Sub CBUI_Load(sender As Object, e As EventArgs)
+  Private Sub CBUI_Load(sender As Object, e As EventArgs) Handles Me.Load
     LDGTextBox.Text = velvatixContext.CurrentLDG
     LDGTextBox.Focus()
   End Sub

@@ -10,6 +10,19 @@ Public Class CLUI
         End Get
     End Property
 
+    Public Sub New(ByVal args As velvatix.Helper.velvatixCmdArgs)
+        InitializeComponent()
+        _CL = velvatix.BO.LA.CL.BlankCL()
+        ' An id among the arguments opens that record; one not found leaves the blank record.
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then
+            Try
+                _CL = _CL.GetBO(args.ID)
+            Catch ex As Exception
+                velvatix.Helper.TextLogger.Log(ex)
+            End Try
+        End If
+    End Sub
+
     Private Property _CL As CL
         Get
             Return _obj
@@ -30,7 +43,7 @@ Public Class CLUI
     ''' leaves the screen in the accept state with its edits. Any other state runs the command held
     ''' in WP.Tag.
     ''' </summary>
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
         Dim cmd = WP.Tag
         If _state = State.DataAccept Then
             If SaveCL() Then

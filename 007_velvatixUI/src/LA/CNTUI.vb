@@ -26,6 +26,19 @@ Public Class CNTUI
 
 #Region " allowing for shorthand "
 
+    Public Sub New(ByVal args As velvatix.Helper.velvatixCmdArgs)
+        InitializeComponent()
+        _CNT = velvatix.BO.LA.CNT.BlankCNT()
+        ' An id among the arguments opens that record; one not found leaves the blank record.
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then
+            Try
+                _CNT = _CNT.GetBO(args.ID)
+            Catch ex As Exception
+                velvatix.Helper.TextLogger.Log(ex)
+            End Try
+        End If
+    End Sub
+
     Private Property _CNT() As velvatix.BO.LA.CNT
         Get
             ' Throws InvalidCastException if _obj holds anything other than a CNT.
@@ -40,7 +53,7 @@ Public Class CNTUI
 
 #Region " Load "
 
-    Private Sub CNTUI_Load(sender As Object, e As EventArgs)
+    Private Sub CNTUI_Load(sender As Object, e As EventArgs) Handles Me.Load
         BindBO()
         UIReset()
     End Sub
@@ -49,7 +62,7 @@ Public Class CNTUI
 
 #Region " Command handling "
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
         ' WP.Tag holds the pending command, which starts as "Exit" from the designer.
         Dim cmd = WP.Tag
         ' In DataAccept state the edit is saved, and the command completes only if the save

@@ -10,6 +10,11 @@ Public Class CNUI
             Return SatResourceProxy.ResStr("Conversion Definition")
         End Get
     End Property
+    Public Sub New()
+        InitializeComponent()
+        _CN = velvatix.BO.LA.CN.BlankCN()
+    End Sub
+
     ''' <summary>
     ''' Typed view of the base class object; setting it replaces what the base class edits.
     ''' </summary>
@@ -30,7 +35,7 @@ Public Class CNUI
     End Sub
 
     '------Business Functions---------------------------
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
         Dim cmd As Object = WP.Tag
         ' In DataAccept state the command completes only after a successful save, so a failed save
         ' leaves the screen editing.

@@ -10,6 +10,11 @@ Public Class CVUI
 
 #Region " Private "
 
+    Public Sub New()
+        InitializeComponent()
+        _CV = velvatix.BO.LA.CV.BlankCV()
+    End Sub
+
     ''' <summary>
     ''' This reads and writes the base _obj, so base class actions work on the same object.
     ''' </summary>
@@ -52,7 +57,7 @@ Public Class CVUI
 
 #Region " Commands "
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
         Dim stagetodo As Object = WP.Tag
         ' In the DataAccept state the record is saved first, and the stage is completed only if
         ' the save succeeded.

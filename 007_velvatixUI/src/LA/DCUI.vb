@@ -17,6 +17,11 @@ Namespace LA
     Partial Public Class DCUI
         Inherits UIGenPart
 
+        Public Sub New()
+            InitializeComponent()
+            _DC = velvatix.BO.LA.DC.BlankDC()
+        End Sub
+
         ''' <summary>
         ''' The object lives in the base class's _obj field; this only casts it, so anything stored
         ''' there must be a DC.
@@ -36,13 +41,13 @@ Namespace LA
             End Get
         End Property
 
-        Private Sub DCUI_Load(sender As Object, e As System.EventArgs)
+        Private Sub DCUI_Load(sender As Object, e As System.EventArgs) Handles Me.Load
             Me.BindBO()
             Me.UIReset()
         End Sub
 
         '--------------------------------------------------------------------------------
-        Private Sub CommitCommand()
+        Private Sub CommitCommand() Handles Me.onCommandCommit
             ' WP.Tag holds the name of the command waiting to be committed.
             Dim cmd As Object = WP.Tag
             If _state = UIGenPart.State.DataAccept Then

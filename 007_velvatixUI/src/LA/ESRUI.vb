@@ -20,6 +20,19 @@ Public Class ESRUI
         Return "ESRUI"
     End Function
 
+    Public Sub New(ByVal args As velvatix.Helper.velvatixCmdArgs)
+        InitializeComponent()
+        _ESR = velvatix.BO.LA.ESR.BlankESR()
+        ' An id among the arguments opens that record; one not found leaves the blank record.
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then
+            Try
+                _ESR = _ESR.GetBO(args.ID)
+            Catch ex As Exception
+                velvatix.Helper.TextLogger.Log(ex)
+            End Try
+        End If
+    End Sub
+
     Private Property _ESR() As ESR
         Get
             Return _obj
@@ -30,12 +43,12 @@ Public Class ESRUI
     End Property
 
 
-    Private Sub ESRUI_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ESRUI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         BindBO()
         UIReset()
     End Sub
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
         Dim AfterViewCmd = WP.Tag
 
         Select Case _state

@@ -18,6 +18,11 @@ Public Class JDUI
         End Get
     End Property
 
+    Public Sub New()
+        InitializeComponent()
+        _JD = velvatix.BO.LA.JD.BlankJD()
+    End Sub
+
     Private Property _JD() As JD
         Get
             Return _obj
@@ -27,13 +32,13 @@ Public Class JDUI
         End Set
     End Property
 
-    Private Sub JDUI_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub JDUI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Me.BindBO()
         Me.UIReset()
         'SET TO LAYOUT TYPE OF THE JOURNAL DEFINITION CONTROL REPORTS
         Me.QueryLink3.LinkSource = velvatix.BO.RDInfoList.GetRDInfoList_ByLayoutType("JL")
     End Sub
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
         Dim cmd As Object = Me.WP.Tag
         ' In accept state, the command completes only after a successful save. If the save fails,
         ' the error is shown and the screen stays as it is.

@@ -33,7 +33,7 @@ Partial Public Class JEUI
         End Get
     End Property
 
-    Private Sub JEUI_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub JEUI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         JNavigator.SetNavBehaviours()
         JNavigator.SelectedItem = navBasic
 

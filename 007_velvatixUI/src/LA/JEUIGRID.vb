@@ -25,7 +25,7 @@ Partial Public Class JEUIGRID : Inherits UIPart
     ''' Binds the journal's lines, then applies the saved layout. If that fails, the default column
     ''' layout is built instead. A failure there is only logged, so the screen still opens.
     ''' </summary>
-    Private Sub JEUIGRID_Load(sender As Object, e As System.EventArgs)
+    Private Sub JEUIGRID_Load(sender As Object, e As System.EventArgs) Handles Me.Load
         Me.LinesBindingSource.DataSource = _J.Lines
         'set up the table structure (columns)
         GridEX1.RetrieveStructure()

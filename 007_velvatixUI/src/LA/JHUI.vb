@@ -27,7 +27,7 @@ Partial Public Class JHUI
     ''' The saved layout is tried first. If it fails for any reason, the default columns are
     ''' rebuilt. Filters are removed and the first cell is selected in either case.
     ''' </summary>
-    Private Sub JHUI_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub JHUI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Try
             DGVExtension.LoadLayout(GridEX1, IsolatedFileName)
             DGVExtension.DecorateMeWithLayout(GridEX1, GridExCol_JH)

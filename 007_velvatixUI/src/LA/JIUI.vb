@@ -80,7 +80,7 @@ Partial Public Class JIUI
     End Sub
 #End Region
 #Region "Load & Release"
-    Private Sub JIUI_Load(sender As System.Object, e As System.EventArgs)
+    Private Sub JIUI_Load(sender As System.Object, e As System.EventArgs) Handles Me.Load
         If DesignMode Then Return
         ' If the saved layout fails, the columns are rebuilt from GridExCol_JI. A failure there is
         ' only logged, so the screen still opens.

@@ -9,6 +9,19 @@ Public Class JPUI
     Inherits UIGenPart
 
 #Region "Constructors"
+    Public Sub New(ByVal args As velvatix.Helper.velvatixCmdArgs)
+        InitializeComponent()
+        _JP = velvatix.BO.LA.JP.BlankJP()
+        ' An id among the arguments opens that record; one not found leaves the blank record.
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then
+            Try
+                _JP = _JP.GetBO(args.ID)
+            Catch ex As Exception
+                velvatix.Helper.TextLogger.Log(ex)
+            End Try
+        End If
+    End Sub
+
     Private Property _JP() As JP
         Get
             Return _obj
@@ -26,12 +39,12 @@ Public Class JPUI
         End Get
     End Property
 
-    Private Sub JPUI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub JPUI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         BindBO()
         UIReset()
     End Sub
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
         Dim cm As Object = WP.Tag
         ' Complete runs only when the save succeeded, so a failed save leaves the screen in data
         ' entry with the user's edits.

@@ -69,7 +69,7 @@ Partial Class JQUI
         End Get
     End Property
 
-    Private Sub JQUI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub JQUI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         If DesignMode Then Return
         velvatix.UI.DGVExtension.HookLedgerDGVFormat(GridEX1)
         ' If any step here fails, Decor_JQ applies the fixed layout instead. Errors from

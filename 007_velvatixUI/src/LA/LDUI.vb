@@ -15,6 +15,11 @@ Public Class LDUI
 #End Region
 
 #Region "PRIVATE OBJECT"
+    Public Sub New()
+        InitializeComponent()
+        _LD = velvatix.BO.LA.LD.GetLD()
+    End Sub
+
     Private Property _LD() As velvatix.BO.LA.LD
         Get
             Return _obj
@@ -27,7 +32,7 @@ Public Class LDUI
 
 #Region "METHODS incl Events"
     Private Sub LDUI_Load(ByVal sender As System.Object, _
-                            ByVal e As System.EventArgs)
+                            ByVal e As System.EventArgs) Handles Me.Load
 
         ' When no record exists yet, _LD is left as it is and bound unchanged.
         If velvatix.BO.LA.LD.Exists Then
@@ -44,7 +49,7 @@ Public Class LDUI
 
     End Sub
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
         Dim orgCommand As String
         orgCommand = CType(Me.WP.Tag, String)
         ' In the accept state the original command runs only after a successful save. A failed

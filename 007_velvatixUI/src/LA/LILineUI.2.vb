@@ -16,6 +16,19 @@ Partial Class LILineUI
         End Get
     End Property
 
+    Public Sub New(ByVal args As velvatix.Helper.velvatixCmdArgs)
+        InitializeComponent()
+        _LILine = velvatix.BO.LA.LILine.BlankLILine()
+        ' An id among the arguments opens that record; one not found leaves the blank record.
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then
+            Try
+                _LILine = _LILine.GetBO(args.ID)
+            Catch ex As Exception
+                velvatix.Helper.TextLogger.Log(ex)
+            End Try
+        End If
+    End Sub
+
     ''' <summary>
     ''' Typed wrapper over _obj; getting and setting it reads and replaces the same stored object.
     ''' </summary>

@@ -10,7 +10,7 @@ Namespace LA
 Partial Public Class LILineUI
     Inherits UIGenPart
 
-    Private Sub LIUI_Load(sender As Object, e As System.EventArgs)
+    Private Sub LIUI_Load(sender As Object, e As System.EventArgs) Handles Me.Load
         BindBO()
         UIReset()
         ' ContainsCode fills ndi on a hit, and ndi is only read in the hit branch. That lets one
@@ -105,7 +105,7 @@ Partial Public Class LILineUI
     End Sub
 
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
         Dim cmd As Object = WP.Tag
         ' A save only happens in the DataAccept state, and Complete runs only when SaveLILine
         ' returned True. On failure the error has already been shown and the screen stays in

@@ -17,6 +17,11 @@ Public Class LIUI
         End Get
     End Property
 
+    Public Sub New()
+        InitializeComponent()
+        _LI = velvatix.BO.LA.LI.BlankLI()
+    End Sub
+
     ''' <summary>
     ''' Typed view of the base class's _obj; setting it does not rebind, so BindBO must follow.
     ''' </summary>
@@ -33,7 +38,7 @@ Public Class LIUI
 
 
     '   Form1_Load to Load event handler                                          *
-    Private Sub NAUI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub NAUI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         BindBO()
         LoadGridEx()
         UIReset()
@@ -50,7 +55,7 @@ Public Class LIUI
     End Sub
 
     '   Command button routing based on control name                              *
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
         Dim cmd As Object
         cmd = WP.Tag
         ' In DataAccept state the pending edit is saved, and the command completes only if the

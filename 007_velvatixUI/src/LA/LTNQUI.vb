@@ -56,7 +56,7 @@ Public Partial Class LTNQUI
         End Get
     End Property
 
-    Private Sub LTNQUI_Load(sender As Object, e As EventArgs)
+    Private Sub LTNQUI_Load(sender As Object, e As EventArgs) Handles Me.Load
         Try
             DGVExtension.LoadLayout(GridEX1, Me.IsolatedFileName)
             DGVExtension.DecorateMeWithLayout(GridEX1, GridExCol_LTN)

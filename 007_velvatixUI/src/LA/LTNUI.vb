@@ -14,6 +14,19 @@ Partial Public Class LTNUI
         End Get
     End Property
 
+    Public Sub New(ByVal args As velvatix.Helper.velvatixCmdArgs)
+        InitializeComponent()
+        _LTN = velvatix.BO.LA.LTN.BlankLTN()
+        ' An id among the arguments opens that record; one not found leaves the blank record.
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then
+            Try
+                _LTN = _LTN.GetBO(args.ID)
+            Catch ex As Exception
+                velvatix.Helper.TextLogger.Log(ex)
+            End Try
+        End If
+    End Sub
+
     Private Property _LTN() As LTN
         Get
             Return CType(_obj, LTN)
@@ -114,7 +127,7 @@ Partial Public Class LTNUI
 
     End Sub
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
         Dim rt = WP.Tag
         ' In DataAccept the part saves first and completes only if the save succeeded. In any
         ' other state it replays the stored command.

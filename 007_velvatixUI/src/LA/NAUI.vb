@@ -17,6 +17,19 @@ Public Class NAUI
         End Get
     End Property
 
+    Public Sub New(ByVal args As velvatix.Helper.velvatixCmdArgs)
+        InitializeComponent()
+        _NA = velvatix.BO.LA.NA.BlankNA()
+        ' An id among the arguments opens that record; one not found leaves the blank record.
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then
+            Try
+                _NA = _NA.GetBO(args.ID)
+            Catch ex As Exception
+                velvatix.Helper.TextLogger.Log(ex)
+            End Try
+        End If
+    End Sub
+
     Private Shadows Property _NA() As NA
         Get
             Return CType(_obj, NA)
@@ -31,7 +44,7 @@ Public Class NAUI
     ''' Order matters: the record is bound before the screen is reset, and lengths are set last so
     ''' they replace the designer's MaxLength values.
     ''' </summary>
-    Private Sub NAUI_Load(sender As System.Object, e As System.EventArgs)
+    Private Sub NAUI_Load(sender As System.Object, e As System.EventArgs) Handles Me.Load
         BindBO()
         UIReset()
         SetTextBoxLen()
@@ -50,7 +63,7 @@ Public Class NAUI
         If dic.ContainsKey("NA.Address6") Then Address6TextBox.MaxLength = dic.Item("NA.Address6")
     End Sub
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
         Dim cmd As Object = Me.WP.Tag
         ' When data is being accepted, the command only completes if the save succeeds. A failed
         ' save leaves the screen in its current state, with the error shown.

@@ -9,6 +9,19 @@ Public Class NCUI
             Return SatResourceProxy.ResStr("Analysis Code")
         End Get
     End Property
+    Public Sub New(ByVal args As velvatix.Helper.velvatixCmdArgs)
+        InitializeComponent()
+        _NC = velvatix.BO.LA.NC.BlankNC()
+        ' An id among the arguments opens that record; one not found leaves the blank record.
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then
+            Try
+                _NC = _NC.GetBO(args.ID)
+            Catch ex As Exception
+                velvatix.Helper.TextLogger.Log(ex)
+            End Try
+        End If
+    End Sub
+
     Private Property _NC() As NC
         Get
             Return DirectCast(_obj, NC)
@@ -18,7 +31,7 @@ Public Class NCUI
         End Set
     End Property
 
-    Private Sub NCUI_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub NCUI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Me.BindBO()
         Me.UIReset()
         SetTextBoxLen()
@@ -42,7 +55,7 @@ Public Class NCUI
         NCLink.LinkSourceCode = CategoryTextBox.Text.Trim.ToUpper()
     End Sub
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
         Dim cmd As Object = Me.WP.Tag
         Select Case _state
             Case State.DataAccept

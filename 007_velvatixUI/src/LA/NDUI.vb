@@ -15,6 +15,11 @@ Public Class NDUI
         End Get
     End Property
 
+    Public Sub New()
+        InitializeComponent()
+        _ND = velvatix.BO.LA.ND.BlankND()
+    End Sub
+
     Private Property _ND() As ND
         Get
             Return CType(_obj, ND)
@@ -24,12 +29,12 @@ Public Class NDUI
         End Set
     End Property
 
-    Private Sub NDUI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub NDUI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         BindBO()
         uiReset()
     End Sub
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
         Dim cmd As Object
         'Save the command first
         cmd = WP.Tag

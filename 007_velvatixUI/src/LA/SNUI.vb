@@ -14,6 +14,11 @@ Partial Public Class SNUI
 
 
 #Region " Form Level Variables "
+    Public Sub New()
+        InitializeComponent()
+        _SN = velvatix.BO.LA.SN.BlankSN()
+    End Sub
+
     Private Property _SN As SN
         Get
             Return CType(_obj, SN)
@@ -28,7 +33,7 @@ Partial Public Class SNUI
 #Region " Form Loading & Closing "
 
     'This sub will be executed when the form is loaded.
-    Private Sub SNUI_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SNUI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         BindBO()    'Bind data to form.
         UIReset()   'Set up the form for entering a valid SN code.
 
@@ -40,7 +45,7 @@ Partial Public Class SNUI
 #Region " Menu Actions "
 
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
 
         Dim cmd As Object = WP.Tag
         ' Only a record in edit mode is saved, and Complete runs only if the save succeeds, so a
