@@ -14,6 +14,14 @@ Public Class LQSplitDialog
     Private _otherAmt As SmartFloat
     Public msg As String
 
+    ''' <summary>Opens on the ledger line to split (LQ and JQ lock its journal first).</summary>
+    Public Sub New(ByVal line As BO.LA.LQ)
+        InitializeComponent()
+        _LQ = line
+        _amount = New SmartFloat(0)
+        _otherAmt = New SmartFloat(0)
+    End Sub
+
     ''' <summary>A base amount rounded to the ledger's decimal places.</summary>
     Private Shared Function RoundBA(value As Decimal) As Decimal
         Return Math.Round(value, Helper.Context.velvatixContext.DecimalPlaces())

@@ -64,6 +64,21 @@ Public Class LQList
         Return Filtered(New Dictionary(Of String, String) From {{"ASSET_CODE", assetCode}})
     End Function
 
+    ''' <summary>The lines of the accounts of one type (CA.AccntType: "D" debtors, "C" creditors...).</summary>
+    Public Shared Function GetByAccountType(ByVal accntType As String) As LQList
+        Dim list As New LQList
+        Using cn As ConnectionManager = ConnectionManager.GetManager
+            Using cm As SqlCommand = cn.Connection.CreateCommand
+                cm.CommandText = <Script>SELECT * FROM velvatix_LA_LEDGER WHERE DTB=@DTB AND LDG=@LDG AND ACCNT_CODE IN (SELECT ACCNT_CODE FROM velvatix_LA_CA WHERE DTB=@DTB AND ACCNT_TYPE=@ACCNT_TYPE) ORDER BY ACCNT_CODE, JRNAL_NO, JRNAL_LINE</Script>.Value.Trim
+                cm.Parameters.AddWithValue("@DTB", Context.velvatixContext.CurrentBECode)
+                cm.Parameters.AddWithValue("@LDG", Context.velvatixContext.CurrentLDG)
+                cm.Parameters.AddWithValue("@ACCNT_TYPE", If(accntType, String.Empty))
+                list.Load(cm)
+            End Using
+        End Using
+        Return list
+    End Function
+
     Private Shared Function Filtered(ByVal filters As Dictionary(Of String, String)) As LQList
         Dim list As New LQList
         Using cn As ConnectionManager = ConnectionManager.GetManager

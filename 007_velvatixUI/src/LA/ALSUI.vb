@@ -3,6 +3,11 @@ Imports velvatix.Helper
 Namespace LA
 Public Class ALSUI
 
+    Public Sub New(ByVal args As velvatixCmdArgs)
+        InitializeComponent()
+        _QD = BO.SQLBuilder.QD.NewSystemQD("AL01", SatResourceProxy.ResStr("Account Listing"), "_LEDGER")
+    End Sub
+
 	Public Overrides Function GetIdValue() As Object
 		Return "ALSUI"
 	End Function

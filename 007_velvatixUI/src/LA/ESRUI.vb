@@ -20,11 +20,17 @@ Public Class ESRUI
         Return "ESRUI"
     End Function
 
+    Private _editESR As Boolean
+
     Public Sub New(ByVal args As velvatix.Helper.velvatixCmdArgs)
         InitializeComponent()
         _ESR = velvatix.BO.LA.ESR.BlankESR()
-        ' An id among the arguments opens that record; one not found leaves the blank record.
-        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then
+        ' A ledger line's extended description handed in (the ESR dialog of LQ and JQ) is the one
+        ' amended, whether it is stored yet or not; an id among the arguments opens that record.
+        If args IsNot Nothing AndAlso TypeOf args.BO Is ESR Then
+            _ESR = args.BO
+            _editESR = True
+        ElseIf args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then
             Try
                 _ESR = _ESR.GetBO(args.ID)
             Catch ex As Exception

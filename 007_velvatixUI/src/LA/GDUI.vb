@@ -4,6 +4,13 @@ Imports velvatix.BO
 Namespace LA
 Public Class GDUI
 
+    ''' <summary>The debit to generate, with the profile last used (GD_Profile).</summary>
+    Private _GP As BO.LA.GP = BO.LA.GP.NewGP()
+
+    Public Sub New(ByVal args As velvatixCmdArgs)
+        InitializeComponent()
+    End Sub
+
     Public Overrides Function GetIdValue() As Object
         Return "GDUI"
     End Function

@@ -8,6 +8,13 @@ Namespace LA
 Public Class GPUI
     Inherits velvatix.UI.UIPart
 
+    ''' <summary>The payment to generate, with the profile last used (GP_Profile).</summary>
+    Private _GP As GP = GP.NewGP()
+
+    Public Sub New(ByVal args As velvatixCmdArgs)
+        InitializeComponent()
+    End Sub
+
     Public Overrides Function GetIdValue() As Object
         Return "GPUI"
     End Function

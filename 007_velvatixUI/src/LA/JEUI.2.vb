@@ -15,6 +15,36 @@ Partial Public Class JEUI
 
     Private _journal As Journal
 
+    ''' <summary>
+    ''' The journal header started on JEJD comes as the arguments' object (JED); a held journal
+    ''' comes by its hold number (JEHOLD).
+    ''' </summary>
+    Public Sub New(ByVal args As velvatixCmdArgs)
+        InitializeComponent()
+        If args IsNot Nothing AndAlso TypeOf args.BO Is J Then
+            _journal = args.BO
+        ElseIf args IsNot Nothing AndAlso args.ID.isInteger Then
+            _journal = J.GetHoldJ(CInt(args.ID))
+        Else
+            _journal = J.NewJ()
+        End If
+    End Sub
+
+    ''' <summary>The short commands typed in the action box, for the commands of the bar.</summary>
+    Private Shared ReadOnly shortCmdMap As XElement =
+        <maps partID="JEUI">
+            <map shortCmd="C" barCmd="Create"/>
+            <map shortCmd="A" barCmd="Amend"/>
+            <map shortCmd="D" barCmd="Delete"/>
+            <map shortCmd="O" barCmd="Copy"/>
+            <map shortCmd="V" barCmd="View"/>
+            <map shortCmd="H" barCmd="Hold"/>
+            <map shortCmd="P" barCmd="Post"/>
+            <map shortCmd="PR" barCmd="PostRough"/>
+            <map shortCmd="I" barCmd="Print"/>
+            <map shortCmd="X" barCmd="Exit"/>
+        </maps>
+
     Public Overrides ReadOnly Property PartTitle As String
         Get
             Return SatResourceProxy.ResStr("Journal Entry")
@@ -148,12 +178,12 @@ Partial Public Class JEUI
         New GridExCol("AccntCode", "CA", False),
         New GridExCol("Descriptn", True),
         New GridExCol("Allocation", False),
-        New GridExCol("Debit", String.Empty, Context.velvatixContext.FormatStr_FinanceAmount(), AggregateFunction.Sum, False),
-        New GridExCol("Credit", String.Empty, Context.velvatixContext.FormatStr_FinanceAmount(), AggregateFunction.Sum, False),
+        New GridExCol("Debit", String.Empty, velvatix.Helper.Context.velvatixContext.FormatStr_FinanceAmount(), AggregateFunction.Sum, False),
+        New GridExCol("Credit", String.Empty, velvatix.Helper.Context.velvatixContext.FormatStr_FinanceAmount(), AggregateFunction.Sum, False),
         New GridExCol("AccntCode", "CA", False),
-        New GridExCol("SOtherAmt", String.Empty, Context.velvatixContext.FormatStr_OtherAmount(), AggregateFunction.Sum, False),
-        New GridExCol("SAmount", String.Empty, Context.velvatixContext.FormatStr_OtherAmount(), AggregateFunction.Sum, False) With {._hide = True},
-        New GridExCol("SReportAmt", String.Empty, Context.velvatixContext.FormatStr_OtherAmount(), AggregateFunction.Sum, False),
+        New GridExCol("SOtherAmt", String.Empty, velvatix.Helper.Context.velvatixContext.FormatStr_OtherAmount(), AggregateFunction.Sum, False),
+        New GridExCol("SAmount", String.Empty, velvatix.Helper.Context.velvatixContext.FormatStr_OtherAmount(), AggregateFunction.Sum, False) With {._hide = True},
+        New GridExCol("SReportAmt", String.Empty, velvatix.Helper.Context.velvatixContext.FormatStr_OtherAmount(), AggregateFunction.Sum, False),
         New GridExCol("D_C", False) With {._hide = True},
         New GridExCol("ConvCode", False),
         New GridExCol("ConvRate", String.Empty, "#,###.#####;#,###.#####", AggregateFunction.None, False),
@@ -290,7 +320,7 @@ Partial Public Class JEUI
             Me.lnkDocumentLink.Visible = False
         Else
             ' When the document tracker is off, the link's visibility is left as it was.
-            If Context.velvatixContext.EnableDocLinkTracker() Then
+            If velvatix.Helper.Context.velvatixContext.EnableDocLinkTracker() Then
                 Me.lnkDocumentLink.Visible = True
                 Dim key As String
                 key = jl.Get_DOL_Reference()
@@ -327,11 +357,11 @@ Partial Public Class JEUI
         UIReset()
     End Sub
 
-    Private Sub ActionBar1_BarCommand(ByVal command As String)
+    Private Sub ActionBar1_BarCommand(ByVal command As String) Handles ActionBar1.BarCommand
         RouteCommand(command)
     End Sub
 
-    Private Sub ActionBar1_ActionBoxCommandCommand(shortCmd As String)
+    Private Sub ActionBar1_ActionBoxCommandCommand(shortCmd As String) Handles ActionBar1.ActionBoxCommand
         ' following commands are submitted by ActionBar action box area
         SendCmd(shortCmd)
     End Sub

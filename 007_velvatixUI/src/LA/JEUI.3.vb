@@ -317,7 +317,7 @@ Partial Public Class JEUI
         Me.Cursor = Cursors.Arrow
     End Sub
 
-    Private Sub TransDateTextBox_Validated(sender As Object, e As EventArgs)
+    Private Sub TransDateTextBox_Validated(sender As Object, e As EventArgs) Handles TransDateTextBox.Validated
         Dim lineRef As Integer = 0
         If LinesBindingSource.Current Is Nothing Then
         Else : lineRef = LinesBindingSource.Current.ReferenceLine
@@ -407,7 +407,7 @@ Partial Public Class JEUI
 
     End Sub
 
-    Private Sub lnkDocumentLink_Click(sender As Object, e As EventArgs)
+    Private Sub lnkDocumentLink_Click(sender As Object, e As EventArgs) Handles lnkDocumentLink.Click
 
         RouteCommand("Document")
     End Sub
@@ -424,7 +424,7 @@ Partial Public Class JEUI
         WP.ReadOnlyMode()
 
         Dim line As Object = LinesBindingSource.Current
-        ErrorProviderHandlesNotifyPropertyChanged(line)
+        ErrorProviderHandlesNotifyPropertyChanged(line, Nothing)
 
         ActionBar1.FocusActionBox()
 

@@ -190,7 +190,7 @@ Namespace LA
         Private Sub Check_Treference()
         End Sub
 
-        Private Sub TreferenceTextBox_Validated(sender As Object, e As EventArgs)
+        Private Sub TreferenceTextBox_Validated(sender As Object, e As EventArgs) Handles TreferenceTextBox.Validated
             Try
                 Dim l As BO.LA.JLine
                 l = Me.LinesBindingSource.Current
@@ -209,7 +209,7 @@ Namespace LA
             End Try
         End Sub
 
-        Private Sub AccntCodeTextBox_Validated(sender As Object, e As EventArgs)
+        Private Sub AccntCodeTextBox_Validated(sender As Object, e As EventArgs) Handles AccntCodeTextBox.Validated
             Dim ln As BO.LA.JLine
             ln = Me.LinesBindingSource.Current
             If ln Is Nothing Then Exit Sub
@@ -224,7 +224,7 @@ Namespace LA
             ln.SetConvByAccountCode()
             Me.Check_Treference()
         End Sub
-        Private Sub AssetCodeTextBox_Validated(sender As Object, e As EventArgs)
+        Private Sub AssetCodeTextBox_Validated(sender As Object, e As EventArgs) Handles AssetCodeTextBox.Validated
             Dim B As Boolean
             ' A code that is blank after trimming makes the dependent boxes read-only and clears
             ' the asset name.
@@ -243,7 +243,7 @@ Namespace LA
                 Me.AssetNameKLabel.Text = String.Empty
             End If
         End Sub
-        Private Sub ConvCodeTextBox_Validated(sender As Object, e As EventArgs)
+        Private Sub ConvCodeTextBox_Validated(sender As Object, e As EventArgs) Handles ConvCodeTextBox.Validated, OtherAmtTextBox.GotFocus
             Dim B As Boolean
             B = String.IsNullOrEmpty(Me.ConvCodeTextBox.Text.Trim)
             If B Then
@@ -264,7 +264,7 @@ Namespace LA
             Me.navBasic.Update()
         End Sub
 
-        Private Sub LinesBindingSource_ListChanged(sender As Object, e As System.ComponentModel.ListChangedEventArgs)
+        Private Sub LinesBindingSource_ListChanged(sender As Object, e As System.ComponentModel.ListChangedEventArgs) Handles LinesBindingSource.ListChanged
 
             ' Adding or deleting a line changes the balance. Exit Sub skips the position text
             ' below, so it is updated on the next change of another type.
@@ -289,7 +289,7 @@ Namespace LA
 
         End Sub
 
-        Private Sub linesBindingSource_PositionChanged(sender As Object, e As EventArgs)
+        Private Sub linesBindingSource_PositionChanged(sender As Object, e As EventArgs) Handles LinesBindingSource.PositionChanged
             Try
                 Dim L As BO.LA.JLine
                 L = Me.LinesBindingSource.Current
@@ -307,7 +307,7 @@ Namespace LA
             End Try
         End Sub
 
-        Private Sub EndEntry(sender As Object, e As EventArgs)
+        Private Sub EndEntry(sender As Object, e As EventArgs) Handles btnOK.Click, btnOK.Enter
             Try
                 Me.CommitEntry()
             Catch ex As Exception
@@ -317,24 +317,27 @@ Namespace LA
             End Try
         End Sub
 
-        Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
             Me.RouteCommand("Escape")
         End Sub
 
-        Private Sub lbConvCode_LinkClicked(sender As Object, e As EventArgs)
+        Private Sub lbConvCode_LinkClicked(sender As Object, e As EventArgs) Handles ConvCode.LinkClicked
             ' The code is sent with trailing spaces trimmed, and leading spaces kept.
             Me.SendCmd("CN", Me.ConvCodeTextBox.Text.TrimEnd)
         End Sub
 
-        Private Sub AccntCode_LinkClicked(sender As Object, e As EventArgs)
+        Private Sub AccntCode_LinkClicked(sender As Object, e As EventArgs) Handles AccntCode.LinkClicked
             Me.SendCmd("CA", Me.AccntCodeTextBox.Text.TrimEnd)
         End Sub
 
-        Private Sub AssetCode_LinkClicked(sender As Object, e As EventArgs)
+        Private Sub AssetCode_LinkClicked(sender As Object, e As EventArgs) Handles AssetCode.LinkClicked
             Me.SendCmd("AR", Me.AssetCodeTextBox.Text.TrimEnd)
         End Sub
 
-        Private Sub Extended_Enter(sender As Object, e As EventArgs)
+        Private Sub Extended_Enter(sender As Object, e As EventArgs) Handles VchrNumKryptonTextBox.Enter, ExtDesc1KryptonTextBox.Enter, ExtDesc2KryptonTextBox.Enter, ExtDesc3KryptonTextBox.Enter, ExtDesc4KryptonTextBox.Enter,
+                                                                 ExtDate1KryptonTextBox.Enter, ExtDate2KryptonTextBox.Enter, ExtDate3KryptonTextBox.Enter, ExtDate4KryptonTextBox.Enter,
+                                                                 DocNumber1KryptonTextBox.Enter, DocNumber2KryptonTextBox.Enter, DocNumber3KryptonTextBox.Enter, DocNumber4KryptonTextBox.Enter,
+                                                                 DocNumPref1KryptonTextBox.Enter, DocNumPref2KryptonTextBox.Enter, DocNumPref3KryptonTextBox.Enter, DocNumPref4KryptonTextBox.Enter
             ' When a control wired to this handler is entered while navBasic is shown, the
             ' navigator switches to navExtendedInfo so the focused field is on the visible page.
             If Me.JNavigator.SelectedItem.Equals(Me.navBasic) Then
@@ -343,7 +346,7 @@ Namespace LA
             End If
         End Sub
 
-        Private Sub KryptonTextBox_Enter(sender As Object, e As EventArgs)
+        Private Sub KryptonTextBox_Enter(sender As Object, e As EventArgs) Handles TreferenceTextBox.Enter, PeriodTextBox.Enter, TransDateTextBox.Enter
             ' This is the reverse of Extended_Enter: entering a basic field while the extended
             ' page is shown switches back to navBasic.
             If Me.JNavigator.SelectedItem.Equals(Me.navExtendedInfo) Then

@@ -7,6 +7,17 @@ Namespace LA
 Partial Public Class JEUIGRID : Inherits UIPart
 
     Private WithEvents _J As J
+    Private _GP As GP
+
+    ''' <summary>
+    ''' Shows the journal that the payment or debit generated on GPUI or GDUI (the arguments'
+    ''' object) holds, for it to be posted.
+    ''' </summary>
+    Public Sub New(ByVal args As velvatixCmdArgs)
+        InitializeComponent()
+        _GP = args.BO
+        _J = _GP.Journal
+    End Sub
     Public Overrides ReadOnly Property SystemCalledOnly() As Boolean
         Get
             Return True

@@ -13,6 +13,16 @@ Namespace LA
 Partial Public Class JHUI
     Inherits UISheetDGV
 
+    ''' <summary>The columns of a held journal (JInfo): the amount summed.</summary>
+    Private Shared ReadOnly GridExCol_JH As GridExCol() = {New GridExCol("JrnalNo", False),
+                                                            New GridExCol("JrnalType", "JD", False),
+                                                            New GridExCol("Treference", False),
+                                                            New GridExCol("Period", False),
+                                                            New GridExCol("Lines", False),
+                                                            New GridExCol("Amount", String.Empty, velvatix.Helper.Context.velvatixContext.FormatStr_FinanceAmount, AggregateFunction.Sum, False),
+                                                            New GridExCol("EntryBy", False),
+                                                            New GridExCol("EntryDate", False)}
+
     Public Overrides Function GetIdValue() As Object
         Return "JHUI"
     End Function

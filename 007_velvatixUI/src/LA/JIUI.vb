@@ -7,6 +7,33 @@ Namespace LA
 Partial Public Class JIUI
     Inherits UISheetDGV
 #Region "Setting"
+    ''' <summary>Where the lines come from, which decides the commands offered (JISource).</summary>
+    Private _workingMode As BO.LA.JISource = BO.LA.JISource.External_Data
+    ''' <summary>The import's name (the link's caption) in the title and the layout key.</summary>
+    Private _customTitle As String = String.Empty
+    ''' <summary>The data a dashboard or link command hands over, imported on refresh.</summary>
+    Private _dashBoardData As Object
+    Public Shared GridExCol_JI As GridExCol()
+
+    ''' <summary>
+    ''' A journal import made elsewhere comes as the arguments' object, wrapped with its source
+    ''' (JIWrapper: depreciation, disposal, a link's import that is not valid) or as the JI itself;
+    ''' any other object is data to import (a dashboard's table). Without one, a file is imported.
+    ''' </summary>
+    Public Sub New(ByVal args As velvatixCmdArgs)
+        InitializeComponent()
+        If args Is Nothing Then Return
+        _customTitle = args.Caption
+        If TypeOf args.BO Is JIWrapper Then
+            _List = CType(args.BO, JIWrapper)._JI
+            _workingMode = CType(args.BO, JIWrapper)._Source
+        ElseIf TypeOf args.BO Is BO.LA.JI Then
+            _List = args.BO
+        ElseIf args.BO IsNot Nothing Then
+            _dashBoardData = args.BO
+        End If
+    End Sub
+
     Public Overrides Function GetIdValue() As Object
         Return "JIUI"
     End Function
@@ -49,13 +76,13 @@ Partial Public Class JIUI
                         , New GridExCol("DueDate", True) _
                         , New GridExCol("AccntCode", "CA") _
                         , New GridExCol("Descriptn", True) _
-                        , New GridExCol("Debit", String.Empty, Context.velvatixContext.FormatStr_FinanceAmount, AggregateFunction.Sum) _
-                        , New GridExCol("Credit", String.Empty, Context.velvatixContext.FormatStr_FinanceAmount, AggregateFunction.Sum) _
+                        , New GridExCol("Debit", String.Empty, velvatix.Helper.Context.velvatixContext.FormatStr_FinanceAmount, AggregateFunction.Sum) _
+                        , New GridExCol("Credit", String.Empty, velvatix.Helper.Context.velvatixContext.FormatStr_FinanceAmount, AggregateFunction.Sum) _
                         , New GridExCol("AccntCode", "CA") _
-                        , New GridExCol("OtherAmt", String.Empty, Context.velvatixContext.FormatStr_OtherAmount, AggregateFunction.Sum) _
+                        , New GridExCol("OtherAmt", String.Empty, velvatix.Helper.Context.velvatixContext.FormatStr_OtherAmount, AggregateFunction.Sum) _
                         , New GridExCol("ConvCode") _
                         , New GridExCol("ConvRate", String.Empty, "#,###.#####;#,###.#####", AggregateFunction.None) _
-                        , New GridExCol("ReportAmt", String.Empty, Context.velvatixContext.FormatStr_OtherAmount, AggregateFunction.Sum) _
+                        , New GridExCol("ReportAmt", String.Empty, velvatix.Helper.Context.velvatixContext.FormatStr_OtherAmount, AggregateFunction.Sum) _
                         , New GridExCol("AnalT0", "T0", True) _
                         , New GridExCol("AnalT1", "T1", True) _
                         , New GridExCol("AnalT2", "T2", True) _
@@ -111,11 +138,11 @@ Partial Public Class JIUI
             ' In the External_Data mode every command stays. Preview modes lose every command that
             ' writes to the ledger.
             Select Case _workingMode
-                Case JISource.External_Data 'Having everything!!!
-                Case (JISource.Dispose_Assets)
+                Case BO.LA.JISource.External_Data 'Having everything!!!
+                Case (BO.LA.JISource.Dispose_Assets)
                     Me.ActionBar1.RemoveCommand("Hold")
                     Me.ActionBar1.RemoveCommand("Import")
-                Case JISource.PreviewOnly, JISource.Preview_Allocation_Run
+                Case BO.LA.JISource.PreviewOnly, BO.LA.JISource.Preview_Allocation_Run
                     Me.ActionBar1.RemoveCommand("Hold")
                     Me.ActionBar1.RemoveCommand("Post")
                     Me.ActionBar1.RemoveCommand("PostRough")
@@ -152,7 +179,7 @@ Partial Public Class JIUI
                 Case "Escape"
                     ' In the PreviewOnly mode, Escape closes the screen instead of using the base
                     ' handling.
-                    If _workingMode = JISource.PreviewOnly Then
+                    If _workingMode = BO.LA.JISource.PreviewOnly Then
                         Me.Close()
                     Else
                         MyBase.RouteCommand(cmd)
@@ -166,7 +193,7 @@ Partial Public Class JIUI
                 Case "TransferIn", "Import"
                     ' Import works only in the External_Data mode. Other modes ignore it without a
                     ' message.
-                    If _workingMode <> JISource.External_Data Then Exit Select
+                    If _workingMode <> BO.LA.JISource.External_Data Then Exit Select
                     Using dlg = New OpenFileDialog
                         dlg.Multiselect = False
                         dlg.Filter = "Excel or Xml File|*.xls;*.xlsx;*.xml"
@@ -180,10 +207,10 @@ Partial Public Class JIUI
                         dlg.ShowDialog()
                     End Using
                 Case "Hold"
-                    If _workingMode = JISource.PreviewOnly Then Exit Select
+                    If _workingMode = BO.LA.JISource.PreviewOnly Then Exit Select
                     Dim ji = CType(_List, BO.LA.JI)
                     ' The target check runs before holding in every mode except External_Data.
-                    If _workingMode <> JISource.External_Data Then ji.CheckTargetBeforeHolding()
+                    If _workingMode <> BO.LA.JISource.External_Data Then ji.CheckTargetBeforeHolding()
                     Me.Cursor = Cursors.WaitCursor
                     SendMsg(String.Format(SatResourceProxy.ResStr("JHeld"), ji.Hold))
                     ' Each distinct Treference is passed on so that the import file can be
@@ -193,7 +220,7 @@ Partial Public Class JIUI
                     Me.Close()
                     Me.Cursor = Cursors.Arrow
                 Case "Post"
-                    If _workingMode = JISource.PreviewOnly Then Exit Select
+                    If _workingMode = BO.LA.JISource.PreviewOnly Then Exit Select
                     Dim ji = CType(_List, BO.LA.JI)
                     Me.Cursor = Cursors.WaitCursor
                     ' An exception from a before-posting command goes to the outer catch, so the
@@ -207,7 +234,7 @@ Partial Public Class JIUI
                     Me.Close()
                     Me.Cursor = Cursors.Arrow
                 Case "PostRough"
-                    If _workingMode = JISource.PreviewOnly Then Exit Select
+                    If _workingMode = BO.LA.JISource.PreviewOnly Then Exit Select
                     Dim ji = CType(_List, BO.LA.JI)
                     Me.Cursor = Cursors.WaitCursor
                     RunCommandBeforePosting()
@@ -219,7 +246,7 @@ Partial Public Class JIUI
                     Me.Close()
                     Me.Cursor = Cursors.Arrow
                 Case "zPost"
-                    If _workingMode = JISource.PreviewOnly Then Exit Select
+                    If _workingMode = BO.LA.JISource.PreviewOnly Then Exit Select
                     Dim ji = CType(_List, BO.LA.JI)
                     Me.Cursor = Cursors.WaitCursor
                     RunCommandBeforePosting()

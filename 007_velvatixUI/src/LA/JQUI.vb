@@ -42,6 +42,31 @@ Partial Class JQUI
                                            New velvatix.UI.GridExCol("ExtDesc4", True) With {._hide = True}}
     End Sub
 
+    ''' <summary>The number of the journal shown, as text ("-1" or empty: none).</summary>
+    Private _jrnalNo As String = String.Empty
+    ''' <summary>The layout of the posted journals' list that Query opens.</summary>
+    Private Const STR_JINFOTABLE As String = "JInfoTable"
+
+    ''' <summary>Opens on the journal the id numbers, else on the last one posted.</summary>
+    Public Sub New(ByVal args As velvatix.Helper.velvatixCmdArgs)
+        InitializeComponent()
+        If args IsNot Nothing AndAlso velvatix.Helper.spcExtensions.isInteger(args.ID) Then
+            _jrnalNo = args.ID
+        Else
+            _jrnalNo = velvatix.BO.LA.JInfoTable.HighestJournal().ToString
+        End If
+    End Sub
+
+    ''' <summary>The lines of the journal, the part then in its View stage where it navigates.</summary>
+    Public Overrides Sub RefreshUIPart()
+        _List = velvatix.BO.LA.LQList.GetByDic(New Dictionary(Of String, String) From {{"JrnalNo", _jrnalNo}})
+        CType(_List, velvatix.BO.LA.LQList).EnableDAG()
+        BindBO()
+        velvatix.UI.DGVExtension.SetFirstCurrentCell(GridEX1)
+        UIReset()
+        _uiStage = velvatix.UI.PartStages.View
+    End Sub
+
     Overrides Function GetIdValue() As Object
         Return "JQ"
     End Function
@@ -161,8 +186,8 @@ Partial Class JQUI
             Select Case cmd
                 Case "ExtendedDescriptn"
                     ' Guards the cast below against an empty grid or a row with no bound item.
-                    If GridEX1.CurrentRow Is Nothing OrElse DataRow(GridEX1.CurrentRow) Is Nothing Then Exit Select
-                    Dim _in As BO.LA.LQ = DirectCast(DataRow(GridEX1.CurrentRow), BO.LA.LQ)
+                    If GridEX1.CurrentRow Is Nothing OrElse velvatix.UI.DGVExtension.DataRow(GridEX1.CurrentRow) Is Nothing Then Exit Select
+                    Dim _in As BO.LA.LQ = DirectCast(velvatix.UI.DGVExtension.DataRow(GridEX1.CurrentRow), BO.LA.LQ)
                     Dim _esr As BO.LA.ESR = _in.GetMyESR()
                     Dim _templateFile As String = _in.GetMyESRTemplate()
                     Dialog("ESR", _esr, Nothing)

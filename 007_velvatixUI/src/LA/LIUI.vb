@@ -262,7 +262,7 @@ Public Class LIUI
         ' The cache is dropped first so the report reflects the latest saved definitions; one
         ' table is returned.
         velvatix.BO.LA.LIInfoList.InvalidateCache()
-        Dim aList As List(Of velvatix.BO.LA.LIInfo) = velvatix.BO.LA.LIInfoList.GetLIInfoList.ToList(Of velvatix.BO.LA.LIInfo)()
+        Dim aList As List(Of velvatix.BO.LA.LIInfo) = velvatix.BO.LA.LIInfoList.GetLIInfoList.ToList()
         Dim ss As New velvatix.BO.ObjectShredder(Of velvatix.BO.LA.LIInfo)()
         Dim myList As New List(Of System.Data.DataTable)
         myList.Add(ss.Shred(aList, Nothing, System.Data.LoadOption.OverwriteChanges))

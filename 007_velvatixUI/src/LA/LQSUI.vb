@@ -7,6 +7,11 @@ Namespace LA
 Public Class LQSUI
     Inherits UIQueryPart
 
+    Public Sub New(ByVal args As velvatixCmdArgs)
+        InitializeComponent()
+        _QD = QD.NewSystemQD("LQ00", velvatix.Helper.SatResourceProxy.ResStr("Ledger Inquiry"), "_LEDGER")
+    End Sub
+
     Public Overrides Function GetIdValue() As Object
         Return "LQSUI"
     End Function

@@ -10,6 +10,23 @@ Namespace LA
 Public Class LQUI
     Inherits UISheetDGV
 
+    ''' <summary>The transaction reference whose lines are shown, when no query or values select them.</summary>
+    Private _tReference As String = String.Empty
+
+    ''' <summary>
+    ''' The query built on LQSUI comes as the arguments' object; otherwise the id is a transaction
+    ''' reference. Values of line properties among the arguments (_dic) select before a reference.
+    ''' </summary>
+    Public Sub New(ByVal args As velvatixCmdArgs)
+        InitializeComponent()
+        If args Is Nothing Then Return
+        If TypeOf args.BO Is QD Then
+            _qd = args.BO
+        Else
+            _tReference = args.ID
+        End If
+    End Sub
+
     Public Overrides Function GetIdValue() As Object
         Return "LQUI"
     End Function
@@ -48,13 +65,13 @@ Public Class LQUI
         New GridExCol("AccntCode", "CA", False),
         New GridExCol("Descriptn", True),
         New GridExCol("ExtDesc0", True),
-        New GridExCol("Debit", String.Empty, velvatixContext.FormatStr_FinanceAmount, aggregate:=AggregateFunction.Sum, hide:=False),
-        New GridExCol("Credit", String.Empty, velvatixContext.FormatStr_FinanceAmount, aggregate:=AggregateFunction.Sum, hide:=False),
+        New GridExCol("Debit", String.Empty, velvatixContext.FormatStr_FinanceAmount, AggregateFunction.Sum, False),
+        New GridExCol("Credit", String.Empty, velvatixContext.FormatStr_FinanceAmount, AggregateFunction.Sum, False),
         New GridExCol("AccntCode", "CA", False),
         New GridExCol("AssetCode", "AR", False) With {._hide = True},
-        New GridExCol("OtherAmt", String.Empty, velvatixContext.FormatStr_OtherAmount, aggregate:=AggregateFunction.Sum, hide:=False) With {._hide = True},
-        New GridExCol("ConvRate", String.Empty, "#,###.#####;#,###.#####", aggregate:=AggregateFunction.Average, hide:=False) With {._hide = True},
-        New GridExCol("ReportAmt", String.Empty, velvatixContext.FormatStr_OtherAmount, aggregate:=AggregateFunction.Sum, hide:=False) With {._hide = True},
+        New GridExCol("OtherAmt", String.Empty, velvatixContext.FormatStr_OtherAmount, AggregateFunction.Sum, False) With {._hide = True},
+        New GridExCol("ConvRate", String.Empty, "#,###.#####;#,###.#####", AggregateFunction.Average, False) With {._hide = True},
+        New GridExCol("ReportAmt", String.Empty, velvatixContext.FormatStr_OtherAmount, AggregateFunction.Sum, False) With {._hide = True},
         New GridExCol("AnalT0", "T0", True),
         New GridExCol("AnalT1", "T1", True),
         New GridExCol("AnalT2", "T2", True),

@@ -27,6 +27,15 @@ Public Partial Class LTNQUI
         New GridExCol("Nclt5"), New GridExCol("Nclt6"), New GridExCol("Nclt7"),
         New GridExCol("Nclt8"), New GridExCol("Nclt9")}
 
+    ''' <summary>The contract whose transactions are shown ("_#NA#_": none chosen yet).</summary>
+    Private _ctr As String
+
+    ''' <summary>Opens on the contract the id names; without one, the contract is asked for.</summary>
+    Public Sub New(ByVal args As velvatixCmdArgs)
+        InitializeComponent()
+        _ctr = If(args Is Nothing OrElse String.IsNullOrEmpty(args.ID), "_#NA#_", args.ID)
+    End Sub
+
     Public Overrides ReadOnly Property PartTitle As String
         Get
             Return SatResourceProxy.ResStr("Loan Transaction Inquiry")

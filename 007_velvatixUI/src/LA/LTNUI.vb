@@ -14,16 +14,21 @@ Partial Public Class LTNUI
         End Get
     End Property
 
+    ''' <summary>The contract of the transaction, as the contract button shows it.</summary>
+    Private _ctr As CTRInfo
+
+    ''' <summary>
+    ''' The transaction the loan inquiry hands over (to create or amend) comes as the arguments'
+    ''' object, one to examine by its line id; else a new one is entered.
+    ''' </summary>
     Public Sub New(ByVal args As velvatix.Helper.velvatixCmdArgs)
         InitializeComponent()
-        _LTN = velvatix.BO.LA.LTN.BlankLTN()
-        ' An id among the arguments opens that record; one not found leaves the blank record.
-        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then
-            Try
-                _LTN = _LTN.GetBO(args.ID)
-            Catch ex As Exception
-                velvatix.Helper.TextLogger.Log(ex)
-            End Try
+        If args IsNot Nothing AndAlso TypeOf args.BO Is LTN Then
+            _LTN = args.BO
+        ElseIf args IsNot Nothing AndAlso args.ID.isInteger Then
+            _LTN = LTN.GetLTN(CInt(args.ID))
+        Else
+            _LTN = LTN.NewLTN(0)
         End If
     End Sub
 
