@@ -197,7 +197,7 @@ Namespace SqlServer
             Dim cs As New MySqlConnectionStringBuilder With {
                 .Server = _mariaDbSocket, .ConnectionProtocol = MySqlConnectionProtocol.UnixSocket,
                 .UserID = user, .Password = Encoding.Unicode.GetString(passwordBytes), .Database = database,
-                .AllowUserVariables = True, .CharacterSet = "utf8mb4", .Pooling = False}
+                .AllowUserVariables = True, .CharacterSet = "utf8mb4", .Pooling = False, .NoBackslashEscapes = True}
             Try
                 _db = New MySqlConnection(cs.ConnectionString)
                 _db.Open()

@@ -62,11 +62,14 @@ Public Class IAList
 
     ''' <summary>
     ''' The rows a query definition selects: its SQL reads whole rows of velvatix_PI_ME. @DTB is the
-    ''' current business entity, and each @name the SQL holds takes the value of the dictionary\'s
-    ''' key name.
+    ''' current business entity, each @name the SQL holds takes the value the query gives it
+    ''' (QD.GetSQLParameterValues: its filters' values...) or else the dictionary\'s key name.
     ''' </summary>
     Public Shared Function GetIAListByQD(ByVal qd As SQLBuilder.QD, ByVal dic As Dictionary(Of String, String)) As IAList
         Dim criteria As New Criteria(qd.SQLText)
+        For Each p As KeyValuePair(Of String, Object) In qd.GetSQLParameterValues()
+            If Not p.Key.Equals("DTB", StringComparison.OrdinalIgnoreCase) Then criteria.Parameters("@" & p.Key) = p.Value
+        Next
         If dic IsNot Nothing Then
             For Each pair As KeyValuePair(Of String, String) In dic
                 If pair.Key.Length > 0 AndAlso qd.SQLText.IndexOf("@" & pair.Key, StringComparison.OrdinalIgnoreCase) >= 0 Then

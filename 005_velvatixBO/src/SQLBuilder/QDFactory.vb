@@ -1,0 +1,95 @@
+Imports velvatix.Helper
+
+Namespace SQLBuilder
+''' <summary>
+''' The queries the screens build over the program's own tables, each named by the id of its
+''' kind (ending in digits) and in the data access group SYSTM, and the sources they read
+''' (Tables: a code beginning with _ for each table). A filter a screen sets is fixed
+''' (RemoveNoncriticalFilters keeps it).
+''' </summary>
+Public Module QDFactory
+
+    ''' <summary>The sources the screens' queries read, by code: the table whose rows of the current entity each gives.</summary>
+    Public ReadOnly Tables As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase) From {
+        {"_ME", "velvatix_PI_ME"}, {"_IR", "velvatix_PB_IR"}, {"_PFD", "velvatix_PFD"}}
+
+    Private Function FixedFilter(ByVal qd As QD, ByVal path As String, ByVal value As String) As QD
+        Dim filter As Field = qd.AddFilter(path, String.Empty, value, String.Empty)
+        filter._IsFixFilter = True
+        Return qd
+    End Function
+
+    ''' <summary>The filters a screen's dictionary sets (QD.AddFilterDictionary), fixed.</summary>
+    Private Function FixedFilters(ByVal qd As QD, ByVal dic As Dictionary(Of String, String)) As QD
+        Dim before As Integer = qd.Filters.Count
+        qd.AddFilterDictionary(dic)
+        For i As Integer = before To qd.Filters.Count - 1
+            qd.Filters(i)._IsFixFilter = True
+        Next
+        Return qd
+    End Function
+
+    ''' <summary>The documents of one business form (velvatix_PFD).</summary>
+    Public Function BuildPFD_Inquiry(ByVal pbfCode As String) As QD
+        Dim info As PBFInfo = PBFInfoList.GetPBFInfo(pbfCode)
+        Return FixedFilter(QD.NewSystemQD("PFD01", If(info Is Nothing, pbfCode, info.Descriptn), "_PFD"), "_PFD\PBF_CODE", pbfCode)
+    End Function
+
+    ''' <summary>
+    ''' A query a screen saved for its user (compressed XML in the entity's repository under the
+    ''' key); Nothing when there is none.
+    ''' </summary>
+    Public Function Load_Query(ByVal key As String) As QD
+        Dim data As String = New RFMSCRepository().LoadFromRepository(key, False)
+        If String.IsNullOrEmpty(data) Then Return Nothing
+        Return QD.FromXElement(XElement.Parse(Compressor.Decompress(data)))
+    End Function
+
+    ''' <summary>The queries of stock movements (velvatix_PI_ME) and items (velvatix_PB_IR).</summary>
+    Public Class Movement
+        Private Sub New()
+        End Sub
+
+        ''' <summary>The movements of one item.</summary>
+        Public Shared Function BuildIAByItem(ByVal itemCode As String) As QD
+            Return FixedFilter(QD.NewSystemQD("IA01", SatResourceProxy.ResStr("Item Inquiry"), "_ME"), "_ME\ITEM_CODE", itemCode)
+        End Function
+
+        ''' <summary>The movements a screen's dictionary selects (ItemCode, Location, Period...).</summary>
+        Public Shared Function BuildIAByDic(ByVal dic As Dictionary(Of String, String)) As QD
+            Dim result As QD = FixedFilters(QD.NewSystemQD("IA02", SatResourceProxy.ResStr("Inventory Inquiry"), "_ME"), dic)
+            For Each f As Field In result.Filters.Where(Function(x) x.Code.Equals("PERIOD", StringComparison.OrdinalIgnoreCase))
+                f.FType = "SP"
+            Next
+            Return result
+        End Function
+
+        ''' <summary>Every movement, for the inventory inquiry's selection.</summary>
+        Public Shared Function BuildInventoryInquiry() As QD
+            Return QD.NewSystemQD("FL01", SatResourceProxy.ResStr("Inventory Inquiry"), "_ME")
+        End Function
+
+        ''' <summary>The movement listing's query.</summary>
+        Public Shared Function BuildMovementListing() As QD
+            Return QD.NewSystemQD("ML01", SatResourceProxy.ResStr("Movement Listing"), "_ME")
+        End Function
+
+        ''' <summary>The item listing's query (item records).</summary>
+        Public Shared Function BuildItemListing() As QD
+            Return QD.NewSystemQD("IL01", SatResourceProxy.ResStr("Item Listing"), "_IR")
+        End Function
+    End Class
+End Module
+
+''' <summary>The state of a user command (CMDInfo.Status): as CMDInfoStatus.</summary>
+Public Enum CMDStatus As Byte
+    enuClosed = CMDInfoStatus.Closed
+    enumSuspended = CMDInfoStatus.Suspended
+End Enum
+
+''' <summary>How a selection screen runs: inside another part, or on its own with the user's saved queries.</summary>
+Public Enum WorkingMode
+    Embedded = 0
+    StandAlone = 1
+End Enum
+End Namespace
