@@ -107,7 +107,7 @@ Namespace BO
         <Fact>
         Public Sub Business_object_types_keys_and_values_are_found_by_name()
             Assert.Equal(GetType(CATEGORY), BOFactory.GetBOType("VELVATIX.BO.CATEGORY"))
-            Assert.Equal(GetType(LA.NC), BOFactory.GetBOType("LA.NC"))
+            Assert.Equal(GetType(velvatix.BO.LA.NC), BOFactory.GetBOType("LA.NC"))
             Assert.Equal(GetType(CATMAP), BOFactory.GetBOType("catmap"))
             Assert.Null(BOFactory.GetBOType("NOSUCH"))
             Assert.Equal({"Category", "Code"}, BOFactory.GetKeys("LA.NC"))
