@@ -24,14 +24,17 @@ Public Class LQList
     End Function
 
     ''' <summary>
-    ''' The lines a saved query selects; the query reads velvatix_LA_LEDGER and gives its columns.
-    ''' Its rows of other entities and ledgers are left out.
+    ''' The lines a saved query selects; the query reads velvatix_LA_LEDGER and gives its columns,
+    ''' its values bound as the query gives them (QD.GetSQLParameterValues).
     ''' </summary>
     Public Shared Function GetByQD(ByVal qd As SQLBuilder.QD, ByVal parameters As Object) As LQList
         Dim list As New LQList
         Using cn As ConnectionManager = ConnectionManager.GetManager
             Using cm As SqlCommand = cn.Connection.CreateCommand
                 cm.CommandText = qd.SQLText
+                For Each p As KeyValuePair(Of String, Object) In qd.GetSQLParameterValues()
+                    cm.Parameters.AddWithValue("@" & p.Key, p.Value)
+                Next
                 list.Load(cm)
             End Using
         End Using

@@ -82,12 +82,15 @@ Public Class DBTable
         Return fields.BuildXML.ToString
     End Function
 
-    ''' <summary>The schema's source: the table, the rows of the current entity alone where it has a DTB column.</summary>
+    ''' <summary>
+    ''' The schema's source: the table; where it has a DTB column the rows of the current entity
+    ''' alone, and where it has an LDG column those of the current ledger.
+    ''' </summary>
     Public Function MySourceText(ByVal schemaId As String) As String
         Dim lookup As String = _info.Code
-        If Columns(_info.Code, _connection).Any(Function(c) c.Key.Equals("DTB", StringComparison.OrdinalIgnoreCase)) Then
-            lookup = String.Format("SELECT * FROM {0} WHERE DTB = @DTB", _info.Code)
-        End If
+        Dim names = Columns(_info.Code, _connection).Select(Function(c) c.Key.ToUpper).ToList
+        Dim conditions = {"DTB", "LDG"}.Where(Function(c) names.Contains(c)).Select(Function(c) String.Format("{0} = @{0}", c)).ToList
+        If conditions.Count > 0 Then lookup = String.Format("SELECT * FROM {0} WHERE {1}", _info.Code, String.Join(" AND ", conditions))
         Dim sources As New QDASources From {New QDASource With {.FromCode = schemaId, .Lookup = lookup}}
         Return sources.BuildXML.ToString
     End Function

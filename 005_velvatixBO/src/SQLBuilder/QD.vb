@@ -15,7 +15,7 @@ Namespace SQLBuilder
 ''' velvatix_RFMSC row of the current entity with table code QD: KEY_FIELDS the query id,
 ''' LOOKUP the report definition last used, PSM_DATA the definition as XML (ToXElement) or the
 ''' SQL text alone. Values reach the SQL as parameters: a filter's as @code, Parameters' and
-''' user defined parameters' by their name, @DTB the current entity.
+''' user defined parameters' by their name, @DTB the current entity, @LDG the current ledger.
 ''' Queries the screens build (QDFactory) belong to the data access group SYSTM; a user's own
 ''' query saved from one (SaveQD_As_SYSTM) keeps the id it came from in _originalQdId.
 ''' </summary>
@@ -394,7 +394,8 @@ Public Class QD
 
     ''' <summary>
     ''' The SQL the query runs and, in values, the value of each @name it holds: the filters'
-    ''' values, Parameters, the user defined parameters' values and @DTB the current entity. A
+    ''' values, Parameters, the user defined parameters' values, @DTB the current entity and @LDG
+    ''' the current ledger. A
     ''' name with none of them is left for the caller.
     ''' </summary>
     Public Function GetSQL(ByVal values As Dictionary(Of String, Object)) As String
@@ -409,6 +410,8 @@ Public Class QD
                 values(name) = udp.DBValueOf(Decorate(udp.FilterFrom))
             ElseIf name.Equals("DTB", StringComparison.OrdinalIgnoreCase) Then
                 values(name) = _DTB
+            ElseIf name.Equals("LDG", StringComparison.OrdinalIgnoreCase) Then
+                values(name) = velvatixContext.CurrentLDG
             End If
         Next
         Return sql
@@ -637,11 +640,11 @@ Public Class QD
 
     ''' <summary>
     ''' A query written in SQL gets a user defined parameter filter (##\name) for each @name its
-    ''' text holds but @DTB, so the user can give its value; those its text no longer holds go.
+    ''' text holds but @DTB and @LDG, so the user can give its value; those its text no longer holds go.
     ''' </summary>
     Public Sub InsertAdhocParameters()
         If _sqlText.Trim.Length = 0 Then Exit Sub
-        Dim names = (From m As Match In _parameterName.Matches(_sqlText) Select m.Groups(1).Value Where Not value.Equals("DTB", StringComparison.OrdinalIgnoreCase)).Distinct(StringComparer.OrdinalIgnoreCase).ToList
+        Dim names = (From m As Match In _parameterName.Matches(_sqlText) Select m.Groups(1).Value Where Not {"DTB", "LDG"}.Contains(value.ToUpper)).Distinct(StringComparer.OrdinalIgnoreCase).ToList
         For Each f As Field In _filters.Where(Function(x) x.MyCode.StartsWith("##\") AndAlso Not names.Contains(x.Code, StringComparer.OrdinalIgnoreCase)).ToList
             _filters.Remove(f)
         Next

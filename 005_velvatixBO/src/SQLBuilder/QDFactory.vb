@@ -11,7 +11,7 @@ Public Module QDFactory
 
     ''' <summary>The sources the screens' queries read, by code: the table whose rows of the current entity each gives.</summary>
     Public ReadOnly Tables As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase) From {
-        {"_ME", "velvatix_PI_ME"}, {"_IR", "velvatix_PB_IR"}, {"_PFD", "velvatix_PFD"}}
+        {"_ME", "velvatix_PI_ME"}, {"_IR", "velvatix_PB_IR"}, {"_PFD", "velvatix_PFD"}, {"_LEDGER", "velvatix_LA_LEDGER"}}
 
     Private Function FixedFilter(ByVal qd As QD, ByVal path As String, ByVal value As String) As QD
         Dim filter As Field = qd.AddFilter(path, String.Empty, value, String.Empty)
@@ -19,12 +19,18 @@ Public Module QDFactory
         Return qd
     End Function
 
-    ''' <summary>The filters a screen's dictionary sets (QD.AddFilterDictionary), fixed.</summary>
+    ''' <summary>
+    ''' The filters a screen's dictionary sets (QD.AddFilterDictionary), fixed; a period is read as
+    ''' a period and a column *_DATE kept as text as a date.
+    ''' </summary>
     Private Function FixedFilters(ByVal qd As QD, ByVal dic As Dictionary(Of String, String)) As QD
         Dim before As Integer = qd.Filters.Count
         qd.AddFilterDictionary(dic)
         For i As Integer = before To qd.Filters.Count - 1
-            qd.Filters(i)._IsFixFilter = True
+            Dim f As Field = qd.Filters(i)
+            f._IsFixFilter = True
+            If f.Code.Equals("PERIOD", StringComparison.OrdinalIgnoreCase) Then f.FType = "SP"
+            If f.Code.EndsWith("_DATE", StringComparison.OrdinalIgnoreCase) AndAlso f.FType <> "Date" Then f.FType = "SD"
         Next
         Return qd
     End Function
@@ -33,6 +39,16 @@ Public Module QDFactory
     Public Function BuildPFD_Inquiry(ByVal pbfCode As String) As QD
         Dim info As PBFInfo = PBFInfoList.GetPBFInfo(pbfCode)
         Return FixedFilter(QD.NewSystemQD("PFD01", If(info Is Nothing, pbfCode, info.Descriptn), "_PFD"), "_PFD\PBF_CODE", pbfCode)
+    End Function
+
+    ''' <summary>The ledger lines a screen's dictionary selects (AccntCode, Period, JrnalNo...), of the current ledger.</summary>
+    Public Function BuildLQByDic(ByVal dic As Dictionary(Of String, String)) As QD
+        Return FixedFilters(QD.NewSystemQD("LQ01", SatResourceProxy.ResStr("Ledger Inquiry"), "_LEDGER"), dic)
+    End Function
+
+    ''' <summary>The ledger lines of one transaction reference.</summary>
+    Public Function BuildLQByTReference(ByVal treference As String) As QD
+        Return FixedFilter(QD.NewSystemQD("LQ02", SatResourceProxy.ResStr("Ledger Inquiry"), "_LEDGER"), "_LEDGER\TREFERENCE", treference)
     End Function
 
     ''' <summary>
@@ -57,11 +73,7 @@ Public Module QDFactory
 
         ''' <summary>The movements a screen's dictionary selects (ItemCode, Location, Period...).</summary>
         Public Shared Function BuildIAByDic(ByVal dic As Dictionary(Of String, String)) As QD
-            Dim result As QD = FixedFilters(QD.NewSystemQD("IA02", SatResourceProxy.ResStr("Inventory Inquiry"), "_ME"), dic)
-            For Each f As Field In result.Filters.Where(Function(x) x.Code.Equals("PERIOD", StringComparison.OrdinalIgnoreCase))
-                f.FType = "SP"
-            Next
-            Return result
+            Return FixedFilters(QD.NewSystemQD("IA02", SatResourceProxy.ResStr("Inventory Inquiry"), "_ME"), dic)
         End Function
 
         ''' <summary>Every movement, for the inventory inquiry's selection.</summary>
