@@ -325,7 +325,7 @@ Namespace Queries
             Assert.ThrowsAny(Of Exception)(Sub() QDA.GetQDA("ITM").CloneQDA("BAL"))
         End Sub
         <Fact>
-        Public Sub The_screens_queries_read_movements_a_forms_documents_and_ledger_lines_of_the_current_ledger()
+        Public Sub The_screens_queries_read_movements_a_forms_documents_leaves_and_ledger_lines_of_the_current_ledger()
             Execute("DELETE FROM velvatix_PI_ME WHERE DTB = @p0", Entity)
             Execute("DELETE FROM velvatix_PFD WHERE DTB = @p0", Entity)
             For Each row In {New Object() {1, "A1", 2024003}, New Object() {2, "A1", 2024004}, New Object() {3, "B1", 2024004}}
@@ -343,6 +343,11 @@ Namespace Queries
             Assert.Equal({"L1"}, forms.Select(Function(d) d.Reference))
             Execute("DELETE FROM velvatix_LA_LEDGER WHERE DTB = @p0", Entity)
             Execute("INSERT INTO velvatix_LA_LEDGER (DTB, LDG, JRNAL_NO, JRNAL_LINE, PERIOD, TREFERENCE) VALUES (@p0, 'A', 1, 1, 2024004, 'T1'), (@p0, 'A', 1, 2, 2024005, 'T1'), (@p0, 'B', 1, 1, 2024004, 'T1')", Entity)
+            Execute("DELETE FROM velvatix_TSH WHERE DTB = @p0", Entity)
+            Execute("INSERT INTO velvatix_TSH (DTB, EMPL_CODE, TS_STATUS) VALUES (@p0, 'E1', 'Leaves Request'), (@p0, 'E1', 'Approved.LR'), (@p0, 'E1', ''), (@p0, 'E2', 'Leaves Request')", Entity)
+            Assert.Equal(2, QDFactory.BuildLeavesQD("E1", Nothing).Extract("", "").Rows.Count)
+            Assert.Equal(3, QDFactory.BuildLeavesQD("MyStaff", Nothing).Extract("", "").Rows.Count)
+            Assert.Equal(1, QDFactory.BuildTSH_QD_ByDic(New Dictionary(Of String, String) From {{"EmplCode", "E2"}}).Extract("", "").Rows.Count)
             Using New ClientContextScope("LDG", "A")
                 Assert.Single(velvatix.BO.LA.LQList.GetByQD(QDFactory.BuildLQByDic(New Dictionary(Of String, String) From {{"Period", "004/2024"}}), Nothing))
                 Assert.Equal(2, velvatix.BO.LA.LQList.GetByQD(QDFactory.BuildLQByTReference("T1"), Nothing).Count)

@@ -11,7 +11,8 @@ Public Module QDFactory
 
     ''' <summary>The sources the screens' queries read, by code: the table whose rows of the current entity each gives.</summary>
     Public ReadOnly Tables As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase) From {
-        {"_ME", "velvatix_PI_ME"}, {"_IR", "velvatix_PB_IR"}, {"_PFD", "velvatix_PFD"}, {"_LEDGER", "velvatix_LA_LEDGER"}}
+        {"_ME", "velvatix_PI_ME"}, {"_IR", "velvatix_PB_IR"}, {"_PFD", "velvatix_PFD"}, {"_LEDGER", "velvatix_LA_LEDGER"},
+        {"_EMP", "velvatix_EMP"}, {"_TSH", "velvatix_TSH"}}
 
     Private Function FixedFilter(ByVal qd As QD, ByVal path As String, ByVal value As String) As QD
         Dim filter As Field = qd.AddFilter(path, String.Empty, value, String.Empty)
@@ -49,6 +50,33 @@ Public Module QDFactory
     ''' <summary>The ledger lines of one transaction reference.</summary>
     Public Function BuildLQByTReference(ByVal treference As String) As QD
         Return FixedFilter(QD.NewSystemQD("LQ02", SatResourceProxy.ResStr("Ledger Inquiry"), "_LEDGER"), "_LEDGER\TREFERENCE", treference)
+    End Function
+
+    ''' <summary>The employees a screen's dictionary selects (EmplCode, AnalE0...).</summary>
+    Public Function BuildEmplQD(ByVal dic As Dictionary(Of String, String)) As QD
+        Return FixedFilters(QD.NewSystemQD("EMP01", SatResourceProxy.ResStr("Employee Inquiry"), "_EMP"), dic)
+    End Function
+
+    ''' <summary>Every timesheet entry, for the timesheet inquiry's selection.</summary>
+    Public Function BuildTimeSheetInquiry() As QD
+        Return QD.NewSystemQD("TS01", SatResourceProxy.ResStr("Timesheet Inquiry"), "_TSH")
+    End Function
+
+    ''' <summary>The timesheet entries a screen's dictionary selects (EmplCode, Period...).</summary>
+    Public Function BuildTSH_QD_ByDic(ByVal dic As Dictionary(Of String, String)) As QD
+        Return FixedFilters(QD.NewSystemQD("TS02", SatResourceProxy.ResStr("Timesheet Inquiry"), "_TSH"), dic)
+    End Function
+
+    ''' <summary>
+    ''' The leaves requested or approved of one employee, or of every employee the user sees
+    ''' (MyStaff), narrowed by the screen's dictionary.
+    ''' </summary>
+    Public Function BuildLeavesQD(ByVal emplCode As String, ByVal dic As Dictionary(Of String, String)) As QD
+        Dim result As QD = QD.NewSystemQD("LV01", SatResourceProxy.ResStr("Leaves"), "_TSH")
+        FixedFilter(result, "_TSH\TS_STATUS", HR.Timesheets.LeavesRequest)
+        FixedFilter(result, "_TSH\TS_STATUS", HR.Timesheets.ApprovedLeaves)
+        If Not String.Equals(emplCode, "MyStaff", StringComparison.OrdinalIgnoreCase) Then FixedFilter(result, "_TSH\EMPL_CODE", emplCode)
+        Return FixedFilters(result, dic)
     End Function
 
     ''' <summary>
