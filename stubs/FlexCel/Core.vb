@@ -62,6 +62,25 @@ Namespace FlexCel.Core
     End Enum
 
     ''' <summary>A block of cells, 1-based, as Top, Left, Bottom, Right.</summary>
+    ''' <summary>Where a picture is anchored: the cells of its top left and bottom right corners.</summary>
+    Public Class TClientAnchor
+        Public Property Row1 As Integer
+        Public Property Col1 As Integer
+        Public Property Row2 As Integer
+        Public Property Col2 As Integer
+
+        Public Sub New(ByVal row1 As Integer, ByVal col1 As Integer, ByVal row2 As Integer, ByVal col2 As Integer)
+            Me.Row1 = row1
+            Me.Col1 = col1
+            Me.Row2 = row2
+            Me.Col2 = col2
+        End Sub
+    End Class
+
+    Public Class TImageProperties
+        Public Property Anchor As TClientAnchor
+    End Class
+
     Public Class TXlsCellRange
         Public Property Top As Integer
         Public Property Left As Integer

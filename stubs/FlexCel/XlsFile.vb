@@ -496,6 +496,59 @@ Namespace FlexCel.XlsAdapter
         End Function
 #End Region
 
+#Region " Comments, sizes and images "
+        ''' <summary>The comment of a cell of the active sheet; empty when it has none.</summary>
+        Public Function GetComment(ByVal row As Integer, ByVal col As Integer) As String
+            Dim comment = SheetAt(_activeSheet).GetRow(row - 1)?.GetCell(col - 1)?.CellComment
+            If comment Is Nothing OrElse comment.String Is Nothing Then Return String.Empty
+            Return comment.String.String
+        End Function
+
+        ''' <summary>The width of a column of the active sheet, in 1/256 of a character; 0 when hidden.</summary>
+        Public Function GetColWidth(ByVal col As Integer) As Integer
+            Dim sheet = SheetAt(_activeSheet)
+            If sheet.IsColumnHidden(col - 1) Then Return 0
+            Return sheet.GetColumnWidth(col - 1)
+        End Function
+
+        ''' <summary>The height of a row of the active sheet, in 1/20 of a point; 0 when hidden.</summary>
+        Public Function GetRowHeight(ByVal row As Integer) As Integer
+            Dim sheet = SheetAt(_activeSheet)
+            Dim r = sheet.GetRow(row - 1)
+            If r Is Nothing Then Return sheet.DefaultRowHeight
+            Return If(r.ZeroHeight, 0, r.Height)
+        End Function
+
+        Private Function Pictures() As List(Of IPicture)
+            Dim result As New List(Of IPicture)
+            Dim drawing = SheetAt(_activeSheet).DrawingPatriarch
+            If TypeOf drawing Is HSSFPatriarch Then
+                result.AddRange(CType(drawing, HSSFPatriarch).Children.OfType(Of HSSFPicture))
+            ElseIf TypeOf drawing Is XSSFDrawing Then
+                result.AddRange(CType(drawing, XSSFDrawing).GetShapes().OfType(Of XSSFPicture))
+            End If
+            Return result
+        End Function
+
+        ''' <summary>The number of pictures of the active sheet.</summary>
+        Public ReadOnly Property ImageCount As Integer
+            Get
+                Return Pictures().Count
+            End Get
+        End Property
+
+        ''' <summary>The data (png, jpeg...) of a picture of the active sheet, counted from 1.</summary>
+        Public Function GetImage(ByVal imageIndex As Integer) As Byte()
+            Return Pictures()(imageIndex - 1).PictureData.Data
+        End Function
+
+        ''' <summary>Where a picture of the active sheet is: the cells of its corners.</summary>
+        Public Function GetImageProperties(ByVal imageIndex As Integer) As TImageProperties
+            Dim anchor = CType(Pictures()(imageIndex - 1).ClientAnchor, IClientAnchor)
+            Return New TImageProperties With {.Anchor = New TClientAnchor(anchor.Row1 + 1, anchor.Col1 + 1, anchor.Row2 + 1, anchor.Col2 + 1)}
+        End Function
+#End Region
+
 #Region " Changing the file format "
         ''' <summary>
         ''' The workbook in the other file format where one is asked for: sheets, values, formulas,

@@ -53,7 +53,7 @@ Public Class Xls2Htm
                 Dim xf As Integer = 0
                 Dim value As Object = _xls.GetCellValue(sheet, row, col, xf)
                 Dim format As TFlxFormat = _xls.GetFormat(xf)
-                Dim shown As String = WebUtility.HtmlEncode(CellText(value, format.Format))
+                Dim shown As String = WebUtility.HtmlEncode(Forms.CellInfo.DisplayText(ResultOf(value), format.Format))
                 Dim align As String = If(TypeOf ResultOf(value) Is Double, " align=""right""", String.Empty)
                 If format.Locked Then
                     html.AppendFormat("<td{0}>{1}</td>", align, shown)
