@@ -1,0 +1,67 @@
+Imports System.Data.SqlClient
+Imports Csla
+Imports Csla.Data
+Imports velvatix.Helper
+
+Namespace PO
+''' <summary>
+''' Purchase orders of the current business entity for the order inquiry, read afresh on each
+''' call: those a saved query selects, one order, or none.
+''' </summary>
+<Serializable()> _
+Public Class POHInfoList
+    Inherits ReadOnlyListBase(Of POHInfoList, POHInfo)
+
+    Private Sub New()
+    End Sub
+
+    Public Shared Function EmptyList() As POHInfoList
+        Return New POHInfoList
+    End Function
+
+    ''' <summary>The order of that reference: a list of one, or an empty list.</summary>
+    Public Shared Function GetByOrderRef(ByVal orderRef As String) As POHInfoList
+        Return DataPortal.Fetch(Of POHInfoList)(New FilterCriteria({If(orderRef, String.Empty).Trim}))
+    End Function
+
+    ''' <summary>The orders whose OrderRef is in the result of the saved query.</summary>
+    Public Shared Function GetByQD(ByVal qd As SQLBuilder.QD) As POHInfoList
+        Dim refs As New List(Of String)
+        For Each row As DataRow In qd.Extract(String.Empty, String.Empty).Rows
+            refs.Add(RowImport.Text(row, "OrderRef"))
+        Next
+        Return DataPortal.Fetch(Of POHInfoList)(New FilterCriteria(refs))
+    End Function
+
+    <Serializable()> _
+    Private Class FilterCriteria
+        Public DTB As String = Context.velvatixContext.CurrentBECode
+        Public OrderRefs As IEnumerable(Of String)
+        Public Sub New(ByVal orderRefs As IEnumerable(Of String))
+            Me.OrderRefs = orderRefs
+        End Sub
+    End Class
+
+    Private Overloads Sub DataPortal_Fetch(ByVal criteria As FilterCriteria)
+        RaiseListChangedEvents = False
+        IsReadOnly = False
+        Using cn As ConnectionManager = ConnectionManager.GetManager
+            For Each orderRef As String In criteria.OrderRefs.Distinct
+                Using cm As SqlCommand = cn.Connection.CreateCommand
+                    cm.CommandText = "SELECT * FROM velvatix_POH WHERE DTB=@DTB AND ORDER_REF=@ORDER_REF"
+                    cm.Parameters.AddWithValue("@DTB", criteria.DTB)
+                    cm.Parameters.AddWithValue("@ORDER_REF", orderRef)
+                    Using dr As New SafeDataReader(cm.ExecuteReader)
+                        While dr.Read
+                            Add(POHInfo.GetPOHInfo(dr))
+                        End While
+                    End Using
+                End Using
+            Next
+        End Using
+        IsReadOnly = True
+        RaiseListChangedEvents = True
+    End Sub
+
+End Class
+End Namespace

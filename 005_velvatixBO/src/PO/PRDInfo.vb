@@ -1,0 +1,305 @@
+Imports Csla
+Imports Csla.Data
+Imports velvatix.Helper
+
+Namespace PO
+
+''' <summary>
+''' Read-only copy of one purchase requisition line, an item of PRDInfoList.
+''' </summary>
+<Serializable()> _
+Public Class PRDInfo
+    Inherits ReadOnlyBase(Of PRDInfo)
+
+    Private _lineNo As Integer
+    Private _prNo As String = String.Empty
+    Private _itemNo As String = String.Empty
+    Private _itemCode As String = String.Empty
+    Private _itemDesc As String = String.Empty
+    Private _partNo As String = String.Empty
+    Private _itemNotes As String = String.Empty
+    Private _quantity As Decimal
+    Private _prUnit As String = String.Empty
+    Private _unitPrice As Decimal
+    Private _txnAmount As Decimal
+    Private _convCode As String = String.Empty
+    Private _convRate As Decimal
+    Private _amount As Decimal
+    Private _val0 As String = String.Empty
+    Private _val1 As String = String.Empty
+    Private _val2 As String = String.Empty
+    Private _val3 As String = String.Empty
+    Private _val4 As String = String.Empty
+    Private _val5 As String = String.Empty
+    Private _val6 As String = String.Empty
+    Private _val7 As String = String.Empty
+    Private _val8 As String = String.Empty
+    Private _val9 As String = String.Empty
+    Private _ncPr0 As String = String.Empty
+    Private _ncPr1 As String = String.Empty
+    Private _ncPr2 As String = String.Empty
+    Private _ncPr3 As String = String.Empty
+    Private _ncPr4 As String = String.Empty
+    Private _ncPr5 As String = String.Empty
+    Private _ncPr6 As String = String.Empty
+    Private _ncPr7 As String = String.Empty
+    Private _ncPr8 As String = String.Empty
+    Private _ncPr9 As String = String.Empty
+
+    Public ReadOnly Property LineNo() As Integer
+        Get
+            Return _lineNo
+        End Get
+    End Property
+
+    Public ReadOnly Property PrNo() As String
+        Get
+            Return _prNo
+        End Get
+    End Property
+
+    Public ReadOnly Property ItemNo() As String
+        Get
+            Return _itemNo
+        End Get
+    End Property
+
+    Public ReadOnly Property ItemCode() As String
+        Get
+            Return _itemCode
+        End Get
+    End Property
+
+    Public ReadOnly Property ItemDesc() As String
+        Get
+            Return _itemDesc
+        End Get
+    End Property
+
+    Public ReadOnly Property PartNo() As String
+        Get
+            Return _partNo
+        End Get
+    End Property
+
+    Public ReadOnly Property ItemNotes() As String
+        Get
+            Return _itemNotes
+        End Get
+    End Property
+
+    Public ReadOnly Property Quantity() As Decimal
+        Get
+            Return _quantity
+        End Get
+    End Property
+
+    Public ReadOnly Property PrUnit() As String
+        Get
+            Return _prUnit
+        End Get
+    End Property
+
+    Public ReadOnly Property UnitPrice() As Decimal
+        Get
+            Return _unitPrice
+        End Get
+    End Property
+
+    Public ReadOnly Property TxnAmount() As Decimal
+        Get
+            Return _txnAmount
+        End Get
+    End Property
+
+    Public ReadOnly Property ConvCode() As String
+        Get
+            Return _convCode
+        End Get
+    End Property
+
+    Public ReadOnly Property ConvRate() As Decimal
+        Get
+            Return _convRate
+        End Get
+    End Property
+
+    Public ReadOnly Property Amount() As Decimal
+        Get
+            Return _amount
+        End Get
+    End Property
+
+    Public ReadOnly Property Val0() As String
+        Get
+            Return _val0
+        End Get
+    End Property
+
+    Public ReadOnly Property Val1() As String
+        Get
+            Return _val1
+        End Get
+    End Property
+
+    Public ReadOnly Property Val2() As String
+        Get
+            Return _val2
+        End Get
+    End Property
+
+    Public ReadOnly Property Val3() As String
+        Get
+            Return _val3
+        End Get
+    End Property
+
+    Public ReadOnly Property Val4() As String
+        Get
+            Return _val4
+        End Get
+    End Property
+
+    Public ReadOnly Property Val5() As String
+        Get
+            Return _val5
+        End Get
+    End Property
+
+    Public ReadOnly Property Val6() As String
+        Get
+            Return _val6
+        End Get
+    End Property
+
+    Public ReadOnly Property Val7() As String
+        Get
+            Return _val7
+        End Get
+    End Property
+
+    Public ReadOnly Property Val8() As String
+        Get
+            Return _val8
+        End Get
+    End Property
+
+    Public ReadOnly Property Val9() As String
+        Get
+            Return _val9
+        End Get
+    End Property
+
+    Public ReadOnly Property NcPr0() As String
+        Get
+            Return _ncPr0
+        End Get
+    End Property
+
+    Public ReadOnly Property NcPr1() As String
+        Get
+            Return _ncPr1
+        End Get
+    End Property
+
+    Public ReadOnly Property NcPr2() As String
+        Get
+            Return _ncPr2
+        End Get
+    End Property
+
+    Public ReadOnly Property NcPr3() As String
+        Get
+            Return _ncPr3
+        End Get
+    End Property
+
+    Public ReadOnly Property NcPr4() As String
+        Get
+            Return _ncPr4
+        End Get
+    End Property
+
+    Public ReadOnly Property NcPr5() As String
+        Get
+            Return _ncPr5
+        End Get
+    End Property
+
+    Public ReadOnly Property NcPr6() As String
+        Get
+            Return _ncPr6
+        End Get
+    End Property
+
+    Public ReadOnly Property NcPr7() As String
+        Get
+            Return _ncPr7
+        End Get
+    End Property
+
+    Public ReadOnly Property NcPr8() As String
+        Get
+            Return _ncPr8
+        End Get
+    End Property
+
+    Public ReadOnly Property NcPr9() As String
+        Get
+            Return _ncPr9
+        End Get
+    End Property
+
+    Protected Overrides Function GetIdValue() As Object
+        Return _lineNo
+    End Function
+
+    Friend Shared Function GetPRDInfo(ByVal dr As SafeDataReader) As PRDInfo
+        Return New PRDInfo(dr)
+    End Function
+
+    Friend Shared Function EmptyPRDInfo() As PRDInfo
+        Return New PRDInfo
+    End Function
+
+    Private Sub New()
+    End Sub
+
+    Private Sub New(ByVal dr As SafeDataReader)
+        _lineNo = dr.GetInt32("LINE_NO")
+        _prNo = dr.GetString("PR_NO").Trim
+        _itemNo = dr.GetString("ITEM_NO").Trim
+        _itemCode = dr.GetString("ITEM_CODE").Trim
+        _itemDesc = dr.GetString("ITEM_DESC").Trim
+        _partNo = dr.GetString("PART_NO").Trim
+        _itemNotes = dr.GetString("ITEM_NOTES").Trim
+        _quantity = CDec(dr("QUANTITY"))
+        _prUnit = dr.GetString("PR_UNIT").Trim
+        _unitPrice = CDec(dr("UNIT_PRICE"))
+        _txnAmount = CDec(dr("TXN_AMOUNT"))
+        _convCode = dr.GetString("CONV_CODE").Trim
+        _convRate = CDec(dr("CONV_RATE"))
+        _amount = CDec(dr("AMOUNT"))
+        _val0 = dr.GetString("VAL0").Trim
+        _val1 = dr.GetString("VAL1").Trim
+        _val2 = dr.GetString("VAL2").Trim
+        _val3 = dr.GetString("VAL3").Trim
+        _val4 = dr.GetString("VAL4").Trim
+        _val5 = dr.GetString("VAL5").Trim
+        _val6 = dr.GetString("VAL6").Trim
+        _val7 = dr.GetString("VAL7").Trim
+        _val8 = dr.GetString("VAL8").Trim
+        _val9 = dr.GetString("VAL9").Trim
+        _ncPr0 = dr.GetString("NC_PR0").Trim
+        _ncPr1 = dr.GetString("NC_PR1").Trim
+        _ncPr2 = dr.GetString("NC_PR2").Trim
+        _ncPr3 = dr.GetString("NC_PR3").Trim
+        _ncPr4 = dr.GetString("NC_PR4").Trim
+        _ncPr5 = dr.GetString("NC_PR5").Trim
+        _ncPr6 = dr.GetString("NC_PR6").Trim
+        _ncPr7 = dr.GetString("NC_PR7").Trim
+        _ncPr8 = dr.GetString("NC_PR8").Trim
+        _ncPr9 = dr.GetString("NC_PR9").Trim
+    End Sub
+End Class
+End Namespace

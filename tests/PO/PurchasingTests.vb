@@ -1,0 +1,165 @@
+Imports System.Security.Principal
+Imports velvatix.BO
+Imports velvatix.BO.PO
+Imports velvatix.Helper
+Imports velvatix.Tests.Helper
+
+Namespace PO
+    ''' <summary>
+    ''' Purchasing's business objects on the SQL Server stand-in, for entity PO1: each family saved,
+    ''' fetched, changed and deleted, then the rules the screens rely on.
+    ''' </summary>
+    Public Class PurchasingTests
+        Implements IDisposable
+
+        Friend Const Entity As String = "PO1"
+        Private Shared _installed As Boolean
+        Private ReadOnly _context As New ClientContextScope("DTB", Entity)
+        Private ReadOnly _user As IPrincipal = Csla.ApplicationContext.User
+
+        Public Sub New()
+            Csla.ApplicationContext.User = New GenericPrincipal(New GenericIdentity("TESTER"), {})
+            If Not _installed Then DBO.VerifyAndRepair_CurrentEntity()
+            _installed = True
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Csla.ApplicationContext.User = _user
+            _context.Dispose()
+        End Sub
+
+        <Fact>
+        Public Sub ITS_saved_fetched_changed_and_deleted_and_listed()
+            If ITS.Exists("PO1-ITEM", "1") Then ITS.DeleteITS("PO1-ITEM", "1")
+            Dim supplier = ITS.NewBO("PO1-ITEM:1")
+            supplier.Supplier = "ACME"
+            supplier.PurchCost = 12.5D
+            supplier.LeadTime = 7
+            supplier.Save()
+            Dim fetched = ITS.GetBO("PO1-ITEM:1")
+            Assert.False(fetched.IsNew)
+            Assert.Equal("ACME", fetched.Supplier)
+            Assert.Equal(12.5D, fetched.PurchCost)
+            fetched.LeadTime = 9
+            fetched.Save()
+            Assert.Equal(9, ITS.GetITS("PO1-ITEM", "1").LeadTime)
+            Dim report = ITSInfoList.GetMyReportDataset().Single()
+            Assert.Equal("ACME", report.Select("ItemCode = 'PO1-ITEM'").Single()("Supplier"))
+            ITS.DeleteITS("PO1-ITEM", "1")
+            Assert.False(ITS.Exists("PO1-ITEM:1"))
+            Assert.Throws(Of Csla.Validation.ValidationException)(Function() ITS.NewITS("", "").Save())
+        End Sub
+
+        <Fact>
+        Public Sub PD_saved_fetched_changed_and_deleted_and_found_by_its_orders()
+            If PD.Exists("PO1") Then PD.DeletePD("PO1")
+            Dim definition = PD.NewBO("PO1")
+            definition.Descriptn = "Local purchases"
+            definition.PoFormat = "POFORM"
+            definition.HAnalM3 = True
+            definition.Save()
+            Dim fetched = PD.GetBO("PO1")
+            Assert.True(fetched.HAnalM3)
+            Assert.False(fetched.DAnalM3)
+            fetched.PoFormat = "POFORM2"
+            fetched.Save()
+            Assert.Equal("POFORM2", PDInfoList.GetPDInfo("PO1").PoFormat)
+            Assert.Equal("", PDInfoList.GetPDInfo("NONE").PoFormat)
+            Assert.Throws(Of LanletecException)(Function() PD.GetPD("NONE"))
+            Assert.Throws(Of LanletecException)(Function() fetched.ClonePD("PO1"))
+            PD.DeletePD("PO1")
+            Assert.False(PDInfoList.ContainsCode("PO1"))
+        End Sub
+
+        <Fact>
+        Public Sub PRT_PRH_and_PRD_saved_fetched_changed_deleted_and_listed()
+            If PRH.Exists("PO1-PR1") Then PRH.DeletePRH("PO1-PR1")
+            EnsureRequisitionType()
+            Assert.Equal("Colour", PRTInfoList.GetPRTInfo("PO1T").PrVal0)
+            Dim requisition = PRH.NewBO("PO1-PR1")
+            requisition.ReqType = "NOTYPE"
+            Assert.False(requisition.IsValid)
+            requisition.ReqType = "PO1T"
+            requisition.RequestedFor = "Office"
+            requisition.DateRequest = "2024-03-01"
+            requisition.Save()
+            Dim line = PRD.NewPRD(0)
+            line.PrNo = "PO1-PR1"
+            line.Quantity = 4
+            line.UnitPrice = 2.5D
+            line.ConvRate = 2
+            Assert.Equal(10D, line.TxnAmount)
+            Assert.Equal(20D, line.Amount)
+            line.Save()
+            Dim lineNo = line.LineNo
+            Assert.True(lineNo > 0)
+            Assert.True(PRD.Exists(lineNo.ToString))
+            Assert.False(PRD.Exists("x"))
+            Dim fetchedLine = PRD.GetBO(lineNo.ToString)
+            Assert.Equal(20D, fetchedLine.Amount)
+            fetchedLine.ItemCode = "BOLT"
+            fetchedLine.Save()
+            Assert.Equal("BOLT", PRDInfoList.GetPRDInfoListByPrNo("PO1-PR1").Single.ItemCode)
+            Dim info = PRHInfoList.GetPRHInfo("PO1-PR1")
+            Assert.Equal("Office", info.Description)
+            Assert.Equal("2024-03-01", info.DateRequest)
+            Dim fetched = PRH.GetBO("PO1-PR1")
+            fetched.RequestedBy = "Ann"
+            fetched.Save()
+            Assert.Equal("Ann", PRHInfoList.GetMyReportDataset().Single.Select("PrNo = 'PO1-PR1'").Single()("RequestedBy"))
+            PRH.DeletePRH("PO1-PR1")
+            Assert.False(PRD.Exists(lineNo))
+            Assert.Empty(PRDInfoList.GetPRDInfoListByPrNo("PO1-PR1"))
+            Assert.Equal("", PRHInfoList.GetPRHInfo("PO1-PR1").ReqType)
+        End Sub
+
+        <Fact>
+        Public Sub RQH_copies_its_requisition_lines_and_is_listed_by_requisition_and_by_query()
+            For Each rfq In RQHInfoList.GetRQHInfoListByPrNo("PO1-PR2").ToList
+                RQH.DeleteRQH(rfq.RfqNo)
+            Next
+            If PRH.Exists("PO1-PR2") Then PRH.DeletePRH("PO1-PR2")
+            EnsureRequisitionType()
+            Dim requisition = PRH.NewPRH("PO1-PR2")
+            requisition.ReqType = "PO1T"
+            requisition.Save()
+            For Each item In {"NUT", "BOLT"}
+                Dim line = PRD.NewPRD(0)
+                line.PrNo = "PO1-PR2"
+                line.ItemCode = item
+                line.Quantity = 3
+                line.Val0 = "Red"
+                line.Save()
+            Next
+            Dim rfq1 = RQH.NewBO("PO1-RFQ1")
+            Assert.False(rfq1.IsValid)
+            rfq1.PrNo = "PO1-PR2"
+            rfq1.Vendor = "ACME"
+            rfq1.Save()
+            Assert.Equal(2, rfq1.CopyRQD_From_PRH())
+            Dim copied = RQDInfoList.GetRQDInfoListByRfqNo("PO1-RFQ1")
+            Assert.Equal({"BOLT", "NUT"}, copied.Select(Function(l) l.ItemCode).OrderBy(Function(c) c).ToArray)
+            Assert.All(copied, Sub(l) Assert.Equal("Red", l.Val0))
+            Dim quoted = RQD.GetBO(copied(0).LineNo.ToString)
+            quoted.UnitPrice = 5
+            quoted.Save()
+            Assert.Equal(15D, RQD.GetRQD(copied(0).LineNo).TxnAmount)
+            Assert.Equal("ACME", RQHInfoList.GetRQHInfoListByPrNo("PO1-PR2").Single.Description)
+            Call New RFMSCRepository("QD").SaveToRepositoryWithLookup("PO1-RFQ", "SELECT RFQ_NO FROM velvatix_RQH WHERE DTB='PO1' AND VENDOR='ACME'")
+            Assert.Equal("PO1-RFQ1", RQHInfoList.GetRQHInfoListByQD(SQLBuilder.QD.GetQD("PO1-RFQ")).Single.RfqNo)
+            RQH.DeleteRQH("PO1-RFQ1")
+            Assert.Empty(RQDInfoList.GetRQDInfoListByRfqNo("PO1-RFQ1"))
+            Assert.Empty(RQHInfoList.GetRQHInfoListByPrNo("PO1-PR2"))
+            PRH.DeletePRH("PO1-PR2")
+        End Sub
+
+        Private Shared Sub EnsureRequisitionType()
+            If PRT.Exists("PO1T") Then PRT.DeletePRT("PO1T")
+            Dim type = PRT.NewPRT("PO1T")
+            type.PrVal0 = "Colour"
+            type.VCriteria1 = "Quality"
+            type.Save()
+        End Sub
+
+    End Class
+End Namespace
