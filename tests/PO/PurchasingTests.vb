@@ -153,6 +153,84 @@ Namespace PO
             PRH.DeletePRH("PO1-PR2")
         End Sub
 
+        <Fact>
+        Public Sub POH_imported_with_its_lines_totalled_posted_and_moved_from_draft_to_released_to_issued()
+            ClearOrders()
+            EnsureDefinition()
+            POBD.NewPeriod("2024005")
+            Dim orders = POH.ImportFromDataTable(OrderTable("PO1"), LineTable())
+            Assert.Equal(2, orders.Single.Lines.Count)
+            Assert.Equal({"PO1-1"}, orders.PostRevision(False))
+            Dim po = POH.GetPOH("PO1-1")
+            Assert.Equal(POHStatus.Draft, po.Status)
+            Assert.Equal(5D, po.OrderQty)
+            Assert.Equal(15.5D, po.OrderVal)
+            Assert.Equal("2024005", po.OrderPrd)
+            Assert.Equal("POFORM", po.TransTypeInfo.PoFormat)
+            Dim report = DatasetFactory.GetPODataset("PO1-1")
+            Assert.Equal("ACME", report(0).Rows.Cast(Of DataRow).Single()("SUPP_CODE"))
+            Assert.Equal({"1", "2"}, report(1).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("TRANS_LINE"))).ToArray)
+            Assert.Throws(Of LanletecException)(Sub() POStateMachine.IssuePO(po))
+            POStateMachine.ReleasePO(po)
+            Assert.Throws(Of LanletecException)(Sub() POStateMachine.ReleasePO(po))
+            POStateMachine.IssuePO(POH.GetPOH("PO1-1"))
+            Dim info = POHInfoList.GetByOrderRef("PO1-1").Single
+            Assert.Equal(POHStatus.Issued, info.Status)
+            Assert.Equal("POFORM", info.GetTransTypeInfo.PoFormat)
+            Assert.Throws(Of LanletecException)(Function() POH.ImportFromDataTable(OrderTable("PO1"), LineTable()).PostRevision(False))
+            POH.ImportFromDataTable(OrderTable("PO1"), LineTable()).PostRevision(True)
+            Assert.Equal(2, DatasetFactory.GetPODataset("PO1-1")(1).Rows.Count)
+            Assert.Empty(POHInfoList.EmptyList)
+        End Sub
+
+        <Fact>
+        Public Sub POH_import_of_an_undefined_transaction_type_posts_nothing_and_queries_find_orders()
+            ClearOrders()
+            EnsureDefinition()
+            Dim orders = POH.ImportFromDataTable(OrderTable("NOPD"), LineTable())
+            Assert.False(orders.Single.IsValid)
+            Assert.Throws(Of Csla.Validation.ValidationException)(Function() orders.PostRevision(True))
+            Assert.False(POH.Exists("PO1-1"))
+            POH.ImportFromDataTable(OrderTable("PO1"), Nothing).PostRevision(False)
+            Call New RFMSCRepository("QD").SaveToRepositoryWithLookup("PO1-PO", "SELECT ORDER_REF FROM velvatix_POH WHERE DTB='PO1' AND SUPP_CODE='ACME'")
+            Dim query = SQLBuilder.QD.GetQD("PO1-PO")
+            Assert.Equal("PO1-1", POHInfoList.GetByQD(query).Single.OrderRef)
+            Assert.Equal(0, DatasetFactory.GetPODataset(query)(1).Rows.Count)
+            Assert.Throws(Of LanletecException)(Sub() POBD.NewPeriod(""))
+        End Sub
+
+        Private Shared Function OrderTable(transType As String) As DataTable
+            Dim master As New DataTable("POH")
+            master.Columns.Add("ORDER_REF")
+            master.Columns.Add("SuppCode")
+            master.Columns.Add("TRANS_TYPE")
+            master.Rows.Add("PO1-1", "ACME", transType)
+            Return master
+        End Function
+
+        Private Shared Function LineTable() As DataTable
+            Dim detail As New DataTable("POI")
+            For Each name In {"OrderRef", "ItemCode", "PURCH_QTY", "BaseCost"}
+                detail.Columns.Add(name)
+            Next
+            detail.Rows.Add("PO1-1", "NUT", "3", "2.5")
+            detail.Rows.Add("PO1-1", "BOLT", "2", "4")
+            detail.Rows.Add("PO1-2", "WASHER", "9", "1")
+            Return detail
+        End Function
+
+        Private Shared Sub ClearOrders()
+            SQLCommander.RunInsertUpdate("DELETE FROM velvatix_POI WHERE DTB='PO1'", "")
+            SQLCommander.RunInsertUpdate("DELETE FROM velvatix_POH WHERE DTB='PO1'", "")
+        End Sub
+
+        Private Shared Sub EnsureDefinition()
+            If PD.Exists("PO1") Then PD.DeletePD("PO1")
+            Dim definition = PD.NewPD("PO1")
+            definition.PoFormat = "POFORM"
+            definition.Save()
+        End Sub
+
         Private Shared Sub EnsureRequisitionType()
             If PRT.Exists("PO1T") Then PRT.DeletePRT("PO1T")
             Dim type = PRT.NewPRT("PO1T")
