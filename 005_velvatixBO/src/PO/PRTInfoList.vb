@@ -5,8 +5,8 @@ Imports velvatix.Helper
 
 Namespace PO
 ''' <summary>
-''' The purchase requisition types of the current business entity, read once and kept until InvalidateCache or a
-''' change of entity.
+''' The purchase requisition types of the current business entity, read once and kept until
+''' InvalidateCache or a change of entity.
 ''' </summary>
 <Serializable()> _
 Public Class PRTInfoList
