@@ -70,7 +70,8 @@ Namespace SO
             Assert.NotEqual("", transRef)
             Assert.True(SOH.Exists(transRef))
             For Each line In {New With {.Qty = 2D, .Price = 5D, .Volume = 7D}, New With {.Qty = 1D, .Price = 3D, .Volume = 4D}}
-                Dim item = SOD.NewSOD(transRef, String.Empty, Nothing)
+                ' The second line comes as the transfer-in dialog makes a new row's line.
+                Dim item = If(line.Qty = 2D, SOD.NewSOD(transRef, String.Empty, Nothing), SOD.NewBO(transRef & ":-1"))
                 item.SaleQty = line.Qty
                 item.UnitSale = line.Price
                 item.Value3 = line.Volume

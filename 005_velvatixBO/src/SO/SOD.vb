@@ -715,10 +715,13 @@ Public Class SOD
         Save()
     End Sub
 
-    ''' <summary>The transfer-in dialog's calls, which name a line by "transRef:transLine".</summary>
+    ''' <summary>
+    ''' The transfer-in dialog's calls, which name a line by "transRef:transLine"; a line number of
+    ''' 0 or less marks a new line, which gets the next number when saved.
+    ''' </summary>
     Public Shared Function NewBO(ByVal ID As String) As SOD
         Dim key() As String = SplitKey(ID)
-        Return NewSOD(key(0), key(1), Nothing)
+        Return NewSOD(key(0), SOH.NewRowKey(key(1)), Nothing)
     End Function
 
     Public Shared Function GetBO(ByVal ID As String) As SOD

@@ -796,9 +796,18 @@ Public Class SOH
         CloneSOH.ValidationRules.CheckRules()
     End Function
 
-    ''' <summary>The transfer-in dialog's calls, which name a record by its key.</summary>
+    ''' <summary>
+    ''' The transfer-in dialog's calls, which name an order by its reference; it marks the rows of
+    ''' new orders with 0 or a negative number, and those get the next number when saved.
+    ''' </summary>
     Public Shared Function NewBO(ByVal ID As String) As SOH
-        Return NewSOH(ID)
+        Return NewSOH(NewRowKey(ID))
+    End Function
+
+    Friend Shared Function NewRowKey(ByVal ID As String) As String
+        Dim number As Integer
+        If Integer.TryParse(ID, number) AndAlso number <= 0 Then Return String.Empty
+        Return ID
     End Function
 
     Public Shared Function GetBO(ByVal ID As String) As SOH
