@@ -97,13 +97,6 @@ Public Class ITSInfo
         Return New ITSInfo(dr)
     End Function
 
-    Friend Shared Function EmptyITSInfo() As ITSInfo
-        Return New ITSInfo
-    End Function
-
-    Private Sub New()
-    End Sub
-
     Private Sub New(ByVal dr As SafeDataReader)
         _itemCode = dr.GetString("ITEM_CODE").Trim
         _ranking = dr.GetString("RANKING").Trim

@@ -258,13 +258,6 @@ Public Class PRDInfo
         Return New PRDInfo(dr)
     End Function
 
-    Friend Shared Function EmptyPRDInfo() As PRDInfo
-        Return New PRDInfo
-    End Function
-
-    Private Sub New()
-    End Sub
-
     Private Sub New(ByVal dr As SafeDataReader)
         _lineNo = dr.GetInt32("LINE_NO")
         _prNo = dr.GetString("PR_NO").Trim

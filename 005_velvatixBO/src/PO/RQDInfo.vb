@@ -188,13 +188,6 @@ Public Class RQDInfo
         Return New RQDInfo(dr)
     End Function
 
-    Friend Shared Function EmptyRQDInfo() As RQDInfo
-        Return New RQDInfo
-    End Function
-
-    Private Sub New()
-    End Sub
-
     Private Sub New(ByVal dr As SafeDataReader)
         _lineNo = dr.GetInt32("LINE_NO")
         _rfqNo = dr.GetString("RFQ_NO").Trim

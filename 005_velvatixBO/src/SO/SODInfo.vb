@@ -342,13 +342,6 @@ Public Class SODInfo
         Return New SODInfo(dr)
     End Function
 
-    Friend Shared Function EmptySODInfo() As SODInfo
-        Return New SODInfo
-    End Function
-
-    Private Sub New()
-    End Sub
-
     Private Sub New(ByVal dr As SafeDataReader)
         _transRef = dr.GetString("TRANS_REF").Trim
         _transLine = dr.GetString("TRANS_LINE").Trim
