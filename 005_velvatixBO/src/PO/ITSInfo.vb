@@ -104,11 +104,11 @@ Public Class ITSInfo
         _suppItemCode = dr.GetString("SUPP_ITEM_CODE").Trim
         _descriptn1 = dr.GetString("DESCRIPTN1").Trim
         _descriptn2 = dr.GetString("DESCRIPTN2").Trim
-        _purchCost = CDec(dr("PURCH_COST"))
+        _purchCost = dr.GetDecimal("PURCH_COST")
         _leadTime = dr.GetInt32("LEAD_TIME")
         _unitPurch = dr.GetString("UNIT_PURCH").Trim
-        _wholeUnit = CDec(dr("WHOLE_UNIT"))
-        _minQty = CDec(dr("MIN_QTY"))
+        _wholeUnit = dr.GetDecimal("WHOLE_UNIT")
+        _minQty = dr.GetDecimal("MIN_QTY")
     End Sub
 End Class
 End Namespace

@@ -694,8 +694,8 @@ Public Class POH
                     _ackDate.Text = dr.GetString("ACK_DATE")
                     _delDate.Text = dr.GetString("DEL_DATE")
                     _delAdvisd = dr.GetString("DEL_ADVISD").Trim
-                    _orderVal = CDec(dr("ORDER_VAL"))
-                    _orderQty = CDec(dr("ORDER_QTY"))
+                    _orderVal = dr.GetDecimal("ORDER_VAL")
+                    _orderQty = dr.GetDecimal("ORDER_QTY")
                     _analM0 = dr.GetString("ANAL_M0").Trim
                     _analM1 = dr.GetString("ANAL_M1").Trim
                     _analM2 = dr.GetString("ANAL_M2").Trim
@@ -715,9 +715,9 @@ Public Class POH
                     _exText5 = dr.GetString("EX_TEXT5").Trim
                     _exText6 = dr.GetString("EX_TEXT6").Trim
                     _exText7 = dr.GetString("EX_TEXT7").Trim
-                    _exVal1 = CDec(dr("EX_VAL1"))
-                    _exVal2 = CDec(dr("EX_VAL2"))
-                    _exVal3 = CDec(dr("EX_VAL3"))
+                    _exVal1 = dr.GetDecimal("EX_VAL1")
+                    _exVal2 = dr.GetDecimal("EX_VAL2")
+                    _exVal3 = dr.GetDecimal("EX_VAL3")
                     _status = CType(dr.GetInt32("STATUS"), POHStatus)
                 End Using
             End Using

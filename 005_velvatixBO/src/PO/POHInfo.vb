@@ -153,8 +153,8 @@ Public Class POHInfo
         _orderDate.Text = dr.GetString("ORDER_DATE")
         _comments = dr.GetString("COMMENTS").Trim
         _status = CType(dr.GetInt32("STATUS"), POHStatus)
-        _orderVal = CDec(dr("ORDER_VAL"))
-        _orderQty = CDec(dr("ORDER_QTY"))
+        _orderVal = dr.GetDecimal("ORDER_VAL")
+        _orderQty = dr.GetDecimal("ORDER_QTY")
         _orderPrd = dr.GetString("ORDER_PRD").Trim
         _transType = dr.GetString("TRANS_TYPE").Trim
         _analM0 = dr.GetString("ANAL_M0").Trim

@@ -333,9 +333,9 @@ Public Class CTRInfo
         _endDate.Text = dr.GetString("END_DATE")
         _annualRevDate.Text = dr.GetString("ANNUAL_REV_DATE")
         _notifyDays = dr.GetInt32("NOTIFY_DAYS")
-        _amount = CDec(dr("AMOUNT"))
+        _amount = dr.GetDecimal("AMOUNT")
         _convCode = dr.GetString("CONV_CODE").Trim
-        _taxRate = CDec(dr("TAX_RATE"))
+        _taxRate = dr.GetDecimal("TAX_RATE")
         _paymtTerms = dr.GetString("PAYMT_TERMS").Trim
         _signedBy = dr.GetString("SIGNED_BY").Trim
         _contrTemplate = dr.GetString("CONTR_TEMPLATE").Trim

@@ -785,7 +785,7 @@ Public Class SOD
     Private Overloads Sub DataPortal_Fetch(ByVal criteria As Criteria)
         Using cn As ConnectionManager = ConnectionManager.GetManager
             Using cm As SqlCommand = cn.Connection.CreateCommand
-                cm.CommandText = "SELECT d.*, COALESCE(v.VALUE_1, 0) AS VALUE1, COALESCE(v.VALUE_2, 0) AS VALUE2, COALESCE(v.VALUE_3, 0) AS VALUE3, COALESCE(v.VALUE_4, 0) AS VALUE4, COALESCE(v.VALUE_5, 0) AS VALUE5, COALESCE(v.VALUE_6, 0) AS VALUE6, COALESCE(v.VALUE_7, 0) AS VALUE7, COALESCE(v.VALUE_8, 0) AS VALUE8, COALESCE(v.VALUE_9, 0) AS VALUE9, COALESCE(v.VALUE_10, 0) AS VALUE10, COALESCE(v.VALUE_11, 0) AS VALUE11, COALESCE(v.VALUE_12, 0) AS VALUE12, COALESCE(v.VALUE_13, 0) AS VALUE13, COALESCE(v.VALUE_14, 0) AS VALUE14, COALESCE(v.VALUE_15, 0) AS VALUE15, COALESCE(v.VALUE_16, 0) AS VALUE16, COALESCE(v.VALUE_17, 0) AS VALUE17, COALESCE(v.VALUE_18, 0) AS VALUE18, COALESCE(v.VALUE_19, 0) AS VALUE19 FROM velvatix_SOD d LEFT JOIN velvatix_SO_DET" & _DTB & " v " & _
+                cm.CommandText = "SELECT d.*, v.VALUE_1 AS VALUE1, v.VALUE_2 AS VALUE2, v.VALUE_3 AS VALUE3, v.VALUE_4 AS VALUE4, v.VALUE_5 AS VALUE5, v.VALUE_6 AS VALUE6, v.VALUE_7 AS VALUE7, v.VALUE_8 AS VALUE8, v.VALUE_9 AS VALUE9, v.VALUE_10 AS VALUE10, v.VALUE_11 AS VALUE11, v.VALUE_12 AS VALUE12, v.VALUE_13 AS VALUE13, v.VALUE_14 AS VALUE14, v.VALUE_15 AS VALUE15, v.VALUE_16 AS VALUE16, v.VALUE_17 AS VALUE17, v.VALUE_18 AS VALUE18, v.VALUE_19 AS VALUE19 FROM velvatix_SOD d LEFT JOIN velvatix_SO_DET" & _DTB & " v " & _
                     "ON v.TRANS_REF=d.TRANS_REF AND v.TRANS_LINE=d.TRANS_LINE AND v.REC_TYPE=@REC_TYPE " & _
                     "WHERE d.DTB=@DTB AND d.TRANS_REF=@TRANS_REF AND d.TRANS_LINE=@TRANS_LINE"
                 AddKeyParameters(cm, _DTB, criteria.TransRef, criteria.TransLine)
@@ -798,9 +798,9 @@ Public Class SOD
                     _itemCode = dr.GetString("ITEM_CODE").Trim
                     _location = dr.GetString("LOCATION").Trim
                     _descriptn = dr.GetString("DESCRIPTN").Trim
-                    _saleQty = CDec(dr("SALE_QTY"))
-                    _stkQty = CDec(dr("STK_QTY"))
-                    _unitSale = CDec(dr("UNIT_SALE"))
+                    _saleQty = dr.GetDecimal("SALE_QTY")
+                    _stkQty = dr.GetDecimal("STK_QTY")
+                    _unitSale = dr.GetDecimal("UNIT_SALE")
                     _convCode = dr.GetString("CONV_CODE").Trim
                     _delDate.Text = dr.GetString("DEL_DATE")
                     _analM0 = dr.GetString("ANAL_M0").Trim
@@ -813,32 +813,32 @@ Public Class SOD
                     _analM7 = dr.GetString("ANAL_M7").Trim
                     _analM8 = dr.GetString("ANAL_M8").Trim
                     _analM9 = dr.GetString("ANAL_M9").Trim
-                    _value1 = CDec(dr("VALUE1"))
-                    _value2 = CDec(dr("VALUE2"))
-                    _value3 = CDec(dr("VALUE3"))
-                    _value4 = CDec(dr("VALUE4"))
-                    _value5 = CDec(dr("VALUE5"))
-                    _value6 = CDec(dr("VALUE6"))
-                    _value7 = CDec(dr("VALUE7"))
-                    _value8 = CDec(dr("VALUE8"))
-                    _value9 = CDec(dr("VALUE9"))
-                    _value10 = CDec(dr("VALUE10"))
-                    _value11 = CDec(dr("VALUE11"))
-                    _value12 = CDec(dr("VALUE12"))
-                    _value13 = CDec(dr("VALUE13"))
-                    _value14 = CDec(dr("VALUE14"))
-                    _value15 = CDec(dr("VALUE15"))
-                    _value16 = CDec(dr("VALUE16"))
-                    _value17 = CDec(dr("VALUE17"))
-                    _value18 = CDec(dr("VALUE18"))
-                    _value19 = CDec(dr("VALUE19"))
-                    _value20 = CDec(dr("VALUE20"))
+                    _value1 = dr.GetDecimal("VALUE1")
+                    _value2 = dr.GetDecimal("VALUE2")
+                    _value3 = dr.GetDecimal("VALUE3")
+                    _value4 = dr.GetDecimal("VALUE4")
+                    _value5 = dr.GetDecimal("VALUE5")
+                    _value6 = dr.GetDecimal("VALUE6")
+                    _value7 = dr.GetDecimal("VALUE7")
+                    _value8 = dr.GetDecimal("VALUE8")
+                    _value9 = dr.GetDecimal("VALUE9")
+                    _value10 = dr.GetDecimal("VALUE10")
+                    _value11 = dr.GetDecimal("VALUE11")
+                    _value12 = dr.GetDecimal("VALUE12")
+                    _value13 = dr.GetDecimal("VALUE13")
+                    _value14 = dr.GetDecimal("VALUE14")
+                    _value15 = dr.GetDecimal("VALUE15")
+                    _value16 = dr.GetDecimal("VALUE16")
+                    _value17 = dr.GetDecimal("VALUE17")
+                    _value18 = dr.GetDecimal("VALUE18")
+                    _value19 = dr.GetDecimal("VALUE19")
+                    _value20 = dr.GetDecimal("VALUE20")
                     _dNoteNo = dr.GetString("DNOTE_NO").Trim
                     _accntCode = dr.GetString("ACCNT_CODE").Trim
                     _assetCode = dr.GetString("ASSET_CODE").Trim
                     _assetSub = dr.GetString("ASSET_SUB").Trim
                     _assetInd = dr.GetString("ASSET_IND").Trim
-                    _movementValue = CDec(dr("MOVEMENT_VALUE"))
+                    _movementValue = dr.GetDecimal("MOVEMENT_VALUE")
                 End Using
             End Using
         End Using

@@ -887,11 +887,11 @@ Public Class SOH
                     _exDate3.Text = dr.GetString("EX_DATE3")
                     _exDate4.Text = dr.GetString("EX_DATE4")
                     _exDate5.Text = dr.GetString("EX_DATE5")
-                    _exVal1 = CDec(dr("EX_VAL1"))
-                    _exVal2 = CDec(dr("EX_VAL2"))
-                    _exVal3 = CDec(dr("EX_VAL3"))
-                    _exVal4 = CDec(dr("EX_VAL4"))
-                    _exVal5 = CDec(dr("EX_VAL5"))
+                    _exVal1 = dr.GetDecimal("EX_VAL1")
+                    _exVal2 = dr.GetDecimal("EX_VAL2")
+                    _exVal3 = dr.GetDecimal("EX_VAL3")
+                    _exVal4 = dr.GetDecimal("EX_VAL4")
+                    _exVal5 = dr.GetDecimal("EX_VAL5")
                     _exText1 = dr.GetString("EX_TEXT1").Trim
                     _exText2 = dr.GetString("EX_TEXT2").Trim
                     _exText3 = dr.GetString("EX_TEXT3").Trim
