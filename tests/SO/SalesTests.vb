@@ -95,7 +95,7 @@ Namespace SO
             Dim report = SOH.GetSOH(transRef).GetMyReportDataset
             Assert.Equal(13D, CDec(report(0).Rows(0)("OrderValue")))
             Assert.Equal(2, report(1).Rows.Count)
-            Dim file = IO.Path.Combine(IO.Path.GetTempPath, "PO1-SOD.xml")
+            Dim file = IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PO1-SOD.xml")
             Assert.Equal(2, SODInfoList.TransferOut(transRef, String.Empty, file))
             SOD.DeleteSOD(transRef, "2")
             Assert.Equal(1, SOHInfoList.GetSOHInfoList.Single(Function(o) o.TransRef = transRef).Lines)

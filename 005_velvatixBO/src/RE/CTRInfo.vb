@@ -301,10 +301,12 @@ Public Class CTRInfo
     ''' <summary>
     ''' The contract's payment plan, a receivables journal to post: its Amount in equal monthly
     ''' instalments from StartDate to EndDate (the last one takes what rounding leaves), each a debit
-    ''' to the client due on the contract's day of its month and in that month's period.
+    ''' to the client due on the contract's day of its month and in that month's period. A contract
+    ''' without a start date has no plan; one without an end date pays in one instalment.
     ''' </summary>
     Public Function CreatePaymentPlan() As ARJ
         Dim plan As New ARJ
+        If _startDate.IsEmpty Then Return plan
         Dim start As Date = _startDate.Date
         Dim months As Integer = Math.Max(1, (_endDate.Date.Year - start.Year) * 12 + _endDate.Date.Month - start.Month + 1)
         Dim instalment As Decimal = Math.Round(_amount / months, 2)
