@@ -8,7 +8,7 @@ Imports velvatix.Helper
 
 Public Class DepreciateAsset
 
-    Public _cdProfile As CD
+    Public _cdProfile As BO.FA.CD
     Private _selectedAssets As New List(Of String)
 
     ''' <summary>
@@ -31,14 +31,14 @@ Public Class DepreciateAsset
 
     End Sub
 
-    Sub New(ByVal pCDProfile As CD, Assets As List(Of String))
+    Sub New(ByVal pCDProfile As BO.FA.CD, Assets As List(Of String))
 
         ' This call is required by the Windows Form Designer.
         InitializeComponent()
 
         ' With no profile, the saved template supplies the starting values.
         If pCDProfile Is Nothing Then
-            pCDProfile = CD.GetCDTemplate
+            pCDProfile = BO.FA.CD.GetCDTemplate
         End If
         _selectedAssets = Assets
         _cdProfile = pCDProfile
@@ -67,7 +67,7 @@ Public Class DepreciateAsset
 
     Private Sub DisposeAsset_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Localize(Me)
-        ToEditMode(Me.KryptonPanel)
+        Me.KryptonPanel.ToEditMode()
         DepnPeriodKryptonTextBox.Focus()
 
     End Sub
