@@ -1,4 +1,7 @@
+Imports System.IO
 Imports System.Security.Principal
+Imports FlexCel.Core
+Imports FlexCel.XlsAdapter
 Imports velvatix.BO
 Imports velvatix.BO.PO
 Imports velvatix.Helper
@@ -167,7 +170,7 @@ Namespace PO
             Assert.Equal(15.5D, po.OrderVal)
             Assert.Equal("2024005", po.OrderPrd)
             Assert.Equal("POFORM", po.TransTypeInfo.PoFormat)
-            Dim report = DatasetFactory.GetPODataset("PO1-1")
+            Dim report = velvatix.BO.PO.DatasetFactory.GetPODataset("PO1-1")
             Assert.Equal("ACME", report(0).Rows.Cast(Of DataRow).Single()("SUPP_CODE"))
             Assert.Equal({"1", "2"}, report(1).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("TRANS_LINE"))).ToArray)
             Assert.Throws(Of LanletecException)(Sub() POStateMachine.IssuePO(po))
@@ -179,7 +182,7 @@ Namespace PO
             Assert.Equal("POFORM", info.GetTransTypeInfo.PoFormat)
             Assert.Throws(Of LanletecException)(Function() POH.ImportFromDataTable(OrderTable("PO1"), LineTable()).PostRevision(False))
             POH.ImportFromDataTable(OrderTable("PO1"), LineTable()).PostRevision(True)
-            Assert.Equal(2, DatasetFactory.GetPODataset("PO1-1")(1).Rows.Count)
+            Assert.Equal(2, velvatix.BO.PO.DatasetFactory.GetPODataset("PO1-1")(1).Rows.Count)
             Assert.Empty(POHInfoList.EmptyList)
         End Sub
 
@@ -195,8 +198,32 @@ Namespace PO
             Call New RFMSCRepository("QD").SaveToRepositoryWithLookup("PO1-PO", "SELECT ORDER_REF FROM velvatix_POH WHERE DTB='PO1' AND SUPP_CODE='ACME'")
             Dim query = SQLBuilder.QD.GetQD("PO1-PO")
             Assert.Equal("PO1-1", POHInfoList.GetByQD(query).Single.OrderRef)
-            Assert.Equal(0, DatasetFactory.GetPODataset(query)(1).Rows.Count)
+            Assert.Equal(0, velvatix.BO.PO.DatasetFactory.GetPODataset(query)(1).Rows.Count)
             Assert.Throws(Of LanletecException)(Sub() POBD.NewPeriod(""))
+        End Sub
+
+        <Fact>
+        Public Sub POH_read_from_a_workbook_one_order_for_each_reference_with_its_rows_as_lines()
+            ClearOrders()
+            EnsureDefinition()
+            Dim xls As New XlsFile(True)
+            Dim cells = {New Object() {"PO1-1", "PO1", "NUT", 3, 2.5}, New Object() {"PO1-1", "PO1", "BOLT", 2, 4}, New Object() {"PO1-2", "PO1", "WASHER", 9, 1}}
+            For r = 0 To 2
+                For c = 0 To 4
+                    xls.SetCellValue(1, r + 2, c + 1, cells(r)(c))
+                Next
+            Next
+            Dim column = 1
+            For Each field In {"OrderRef", "TransType", "ItemCode", "PurchQty", "BaseCost"}
+                xls.SetNamedRange(New TXlsNamedRange("map_" & field, 1, 2, column, 4, column, String.Empty))
+                column += 1
+            Next
+            Dim file = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PO1-orders.xls")
+            xls.Save(file)
+            Dim orders = POH.ImportFromExcelFile(file)
+            Assert.Equal({2, 1}, orders.Select(Function(o) o.Lines.Count).ToArray)
+            Assert.Equal({"PO1-1", "PO1-2"}, orders.PostRevision(False))
+            Assert.Equal(15.5D, POH.GetPOH("PO1-1").OrderVal)
         End Sub
 
         Private Shared Function OrderTable(transType As String) As DataTable

@@ -55,6 +55,8 @@ Friend NotInheritable Class RowImport
             If p IsNot Nothing AndAlso p.CanWrite Then
                 Dim value As Object = row(column)
                 If TypeOf value Is String Then value = CStr(value).TrimEnd
+                ' A workbook's date cell goes to a date property (text) in the form SmartDate reads.
+                If TypeOf value Is Date AndAlso p.PropertyType Is GetType(String) Then value = CDate(value).ToString("yyyy-MM-dd")
                 DataMapper.SetPropertyValue(target, p.Name, value)
             End If
         Next
@@ -69,6 +71,24 @@ Friend NotInheritable Class RowImport
             End If
         Next
         Return String.Empty
+    End Function
+
+    ''' <summary>
+    ''' The table a workbook to import holds in its mapping names (map_Field): a row a line, the
+    ''' document's fields repeated on each of its lines.
+    ''' </summary>
+    Public Shared Function ReadWorkbook(ByVal fileName As String) As DataTable
+        Return New ExcelReader(fileName).ReadMappingRanges()
+    End Function
+
+    ''' <summary>The first row of each document (each value of its key): the masters of a table of lines.</summary>
+    Public Shared Function FirstRowPer(ByVal lines As DataTable, ByVal keyProperty As String) As DataTable
+        Dim masters As DataTable = lines.Clone
+        Dim seen As New HashSet(Of String)
+        For Each row As DataRow In lines.Rows
+            If seen.Add(Text(row, keyProperty)) Then masters.ImportRow(row)
+        Next
+        Return masters
     End Function
 
     Private Shared Function FindProperty(ByVal type As Type, ByVal columnName As String) As PropertyInfo

@@ -618,6 +618,15 @@ Public Class POH
     End Function
 
     ''' <summary>
+    ''' The orders of a workbook (see RowImport.ReadWorkbook), each the first row of its OrderRef with
+    ''' all the rows of that OrderRef as its lines; nothing is saved until the list's PostRevision.
+    ''' </summary>
+    Public Shared Function ImportFromExcelFile(ByVal fileName As String) As POHList
+        Dim lines As DataTable = RowImport.ReadWorkbook(fileName)
+        Return ImportFromDataTable(RowImport.FirstRowPer(lines, "OrderRef"), lines)
+    End Function
+
+    ''' <summary>
     ''' One order for each row of master, in the current PO period when the row names none, with the
     ''' rows of detail whose OrderRef is its own as its lines; nothing is saved until the list's
     ''' PostRevision.

@@ -536,6 +536,15 @@ Public Class PRH
     End Sub
 
     ''' <summary>
+    ''' The requisitions of a workbook (see RowImport.ReadWorkbook), each the first row of its PrNo with
+    ''' all the rows of that PrNo as its lines; nothing is saved until the list's PostRevision.
+    ''' </summary>
+    Public Shared Function ImportFromExcelFile(ByVal fileName As String) As PRHList
+        Dim lines As DataTable = RowImport.ReadWorkbook(fileName)
+        Return ImportFromDataTable(RowImport.FirstRowPer(lines, "PrNo"), lines)
+    End Function
+
+    ''' <summary>
     ''' One requisition for each row of master, with the rows of detail whose PrNo is its own as its
     ''' lines; nothing is saved until the list's PostRevision.
     ''' </summary>

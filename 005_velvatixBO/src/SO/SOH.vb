@@ -759,6 +759,15 @@ Public Class SOH
     End Sub
 
     ''' <summary>
+    ''' The orders of a workbook (see RowImport.ReadWorkbook), each the first row of its TransRef with
+    ''' all the rows of that TransRef as its lines; nothing is saved until the list's PostRevision.
+    ''' </summary>
+    Public Shared Function ImportFromExcelFile(ByVal fileName As String) As SOHList
+        Dim lines As DataTable = PO.RowImport.ReadWorkbook(fileName)
+        Return ImportFromDataTable(PO.RowImport.FirstRowPer(lines, "TransRef"), lines)
+    End Function
+
+    ''' <summary>
     ''' One sales order for each row of master, with the rows of detail whose TransRef is its own as its
     ''' lines; nothing is saved until the list's PostRevision.
     ''' </summary>
