@@ -138,6 +138,13 @@ Public Class POHInfo
         Return PDInfoList.GetPDInfo(_transType)
     End Function
 
+    ''' <summary>The supplier's name, as its client set-up gives it.</summary>
+    Public ReadOnly Property SuppName() As String
+        Get
+            Return LA.CLInfoList.GetCLInfo(_suppCode).Description
+        End Get
+    End Property
+
     Protected Overrides Function GetIdValue() As Object
         Return _orderRef
     End Function

@@ -285,6 +285,13 @@ Public Class CTRInfo
         End Get
     End Property
 
+    ''' <summary>The client's name, as its client set-up gives it.</summary>
+    Public ReadOnly Property ClientName() As String
+        Get
+            Return LA.CLInfoList.GetCLInfo(_clientId).Description
+        End Get
+    End Property
+
     Protected Overrides Function GetIdValue() As Object
         Return _contractId
     End Function

@@ -390,6 +390,18 @@ Public Class SOHInfo
     Private ReadOnly Property GroupName As String = String.Empty Implements IInfo.GroupName
     Private Property URLCommand As String Implements IInfo.URLCommand
 
+    ''' <summary>The client set-up of the order's customer (an empty one when it has none).</summary>
+    Public Function GetCLInfo() As LA.CLInfo
+        Return LA.CLInfoList.GetCLInfo(_custCode)
+    End Function
+
+    ''' <summary>The customer's name, as its client set-up gives it.</summary>
+    Public ReadOnly Property CustName() As String
+        Get
+            Return GetCLInfo().Description
+        End Get
+    End Property
+
     Protected Overrides Function GetIdValue() As Object
         Return _transRef
     End Function
