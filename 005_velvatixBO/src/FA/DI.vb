@@ -1,0 +1,303 @@
+Imports Csla
+Imports velvatix.Helper
+
+Namespace FA
+''' <summary>
+''' The profile of a disposal of assets, as the Dispose Asset dialog fills it: the journal's date
+''' and reference, the periods disposed of, the suspense and P&L disposal accounts and the T
+''' analysis codes of the journal. The dialog keeps the accounts and analysis codes in the
+''' entity's repository as "DITemplate", where GetDITemplate reads them back.
+''' </summary>
+<Serializable()> _
+Public Class DI
+    Inherits BusinessBase(Of DI)
+
+    Friend Const TemplateKey As String = "DITemplate"
+    Private _ledger As String = String.Empty
+    Private _transDate As String = String.Empty
+    Private _treference As String = String.Empty
+    Private _disposalPeriodFrom As String = String.Empty
+    Private _disposalPeriodTo As String = String.Empty
+    Private _disposalSuspenseAccount As String = String.Empty
+    Private _plDisposalAccount As String = String.Empty
+    Private _analT0 As String = String.Empty
+    Private _analT1 As String = String.Empty
+    Private _analT2 As String = String.Empty
+    Private _analT3 As String = String.Empty
+    Private _analT4 As String = String.Empty
+    Private _analT5 As String = String.Empty
+    Private _analT6 As String = String.Empty
+    Private _analT7 As String = String.Empty
+    Private _analT8 As String = String.Empty
+    Private _analT9 As String = String.Empty
+
+    Public Property TransDate() As String
+        Get
+            Return _transDate
+        End Get
+        Set(ByVal value As String)
+            If value Is Nothing Then value = String.Empty
+            If Not _transDate.Equals(value) Then
+                _transDate = value
+                PropertyHasChanged("TransDate")
+            End If
+        End Set
+    End Property
+
+    Public Property Treference() As String
+        Get
+            Return _treference
+        End Get
+        Set(ByVal value As String)
+            If value Is Nothing Then value = String.Empty
+            If Not _treference.Equals(value) Then
+                _treference = value
+                PropertyHasChanged("Treference")
+            End If
+        End Set
+    End Property
+
+    Public Property DisposalPeriodFrom() As String
+        Get
+            Return _disposalPeriodFrom
+        End Get
+        Set(ByVal value As String)
+            If value Is Nothing Then value = String.Empty
+            If Not _disposalPeriodFrom.Equals(value) Then
+                _disposalPeriodFrom = value
+                PropertyHasChanged("DisposalPeriodFrom")
+            End If
+        End Set
+    End Property
+
+    Public Property DisposalPeriodTo() As String
+        Get
+            Return _disposalPeriodTo
+        End Get
+        Set(ByVal value As String)
+            If value Is Nothing Then value = String.Empty
+            If Not _disposalPeriodTo.Equals(value) Then
+                _disposalPeriodTo = value
+                PropertyHasChanged("DisposalPeriodTo")
+            End If
+        End Set
+    End Property
+
+    Public Property DisposalSuspenseAccount() As String
+        Get
+            Return _disposalSuspenseAccount
+        End Get
+        Set(ByVal value As String)
+            If value Is Nothing Then value = String.Empty
+            If Not _disposalSuspenseAccount.Equals(value) Then
+                _disposalSuspenseAccount = value
+                PropertyHasChanged("DisposalSuspenseAccount")
+            End If
+        End Set
+    End Property
+
+    Public Property PlDisposalAccount() As String
+        Get
+            Return _plDisposalAccount
+        End Get
+        Set(ByVal value As String)
+            If value Is Nothing Then value = String.Empty
+            If Not _plDisposalAccount.Equals(value) Then
+                _plDisposalAccount = value
+                PropertyHasChanged("PlDisposalAccount")
+            End If
+        End Set
+    End Property
+
+    Public Property AnalT0() As String
+        Get
+            Return _analT0
+        End Get
+        Set(ByVal value As String)
+            If value Is Nothing Then value = String.Empty
+            If Not _analT0.Equals(value) Then
+                _analT0 = value
+                PropertyHasChanged("AnalT0")
+            End If
+        End Set
+    End Property
+
+    Public Property AnalT1() As String
+        Get
+            Return _analT1
+        End Get
+        Set(ByVal value As String)
+            If value Is Nothing Then value = String.Empty
+            If Not _analT1.Equals(value) Then
+                _analT1 = value
+                PropertyHasChanged("AnalT1")
+            End If
+        End Set
+    End Property
+
+    Public Property AnalT2() As String
+        Get
+            Return _analT2
+        End Get
+        Set(ByVal value As String)
+            If value Is Nothing Then value = String.Empty
+            If Not _analT2.Equals(value) Then
+                _analT2 = value
+                PropertyHasChanged("AnalT2")
+            End If
+        End Set
+    End Property
+
+    Public Property AnalT3() As String
+        Get
+            Return _analT3
+        End Get
+        Set(ByVal value As String)
+            If value Is Nothing Then value = String.Empty
+            If Not _analT3.Equals(value) Then
+                _analT3 = value
+                PropertyHasChanged("AnalT3")
+            End If
+        End Set
+    End Property
+
+    Public Property AnalT4() As String
+        Get
+            Return _analT4
+        End Get
+        Set(ByVal value As String)
+            If value Is Nothing Then value = String.Empty
+            If Not _analT4.Equals(value) Then
+                _analT4 = value
+                PropertyHasChanged("AnalT4")
+            End If
+        End Set
+    End Property
+
+    Public Property AnalT5() As String
+        Get
+            Return _analT5
+        End Get
+        Set(ByVal value As String)
+            If value Is Nothing Then value = String.Empty
+            If Not _analT5.Equals(value) Then
+                _analT5 = value
+                PropertyHasChanged("AnalT5")
+            End If
+        End Set
+    End Property
+
+    Public Property AnalT6() As String
+        Get
+            Return _analT6
+        End Get
+        Set(ByVal value As String)
+            If value Is Nothing Then value = String.Empty
+            If Not _analT6.Equals(value) Then
+                _analT6 = value
+                PropertyHasChanged("AnalT6")
+            End If
+        End Set
+    End Property
+
+    Public Property AnalT7() As String
+        Get
+            Return _analT7
+        End Get
+        Set(ByVal value As String)
+            If value Is Nothing Then value = String.Empty
+            If Not _analT7.Equals(value) Then
+                _analT7 = value
+                PropertyHasChanged("AnalT7")
+            End If
+        End Set
+    End Property
+
+    Public Property AnalT8() As String
+        Get
+            Return _analT8
+        End Get
+        Set(ByVal value As String)
+            If value Is Nothing Then value = String.Empty
+            If Not _analT8.Equals(value) Then
+                _analT8 = value
+                PropertyHasChanged("AnalT8")
+            End If
+        End Set
+    End Property
+
+    Public Property AnalT9() As String
+        Get
+            Return _analT9
+        End Get
+        Set(ByVal value As String)
+            If value Is Nothing Then value = String.Empty
+            If Not _analT9.Equals(value) Then
+                _analT9 = value
+                PropertyHasChanged("AnalT9")
+            End If
+        End Set
+    End Property
+
+
+    ''' <summary>The ledger whose assets are disposed of ("A" the asset records, else a budget ledger).</summary>
+    Public ReadOnly Property Ledger() As String
+        Get
+            Return _ledger
+        End Get
+    End Property
+
+    Protected Overrides Function GetIdValue() As Object
+        Return TemplateKey
+    End Function
+
+    ''' <summary>A disposal needs the journal's date and both accounts; the periods, when given, are read as periods in order.</summary>
+    Protected Overrides Sub AddBusinessRules()
+        ValidationRules.AddRule(AddressOf CommonRules.StringRequired, "TransDate")
+        ValidationRules.AddRule(AddressOf CommonRules.RegExMatch, New CommonRules.RegExRuleArgs("TransDate", velvatixRegex.EntryDate))
+        ValidationRules.AddRule(AddressOf CommonRules.StringRequired, "DisposalSuspenseAccount")
+        ValidationRules.AddRule(AddressOf CommonRules.StringRequired, "PlDisposalAccount")
+        ValidationRules.AddRule(AddressOf CommonRules.RegExMatch, New CommonRules.RegExRuleArgs("DisposalPeriodFrom", velvatixRegex.Period))
+        ValidationRules.AddRule(AddressOf CommonRules.RegExMatch, New CommonRules.RegExRuleArgs("DisposalPeriodTo", velvatixRegex.Period))
+        ValidationRules.AddRule(AddressOf PeriodsInOrder, "DisposalPeriodTo")
+        ValidationRules.AddDependantProperty("DisposalPeriodFrom", "DisposalPeriodTo")
+    End Sub
+
+    Private Shared Function PeriodsInOrder(ByVal target As Object, ByVal e As RuleArgs) As Boolean
+        Dim item As DI = CType(target, DI)
+        If Not Text.RegularExpressions.Regex.IsMatch(item._disposalPeriodFrom, velvatixRegex.Period) OrElse Not Text.RegularExpressions.Regex.IsMatch(item._disposalPeriodTo, velvatixRegex.Period) Then Return True
+        Dim fromPerd As SmartPeriod = SmartPeriod.StringToPeriod(item._disposalPeriodFrom)
+        Dim toPerd As SmartPeriod = SmartPeriod.StringToPeriod(item._disposalPeriodTo)
+        If fromPerd.IsEmpty OrElse toPerd.IsEmpty OrElse toPerd >= fromPerd Then Return True
+        e.Description = SatResourceProxy.ResStr("The last period disposed of is before the first")
+        Return False
+    End Function
+
+    Private Sub New()
+        ' require use of factory methods
+    End Sub
+
+    ''' <summary>A new profile for ledger ledgerCode with the accounts and analysis codes kept as "DITemplate"; rules checked.</summary>
+    Public Shared Function GetDITemplate(ByVal ledgerCode As String) As DI
+        Dim item As New DI
+        item._ledger = If(ledgerCode, String.Empty).Trim
+        Dim template As XElement = CD.ReadTemplate(TemplateKey)
+        If template IsNot Nothing Then
+            item._plDisposalAccount = CD.TemplateValue(template, "PlDisposalAccount")
+            item._disposalSuspenseAccount = CD.TemplateValue(template, "DisposalSuspenseAccount")
+            item._analT0 = CD.TemplateValue(template, "AnalT0")
+            item._analT1 = CD.TemplateValue(template, "AnalT1")
+            item._analT2 = CD.TemplateValue(template, "AnalT2")
+            item._analT3 = CD.TemplateValue(template, "AnalT3")
+            item._analT4 = CD.TemplateValue(template, "AnalT4")
+            item._analT5 = CD.TemplateValue(template, "AnalT5")
+            item._analT6 = CD.TemplateValue(template, "AnalT6")
+            item._analT7 = CD.TemplateValue(template, "AnalT7")
+            item._analT8 = CD.TemplateValue(template, "AnalT8")
+            item._analT9 = CD.TemplateValue(template, "AnalT9")
+        End If
+        item.ValidationRules.CheckRules()
+        Return item
+    End Function
+End Class
+End Namespace
