@@ -317,7 +317,7 @@ Namespace FA
         Public Sub Run_profiles_read_the_templates_the_dialogs_keep()
             Dim repository As New RFMSCRepository
             repository.SaveToRepository("CDTemplate", "<CD><DepnOption>A</DepnOption><BSAC>1290</BSAC><PLAC>6800</PLAC></CD>", False)
-            Dim profile = CD.GetCDTemplate()
+            Dim profile = velvatix.BO.FA.CD.GetCDTemplate()
             Assert.Equal("1290", profile.BSAC)
             Assert.Equal("6800", profile.PLAC)
             Assert.Equal("A", profile.DepnOption)
