@@ -1,0 +1,252 @@
+Namespace Schema
+
+    ''' <summary>
+    ''' The tables and stored procedures of velvatix.BO.CSM, in SQL Server's T-SQL, by name. Every
+    ''' table holds the rows of all business entities, told apart by its DTB column.
+    ''' </summary>
+    Friend Module CSMObjects
+
+        Public ReadOnly Tables As New Dictionary(Of String, String) From {
+            {"velvatix_CSM_WOT", <Script>
+CREATE TABLE velvatix_CSM_WOT (
+    DTB nvarchar(10) NOT NULL,
+    WO_TYPE nvarchar(10) NOT NULL,
+    DESCRIPTN nvarchar(100) NULL,
+    DOC_TEMPLATE nvarchar(50) NULL,
+    SEQ_NUMBERING nvarchar(20) NULL,
+    DAG nvarchar(20) NULL,
+    LABOR_MULTI_CURRENCY nvarchar(1) NULL,
+    LABOR_VALUE1 nvarchar(30) NULL,
+    LABOR_VALUE2 nvarchar(30) NULL,
+    LABOR_VALUE3 nvarchar(30) NULL,
+    LABOR_VALUE4 nvarchar(30) NULL,
+    LABOR_VALUE5 nvarchar(30) NULL,
+    PARTS_MULTI_CURRENCY nvarchar(1) NULL,
+    PARTS_PRICE_MAPPING nvarchar(20) NULL,
+    PARTS_AMT_DESC nvarchar(30) NULL,
+    PARTS_VALUE1 nvarchar(30) NULL,
+    PARTS_VALUE2 nvarchar(30) NULL,
+    PARTS_VALUE3 nvarchar(30) NULL,
+    PARTS_VALUE4 nvarchar(30) NULL,
+    PARTS_VALUE5 nvarchar(30) NULL,
+    CONSTRAINT PK_velvatix_CSM_WOT PRIMARY KEY (DTB, WO_TYPE)
+)</Script>.Value},
+            {"velvatix_CSM_WOTP", <Script>
+CREATE TABLE velvatix_CSM_WOTP (
+    DTB nvarchar(10) NOT NULL,
+    WO_TYPE nvarchar(10) NOT NULL,
+    REFERENCE_NO nvarchar(20) NULL,
+    CLIENT_ID nvarchar(15) NULL,
+    CLIENT_NAME nvarchar(100) NULL,
+    CONTACT_ID nvarchar(15) NULL,
+    EQU_CODE nvarchar(20) NULL,
+    EQU_DESC nvarchar(100) NULL,
+    PART_NO nvarchar(30) NULL,
+    SERIAL_NO nvarchar(30) NULL,
+    PROBLEM nvarchar(250) NULL,
+    REMEDY nvarchar(250) NULL,
+    RECEIVED_BY nvarchar(50) NULL,
+    WO_DATE nvarchar(10) NULL,
+    WO_TIME nvarchar(10) NULL,
+    WO_DUE_DATE nvarchar(10) NULL,
+    WO_DUE_TIME nvarchar(10) NULL,
+    WOR_NOTES nvarchar(250) NULL,
+    NC_WO0 nvarchar(15) NULL,
+    NC_WO1 nvarchar(15) NULL,
+    NC_WO2 nvarchar(15) NULL,
+    NC_WO3 nvarchar(15) NULL,
+    NC_WO4 nvarchar(15) NULL,
+    NC_WO5 nvarchar(15) NULL,
+    NC_WO6 nvarchar(15) NULL,
+    NC_WO7 nvarchar(15) NULL,
+    NC_WO8 nvarchar(15) NULL,
+    NC_WO9 nvarchar(15) NULL,
+    CONSTRAINT PK_velvatix_CSM_WOTP PRIMARY KEY (DTB, WO_TYPE)
+)</Script>.Value},
+            {"velvatix_CSM_WO", <Script>
+CREATE TABLE velvatix_CSM_WO (
+    DTB nvarchar(10) NOT NULL,
+    WO_ID int IDENTITY(1,1) NOT NULL,
+    WO_TYPE nvarchar(10) NULL,
+    WOR_STATUS nvarchar(20) NULL,
+    REFERENCE_NO nvarchar(20) NULL,
+    CLIENT_ID nvarchar(15) NULL,
+    CLIENT_NAME nvarchar(100) NULL,
+    ADDRESS nvarchar(250) NULL,
+    CONTACT_ID nvarchar(15) NULL,
+    CONTACT_NAME nvarchar(100) NULL,
+    PHONE nvarchar(30) NULL,
+    MOBILE nvarchar(30) NULL,
+    EMAIL nvarchar(100) NULL,
+    EQU_CODE nvarchar(20) NULL,
+    EQU_DESC nvarchar(100) NULL,
+    PART_NO nvarchar(30) NULL,
+    SERIAL_NO nvarchar(30) NULL,
+    PROBLEM nvarchar(250) NULL,
+    REMEDY nvarchar(250) NULL,
+    RECEIVED_BY nvarchar(50) NULL,
+    WO_DATE nvarchar(8) NULL,
+    WO_TIME nvarchar(6) NULL,
+    WO_DUE_DATE nvarchar(8) NULL,
+    WO_DUE_TIME nvarchar(6) NULL,
+    WOR_NOTES nvarchar(250) NULL,
+    NC_WO0 nvarchar(15) NULL,
+    NC_WO1 nvarchar(15) NULL,
+    NC_WO2 nvarchar(15) NULL,
+    NC_WO3 nvarchar(15) NULL,
+    NC_WO4 nvarchar(15) NULL,
+    NC_WO5 nvarchar(15) NULL,
+    NC_WO6 nvarchar(15) NULL,
+    NC_WO7 nvarchar(15) NULL,
+    NC_WO8 nvarchar(15) NULL,
+    NC_WO9 nvarchar(15) NULL,
+    CONSTRAINT PK_velvatix_CSM_WO PRIMARY KEY (WO_ID)
+)</Script>.Value},
+            {"velvatix_CSM_WOE", <Script>
+CREATE TABLE velvatix_CSM_WOE (
+    DTB nvarchar(10) NOT NULL,
+    LINE_NO int IDENTITY(1,1) NOT NULL,
+    WO_ID int NULL,
+    EVENT_TYPE nvarchar(20) NULL,
+    EVENT_DATE nvarchar(8) NULL,
+    EVENT_TIME nvarchar(6) NULL,
+    EMPL_CODE nvarchar(15) NULL,
+    DESCRIPTN1 nvarchar(100) NULL,
+    DESCRIPTN2 nvarchar(100) NULL,
+    DESCRIPTN3 nvarchar(100) NULL,
+    DESCRIPTN4 nvarchar(100) NULL,
+    DESCRIPTN5 nvarchar(100) NULL,
+    NOTES nvarchar(250) NULL,
+    CONSTRAINT PK_velvatix_CSM_WOE PRIMARY KEY (LINE_NO)
+)</Script>.Value},
+            {"velvatix_CSM_WOL", <Script>
+CREATE TABLE velvatix_CSM_WOL (
+    DTB nvarchar(10) NOT NULL,
+    LINE_NO int IDENTITY(1,1) NOT NULL,
+    WO_ID int NULL,
+    SERVICE_CODE nvarchar(20) NULL,
+    DESCRIPTN nvarchar(100) NULL,
+    RATE decimal(19,4) NULL,
+    WORKING_HOURS decimal(19,4) NULL,
+    TRANS_AMT decimal(19,4) NULL,
+    CONV_CODE nvarchar(5) NULL,
+    CONV_RATE decimal(19,4) NULL,
+    AMOUNT decimal(19,4) NULL,
+    CHARGE nvarchar(1) NULL,
+    VALUE1 nvarchar(50) NULL,
+    VALUE2 nvarchar(50) NULL,
+    VALUE3 nvarchar(50) NULL,
+    VALUE4 nvarchar(50) NULL,
+    VALUE5 nvarchar(50) NULL,
+    NOTES nvarchar(250) NULL,
+    CONSTRAINT PK_velvatix_CSM_WOL PRIMARY KEY (LINE_NO)
+)</Script>.Value},
+            {"velvatix_CSM_WOP", <Script>
+CREATE TABLE velvatix_CSM_WOP (
+    DTB nvarchar(10) NOT NULL,
+    LINE_NO int IDENTITY(1,1) NOT NULL,
+    WO_ID int NULL,
+    ITEM_CODE nvarchar(20) NULL,
+    DESCRIPTN nvarchar(100) NULL,
+    LOCATION nvarchar(10) NULL,
+    QTY decimal(19,4) NULL,
+    COST decimal(19,4) NULL,
+    TRANS_AMT decimal(19,4) NULL,
+    CONV_CODE nvarchar(5) NULL,
+    CONV_RATE decimal(19,4) NULL,
+    AMOUNT decimal(19,4) NULL,
+    CHARGE nvarchar(1) NULL,
+    VALUE1 nvarchar(50) NULL,
+    VALUE2 nvarchar(50) NULL,
+    VALUE3 nvarchar(50) NULL,
+    VALUE4 nvarchar(50) NULL,
+    VALUE5 nvarchar(50) NULL,
+    NOTES nvarchar(250) NULL,
+    CONSTRAINT PK_velvatix_CSM_WOP PRIMARY KEY (LINE_NO)
+)</Script>.Value}
+        }
+
+        Public ReadOnly Procedures As New Dictionary(Of String, String) From {
+            {"velvatix_CSM_WOT_InsertUpdate", <Script>
+CREATE PROCEDURE velvatix_CSM_WOT_InsertUpdate
+    @DTB nvarchar(10), @WO_TYPE nvarchar(10), @DESCRIPTN nvarchar(100), @DOC_TEMPLATE nvarchar(50), @SEQ_NUMBERING nvarchar(20), @DAG nvarchar(20), @LABOR_MULTI_CURRENCY nvarchar(1), @LABOR_VALUE1 nvarchar(30), @LABOR_VALUE2 nvarchar(30), @LABOR_VALUE3 nvarchar(30), @LABOR_VALUE4 nvarchar(30), @LABOR_VALUE5 nvarchar(30), @PARTS_MULTI_CURRENCY nvarchar(1), @PARTS_PRICE_MAPPING nvarchar(20), @PARTS_AMT_DESC nvarchar(30), @PARTS_VALUE1 nvarchar(30), @PARTS_VALUE2 nvarchar(30), @PARTS_VALUE3 nvarchar(30), @PARTS_VALUE4 nvarchar(30), @PARTS_VALUE5 nvarchar(30)
+AS
+IF EXISTS (SELECT * FROM velvatix_CSM_WOT WHERE DTB = @DTB AND WO_TYPE = @WO_TYPE)
+    UPDATE velvatix_CSM_WOT SET DESCRIPTN = @DESCRIPTN, DOC_TEMPLATE = @DOC_TEMPLATE, SEQ_NUMBERING = @SEQ_NUMBERING, DAG = @DAG, LABOR_MULTI_CURRENCY = @LABOR_MULTI_CURRENCY, LABOR_VALUE1 = @LABOR_VALUE1, LABOR_VALUE2 = @LABOR_VALUE2, LABOR_VALUE3 = @LABOR_VALUE3, LABOR_VALUE4 = @LABOR_VALUE4, LABOR_VALUE5 = @LABOR_VALUE5, PARTS_MULTI_CURRENCY = @PARTS_MULTI_CURRENCY, PARTS_PRICE_MAPPING = @PARTS_PRICE_MAPPING, PARTS_AMT_DESC = @PARTS_AMT_DESC, PARTS_VALUE1 = @PARTS_VALUE1, PARTS_VALUE2 = @PARTS_VALUE2, PARTS_VALUE3 = @PARTS_VALUE3, PARTS_VALUE4 = @PARTS_VALUE4, PARTS_VALUE5 = @PARTS_VALUE5
+    WHERE DTB = @DTB AND WO_TYPE = @WO_TYPE
+ELSE
+    INSERT INTO velvatix_CSM_WOT (DTB, WO_TYPE, DESCRIPTN, DOC_TEMPLATE, SEQ_NUMBERING, DAG, LABOR_MULTI_CURRENCY, LABOR_VALUE1, LABOR_VALUE2, LABOR_VALUE3, LABOR_VALUE4, LABOR_VALUE5, PARTS_MULTI_CURRENCY, PARTS_PRICE_MAPPING, PARTS_AMT_DESC, PARTS_VALUE1, PARTS_VALUE2, PARTS_VALUE3, PARTS_VALUE4, PARTS_VALUE5)
+    VALUES (@DTB, @WO_TYPE, @DESCRIPTN, @DOC_TEMPLATE, @SEQ_NUMBERING, @DAG, @LABOR_MULTI_CURRENCY, @LABOR_VALUE1, @LABOR_VALUE2, @LABOR_VALUE3, @LABOR_VALUE4, @LABOR_VALUE5, @PARTS_MULTI_CURRENCY, @PARTS_PRICE_MAPPING, @PARTS_AMT_DESC, @PARTS_VALUE1, @PARTS_VALUE2, @PARTS_VALUE3, @PARTS_VALUE4, @PARTS_VALUE5)
+</Script>.Value},
+            {"velvatix_CSM_WOTP_InsertUpdate", <Script>
+CREATE PROCEDURE velvatix_CSM_WOTP_InsertUpdate
+    @DTB nvarchar(10), @WO_TYPE nvarchar(10), @REFERENCE_NO nvarchar(20), @CLIENT_ID nvarchar(15), @CLIENT_NAME nvarchar(100), @CONTACT_ID nvarchar(15), @EQU_CODE nvarchar(20), @EQU_DESC nvarchar(100), @PART_NO nvarchar(30), @SERIAL_NO nvarchar(30), @PROBLEM nvarchar(250), @REMEDY nvarchar(250), @RECEIVED_BY nvarchar(50), @WO_DATE nvarchar(10), @WO_TIME nvarchar(10), @WO_DUE_DATE nvarchar(10), @WO_DUE_TIME nvarchar(10), @WOR_NOTES nvarchar(250), @NC_WO0 nvarchar(15), @NC_WO1 nvarchar(15), @NC_WO2 nvarchar(15), @NC_WO3 nvarchar(15), @NC_WO4 nvarchar(15), @NC_WO5 nvarchar(15), @NC_WO6 nvarchar(15), @NC_WO7 nvarchar(15), @NC_WO8 nvarchar(15), @NC_WO9 nvarchar(15)
+AS
+IF EXISTS (SELECT * FROM velvatix_CSM_WOTP WHERE DTB = @DTB AND WO_TYPE = @WO_TYPE)
+    UPDATE velvatix_CSM_WOTP SET REFERENCE_NO = @REFERENCE_NO, CLIENT_ID = @CLIENT_ID, CLIENT_NAME = @CLIENT_NAME, CONTACT_ID = @CONTACT_ID, EQU_CODE = @EQU_CODE, EQU_DESC = @EQU_DESC, PART_NO = @PART_NO, SERIAL_NO = @SERIAL_NO, PROBLEM = @PROBLEM, REMEDY = @REMEDY, RECEIVED_BY = @RECEIVED_BY, WO_DATE = @WO_DATE, WO_TIME = @WO_TIME, WO_DUE_DATE = @WO_DUE_DATE, WO_DUE_TIME = @WO_DUE_TIME, WOR_NOTES = @WOR_NOTES, NC_WO0 = @NC_WO0, NC_WO1 = @NC_WO1, NC_WO2 = @NC_WO2, NC_WO3 = @NC_WO3, NC_WO4 = @NC_WO4, NC_WO5 = @NC_WO5, NC_WO6 = @NC_WO6, NC_WO7 = @NC_WO7, NC_WO8 = @NC_WO8, NC_WO9 = @NC_WO9
+    WHERE DTB = @DTB AND WO_TYPE = @WO_TYPE
+ELSE
+    INSERT INTO velvatix_CSM_WOTP (DTB, WO_TYPE, REFERENCE_NO, CLIENT_ID, CLIENT_NAME, CONTACT_ID, EQU_CODE, EQU_DESC, PART_NO, SERIAL_NO, PROBLEM, REMEDY, RECEIVED_BY, WO_DATE, WO_TIME, WO_DUE_DATE, WO_DUE_TIME, WOR_NOTES, NC_WO0, NC_WO1, NC_WO2, NC_WO3, NC_WO4, NC_WO5, NC_WO6, NC_WO7, NC_WO8, NC_WO9)
+    VALUES (@DTB, @WO_TYPE, @REFERENCE_NO, @CLIENT_ID, @CLIENT_NAME, @CONTACT_ID, @EQU_CODE, @EQU_DESC, @PART_NO, @SERIAL_NO, @PROBLEM, @REMEDY, @RECEIVED_BY, @WO_DATE, @WO_TIME, @WO_DUE_DATE, @WO_DUE_TIME, @WOR_NOTES, @NC_WO0, @NC_WO1, @NC_WO2, @NC_WO3, @NC_WO4, @NC_WO5, @NC_WO6, @NC_WO7, @NC_WO8, @NC_WO9)
+</Script>.Value},
+            {"velvatix_CSM_WO_InsertUpdate", <Script>
+CREATE PROCEDURE velvatix_CSM_WO_InsertUpdate
+    @DTB nvarchar(10), @WO_ID int OUTPUT, @WO_TYPE nvarchar(10), @WOR_STATUS nvarchar(20), @REFERENCE_NO nvarchar(20), @CLIENT_ID nvarchar(15), @CLIENT_NAME nvarchar(100), @ADDRESS nvarchar(250), @CONTACT_ID nvarchar(15), @CONTACT_NAME nvarchar(100), @PHONE nvarchar(30), @MOBILE nvarchar(30), @EMAIL nvarchar(100), @EQU_CODE nvarchar(20), @EQU_DESC nvarchar(100), @PART_NO nvarchar(30), @SERIAL_NO nvarchar(30), @PROBLEM nvarchar(250), @REMEDY nvarchar(250), @RECEIVED_BY nvarchar(50), @WO_DATE nvarchar(8), @WO_TIME nvarchar(6), @WO_DUE_DATE nvarchar(8), @WO_DUE_TIME nvarchar(6), @WOR_NOTES nvarchar(250), @NC_WO0 nvarchar(15), @NC_WO1 nvarchar(15), @NC_WO2 nvarchar(15), @NC_WO3 nvarchar(15), @NC_WO4 nvarchar(15), @NC_WO5 nvarchar(15), @NC_WO6 nvarchar(15), @NC_WO7 nvarchar(15), @NC_WO8 nvarchar(15), @NC_WO9 nvarchar(15)
+AS
+IF EXISTS (SELECT * FROM velvatix_CSM_WO WHERE WO_ID = @WO_ID)
+    UPDATE velvatix_CSM_WO SET WO_TYPE = @WO_TYPE, WOR_STATUS = @WOR_STATUS, REFERENCE_NO = @REFERENCE_NO, CLIENT_ID = @CLIENT_ID, CLIENT_NAME = @CLIENT_NAME, ADDRESS = @ADDRESS, CONTACT_ID = @CONTACT_ID, CONTACT_NAME = @CONTACT_NAME, PHONE = @PHONE, MOBILE = @MOBILE, EMAIL = @EMAIL, EQU_CODE = @EQU_CODE, EQU_DESC = @EQU_DESC, PART_NO = @PART_NO, SERIAL_NO = @SERIAL_NO, PROBLEM = @PROBLEM, REMEDY = @REMEDY, RECEIVED_BY = @RECEIVED_BY, WO_DATE = @WO_DATE, WO_TIME = @WO_TIME, WO_DUE_DATE = @WO_DUE_DATE, WO_DUE_TIME = @WO_DUE_TIME, WOR_NOTES = @WOR_NOTES, NC_WO0 = @NC_WO0, NC_WO1 = @NC_WO1, NC_WO2 = @NC_WO2, NC_WO3 = @NC_WO3, NC_WO4 = @NC_WO4, NC_WO5 = @NC_WO5, NC_WO6 = @NC_WO6, NC_WO7 = @NC_WO7, NC_WO8 = @NC_WO8, NC_WO9 = @NC_WO9
+    WHERE WO_ID = @WO_ID
+ELSE
+BEGIN
+    INSERT INTO velvatix_CSM_WO (DTB, WO_TYPE, WOR_STATUS, REFERENCE_NO, CLIENT_ID, CLIENT_NAME, ADDRESS, CONTACT_ID, CONTACT_NAME, PHONE, MOBILE, EMAIL, EQU_CODE, EQU_DESC, PART_NO, SERIAL_NO, PROBLEM, REMEDY, RECEIVED_BY, WO_DATE, WO_TIME, WO_DUE_DATE, WO_DUE_TIME, WOR_NOTES, NC_WO0, NC_WO1, NC_WO2, NC_WO3, NC_WO4, NC_WO5, NC_WO6, NC_WO7, NC_WO8, NC_WO9)
+    VALUES (@DTB, @WO_TYPE, @WOR_STATUS, @REFERENCE_NO, @CLIENT_ID, @CLIENT_NAME, @ADDRESS, @CONTACT_ID, @CONTACT_NAME, @PHONE, @MOBILE, @EMAIL, @EQU_CODE, @EQU_DESC, @PART_NO, @SERIAL_NO, @PROBLEM, @REMEDY, @RECEIVED_BY, @WO_DATE, @WO_TIME, @WO_DUE_DATE, @WO_DUE_TIME, @WOR_NOTES, @NC_WO0, @NC_WO1, @NC_WO2, @NC_WO3, @NC_WO4, @NC_WO5, @NC_WO6, @NC_WO7, @NC_WO8, @NC_WO9)
+    SET @WO_ID = @@IDENTITY
+END
+</Script>.Value},
+            {"velvatix_CSM_WOE_InsertUpdate", <Script>
+CREATE PROCEDURE velvatix_CSM_WOE_InsertUpdate
+    @DTB nvarchar(10), @LINE_NO int OUTPUT, @WO_ID int, @EVENT_TYPE nvarchar(20), @EVENT_DATE nvarchar(8), @EVENT_TIME nvarchar(6), @EMPL_CODE nvarchar(15), @DESCRIPTN1 nvarchar(100), @DESCRIPTN2 nvarchar(100), @DESCRIPTN3 nvarchar(100), @DESCRIPTN4 nvarchar(100), @DESCRIPTN5 nvarchar(100), @NOTES nvarchar(250)
+AS
+IF EXISTS (SELECT * FROM velvatix_CSM_WOE WHERE LINE_NO = @LINE_NO)
+    UPDATE velvatix_CSM_WOE SET WO_ID = @WO_ID, EVENT_TYPE = @EVENT_TYPE, EVENT_DATE = @EVENT_DATE, EVENT_TIME = @EVENT_TIME, EMPL_CODE = @EMPL_CODE, DESCRIPTN1 = @DESCRIPTN1, DESCRIPTN2 = @DESCRIPTN2, DESCRIPTN3 = @DESCRIPTN3, DESCRIPTN4 = @DESCRIPTN4, DESCRIPTN5 = @DESCRIPTN5, NOTES = @NOTES
+    WHERE LINE_NO = @LINE_NO
+ELSE
+BEGIN
+    INSERT INTO velvatix_CSM_WOE (DTB, WO_ID, EVENT_TYPE, EVENT_DATE, EVENT_TIME, EMPL_CODE, DESCRIPTN1, DESCRIPTN2, DESCRIPTN3, DESCRIPTN4, DESCRIPTN5, NOTES)
+    VALUES (@DTB, @WO_ID, @EVENT_TYPE, @EVENT_DATE, @EVENT_TIME, @EMPL_CODE, @DESCRIPTN1, @DESCRIPTN2, @DESCRIPTN3, @DESCRIPTN4, @DESCRIPTN5, @NOTES)
+    SET @LINE_NO = @@IDENTITY
+END
+</Script>.Value},
+            {"velvatix_CSM_WOL_InsertUpdate", <Script>
+CREATE PROCEDURE velvatix_CSM_WOL_InsertUpdate
+    @DTB nvarchar(10), @LINE_NO int OUTPUT, @WO_ID int, @SERVICE_CODE nvarchar(20), @DESCRIPTN nvarchar(100), @RATE decimal(19,4), @WORKING_HOURS decimal(19,4), @TRANS_AMT decimal(19,4), @CONV_CODE nvarchar(5), @CONV_RATE decimal(19,4), @AMOUNT decimal(19,4), @CHARGE nvarchar(1), @VALUE1 nvarchar(50), @VALUE2 nvarchar(50), @VALUE3 nvarchar(50), @VALUE4 nvarchar(50), @VALUE5 nvarchar(50), @NOTES nvarchar(250)
+AS
+IF EXISTS (SELECT * FROM velvatix_CSM_WOL WHERE LINE_NO = @LINE_NO)
+    UPDATE velvatix_CSM_WOL SET WO_ID = @WO_ID, SERVICE_CODE = @SERVICE_CODE, DESCRIPTN = @DESCRIPTN, RATE = @RATE, WORKING_HOURS = @WORKING_HOURS, TRANS_AMT = @TRANS_AMT, CONV_CODE = @CONV_CODE, CONV_RATE = @CONV_RATE, AMOUNT = @AMOUNT, CHARGE = @CHARGE, VALUE1 = @VALUE1, VALUE2 = @VALUE2, VALUE3 = @VALUE3, VALUE4 = @VALUE4, VALUE5 = @VALUE5, NOTES = @NOTES
+    WHERE LINE_NO = @LINE_NO
+ELSE
+BEGIN
+    INSERT INTO velvatix_CSM_WOL (DTB, WO_ID, SERVICE_CODE, DESCRIPTN, RATE, WORKING_HOURS, TRANS_AMT, CONV_CODE, CONV_RATE, AMOUNT, CHARGE, VALUE1, VALUE2, VALUE3, VALUE4, VALUE5, NOTES)
+    VALUES (@DTB, @WO_ID, @SERVICE_CODE, @DESCRIPTN, @RATE, @WORKING_HOURS, @TRANS_AMT, @CONV_CODE, @CONV_RATE, @AMOUNT, @CHARGE, @VALUE1, @VALUE2, @VALUE3, @VALUE4, @VALUE5, @NOTES)
+    SET @LINE_NO = @@IDENTITY
+END
+</Script>.Value},
+            {"velvatix_CSM_WOP_InsertUpdate", <Script>
+CREATE PROCEDURE velvatix_CSM_WOP_InsertUpdate
+    @DTB nvarchar(10), @LINE_NO int OUTPUT, @WO_ID int, @ITEM_CODE nvarchar(20), @DESCRIPTN nvarchar(100), @LOCATION nvarchar(10), @QTY decimal(19,4), @COST decimal(19,4), @TRANS_AMT decimal(19,4), @CONV_CODE nvarchar(5), @CONV_RATE decimal(19,4), @AMOUNT decimal(19,4), @CHARGE nvarchar(1), @VALUE1 nvarchar(50), @VALUE2 nvarchar(50), @VALUE3 nvarchar(50), @VALUE4 nvarchar(50), @VALUE5 nvarchar(50), @NOTES nvarchar(250)
+AS
+IF EXISTS (SELECT * FROM velvatix_CSM_WOP WHERE LINE_NO = @LINE_NO)
+    UPDATE velvatix_CSM_WOP SET WO_ID = @WO_ID, ITEM_CODE = @ITEM_CODE, DESCRIPTN = @DESCRIPTN, LOCATION = @LOCATION, QTY = @QTY, COST = @COST, TRANS_AMT = @TRANS_AMT, CONV_CODE = @CONV_CODE, CONV_RATE = @CONV_RATE, AMOUNT = @AMOUNT, CHARGE = @CHARGE, VALUE1 = @VALUE1, VALUE2 = @VALUE2, VALUE3 = @VALUE3, VALUE4 = @VALUE4, VALUE5 = @VALUE5, NOTES = @NOTES
+    WHERE LINE_NO = @LINE_NO
+ELSE
+BEGIN
+    INSERT INTO velvatix_CSM_WOP (DTB, WO_ID, ITEM_CODE, DESCRIPTN, LOCATION, QTY, COST, TRANS_AMT, CONV_CODE, CONV_RATE, AMOUNT, CHARGE, VALUE1, VALUE2, VALUE3, VALUE4, VALUE5, NOTES)
+    VALUES (@DTB, @WO_ID, @ITEM_CODE, @DESCRIPTN, @LOCATION, @QTY, @COST, @TRANS_AMT, @CONV_CODE, @CONV_RATE, @AMOUNT, @CHARGE, @VALUE1, @VALUE2, @VALUE3, @VALUE4, @VALUE5, @NOTES)
+    SET @LINE_NO = @@IDENTITY
+END
+</Script>.Value}
+        }
+
+    End Module
+
+End Namespace
