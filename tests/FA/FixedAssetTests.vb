@@ -1,8 +1,10 @@
 Imports System.Security.Principal
 Imports velvatix.BO
 Imports velvatix.BO.FA
+Imports velvatix.BO.LA
 Imports velvatix.Helper
 Imports velvatix.Tests.Helper
+Imports velvatix.Tests.LA
 
 Namespace FA
     ''' <summary>
@@ -16,13 +18,25 @@ Namespace FA
 
         Friend Const Entity As String = "FA1"
         Private Shared _installed As Boolean
-        Private ReadOnly _context As New ClientContextScope("DTB", Entity, "MNP", 12)
+        Private ReadOnly _context As New ClientContextScope("DTB", Entity, "LDG", "A")
         Private ReadOnly _user As IPrincipal = Csla.ApplicationContext.User
 
+        ''' <summary>Each test starts on ledger A defined anew: twelve periods, current period 3/2024, no asset settings.</summary>
         Public Sub New()
+            For Each key In {"CP", "MNP"}
+                _context.Set(key, Csla.ApplicationContext.ClientContext(key))
+            Next
             Csla.ApplicationContext.User = New GenericPrincipal(New GenericIdentity("TESTER"), {})
             If Not _installed Then DBO.VerifyAndRepair_CurrentEntity()
             _installed = True
+            Ledger.Define("A", "2024003")
+        End Sub
+
+        ''' <summary>Changes the definition of ledger A.</summary>
+        Private Shared Sub Settings(ByVal configure As Action(Of LD))
+            Dim definition = LD.GetLD()
+            configure(definition)
+            definition.Save()
         End Sub
 
         Public Sub Dispose() Implements IDisposable.Dispose
@@ -270,7 +284,10 @@ Namespace FA
         <Fact>
         Public Sub Declining_plans_work_from_what_is_left()
             ' Two periods a year: 20% a year is 10% a period, 100% a year 50% a period.
-            _context.Set("MNP", 2)
+            Settings(Sub(definition)
+                         definition.CurrentPeriod = "2024002"
+                         definition.MaxPeriod = 2
+                     End Sub)
             For Each run In {New With {.Method = "D", .Perc = 20D, .Expected = {100D, 90D, 81D, 729D}},
                              New With {.Method = "B", .Perc = 20D, .Expected = {250D, 250D, 250D, 250D}},
                              New With {.Method = "B", .Perc = 100D, .Expected = {500D, 250D, 125D, 125D}}}
@@ -289,7 +306,7 @@ Namespace FA
         End Sub
 
         <Fact>
-        Public Sub Plans_are_empty_for_what_is_not_depreciated_and_show_what_is_booked()
+        Public Sub Plans_are_empty_for_what_is_not_depreciated()
             SaveAsset("FT-N", Sub(a)
                                   a.BaseGross = 1200
                                   a.BaseMeth = "M"
@@ -299,18 +316,120 @@ Namespace FA
             Assert.Empty(CDPlan.GetCDPlan("FT-N"))
             Assert.False(ARInfoList.GetARInfo("FT-N").Depreciable)
             Assert.Empty(CDPlan.GetCDPlan("NO-SUCH"))
-            SaveAsset("FT-N", Sub(a)
-                                  a.BaseGross = 1200
-                                  a.BaseDep = 300
+        End Sub
+
+        <Fact>
+        Public Sub The_ledger_keeps_final_values_extends_the_first_period_and_gives_the_ratio_table()
+            SaveAsset("FT-L", Sub(a)
+                                  a.BaseGross = 1300
+                                  a.BasePostFinVal = 100
                                   a.BaseMeth = "S"
                                   a.StartPerd = "1/2024"
                                   a.EndPerd = "12/2024"
-                                  a.LastPerd = "3/2024"
+                                  a.BaseDays1stPd = 15
+                                  a.BaseActiveDays = 30
                               End Sub)
-            Dim plan = CDPlan.GetCDPlan("FT-N")
-            Assert.Equal(0D, plan(1).ActualAmountCummulative)
-            Assert.Equal(300D, plan(2).ActualAmountCummulative)
-            Assert.Equal(300D, plan(11).ActualAmountCummulative)
+            Assert.Equal(1300D, CDPlan.GetCDPlan("FT-L").Last.PlanAmountCummulative)
+            Settings(Sub(definition)
+                         definition.ExcludeFinalValue = True
+                         definition.ExtendDepnPeriodForRemainingOfTheFirstPeriod = True
+                     End Sub)
+            ' 1200 over twelve full periods: half of 100 in the first, the other half in 1/2025.
+            Dim plan = CDPlan.GetCDPlan("FT-L")
+            Assert.Equal(13, plan.Count)
+            Assert.Equal({50D, 100D, 50D}, {plan(0).PlanAmount, plan(1).PlanAmount, plan(12).PlanAmount})
+            Assert.Equal(0.5D, plan(12).Factor)
+            Assert.Equal(1200D, plan(12).PlanAmountCummulative)
+
+            If SR.KeyDuplicated("R4") Then SR.DeleteSR("R4")
+            Dim ratios = SR.NewSR("R4")
+            ratios.Ratio1 = 1
+            ratios.Ratio2 = 2
+            ratios.Ratio3 = 3
+            ratios.Ratio4 = 4
+            ratios.Save()
+            SaveAsset("FT-T", Sub(a)
+                                  a.BaseGross = 1000
+                                  a.BaseMeth = "T"
+                                  a.StartPerd = "1/2024"
+                              End Sub)
+            Assert.Empty(CDPlan.GetCDPlan("FT-T"))
+            Settings(Sub(definition) definition.RatioCode = "R4")
+            Assert.Equal({100D, 200D, 300D, 400D}, CDPlan.GetCDPlan("FT-T").Select(Function(line) line.PlanAmount).ToArray)
+        End Sub
+
+        <Fact>
+        Public Sub Depreciation_runs_book_what_the_plan_has_due_and_asset_values_follow_the_ledger()
+            Ledger.Account("6800", "Depreciation")
+            Ledger.Account("1290", "Accumulated depreciation")
+            Ledger.JournalType("DPRCN", "Depreciation")
+            If SN.KeyDuplicated("DEP", "A") Then SN.DeleteSN("DEP", "A")
+            Dim sequence = SN.NewSN("DEP", "A")
+            sequence.Format = "DEP{0:000}"
+            sequence.NextNumber = 7
+            sequence.Save()
+            Settings(Sub(definition) definition.CdSequence = "DEP")
+            PB.ItemMasterTests.Execute("DELETE FROM velvatix_LA_LEDGER WHERE DTB=@p0 AND ASSET_CODE='FT-RUN'", Entity)
+            SaveAsset("FT-RUN", Sub(a)
+                                    a.BaseGross = 1200
+                                    a.BaseMeth = "S"
+                                    a.StartPerd = "1/2024"
+                                    a.EndPerd = "12/2024"
+                                    a.PlAc = "6800"
+                                End Sub)
+            SaveAsset("FT-MAN", Sub(a) a.BaseMeth = "M")
+            SaveAsset("FT-NOAC", Sub(a)
+                                     a.BaseGross = 100
+                                     a.BaseMeth = "S"
+                                     a.StartPerd = "1/2024"
+                                     a.EndPerd = "2/2024"
+                                 End Sub)
+            For Each share In {({"01", "3", "HN"}), ({"02", "1", "SG"})}
+                If AA.Exists("FT-RUN", share(0)) Then AA.DeleteAA("FT-RUN", share(0))
+                Dim part = AA.NewAA("FT-RUN", share(0))
+                part.Factor = CDec(share(1))
+                part.AnalT0 = share(2)
+                part.Save()
+            Next
+            Dim profile = velvatix.BO.FA.CD.GetCDTemplate()
+            profile.BSAC = "1290"
+            profile.PLAC = String.Empty
+            profile.DepnPeriod = "3/2024"
+            profile.TransDate = "31/03/2024"
+            profile.Descriptn = "Depreciation"
+            Dim journal = JI.NewSystemGeneratedJI("DPRCN")
+            Dim msg As String = String.Empty
+            profile.CalculateDepn(New List(Of String) From {"FT-RUN", "FT-MAN", "FT-NOAC"}, journal, msg)
+            Assert.Contains("FT-MAN", msg)
+            Assert.Contains("FT-NOAC", msg)
+            ' 300 due by March, split 3:1 by the analysis lines; the P&L account is the asset's, the
+            ' balance-sheet account the run's.
+            Dim credits = journal.Where(Function(line) line.D_C = "C").ToList
+            Assert.Equal(4, journal.Count)
+            Assert.Equal({225D, 75D}, credits.Select(Function(line) line.Amount).ToArray)
+            Assert.Equal({"01", "02"}, credits.Select(Function(line) line.AssetSub).ToArray)
+            Assert.All(credits, Sub(line)
+                                    Assert.Equal("FT-RUN", line.AssetCode)
+                                    Assert.Equal("D", line.AssetInd)
+                                    Assert.Equal("1290", line.AccntCode)
+                                End Sub)
+            Assert.All(journal, Sub(line) Assert.Equal("DEP007", line.Treference))
+            Assert.Equal({"6800", "HN", "003/2024"}, {journal(0).AccntCode, journal(0).AnalT0, journal(0).Period})
+            journal.Post()
+
+            ' Once posted, the asset's values follow the ledger, and the next run books the rest.
+            DI.UpdateAssetRecord(New List(Of String) From {"'FT-RUN'"})
+            Dim asset = ARInfoList.GetARInfo("FT-RUN")
+            Assert.Equal({1200D, 300D, 900D}, {asset.BaseGross, asset.BaseDep, asset.BaseNet})
+            Assert.Equal(SmartPeriod.StringToPeriod("3/2024").Text, asset.LastPerd)
+            Dim plan = CDPlan.GetCDPlan("FT-RUN")
+            Assert.Equal({0D, 300D, 300D}, {plan(1).ActualAmountCummulative, plan(2).ActualAmountCummulative, plan(11).ActualAmountCummulative})
+            profile.DepnPeriod = "4/2024"
+            Dim nextRun = JI.NewSystemGeneratedJI("DPRCN")
+            profile.CalculateDepn(New List(Of String) From {"FT-RUN"}, nextRun, msg)
+            Assert.Equal(100D, nextRun.Where(Function(line) line.D_C = "C").Sum(Function(line) line.Amount))
+            profile.DepnPeriod = String.Empty
+            Assert.Throws(Of LanletecException)(Sub() profile.CalculateDepn(New List(Of String) From {"FT-RUN"}, JI.NewSystemGeneratedJI("DPRCN"), msg))
         End Sub
 
         <Fact>

@@ -130,13 +130,13 @@ Public Class ABInfo
         End Get
     End Property
 
-    Public ReadOnly Property BsAc() As String
+    Public ReadOnly Property BsAc() As String Implements IAssetInfo.BsAc
         Get
             Return _bsAc
         End Get
     End Property
 
-    Public ReadOnly Property PlAc() As String
+    Public ReadOnly Property PlAc() As String Implements IAssetInfo.PlAc
         Get
             Return _plAc
         End Get

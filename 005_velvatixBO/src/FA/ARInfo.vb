@@ -141,13 +141,13 @@ Public Class ARInfo
         End Get
     End Property
 
-    Public ReadOnly Property BsAc() As String
+    Public ReadOnly Property BsAc() As String Implements IAssetInfo.BsAc
         Get
             Return _bsAc
         End Get
     End Property
 
-    Public ReadOnly Property PlAc() As String
+    Public ReadOnly Property PlAc() As String Implements IAssetInfo.PlAc
         Get
             Return _plAc
         End Get

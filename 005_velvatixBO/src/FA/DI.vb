@@ -277,6 +277,46 @@ Public Class DI
         ' require use of factory methods
     End Sub
 
+    ''' <summary>
+    ''' Works the values of each asset out again from its lines in the current ledger (the codes as
+    ''' the screens give them, in single quotes or not): the gross value is what its lines with asset
+    ''' indicator I or V add up to, the depreciation what those with D take off, in the base and the
+    ''' other amount; the last period and date are those of its latest line. A value with no lines of
+    ''' its kind is kept (a gross value entered on the record, say). An asset with no lines at all is
+    ''' left as it is. Ledger A holds the asset records (AR), the others their assets (AB).
+    ''' </summary>
+    Public Shared Sub UpdateAssetRecord(ByVal assetCodes As List(Of String))
+        Dim ledger As String = Context.velvatixContext.CurrentLDG
+        For Each quoted As String In assetCodes
+            Dim code As String = If(quoted, String.Empty).Trim.Trim("'"c)
+            Dim lines As List(Of LA.LQ) = LA.LQList.GetByAsset(code).ToList
+            If lines.Count = 0 Then Continue For
+            Dim asset As Object = If(ledger = "A", CObj(AR.GetAR(code)), AB.GetAB(code, ledger))
+            If asset.IsNew Then Continue For
+            Dim values As List(Of LA.LQ) = lines.Where(Function(line) "IV".Contains(Indicator(line))).ToList
+            Dim depreciation As List(Of LA.LQ) = lines.Where(Function(line) Indicator(line) = "D").ToList
+            If values.Count > 0 Then
+                asset.BaseGross = values.Sum(Function(line) line.SAmount)
+                asset.OtherGros = values.Sum(Function(line) line.SOtherAmt)
+            End If
+            If depreciation.Count > 0 Then
+                asset.BaseDep = -depreciation.Sum(Function(line) line.SAmount)
+                asset.OtherDep = -depreciation.Sum(Function(line) line.SOtherAmt)
+            End If
+            Dim latest As LA.LQ = lines.OrderBy(Function(line) SmartPeriod.StringToPeriod(line.Period).toSunPeriod).ThenBy(Function(line) SmartDate.StringToDate(line.TransDate)).Last
+            asset.LastPerd = latest.Period
+            asset.LastTrans = latest.TransDate
+            If asset.IsDirty Then asset.Save()
+        Next
+        ARInfoList.InvalidateCache()
+        ABInfoList.InvalidateCache()
+    End Sub
+
+    Private Shared Function Indicator(ByVal line As LA.LQ) As String
+        Dim value As String = line.AssetInd.Trim.ToUpper
+        Return If(value.Length = 1, value, "-")
+    End Function
+
     ''' <summary>A new profile for ledger ledgerCode with the accounts and analysis codes kept as "DITemplate"; rules checked.</summary>
     Public Shared Function GetDITemplate(ByVal ledgerCode As String) As DI
         Dim item As New DI

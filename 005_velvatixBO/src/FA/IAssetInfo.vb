@@ -1,8 +1,8 @@
 Namespace FA
 ''' <summary>
 ''' An asset as a ledger holds it: ARInfo in the actual ledger, ABInfo in a budget ledger. The
-''' depreciation screens list either and read the asset code; the depreciation plan (CDPlan) is
-''' worked out from the values here.
+''' depreciation screens list either and read the asset code; the depreciation plan (CDPlan) and
+''' the depreciation run (CD) work from the values here.
 ''' </summary>
 Public Interface IAssetInfo
     ReadOnly Property Code() As String
@@ -20,5 +20,7 @@ Public Interface IAssetInfo
     ReadOnly Property BaseActiveDays() As Integer
     ReadOnly Property OtherGros() As Decimal
     ReadOnly Property OtherDep() As Decimal
+    ReadOnly Property BsAc() As String
+    ReadOnly Property PlAc() As String
 End Interface
 End Namespace
