@@ -36,7 +36,7 @@ Namespace CSM
         Private Shared Sub SaveType(ByVal code As String, Optional ByVal numbering As String = "", Optional ByVal mapping As String = "")
             ItemMasterTests.Execute("DELETE FROM velvatix_CSM_WO WHERE DTB=@p0 AND WO_TYPE=@p1", FixedAssetTests.Entity, code)
             WOInfoList.InvalidateCache()
-            If WOT.Exists(code) Then WOT.DeleteWOT(code)
+            If WOT.KeyDuplicated(code) Then WOT.DeleteWOT(code)
             Dim type = WOT.NewWOT(code)
             type.Descriptn = "Type " & code
             type.SeqNumbering = numbering
@@ -69,6 +69,25 @@ Namespace CSM
             WOT.DeleteWOT("T-1")
             Assert.False(WOT.Exists("T-1"))
             Assert.Equal(String.Empty, WOTInfoList.GetWOTInfo("T-1").DocTemplate)
+        End Sub
+
+        <Fact>
+        Public Sub WOT_of_a_data_access_group_that_keeps_the_user_out_is_not_seen()
+            If Global.velvatix.UsrMan.DA.KeyDuplicated("FDA") Then Global.velvatix.UsrMan.DA.DeleteDA("FDA")
+            Dim group = Global.velvatix.UsrMan.DA.NewDA("FDA")
+            group.Name = "Workshop"
+            group.AddDAOG("FGX")
+            group.Save()
+            SaveType("T-G")
+            Dim type = WOT.GetWOT("T-G")
+            type.Dag = "FDA"
+            type.Save()
+            Assert.DoesNotContain(WOTInfoList.GetWOTInfoList(), Function(listed) listed.WoType = "T-G")
+            Assert.False(WOTInfoList.ContainsCode("T-G"))
+            Assert.Equal("Type T-G", WOTInfoList.GetWOTInfo("T-G").Descriptn)
+            Dim order = WO.NewWO(0)
+            order.WoType = "T-G"
+            Assert.False(order.IsValid)
         End Sub
 
         <Fact>

@@ -20,7 +20,7 @@ Public Class EQUInfoList
         ' require use of factory methods
     End Sub
 
-    Public Shared Function GetEQUInfoList() As EQUInfoList
+    Private Shared Function GetEQUInfoList() As EQUInfoList
         SyncLock _lockObj
             If _list Is Nothing OrElse _DTB <> Context.velvatixContext.CurrentBECode Then
                 _DTB = Context.velvatixContext.CurrentBECode
