@@ -325,7 +325,7 @@ Namespace Queries
             Assert.ThrowsAny(Of Exception)(Sub() QDA.GetQDA("ITM").CloneQDA("BAL"))
         End Sub
         <Fact>
-        Public Sub The_screens_queries_read_movements_a_forms_documents_leaves_and_ledger_lines_of_the_current_ledger()
+        Public Sub The_screens_queries_read_movements_forms_documents_leaves_order_lines_and_ledger_lines_of_the_current_ledger()
             Execute("DELETE FROM velvatix_PI_ME WHERE DTB = @p0", Entity)
             Execute("DELETE FROM velvatix_PFD WHERE DTB = @p0", Entity)
             For Each row In {New Object() {1, "A1", 2024003}, New Object() {2, "A1", 2024004}, New Object() {3, "B1", 2024004}}
@@ -348,6 +348,11 @@ Namespace Queries
             Assert.Equal(2, QDFactory.BuildLeavesQD("E1", Nothing).Extract("", "").Rows.Count)
             Assert.Equal(3, QDFactory.BuildLeavesQD("MyStaff", Nothing).Extract("", "").Rows.Count)
             Assert.Equal(1, QDFactory.BuildTSH_QD_ByDic(New Dictionary(Of String, String) From {{"EmplCode", "E2"}}).Extract("", "").Rows.Count)
+            Execute("DELETE FROM velvatix_SOD WHERE DTB = @p0", Entity)
+            Execute("INSERT INTO velvatix_SOD (DTB, TRANS_REF, TRANS_LINE, ITEM_CODE) VALUES (@p0, 'S1', '1', 'A1'), (@p0, 'S1', '2', 'B1'), (@p0, 'S2', '1', 'B1')", Entity)
+            Dim lines = QDFactory.BuildSOH_QD(True)
+            lines.AddFilterDictionary(New Dictionary(Of String, String) From {{"ItemCode", "A1"}})
+            Assert.Equal({"S1"}, lines.Extract("", "").Rows.Cast(Of DataRow).Select(Function(r) CStr(r("TRANS_REF"))))
             Using New ClientContextScope("LDG", "A")
                 Assert.Single(velvatix.BO.LA.LQList.GetByQD(QDFactory.BuildLQByDic(New Dictionary(Of String, String) From {{"Period", "004/2024"}}), Nothing))
                 Assert.Equal(2, velvatix.BO.LA.LQList.GetByQD(QDFactory.BuildLQByTReference("T1"), Nothing).Count)

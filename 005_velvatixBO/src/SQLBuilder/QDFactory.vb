@@ -12,7 +12,8 @@ Public Module QDFactory
     ''' <summary>The sources the screens' queries read, by code: the table whose rows of the current entity each gives.</summary>
     Public ReadOnly Tables As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase) From {
         {"_ME", "velvatix_PI_ME"}, {"_IR", "velvatix_PB_IR"}, {"_PFD", "velvatix_PFD"}, {"_LEDGER", "velvatix_LA_LEDGER"},
-        {"_EMP", "velvatix_EMP"}, {"_TSH", "velvatix_TSH"}}
+        {"_EMP", "velvatix_EMP"}, {"_TSH", "velvatix_TSH"}, {"_RQH", "velvatix_RQH"}, {"_SOH", "velvatix_SOH"},
+        {"_SOD", "velvatix_SOD"}, {"_WO", "velvatix_CSM_WO"}}
 
     Private Function FixedFilter(ByVal qd As QD, ByVal path As String, ByVal value As String) As QD
         Dim filter As Field = qd.AddFilter(path, String.Empty, value, String.Empty)
@@ -77,6 +78,24 @@ Public Module QDFactory
         FixedFilter(result, "_TSH\TS_STATUS", HR.Timesheets.ApprovedLeaves)
         If Not String.Equals(emplCode, "MyStaff", StringComparison.OrdinalIgnoreCase) Then FixedFilter(result, "_TSH\EMPL_CODE", emplCode)
         Return FixedFilters(result, dic)
+    End Function
+
+    ''' <summary>The requests for quotation a screen's dictionary selects (PrNo, SuppCode...).</summary>
+    Public Function BuildRQH_QD(ByVal dic As Dictionary(Of String, String)) As QD
+        Return FixedFilters(QD.NewSystemQD("RQH01", SatResourceProxy.ResStr("Request for Quotation Inquiry"), "_RQH"), dic)
+    End Function
+
+    ''' <summary>
+    ''' The sales orders, for the order inquiry's selection: their headers, or with withLines
+    ''' their lines, so that filters may take the items and locations ordered.
+    ''' </summary>
+    Public Function BuildSOH_QD(ByVal withLines As Boolean) As QD
+        Return QD.NewSystemQD(If(withLines, "SOH02", "SOH01"), SatResourceProxy.ResStr("Sales Order Inquiry"), If(withLines, "_SOD", "_SOH"))
+    End Function
+
+    ''' <summary>The work orders a screen's dictionary selects (WoType, WorStatus...).</summary>
+    Public Function BuildWorkOrderInquiryByDic(ByVal dic As Dictionary(Of String, String)) As QD
+        Return FixedFilters(QD.NewSystemQD("WO01", SatResourceProxy.ResStr("Work Order Inquiry"), "_WO"), dic)
     End Function
 
     ''' <summary>
