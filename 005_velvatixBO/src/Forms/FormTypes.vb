@@ -42,12 +42,6 @@ Public Enum CellDataType
     CELL_TYPE_BOOLEAN
 End Enum
 
-''' <summary>How an editor's mask is written: none, or the simple mask characters.</summary>
-Public Enum MaskType
-    None = 0
-    Simple
-End Enum
-
 ''' <summary>The layout a business form's workbook is made for.</summary>
 Public Enum FormVersion
     Classic = 0
