@@ -283,7 +283,7 @@ Namespace Queries
             query.AddSelectedField(Column("ITM\ITEM_CODE"))
             query.AddFilter(Column("ITM\ITEM_CODE")).FilterFrom = "A1"
             query.Save()
-            Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "SQ1_QD.xml")
+            Dim file = IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "SQ1_QD.xml")
             Assert.Equal(1, QDInfoList.TransferOut({"SQ1Q8", "NOSUCH"}, file))
             QD.DeleteQD("SQ1Q8")
             For Each q In QD.NewQDs(file)
