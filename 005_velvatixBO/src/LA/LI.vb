@@ -253,6 +253,56 @@ Public Class LI
         End Using
     End Sub
 
+#Region " Interfacing "
+    ''' <summary>
+    ''' The periods in which the interface's source (LookUp: a query source such as _ME, the stock
+    ''' movements) has rows, to choose a test's range from; includeFuture also offers those after the
+    ''' ledger's current period.
+    ''' </summary>
+    Public Function MyInterfaceableSource(ByVal includeFuture As Boolean) As List(Of SimpleInfo)
+        Dim current As Integer = LDInfo.CurrentPeriod.DBValue
+        Dim rows As DataTable = FlexelReporter.QD2Datatable(SourceQD(String.Empty, String.Empty))
+        Return (From row As DataRow In rows.Rows Where Not IsDBNull(row("PERIOD")) Select period = CInt(row("PERIOD"))
+                Where includeFuture OrElse period <= current Distinct Order By period).
+               Select(Function(p) New SimpleInfo With {._Code = SmartPeriod.SunPeriod2SmartPeriod(p).Text, ._Description = SmartPeriod.SunPeriod2SmartPeriod(p).Text}).ToList
+    End Function
+
+    ''' <summary>The query of the source's rows of the periods from..to (an empty bound is open).</summary>
+    Friend Function SourceQD(ByVal fromPeriod As String, ByVal toPeriod As String) As SQLBuilder.QD
+        Dim qd As SQLBuilder.QD = SQLBuilder.QD.NewSystemQD("LI01", String.Format("{0} {1}", SatResourceProxy.ResStr("LI"), _liCode), _lookUp)
+        If fromPeriod.Length > 0 OrElse toPeriod.Length > 0 Then qd.AddFilter(_lookUp & "\PERIOD", "SP", fromPeriod, toPeriod)
+        Return qd
+    End Function
+
+    ''' <summary>
+    ''' The journal the interface makes of its source's rows of the periods from..to: a line for each
+    ''' row and interface line, each field of the journal line the row's column that the interface
+    ''' line names there (as picked from the source's fields), else the text written there.
+    ''' </summary>
+    Public Function Test(ByVal fromPeriod As String, ByVal toPeriod As String) As JI
+        Dim rows As DataTable = FlexelReporter.QD2Datatable(SourceQD(fromPeriod, toPeriod))
+        Dim fields = GetType(LILineInfo).GetProperties().Where(Function(p) p.PropertyType Is GetType(String) AndAlso
+                         Not {"LiCode", "LookUp", "Updated", "Code", "Description"}.Contains(p.Name)).ToList
+        Dim journalLines As New DataTable
+        For Each field In fields
+            journalLines.Columns.Add(field.Name, GetType(Object))
+        Next
+        For Each row As DataRow In rows.Rows
+            For Each line As LILineInfo In Me.Lines
+                Dim target As DataRow = journalLines.NewRow
+                For Each field In fields
+                    Dim text As String = CStr(field.GetValue(line, Nothing)).Trim
+                    Dim column As String = text.Substring(text.LastIndexOf("\"c) + 1)
+                    If text.Length = 0 Then Continue For
+                    target(field.Name) = If(rows.Columns.Contains(column), row(column), text)
+                Next
+                journalLines.Rows.Add(target)
+            Next
+        Next
+        Return JI.Import(journalLines)
+    End Function
+#End Region
+
 #Region " IGenPartObject "
     Public Function myCommands() As String() Implements IGenPartObject.myCommands
         Return velvatix.Helper.Action.StandardReferenceCommands()

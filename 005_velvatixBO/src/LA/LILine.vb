@@ -814,6 +814,11 @@ Public Class LILine
         Return LI.GetLI(_liCode)
     End Function
 
+    ''' <summary>The source of the line's interface, whose fields the line's fields are picked from.</summary>
+    Public Function GetMyTableInfo() As String
+        Return LIInfoList.GetLIInfo(_liCode).LookUp
+    End Function
+
     ''' <summary>
     ''' The interface code and the line number with a space between, e.g. "MV 1", as the interface
     ''' screen hands a line to the line screen.
@@ -1590,6 +1595,11 @@ Public Class LILineInfo
     ''' </summary>
     Protected Overrides Function GetIdValue() As Object
         Return String.Format("{0} {1}", _liCode, _lineNo)
+    End Function
+
+    ''' <summary>The query of the rows of the line's interface source in the periods from..to.</summary>
+    Public Function BuildQD(ByVal firstPeriod As String, ByVal lastPeriod As String) As SQLBuilder.QD
+        Return LI.GetLI(_liCode).SourceQD(firstPeriod, lastPeriod)
     End Function
 
     Friend Shared Function GetLILineInfo(ByVal dr As SafeDataReader) As LILineInfo

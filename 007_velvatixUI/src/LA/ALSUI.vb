@@ -5,7 +5,8 @@ Public Class ALSUI
 
     Public Sub New(ByVal args As velvatixCmdArgs)
         InitializeComponent()
-        _QD = BO.SQLBuilder.QD.NewSystemQD("AL01", SatResourceProxy.ResStr("Account Listing"), "_LEDGER")
+        _QD = BO.SQLBuilder.QDFactory.BuildLQByDic(New Dictionary(Of String, String))
+        _QD.Descriptn = SatResourceProxy.ResStr("Account Listing")
     End Sub
 
 	Public Overrides Function GetIdValue() As Object

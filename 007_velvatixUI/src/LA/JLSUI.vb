@@ -10,7 +10,8 @@ Public Class JLSUI
     Inherits UIQueryPart
 
     Public Sub New(ByVal args As velvatixCmdArgs)
-        _QD = QD.NewSystemQD("JL01", SatResourceProxy.ResStr("Journal Listing"), "_LEDGER")
+        _QD = QDFactory.BuildLQByDic(New Dictionary(Of String, String))
+        _QD.Descriptn = SatResourceProxy.ResStr("Journal Listing")
         _ReportLayoutType = "JL"
     End Sub
 

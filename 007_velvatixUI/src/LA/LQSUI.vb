@@ -9,7 +9,8 @@ Public Class LQSUI
 
     Public Sub New(ByVal args As velvatixCmdArgs)
         InitializeComponent()
-        _QD = QD.NewSystemQD("LQ00", velvatix.Helper.SatResourceProxy.ResStr("Ledger Inquiry"), "_LEDGER")
+        ' Every line of the ledger until the user's filters select.
+        _QD = QDFactory.BuildLQByDic(New Dictionary(Of String, String))
     End Sub
 
     Public Overrides Function GetIdValue() As Object
