@@ -38,7 +38,7 @@ Public Class DGUI
 #Region " Database "
     Private _QD As pbo.QueryDefinition
     Private _tables As List(Of DataTable)
-    Private _xls As XlsFile
+    Private _xls As FlexCel.XlsAdapter.XlsFile
     Private _dic As Dictionary(Of String, String)
     Private _CalledByQD As Boolean
 

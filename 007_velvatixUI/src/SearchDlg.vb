@@ -124,7 +124,7 @@ Public Class SearchDlg
 
     End Sub
 
-    Private Sub GenerateJrnal_KeyDown(sender As Object, e As KeyPressEventArgs) Handles Me.KeyPress
+    Private Sub GenerateJrnal_KeyDown(sender As Object, e As Gizmox.WebGUI.Forms.KeyPressEventArgs) Handles Me.KeyPress
 
         Select Case e.KeyChar
 

@@ -19,33 +19,24 @@ Partial Public Class DQUI
         Return "DQUI"
     End Function
 
-    Public Overrides Property PartTitle As String
+    Public Overrides ReadOnly Property PartTitle As String
         Get
             Return SatResourceProxy.ResStr("Document Links")
         End Get
-        Set(value As String)
-
-        End Set
     End Property
 
-    Public Overrides Property ExtendedDescriptn As String
+    Public Overrides ReadOnly Property ExtendedDescriptn As String
         Get
             Dim _extendeddescription As String = String.Empty
             If Not String.IsNullOrEmpty(_refSet) Then _extendeddescription = String.Format(SatResourceProxy.ResStr("Documents related to {0}"), _refSet)
             Return _extendeddescription
         End Get
-        Set(value As String)
-
-        End Set
     End Property
 
-    Public Overrides Property Image As Gizmox.WebGUI.Common.Resources.ResourceHandle
+    Public Overrides ReadOnly Property Image As Gizmox.WebGUI.Common.Resources.ResourceHandle
         Get
             Return velvatixRes.ResImg("imgDocument")
         End Get
-        Set(value As Gizmox.WebGUI.Common.Resources.ResourceHandle)
-
-        End Set
     End Property
 
     Public Overrides Sub RefreshUIPart()

@@ -14,7 +14,6 @@ Namespace Forms
 ''' FORMUI
 ''' </summary>
 Partial Public Class FORMUI : Inherits cmdUIPart
-    Private _specButtons As SpeckBoxButtons = New SpeckBoxButtons
     Private WithEvents _xlsModel As XlsModelView
     Private _forminfo As PBFInfo
 

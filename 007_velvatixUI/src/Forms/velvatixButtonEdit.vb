@@ -368,7 +368,7 @@ Public Class velvatixButtonEdit
         Return True
     End Function
 
-    Public Property Editable As Boolean
+    Public Property Editable As Boolean Implements IpbsEditor.Editable
         Get
             Return Not TextBoxControl.ReadOnly
         End Get
@@ -398,7 +398,7 @@ Public Class velvatixButtonEdit
         AddEditButtons()
     End Sub
 
-    Public Function GetDescriptionOfTheSelectedCode() As String Implements IpbsEditor.GetDescriptionOfTheSelectedCode
+    Public Function GetDescriptionOfTheSelectedCode() As String
         ' "..." is returned when no item matches the code.
         Dim retv = "..."
         Dim code As String = Text.TrimEnd

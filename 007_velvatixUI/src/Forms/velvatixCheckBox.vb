@@ -56,7 +56,7 @@ Public Class velvatixCheckBox
         SubmitValue()
     End Sub
 
-    Public Property MyCellinfo As velvatix.BO.Forms.CellInfo
+    Public Property MyCellinfo As velvatix.BO.Forms.CellInfo Implements IpbsEditor.MyCellinfo
         Get
             Return _myCellInfo
         End Get

@@ -134,7 +134,7 @@ Namespace Forms
 
         ''' <summary>Gets <see cref="Gizmox.WebGUI.Common.Resources.ResourceHandle" /> for specific item</summary>
         ''' <param name="objItem">Current item</param>
-        Public Overrides Function GetItemImage(objItem As Object) As Common.Resources.ResourceHandle
+        Public Overrides Function GetItemImage(objItem As Object) As Gizmox.WebGUI.Common.Resources.ResourceHandle
             ' Same rule as colours: one-column mode only, and any failure returns the base image.
             If _oneColumnCombo AndAlso objItem IsNot Nothing AndAlso Not String.IsNullOrWhiteSpace(_imageMember) Then
                 Try
@@ -237,7 +237,7 @@ Namespace Forms
         ''' Hold a reference to related CellInfo
         ''' </summary>
         ''' <returns></returns>
-        Public Property MyCellinfo As CellInfo
+        Public Property MyCellinfo As CellInfo Implements IpbsEditor.MyCellinfo
             Get
                 Return _myCellInfo
             End Get
@@ -456,7 +456,7 @@ Namespace Forms
             FlatStyle = FlatStyle.Flat
         End Sub
 
-        Protected Overrides Sub RenderCellValue(objContext As Common.Interfaces.IContext, objWriter As Common.Interfaces.IAttributeWriter, objFormatedValue As Object)
+        Protected Overrides Sub RenderCellValue(objContext As Gizmox.WebGUI.Common.Interfaces.IContext, objWriter As Gizmox.WebGUI.Common.Interfaces.IAttributeWriter, objFormatedValue As Object)
             ' The first render binds the list lazily. The raw value is saved and cleared before
             ' binding, then matched against the new items by ToString. If nothing matches, the
             ' cell stays Nothing.

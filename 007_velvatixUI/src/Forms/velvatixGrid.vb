@@ -277,7 +277,7 @@ Namespace Forms
             Return _readOnlyColumns
         End Function
 
-        Public Function SaveSettings() As System.Xml.Linq.XElement
+        Public Function SaveSettings() As System.Xml.Linq.XElement Implements IpbsEditor.SaveSettings
             Return Nothing
         End Function
 
@@ -286,7 +286,7 @@ Namespace Forms
         ''' object type. Commands are always rebuilt; absent attributes give empty text, no
         ''' confirmation and no immediate run.
         ''' </summary>
-        Public Sub RestoreSettings(settingXML As System.Xml.Linq.XElement)
+        Public Sub RestoreSettings(settingXML As System.Xml.Linq.XElement) Implements IpbsEditor.RestoreSettings
             Dim gridLayout As String
             Dim customEditor As String
 
@@ -415,7 +415,7 @@ Namespace Forms
         End Sub
 
 
-        Public Shadows Function RowCount() As Integer Implements IpbsEditor.RowCount
+        Public Shadows Function RowCount() As Integer Implements ITabularControl.RowCount
             Return MyBase.RowCount
         End Function
 
@@ -423,7 +423,7 @@ Namespace Forms
         ''' RowId is a grid row index; GetExcelRowIndex maps it to the sheet row. Unbound rows such
         ''' as the new-row line are skipped.
         ''' </summary>
-        Public Sub ReloadRowFromXls(_Xls As FlexCel.XlsAdapter.XlsFile, RowId As Integer) Implements IpbsEditor.ReloadRowFromXls
+        Public Sub ReloadRowFromXls(_Xls As FlexCel.XlsAdapter.XlsFile, RowId As Integer) Implements ITabularControl.ReloadRowFromXls
             Dim oSheetIdx As Integer = MyGridInfo.SheetIdx
             Dim ExcelRowId As Integer = MyGridInfo.GetExcelRowIndex(RowId)
 
@@ -507,7 +507,7 @@ Namespace Forms
         End Function
 
 
-        Public ReadOnly Property IsValid As Boolean Implements IpbsEditor.IsValid
+        Public ReadOnly Property IsValid As Boolean Implements ITabularControl.IsValid
             Get
                 Return _hasError
 
@@ -524,7 +524,7 @@ Namespace Forms
         End Function
 
         Private _hasError As Boolean = True
-        Public Property DeleteCommand As New URLCommand
+        Public Property DeleteCommand As New URLCommand Implements ITabularControl.DeleteCommand
         Public Property InsertUpdateCommand As New URLCommand
         Public Property SelectCommand As New URLCommand
 

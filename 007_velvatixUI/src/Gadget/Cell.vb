@@ -3,7 +3,6 @@ Imports System.Data.SqlClient
 Imports Gizmox.WebGUI.Common.Interfaces
 Imports System.Collections.Generic
 Imports System.Xml.Linq
-Imports csla = Csla.Library
 Imports PAF.WebForm
 Imports velvatix.Helper
 

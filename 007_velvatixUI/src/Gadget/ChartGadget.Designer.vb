@@ -1,7 +1,7 @@
 Namespace Gadget
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class ChartGadget
-    Inherits velvatix.UI.UIGadget
+    Inherits velvatix.UI.Gadget.UIGadget
 
     'UserControl overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
@@ -21,7 +21,7 @@ Partial Class ChartGadget
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(ChartGadget))
-        Me.Chart1 = New velvatix.UI.Gadget.MyMSChart()
+        Me.Chart1 = New velvatix.UI.MyMSChart()
         Me.mnuChart = New Gizmox.WebGUI.Forms.ContextMenu()
         Me.cmnRefresh = New Gizmox.WebGUI.Forms.MenuItem()
         Me.cmnSettings = New Gizmox.WebGUI.Forms.MenuItem()
@@ -164,7 +164,7 @@ Partial Class ChartGadget
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents Chart1 As Gadget.MyMSChart
+    Friend WithEvents Chart1 As MyMSChart
     Friend WithEvents mnuChart As Gizmox.WebGUI.Forms.ContextMenu
     Friend WithEvents cmnRefresh As Gizmox.WebGUI.Forms.MenuItem
     Friend WithEvents cmnSettings As Gizmox.WebGUI.Forms.MenuItem

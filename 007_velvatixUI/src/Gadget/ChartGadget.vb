@@ -14,7 +14,7 @@ Imports velvatix.Helper.Compressor
 Namespace Gadget
 
     Public Class ChartGadget
-        Inherits velvatix.UI.UIGadget
+        Inherits velvatix.UI.Gadget.UIGadget
 
         Public Sub New()
             MyBase.New()

@@ -39,7 +39,7 @@ Partial Class ExcelGadgetSettings
         Me.txtExcelTemplate = New Gizmox.WebGUI.Forms.TextBox()
         Me.labReportTemplate = New Gizmox.WebGUI.Forms.Label()
         Me.QdIdTextBox = New Gizmox.WebGUI.Forms.TextBox()
-        Me.QueryLink1 = New velvatix.UI.Gadget.QueryLink()
+        Me.QueryLink1 = New velvatix.UI.QueryLink()
         Me.labQdId = New Gizmox.WebGUI.Forms.Label()
         Me.btnQueryDesigner = New Gizmox.WebGUI.Forms.Button()
         Me.navVisual = New Gizmox.WebGUI.Forms.TabPage()
@@ -81,7 +81,7 @@ Partial Class ExcelGadgetSettings
         Me.Panel1 = New Gizmox.WebGUI.Forms.Panel()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.MonitoringVariablesTextBox1 = New Gizmox.WebGUI.Forms.TextBox()
-        Me.VarsLink = New velvatix.UI.Gadget.QueryLink()
+        Me.VarsLink = New velvatix.UI.QueryLink()
         Me.KryptonPanel.SuspendLayout()
         Me.navDataSource.SuspendLayout()
         Me.navVisual.SuspendLayout()
@@ -749,7 +749,7 @@ Partial Class ExcelGadgetSettings
     Friend WithEvents txtExcelTemplate As Gizmox.WebGUI.Forms.TextBox
     Friend WithEvents labReportTemplate As Gizmox.WebGUI.Forms.Label
     Friend WithEvents QdIdTextBox As Gizmox.WebGUI.Forms.TextBox
-    Friend WithEvents QueryLink1 As velvatix.UI.Gadget.QueryLink
+    Friend WithEvents QueryLink1 As velvatix.UI.QueryLink
     Friend WithEvents labQdId As Gizmox.WebGUI.Forms.Label
     Friend WithEvents btnQueryDesigner As Gizmox.WebGUI.Forms.Button
     Friend WithEvents txtReplaceBy4 As Gizmox.WebGUI.Forms.TextBox
@@ -793,6 +793,6 @@ Partial Class ExcelGadgetSettings
     Friend WithEvents chkBorder As Gizmox.WebGUI.Forms.CheckBox
     Friend WithEvents lbBorder As Gizmox.WebGUI.Forms.Label
     Friend WithEvents MonitoringVariablesTextBox1 As Gizmox.WebGUI.Forms.TextBox
-    Friend WithEvents VarsLink As velvatix.UI.Gadget.QueryLink
+    Friend WithEvents VarsLink As velvatix.UI.QueryLink
 End Class
 End Namespace
