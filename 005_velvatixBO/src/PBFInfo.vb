@@ -355,6 +355,17 @@ Public Class PBFInfo
         Return "PBF:" & _pbfCode
     End Function
 
+    ''' <summary>
+    ''' V45 where a layout of the form is stored (made with the layout control, shown by FORMUC),
+    ''' else Classic (shown by FORMUI).
+    ''' </summary>
+    Public ReadOnly Property FormLayoutVersion() As Forms.FormVersion
+        Get
+            If String.IsNullOrEmpty(New LayoutRepository().GetLayout(GetLayoutCode())) Then Return Forms.FormVersion.Classic
+            Return Forms.FormVersion.V45
+        End Get
+    End Property
+
     ''' <summary>The form's actions that are not suspended, in the order of their codes.</summary>
     Private Function LiveActions() As IEnumerable(Of PFAInfo)
         Return From a In PFAInfoList.GetPFAInfoListByFormId(_pbfCode) Where Not a.IsSuspended

@@ -1,9 +1,12 @@
 Imports System.Runtime.CompilerServices
+Imports FlexCel.Core
 Imports FlexCel.XlsAdapter
 
 ''' <summary>
 ''' What the screens ask of a filled report workbook: the names it defines, the lookup lists it
-''' hands back to a form (names beginning "lku__"), and the workbook kept as a PDF report file.
+''' hands back to a form (names beginning "lku__"), and the workbook kept as a PDF report file;
+' what a user form asks of its workbook: its cells and one-cell names read and written, rows
+' added and deleted, the add-in prefix taken off its formulas, its validation rules.
 ''' </summary>
 Public Module XlsExtensions
 
@@ -19,6 +22,115 @@ Public Module XlsExtensions
     <Extension()> _
     Public Function GetLookupNames(xls As XlsFile) As List(Of String)
         Return xls.GetNames.Where(Function(n) n.StartsWith("lku__", StringComparison.OrdinalIgnoreCase)).ToList
+    End Function
+
+    <Extension()> _
+    Public Function GetNameRanges(xls As XlsFile) As List(Of TXlsNamedRange)
+        Return Enumerable.Range(1, xls.NamedRangeCount).Select(Function(i) xls.GetNamedRange(i)).ToList
+    End Function
+
+    ''' <summary>The value of each one-cell name (a formula's result), as text, by name.</summary>
+    <Extension()> _
+    Public Function GetSingleNameRange2Dic(xls As XlsFile) As Dictionary(Of String, String)
+        Dim result As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
+        For Each range As TXlsNamedRange In xls.GetNameRanges().Where(Function(r) r.IsOneCell)
+            If Not result.ContainsKey(range.Name) Then result.Add(range.Name, xls.ReadCell(If(range.SheetIndex > 0, range.SheetIndex, xls.ActiveSheet), range.Left, range.Top))
+        Next
+        Return result
+    End Function
+
+    ''' <summary>The value of a cell (a formula's result) as text; dates and numbers as the invariant culture writes them.</summary>
+    <Extension()> _
+    Public Function ReadCell(xls As XlsFile, sheet As Integer, col As Integer, row As Integer) As String
+        Dim xf As Integer
+        Dim value As Object = xls.GetCellValue(sheet, row, col, xf)
+        If TypeOf value Is TFormula Then value = DirectCast(value, TFormula).Result
+        Return Convert.ToString(value, Globalization.CultureInfo.InvariantCulture)
+    End Function
+
+    <Extension()> _
+    Public Function ReadCellInfo(xls As XlsFile, sheet As Integer, row As Integer, col As Integer) As velvatix.BO.Forms.CellInfo
+        Return New velvatix.BO.Forms.XlsInfoReader(xls, False).ReadCellInfo(sheet, row, col)
+    End Function
+
+    ''' <summary>Writes the value to the cell of a one-cell name; a name that is not there is left.</summary>
+    <Extension()> _
+    Public Sub WriteCellValue(xls As XlsFile, name As String, value As Object)
+        Dim range As TXlsNamedRange = xls.GetNamedRange(name, 0)
+        If range Is Nothing OrElse Not range.IsOneCell Then Exit Sub
+        xls.SetCellValue(If(range.SheetIndex > 0, range.SheetIndex, xls.ActiveSheet), range.Top, range.Left, value)
+    End Sub
+
+    <Extension()> _
+    Public Function SerializeXls(xls As XlsFile) As String
+        Return velvatix.BO.PFD.SerializeXls(xls)
+    End Function
+
+    ''' <summary>
+    ''' Inserts a row of the active sheet under row afterRow, made like row sampleRow (its
+    ''' formats and formulas).
+    ''' </summary>
+    <Extension()> _
+    Public Sub InsertRows(xls As XlsFile, afterRow As Integer, sampleRow As Integer)
+        Dim sample As New TXlsCellRange(sampleRow, 1, sampleRow, Math.Max(1, xls.ColCount))
+        xls.InsertAndCopyRange(sample, afterRow + 1, 1, 1, TFlxInsertMode.ShiftRowDown, TRangeCopyMode.OnlyFormulas, xls, xls.ActiveSheet)
+    End Sub
+
+    ''' <summary>Deletes a row of the active sheet; the rows under it move up.</summary>
+    <Extension()> _
+    Public Sub DeleteRows(xls As XlsFile, row As Integer)
+        xls.DeleteRange(New TXlsCellRange(row, 1, row, Math.Max(1, xls.ColCount)), TFlxInsertMode.ShiftRowDown)
+    End Sub
+
+    ''' <summary>
+    ''' Formulas that call the workbook functions (XLB...) through the add-in's name
+    ''' ('...lanletec.xla'!XLB(...)) call them by their own name, as the form computes them itself.
+    ''' </summary>
+    <Extension()> _
+    Public Sub RemoveLanletecXLPrefixInFunctions(xls As XlsFile)
+        Dim prefix As New Text.RegularExpressions.Regex("(?:'[^']*'|[\w.\[\]]+)!(?=XLB\w*\s*\()", Text.RegularExpressions.RegexOptions.IgnoreCase)
+        For sheet As Integer = 1 To xls.SheetCount
+            Dim active As Integer = xls.ActiveSheet
+            xls.ActiveSheet = sheet
+            Dim rows As Integer = xls.RowCount, cols As Integer = xls.ColCount
+            xls.ActiveSheet = active
+            For row As Integer = 1 To rows
+                For col As Integer = 1 To cols
+                    Dim xf As Integer
+                    Dim formula = TryCast(xls.GetCellValue(sheet, row, col, xf), TFormula)
+                    If formula Is Nothing OrElse Not prefix.IsMatch(formula.Text) Then Continue For
+                    Try
+                        xls.SetCellValue(sheet, row, col, New TFormula(prefix.Replace(formula.Text, String.Empty)))
+                    Catch ex As Exception
+                        velvatix.Helper.TextLogger.Log(ex)
+                    End Try
+                Next
+            Next
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' The rules of a form's validation range: a row a rule, its first cell the check (FALSE or
+    ''' 0 when the rule is broken), the second the message, the third the severity (W a warning,
+    ''' I an information, else an error). Only the broken rules are given.
+    ''' </summary>
+    <Extension()> _
+    Public Function ReadValidationRange(xls As XlsFile, rangeName As String) As List(Of velvatix.BO.BusinessRules.BrokenRule)
+        Dim result As New List(Of velvatix.BO.BusinessRules.BrokenRule)
+        If String.IsNullOrEmpty(rangeName) Then Return result
+        Dim range As TXlsNamedRange = xls.GetNamedRange(rangeName, 0)
+        If range Is Nothing Then Return result
+        Dim sheet As Integer = If(range.SheetIndex > 0, range.SheetIndex, xls.ActiveSheet)
+        For row As Integer = range.Top To range.Bottom
+            Dim check As String = xls.ReadCell(sheet, range.Left, row).Trim
+            If check.Length = 0 OrElse Not (check.Equals("False", StringComparison.OrdinalIgnoreCase) OrElse check = "0") Then Continue For
+            Dim severity As String = If(range.Right >= range.Left + 2, xls.ReadCell(sheet, range.Left + 2, row).Trim.ToUpper, String.Empty)
+            result.Add(New velvatix.BO.BusinessRules.BrokenRule With {
+                .Description = xls.ReadCell(sheet, range.Left + 1, row),
+                .RuleName = rangeName,
+                .Severity = If(severity.StartsWith("W"), Csla.Validation.RuleSeverity.Warning, If(severity.StartsWith("I"), Csla.Validation.RuleSeverity.Information, Csla.Validation.RuleSeverity.Error))})
+        Next
+        Return result
     End Function
 
     ''' <summary>

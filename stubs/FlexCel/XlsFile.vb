@@ -355,6 +355,19 @@ Namespace FlexCel.XlsAdapter
             Next
         End Sub
 
+        ''' <summary>
+        ''' Deletes the rows of the block from the active sheet; the rows under it move up as whole
+        ''' rows (both insert modes, as the callers only delete whole rows).
+        ''' </summary>
+        Public Sub DeleteRange(ByVal range As TXlsCellRange, ByVal insertMode As TFlxInsertMode)
+            Dim sheet = SheetAt(_activeSheet)
+            For r As Integer = range.Top - 1 To range.Bottom - 1
+                Dim row = sheet.GetRow(r)
+                If row IsNot Nothing Then sheet.RemoveRow(row)
+            Next
+            If range.Bottom <= sheet.LastRowNum Then sheet.ShiftRows(range.Bottom, sheet.LastRowNum, range.Top - range.Bottom - 1, True, False)
+        End Sub
+
         ''' <summary>A formula with its relative references moved by the given rows and columns.</summary>
         Private Function MoveFormula(ByVal formula As String, ByVal rows As Integer, ByVal cols As Integer) As String
             Dim evaluationBook As Object

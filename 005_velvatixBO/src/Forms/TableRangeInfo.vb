@@ -141,6 +141,22 @@ Public Class URLCommand
     Public Property CommandText As String = String.Empty
     Public Property Confirmation As String = String.Empty
     Public Property RunImmediately As Boolean
+    ''' <summary>The command text with the row's values put in its [name]s.</summary>
+    Public Property DecoratedCommandText As String = String.Empty
+
+    ''' <summary>The link to run: the decorated text once there is one.</summary>
+    Public Function Command() As String
+        Return If(String.IsNullOrEmpty(DecoratedCommandText), CommandText, DecoratedCommandText)
+    End Function
+
+    Public Function CreateCmdArgs() As velvatixCmdArgs
+        Return velvatixCmdArgs.NewArgsFromURLLink(Command())
+    End Function
+
+    ''' <summary>The link's arguments with its confirmation suppressed (the user confirmed already).</summary>
+    Public Function CreateSilentCmdArgs() As velvatixCmdArgs
+        Return velvatixCmdArgs.NewArgsFromURLLink(velvatixCmdArgs.SuppressConfirmationText(Command()))
+    End Function
 End Class
 
 ''' <summary>

@@ -47,6 +47,11 @@ Public Class XlsInfoReader
         Return OnSheet(SheetOf(range), Function() CellInfo.Read(_xls, range.Top, range.Left, 1, 1, range.Name, String.Empty, _isReadonly))
     End Function
 
+    ''' <summary>The control of a cell given by place (a cell of a table's rows), placed from the sheet's first cell.</summary>
+    Public Function ReadCellInfo(ByVal sheet As Integer, ByVal row As Integer, ByVal col As Integer) As CellInfo
+        Return OnSheet(sheet, Function() CellInfo.Read(_xls, row, col, 1, 1, String.Empty, String.Empty, _isReadonly))
+    End Function
+
     ''' <summary>The controls of the form within a range name (all of them for an empty one), by row and column.</summary>
     Public Function GetCellInfos(Optional ByVal rangeName As String = "") As List(Of CellInfo)
         Dim area As TXlsNamedRange = If(String.IsNullOrEmpty(rangeName), Nothing, _xls.GetNamedRange(rangeName, 0))

@@ -604,7 +604,7 @@ Public Class XlsUserForm
 
         If _pbfInfo Is Nothing Then Exit Sub
 
-        Dim BrokenRules As List(Of BrokenRule) = GetXLS().ReadValidationRange(_pbfInfo.ValidationRange)
+        Dim BrokenRules As List(Of BusinessRules.BrokenRule) = GetXLS().ReadValidationRange(_pbfInfo.ValidationRange)
         Dim invalidRules As String() = BrokenRules.Where(Function(row) row.Severity = RuleSeverity.Error).Select(Function(row) row.Description).ToArray
         Dim validMsgs As String() = BrokenRules.Where(Function(row) row.Severity = RuleSeverity.Warning).Select(Function(row) row.Description).ToArray
 

@@ -12,7 +12,7 @@ Public Class velvatixButton
     Private _myCellInfo As CellInfo
 
     Protected Sub SubmitValue()
-        GetParent(Of UserForm)(Me)?.SubmitValue(Me)
+        Me.GetParent(Of UserForm)()?.SubmitValue(Me)
     End Sub
 
     Public Shared Function CreateButton(info As CellInfo) As velvatixButton
@@ -47,7 +47,7 @@ Public Class velvatixButton
         Try
             ' Value is parsed as a command link and run on the enclosing FORMUC. Any exception is
             ' logged and swallowed, so a failing command never escapes the click handler.
-            GetParent(Of FORMUC)(Me)?.RunURLCommand(Helper.velvatixCmdArgs.NewArgsFromURLLink(Me.Value), Nothing)
+            Me.GetParent(Of FORMUC)()?.RunURLCommand(Helper.velvatixCmdArgs.NewArgsFromURLLink(Me.Value), Nothing)
         Catch ex As Exception
             TextLogger.Log(ex)
         End Try
@@ -55,7 +55,7 @@ Public Class velvatixButton
     End Sub
 
     Private Sub velvatixButton_Enter(sender As Object, e As EventArgs) Handles Me.Enter
-        GetParent(Of UserForm)(Me)?.EnterEditor(Me)
+        Me.GetParent(Of UserForm)()?.EnterEditor(Me)
     End Sub
 
 #Region "IPBSEditor"
@@ -85,7 +85,7 @@ Public Class velvatixButton
     End Property
 
     Friend Overloads Sub UpdateControlValue() Implements IpbsEditor.UpdateControlValue
-        SetVisibilityBaseOnConditionalFormat(Me, MyCellinfo)
+        Me.SetVisibilityBaseOnConditionalFormat(MyCellinfo)
         ' Refreshing from the cell replaces the command link with the cell's current text.
         Value = MyCellinfo.Text
 

@@ -44,7 +44,7 @@ Public Class velvatixButtonEdit
         If myform IsNot Nothing Then
             myform.SubmitValue(Me)
             ' The validation icon is refreshed only when a UserForm encloses the control.
-            ShowValidationIcon(Me, MyCellinfo)
+            Me.ShowValidationIcon(MyCellinfo)
         End If
     End Sub
 
@@ -217,22 +217,22 @@ Public Class velvatixButtonEdit
             ' restored lookup code always wins over them.
             If String.IsNullOrWhiteSpace(_lookupCode) AndAlso MyCellinfo.Items IsNot Nothing Then
                 If IsMultiValues Then
-                    retv = MultiValueSelector.SelectValues(MyCellinfo.Items, selectTitle, Me.TextBoxControl.Text.TrimEnd)
+                    retv = ModalDialog.MultiValueSelector.SelectValues(MyCellinfo.Items, selectTitle, Me.TextBoxControl.Text.TrimEnd)
                 Else
-                    retv = ValueSelector.SelectValue(MyCellinfo.Items, selectTitle, Me.TextBoxControl.Text.TrimEnd)
+                    retv = ModalDialog.ValueSelector.SelectValue(MyCellinfo.Items, selectTitle, Me.TextBoxControl.Text.TrimEnd)
                 End If
             ElseIf LookupCode.MatchesRegExp("^calendar$|^date$") Then
                 If IsMultiValues Then
-                    retv = DateSelector.SelectValues(selectTitle, Me.TextBoxControl.Text.TrimEnd)
+                    retv = ModalDialog.DateSelector.SelectValues(selectTitle, Me.TextBoxControl.Text.TrimEnd)
                 Else
-                    retv = DateSelector.SelectValue(Me.TextBoxControl.Text.TrimEnd)
+                    retv = ModalDialog.DateSelector.SelectValue(Me.TextBoxControl.Text.TrimEnd)
                 End If
             ElseIf Not String.IsNullOrWhiteSpace(LookupCode) Then
                 Dim myselList = BuilInfoListFromURL(LookupCode)
                 If IsMultiValues Then
-                    retv = MultiValueSelector.SelectValues(myselList, selectTitle, Me.TextBoxControl.Text.TrimEnd)
+                    retv = ModalDialog.MultiValueSelector.SelectValues(myselList, selectTitle, Me.TextBoxControl.Text.TrimEnd)
                 Else
-                    retv = ValueSelector.SelectValue(myselList, selectTitle, Me.TextBoxControl.Text.TrimEnd)
+                    retv = ModalDialog.ValueSelector.SelectValue(myselList, selectTitle, Me.TextBoxControl.Text.TrimEnd)
                 End If
             End If
 
@@ -378,13 +378,13 @@ Public Class velvatixButtonEdit
     End Property
 
     Friend Sub UpdateControlValue()
-        SetVisibilityBaseOnConditionalFormat(Me, MyCellinfo)
+        Me.SetVisibilityBaseOnConditionalFormat(MyCellinfo)
         Text = MyCellinfo.Text
         If MyCellinfo.HavingNewConditionalFormat Then
             Me.BackColor = MyCellinfo.BackColor
             Me.ForeColor = MyCellinfo.ForeColor
         End If
-        ShowValidationIcon(Me, MyCellinfo)
+        Me.ShowValidationIcon(MyCellinfo)
     End Sub
     Private Sub IpbsEditor_UpdateControlValue() Implements IpbsEditor.UpdateControlValue
         Me.UpdateControlValue()

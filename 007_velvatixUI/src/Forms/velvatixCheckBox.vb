@@ -8,7 +8,7 @@ Public Class velvatixCheckBox
 
 
     Protected Sub SubmitValue()
-        Dim MyParent As velvatix.UI.UserForm = Me.GetParent(Of velvatix.UI.UserForm)()
+        Dim MyParent As UserForm = Me.GetParent(Of UserForm)()
         If MyParent IsNot Nothing Then
             MyParent.SubmitValue(Me)
         End If
@@ -41,7 +41,7 @@ Public Class velvatixCheckBox
     End Function
 
     Private Sub velvatixCheckBox_Enter(sender As Object, e As EventArgs) Handles Me.Enter
-        Dim MyParent As velvatix.UI.UserForm = Me.GetParent(Of velvatix.UI.UserForm)()
+        Dim MyParent As UserForm = Me.GetParent(Of UserForm)()
 
         If MyParent IsNot Nothing Then
             MyParent.EnterEditor(Me)
