@@ -110,25 +110,23 @@ Public Module XlsExtensions
     End Sub
 
     ''' <summary>
-    ''' The rules of a form's validation range: a row a rule, its first cell the check (FALSE or
-    ''' 0 when the rule is broken), the second the message, the third the severity (W a warning,
-    ''' I an information, else an error). Only the broken rules are given.
+    ''' The broken rules of a form's validation range, read as the form's check reads it: under
+    ''' its header row, a row a rule, the first column its flag (E an error, W a warning, any
+    ''' other a rule kept) and the second its message.
     ''' </summary>
     <Extension()> _
     Public Function ReadValidationRange(xls As XlsFile, rangeName As String) As List(Of velvatix.BO.BusinessRules.BrokenRule)
         Dim result As New List(Of velvatix.BO.BusinessRules.BrokenRule)
-        If String.IsNullOrEmpty(rangeName) Then Return result
-        Dim range As TXlsNamedRange = xls.GetNamedRange(rangeName, 0)
-        If range Is Nothing Then Return result
-        Dim sheet As Integer = If(range.SheetIndex > 0, range.SheetIndex, xls.ActiveSheet)
-        For row As Integer = range.Top To range.Bottom
-            Dim check As String = xls.ReadCell(sheet, range.Left, row).Trim
-            If check.Length = 0 OrElse Not (check.Equals("False", StringComparison.OrdinalIgnoreCase) OrElse check = "0") Then Continue For
-            Dim severity As String = If(range.Right >= range.Left + 2, xls.ReadCell(sheet, range.Left + 2, row).Trim.ToUpper, String.Empty)
+        If String.IsNullOrEmpty(rangeName) OrElse Not xls.GetNames.Contains(rangeName) Then Return result
+        Dim table As DataTable = New velvatix.BO.ExcelReader(xls) With {._burnDownFormula = False}.ReadExcelRange(rangeName)
+        If table Is Nothing OrElse table.Columns.Count < 2 Then Return result
+        For Each row As DataRow In table.Rows
+            Dim flag As String = Convert.ToString(row(0))
+            If flag <> "E" AndAlso flag <> "W" Then Continue For
             result.Add(New velvatix.BO.BusinessRules.BrokenRule With {
-                .Description = xls.ReadCell(sheet, range.Left + 1, row),
+                .Description = Convert.ToString(row(1)),
                 .RuleName = rangeName,
-                .Severity = If(severity.StartsWith("W"), Csla.Validation.RuleSeverity.Warning, If(severity.StartsWith("I"), Csla.Validation.RuleSeverity.Information, Csla.Validation.RuleSeverity.Error))})
+                .Severity = If(flag = "E", Csla.Validation.RuleSeverity.Error, Csla.Validation.RuleSeverity.Warning)})
         Next
         Return result
     End Function

@@ -156,11 +156,14 @@ Public Class CellInfo
         End Get
     End Property
 
-    ''' <summary>The value as the cell displays it.</summary>
-    Public ReadOnly Property Text() As String
+    ''' <summary>The value as the cell displays it (the value once changed); a list control sets the text of the item chosen.</summary>
+    Public Property Text() As String
         Get
             Return If(IsDirty, _value, _text)
         End Get
+        Set(ByVal value As String)
+            _text = value
+        End Set
     End Property
 
     ''' <summary>The cell's formula; empty when it holds a value.</summary>
@@ -215,10 +218,14 @@ Public Class CellInfo
         End Get
     End Property
 
-    Public ReadOnly Property Locked() As Boolean
+    ''' <summary>The cell may not be changed; an editable area of the form may unlock it.</summary>
+    Public Property Locked() As Boolean
         Get
             Return Format.Locked
         End Get
+        Set(ByVal value As Boolean)
+            Format.Locked = value
+        End Set
     End Property
 
     ''' <summary>The form is shown read-only.</summary>

@@ -69,7 +69,7 @@ Public Class XlsInfoReader
     ''' <summary>The panels of the form: the names beginning panel_.</summary>
     Public Function GetPanelInfos() As List(Of PanelInfo)
         Return (From range In Names() Where Regex.IsMatch(range.Name, PanelPrefix, RegexOptions.IgnoreCase) AndAlso Not range.IsOneCell
-                Select New PanelInfo(range)).ToList
+                Select New PanelInfo(range, GetCellInfos(range.Name))).ToList
     End Function
 
     ''' <summary>The tables of the blocks whose names match the pattern (case ignored), e.g. ^t_|^grid_.</summary>
@@ -99,10 +99,19 @@ End Class
 <Serializable()> _
 Public Class PanelInfo
     Private ReadOnly _panelName As String
+    Private ReadOnly _cellInfos As List(Of CellInfo)
 
-    Friend Sub New(ByVal range As TXlsNamedRange)
+    Friend Sub New(ByVal range As TXlsNamedRange, ByVal cellInfos As List(Of CellInfo))
         _panelName = range.Name
+        _cellInfos = cellInfos
     End Sub
+
+    ''' <summary>The controls of the panel, placed from its top left cell.</summary>
+    Public ReadOnly Property CellInfos() As List(Of CellInfo)
+        Get
+            Return _cellInfos
+        End Get
+    End Property
 
     Public ReadOnly Property PanelName() As String
         Get

@@ -241,7 +241,7 @@ Public Class UserForm
     Friend Function GetInvalidEditors() As List(Of IpbsEditor)
         Dim res As New List(Of IpbsEditor)
         Dim hash = FLC.GetMyEditors()
-        For Each val In hash
+        For Each val As KeyValuePair(Of String, IpbsEditor) In hash
             ' Tabular controls, spreadsheets included, are judged by their own IsValid and not by
             ' cell info.
             Dim caller = TryCast(val.Value, ITabularControl)

@@ -909,6 +909,22 @@ Partial Friend Class XlsModelView
 
     End Function
 
+    ''' <summary>
+    ''' A button or link cell runs its value as a command link on the part that shows the form;
+    ''' a link that is not a lanletec:// command opens as a web link.
+    ''' </summary>
+    Private Sub ProcessExcelCommand(ByVal info As CellInfo)
+        Dim link As String = StrUtilities.Nz(info.Value, info.Text)
+        If String.IsNullOrWhiteSpace(link) Then Exit Sub
+        Dim part As cmdUIPart = _root.GetParent(Of cmdUIPart)()
+        If part Is Nothing Then Exit Sub
+        If link.MatchesRegExp("^lanletec\:\/\/", True) Then
+            part.RunURLCommand(velvatixCmdArgs.NewArgsFromURLLink(link), Nothing)
+        Else
+            part.Process_Start(link)
+        End If
+    End Sub
+
 #Region "VerifyBusinessRules"
 
     Public Sub CheckBusinessRules()

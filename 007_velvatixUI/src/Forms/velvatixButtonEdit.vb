@@ -407,7 +407,7 @@ Public Class velvatixButtonEdit
         ' The cell's dictionary is used only without an own lookup code. Keys must match the text
         ' exactly after trailing spaces are trimmed.
         If String.IsNullOrEmpty(_lookupCode) AndAlso itsDic IsNot Nothing Then
-            If itsDic.ContainsKey(code) Then retv = itsDic(code)
+            If itsDic.ContainsKey(code) Then retv = itsDic(code).Description
         Else
             Dim myItemList = BuilInfoListFromURL(LookupCode)
             If TypeOf myItemList Is DataTable Then

@@ -210,6 +210,15 @@ Namespace Forms
             DataEntryForm?.EnterEditor(Me)
         End Sub
 
+        ''' <summary>The columns of a lookup table by name, with their positions.</summary>
+        Private Shared Function MyColumnHeaders(dt As DataTable) As Dictionary(Of String, Integer)
+            Dim dic As New Dictionary(Of String, Integer)
+            For Each col As DataColumn In dt.Columns
+                dic.Add(col.ColumnName, col.Ordinal)
+            Next
+            Return dic
+        End Function
+
         Friend Shared Sub TrimColumn(dt As DataTable, columnName As String) 'trim subject code,name' of not, combo box can not match with values
             Dim dr As DataRow
 

@@ -89,7 +89,7 @@ Namespace Forms
                 If oDic.ContainsKey(oGdvColumn.DataPropertyName) Then
                     Dim oCellInfo As CellInfo = oDic(oGdvColumn.DataPropertyName).SampleCellInfo
                     If oCellInfo IsNot Nothing Then
-                        oGdvColumn.DefaultCellStyle.Alignment = oCellInfo.ContentAlignment
+                        oGdvColumn.DefaultCellStyle.Alignment = CType(oCellInfo.ContentAlignment, DataGridViewContentAlignment)
                         If oCellInfo.Format IsNot Nothing Then oGdvColumn.DefaultCellStyle.Format = oCellInfo.Format.Format
                     End If
                     oGdvColumn.Tag = oDic(oGdvColumn.DataPropertyName)
@@ -403,10 +403,8 @@ Namespace Forms
                     oGdvColumn.ReadOnly = Not oDic(oGdvColumn.DataPropertyName).Editable
                     oGdvColumn.SortMode = DataGridViewColumnSortMode.NotSortable
                     If _useCellColor Then
-                        ' With cell colour on, SampleCellInfo must be an ExcelUIInfo for the cast
-                        ' to succeed.
-                        oGdvColumn.DefaultCellStyle.BackColor = CType(oDic(oGdvColumn.DataPropertyName).SampleCellInfo, ExcelUIInfo).BackColor
-                        oGdvColumn.DefaultCellStyle.ForeColor = CType(oDic(oGdvColumn.DataPropertyName).SampleCellInfo, ExcelUIInfo).ForeColor
+                        oGdvColumn.DefaultCellStyle.BackColor = oDic(oGdvColumn.DataPropertyName).SampleCellInfo.BackColor
+                        oGdvColumn.DefaultCellStyle.ForeColor = oDic(oGdvColumn.DataPropertyName).SampleCellInfo.ForeColor
                     End If
                 End If
             Next
@@ -499,7 +497,7 @@ Namespace Forms
                 oList.Add(CurrentRow.Index)
                 Return oList
             End If
-            Return (From idx As DataGridViewRow In sc Select idx.Index).ToList
+            Return (From idx As DataGridViewRow In sc.Cast(Of DataGridViewRow)() Select idx.Index).ToList
         End Function
 
         Private Function GetSelectedIndices1() As List(Of Integer) Implements ITabularControl.GetSelectedIndices

@@ -106,7 +106,7 @@ Public Class velvatixLabel
         Dim xnameTextBorder As XName = xns.GetName("TextBorder")
         Dim xnameAppearance As XName = xns.GetName("Appearance")
         Dim appearanceStr As String = Nz(settingXML.Descendants(xnameAppearance).Value, String.Empty)
-        If Not String.IsNullOrEmpty(appearanceStr) Then Me.ApplyAppearance(Me.RestoreAppearance(appearanceStr))
+        If Not String.IsNullOrEmpty(appearanceStr) Then Me.ApplyAppearance(RestoreAppearance(appearanceStr))
         Me.ImageAlign = CType(Nz(settingXML.Descendants(xnametoalignImage).Value, CInt(ContentAlignment.MiddleLeft)), ContentAlignment)
         Me.BorderStyle = CType(Nz(settingXML.Descendants(xnameTextBorder).Value, CInt(BorderStyle.None)), BorderStyle)
     End Sub

@@ -90,7 +90,7 @@ Public Class velvatixMemoBox
         If ml > 0 Then MaxLength = ml
 
         ' Appearance is restored even when the element is missing, using an empty string.
-        Me.ApplyAppearance(Me.RestoreAppearance(Nz(settingXML.Descendants(xnameAppearance).Value, String.Empty)))
+        Me.ApplyAppearance(RestoreAppearance(Nz(settingXML.Descendants(xnameAppearance).Value, String.Empty)))
     End Sub
 
     Public Property MyCellinfo As CellInfo Implements IpbsEditor.MyCellinfo
