@@ -228,7 +228,7 @@ Partial Public Class FORMUI : Inherits cmdUIPart
 
     Private Sub SetToolTips()
         Dim controlDic As Dictionary(Of String, Gizmox.WebGUI.Forms.Control) = _xlsModel.GetMyControlDic()
-        For Each ci As CellInfo In _xlsModel.GetCellWithNotes()
+        For Each ci As BO.Forms.CellInfo In _xlsModel.GetCellWithNotes()
             ' Controls are matched to cells by CellInfo.ToString; noted cells without a control
             ' get no tooltip.
             If controlDic.ContainsKey(ci.ToString) Then

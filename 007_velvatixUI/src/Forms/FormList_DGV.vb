@@ -45,23 +45,23 @@ Partial Public Class FormList
         With l_Version3
             ._hide = True
         End With
-        Dim l_DocValue14 As New velvatix.UI.GridExCol("DocValue1", "", "#,###.##", velvatix.UI.AggregateFunction.Sum, False)
+        Dim l_DocValue14 As New velvatix.UI.GridExCol("DocValue1", "", "#,###.##", AggregateFunction.Sum, False)
         With l_DocValue14
             ._hide = True
         End With
-        Dim l_DocValue25 As New velvatix.UI.GridExCol("DocValue2", "", "#,###.##", velvatix.UI.AggregateFunction.Sum, False)
+        Dim l_DocValue25 As New velvatix.UI.GridExCol("DocValue2", "", "#,###.##", AggregateFunction.Sum, False)
         With l_DocValue25
             ._hide = True
         End With
-        Dim l_DocValue36 As New velvatix.UI.GridExCol("DocValue3", "", "#,###.##", velvatix.UI.AggregateFunction.Sum, False)
+        Dim l_DocValue36 As New velvatix.UI.GridExCol("DocValue3", "", "#,###.##", AggregateFunction.Sum, False)
         With l_DocValue36
             ._hide = True
         End With
-        Dim l_DocValue47 As New velvatix.UI.GridExCol("DocValue4", "", "#,###.##", velvatix.UI.AggregateFunction.Sum, False)
+        Dim l_DocValue47 As New velvatix.UI.GridExCol("DocValue4", "", "#,###.##", AggregateFunction.Sum, False)
         With l_DocValue47
             ._hide = True
         End With
-        Dim l_DocValue58 As New velvatix.UI.GridExCol("DocValue5", "", "#,###.##", velvatix.UI.AggregateFunction.Sum, False)
+        Dim l_DocValue58 As New velvatix.UI.GridExCol("DocValue5", "", "#,###.##", AggregateFunction.Sum, False)
         With l_DocValue58
             ._hide = True
         End With

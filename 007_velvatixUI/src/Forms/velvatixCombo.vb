@@ -211,7 +211,7 @@ Namespace Forms
         End Sub
 
         ''' <summary>The columns of a lookup table by name, with their positions.</summary>
-        Private Shared Function MyColumnHeaders(dt As DataTable) As Dictionary(Of String, Integer)
+        Friend Shared Function MyColumnHeaders(dt As DataTable) As Dictionary(Of String, Integer)
             Dim dic As New Dictionary(Of String, Integer)
             For Each col As DataColumn In dt.Columns
                 dic.Add(col.ColumnName, col.Ordinal)
@@ -620,7 +620,7 @@ Namespace Forms
                 If Not String.IsNullOrEmpty(MyCellInfo.CurrentLookupTag) Then
                     Dim dt As DataTable = velvatixCombo.ReadDataTableFrom_XLB_EB_Tag(MyCellInfo.CurrentLookupTag)
                     Me.DataSource = dt
-                    Dim ColumnInfo As Dictionary(Of String, Integer) = MyColumnHeaders(dt)
+                    Dim ColumnInfo As Dictionary(Of String, Integer) = velvatixCombo.MyColumnHeaders(dt)
 
                     TextLogger.Debug("Assign datatable to lookup datasource")
                     If ColumnInfo.Count > 1 Then
