@@ -61,6 +61,18 @@ Public Module XlsExtensions
         xls.SetCellValue(If(range.SheetIndex > 0, range.SheetIndex, xls.ActiveSheet), range.Top, range.Left, value)
     End Sub
 
+    ''' <summary>A copy of the workbook, to change apart from it.</summary>
+    <Extension()> _
+    Public Function CloneXls(xls As XlsFile) As XlsFile
+        Dim copy As New XlsFile(True)
+        Using stream As New IO.MemoryStream
+            xls.Save(stream)
+            stream.Position = 0
+            copy.Open(stream)
+        End Using
+        Return copy
+    End Function
+
     <Extension()> _
     Public Function SerializeXls(xls As XlsFile) As String
         Return velvatix.BO.PFD.SerializeXls(xls)

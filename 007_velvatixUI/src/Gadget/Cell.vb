@@ -17,6 +17,8 @@ Partial Public Class Cell
         myDashBoard = _ddb
     End Sub
 
+    ''' <summary>The dashboard the cell belongs to.</summary>
+    Private myDashBoard As DDBUI
     Dim _isRoot As Boolean = False
     Dim _gadgetId As String = String.Empty
 
@@ -25,7 +27,7 @@ Partial Public Class Cell
         NewRoot._isRoot = True
     End Function
 
-    Private Sub AddGadgetToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuChartGadget.Click, mnuCalendar.Click, mnuGridGadget.Click, mnuHtmlGadget.Click, mnuListGadget.Click, mnuExcelGadget.Click, mnuTodoGadget.Click
+    Private Sub AddGadgetToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuChartGadget.Click, mnuCalendar.Click, mnuGridGadget.Click, mnuSpreadGadget.Click, mnuHtmlGadget.Click, mnuListGadget.Click, mnuExcelGadget.Click, mnuTodoGadget.Click
         Dim _menu As MenuItem = DirectCast(sender, MenuItem)
 
         ' Items are matched by their current Text, so localized text still dispatches correctly.

@@ -15,6 +15,11 @@ Public Class DDBSettings
 
         AddHandler MyBase.Load, AddressOf DDBSettings_Load
     End Sub
+    ''' <summary>The boxes show the dashboard given (its variables, sharing, owner) and write back to it.</summary>
+    Private Sub DDBSettings_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+        If _DDB IsNot Nothing Then DDBBindingSource.DataSource = _DDB
+    End Sub
+
     Private Sub btnOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOK.Click
         ' DialogResult is set before Close so the caller sees OK; bound fields update the object
         ' on validation, not keystrokes.

@@ -888,7 +888,7 @@ Namespace Gadget
                     ElseIf dic.ContainsKey("input") Then
                         ' The input is validated against the link's "input" pattern. An empty
                         ' result falls back to the link's default value.
-                        _selected = ModalDialog.GetUserInputValue.GetStringMatchRegex(dic("input"), String.Empty, SatResourceProxy.ResStr("Enter your parameter"), dic.DefaultValue)
+                        _selected = velvatix.UI.GetUserInputValue.GetStringMatchRegex(dic("input"), String.Empty, SatResourceProxy.ResStr("Enter your parameter"), dic.DefaultValue)
                         _selected = StrUtilities.Nz(_selected, dic.DefaultValue)
                     End If
                     'Setting other dashboard variables

@@ -552,6 +552,11 @@ Public Class UIGadget
         End If
     End Sub
 
+    ''' <summary>Tells the dashboard's status line that the gadget is loading (nothing outside a dashboard).</summary>
+    Protected Sub SetLoadingMessage(ByVal message As String)
+        If MyDashboard() IsNot Nothing Then MyDashboard.SendMsg(message)
+    End Sub
+
     Public Function ImageData() As String
         Return String.Empty
     End Function

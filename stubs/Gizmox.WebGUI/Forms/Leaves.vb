@@ -1013,15 +1013,12 @@ Namespace Gizmox.WebGUI.Forms
         Inherits UpDownBase
 
         Public Event ValueChanged As EventHandler
-        ''' <summary>The value as the user types it (Visual WebGUI).</summary>
-        Public Event CurrentValueChanged As EventHandler
+        ''' <summary>Whether the value is sent as the user types it (Visual WebGUI); here it is always.</summary>
+        Public Property CurrentValueChanged As Boolean
 
         Public Sub New()
             MyBase.New(New SWF.NumericUpDown())
-            AddHandler NativeNumeric.ValueChanged, Sub(s, e)
-                                                       RaiseEvent ValueChanged(Me, e)
-                                                       RaiseEvent CurrentValueChanged(Me, e)
-                                                   End Sub
+            AddHandler NativeNumeric.ValueChanged, Sub(s, e) RaiseEvent ValueChanged(Me, e)
         End Sub
 
         Private ReadOnly Property NativeNumeric As SWF.NumericUpDown
@@ -1039,10 +1036,14 @@ Namespace Gizmox.WebGUI.Forms
             End Set
         End Property
 
-        Public ReadOnly Property CurrentValue As Decimal
+        ''' <summary>The value as the user types it (Visual WebGUI): the value.</summary>
+        Public Property CurrentValue As Decimal
             Get
                 Return NativeNumeric.Value
             End Get
+            Set(value As Decimal)
+                NativeNumeric.Value = value
+            End Set
         End Property
 
         Public Property Increment As Decimal
