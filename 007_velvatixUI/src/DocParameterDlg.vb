@@ -419,9 +419,9 @@ Public Class DocParameterDlg
         Select Case e.KeyChar
             Case "v"c 'Save
                 btnOK.PerformClick()
-            Case ChrW(Keys.Escape) 'close
+            Case ChrW(Gizmox.WebGUI.Forms.Keys.Escape) 'close
                 Me.DialogResult = DialogResult.Cancel
-            Case ChrW(Keys.Enter)
+            Case ChrW(Gizmox.WebGUI.Forms.Keys.Enter)
                 SelectNextControl(Me.ActiveControl, True, True, True, True)
         End Select
     End Sub

@@ -69,7 +69,7 @@ Public Class ExpressionBuilder
 
     Private Sub ExpressionBuilder_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         With ListView1
-            .DragTargets = New Gizmox.WebGUI.Forms.Component() {ExpressionTextBox}
+            .DragTargets = New Gizmox.WebGUI.Forms.Control() {ExpressionTextBox}
         End With
 
         If Not _reportedFields Is Nothing Then

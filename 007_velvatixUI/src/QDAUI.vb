@@ -13,7 +13,7 @@ Partial Public Class QDAUI
 
     Public Overrides ReadOnly Property Image() As Gizmox.WebGUI.Common.Resources.ResourceHandle
         Get
-            Return ResImg("DB", False, Nothing)
+            Return velvatixRes.ResImg("DB", False, Nothing)
         End Get
     End Property
 

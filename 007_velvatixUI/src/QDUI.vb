@@ -46,8 +46,8 @@ Partial Public Class QDUI
     Private Sub QDUI_Load(ByVal sender As Object, ByVal e As System.EventArgs)
 
 
-        Me.TreeView1.DragTargets = New Gizmox.WebGUI.Forms.Component() {Me.FiltersGrid, Me.OutputGrid}
-        Me.FiltersGrid.DragTargets = New Gizmox.WebGUI.Forms.Component() {Me.OutputGrid}
+        Me.TreeView1.DragTargets = New Gizmox.WebGUI.Forms.Control() {Me.FiltersGrid, Me.OutputGrid}
+        Me.FiltersGrid.DragTargets = New Gizmox.WebGUI.Forms.Control() {Me.OutputGrid}
 
         ' BindBO must run before DecorateText, which reads _QD.Owner. _QD therefore has to be set
         ' before Load.

@@ -132,12 +132,12 @@ Public Class SearchDlg
             Case "v"c
                 btnOK.PerformClick()
 
-            Case ChrW(Keys.Escape)
+            Case ChrW(Gizmox.WebGUI.Forms.Keys.Escape)
 
                 Me.DialogResult = DialogResult.Cancel
                 Me.Close()
 
-            Case ChrW(Keys.Enter)
+            Case ChrW(Gizmox.WebGUI.Forms.Keys.Enter)
                 Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
 
         End Select

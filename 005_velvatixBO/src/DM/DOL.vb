@@ -300,13 +300,18 @@ Public Class DOLs
         Return New DOLs
     End Function
 
-    ''' <summary>The links the screen's query selects, run as it is written over velvatix_DOL.</summary>
-    Public Shared Function GetDOLs(ByVal sqlText As String) As DOLs
+    ''' <summary>
+    ''' The links the screen's query selects, run as it is written over velvatix_DOL; where the
+    ''' text names them, @DTB is the current entity and @REFERENCE the reference given.
+    ''' </summary>
+    Public Shared Function GetDOLs(ByVal sqlText As String, Optional ByVal reference As String = Nothing) As DOLs
         Dim list As New DOLs
         list.IsReadOnly = False
         Using cn As ConnectionManager = ConnectionManager.GetManager
             Using cm As SqlCommand = cn.Connection.CreateCommand
                 cm.CommandText = sqlText
+                If sqlText.Contains("@DTB") Then cm.Parameters.AddWithValue("@DTB", Context.velvatixContext.CurrentBECode)
+                If sqlText.Contains("@REFERENCE") Then cm.Parameters.AddWithValue("@REFERENCE", If(reference, String.Empty).Trim)
                 Using dr As New SafeDataReader(cm.ExecuteReader())
                     While dr.Read()
                         list.Add(DOL.GetDOL(dr))

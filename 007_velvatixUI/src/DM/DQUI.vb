@@ -53,7 +53,7 @@ Partial Public Class DQUI
             MyBase._List = DOLs.NewDOLs
         Else
             Try
-                MyBase._List = DOLs.GetDOLs(_sqlText)
+                MyBase._List = DOLs.GetDOLs(_sqlText, _mainRef)
             Catch ex As Exception
                 MyBase._List = DOLs.NewDOLs
                 SendMsg(ex)
