@@ -26,7 +26,7 @@ Partial Public Class QDAUI
         End Set
     End Property
 
-    Private Sub QDAUI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub QDAUI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
         BindBO()
         UIReset()

@@ -50,7 +50,7 @@ Public Class QDRUI
 		ListView1.Update()
 	End Sub
 
-	Private Sub QDRUI_Load(sender As Object, e As EventArgs)
+	Private Sub QDRUI_Load(sender As Object, e As EventArgs) Handles Me.Load
 		If Me.DesignMode Then Exit Sub
 		Try
 			ActionBar1.Cmds = {"Extract"}

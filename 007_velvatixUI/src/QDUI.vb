@@ -43,7 +43,7 @@ Partial Public Class QDUI
     End Property
 
 #Region " Form Events"
-    Private Sub QDUI_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub QDUI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 
 
         Me.TreeView1.DragTargets = New Gizmox.WebGUI.Forms.Control() {Me.FiltersGrid, Me.OutputGrid}

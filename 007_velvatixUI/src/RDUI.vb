@@ -11,7 +11,7 @@ Public Class RDUI
         End Set
     End Property
 
-    Private Sub RDUI_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub RDUI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Me.BindBO()
         Me.UIReset()
     End Sub

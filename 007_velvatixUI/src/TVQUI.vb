@@ -15,7 +15,7 @@ Public Class TVQUI
     End Get
   End Property
 
-  Private Sub TVQUI_Load(sender As Object, e As EventArgs)
+  Private Sub TVQUI_Load(sender As Object, e As EventArgs) Handles Me.Load
     Try
       ' No saved layout exists on the first run; the error is ignored and the default grid layout
       ' is kept.

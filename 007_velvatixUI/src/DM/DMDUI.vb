@@ -33,7 +33,7 @@ Public Class DMDUI
         End Get
     End Property
 
-    Private Sub DMDUI_Load(sender As Object, e As System.EventArgs)
+    Private Sub DMDUI_Load(sender As Object, e As System.EventArgs) Handles Me.Load
         ' When no definition exists, _DMD is left unset and the form binds to nothing until Amend
         ' creates one.
         If BO.DM.DMD.Exists Then
