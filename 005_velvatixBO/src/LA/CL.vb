@@ -29,6 +29,8 @@ Public Class CL
     Private _analC7 As String = String.Empty
     Private _analC8 As String = String.Empty
     Private _analC9 As String = String.Empty
+    Private _credLimBlock As Boolean
+    Private _creditLimit As Decimal
 
     <DataObjectField(True, False)> _
     Public ReadOnly Property AdbCode() As String
@@ -206,6 +208,31 @@ Public Class CL
         End Set
     End Property
 
+    ''' <summary>Whether orders beyond the client's credit limit are stopped (the sales order lines check it).</summary>
+    Public Property CredLimBlock() As Boolean
+        Get
+            Return _credLimBlock
+        End Get
+        Set(ByVal value As Boolean)
+            If _credLimBlock <> value Then
+                _credLimBlock = value
+                PropertyHasChanged("CredLimBlock")
+            End If
+        End Set
+    End Property
+
+    Public Property CreditLimit() As Decimal
+        Get
+            Return _creditLimit
+        End Get
+        Set(ByVal value As Decimal)
+            If _creditLimit <> value Then
+                _creditLimit = value
+                PropertyHasChanged("CreditLimit")
+            End If
+        End Set
+    End Property
+
     ''' <summary>
     ''' The client report's data: the client (table CL), its name and address (NA) and its
     ''' account (CA), each a table of one row, or of none where the code is not defined.
@@ -371,6 +398,8 @@ Public Class CL
                         _analC7 = dr.GetString("ANAL_C7").Trim
                         _analC8 = dr.GetString("ANAL_C8").Trim
                         _analC9 = dr.GetString("ANAL_C9").Trim
+                        _credLimBlock = dr.GetString("CRED_LIM_BLOCK").Trim = "Y"
+                        _creditLimit = dr.GetDecimal("CREDIT_LIMIT")
                         MarkOld()
                     End If
                 End Using
@@ -401,6 +430,8 @@ Public Class CL
                 cm.Parameters.AddWithValue("@ANAL_C7", _analC7.Trim)
                 cm.Parameters.AddWithValue("@ANAL_C8", _analC8.Trim)
                 cm.Parameters.AddWithValue("@ANAL_C9", _analC9.Trim)
+                cm.Parameters.AddWithValue("@CRED_LIM_BLOCK", If(_credLimBlock, "Y", "N"))
+                cm.Parameters.AddWithValue("@CREDIT_LIMIT", _creditLimit)
                 cm.ExecuteNonQuery()
             End Using
         End Using
@@ -460,6 +491,8 @@ Public Class CLInfo
     Private _analC7 As String = String.Empty
     Private _analC8 As String = String.Empty
     Private _analC9 As String = String.Empty
+    Private _credLimBlock As Boolean
+    Private _creditLimit As Decimal
 
     Public ReadOnly Property AdbCode() As String
         Get
@@ -545,6 +578,18 @@ Public Class CLInfo
         End Get
     End Property
 
+    Public ReadOnly Property CredLimBlock() As Boolean
+        Get
+            Return _credLimBlock
+        End Get
+    End Property
+
+    Public ReadOnly Property CreditLimit() As Decimal
+        Get
+            Return _creditLimit
+        End Get
+    End Property
+
     Public ReadOnly Property Code() As String Implements IInfo.Code
         Get
             Return ToString()
@@ -606,6 +651,8 @@ Public Class CLInfo
         _analC7 = dr.GetString("ANAL_C7").Trim
         _analC8 = dr.GetString("ANAL_C8").Trim
         _analC9 = dr.GetString("ANAL_C9").Trim
+        _credLimBlock = dr.GetString("CRED_LIM_BLOCK").Trim = "Y"
+        _creditLimit = dr.GetDecimal("CREDIT_LIMIT")
     End Sub
 End Class
 

@@ -13,6 +13,7 @@ Namespace PO
 <Serializable()> _
 Public Class ITS
     Inherits Csla.BusinessBase(Of ITS)
+    Implements IGenPartObject
 
 #Region " Business Properties "
     Private _DTB As String
@@ -241,6 +242,33 @@ Public Class ITS
                 Return CInt(cm.ExecuteScalar()) > 0
             End Using
         End Using
+    End Function
+#End Region
+
+#Region " IGenPartObject "
+    Public Function myCommands() As String() Implements IGenPartObject.myCommands
+        Return Action.StandardReferenceCommands()
+    End Function
+
+    Public Function myName() As String Implements IGenPartObject.myName
+        Return "ITS"
+    End Function
+
+    Public Function myFullName() As String Implements IGenPartObject.myFullName
+        Return Me.GetType.ToString
+    End Function
+
+    Public Function myQueryList() As System.Collections.IList Implements IGenPartObject.myQueryList
+        Return ITSInfoList.GetITSInfoList()
+    End Function
+
+    ''' <summary>The id is the key as ToString writes it.</summary>
+    Private Function GetBOById(ByVal id As String) As Object Implements IGenPartObject.GetBO
+        Return GetBO(id)
+    End Function
+
+    Private Function CloneBO(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
+        Return CloneITS(SplitKey(newId)(0), SplitKey(newId)(1))
     End Function
 #End Region
 

@@ -13,6 +13,7 @@ Namespace PO
 <Serializable()> _
 Public Class PD
     Inherits Csla.BusinessBase(Of PD)
+    Implements IGenPartObject
 
 #Region " Business Properties "
     Private _DTB As String
@@ -1246,6 +1247,33 @@ Public Class PD
                 Return CInt(cm.ExecuteScalar()) > 0
             End Using
         End Using
+    End Function
+#End Region
+
+#Region " IGenPartObject "
+    Public Function myCommands() As String() Implements IGenPartObject.myCommands
+        Return Action.StandardReferenceCommands()
+    End Function
+
+    Public Function myName() As String Implements IGenPartObject.myName
+        Return "PD"
+    End Function
+
+    Public Function myFullName() As String Implements IGenPartObject.myFullName
+        Return Me.GetType.ToString
+    End Function
+
+    Public Function myQueryList() As System.Collections.IList Implements IGenPartObject.myQueryList
+        Return PDInfoList.GetPDInfoList()
+    End Function
+
+    ''' <summary>The id is the key as ToString writes it.</summary>
+    Private Function GetBOById(ByVal id As String) As Object Implements IGenPartObject.GetBO
+        Return GetPD(id)
+    End Function
+
+    Private Function CloneBO(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
+        Return ClonePD(newId)
     End Function
 #End Region
 

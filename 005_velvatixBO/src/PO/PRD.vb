@@ -12,6 +12,7 @@ Namespace PO
 <Serializable()> _
 Public Class PRD
     Inherits Csla.BusinessBase(Of PRD)
+    Implements IGenPartObject
 
 #Region " Business Properties "
     Private _DTB As String
@@ -581,6 +582,33 @@ Public Class PRD
                 Return CInt(cm.ExecuteScalar()) > 0
             End Using
         End Using
+    End Function
+#End Region
+
+#Region " IGenPartObject "
+    Public Function myCommands() As String() Implements IGenPartObject.myCommands
+        Return Action.StandardReferenceCommands()
+    End Function
+
+    Public Function myName() As String Implements IGenPartObject.myName
+        Return "PRD"
+    End Function
+
+    Public Function myFullName() As String Implements IGenPartObject.myFullName
+        Return Me.GetType.ToString
+    End Function
+
+    Public Function myQueryList() As System.Collections.IList Implements IGenPartObject.myQueryList
+        Return PRDInfoList.GetPRDInfoList()
+    End Function
+
+    ''' <summary>The id is the key as ToString writes it.</summary>
+    Private Function GetBOById(ByVal id As String) As Object Implements IGenPartObject.GetBO
+        Return GetPRD(CInt(Val(id)))
+    End Function
+
+    Private Function CloneBO(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
+        Return ClonePRD(CInt(Val(newId)))
     End Function
 #End Region
 

@@ -14,6 +14,7 @@ Namespace PO
 <Serializable()> _
 Public Class PRH
     Inherits Csla.BusinessBase(Of PRH)
+    Implements IGenPartObject
 
 #Region " Business Properties "
     Private _DTB As String
@@ -599,6 +600,33 @@ Public Class PRH
                 Return CInt(cm.ExecuteScalar()) > 0
             End Using
         End Using
+    End Function
+#End Region
+
+#Region " IGenPartObject "
+    Public Function myCommands() As String() Implements IGenPartObject.myCommands
+        Return Action.StandardReferenceCommands().Concat({"|", "RQH"}).ToArray
+    End Function
+
+    Public Function myName() As String Implements IGenPartObject.myName
+        Return "PRH"
+    End Function
+
+    Public Function myFullName() As String Implements IGenPartObject.myFullName
+        Return Me.GetType.ToString
+    End Function
+
+    Public Function myQueryList() As System.Collections.IList Implements IGenPartObject.myQueryList
+        Return PRHInfoList.GetPRHInfoList()
+    End Function
+
+    ''' <summary>The id is the key as ToString writes it.</summary>
+    Private Function GetBOById(ByVal id As String) As Object Implements IGenPartObject.GetBO
+        Return GetPRH(id)
+    End Function
+
+    Private Function CloneBO(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
+        Return ClonePRH(newId)
     End Function
 #End Region
 

@@ -12,6 +12,7 @@ Namespace PO
 <Serializable()> _
 Public Class RQD
     Inherits Csla.BusinessBase(Of RQD)
+    Implements IGenPartObject
 
 #Region " Business Properties "
     Private _DTB As String
@@ -441,6 +442,33 @@ Public Class RQD
                 Return CInt(cm.ExecuteScalar()) > 0
             End Using
         End Using
+    End Function
+#End Region
+
+#Region " IGenPartObject "
+    Public Function myCommands() As String() Implements IGenPartObject.myCommands
+        Return Action.StandardReferenceCommands()
+    End Function
+
+    Public Function myName() As String Implements IGenPartObject.myName
+        Return "RQD"
+    End Function
+
+    Public Function myFullName() As String Implements IGenPartObject.myFullName
+        Return Me.GetType.ToString
+    End Function
+
+    Public Function myQueryList() As System.Collections.IList Implements IGenPartObject.myQueryList
+        Return RQDInfoList.GetRQDInfoList()
+    End Function
+
+    ''' <summary>The id is the key as ToString writes it.</summary>
+    Private Function GetBOById(ByVal id As String) As Object Implements IGenPartObject.GetBO
+        Return GetRQD(CInt(Val(id)))
+    End Function
+
+    Private Function CloneBO(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
+        Return CloneRQD(CInt(Val(newId)))
     End Function
 #End Region
 

@@ -13,6 +13,7 @@ Namespace PO
 <Serializable()> _
 Public Class RQH
     Inherits Csla.BusinessBase(Of RQH)
+    Implements IGenPartObject
 
 #Region " Business Properties "
     Private _DTB As String
@@ -347,6 +348,33 @@ Public Class RQH
                 Return CInt(cm.ExecuteScalar()) > 0
             End Using
         End Using
+    End Function
+#End Region
+
+#Region " IGenPartObject "
+    Public Function myCommands() As String() Implements IGenPartObject.myCommands
+        Return Action.StandardReferenceCommands().Concat({"|", "Create.FromTemplate"}).ToArray
+    End Function
+
+    Public Function myName() As String Implements IGenPartObject.myName
+        Return "RQH"
+    End Function
+
+    Public Function myFullName() As String Implements IGenPartObject.myFullName
+        Return Me.GetType.ToString
+    End Function
+
+    Public Function myQueryList() As System.Collections.IList Implements IGenPartObject.myQueryList
+        Return RQHInfoList.GetRQHInfoList()
+    End Function
+
+    ''' <summary>The id is the key as ToString writes it.</summary>
+    Private Function GetBOById(ByVal id As String) As Object Implements IGenPartObject.GetBO
+        Return GetRQH(id)
+    End Function
+
+    Private Function CloneBO(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
+        Return CloneRQH(newId)
     End Function
 #End Region
 

@@ -14,6 +14,7 @@ Namespace RE
 <Serializable()> _
 Public Class CTR
     Inherits Csla.BusinessBase(Of CTR)
+    Implements IGenPartObject
 
 #Region " Business Properties "
     Private _DTB As String
@@ -637,6 +638,33 @@ Public Class CTR
                 Return CInt(cm.ExecuteScalar()) > 0
             End Using
         End Using
+    End Function
+#End Region
+
+#Region " IGenPartObject "
+    Public Function myCommands() As String() Implements IGenPartObject.myCommands
+        Return Action.StandardReferenceCommands().Concat({"|", "PaymentPlan", "Transactions", "Suspend", "Recall"}).ToArray
+    End Function
+
+    Public Function myName() As String Implements IGenPartObject.myName
+        Return "CTR"
+    End Function
+
+    Public Function myFullName() As String Implements IGenPartObject.myFullName
+        Return Me.GetType.ToString
+    End Function
+
+    Public Function myQueryList() As System.Collections.IList Implements IGenPartObject.myQueryList
+        Return CTRInfoList.GetCTRInfoList()
+    End Function
+
+    ''' <summary>The id is the key as ToString writes it.</summary>
+    Private Function GetBOById(ByVal id As String) As Object Implements IGenPartObject.GetBO
+        Return GetCTR(id)
+    End Function
+
+    Private Function CloneBO(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
+        Return CloneCTR(newId)
     End Function
 #End Region
 

@@ -13,6 +13,7 @@ Namespace SO
 <Serializable()> _
 Public Class SOD
     Inherits Csla.BusinessBase(Of SOD)
+    Implements IGenPartObject
 
 #Region " Business Properties "
     Private _DTB As String
@@ -642,6 +643,34 @@ Public Class SOD
         Return GetOrderHeader().GetTransType()
     End Function
 
+    <NonSerialized()> Private _calculate As Boolean
+
+    ''' <summary>
+    ''' Switches the line's calculation on (the screen does when the line is edited): from then on
+    ''' a change of anything but the values themselves runs the calculation workbook of the order
+    ''' type (CAL_type) on the line, with the order's customer, date and number, and each of
+    ''' Value1..Value20 that the workbook names takes its result.
+    ''' </summary>
+    Public Sub EnableCalculation()
+        _calculate = True
+        Calculate()
+    End Sub
+
+    Protected Overrides Sub PropertyHasChanged(ByVal propertyName As String)
+        MyBase.PropertyHasChanged(propertyName)
+        If _calculate AndAlso Not propertyName.StartsWith("Value", StringComparison.Ordinal) Then Calculate()
+    End Sub
+
+    Private Sub Calculate()
+        Dim header As SOHInfo = GetOrderHeader()
+        Dim values As New Dictionary(Of String, String) From {{"CustCode", header.CustCode}, {"OrderDate", header.OrderDate}, {"OrderNo", header.OrderNo}}
+        Dim results As Dictionary(Of String, Object) = FlexcelCalculation.Calculate(Me, String.Format("CAL_{0}", GetTransType()), values)
+        For i As Integer = 1 To 20
+            Dim result As Object = Nothing
+            If results.TryGetValue("Value" & i, result) AndAlso IsNumeric(result) Then CallByName(Me, "Value" & i, CallType.Let, CDec(result))
+        Next
+    End Sub
+
     ''' <summary>The line's calculated value of that number (Value1..Value20); 0 for any other number.</summary>
     Public Function GetDisplayValue(ByVal index As Integer) As Decimal
         Dim values() As Decimal = {_value1, _value2, _value3, _value4, _value5, _value6, _value7, _value8, _value9, _value10,
@@ -747,6 +776,33 @@ Public Class SOD
                 Return CInt(cm.ExecuteScalar()) > 0
             End Using
         End Using
+    End Function
+#End Region
+
+#Region " IGenPartObject "
+    Public Function myCommands() As String() Implements IGenPartObject.myCommands
+        Return Action.StandardReferenceCommands().Concat({"|", "Select", "Setup", "TransferOut"}).ToArray
+    End Function
+
+    Public Function myName() As String Implements IGenPartObject.myName
+        Return "SOD"
+    End Function
+
+    Public Function myFullName() As String Implements IGenPartObject.myFullName
+        Return Me.GetType.ToString
+    End Function
+
+    Public Function myQueryList() As System.Collections.IList Implements IGenPartObject.myQueryList
+        Return SODInfoList.GetSODInfoList()
+    End Function
+
+    ''' <summary>The id is the key as ToString writes it.</summary>
+    Private Function GetBOById(ByVal id As String) As Object Implements IGenPartObject.GetBO
+        Return GetBO(id)
+    End Function
+
+    Private Function CloneBO(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
+        Return CloneSOD(SplitKey(newId)(1))
     End Function
 #End Region
 

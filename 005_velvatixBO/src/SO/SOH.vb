@@ -15,6 +15,7 @@ Namespace SO
 <Serializable()> _
 Public Class SOH
     Inherits Csla.BusinessBase(Of SOH)
+    Implements IGenPartObject
     Implements ILockable
 
 #Region " Business Properties "
@@ -831,6 +832,33 @@ Public Class SOH
                 Return CInt(cm.ExecuteScalar()) > 0
             End Using
         End Using
+    End Function
+#End Region
+
+#Region " IGenPartObject "
+    Public Function myCommands() As String() Implements IGenPartObject.myCommands
+        Return Action.StandardReferenceCommands().Concat({"|", "Release", "Verify", "Reject", "Lock", "Detail"}).ToArray
+    End Function
+
+    Public Function myName() As String Implements IGenPartObject.myName
+        Return "SOH"
+    End Function
+
+    Public Function myFullName() As String Implements IGenPartObject.myFullName
+        Return Me.GetType.ToString
+    End Function
+
+    Public Function myQueryList() As System.Collections.IList Implements IGenPartObject.myQueryList
+        Return SOHInfoList.GetSOHInfoList()
+    End Function
+
+    ''' <summary>The id is the key as ToString writes it.</summary>
+    Private Function GetBOById(ByVal id As String) As Object Implements IGenPartObject.GetBO
+        Return GetSOH(id)
+    End Function
+
+    Private Function CloneBO(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
+        Return CloneSOH(newId)
     End Function
 #End Region
 

@@ -89,6 +89,8 @@ CREATE TABLE velvatix_LA_CL (
     ANAL_C7 nvarchar(250) NULL,
     ANAL_C8 nvarchar(250) NULL,
     ANAL_C9 nvarchar(250) NULL,
+    CRED_LIM_BLOCK nvarchar(1) NULL,
+    CREDIT_LIMIT decimal(19,4) NULL,
     CONSTRAINT PK_velvatix_LA_CL PRIMARY KEY (DTB, ADB_CODE)
 )</Script>.Value},
             {"velvatix_LA_CN", <Script>
@@ -667,19 +669,20 @@ CREATE PROCEDURE velvatix_CL_InsertUpdate
     @BANK_SUBCODE nvarchar(250), @ANAL_C0 nvarchar(250), @ANAL_C1 nvarchar(250),
     @ANAL_C2 nvarchar(250), @ANAL_C3 nvarchar(250), @ANAL_C4 nvarchar(250),
     @ANAL_C5 nvarchar(250), @ANAL_C6 nvarchar(250), @ANAL_C7 nvarchar(250),
-    @ANAL_C8 nvarchar(250), @ANAL_C9 nvarchar(250)
+    @ANAL_C8 nvarchar(250), @ANAL_C9 nvarchar(250), @CRED_LIM_BLOCK nvarchar(1),
+    @CREDIT_LIMIT decimal(19,4)
 AS
 IF EXISTS (SELECT * FROM velvatix_LA_CL WHERE DTB = @DTB AND ADB_CODE = @ADB_CODE)
     UPDATE velvatix_LA_CL SET ACCNT_CODE = @ACCNT_CODE, ADDRESS1 = @ADDRESS1, BANK_SUBCODE = @BANK_SUBCODE,
         ANAL_C0 = @ANAL_C0, ANAL_C1 = @ANAL_C1, ANAL_C2 = @ANAL_C2, ANAL_C3 = @ANAL_C3,
         ANAL_C4 = @ANAL_C4, ANAL_C5 = @ANAL_C5, ANAL_C6 = @ANAL_C6, ANAL_C7 = @ANAL_C7,
-        ANAL_C8 = @ANAL_C8, ANAL_C9 = @ANAL_C9
+        ANAL_C8 = @ANAL_C8, ANAL_C9 = @ANAL_C9, CRED_LIM_BLOCK = @CRED_LIM_BLOCK, CREDIT_LIMIT = @CREDIT_LIMIT
     WHERE DTB = @DTB AND ADB_CODE = @ADB_CODE
 ELSE
     INSERT INTO velvatix_LA_CL (DTB, ADB_CODE, ACCNT_CODE, ADDRESS1, BANK_SUBCODE, ANAL_C0, ANAL_C1, ANAL_C2, ANAL_C3, ANAL_C4,
-        ANAL_C5, ANAL_C6, ANAL_C7, ANAL_C8, ANAL_C9)
+        ANAL_C5, ANAL_C6, ANAL_C7, ANAL_C8, ANAL_C9, CRED_LIM_BLOCK, CREDIT_LIMIT)
     VALUES (@DTB, @ADB_CODE, @ACCNT_CODE, @ADDRESS1, @BANK_SUBCODE, @ANAL_C0, @ANAL_C1, @ANAL_C2, @ANAL_C3,
-        @ANAL_C4, @ANAL_C5, @ANAL_C6, @ANAL_C7, @ANAL_C8, @ANAL_C9)
+        @ANAL_C4, @ANAL_C5, @ANAL_C6, @ANAL_C7, @ANAL_C8, @ANAL_C9, @CRED_LIM_BLOCK, @CREDIT_LIMIT)
 </Script>.Value},
             {"velvatix_CN_InsertUpdate", <Script>
 CREATE PROCEDURE velvatix_CN_InsertUpdate

@@ -26,8 +26,21 @@ Public Class ITSUI
 
 
 #End Region
+    Public Sub New(ByVal args As velvatixCmdArgs)
+        InitializeComponent()
+        _ITS = BO.PO.ITS.BlankITS()
+        ' An id among the arguments opens that item supplier; one not found leaves the blank one.
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then
+            Try
+                _ITS = BO.PO.ITS.GetBO(args.ID)
+            Catch ex As Exception
+                TextLogger.Log(ex)
+            End Try
+        End If
+    End Sub
+
 #Region "Event handlers"
-    Private Sub ITSUI_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ITSUI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         '
         ' --- Initialize the UI
         BindBO()
@@ -36,7 +49,7 @@ Public Class ITSUI
     End Sub
 #End Region 'Event handlers
 #Region "Toolbar button press handlers"
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
         ' The user clicked the toolbar Create, Delete, Save or Cancel button
         Dim cmd As Object = WP.Tag
         ' In the data-accept state the button means Save, and Complete runs only if the save

@@ -1,5 +1,4 @@
 Namespace PO
-<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class PDUI
     Inherits velvatix.UI.UIGenPart
 

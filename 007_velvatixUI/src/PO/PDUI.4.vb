@@ -19,11 +19,24 @@ Namespace PO
             End Set
         End Property
 
+        Public Sub New(ByVal args As velvatixCmdArgs)
+            InitializeComponent()
+            _PD = PD.BlankPD()
+            ' An id among the arguments opens that purchase definition; one not found leaves the blank one.
+            If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then
+                Try
+                    _PD = PD.GetPD(args.ID)
+                Catch ex As Exception
+                    TextLogger.Log(ex)
+                End Try
+            End If
+        End Sub
+
         Public Overrides Function GetIdValue() As Object
             Return "PDUI"
         End Function
 
-        Private Sub PDUI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Private Sub PDUI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
             ' The cached CD list is cleared each time the screen loads, so it is read fresh.
             PB.CDInfoList.InvalidateCache()
 
@@ -155,7 +168,7 @@ Namespace PO
         ''' action completes only if the save succeeded. In every other state it runs without
         ''' saving.
         ''' </summary>
-        Private Sub Commit()
+        Private Sub Commit() Handles Me.onCommandCommit
             Dim action As String = WP.Tag.ToString
 
             If _state = State.DataAccept Then
@@ -288,7 +301,7 @@ Namespace PO
             DescriptnTextBox.Focus()
         End Sub
 
-        Private Sub MarketKryptonTextBox_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles OverrideBpcKryptonTextBox.Enter
+        Private Sub MarketKryptonTextBox_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles OverrideBpcKryptonTextBox.Enter, HAnalM0CheckBox.Enter, OrdRetTextBox.Enter
             ' In the Filter stage, entering this box brings the tab page that holds it to the
             ' front.
             If _uiStage = PartStages.Filter Then TabControlExtension.ShowPageContainsControl(CType(sender, Gizmox.WebGUI.Forms.Control))

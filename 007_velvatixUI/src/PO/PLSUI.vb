@@ -7,6 +7,14 @@ Namespace PO
 Public Class PLSUI
     Inherits UIQueryPart
 
+    ''' <summary>The selection works on the purchase order query the arguments carry.</summary>
+    Public Sub New(ByVal args As velvatixCmdArgs)
+        InitializeComponent()
+        If args IsNot Nothing AndAlso TypeOf args.BO Is BO.SQLBuilder.QD Then
+            _QD = CType(args.BO, BO.SQLBuilder.QD)
+        End If
+    End Sub
+
     Public Overrides Function GetIdValue() As Object
         Return "PQSUI"
     End Function

@@ -11,6 +11,9 @@ Partial Class POIUI
         MyBase.Dispose(disposing)
     End Sub
 
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
     'NOTE: The following procedure is required by the Form Designer
     'It can be modified using the Form Designer.  
     'Do not modify it using the code editor.

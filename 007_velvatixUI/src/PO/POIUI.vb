@@ -13,7 +13,7 @@ Public Class POIUI
         ' columns are hidden. The OrderVal format has a second section without a minus sign, so
         ' -1234.5 shows as "1,234.5".
         Return New GridExCol() _
-            {New GridExCol(POH.Prop.OrderRef.Name, AggregateFunction:=UI.AggregateFunction.Count), _
+            {New GridExCol(POH.Prop.OrderRef.Name, String.Empty, String.Empty, AggregateFunction.Count), _
              New GridExCol(POH.Prop.SuppCode.Name, False), _
              New GridExCol(POH.Prop.OrderDate.Name, String.Empty, False), _
              New GridExCol(POH.Prop.OrderPrd.Name, False), _
@@ -25,8 +25,8 @@ Public Class POIUI
                 New GridExCol(POH.Prop.AckDate.Name, False), _
                 New GridExCol(POH.Prop.DelDate.Name, False), _
                 New GridExCol(POH.Prop.DelAdvisd.Name, False), _
-             New GridExCol(POH.Prop.OrderVal.Name, String.Empty, "#,###.#####;#,###.#####", UI.AggregateFunction.None, False), _
-             New GridExCol(POH.Prop.OrderQty.Name, Format:=Context.velvatixContext.FormatStr_OtherAmount), _
+             New GridExCol(POH.Prop.OrderVal.Name, String.Empty, "#,###.#####;#,###.#####", AggregateFunction.None, False), _
+             New GridExCol(POH.Prop.OrderQty.Name, String.Empty, Helper.Context.velvatixContext.FormatStr_OtherAmount), _
              New GridExCol(POH.Prop.AnalM0.Name, "M0"), _
              New GridExCol(POH.Prop.AnalM1.Name, "M1"), _
              New GridExCol(POH.Prop.AnalM2.Name, "M2"), _
@@ -110,7 +110,7 @@ Public Class POIUI
 
     Public Overrides ReadOnly Property Image() As Gizmox.WebGUI.Common.Resources.ResourceHandle
         Get
-            Return ResImg("POE", False, Nothing)
+            Return velvatixRes.ResImg("POE", False, Nothing)
         End Get
     End Property
 

@@ -19,8 +19,8 @@ Public Class PQUI
             New GridExCol("OrderDate", "", "yyyy/MM/dd", False), _
             New GridExCol("Comments", False), _
             New GridExCol("Status", False), _
-            New GridExCol("OrderVal", String.Empty, Context.velvatixContext.FormatStr_BusinessValue(), AggregateFunction.Sum, False), _
-            New GridExCol("OrderQty", String.Empty, Context.velvatixContext.FormatStr_BusinessValue(), AggregateFunction.Sum, False), _
+            New GridExCol("OrderVal", String.Empty, Helper.Context.velvatixContext.FormatStr_BusinessValue(), AggregateFunction.Sum, False), _
+            New GridExCol("OrderQty", String.Empty, Helper.Context.velvatixContext.FormatStr_BusinessValue(), AggregateFunction.Sum, False), _
             New GridExCol("OrderPrd", False), _
             New GridExCol("TransType", False), _
             New GridExCol("AnalM0", False), _
@@ -33,6 +33,27 @@ Public Class PQUI
             New GridExCol("AnalM7", False), _
             New GridExCol("AnalM8", False), _
             New GridExCol("AnalM9", False)}
+
+    ''' <summary>The order the inquiry shows when no query is given.</summary>
+    Private _orderRef As String = String.Empty
+    ''' <summary>The order being printed and its transaction type, kept while a layout is chosen.</summary>
+    Private _reporting_OrderRef As String = String.Empty
+    Private _reporting_TransTypeInfo As BO.PO.PDInfo
+
+    ''' <summary>
+    ''' A query sent with the command (the purchase listing's Extract) selects the orders; an id
+    ''' names one order.
+    ''' </summary>
+    Public Sub New(ByVal args As velvatixCmdArgs)
+        InitializeComponent()
+        If args IsNot Nothing Then
+            If TypeOf args.BO Is BO.SQLBuilder.QD Then
+                _qd = CType(args.BO, BO.SQLBuilder.QD)
+            Else
+                _orderRef = StrUtilities.Nz(args.ID, String.Empty)
+            End If
+        End If
+    End Sub
 
     Public Overrides Function GetIdValue() As Object
         Return "PQUI"

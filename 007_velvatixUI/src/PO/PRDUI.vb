@@ -24,6 +24,22 @@ Public Class PRDUI
     End Property
 
     Private WithEvents miniPRH As Button
+    ''' <summary>The requisition whose lines the screen keeps.</summary>
+    Private _prh As PRHInfo
+
+    Public Sub New(ByVal args As velvatixCmdArgs)
+        InitializeComponent()
+        miniPRH = New Button With {.Name = "miniPRH"}
+        _PRD = PRD.BlankPRD()
+        ' An id among the arguments opens that line; one not found leaves the blank line.
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then
+            Try
+                _PRD = PRD.GetBO(args.ID)
+            Catch ex As Exception
+                TextLogger.Log(ex)
+            End Try
+        End If
+    End Sub
 
     Private Sub PRDUI_Load(sender As Object, e As EventArgs) Handles Me.Load
         ' additional buttons
@@ -116,7 +132,7 @@ Public Class PRDUI
         End If
     End Sub
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
         Dim cmd As Object = WP.Tag
         ' If the save fails, the screen stays in DataAccept so the user can correct the data and
         ' commit again.

@@ -12,6 +12,9 @@ Partial Class PRHIUI
         MyBase.Dispose(disposing)
     End Sub
 
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
     'Required method for Designer support - do not modify
     'the contents of this method with the code editor.
     <Global.System.Diagnostics.DebuggerStepThrough()> _

@@ -11,6 +11,19 @@ Public Class PRHUI
     End Property
 #End Region
 
+    Public Sub New(ByVal args As velvatixCmdArgs)
+        InitializeComponent()
+        _PRH = BO.PO.PRH.BlankPRH()
+        ' An id among the arguments opens that requisition; one not found leaves the blank one.
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then
+            Try
+                _PRH = BO.PO.PRH.GetPRH(args.ID)
+            Catch ex As Exception
+                TextLogger.Log(ex)
+            End Try
+        End If
+    End Sub
+
 #Region " _PRH  Abstraction "
     Private Property _PRH() As BO.PO.PRH
         Get
@@ -22,7 +35,7 @@ Public Class PRHUI
     End Property
 #End Region
 
-    Private Sub PRHUI_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PRHUI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         'Get BO
         BindBO()
         UIReset()
@@ -39,7 +52,7 @@ Public Class PRHUI
         VendorCriteria4Label.Text = StrUtilities.Nz(myPrtInfo.VCriteria4, VendorCriteria4Label.Text)
     End Sub
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
 
         Dim myCmd As Object = WP.Tag
 

@@ -23,12 +23,25 @@ Public Class PRTUI
 #End Region
 
 #Region " Custom Method "
-    Private Sub PRTUI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Public Sub New(ByVal args As velvatixCmdArgs)
+        InitializeComponent()
+        _PRT = velvatix.BO.PO.PRT.BlankPRT()
+        ' An id among the arguments opens that requisition type; one not found leaves the blank one.
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then
+            Try
+                _PRT = velvatix.BO.PO.PRT.GetPRT(args.ID)
+            Catch ex As Exception
+                TextLogger.Log(ex)
+            End Try
+        End If
+    End Sub
+
+    Private Sub PRTUI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         BindBO()
         UIReset()
     End Sub
     ' for delete, lock, unlock and other immediate commit command
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
         ' WP.Tag holds the pending command name; it is read before saving so the same command is
         ' completed afterwards.
         Dim actionCommand As Object = WP.Tag

@@ -31,6 +31,22 @@ Public Class RQDUI
     End Property
 
     Private WithEvents miniPRH As Gizmox.WebGUI.Forms.Button
+    ''' <summary>The quotation whose lines the screen keeps.</summary>
+    Private _rqh As velvatix.BO.PO.RQHInfo
+
+    Public Sub New(ByVal args As velvatixCmdArgs)
+        InitializeComponent()
+        miniPRH = New Gizmox.WebGUI.Forms.Button With {.Name = "miniPRH"}
+        _RQD = velvatix.BO.PO.RQD.BlankRQD()
+        ' An id among the arguments opens that line; one not found leaves the blank one.
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then
+            Try
+                _RQD = velvatix.BO.PO.RQD.GetBO(args.ID)
+            Catch ex As Exception
+                TextLogger.Log(ex)
+            End Try
+        End If
+    End Sub
 
     ''' <summary>
     ''' miniPRH goes first in _specButtons. BindBO overwrites its "Select PR" text through
@@ -57,7 +73,7 @@ Public Class RQDUI
         ' The request type is reached through the quotation header, then the request header, then
         ' ReqType. A missing link at any step ends this method with an exception.
         Dim rqhInfo As velvatix.BO.PO.RQHInfo = velvatix.BO.PO.RQHInfoList.GetRQHInfo(_RQD.RfqNo)
-        Dim prhInfo As velvatix.BO.PO.PRHInfo = velvatix.BO.PO.PRHInfoList.GetPRHInfo(rqhInfo.RfqNo)
+        Dim prhInfo As velvatix.BO.PO.PRHInfo = velvatix.BO.PO.PRHInfoList.GetPRHInfo(rqhInfo.PrNo)
         Dim prtInfo As velvatix.BO.PO.PRTInfo = velvatix.BO.PO.PRTInfoList.GetPRTInfo(prhInfo.ReqType)
 
         If String.IsNullOrEmpty(prtInfo.PrVal0) Then
@@ -179,7 +195,7 @@ Public Class RQDUI
     ''' WP.Tag holds the command stored by RouteCommand. In DataAccept the command completes only
     ''' after a successful save, so a failed save keeps the user in edit.
     ''' </summary>
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
         Dim cmd As String = WP.Tag
         If _state = State.DataAccept Then
             If SaveRQD() Then

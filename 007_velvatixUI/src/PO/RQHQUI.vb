@@ -9,6 +9,20 @@ Partial Public Class RQHQUI
     Inherits UISheetDGV
 
     Private Shared GridExCol_RQHQ() As GridExCol
+    ''' <summary>The requisition whose quotations are listed, when no query or filter is given.</summary>
+    Private _prNo As String = String.Empty
+
+    ''' <summary>A query sent with the command selects the quotations; an id names the requisition.</summary>
+    Public Sub New(ByVal args As velvatixCmdArgs)
+        InitializeComponent()
+        If args IsNot Nothing Then
+            If TypeOf args.BO Is BO.SQLBuilder.QD Then
+                _qd = CType(args.BO, BO.SQLBuilder.QD)
+            Else
+                _prNo = StrUtilities.Nz(args.ID, String.Empty)
+            End If
+        End If
+    End Sub
     Shared Sub New()
         GridExCol_RQHQ = {
          New GridExCol("RfqNo", False),
@@ -128,7 +142,7 @@ Partial Public Class RQHQUI
         If cmd = "Print" OrElse cmd = "Report" Then
             SendCmd("DGUI", New RD_ParamsBag With {.RdCode = FileName, .Data = myDataList})
         ElseIf cmd = "Excel" Then
-            Dim xlsFileName As String = FlexelReporter.CreateReport(myDataList, FileName, Nothing)
+            Dim xlsFileName As String = BO.FlexelReporter.CreateReport(myDataList, FileName, Nothing)
             Process_Start(xlsFileName)
             SendMsg(SatResourceProxy.ResStr("Data has been report to the Excel file {0}.xls. Openning {0}.xls ..."), FileName)
         End If

@@ -27,6 +27,25 @@ Public Class RQHUI
 
 #Region " UI Handling  "
     Private WithEvents miniPRH As Button
+    ''' <summary>The requisition whose quotations the screen keeps.</summary>
+    Private _prh As PRHInfo
+
+    Public Sub New(ByVal args As velvatixCmdArgs)
+        InitializeComponent()
+        miniPRH = New Button With {.Name = "miniPRH"}
+        _RQH = velvatix.BO.PO.RQH.BlankRQH()
+        ' A quotation sent with the command (the inquiry's Create and Amend) opens as it is; else an
+        ' id among the arguments opens that quotation, and one not found leaves the blank one.
+        If args IsNot Nothing AndAlso TypeOf args.BO Is velvatix.BO.PO.RQH Then
+            _RQH = CType(args.BO, velvatix.BO.PO.RQH)
+        ElseIf args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then
+            Try
+                _RQH = velvatix.BO.PO.RQH.GetRQH(args.ID)
+            Catch ex As Exception
+                TextLogger.Log(ex)
+            End Try
+        End If
+    End Sub
 
     Private Sub RQHUI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         _specButtons.Insert(0, miniPRH)
@@ -72,7 +91,7 @@ Public Class RQHUI
     ''' WP.Tag holds the command stored by RouteCommand. When accepting data, the command completes
     ''' only after a successful save; otherwise the user stays in the edit.
     ''' </summary>
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
         Dim origCommand As Object = Me.WP.Tag
 
         If _state = State.DataAccept Then

@@ -78,7 +78,7 @@ Partial Public Class CRTQUI
            }
     End Sub
 
-    Private Sub CTRQUI_Load(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub CTRQUI_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
         ' The saved layout is tried first. If loading or decorating it fails, the grid is rebuilt
         ' from the default column set. Failures in that rebuild are only logged, and loading
         ' continues.

@@ -22,7 +22,7 @@ Partial Public Class CTRUI
         End Get
     End Property
 
-    Private Sub CTRUI_Load(sender As Object, e As EventArgs)
+    Private Sub CTRUI_Load(sender As Object, e As EventArgs) Handles Me.Load
         BindBO()
         UIReset()
         CTRNavigator.SelectedItem = navGeneral
@@ -67,8 +67,8 @@ Partial Public Class CTRUI
         End If
     End Sub
 
-    Private Sub CommitCommand()
-        Dim lTag As Object = CType(Me.WP, Gizmox.WebGUI.Forms.Component).Tag
+    Private Sub CommitCommand() Handles Me.onCommandCommit
+        Dim lTag As Object = Me.WP.Tag
         ' Complete runs only after a successful save. If saving fails, SaveCTR has already shown
         ' the error and the part stays in the accept state.
         If _state = State.DataAccept Then
@@ -349,11 +349,11 @@ Partial Public Class CTRUI
     End Sub
 
 
-    Private Sub KryptonTextBox_Enter(sender As Object, e As EventArgs)
+    Private Sub KryptonTextBox_Enter(sender As Object, e As EventArgs) Handles ClientIdKryptonTextBox.Enter, NotesKryptonTextBox.Enter
         ' Entering a field switches to its page only while the part shows content, not during
         ' other stages.
         If _uiStage = PartStages.PartContent Then
-            CType(sender, Gizmox.WebGUI.Forms.Control).ShowPageContainsControl()
+            TabControlExtension.ShowPageContainsControl(CType(sender, Gizmox.WebGUI.Forms.Control))
         End If
     End Sub
 

@@ -1,5 +1,4 @@
 Namespace RE
-<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class CTRUI
     Inherits velvatix.UI.UIGenPart
 

@@ -3,6 +3,9 @@ Namespace RE
 Partial Class CTRUI
     Inherits velvatix.UI.UIGenPart
 
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
     'NOTA: la procedura che segue è richiesta da Progettazione Web Form
     'Può essere modificata in Progettazione Web Form.  Non modificarla
     'nell'editor del codice.

@@ -37,8 +37,31 @@ Partial Public Class SODUI
     End Property
 
     Private WithEvents miniSOH As Button
+    ''' <summary>The order whose lines the screen keeps, and the order type the fields were last laid out for.</summary>
+    Private _SOH As velvatix.BO.SO.SOHInfo
+    Private oldType As String = String.Empty
+    ''' <summary>Set when the lines may be looked at only: the calculated values then stay read-only.</summary>
+    Private _viewOnly As Boolean
 
-    Private Sub SODUI_Load(sender As Object, e As EventArgs)
+    ''' <summary>
+    ''' Opens on the line an id names ("transRef:transLine"), with its order chosen; else on a blank
+    ''' line, and the order is picked with Select.
+    ''' </summary>
+    Public Sub New(ByVal args As velvatixCmdArgs)
+        InitializeComponent()
+        miniSOH = New Button With {.Name = "miniSOH"}
+        _SOD = velvatix.BO.SO.SOD.BlankSOD()
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then
+            Try
+                _SOD = velvatix.BO.SO.SOD.GetBO(args.ID)
+                _SOH = velvatix.BO.SO.SOHInfoList.GetSOHInfo_Direct(_SOD.TransRef)
+            Catch ex As Exception
+                TextLogger.Log(ex)
+            End Try
+        End If
+    End Sub
+
+    Private Sub SODUI_Load(sender As Object, e As EventArgs) Handles Me.Load
         ' Index 0 puts the order-header button ahead of every other special button on this part.
         _specButtons.insert(0, miniSOH)
         miniSOH.Image = velvatixRes.ResImg("miniSOH", False, Nothing)

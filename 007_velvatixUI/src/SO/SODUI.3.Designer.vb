@@ -1,5 +1,4 @@
 Namespace SO
-<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class SODUI
     Inherits velvatix.UI.UIGenPart
 

@@ -5,7 +5,6 @@ Imports System.Xml.Linq
 
 
 Namespace SO
-<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class SODUI
     Inherits velvatix.UI.UIGenPart
 
@@ -390,9 +389,10 @@ Partial Public Class SODUI
     ''' completes only if the save succeeds. A failed save shows its message and leaves the form in
     ''' its current state.
     ''' </summary>
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
         Dim s As Object = WP.Tag
         If _state = State.DataAccept Then
+            If Not CheckCreditlimit() Then Return
             Dim BO As Boolean
             BO = SaveSOD()
             If BO Then
@@ -405,16 +405,16 @@ Partial Public Class SODUI
 
     ''' <summary>
     ''' Checks the credit limit for this line. The check runs only when the header's credit info has
-    ''' CredLimBlock set.
+    ''' CredLimBlock set. False when the override confirmation takes the save over (DialogClosed).
     ''' </summary>
-    Private Sub CheckCreditlimit()
-        If Not _SOD.GetOrderHeader().GetCLInfo().CredLimBlock Then Exit Sub
+    Private Function CheckCreditlimit() As Boolean
+        If Not _SOD.GetOrderHeader().GetCLInfo().CredLimBlock Then Return True
 
         '检查本单销售金额限额
         Dim vIndex As Integer = _SOD.GetTransType().SalesVolumeCode
         ' Only columns VALUE_1 to VALUE_19 are checked. A code of 0, a negative code, or any code
         ' of 20 or more skips the check.
-        If vIndex <= 0 OrElse vIndex >= 20 Then Exit Sub
+        If vIndex <= 0 OrElse vIndex >= 20 Then Return True
         ' Sums the chosen VALUE column over rows with REC_TYPE 'O' in the table of the current
         ' business entity. This line's own row is left out. Single quotes in the key are doubled
         ' so the values stay inside the SQL string literals.
@@ -437,11 +437,13 @@ Partial Public Class SODUI
                 UI.ConfirmDialog.Confirm1("CheckCreditLimit", dLimit, Me,
                                             velvatix.Helper.SatResourceProxy.ResStr("Over Credit Limit: {0:#,###.##}. Override?"),
                                             dLimit)
+                Return False
             Else
                 velvatix.Helper.ExceptionThower.BusinessRuleStop(velvatix.Helper.SatResourceProxy.ResStr("Over Credit Limit: {0:#,###.##}"), dLimit)
             End If
         End If
-    End Sub
+        Return True
+    End Function
 
     ''' <summary>
     ''' The SOD info list cache is cleared only for commands that change lines. Other commands keep

@@ -79,6 +79,11 @@ Partial Public Class SODUI
         End Try
     End Sub
 
+    ''' <summary>Asks for the name of the file to write; empty when the user cancels.</summary>
+    Private Function AskSaveAsFileName(ByVal prompt As String) As String
+        Return GetUserInputValue.GetStringMatchRegex(".+", String.Empty, velvatix.Helper.SatResourceProxy.ResStr(prompt), String.Empty)
+    End Function
+
     Protected Overrides Sub TransferIn()
         Try
             Dim tidl As New TIDL(Of velvatix.BO.SO.SOD)("TransRef", "TransLine", velvatix.BO.SO.SOD.BlankSOD,
@@ -133,7 +138,7 @@ Partial Public Class SODUI
 
     End Function
 
-    Private Sub ItemCodeKryptonTextBox_Validated(sender As Object, e As EventArgs)
+    Private Sub ItemCodeKryptonTextBox_Validated(sender As Object, e As EventArgs) Handles ItemCodeKryptonTextBox.Validated, LocationKryptonTextBox.Validated
         ShowItemBalance()
     End Sub
 

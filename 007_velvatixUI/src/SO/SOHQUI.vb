@@ -11,6 +11,14 @@ Namespace SO
 Partial Public Class SOHQUI
     Inherits UISheetDGV
 
+    ''' <summary>A query sent with the command (the sales inquiry selection's Extract) selects the orders.</summary>
+    Public Sub New(ByVal args As velvatixCmdArgs)
+        InitializeComponent()
+        If args IsNot Nothing AndAlso TypeOf args.BO Is QD Then
+            _qd = CType(args.BO, QD)
+        End If
+    End Sub
+
     'Image
     Public Overrides ReadOnly Property Image() As Gizmox.WebGUI.Common.Resources.ResourceHandle
         Get
@@ -53,7 +61,7 @@ Partial Public Class SOHQUI
         New GridExCol("CustCode", False), _
         New GridExCol("CustName", False), _
         New GridExCol("QuotationRef", False), _
-        New GridExCol("OrderValue", String.Empty, Context.velvatixContext.FormatStr_FinanceAmount, AggregateFunction.Sum, False) With {._ColorBG = Drawing.Color.LightYellow}, _
+        New GridExCol("OrderValue", String.Empty, Helper.Context.velvatixContext.FormatStr_FinanceAmount, AggregateFunction.Sum, False) With {._ColorBG = Drawing.Color.LightYellow}, _
         New GridExCol("ConvCode", False), _
         New GridExCol("Lines", False), _
         New GridExCol("AnalM0", False), _
@@ -68,7 +76,7 @@ Partial Public Class SOHQUI
         New GridExCol("AnalM9", False)} 'HQLayout Default
 
     ' Define les comportements pendants l'initialization du Part
-    Private Sub SODQUI_Load(sender As System.Object, e As System.EventArgs) 
+    Private Sub SODQUI_Load(sender As System.Object, e As System.EventArgs) Handles Me.Load
         'Special Codes for each part of type Quick/HQ 
         Try
             ' A saved layout is tried first. If loading it fails, the grid is rebuilt from the
@@ -315,21 +323,21 @@ Partial Public Class SOHQUI
                         ' Orders are processed one at a time. An exception stops the loop, leaves
                         ' earlier orders changed, skips the refresh and is reported by SendMsg.
                         For Each it As BO.SO.SOHInfo In li
-                            SO_StateMachine.ReleaseSO(it)
+                            BO.SO.SO_StateMachine.ReleaseSO(it)
                         Next
                         RefreshUIPart()
                         SendMsg("{0} Sales Order(s) has been released", li.Count)
                     ElseIf d.Name = "Verify" Then
                         Dim li As List(Of BO.SO.SOHInfo) = DirectCast(d.GetAttachedData, List(Of BO.SO.SOHInfo))
                         For Each it As BO.SO.SOHInfo In li
-                            SO_StateMachine.VerifySO(it)
+                            BO.SO.SO_StateMachine.VerifySO(it)
                         Next
                         RefreshUIPart()
                         SendMsg("{0} Sales Order(s) has been verified", li.Count)
                     ElseIf d.Name = "Reject" Then
                         Dim li As List(Of BO.SO.SOHInfo) = DirectCast(d.GetAttachedData, List(Of BO.SO.SOHInfo))
                         For Each it As BO.SO.SOHInfo In li
-                            SO_StateMachine.RejectSO(it)
+                            BO.SO.SO_StateMachine.RejectSO(it)
                         Next
                         RefreshUIPart()
                         SendMsg("{0} Sales Order(s) has been rejected", li.Count)
@@ -341,7 +349,7 @@ Partial Public Class SOHQUI
                             ' Each order is checked just before its own deletion. If a check
                             ' throws, orders earlier in the list stay deleted and later ones are
                             ' not touched.
-                            SO_StateMachine.CheckBeforeDeleteSO(it)
+                            BO.SO.SO_StateMachine.CheckBeforeDeleteSO(it)
                             BO.SO.SOH.DeleteSOH(it.TransRef)
                         Next
                         RefreshUIPart()

@@ -1,5 +1,4 @@
 Namespace SO
-<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Public Class SOHUI
     Inherits velvatix.UI.UIGenPart
 
@@ -31,7 +30,7 @@ Partial Public Class SOHUI
             SendMsg(ex)
         End Try
     End Sub
-    Private Sub TransCodeKryptonTextBox_Validated(sender As Object, e As EventArgs)
+    Private Sub TransCodeKryptonTextBox_Validated(sender As Object, e As EventArgs) Handles TransCodeKryptonTextBox.Validated
         DecorateForm()
     End Sub
     Private Sub UpdateOrder()

@@ -5,6 +5,9 @@ Namespace SO
     Partial Class SOHUI
         Inherits UIGenPart
 
+        'Required by the Windows Form Designer
+        Private components As System.ComponentModel.IContainer
+
         'NOTE: The following procedure is required by the WebGUI Form Designer
         'It can be modified using the WebGUI Form Designer.  
         'Do not modify it using the code editor.

@@ -29,7 +29,30 @@ Partial Public Class SOHUI
         End Set
     End Property
 
-    Private Sub SOHUI_Load(sender As Object, e As System.EventArgs)
+    ''' <summary>The order type the extended fields were last laid out for, and its definition.</summary>
+    Private oldType As String = String.Empty
+    Private _sd As SDInfo
+
+    ''' <summary>
+    ''' Opens on the order the arguments carry (the inquiry's Create and Amend send one), else on
+    ''' the order an id names, else on a blank order.
+    ''' </summary>
+    Public Sub New(ByVal args As velvatixCmdArgs)
+        InitializeComponent()
+        _SOH = SOH.BlankSOH()
+        If args Is Nothing Then Return
+        If TypeOf args.BO Is SOH Then
+            _SOH = CType(args.BO, SOH)
+        ElseIf Not String.IsNullOrEmpty(args.ID) Then
+            Try
+                _SOH = SOH.GetSOH(args.ID)
+            Catch ex As Exception
+                TextLogger.Log(ex)
+            End Try
+        End If
+    End Sub
+
+    Private Sub SOHUI_Load(sender As Object, e As System.EventArgs) Handles Me.Load
         ' Hides the extended fields first, so that BindBO, through DecorateForm, shows only those
         ' the order type describes. The analysis boxes are not touched here.
         HideAllTextBoxes()
@@ -181,7 +204,7 @@ Partial Public Class SOHUI
     ''' In the accept state the command completes only if the save succeeds; on failure the part
     ''' stays open with the error shown. Any other state just runs the pending command.
     ''' </summary>
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
         Dim cmd As Object = WP.Tag
         If (_state = UIGenPart.State.DataAccept) Then
             If (SaveSOH()) Then

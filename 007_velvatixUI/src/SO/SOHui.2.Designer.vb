@@ -1,5 +1,4 @@
 Namespace SO
-<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class SOHUI
     Inherits velvatix.UI.UIGenPart
 

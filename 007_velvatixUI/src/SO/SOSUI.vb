@@ -10,6 +10,21 @@ Namespace SO
 Partial Public Class SOSUI
     Inherits UIQueryPart
 
+    ''' <summary>
+    ''' The selection works on the sales order query; an id among the arguments names a saved
+    ''' query of the user's to open.
+    ''' </summary>
+    Public Sub New(ByVal args As velvatixCmdArgs)
+        InitializeComponent()
+        ' A failure to build the query is only reported, so the part still opens.
+        Try
+            _QD = QDFactory.BuildSOH_QD(False)
+        Catch ex As Exception
+            SendMsg(ex)
+        End Try
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then _selectedID = args.ID
+    End Sub
+
     Public Overrides Function GetIdValue() As Object
         Return "SOSUI"
     End Function
@@ -24,7 +39,7 @@ Partial Public Class SOSUI
         End Get
     End Property
 
-    Private Sub SOSUI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SOSUI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
     End Sub
 
