@@ -44,17 +44,17 @@ Partial Public Class SODUI
     Private _viewOnly As Boolean
 
     ''' <summary>
-    ''' Opens on the line an id names ("transRef:transLine"), with its order chosen; else on a blank
-    ''' line, and the order is picked with Select.
+    ''' An id among the arguments chooses the order ("transRef") or opens one of its lines
+    ''' ("transRef:transLine"); without one the line is blank and the order is picked with Select.
     ''' </summary>
     Public Sub New(ByVal args As velvatixCmdArgs)
         InitializeComponent()
         miniSOH = New Button With {.Name = "miniSOH"}
         _SOD = velvatix.BO.SO.SOD.BlankSOD()
         If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then
+            _SOH = velvatix.BO.SO.SOHInfoList.GetSOHInfo_Direct(args.ID.Split(":"c)(0))
             Try
-                _SOD = velvatix.BO.SO.SOD.GetBO(args.ID)
-                _SOH = velvatix.BO.SO.SOHInfoList.GetSOHInfo_Direct(_SOD.TransRef)
+                If args.ID.Contains(":") Then _SOD = velvatix.BO.SO.SOD.GetBO(args.ID)
             Catch ex As Exception
                 TextLogger.Log(ex)
             End Try

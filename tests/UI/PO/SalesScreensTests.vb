@@ -1,0 +1,120 @@
+Imports System.Security.Principal
+Imports velvatix.BO
+Imports velvatix.BO.SO
+Imports velvatix.Tests.Helper
+
+Namespace UI.PO
+    ''' <summary>
+    ''' The sales screens opened by their codes (entity UPO): an order made with its lines, the
+    ''' customer's credit limit holding a line back until the override is confirmed, and a released
+    ''' order closed to changes.
+    ''' </summary>
+    Public Class SalesScreensTests
+        Implements IDisposable
+
+        Private Const Entity As String = "UPO"
+        Private Shared _installed As Boolean
+        Private ReadOnly _context As New ClientContextScope("DTB", Entity, "_Principal_", New GenericPrincipal(New GenericIdentity("TESTER"), {}))
+
+        Public Sub New()
+            If Not _installed Then DBO.VerifyAndRepair_CurrentEntity()
+            _installed = True
+            If Not SD.Exists("UPOS") Then
+                Dim definition = SD.NewSD("UPOS")
+                definition.SalesVolumeCode = 3
+                definition.Save()
+            End If
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            _context.Dispose()
+        End Sub
+
+        Private Shared Function NewOrder(customer As String) As String
+            Dim order = SOH.NewSOH(String.Empty)
+            order.TransCode = "UPOS"
+            order.CustCode = customer
+            Return order.Save().TransRef
+        End Function
+
+        Private Shared Sub Client(code As String, block As Boolean, limit As Decimal)
+            Global.velvatix.Tests.LA.Ledger.Address(code, "1 Harbour Road")
+            Global.velvatix.Tests.LA.Ledger.Account("UPO1311", "Receivable UPO")
+            If Global.velvatix.BO.LA.CL.KeyDuplicated(code) Then Global.velvatix.BO.LA.CL.DeleteCL(code)
+            Dim item = Global.velvatix.BO.LA.CL.NewCL(code)
+            item.AccntCode = "UPO1311"
+            item.CredLimBlock = block
+            item.CreditLimit = limit
+            item.Save()
+            Global.velvatix.BO.LA.CLInfoList.InvalidateCache()
+        End Sub
+
+        <Fact>
+        Public Sub A_sales_order_is_made_on_its_screen_and_given_lines()
+            Dim orders = Screen.Open("SOH")
+            orders.Run("Create")
+            orders.Commit()
+            orders.Type("TransCodeKryptonTextBox", "NOSD")
+            orders.Commit()
+            Assert.NotEqual("", orders.Message)
+            orders.Type("TransCodeKryptonTextBox", "UPOS")
+            orders.Type("CustCodeKryptonTextBox", "UPO-A")
+            orders.Type("OrderNoKryptonTextBox", "A-7")
+            orders.Commit()
+            Dim transRef = SOHInfoList.GetSOHInfoList.Single(Function(o) o.OrderNo = "A-7").TransRef
+
+            Dim lines = Screen.Open("SOD", transRef)
+            lines.Run("Create")
+            lines.Commit()
+            lines.Type("ItemCodeKryptonTextBox", "NUT")
+            lines.Type("SaleQtyKryptonTextBox", "3")
+            lines.Type("UnitSaleKryptonTextBox", "2")
+            lines.Commit()
+            Dim line = SODInfoList.GetSODInfoList_ByRef(transRef).Single
+            Assert.Equal("NUT", line.ItemCode)
+            Assert.Equal(3D, line.SaleQty)
+            SOH.DeleteSOH(transRef)
+        End Sub
+
+        <Fact>
+        Public Sub A_line_over_the_credit_limit_is_saved_only_once_the_override_is_confirmed()
+            Client("UPO-B", True, 100)
+            Dim transRef = NewOrder("UPO-B")
+            Dim lines = Screen.Open("SOD", transRef)
+            lines.Run("Create")
+            lines.Commit()
+            lines.Type("ItemCodeKryptonTextBox", "NUT")
+            lines.Type("Value3KryptonTextBox", "150")
+            Screen.Answer(False)
+            lines.Commit()
+            Assert.Contains("Over Credit Limit", lines.Message)
+            Assert.Empty(SODInfoList.GetSODInfoList_ByRef(transRef))
+            Screen.Answer(True)
+            lines.Commit()
+            Assert.Equal(150D, SODInfoList.GetSODInfoList_ByRef(transRef).Single.Value3)
+
+            ' Within the limit no confirmation is asked.
+            Client("UPO-B", True, 1000)
+            lines.Run("Create")
+            lines.Commit()
+            lines.Type("ItemCodeKryptonTextBox", "BOLT")
+            lines.Type("Value3KryptonTextBox", "150")
+            lines.Commit()
+            Assert.Equal(2, SODInfoList.GetSODInfoList_ByRef(transRef).Count)
+            SOH.DeleteSOH(transRef)
+        End Sub
+
+        <Fact>
+        Public Sub A_released_order_refuses_changes_to_its_lines()
+            Dim transRef = NewOrder("UPO-A")
+            Dim order = Screen.Open("SOH", transRef)
+            order.Run("Release")
+            Assert.Equal("Released", SOHInfoList.GetSOHInfo_Direct(transRef).Status)
+            Dim lines = Screen.Open("SOD", transRef)
+            lines.Run("Create")
+            lines.Commit()
+            Assert.NotEqual("", lines.Message)
+            Assert.Empty(SODInfoList.GetSODInfoList_ByRef(transRef))
+        End Sub
+    End Class
+End Namespace

@@ -1,0 +1,92 @@
+Imports System.Reflection
+Imports Gizmox.WebGUI.Forms
+Imports velvatix.Helper
+Imports velvatix.UI
+Imports SWF = System.Windows.Forms
+
+Namespace UI.PO
+    ''' <summary>
+    ''' A screen as a user drives it: made by UIPartFactory.GetPart for its code and hosted by
+    ''' PartHostingForm.ShowPartForm; a command chosen on its action bar, a field typed and left, OK
+    ''' pressed, a picker's choice handed back; the host's status line read.
+    ''' </summary>
+    Friend NotInheritable Class Screen
+        Private Const Hidden As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
+        Public ReadOnly Part As UIPart
+
+        Private Sub New(part As UIPart)
+            Me.Part = part
+        End Sub
+
+        Public Shared Function Open(code As String, Optional id As String = "", Optional bo As Object = Nothing) As Screen
+            Dim args = If(bo Is Nothing, New velvatixCmdArgs(code, id), New velvatixCmdArgs(code, bo))
+            Dim part = UIPartFactory.GetPart(code, args)
+            PartHostingForm.ShowPartForm(part, False)
+            SWF.Application.DoEvents()
+            Return New Screen(part)
+        End Function
+
+        ''' <summary>A command of the action bar, as its BarCommand reaches the screen.</summary>
+        Public Sub Run(command As String)
+            Call Part.GetType().GetMethod("RouteCommand", Hidden, Nothing, {GetType(String)}, Nothing).Invoke(Part, {command})
+        End Sub
+
+        ''' <summary>The OK button of a record screen.</summary>
+        Public Sub Commit()
+            Call GetType(UIGenPart).GetMethod("btnOK_Click", Hidden).Invoke(Part, {Nothing, EventArgs.Empty})
+        End Sub
+
+        ''' <summary>Types into the field and leaves it: its binding takes the text, then Validated.</summary>
+        Public Sub Type(field As String, text As String)
+            Dim box = Find(Of TextBox)(field)
+            box.Text = text
+            For Each b As SWF.Binding In box.DataBindings
+                If b.DataSourceUpdateMode <> SWF.DataSourceUpdateMode.Never Then b.WriteValue()
+            Next
+            Call GetType(SWF.Control).GetMethod("OnValidated", Hidden).Invoke(box, {EventArgs.Empty})
+        End Sub
+
+        Public Function Find(Of T As Control)(name As String) As T
+            Return DialogAnswer.Find(Of T)(Part, name)
+        End Function
+
+        ''' <summary>A picker named selectorName closing with OK on code, as ValueSelector hands it back.</summary>
+        Public Sub Pick(selectorName As String, code As String)
+            Dim selector As New ValueSelector(New List(Of Object), String.Empty) With {.Name = selectorName, .Code = code, .ReturnID = code}
+            selector.DialogResult = DialogResult.OK
+            Part.DialogClosed(selector, New FormClosingEventArgs(CloseReason.UserClosing, False))
+        End Sub
+
+        ''' <summary>What the host's status line shows last.</summary>
+        Public ReadOnly Property Message As String
+            Get
+                Dim host = GetType(UIPart).GetField("_host", Hidden).GetValue(Part)
+                Dim panel = host.GetType().GetProperty("StatusBarPanel1", Hidden).GetValue(host)
+                Return CStr(CallByName(panel, "Tag", CallType.Get))
+            End Get
+        End Property
+
+        ''' <summary>The screen of type T that a dialog host of the next modal window shows; the window is closed then.</summary>
+        Public Shared Sub NextWindow(Of T As UIPart)(look As Action(Of T))
+            DialogAnswer.Next(Of PartHostingForm)(
+                Sub(host)
+                    look(FindPart(Of T)(host))
+                    host.Close()
+                End Sub)
+        End Sub
+
+        Private Shared Function FindPart(Of T As UIPart)(root As Control) As T
+            For Each child As Control In root.Controls
+                If TypeOf child Is T Then Return DirectCast(child, T)
+                Dim found = FindPart(Of T)(child)
+                If found IsNot Nothing Then Return found
+            Next
+            Return Nothing
+        End Function
+
+        ''' <summary>Answers the next confirmation with its OK or Cancel button.</summary>
+        Public Shared Sub Answer(ok As Boolean)
+            DialogAnswer.Next(Of ConfirmDialog)(Sub(d) DialogAnswer.Find(Of Button)(d, If(ok, "btnOK", "btnCancel")).PerformClick())
+        End Sub
+    End Class
+End Namespace
