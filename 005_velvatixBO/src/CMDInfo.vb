@@ -307,6 +307,32 @@ Public Class CMDInfo
         Return result
     End Function
 
+    ''' <summary>
+    ''' Hands the command's parameters (its arguments with pParams over them) and its data (a table,
+    ''' or a list of objects as rows) to its mail profile (an MCD) to run. Nothing is done when the
+    ''' command names no profile; a profile that is not defined is refused.
+    ''' </summary>
+    Public Sub SendMail(ByVal pParams As Dictionary(Of String, String), Optional ByVal pData As Object = Nothing)
+        If String.IsNullOrEmpty(_mailProfile) Then Return
+        Dim profile As Mail.MCDInfo = Nothing
+        If Not Mail.MCDInfoList.ContainsCode(_mailProfile, profile) Then
+            ExceptionThower.BusinessRuleStop(SatResourceProxy.ResStr("Mail profile {0} is not defined"), _mailProfile)
+        End If
+        Dim table As DataTable = TryCast(pData, DataTable)
+        If table Is Nothing AndAlso TypeOf pData Is IEnumerable AndAlso Not TypeOf pData Is String Then
+            table = New ObjectShredder(Of Object)().Shred(CType(pData, IEnumerable).Cast(Of Object), Nothing, Nothing)
+        End If
+        profile.Run(ParseAndMergeParams(pParams), table)
+    End Sub
+
+    Public Sub SendMail_DataTable(ByVal pParams As Dictionary(Of String, String), ByVal pData As DataTable)
+        SendMail(pParams, pData)
+    End Sub
+
+    Public Sub SendMail_List(ByVal pParams As Dictionary(Of String, String), ByVal pSources As List(Of Object))
+        SendMail(pParams, pSources)
+    End Sub
+
     ''' <summary>Writes to the audit log that the command ran, with pMsg (its data or its error).</summary>
     Public Sub Log(ByVal pMsg As String)
         ALOG.Log(GetType(CMD).ToString, ToString, pMsg, MyCommand)

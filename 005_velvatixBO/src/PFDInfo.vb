@@ -185,6 +185,14 @@ Public Class PFDInfo
         If _status.Trim.Length > 0 Then ExceptionThower.BusinessRuleStop(SatResourceProxy.ResStr("Form {0} has been submitted ({1})"), _formDataId, _status)
     End Sub
 
+    ''' <summary>
+    ''' Submits the document to the live workflow of its form (see WF.WorkFlow); the number of the
+    ''' task that opens at its first step.
+    ''' </summary>
+    Public Function SubmitToWorkFlow() As Integer
+        Return WF.WorkFlow.Submit(_formDataId)
+    End Function
+
     ''' <summary>The workflow state of a document; empty for one that is not stored.</summary>
     Public Shared Function GetFormStatus(ByVal pFormDataId As Integer) As String
         Return PFDInfoList.GetPFDInfo(pFormDataId).Status

@@ -1,0 +1,66 @@
+Imports velvatix.Helper
+Imports velvatix.Helper.Mail
+
+Namespace Mail
+
+''' <summary>
+''' The mail set-up of the business entity: the SMTP server mail leaves through, the POP3 mailbox
+''' it is read from, the sender and copy addresses and the mail domain. It is kept as one entry of
+''' the entity's MLS repository (velvatix_RFMSC), saved with the repository's Encrypt flag.
+''' </summary>
+<Serializable()> _
+Public Class MailSetup
+
+    Private Const Key As String = "MailSetup"
+
+    Public Property SMTP As New SMTPProxy
+    Public Property POP3 As New Pop3MailClient
+    Public Property SenderEmail As String = String.Empty
+    Public Property CcEmail As String = String.Empty
+    Public Property Domain As String = String.Empty
+
+    Private Sub New()
+    End Sub
+
+    Private Shared Function Repository() As RFMSCRepository
+        Return New RFMSCRepository("MLS")
+    End Function
+
+    Public Shared Function Exists() As Boolean
+        Return Repository.DataExists(Key)
+    End Function
+
+    ''' <summary>The stored set-up of the current entity, or an empty one.</summary>
+    Public Shared Function GetMailSetup() As MailSetup
+        Dim setup As New MailSetup
+        If Not Exists() Then Return setup
+        Dim x As XElement = XElement.Parse(Repository.LoadFromRepository(Key, True))
+        setup.SenderEmail = x.@SenderEmail
+        setup.CcEmail = x.@CcEmail
+        setup.Domain = x.@Domain
+        setup.SMTP = New SMTPProxy With {.Host = x.@SmtpHost, .Port = CInt(x.@SmtpPort), .UserName = x.@SmtpUser, .Password = x.@SmtpPassword,
+                                         .UsingSSL = CBool(x.@SmtpSSL), .AuthenticationRequired = CBool(x.@SmtpAuthentication)}
+        setup.POP3 = New Pop3MailClient With {.PopServer = x.@PopServer, .Port = CInt(x.@PopPort), .Username = x.@PopUser,
+                                              .Password = x.@PopPassword, .UseSSL = CBool(x.@PopSSL)}
+        Return setup
+    End Function
+
+    Public Function Save() As MailSetup
+        Dim x As XElement = <MailSetup SenderEmail=<%= SenderEmail %> CcEmail=<%= CcEmail %> Domain=<%= Domain %>
+                                SmtpHost=<%= SMTP.Host %> SmtpPort=<%= SMTP.Port %> SmtpUser=<%= SMTP.UserName %> SmtpPassword=<%= SMTP.Password %>
+                                SmtpSSL=<%= SMTP.UsingSSL %> SmtpAuthentication=<%= SMTP.AuthenticationRequired %>
+                                PopServer=<%= POP3.PopServer %> PopPort=<%= POP3.Port %> PopUser=<%= POP3.Username %>
+                                PopPassword=<%= POP3.Password %> PopSSL=<%= POP3.UseSSL %>/>
+        Repository.SaveToRepository(Key, x.ToString, True)
+        Return Me
+    End Function
+
+    ''' <summary>The address mail is sent from: the current user's, else the sender's, else the SMTP account.</summary>
+    Public Function SenderAddress() As String
+        Dim own As String = UsrMan.ODInfoList.GetODInfo(Context.velvatixContext.CurrentUserCode).Email.Trim
+        Return own.Nz(SenderEmail).Nz(SMTP.UserName)
+    End Function
+
+End Class
+
+End Namespace

@@ -1,0 +1,69 @@
+Namespace Mail
+
+''' <summary>
+''' One recipient of a mailing: its key (the value of the definition's key column), the address the
+''' mail goes to, the values its message takes (the parameters, its first row's columns, P1..P20)
+''' and its rows of the source data.
+''' </summary>
+<Serializable()> _
+Public Class Receipient
+
+    Private ReadOnly _key As String
+    Private ReadOnly _email As String
+    Private ReadOnly _values As Dictionary(Of String, String)
+    Private ReadOnly _rows As DataTable
+
+    Public ReadOnly Property Key() As String
+        Get
+            Return _key
+        End Get
+    End Property
+
+    Public ReadOnly Property Email() As String
+        Get
+            Return _email
+        End Get
+    End Property
+
+    Public ReadOnly Property Values() As Dictionary(Of String, String)
+        Get
+            Return _values
+        End Get
+    End Property
+
+    Public ReadOnly Property Rows() As DataTable
+        Get
+            Return _rows
+        End Get
+    End Property
+
+    Friend Sub New(ByVal pKey As String, ByVal pEmail As String, ByVal pValues As Dictionary(Of String, String), ByVal pRows As DataTable)
+        _key = pKey
+        _email = pEmail
+        _values = pValues
+        _rows = pRows
+    End Sub
+
+    ''' <summary>
+    ''' A recipient with no source rows, from a definition's dictionary (MCDInfo.GetDictionary): its
+    ''' "receipient" entry is the address, its "key" entry the key (else the address).
+    ''' </summary>
+    Public Shared Function NewReceipient(ByVal pValues As Dictionary(Of String, String)) As Receipient
+        Dim values As New Dictionary(Of String, String)(pValues, StringComparer.OrdinalIgnoreCase)
+        Dim email As String = If(values.ContainsKey("receipient"), values("receipient"), String.Empty)
+        Return New Receipient(If(values.ContainsKey("key"), values("key"), email), email, values, New DataTable)
+    End Function
+
+    Public Overrides Function ToString() As String
+        Return String.Format("{0} <{1}>", _key, _email)
+    End Function
+
+End Class
+
+''' <summary>The recipients of a mailing, as its screens list them.</summary>
+<Serializable()> _
+Public Class MaillingList
+    Inherits List(Of Receipient)
+End Class
+
+End Namespace
