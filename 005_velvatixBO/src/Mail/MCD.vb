@@ -518,17 +518,9 @@ Public Class MCD
     Protected Overrides Sub AddBusinessRules()
         ValidationRules.AddRule(AddressOf CommonRules.StringRequired, "Code")
         ValidationRules.AddRule(AddressOf CommonRules.StringMaxLength, New CommonRules.MaxLengthRuleArgs("Code", 20))
-        ValidationRules.AddRule(AddressOf QueryIsStoredOrEmpty, "QdId")
+        ValidationRules.AddRule(AddressOf SQLBuilder.QDInfoList.ContainsCodeOrEmpty, "QdId")
         MyBase.AddBusinessRules()
     End Sub
-
-    ''' <summary>The query that gives the recipients, when named, must be stored.</summary>
-    Private Shared Function QueryIsStoredOrEmpty(ByVal target As Object, ByVal e As RuleArgs) As Boolean
-        Dim qdId As String = CType(target, MCD)._qdId
-        If qdId.Length = 0 OrElse SQLBuilder.QDInfoList.ContainsCode(qdId) Then Return True
-        e.Description = String.Format(SatResourceProxy.ResStr("Query {0} is not defined"), qdId)
-        Return False
-    End Function
 
 #End Region
 
