@@ -136,7 +136,7 @@ Namespace TM
             plain.FillSJIWithRatio(sji, {"1", "2", "4"}, source)
             Assert.Equal({"4000", "4000"}, sji.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("AccntCode"))))
             Assert.Equal({100D, 40D}, sji.Rows.Cast(Of DataRow).Select(Function(r) CDec(r("Amount"))))
-            Assert.Equal({"Sale 1 of D1", "C", "1"}, {CStr(sji.Rows(0)("Descriptn")), CStr(sji.Rows(0)("Dc")), CStr(sji.Rows(0)("SourceKey"))})
+            Assert.Equal({"Sale 1 of D1", "C", "1"}, {CStr(sji.Rows(0)("Descriptn")), CStr(sji.Rows(0)("D_C")), CStr(sji.Rows(0)("SourceKey"))})
 
             Dim ratio = TMR.NewTMR("TMSPLIT")
             ratio.QdId = "TMSHARES"
@@ -156,6 +156,11 @@ Namespace TM
             summing.Save()
             TMLInfoList.GetTMLInfo("TMSALES", "L1").FillSJIWithRatio(shrunk, {"1", "2"}, source)
             Assert.Equal(140D, CDec(shrunk.Rows.Cast(Of DataRow).Single()("Amount")))
+            Dim journal = TMDInfoList.GetTMDInfo("TMSALES").CreateJI({"1", "2"}, source)
+            Assert.Equal({140D, 25D, 75D, 40D}, journal.Select(Function(l) l.Amount))
+            Assert.Equal({"C", "CC2"}, {journal(0).D_C, journal(2).AnalT0})
+            Assert.Equal(Global.velvatix.BO.LA.LDInfo.CurrentPeriod.Text, journal(0).Period)
+            Assert.Equal({1D, 3D}, TMRInfoList.GetTMRInfo("TMSPLIT").GetRatio().Where(Function(l) l.AnalT0 Like "CC[12]").Select(Function(l) l.Amount))
             Dim unknown = TML.GetTML("TMSALES", "L2")
             unknown.Ratio = "NOSUCH"
             unknown.Save()

@@ -277,5 +277,41 @@ Namespace WF
             Assert.Equal({"TESTER@example.com", String.Format("Task {0} for LV-5", taskId)}, {message.Receipient, message.Title})
         End Sub
 
+        Private Shared Sub SaveLocation(ByVal id As String, Optional ByVal closed As String = "")
+            Dim location = Global.velvatix.BO.HR.WLO.NewWLO(id)
+            location.Descriptn = id
+            location.Closed = closed
+            location.Save()
+        End Sub
+
+        Private Shared Sub Assign(ByVal employee As String, ByVal location As String, ByVal effective As Date, Optional ByVal expiry As String = "")
+            Dim assignment = Global.velvatix.BO.HR.EAW.NewEAW("0")
+            assignment.EmplCode = employee
+            assignment.WloId = location
+            assignment.EffectiveDate = New SmartDate(effective).Text
+            assignment.ExpiryDate = expiry
+            assignment.Save()
+        End Sub
+
+        <Fact>
+        Public Sub The_user_processes_tasks_of_the_open_working_locations_their_employee_is_assigned_to_today()
+            Execute("DELETE FROM velvatix_EAW WHERE DTB = 'TM1'; DELETE FROM velvatix_WLO WHERE DTB = 'TM1'")
+            Global.velvatix.BO.HR.WLOInfoList.InvalidateCache()
+            SaveLocation("HQ")
+            SaveLocation("BR")
+            SaveLocation("OLD", "Y")
+            Assign("E1", "HQ", Today.AddDays(-1))
+            Assign("E1", "OLD", Today.AddDays(-1))
+            Assign("E1", "BR", Today.AddDays(-9), New SmartDate(Today.AddDays(-2)).Text)
+            Assign("E2", "BR", Today.AddDays(-1))
+            Assign("E1", "BR", Today.AddDays(2))
+            Using New ClientContextScope("EmplCode", "E1")
+                Assert.Equal({"HQ"}, MyCompany.MyWLOs_WorkFlow(True))
+            End Using
+            Using New ClientContextScope("EmplCode", "")
+                Assert.Empty(MyCompany.MyWLOs_WorkFlow(False))
+            End Using
+        End Sub
+
     End Class
 End Namespace

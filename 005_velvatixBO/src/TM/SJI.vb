@@ -2,8 +2,10 @@ Namespace TM
 
 ''' <summary>
 ''' The journal lines a transfer makes from its source rows (TMLInfo.FillSJIWithRatio), before they
-''' become a ledger journal: one row a line, with the journal fields of the transfer line, the
-''' source row's key and amount (SourceKey, SourceAmount) and the share of a ratio (RatioValue).
+''' become a ledger journal (LA.JI.Import takes its columns, named as a journal line's fields): one
+''' row a line, with the journal fields of the transfer line, the source row's key and amount
+''' (SourceKey, SourceAmount) and the share of a ratio (RatioValue). A field a line leaves empty
+''' stays null, so the journal line keeps its own default (the current period, today).
 ''' </summary>
 <Serializable()> _
 Public Class SJI
@@ -11,7 +13,7 @@ Public Class SJI
 
     ''' <summary>The text fields of a line, in the order of a transfer line's fields.</summary>
     Friend Shared ReadOnly TextColumns As String() = {"TmdCode", "TmlCode", "SourceKey", "JrnalType", "JrnalSrce", "Treference", "Descriptn",
-        "Period", "TransDate", "DueDate", "AccntCode", "Dc", "ConvCode", "AnalT0", "AnalT1", "AnalT2", "AnalT3", "AnalT4", "AnalT5",
+        "Period", "TransDate", "DueDate", "AccntCode", "D_C", "ConvCode", "AnalT0", "AnalT1", "AnalT2", "AnalT3", "AnalT4", "AnalT5",
         "AnalT6", "AnalT7", "AnalT8", "AnalT9", "AssetInd", "AssetCode", "AssetSub", "ExtDate0", "ExtDate1", "ExtDate2", "ExtDate3",
         "ExtDate4", "ExtDesc0", "ExtDesc1", "ExtDesc2", "ExtDesc3", "ExtDesc4"}
 
@@ -21,7 +23,7 @@ Public Class SJI
     Public Sub New()
         MyBase.New("SJI")
         For Each name As String In TextColumns
-            Columns.Add(name, GetType(String)).DefaultValue = String.Empty
+            Columns.Add(name, GetType(String))
         Next
         For Each name As String In AmountColumns
             Columns.Add(name, GetType(Decimal)).DefaultValue = 0D

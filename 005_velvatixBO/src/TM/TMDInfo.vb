@@ -178,6 +178,21 @@ Public Class TMDInfo
         Return Marked(SourceRows(Nothing), True)
     End Function
 
+    ''' <summary>
+    ''' The ledger journal of the source rows whose key is among pKeys: the lines every transfer line
+    ''' of the definition makes from pSource (summed when Shrink), for the posting ledger when one is set.
+    ''' </summary>
+    Public Function CreateJI(ByVal pKeys As IEnumerable(Of String), ByVal pSource As DataTable) As LA.JI
+        Dim lines As New SJI
+        For Each line As TMLInfo In TMLInfoList.GetTMLInfoList()
+            If String.Equals(line.TmdCode, _tmdCode, StringComparison.OrdinalIgnoreCase) Then line.FillSJIWithRatio(lines, pKeys, pSource)
+        Next
+        If _shrink Then TMLInfo.ShrinkLines(lines, 0)
+        Dim journal As LA.JI = LA.JI.Import(lines)
+        If _postingLedger.Length > 0 Then journal.LDG = _postingLedger
+        Return journal
+    End Function
+
     Private Function Marked(ByVal pTable As DataTable, ByVal pKeep As Boolean) As DataTable
         Dim keys As Dictionary(Of String, String) = TMK.MarkedKeys(_tmdCode)
         For Each row As DataRow In pTable.Rows.Cast(Of DataRow).ToList

@@ -428,7 +428,8 @@ Public Class TMLInfo
             _analT6, _analT7, _analT8, _analT9, _assetInd, _assetCode, _assetSub, _extDate0, _extDate1, _extDate2, _extDate3, _extDate4,
             _extDesc0, _extDesc1, _extDesc2, _extDesc3, _extDesc4}
         For i As Integer = 0 To SJI.TextColumns.Length - 1
-            line(SJI.TextColumns(i)) = If(i < 3, texts(i), Resolve(texts(i), pRow))
+            Dim value As String = If(i < 3, texts(i), Resolve(texts(i), pRow))
+            If value.Length > 0 Then line(SJI.TextColumns(i)) = value
         Next
         Dim amounts As String() = {_amount, _otherAmt, _memoAmt, _reportAmt, _cv4Amt, _cv5Amt}
         For i As Integer = 0 To amounts.Length - 1
@@ -461,10 +462,10 @@ Public Class TMLInfo
     End Function
 
     ''' <summary>Sums the lines from index pFirst on that differ only in their amounts and source keys.</summary>
-    Private Shared Sub ShrinkLines(ByVal pSJI As SJI, ByVal pFirst As Integer)
+    Friend Shared Sub ShrinkLines(ByVal pSJI As SJI, ByVal pFirst As Integer)
         Dim kept As New Dictionary(Of String, DataRow)
         For Each line As DataRow In pSJI.Rows.Cast(Of DataRow).Skip(pFirst).ToList
-            Dim key As String = String.Join(ChrW(1), SJI.TextColumns.Where(Function(c) c <> "SourceKey").Select(Function(c) CStr(line(c))))
+            Dim key As String = String.Join(ChrW(1), SJI.TextColumns.Where(Function(c) c <> "SourceKey").Select(Function(c) Convert.ToString(line(c))))
             If kept.ContainsKey(key) Then
                 For Each column As String In SJI.AmountColumns
                     kept(key)(column) = CDec(kept(key)(column)) + CDec(line(column))

@@ -245,6 +245,23 @@ Public Class TMRInfo
                 Select New KeyValuePair(Of DataRow, Decimal)(r, TMLInfo.ToAmount(TMLInfo.Resolve(_factor, r)))).ToList
     End Function
 
+    ''' <summary>The journal the ratio makes by itself: a debit line a ratio row, of its share, with the fields it takes from the row.</summary>
+    Public Function GetRatio() As LA.JI
+        Dim lines As New SJI
+        Dim rows As DataTable = RatioRows()
+        For Each share In SharesFor(rows, rows.NewRow(), String.Empty)
+            Dim line As DataRow = lines.NewRow()
+            line("TmdCode") = _tmrCode
+            line("D_C") = "D"
+            line("Descriptn") = _descriptn
+            line("Amount") = share.Value
+            line("RatioValue") = share.Value
+            Apply(line, share.Key)
+            lines.Rows.Add(line)
+        Next
+        Return LA.JI.Import(lines)
+    End Function
+
     ''' <summary>Gives a share's line the journal fields the ratio takes from its row.</summary>
     Friend Sub Apply(ByVal pLine As DataRow, ByVal pRatioRow As DataRow)
         Dim fields As New Dictionary(Of String, String) From {
