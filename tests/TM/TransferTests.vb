@@ -204,6 +204,15 @@ Namespace TM
             Assert.Equal({"EUR", "1.2", "spot"}, grid.Rows(0).ItemArray.Cast(Of String))
             Assert.Equal({"USD", "", "fixed"}, grid.Rows(1).ItemArray.Cast(Of String))
             Assert.True(UTE.KeyDuplicated("TMRATES", "USD"))
+            Assert.Equal({"Code:uni", "Rate:N", "Note:uni"}, SQLBuilder.QDAFields.Parse(info.MySchemaText("UT")).Select(Function(f) f.Name & ":" & f.Type))
+            Dim viewed As New DataTable
+            Using cn As New SqlClient.SqlConnection(Global.velvatix.Helper.Database.LanletecConnection)
+                Dim cm As New SqlClient.SqlCommand(SQLBuilder.QDASources.Parse(info.MySourceText("UT")).Single.Lookup, cn)
+                cm.Parameters.AddWithValue("@DTB", "TM1")
+                cn.Open()
+                viewed.Load(cm.ExecuteReader())
+            End Using
+            Assert.Equal({"EUR", "1.2", "spot"}, viewed.Rows(0).ItemArray.Cast(Of String))
             Dim file As String = IO.Path.Combine(IO.Path.GetTempPath, "tm1-rates.xml")
             Assert.Equal(2, UTEInfoList.GetUTEInfoList("TMRATES").TransferOut("", "я", file))
             Assert.Contains("Keys=""USD""", IO.File.ReadAllText(file))

@@ -311,11 +311,12 @@ Public Class MCDInfo
         End Get
     End Property
 
-    ''' <summary>Keeps the criteria of the linked query for this session's runs of the definition.</summary>
+    ''' <summary>
+    ''' Keeps the linked query as it stands (the filters the user set on it) for this session's runs
+    ''' of the definition.
+    ''' </summary>
     Public Sub SaveCriteria()
-        If LinkedQD IsNot Nothing Then
-            Csla.ApplicationContext.ClientContext(CriteriaKey) = New Dictionary(Of String, String)(LinkedQD.Parameters)
-        End If
+        If LinkedQD IsNot Nothing Then Csla.ApplicationContext.ClientContext(CriteriaKey) = LinkedQD.ToXElement()
     End Sub
 
     ''' <summary>
@@ -334,18 +335,20 @@ Public Class MCDInfo
         Return result
     End Function
 
-    ''' <summary>The rows of the query with the saved criteria and pParams as its parameters; Nothing without a query.</summary>
+    ''' <summary>
+    ''' The rows of the query (as saved by SaveCriteria, else as linked) with pParams as its
+    ''' parameters; Nothing without a query.
+    ''' </summary>
     Private Function SourceData(ByVal pParams As Dictionary(Of String, String)) As DataTable
-        If LinkedQD Is Nothing Then Return Nothing
-        Dim saved = TryCast(Csla.ApplicationContext.ClientContext(CriteriaKey), Dictionary(Of String, String))
-        For Each source In {saved, pParams}
-            If source IsNot Nothing Then
-                For Each p In source
-                    LinkedQD.Parameters(p.Key) = p.Value
-                Next
-            End If
-        Next
-        Return LinkedQD.Extract(String.Empty, _code)
+        Dim saved As XElement = TryCast(Csla.ApplicationContext.ClientContext(CriteriaKey), XElement)
+        Dim query As QD = If(saved IsNot Nothing, QD.FromXElement(saved), LinkedQD)
+        If query Is Nothing Then Return Nothing
+        If pParams IsNot Nothing Then
+            For Each p In pParams
+                query.Parameters(p.Key) = p.Value
+            Next
+        End If
+        Return query.Extract(String.Empty, _code)
     End Function
 
     ''' <summary>

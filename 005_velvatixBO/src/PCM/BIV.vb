@@ -469,13 +469,6 @@ Public Class BIV
         _DTB = Context.velvatixContext.CurrentBECode
     End Sub
 
-    ''' <summary>An empty object with no key, its rules checked at once (as bulk import starts from).</summary>
-    Public Shared Function BlankBIV() As BIV
-        Dim item As New BIV
-        item.ValidationRules.CheckRules()
-        Return item
-    End Function
-
     ''' <summary>A new object; its Id is given by the database when it is first saved.</summary>
     Public Shared Function NewBIV(ByVal pId As Integer) As BIV
         Return DataPortal.Create(Of BIV)(New Criteria(pId))
@@ -489,15 +482,6 @@ Public Class BIV
     Public Shared Sub DeleteBIV(ByVal pId As Integer)
         DataPortal.Delete(New Criteria(pId))
     End Sub
-
-    ''' <summary>The factories the transfer-in dialog calls by name, the key as text.</summary>
-    Public Shared Function NewBO(ByVal ID As String) As BIV
-        Return NewBIV(CInt(Val(ID)))
-    End Function
-
-    Public Shared Function GetBO(ByVal ID As String) As BIV
-        Return GetBIV(CInt(Val(ID)))
-    End Function
 
     ''' <summary>Answers from the cached list of the current entity.</summary>
     Public Shared Function Exists(ByVal pId As Integer) As Boolean

@@ -476,13 +476,6 @@ Public Class CMM
         _DTB = Context.velvatixContext.CurrentBECode
     End Sub
 
-    ''' <summary>An empty object with no key, its rules checked at once (as bulk import starts from).</summary>
-    Public Shared Function BlankCMM() As CMM
-        Dim item As New CMM
-        item.ValidationRules.CheckRules()
-        Return item
-    End Function
-
     ''' <summary>Refuses a key that is already stored in the current entity.</summary>
     Public Shared Function NewCMM(ByVal pPoNo As String, ByVal pPoLine As Integer) As CMM
         If KeyDuplicated(pPoNo, pPoLine) Then
@@ -499,17 +492,6 @@ Public Class CMM
     Public Shared Sub DeleteCMM(ByVal pPoNo As String, ByVal pPoLine As Integer)
         DataPortal.Delete(New Criteria(pPoNo, pPoLine))
     End Sub
-
-    ''' <summary>The factories the transfer-in dialog calls by name, the keys joined by colons.</summary>
-    Public Shared Function NewBO(ByVal ID As String) As CMM
-        Dim keys As String() = (ID & ":").Split(":"c)
-        Return NewCMM(keys(0), keys(1))
-    End Function
-
-    Public Shared Function GetBO(ByVal ID As String) As CMM
-        Dim keys As String() = (ID & ":").Split(":"c)
-        Return GetCMM(keys(0), keys(1))
-    End Function
 
     ''' <summary>Answers from the cached list of the current entity.</summary>
     Public Shared Function Exists(ByVal pPoNo As String, ByVal pPoLine As Integer) As Boolean

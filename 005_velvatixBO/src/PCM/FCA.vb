@@ -467,13 +467,6 @@ Public Class FCA
         _DTB = Context.velvatixContext.CurrentBECode
     End Sub
 
-    ''' <summary>An empty object with no key, its rules checked at once (as bulk import starts from).</summary>
-    Public Shared Function BlankFCA() As FCA
-        Dim item As New FCA
-        item.ValidationRules.CheckRules()
-        Return item
-    End Function
-
     ''' <summary>A new object; its Id is given by the database when it is first saved.</summary>
     Public Shared Function NewFCA(ByVal pId As Integer) As FCA
         Return DataPortal.Create(Of FCA)(New Criteria(pId))
@@ -487,15 +480,6 @@ Public Class FCA
     Public Shared Sub DeleteFCA(ByVal pId As Integer)
         DataPortal.Delete(New Criteria(pId))
     End Sub
-
-    ''' <summary>The factories the transfer-in dialog calls by name, the key as text.</summary>
-    Public Shared Function NewBO(ByVal ID As String) As FCA
-        Return NewFCA(CInt(Val(ID)))
-    End Function
-
-    Public Shared Function GetBO(ByVal ID As String) As FCA
-        Return GetFCA(CInt(Val(ID)))
-    End Function
 
     ''' <summary>Answers from the cached list of the current entity.</summary>
     Public Shared Function Exists(ByVal pId As Integer) As Boolean

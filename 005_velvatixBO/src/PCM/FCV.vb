@@ -503,15 +503,6 @@ Public Class FCV
         DataPortal.Delete(New Criteria(pId))
     End Sub
 
-    ''' <summary>The factories the transfer-in dialog calls by name, the key as text.</summary>
-    Public Shared Function NewBO(ByVal ID As String) As FCV
-        Return NewFCV(CInt(Val(ID)))
-    End Function
-
-    Public Shared Function GetBO(ByVal ID As String) As FCV
-        Return GetFCV(CInt(Val(ID)))
-    End Function
-
     ''' <summary>Answers from the cached list of the current entity.</summary>
     Public Shared Function Exists(ByVal pId As Integer) As Boolean
         Return FCVInfoList.ContainsCode(pId)

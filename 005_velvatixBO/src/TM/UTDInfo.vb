@@ -180,6 +180,27 @@ Public Class UTDInfo
         Next
     End Sub
 
+    ''' <summary>The query schema's fields: each field of the table, named by itself, typed by its field type.</summary>
+    Public Function MySchemaText(ByVal pSchemaId As String) As String
+        Dim fields As New SQLBuilder.QDAFields
+        For Each field As UserTableField In GetMyFields()
+            Dim type As String = If(field._fieldType.MatchesRegExp("^N", True), "N", If(field._fieldType.MatchesRegExp("DATE|SD", True), "Date", "uni"))
+            fields.Add(New SQLBuilder.QDAField(pSchemaId) With {.Node = field._fieldId, .Name = field._fieldId, .Type = type})
+        Next
+        Return fields.BuildXML.ToString
+    End Function
+
+    ''' <summary>
+    ''' The query schema's source: the entries of the table in the current entity, each field cut
+    ''' from its place in the entry's Keys or Data.
+    ''' </summary>
+    Public Function MySourceText(ByVal pSchemaId As String) As String
+        Dim columns = From f In FieldElements() Select String.Format("RTRIM(SUBSTRING({0}, {1}, {2})) AS {3}",
+                                                                     If(f.@IsPK = "Y", "ENTRY_KEYS", "DATA"), CInt(f.@start), CInt(f.@len), f.@fieldId)
+        Dim lookup As String = String.Format("SELECT {0} FROM velvatix_UTE WHERE DTB = @DTB AND UTD_CODE = '{1}'", String.Join(", ", columns), _utdCode.Replace("'", "''"))
+        Return New SQLBuilder.QDASources From {New SQLBuilder.QDASource With {.FromCode = pSchemaId, .Lookup = lookup}}.BuildXML.ToString
+    End Function
+
     ''' <summary>The rows of the table's import query; Nothing when it names none.</summary>
     Public Function GetExternalDataTable() As DataTable
         If _importQdId.Length = 0 Then Return Nothing

@@ -72,13 +72,6 @@ Public Class UTE
         _DTB = Context.velvatixContext.CurrentBECode
     End Sub
 
-    ''' <summary>An empty object with no key, its rules checked at once (as bulk import starts from).</summary>
-    Public Shared Function BlankUTE() As UTE
-        Dim item As New UTE
-        item.ValidationRules.CheckRules()
-        Return item
-    End Function
-
     ''' <summary>Refuses a key that is already stored in the current entity.</summary>
     Public Shared Function NewUTE(ByVal pUtdCode As String, ByVal pKeys As String) As UTE
         If KeyDuplicated(pUtdCode, pKeys) Then
@@ -123,17 +116,6 @@ Public Class UTE
         DataPortal.Delete(New Criteria(pUtdCode, pKeys))
     End Sub
 
-    ''' <summary>The factories the transfer-in dialog calls by name, the keys joined by colons.</summary>
-    Public Shared Function NewBO(ByVal ID As String) As UTE
-        Dim keys As String() = (ID & ":").Split(":"c)
-        Return NewUTE(keys(0), keys(1))
-    End Function
-
-    Public Shared Function GetBO(ByVal ID As String) As UTE
-        Dim keys As String() = (ID & ":").Split(":"c)
-        Return GetUTE(keys(0), keys(1))
-    End Function
-
     ''' <summary>Answers from the cached list of the current entity.</summary>
     Public Shared Function Exists(ByVal pUtdCode As String, ByVal pKeys As String) As Boolean
         Return UTEInfoList.ContainsCode(pUtdCode, pKeys)
@@ -159,20 +141,6 @@ Public Class UTE
         ApplyEdit()
         Save = MyBase.Save()
         UTEInfoList.InvalidateCache()
-    End Function
-
-    ''' <summary>A copy of this object under another key, to be inserted when saved.</summary>
-    Public Function CloneUTE(ByVal pUtdCode As String, ByVal pKeys As String) As UTE
-        If KeyDuplicated(pUtdCode, pKeys) Then
-            ExceptionThower.BusinessRuleStop(SatResourceProxy.ResStr("CreateAlreadyExists"), SatResourceProxy.ResStr("UTE"))
-        End If
-        Dim item As UTE = MyBase.Clone()
-        item._utdCode = pUtdCode
-        item._keys = pKeys
-        item._DTB = Context.velvatixContext.CurrentBECode
-        item.MarkNew()
-        item.ValidationRules.CheckRules()
-        Return item
     End Function
 
 #End Region
