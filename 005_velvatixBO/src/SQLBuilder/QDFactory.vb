@@ -13,7 +13,7 @@ Public Module QDFactory
     Public ReadOnly Tables As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase) From {
         {"_ME", "velvatix_PI_ME"}, {"_IR", "velvatix_PB_IR"}, {"_PFD", "velvatix_PFD"}, {"_LEDGER", "velvatix_LA_LEDGER"},
         {"_EMP", "velvatix_EMP"}, {"_TSH", "velvatix_TSH"}, {"_RQH", "velvatix_RQH"}, {"_SOH", "velvatix_SOH"},
-        {"_SOD", "velvatix_SOD"}, {"_WO", "velvatix_CSM_WO"}}
+        {"_SOD", "velvatix_SOD"}, {"_WO", "velvatix_CSM_WO"}, {"_POH", "velvatix_POH"}}
 
     Private Function FixedFilter(ByVal qd As QD, ByVal path As String, ByVal value As String) As QD
         Dim filter As Field = qd.AddFilter(path, String.Empty, value, String.Empty)
@@ -91,6 +91,11 @@ Public Module QDFactory
     ''' </summary>
     Public Function BuildSOH_QD(ByVal withLines As Boolean) As QD
         Return QD.NewSystemQD(If(withLines, "SOH02", "SOH01"), SatResourceProxy.ResStr("Sales Order Inquiry"), If(withLines, "_SOD", "_SOH"))
+    End Function
+
+    ''' <summary>The purchase orders, for the purchase listing's selection.</summary>
+    Public Function BuildPOH_QD() As QD
+        Return QD.NewSystemQD("POH01", SatResourceProxy.ResStr("Purchase Listing"), "_POH")
     End Function
 
     ''' <summary>The work orders a screen's dictionary selects (WoType, WorStatus...).</summary>

@@ -7,11 +7,22 @@ Namespace PO
 Public Class PLSUI
     Inherits UIQueryPart
 
-    ''' <summary>The selection works on the purchase order query the arguments carry.</summary>
+    ''' <summary>
+    ''' The selection works on the purchase order query (one the arguments carry, else a new one);
+    ''' an id among the arguments names a saved query of the user's to open.
+    ''' </summary>
     Public Sub New(ByVal args As velvatixCmdArgs)
         InitializeComponent()
         If args IsNot Nothing AndAlso TypeOf args.BO Is BO.SQLBuilder.QD Then
             _QD = CType(args.BO, BO.SQLBuilder.QD)
+        Else
+            ' A failure to build the query is only reported, so the part still opens.
+            Try
+                _QD = BO.SQLBuilder.QDFactory.BuildPOH_QD()
+            Catch ex As Exception
+                SendMsg(ex)
+            End Try
+            If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then _selectedID = args.ID
         End If
     End Sub
 

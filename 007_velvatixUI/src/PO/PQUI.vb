@@ -70,7 +70,7 @@ Public Class PQUI
             Try
                 GridEX1.SetGridGlobalProperties
                 GridEX1.ArrangeMyColumnsWithLayout(GridExCol_PQ)
-                GridEX1.Localize(GetIdValue.ToString)
+                Localization.Localize(GridEX1, GetIdValue.ToString)
                 GridEX1.DecorateMeWithLayout(GridExCol_PQ)
             Catch ex2 As Exception
                 Helper.TextLogger.Log(ex2)

@@ -83,19 +83,19 @@ Partial Public Class CRTQUI
         ' from the default column set. Failures in that rebuild are only logged, and loading
         ' continues.
         Try
-            LoadLayout(GridEX1, IsolatedFileName)
-            DecorateMeWithLayout(GridEX1, CRTQUI.GridExCol_CTRQ)
+            DGVExtension.LoadLayout(GridEX1, IsolatedFileName)
+            DGVExtension.DecorateMeWithLayout(GridEX1, CRTQUI.GridExCol_CTRQ)
         Catch ex As Exception
             Try
-                SetGridGlobalProperties(GridEX1)
-                ArrangeMyColumnsWithLayout(GridEX1, CRTQUI.GridExCol_CTRQ)
+                DGVExtension.SetGridGlobalProperties(GridEX1)
+                DGVExtension.ArrangeMyColumnsWithLayout(GridEX1, CRTQUI.GridExCol_CTRQ)
                 Localize(GridEX1)
-                DecorateMeWithLayout(GridEX1, CRTQUI.GridExCol_CTRQ)
+                DGVExtension.DecorateMeWithLayout(GridEX1, CRTQUI.GridExCol_CTRQ)
             Catch exx As Exception
                 TextLogger.Log(exx)
             End Try
         End Try
-        SetFirstCurrentCell(GridEX1)
+        DGVExtension.SetFirstCurrentCell(GridEX1)
         _specButtons.btnQuery.Visible = False
         UIFieldAuthorizator.Apply(GridEX1)
         DecorateColLabel()
@@ -158,7 +158,7 @@ Partial Public Class CRTQUI
         CTRInfoList.InvalidateCache()
         _List = CTRInfoList.GetCTRInfoList()
         BindBO()
-        SetFirstCurrentCell(GridEX1)
+        DGVExtension.SetFirstCurrentCell(GridEX1)
 
         UIReset()
         Cursor = Gizmox.WebGUI.Forms.Cursors.Arrow
@@ -166,8 +166,8 @@ Partial Public Class CRTQUI
 
     Private Function GetCurrentContract() As CTRInfo
         Dim rtn As CTRInfo
-        If Not GridEX1.CurrentRow Is Nothing AndAlso Not DataRow(GridEX1.CurrentRow) Is Nothing Then
-            rtn = DataRow(GridEX1.CurrentRow)
+        If Not GridEX1.CurrentRow Is Nothing AndAlso Not DGVExtension.DataRow(GridEX1.CurrentRow) Is Nothing Then
+            rtn = DGVExtension.DataRow(GridEX1.CurrentRow)
         Else
             Call ExceptionThower.BusinessRuleStop("Please select a Contract to work with")
         End If
@@ -181,10 +181,10 @@ Partial Public Class CRTQUI
     Private Function GetSelectedContracts() As List(Of CTRInfo)
         Dim rtn As New List(Of CTRInfo)
 
-        Dim m As List(Of Gizmox.WebGUI.Forms.DataGridViewRow) = GetCheckedRows(GridEX1)
+        Dim m As List(Of Gizmox.WebGUI.Forms.DataGridViewRow) = DGVExtension.GetCheckedRows(GridEX1)
         For Each row As Gizmox.WebGUI.Forms.DataGridViewRow In m
-            If Not row Is Nothing AndAlso Not DataRow(row) Is Nothing AndAlso TypeOf DataRow(row) Is CTRInfo Then
-                rtn.Add(DataRow(row))
+            If Not row Is Nothing AndAlso Not DGVExtension.DataRow(row) Is Nothing AndAlso TypeOf DGVExtension.DataRow(row) Is CTRInfo Then
+                rtn.Add(DGVExtension.DataRow(row))
             End If
         Next
 
@@ -323,7 +323,7 @@ Partial Public Class CRTQUI
             ' Negative row indexes are skipped before any row lookup.
             If e.RowIndex < 0 Then Exit Sub
             Dim row As Gizmox.WebGUI.Forms.DataGridViewRow = GridEX1.Rows.Item(e.RowIndex)
-            Dim inf As CTRInfo = DataRow(row)
+            Dim inf As CTRInfo = DGVExtension.DataRow(row)
 
             ' Statuses not listed keep the default colour. Exceptions are swallowed so formatting
             ' never interrupts the grid.

@@ -132,7 +132,7 @@ Namespace UI.PO
         End Sub
 
         <Fact>
-        Public Sub An_order_is_released_on_the_order_inquiry_and_a_second_release_refused()
+        Public Sub An_imported_order_is_listed_and_released_on_the_inquiry_once()
             SQLCommander.RunInsertUpdate("DELETE FROM velvatix_POI WHERE DTB='UPO'", "")
             SQLCommander.RunInsertUpdate("DELETE FROM velvatix_POH WHERE DTB='UPO'", "")
             If Not PD.Exists("UPOP") Then PD.NewPD("UPOP").Save()
@@ -142,7 +142,14 @@ Namespace UI.PO
                 master.Columns.Add(name)
             Next
             master.Rows.Add("UPO-1", "ACME", "UPOP")
-            POH.ImportFromDataTable(master, Nothing).PostRevision(False)
+            Dim importing = Screen.Open("POI", bo:=New MasterDetailSet With {._master = master})
+            importing.Run("Post")
+            Assert.True(POH.Exists("UPO-1"))
+
+            Dim listed As Integer
+            Screen.NextWindow(Of PQUI)(Sub(q) listed = DialogAnswer.Find(Of Gizmox.WebGUI.Forms.DataGridView)(q, "GridEX1").Rows.Count)
+            Screen.Open("PL").Run("Extract")
+            Assert.Equal(1, listed)
 
             Dim inquiry = Screen.Open("PQUI", "UPO-1")
             Screen.Answer(True)

@@ -105,6 +105,13 @@ Namespace UI.PO
         End Sub
 
         <Fact>
+        Public Sub The_sales_inquiry_selection_wants_a_filter_before_extracting()
+            Dim selection = Screen.Open("SOS")
+            selection.Run("Extract")
+            Assert.Equal("You need to specify filter criteria first", selection.Message)
+        End Sub
+
+        <Fact>
         Public Sub A_released_order_refuses_changes_to_its_lines()
             Dim transRef = NewOrder("UPO-A")
             Dim order = Screen.Open("SOH", transRef)
