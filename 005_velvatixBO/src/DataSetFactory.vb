@@ -84,6 +84,15 @@ Public NotInheritable Class DataSetFactory
         Return DocumentDataset("IR", items, PI.IAList.GetByDic(New Dictionary(Of String, String) From {{"ItemCode", itemCode}}), tableName)
     End Function
 
+    ''' <summary>Asset inquiry: the asset (AR; none where the code is not on file) and its ledger lines.</summary>
+    Public Shared Function GetSQDataset(ByVal assetCode As String, Optional ByVal tableName As String = "data") As List(Of DataTable)
+        assetCode = If(assetCode, String.Empty).Trim
+        Dim asset As FA.ARInfo = Nothing
+        Dim assets As New List(Of FA.ARInfo)
+        If FA.ARInfoList.ContainsCode(assetCode, asset) Then assets.Add(asset)
+        Return DocumentDataset("AR", assets, LA.LQList.GetByAsset(assetCode), tableName)
+    End Function
+
     ''' <summary>A journal on screen (held, recalled or being entered): the journal (J) and its lines.</summary>
     Public Shared Function GetJQDataset(ByVal journal As LA.J) As List(Of DataTable)
         Return DocumentDataset("J", {journal}, journal.Lines, "data")

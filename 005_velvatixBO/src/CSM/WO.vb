@@ -10,6 +10,7 @@ Namespace CSM
 <Serializable()> _
 Public Class WO
     Inherits BusinessBase(Of WO)
+    Implements IGenPartObject
 
 #Region " Business Properties "
     Private _DTB As String = String.Empty
@@ -676,6 +677,35 @@ Public Class WO
                 Return CInt(cm.ExecuteScalar()) > 0
             End Using
         End Using
+    End Function
+#End Region
+
+#Region " IGenPartObject "
+    Public Function myCommands() As String() Implements IGenPartObject.myCommands
+        Return {"Create", "Amend", "Delete", "Copy", "|", "Print", "ExcelF", "Word", "|", "TransferIn", "|", "Document"}
+    End Function
+
+    Public Function myName() As String Implements IGenPartObject.myName
+        Return "WO"
+    End Function
+
+    Public Function myFullName() As String Implements IGenPartObject.myFullName
+        Return Me.GetType.ToString
+    End Function
+
+    Public Function myQueryList() As System.Collections.IList Implements IGenPartObject.myQueryList
+        Return Nothing
+    End Function
+
+    ''' <summary>
+    ''' The id is the work order's number (the inquiry lists the orders).
+    ''' </summary>
+    Public Function GetBO(ByVal id As String) As Object Implements IGenPartObject.GetBO
+        Return GetWO(CInt(id))
+    End Function
+
+    Public Function CloneBO(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
+        Return CloneWO(CInt(newId))
     End Function
 #End Region
 

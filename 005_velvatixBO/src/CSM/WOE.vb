@@ -10,6 +10,7 @@ Namespace CSM
 <Serializable()> _
 Public Class WOE
     Inherits BusinessBase(Of WOE)
+    Implements IGenPartObject
 
 #Region " Business Properties "
     Private _DTB As String = String.Empty
@@ -254,6 +255,35 @@ Public Class WOE
                 Return CInt(cm.ExecuteScalar()) > 0
             End Using
         End Using
+    End Function
+#End Region
+
+#Region " IGenPartObject "
+    Public Function myCommands() As String() Implements IGenPartObject.myCommands
+        Return velvatix.Helper.Action.StandardReferenceCommands()
+    End Function
+
+    Public Function myName() As String Implements IGenPartObject.myName
+        Return "WOE"
+    End Function
+
+    Public Function myFullName() As String Implements IGenPartObject.myFullName
+        Return Me.GetType.ToString
+    End Function
+
+    Public Function myQueryList() As System.Collections.IList Implements IGenPartObject.myQueryList
+        Return WOEInfoList.GetWOEInfoListByWO(_woId)
+    End Function
+
+    ''' <summary>
+    ''' The id is the line's number; the list is of the lines of its work order.
+    ''' </summary>
+    Public Function GetBO(ByVal id As String) As Object Implements IGenPartObject.GetBO
+        Return GetWOE(CInt(id))
+    End Function
+
+    Public Function CloneBO(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
+        Return CloneWOE(CInt(newId))
     End Function
 #End Region
 

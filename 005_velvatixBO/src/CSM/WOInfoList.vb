@@ -11,6 +11,7 @@ Namespace CSM
 <Serializable()> _
 Public Class WOInfoList
     Inherits ReadOnlyListBase(Of WOInfoList, WOInfo)
+    Implements IQueryWorkSheet
 
     Private Shared _orders As New Dictionary(Of Integer, WOInfo)
     Private Shared _DTB As String = String.Empty
@@ -82,6 +83,44 @@ Public Class WOInfoList
     Public Function ToReportDataset() As List(Of DataTable)
         Return New List(Of DataTable) From {New ObjectShredder(Of WOInfo)().Shred(Me, New DataTable("WO"), LoadOption.OverwriteChanges)}
     End Function
+
+#Region " IQueryWorkSheet "
+
+    Public Function CommandOf(ByVal shortcut As String) As String Implements IQueryWorkSheet.CommandOf
+        Return Action.CommandOf(shortcut)
+    End Function
+
+    Public Function ExtendedDescriptn() As String Implements IQueryWorkSheet.ExtendedDescriptn
+        Return String.Empty
+    End Function
+
+    Public Function IconName() As String Implements IQueryWorkSheet.IconName
+        Return "WO"
+    End Function
+
+    Public Function IsolatedFileName() As String Implements IQueryWorkSheet.IsolatedFileName
+        Return "WOQ"
+    End Function
+
+    ''' <summary>The work order inquiry's commands.</summary>
+    Public Function myCommands() As String() Implements IQueryWorkSheet.myCommands
+        Return New String() {"Create", "Examine", "Delete", "|", PCMAction._Finish, "|", "Report", "Excel", "|", "Print", "ExcelF", "Word"}
+    End Function
+
+    Public Function myFullName() As String Implements IQueryWorkSheet.myFullName
+        Return GetType(WO).ToString
+    End Function
+
+    ''' <summary>The list is read-only: nothing to post.</summary>
+    Public Function PostRevision(Optional ByVal zPostOption As Boolean = False) As Object Implements IQueryWorkSheet.PostRevision
+        Return 0
+    End Function
+
+    ''' <summary>The list locks nothing.</summary>
+    Public Sub UnlockAll() Implements IQueryWorkSheet.UnlockAll
+    End Sub
+
+#End Region
 
     <Serializable()> _
     Private Class FilterCriteria

@@ -10,6 +10,7 @@ Namespace CSM
 <Serializable()> _
 Public Class WOL
     Inherits BusinessBase(Of WOL)
+    Implements IGenPartObject
 
 #Region " Business Properties "
     Private _DTB As String = String.Empty
@@ -337,6 +338,35 @@ Public Class WOL
                 Return CInt(cm.ExecuteScalar()) > 0
             End Using
         End Using
+    End Function
+#End Region
+
+#Region " IGenPartObject "
+    Public Function myCommands() As String() Implements IGenPartObject.myCommands
+        Return velvatix.Helper.Action.StandardReferenceCommands()
+    End Function
+
+    Public Function myName() As String Implements IGenPartObject.myName
+        Return "WOL"
+    End Function
+
+    Public Function myFullName() As String Implements IGenPartObject.myFullName
+        Return Me.GetType.ToString
+    End Function
+
+    Public Function myQueryList() As System.Collections.IList Implements IGenPartObject.myQueryList
+        Return WOLInfoList.GetWOLInfoListByWO(_woId)
+    End Function
+
+    ''' <summary>
+    ''' The id is the line's number; the list is of the lines of its work order.
+    ''' </summary>
+    Public Function GetBO(ByVal id As String) As Object Implements IGenPartObject.GetBO
+        Return GetWOL(CInt(id))
+    End Function
+
+    Public Function CloneBO(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
+        Return CloneWOL(CInt(newId))
     End Function
 #End Region
 

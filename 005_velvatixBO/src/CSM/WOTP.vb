@@ -10,6 +10,7 @@ Namespace CSM
 <Serializable()> _
 Public Class WOTP
     Inherits BusinessBase(Of WOTP)
+    Implements IGenPartObject
 
 #Region " Business Properties "
     Private _DTB As String = String.Empty
@@ -478,6 +479,35 @@ Public Class WOTP
                 Return CInt(cm.ExecuteScalar()) > 0
             End Using
         End Using
+    End Function
+#End Region
+
+#Region " IGenPartObject "
+    Public Function myCommands() As String() Implements IGenPartObject.myCommands
+        Return velvatix.Helper.Action.StandardReferenceCommands()
+    End Function
+
+    Public Function myName() As String Implements IGenPartObject.myName
+        Return "WOTP"
+    End Function
+
+    Public Function myFullName() As String Implements IGenPartObject.myFullName
+        Return Me.GetType.ToString
+    End Function
+
+    Public Function myQueryList() As System.Collections.IList Implements IGenPartObject.myQueryList
+        Return WOTPInfoList.GetWOTPInfoList
+    End Function
+
+    ''' <summary>
+    ''' The id is the work order type the preset is of.
+    ''' </summary>
+    Public Function GetBO(ByVal id As String) As Object Implements IGenPartObject.GetBO
+        Return GetWOTP(If(id, String.Empty).Trim)
+    End Function
+
+    Public Function CloneBO(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
+        Return CloneWOTP(If(newId, String.Empty).Trim)
     End Function
 #End Region
 

@@ -20,7 +20,8 @@ Public Class WOTPInfoList
         ' require use of factory methods
     End Sub
 
-    Private Shared Function GetWOTPInfoList() As WOTPInfoList
+    ''' <summary>The presets of the current entity, as cached.</summary>
+    Public Shared Function GetWOTPInfoList() As WOTPInfoList
         SyncLock _lockObj
             If _list Is Nothing OrElse _DTB <> Context.velvatixContext.CurrentBECode Then
                 _DTB = Context.velvatixContext.CurrentBECode

@@ -10,6 +10,7 @@ Namespace EAM
 <Serializable()> _
 Public Class CER
     Inherits BusinessBase(Of CER)
+    Implements IGenPartObject
 
 #Region " Business Properties "
     Private _DTB As String = String.Empty
@@ -362,6 +363,35 @@ Public Class CER
                 Return CInt(cm.ExecuteScalar()) > 0
             End Using
         End Using
+    End Function
+#End Region
+
+#Region " IGenPartObject "
+    Public Function myCommands() As String() Implements IGenPartObject.myCommands
+        Return velvatix.Helper.Action.StandardReferenceCommands()
+    End Function
+
+    Public Function myName() As String Implements IGenPartObject.myName
+        Return "CER"
+    End Function
+
+    Public Function myFullName() As String Implements IGenPartObject.myFullName
+        Return Me.GetType.ToString
+    End Function
+
+    Public Function myQueryList() As System.Collections.IList Implements IGenPartObject.myQueryList
+        Return CERInfoList.GetCERInfoList
+    End Function
+
+    ''' <summary>
+    ''' The id is the certificate number.
+    ''' </summary>
+    Public Function GetBO(ByVal id As String) As Object Implements IGenPartObject.GetBO
+        Return GetCER(If(id, String.Empty).Trim)
+    End Function
+
+    Public Function CloneBO(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
+        Return CloneCER(If(newId, String.Empty).Trim)
     End Function
 #End Region
 

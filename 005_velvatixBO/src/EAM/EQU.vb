@@ -10,6 +10,7 @@ Namespace EAM
 <Serializable()> _
 Public Class EQU
     Inherits BusinessBase(Of EQU)
+    Implements IGenPartObject
 
 #Region " Business Properties "
     Private _DTB As String = String.Empty
@@ -612,6 +613,35 @@ Public Class EQU
                 Return CInt(cm.ExecuteScalar()) > 0
             End Using
         End Using
+    End Function
+#End Region
+
+#Region " IGenPartObject "
+    Public Function myCommands() As String() Implements IGenPartObject.myCommands
+        Return velvatix.Helper.Action.StandardReferenceCommands()
+    End Function
+
+    Public Function myName() As String Implements IGenPartObject.myName
+        Return "EQU"
+    End Function
+
+    Public Function myFullName() As String Implements IGenPartObject.myFullName
+        Return Me.GetType.ToString
+    End Function
+
+    Public Function myQueryList() As System.Collections.IList Implements IGenPartObject.myQueryList
+        Return EQUInfoList.GetEQUInfoList
+    End Function
+
+    ''' <summary>
+    ''' The id is the equipment number.
+    ''' </summary>
+    Public Function GetBO(ByVal id As String) As Object Implements IGenPartObject.GetBO
+        Return GetEQU(If(id, String.Empty).Trim)
+    End Function
+
+    Public Function CloneBO(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
+        Return CloneEQU(If(newId, String.Empty).Trim)
     End Function
 #End Region
 

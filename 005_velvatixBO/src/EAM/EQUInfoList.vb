@@ -20,7 +20,8 @@ Public Class EQUInfoList
         ' require use of factory methods
     End Sub
 
-    Private Shared Function GetEQUInfoList() As EQUInfoList
+    ''' <summary>The equipment of the current entity, as cached.</summary>
+    Public Shared Function GetEQUInfoList() As EQUInfoList
         SyncLock _lockObj
             If _list Is Nothing OrElse _DTB <> Context.velvatixContext.CurrentBECode Then
                 _DTB = Context.velvatixContext.CurrentBECode

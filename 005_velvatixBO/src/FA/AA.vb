@@ -10,6 +10,7 @@ Namespace FA
 <Serializable()> _
 Public Class AA
     Inherits BusinessBase(Of AA)
+    Implements IGenPartObject
 
 #Region " Business Properties "
     Private _DTB As String = String.Empty
@@ -307,6 +308,37 @@ Public Class AA
                 Return CInt(cm.ExecuteScalar()) > 0
             End Using
         End Using
+    End Function
+#End Region
+
+#Region " IGenPartObject "
+    Public Function myCommands() As String() Implements IGenPartObject.myCommands
+        Return velvatix.Helper.Action.StandardReferenceCommands()
+    End Function
+
+    Public Function myName() As String Implements IGenPartObject.myName
+        Return "AA"
+    End Function
+
+    Public Function myFullName() As String Implements IGenPartObject.myFullName
+        Return Me.GetType.ToString
+    End Function
+
+    Public Function myQueryList() As System.Collections.IList Implements IGenPartObject.myQueryList
+        Return AAInfoList.GetAAInfoList
+    End Function
+
+    ''' <summary>
+    ''' The id is the key as ToString writes it: the asset code and its sub code apart by a colon.
+    ''' </summary>
+    Public Function GetBO(ByVal id As String) As Object Implements IGenPartObject.GetBO
+        Dim keys As String() = If(id, String.Empty).Split(":"c)
+        Return GetAA(keys(0).Trim, If(keys.Length > 1, keys(1).Trim, String.Empty))
+    End Function
+
+    Public Function CloneBO(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
+        Dim keys As String() = If(newId, String.Empty).Split(":"c)
+        Return CloneAA(keys(0).Trim, If(keys.Length > 1, keys(1).Trim, String.Empty))
     End Function
 #End Region
 

@@ -10,6 +10,7 @@ Namespace FA
 <Serializable()> _
 Public Class AB
     Inherits BusinessBase(Of AB)
+    Implements IGenPartObject
 
 #Region " Business Properties "
     Private _DTB As String = String.Empty
@@ -408,6 +409,37 @@ Public Class AB
                 Return CInt(cm.ExecuteScalar()) > 0
             End Using
         End Using
+    End Function
+#End Region
+
+#Region " IGenPartObject "
+    Public Function myCommands() As String() Implements IGenPartObject.myCommands
+        Return velvatix.Helper.Action.StandardReferenceCommands()
+    End Function
+
+    Public Function myName() As String Implements IGenPartObject.myName
+        Return "AB"
+    End Function
+
+    Public Function myFullName() As String Implements IGenPartObject.myFullName
+        Return Me.GetType.ToString
+    End Function
+
+    Public Function myQueryList() As System.Collections.IList Implements IGenPartObject.myQueryList
+        Return ABInfoList.GetABInfoList
+    End Function
+
+    ''' <summary>
+    ''' The id is the key as ToString writes it: the asset code and the budget apart by a colon.
+    ''' </summary>
+    Public Function GetBO(ByVal id As String) As Object Implements IGenPartObject.GetBO
+        Dim keys As String() = If(id, String.Empty).Split(":"c)
+        Return GetAB(keys(0).Trim, If(keys.Length > 1, keys(1).Trim, String.Empty))
+    End Function
+
+    Public Function CloneBO(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
+        Dim keys As String() = If(newId, String.Empty).Split(":"c)
+        Return CloneAB(keys(0).Trim, If(keys.Length > 1, keys(1).Trim, String.Empty))
     End Function
 #End Region
 

@@ -10,6 +10,7 @@ Namespace FA
 <Serializable()> _
 Public Class ABInfoList
     Inherits ReadOnlyListBase(Of ABInfoList, ABInfo)
+    Implements IQueryWorkSheet
 
     Private Shared _list As ABInfoList
     Private Shared _DTB As String = String.Empty
@@ -59,6 +60,44 @@ Public Class ABInfoList
             _list = Nothing
         End SyncLock
     End Sub
+
+#Region " IQueryWorkSheet "
+
+    Public Function CommandOf(ByVal shortcut As String) As String Implements IQueryWorkSheet.CommandOf
+        Return Action.CommandOf(shortcut)
+    End Function
+
+    Public Function ExtendedDescriptn() As String Implements IQueryWorkSheet.ExtendedDescriptn
+        Return String.Empty
+    End Function
+
+    Public Function IconName() As String Implements IQueryWorkSheet.IconName
+        Return "AB"
+    End Function
+
+    Public Function IsolatedFileName() As String Implements IQueryWorkSheet.IsolatedFileName
+        Return "AB"
+    End Function
+
+    ''' <summary>A sheet of assets (depreciation, disposal) sets its own commands.</summary>
+    Public Function myCommands() As String() Implements IQueryWorkSheet.myCommands
+        Return New String() {"Report", "Excel"}
+    End Function
+
+    Public Function myFullName() As String Implements IQueryWorkSheet.myFullName
+        Return GetType(AB).ToString
+    End Function
+
+    ''' <summary>The list is read-only: nothing to post.</summary>
+    Public Function PostRevision(Optional ByVal zPostOption As Boolean = False) As Object Implements IQueryWorkSheet.PostRevision
+        Return 0
+    End Function
+
+    ''' <summary>The list locks nothing.</summary>
+    Public Sub UnlockAll() Implements IQueryWorkSheet.UnlockAll
+    End Sub
+
+#End Region
 
     <Serializable()> _
     Private Class FilterCriteria

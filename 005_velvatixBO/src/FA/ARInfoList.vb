@@ -10,6 +10,7 @@ Namespace FA
 <Serializable()> _
 Public Class ARInfoList
     Inherits ReadOnlyListBase(Of ARInfoList, ARInfo)
+    Implements IQueryWorkSheet
 
     Private Shared _list As ARInfoList
     Private Shared _dic As Dictionary(Of String, ARInfo)
@@ -94,6 +95,44 @@ Public Class ARInfoList
         RetInfo = found
         Return True
     End Function
+
+#Region " IQueryWorkSheet "
+
+    Public Function CommandOf(ByVal shortcut As String) As String Implements IQueryWorkSheet.CommandOf
+        Return Action.CommandOf(shortcut)
+    End Function
+
+    Public Function ExtendedDescriptn() As String Implements IQueryWorkSheet.ExtendedDescriptn
+        Return String.Empty
+    End Function
+
+    Public Function IconName() As String Implements IQueryWorkSheet.IconName
+        Return "AR"
+    End Function
+
+    Public Function IsolatedFileName() As String Implements IQueryWorkSheet.IsolatedFileName
+        Return "AR"
+    End Function
+
+    ''' <summary>A sheet of assets (depreciation, disposal) sets its own commands.</summary>
+    Public Function myCommands() As String() Implements IQueryWorkSheet.myCommands
+        Return New String() {"Report", "Excel"}
+    End Function
+
+    Public Function myFullName() As String Implements IQueryWorkSheet.myFullName
+        Return GetType(AR).ToString
+    End Function
+
+    ''' <summary>The list is read-only: nothing to post.</summary>
+    Public Function PostRevision(Optional ByVal zPostOption As Boolean = False) As Object Implements IQueryWorkSheet.PostRevision
+        Return 0
+    End Function
+
+    ''' <summary>The list locks nothing.</summary>
+    Public Sub UnlockAll() Implements IQueryWorkSheet.UnlockAll
+    End Sub
+
+#End Region
 
     <Serializable()> _
     Private Class FilterCriteria

@@ -312,6 +312,81 @@ Public Class DI
         ABInfoList.InvalidateCache()
     End Sub
 
+    ''' <summary>
+    ''' Adds to the journal the disposal of each asset, in the ledger the journal is for (ji.LDG:
+    ''' the asset records in ledger A, the assets of that budget ledger in others): its balance-sheet
+    ''' account (BsAc) is credited with its gross value (asset indicator V) and debited with its
+    ''' depreciation (D), so that both come to nothing, and the book value left is debited to the
+    ''' P&L disposal account; the proceeds booked against the asset to the disposal suspense account
+    ''' in the periods from DisposalPeriodFrom to DisposalPeriodTo (all where none is given) are
+    ''' moved from it to the P&L disposal account. The lines take the run's date, reference and T
+    ''' codes, in DisposalPeriodTo (else the ledger's current period), and each asset disposed of is
+    ''' marked Disposed in that period. An asset that can not be disposed of, or has no balance-sheet
+    ''' account, is told in msg, a line an asset, and the others go on.
+    ''' </summary>
+    Public Sub DisposeAssets(ByVal assetIds As List(Of String), ByVal ji As LA.JI, ByRef msg As String)
+        If Not IsValid Then ExceptionThower.BusinessRuleStop(BrokenRulesCollection.ToString)
+        Dim fromPerd As SmartPeriod = SmartPeriod.StringToPeriod(_disposalPeriodFrom)
+        Dim toPerd As SmartPeriod = SmartPeriod.StringToPeriod(_disposalPeriodTo)
+        Dim period As SmartPeriod = If(toPerd.IsEmpty, LA.LDInfo.CurrentPeriod, toPerd)
+        Dim notes As New Text.StringBuilder(If(msg, String.Empty))
+        For Each id As String In assetIds
+            Dim code As String = If(id, String.Empty).Trim
+            Dim asset As Object = If(ji.LDG = "A", CObj(AR.GetAR(code)), AB.GetAB(code, ji.LDG))
+            If asset.IsNew OrElse Not CDPlan.Disposable(asset.Status, asset.Disposed) Then
+                notes.AppendLine(String.Format(SatResourceProxy.ResStr("Asset {0} is not disposed of"), code))
+                Continue For
+            End If
+            Dim bsAccount As String = CStr(asset.BsAc).Trim
+            If bsAccount.Length = 0 Then
+                notes.AppendLine(String.Format(SatResourceProxy.ResStr("Asset {0} has no balance sheet account"), code))
+                Continue For
+            End If
+            Dim gross As Decimal = asset.BaseGross
+            Dim depreciation As Decimal = asset.BaseDep
+            AddLine(ji, bsAccount, -gross, period, code, "V")
+            AddLine(ji, bsAccount, depreciation, period, code, "D")
+            AddLine(ji, _plDisposalAccount, gross - depreciation, period, code, Nothing)
+            Dim proceeds As Decimal = -LA.LQList.GetByAsset(code).Where(Function(line) line.AccntCode.Trim = _disposalSuspenseAccount AndAlso InRange(line.Period, fromPerd, toPerd)).Sum(Function(line) line.SAmount)
+            AddLine(ji, _disposalSuspenseAccount, proceeds, period, code, String.Empty)
+            AddLine(ji, _plDisposalAccount, -proceeds, period, code, Nothing)
+            asset.Disposed = "Y"
+            asset.DispPerd = period.Text
+            asset.Save()
+        Next
+        ARInfoList.InvalidateCache()
+        ABInfoList.InvalidateCache()
+        msg = notes.ToString
+    End Sub
+
+    Private Shared Function InRange(ByVal text As String, ByVal fromPerd As SmartPeriod, ByVal toPerd As SmartPeriod) As Boolean
+        Dim value As SmartPeriod = SmartPeriod.StringToPeriod(text)
+        Return (fromPerd.IsEmpty OrElse value >= fromPerd) AndAlso (toPerd.IsEmpty OrElse value <= toPerd)
+    End Function
+
+    ''' <summary>
+    ''' A line of the amount (a debit when above nothing, a credit below; none for nothing) told as
+    ''' the asset's disposal; it is booked against the asset where an indicator (may be empty) is given.
+    ''' </summary>
+    Private Sub AddLine(ByVal ji As LA.JI, ByVal account As String, ByVal amount As Decimal, ByVal period As SmartPeriod, ByVal assetCode As String, ByVal indicator As String)
+        If amount = 0 Then Return
+        Dim line As LA.JILine = ji.AddNew()
+        line.AccntCode = account
+        line.D_C = If(amount > 0, "D", "C")
+        line.Amount = Math.Abs(amount)
+        line.Period = period.Text
+        line.TransDate = _transDate
+        line.Treference = _treference
+        line.Descriptn = String.Format(SatResourceProxy.ResStr("Disposal of asset {0}"), assetCode)
+        If indicator IsNot Nothing Then
+            line.AssetCode = assetCode
+            line.AssetInd = indicator
+        End If
+        For t As Integer = 0 To 9
+            CallByName(line, "AnalT" & t, CallType.Let, CallByName(Me, "AnalT" & t, CallType.Get))
+        Next
+    End Sub
+
     Private Shared Function Indicator(ByVal line As LA.LQ) As String
         Dim value As String = line.AssetInd.Trim.ToUpper
         Return If(value.Length = 1, value, "-")

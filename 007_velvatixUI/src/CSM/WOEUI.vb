@@ -21,6 +21,32 @@ Public Class WOEUI
     End Property
 
 
+    ''' <summary>The work order whose lines the screen keeps; Nothing until one is picked.</summary>
+    Private _wo As velvatix.BO.CSM.WOInfo
+
+    ''' <summary>
+    ''' The work order handed over (the work order screen's buttons) is the one whose lines are
+    ''' kept, and a new line of it opens for entry; an id opens that line and its work order.
+    ''' </summary>
+    Public Sub New(ByVal args As velvatix.Helper.velvatixCmdArgs)
+        InitializeComponent()
+        miniWO = New Gizmox.WebGUI.Forms.Button With {.Name = "miniWO"}
+        _WOE = WOE.BlankWOE()
+        If args Is Nothing Then Return
+        If TypeOf args.BO Is velvatix.BO.CSM.WOInfo Then
+            _wo = DirectCast(args.BO, velvatix.BO.CSM.WOInfo)
+            _WOE = WOE.NewWOE(0)
+            _WOE.WoId = _wo.WoId
+        ElseIf Not String.IsNullOrEmpty(args.ID) Then
+            Try
+                _WOE = _WOE.GetBO(args.ID)
+                _wo = velvatix.BO.CSM.WOInfoList.GetWOInfo(_WOE.WoId)
+            Catch ex As Exception
+                velvatix.Helper.TextLogger.Log(ex)
+            End Try
+        End If
+    End Sub
+
     Private Sub WOEUI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The work-order button goes first among the special buttons. Its width is fixed because
         ' its text is a full work-order summary.
@@ -37,7 +63,7 @@ Public Class WOEUI
         End If
     End Sub
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
 
         ' RouteCommand stores the pending command in WP.Tag, so this reads back the command that
         ' started the edit and completes it only after a successful save.

@@ -24,7 +24,33 @@ Public Class WOLUI
     '--------------------------------------------------------------------
     '              DU
     '--------------------------------------------------------------------
-    Private Sub WOLUI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    ''' <summary>The work order whose lines the screen keeps; Nothing until one is picked.</summary>
+    Private _wo As velvatix.BO.CSM.WOInfo
+
+    ''' <summary>
+    ''' The work order handed over (the work order screen's buttons) is the one whose lines are
+    ''' kept, and a new line of it opens for entry; an id opens that line and its work order.
+    ''' </summary>
+    Public Sub New(ByVal args As velvatix.Helper.velvatixCmdArgs)
+        InitializeComponent()
+        miniWO = New Gizmox.WebGUI.Forms.Button With {.Name = "miniWO"}
+        _WOL = WOL.BlankWOL()
+        If args Is Nothing Then Return
+        If TypeOf args.BO Is velvatix.BO.CSM.WOInfo Then
+            _wo = DirectCast(args.BO, velvatix.BO.CSM.WOInfo)
+            _WOL = WOL.NewWOL(0)
+            _WOL.WoId = _wo.WoId
+        ElseIf Not String.IsNullOrEmpty(args.ID) Then
+            Try
+                _WOL = _WOL.GetBO(args.ID)
+                _wo = velvatix.BO.CSM.WOInfoList.GetWOInfo(_WOL.WoId)
+            Catch ex As Exception
+                velvatix.Helper.TextLogger.Log(ex)
+            End Try
+        End If
+    End Sub
+
+    Private Sub WOLUI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
         ' The button goes first among the special buttons. Its width is fixed so the work-order
         ' caption set in UpdateWO does not resize it.
@@ -82,7 +108,7 @@ Public Class WOLUI
     ''' first, and the command completes only if the save succeeded. A failed save leaves the screen
     ''' in edit mode.
     ''' </summary>
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
         Dim cmd As Object = Me.WP.Tag
         If _state = UIGenPart.State.DataAccept Then
             If SaveWOL() Then

@@ -29,6 +29,32 @@ Public Class WOPUI
 
 #Region "Methods"
 
+    ''' <summary>The work order whose lines the screen keeps; Nothing until one is picked.</summary>
+    Private _wo As velvatix.BO.CSM.WOInfo
+
+    ''' <summary>
+    ''' The work order handed over (the work order screen's buttons) is the one whose lines are
+    ''' kept, and a new line of it opens for entry; an id opens that line and its work order.
+    ''' </summary>
+    Public Sub New(ByVal args As velvatix.Helper.velvatixCmdArgs)
+        InitializeComponent()
+        miniWO = New Gizmox.WebGUI.Forms.Button With {.Name = "miniWO"}
+        _WOP = BO.CSM.WOP.BlankWOP()
+        If args Is Nothing Then Return
+        If TypeOf args.BO Is velvatix.BO.CSM.WOInfo Then
+            _wo = DirectCast(args.BO, velvatix.BO.CSM.WOInfo)
+            _WOP = BO.CSM.WOP.NewWOP(0)
+            _WOP.WoId = _wo.WoId
+        ElseIf Not String.IsNullOrEmpty(args.ID) Then
+            Try
+                _WOP = _WOP.GetBO(args.ID)
+                _wo = velvatix.BO.CSM.WOInfoList.GetWOInfo(_WOP.WoId)
+            Catch ex As Exception
+                velvatix.Helper.TextLogger.Log(ex)
+            End Try
+        End If
+    End Sub
+
     Private Sub WOPUI_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
         ' Putting the work-order button at position 0 places it ahead of the other special
         ' buttons. RouteCommand treats its Name as a command that opens the work-order selector.
@@ -103,7 +129,7 @@ Public Class WOPUI
         End If
     End Sub
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
         ' RouteCommand stores the command in WP.Tag, so the commit can tell which command it is
         ' finishing.
         Dim cmd As Object = Me.WP.Tag

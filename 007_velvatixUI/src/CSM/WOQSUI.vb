@@ -22,7 +22,25 @@ Partial Public Class WOQSUI
         End Get
     End Property
 
-    Private Sub WOSUI_Load(sender As Object, e As EventArgs)
+    ''' <summary>
+    ''' The selection starts on the work order query, with the filters the caller hands over fixed;
+    ''' its reports are of the work order layouts (WO).
+    ''' </summary>
+    Public Sub New(ByVal args As velvatixCmdArgs)
+        InitializeComponent()
+        SecurityKey = GetType(velvatix.BO.CSM.WO).ToString
+        _ReportLayoutType = "WO"
+        ' A query that can not be built is told, and the part closes for want of one.
+        Try
+            _QD = BO.SQLBuilder.QDFactory.BuildWorkOrderInquiryByDic(If(args Is Nothing, New Dictionary(Of String, String), args.GetNonEmptyDictionary))
+        Catch ex As Exception
+            SendMsg(ex)
+        End Try
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then _selectedID = args.ID
+        _workingMode = WorkingMode.StandAlone
+    End Sub
+
+    Private Sub WOSUI_Load(sender As Object, e As EventArgs) Handles Me.Load
 
     End Sub
 

@@ -7,6 +7,26 @@ Namespace CSM
 Partial Public Class WOQUI
     Inherits UISheetDGV
 
+    Private Shared GridExCol_WOQ As GridExCol()
+
+    ''' <summary>The transaction reference whose work orders are listed, where no query selects them.</summary>
+    Private _tReference As String = String.Empty
+
+    ''' <summary>
+    ''' Lists the work orders of the query handed over (the inquiry's selection), else of the
+    ''' reference the id names; the factory hands the screen's own filters over as _dic.
+    ''' </summary>
+    Public Sub New(ByVal args As velvatixCmdArgs)
+        InitializeComponent()
+        _List = WOInfoList.EmptyWOInfoList()
+        If args Is Nothing Then Return
+        If TypeOf args.BO Is BO.SQLBuilder.QD Then
+            _qd = DirectCast(args.BO, BO.SQLBuilder.QD)
+        ElseIf Not String.IsNullOrEmpty(args.ID) Then
+            _tReference = args.ID.Trim
+        End If
+    End Sub
+
     Shared Sub New()
         ' Shared by every instance, so the column list is built once; the grid is rebuilt from it
         ' whenever a saved layout cannot be loaded.
@@ -59,23 +79,23 @@ Partial Public Class WOQUI
     ''' The saved layout is tried first. If it fails, the grid is rebuilt from GridExCol_WOQ and
     ''' localized before decorating. A failure there is only logged, so the screen still opens.
     ''' </summary>
-    Private Sub WOQUI_Load(sender As Object, e As System.EventArgs)
+    Private Sub WOQUI_Load(sender As Object, e As System.EventArgs) Handles Me.Load
         Try
             DGVExtension.LoadLayout(GridEX1, IsolatedFileName)
-            DecorateMeWithLayout(GridEX1, GridExCol_WOQ)
+            DGVExtension.DecorateMeWithLayout(GridEX1, GridExCol_WOQ)
         Catch ex As Exception
             Try
                 SetGridGlobalProperties(GridEX1)
-                ArrangeMyColumnsWithLayout(GridEX1, GridExCol_WOQ)
+                DGVExtension.ArrangeMyColumnsWithLayout(GridEX1, GridExCol_WOQ)
                 Localization.Localize(GridEX1)
-                DecorateMeWithLayout(GridEX1, GridExCol_WOQ)
+                DGVExtension.DecorateMeWithLayout(GridEX1, GridExCol_WOQ)
             Catch ex1 As Exception
                 TextLogger.Log(ex1)
             End Try
         End Try
         ' Runs after either path so filters kept in a saved layout never hide rows.
-        RemoveAllFilters(GridEX1)
-        SetFirstCurrentCell(GridEX1)
+        DGVExtension.RemoveAllFilters(GridEX1)
+        DGVExtension.SetFirstCurrentCell(GridEX1)
         _specButtons.btnNavPosition.Visible = False
         _specButtons.btnQuery.Visible = False
     End Sub
@@ -99,7 +119,7 @@ Partial Public Class WOQUI
             _List = WOInfoList.EmptyWOInfoList()
         End If
         BindBO()
-        SetFirstCurrentCell(GridEX1)
+        DGVExtension.SetFirstCurrentCell(GridEX1)
         UIReset()
         Me.Cursor = Cursors.Arrow
     End Sub
@@ -108,8 +128,8 @@ Partial Public Class WOQUI
     ''' null check.
     ''' </summary>
     Private Function GetCurrentWO() As WOInfo
-        If Not GridEX1.CurrentRow Is Nothing AndAlso DataRow(GridEX1.CurrentRow) IsNot Nothing Then
-            Return DataRow(GridEX1.CurrentRow)
+        If Not GridEX1.CurrentRow Is Nothing AndAlso DGVExtension.DataRow(GridEX1.CurrentRow) IsNot Nothing Then
+            Return DGVExtension.DataRow(GridEX1.CurrentRow)
         Else
             ExceptionThower.BusinessRuleStop("Please select a Work Order to work with")
             Return Nothing
@@ -117,9 +137,9 @@ Partial Public Class WOQUI
     End Function
     Private Function GetSelectedWOs() As List(Of WOInfo)
         Dim rtnList As New List(Of WOInfo)
-        For Each rw As DataGridViewRow In GetCheckedRows(GridEX1)
-            If Not rw Is Nothing AndAlso DataRow(rw) IsNot Nothing AndAlso TypeOf (DataRow(rw)) Is WOInfo Then
-                rtnList.Add(DirectCast(DataRow(rw), WOInfo))
+        For Each rw As DataGridViewRow In DGVExtension.GetCheckedRows(GridEX1)
+            If Not rw Is Nothing AndAlso DGVExtension.DataRow(rw) IsNot Nothing AndAlso TypeOf (DGVExtension.DataRow(rw)) Is WOInfo Then
+                rtnList.Add(DirectCast(DGVExtension.DataRow(rw), WOInfo))
             End If
         Next
         ' When no row is checked, the current row is used, so a single highlighted order can be
@@ -204,7 +224,7 @@ Partial Public Class WOQUI
         End If
         Me.Cursor = Cursors.WaitCursor
         ' A form covers only the current order; checked rows are ignored.
-        Dim _dataSets As IList(Of System.Data.DataTable) = GetCurrentWO().MyFormDataSet
+        Dim _dataSets As List(Of System.Data.DataTable) = GetCurrentWO().MyFormDataSet
         Select Case cmd
             Case "Print"
                 SendCmd("DGUI", New RD_ParamsBag With {.Data = _dataSets, .RdCode = _template})

@@ -19,7 +19,20 @@ Public Class WOTPUI
     End Property
 
 
-    Private Sub WOTPUI_Load(sender As Object, e As EventArgs)
+    ''' <summary>Opens the record the id names; without one (or one not on file) a blank record.</summary>
+    Public Sub New(ByVal args As velvatix.Helper.velvatixCmdArgs)
+        InitializeComponent()
+        _WOTP = velvatix.BO.CSM.WOTP.BlankWOTP()
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then
+            Try
+                _WOTP = _WOTP.GetBO(args.ID)
+            Catch ex As Exception
+                velvatix.Helper.TextLogger.Log(ex)
+            End Try
+        End If
+    End Sub
+
+    Private Sub WOTPUI_Load(sender As Object, e As EventArgs) Handles Me.Load
         BindBO()
         Me.UIReset()
     End Sub
@@ -28,7 +41,7 @@ Public Class WOTPUI
     ''' The pending command waits in WP.Tag. In the DataAccept state it completes only after a
     ''' successful save; a failed save leaves it pending.
     ''' </summary>
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
         Dim myCmd As Object = WP.Tag
 
         If _state = State.DataAccept Then

@@ -28,12 +28,25 @@ Public Class WOTUI
         End Set
     End Property
 
-    Private Sub WOTUI_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    ''' <summary>Opens the record the id names; without one (or one not on file) a blank record.</summary>
+    Public Sub New(ByVal args As velvatix.Helper.velvatixCmdArgs)
+        InitializeComponent()
+        _WOT = WOT.BlankWOT()
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then
+            Try
+                _WOT = _WOT.GetBO(args.ID)
+            Catch ex As Exception
+                velvatix.Helper.TextLogger.Log(ex)
+            End Try
+        End If
+    End Sub
+
+    Private Sub WOTUI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Me.BindBO()
         Me.UIReset()
     End Sub
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
         Dim cmd As Object = WP.Tag
         If Me._state = State.DataAccept Then
             ' Complete runs only after the save succeeds. A failed save has already been reported

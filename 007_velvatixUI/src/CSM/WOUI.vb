@@ -31,7 +31,30 @@ Public Class WOUI
         End Set
     End Property
 
-    Private Sub WOUI_Load(ByVal sender As Object, ByVal e As EventArgs)
+    ''' <summary>
+    ''' Opens the work order handed over (a new one of a type, from the inquiry) or the one the id
+    ''' names; without either a blank order. The buttons to its events, labour and parts lines go
+    ''' beside the navigator.
+    ''' </summary>
+    Public Sub New(ByVal args As velvatixCmdArgs)
+        InitializeComponent()
+        miniWOE = New Button With {.Name = "miniWOE"}
+        miniWOP = New Button With {.Name = "miniWOP"}
+        miniWOL = New Button With {.Name = "miniWOL"}
+        _WO = WO.BlankWO()
+        If args Is Nothing Then Return
+        If TypeOf args.BO Is WO Then
+            _WO = DirectCast(args.BO, WO)
+        ElseIf Not String.IsNullOrEmpty(args.ID) Then
+            Try
+                _WO = _WO.GetBO(args.ID)
+            Catch ex As Exception
+                TextLogger.Log(ex)
+            End Try
+        End If
+    End Sub
+
+    Private Sub WOUI_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
 
         Dim terms = SatResourceProxy.UserVocabulary
 
@@ -56,7 +79,7 @@ Public Class WOUI
 
     End Sub
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
 
         Dim cmd = WP.Tag
 

@@ -23,6 +23,19 @@ Public Class CERUI
     End Property
 
 #End Region
+    ''' <summary>Opens the record the id names; without one (or one not on file) a blank record.</summary>
+    Public Sub New(ByVal args As velvatix.Helper.velvatixCmdArgs)
+        InitializeComponent()
+        _CER = BO.EAM.CER.BlankCER()
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then
+            Try
+                _CER = _CER.GetBO(args.ID)
+            Catch ex As Exception
+                velvatix.Helper.TextLogger.Log(ex)
+            End Try
+        End If
+    End Sub
+
     Private Sub CERUI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The caller must have set the business object before load; binding it first lets the
         ' screen show its values before the mode is chosen.
@@ -116,7 +129,7 @@ Public Class CERUI
     Public Overrides Function GetIdValue() As Object
         Return "ECERUI"
     End Function
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
 
         ' WP.Tag holds the pending command name.
         Dim s As Object = WP.Tag

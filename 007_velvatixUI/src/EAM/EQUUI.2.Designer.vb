@@ -1,7 +1,6 @@
 Imports Gizmox.WebGUI.Forms
 
 Namespace EAM
-<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class EQUUI
     Inherits velvatix.UI.UIGenPart
 

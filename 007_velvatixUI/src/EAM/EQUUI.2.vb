@@ -23,7 +23,20 @@ Partial Public Class EQUUI
         End Set
     End Property
 
-    Private Sub EQUUI_Load(sender As Object, e As EventArgs)
+    ''' <summary>Opens the equipment the id names; without one (or one not on file) a blank record.</summary>
+    Public Sub New(ByVal args As velvatixCmdArgs)
+        InitializeComponent()
+        _EQU = EQU.BlankEQU()
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then
+            Try
+                _EQU = _EQU.GetBO(args.ID)
+            Catch ex As Exception
+                TextLogger.Log(ex)
+            End Try
+        End If
+    End Sub
+
+    Private Sub EQUUI_Load(sender As Object, e As EventArgs) Handles Me.Load
         BindBO()
         UIReset()
 
@@ -56,7 +69,7 @@ Partial Public Class EQUUI
         End Get
     End Property
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
         Dim strCommand As Object = WP.Tag
         If _state = UIGenPart.State.DataAccept Then
             ' Complete runs only after a successful save. On failure the part stays in the accept
@@ -74,7 +87,7 @@ Partial Public Class EQUUI
 
 #End Region
 
-    Private Sub BomIdKryptonTextBox_Validated(sender As Object, e As EventArgs)
+    Private Sub BomIdKryptonTextBox_Validated(sender As Object, e As EventArgs) Handles BomIdKryptonTextBox.Validated
         FillBOM()
     End Sub
 
@@ -183,7 +196,7 @@ Partial Public Class EQUUI
 
     End Sub
 
-    Private Sub TextBox_Enter(sender As Object, e As EventArgs)
+    Private Sub TextBox_Enter(sender As Object, e As EventArgs) Handles BomIdKryptonTextBox.Enter, Eq0KryptonTextBox.Enter, EquNoKryptonTextBox.Enter
         ' Only after tabs are shown does entering a box bring its page forward. Earlier focus
         ' changes leave the page alone.
         If _uiStage = PartStages.TabShown Then

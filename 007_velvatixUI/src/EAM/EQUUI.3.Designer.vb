@@ -1,5 +1,4 @@
 Namespace EAM
-<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class EQUUI
     Inherits velvatix.UI.UIGenPart
     Friend WithEvents PurchasePriceLabel As Gizmox.WebGUI.Forms.Label

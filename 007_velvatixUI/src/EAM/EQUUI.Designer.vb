@@ -2,6 +2,7 @@ Namespace EAM
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class EQUUI
     Inherits UIGenPart
+    Private components As System.ComponentModel.IContainer
 
     'NOTE: The following procedure is required by the WebGUI Form Designer
     'It can be modified using the WebGUI Form Designer.

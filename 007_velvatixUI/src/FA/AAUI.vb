@@ -14,12 +14,25 @@ Public Class AAUI
         End Set
     End Property
 
-    Private Sub AAUI_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    ''' <summary>Opens the record the id names; without one (or one not on file) a blank record.</summary>
+    Public Sub New(ByVal args As velvatix.Helper.velvatixCmdArgs)
+        InitializeComponent()
+        _AA = BO.FA.AA.BlankAA()
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then
+            Try
+                _AA = _AA.GetBO(args.ID)
+            Catch ex As Exception
+                velvatix.Helper.TextLogger.Log(ex)
+            End Try
+        End If
+    End Sub
+
+    Private Sub AAUI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         BindBO()
         UIReset()
     End Sub
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
         Dim command = Me.WP.Tag
         ' While data is being accepted, the command completes only if the save succeeds; on
         ' failure the screen stays in edit.

@@ -27,9 +27,35 @@ Public Class ABUI
         End Set
     End Property
 
-    Private Sub BAUI_Load(ByVal sender As Object, ByVal e As EventArgs)
+    ''' <summary>Opens the record the id names; without one (or one not on file) a blank record.</summary>
+    Public Sub New(ByVal args As velvatix.Helper.velvatixCmdArgs)
+        InitializeComponent()
+        _AB = AB.BlankAB()
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then
+            Try
+                _AB = _AB.GetBO(args.ID)
+            Catch ex As Exception
+                velvatix.Helper.TextLogger.Log(ex)
+            End Try
+        End If
+    End Sub
+
+    Private Sub BAUI_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
         BindBO()
         UIReset()
+    End Sub
+
+    Private Sub CommitCommand() Handles Me.onCommandCommit
+        Dim cmd As Object = WP.Tag
+        ' In the accept state the command completes only after a successful save; a failed save
+        ' leaves the screen in edit with its message shown.
+        If _state = State.DataAccept Then
+            If SaveAB() Then
+                Complete(cmd)
+            End If
+        Else
+            Execute(cmd)
+        End If
     End Sub
 
     Protected Overrides Sub InvalidateInfoList(ByVal cmd As String)

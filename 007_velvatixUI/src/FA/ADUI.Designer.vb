@@ -2,6 +2,7 @@ Namespace FA
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class ADUI
     Inherits velvatix.UI.UIGenPart
+    Private components As System.ComponentModel.IContainer
 
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _

@@ -15,7 +15,20 @@ Partial Public Class ADUI
         End Set
     End Property
 
-    Private Sub ADUI_Load(sender As Object, e As System.EventArgs)
+    ''' <summary>Opens the record the id names; without one (or one not on file) a blank record.</summary>
+    Public Sub New(ByVal args As velvatix.Helper.velvatixCmdArgs)
+        InitializeComponent()
+        _AD = BO.FA.AD.BlankAD()
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then
+            Try
+                _AD = _AD.GetBO(args.ID)
+            Catch ex As Exception
+                velvatix.Helper.TextLogger.Log(ex)
+            End Try
+        End If
+    End Sub
+
+    Private Sub ADUI_Load(sender As Object, e As System.EventArgs) Handles Me.Load
         Me.BindBO()
         Me.UIReset()
     End Sub
@@ -28,7 +41,7 @@ Partial Public Class ADUI
 
 
 #Region "CUDF method - Data access"
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
         Dim command = Me.WP.Tag
         ' DataAccept means edits are pending; Complete runs only after a successful save, so a
         ' failed save leaves the command unfinished.

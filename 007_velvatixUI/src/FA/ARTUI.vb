@@ -25,14 +25,27 @@ Public Class ARTUI
         End Set
     End Property
 
-    Private Sub NAUI_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    ''' <summary>Opens the record the id names; without one (or one not on file) a blank record.</summary>
+    Public Sub New(ByVal args As velvatix.Helper.velvatixCmdArgs)
+        InitializeComponent()
+        _ART = BO.FA.ART.BlankART()
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then
+            Try
+                _ART = _ART.GetBO(args.ID)
+            Catch ex As Exception
+                velvatix.Helper.TextLogger.Log(ex)
+            End Try
+        End If
+    End Sub
+
+    Private Sub NAUI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         BindBO()
         Me.UIReset()
     End Sub
 
 #Region "Control Specific CMD Routines"
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
         Dim lCmd As Object = WP.Tag
         If _state = State.DataAccept Then
             If SaveART() Then
@@ -61,9 +74,9 @@ Public Class ARTUI
         Select Case cmd
             ' PageDown and PageUp switch tabs; every other command goes to the base class.
             Case "PageDown"
-                ARTNavigator.SelectNextPage(True)
+                TabControlExtension.SelectNextPage(ARTNavigator, True)
             Case "PageUp"
-                ARTNavigator.SelectPreviousPage(True)
+                TabControlExtension.SelectPreviousPage(ARTNavigator, True)
             Case Else
                 MyBase.RouteCommand(cmd)
         End Select

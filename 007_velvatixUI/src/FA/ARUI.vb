@@ -18,7 +18,20 @@ Partial Public Class ARUI
         End Set
     End Property
 
-    Private Sub ARUI_Load(sender As Object, e As System.EventArgs)
+    ''' <summary>Opens the record the id names; without one (or one not on file) a blank record.</summary>
+    Public Sub New(ByVal args As velvatix.Helper.velvatixCmdArgs)
+        InitializeComponent()
+        _AR = AR.BlankAR()
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then
+            Try
+                _AR = _AR.GetBO(args.ID)
+            Catch ex As Exception
+                velvatix.Helper.TextLogger.Log(ex)
+            End Try
+        End If
+    End Sub
+
+    Private Sub ARUI_Load(sender As Object, e As System.EventArgs) Handles Me.Load
         Me.BindBO()
         Me.UIReset()
         SetTextBoxLen()
@@ -36,7 +49,7 @@ Partial Public Class ARUI
 
     End Sub
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
         Dim cmd As Object = WP.Tag
         ' In the accept state the command completes only if the save succeeded. A failed save
         ' leaves the screen as it is, with the error already shown.
@@ -145,7 +158,7 @@ Partial Public Class ARUI
         Dim myData As List(Of ARInfo) = ARInfoList.GetARInfoList.ToList
         Dim shred As New ObjectShredder(Of ARInfo)
         Dim ds As New List(Of DataTable)
-        ds.Add(shred.Shred(myData, Nothing, Data.LoadOption.OverwriteChanges))
+        ds.Add(shred.Shred(myData, Nothing, System.Data.LoadOption.OverwriteChanges))
         Return ds
     End Function
 

@@ -13,6 +13,25 @@ Namespace FA
 Public Class CDUI
     Inherits UISheetDGV
 
+    ''' <summary>The ledger the assets are listed from: "A" the asset records, another the assets of that budget ledger.</summary>
+    Private _LDG As String
+    ''' <summary>The assets the list is narrowed to; Nothing lists them all.</summary>
+    Private _assetIds As List(Of String)
+
+    ''' <summary>
+    ''' Lists the assets of the current ledger, narrowed to those the id names (codes apart by
+    ''' commas) where it names any.
+    ''' </summary>
+    Public Sub New(ByVal args As velvatixCmdArgs)
+        InitializeComponent()
+        SecurityKey = GetType(velvatix.BO.FA.CD).ToString
+        _LDG = velvatix.Helper.Context.velvatixContext.CurrentLDG
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then
+            _assetIds = args.ID.Split(","c).Select(Function(code) code.Trim).ToList
+        End If
+    End Sub
+
+
 #Region "OVERRIDE"
     Public Overrides Function GetIdValue() As Object
         Return "CalculateDepreciation"
@@ -41,7 +60,7 @@ Public Class CDUI
     End Property
 #End Region
 #Region "UI"
-    Private Sub CDUI_Load(sender As Object, e As EventArgs)
+    Private Sub CDUI_Load(sender As Object, e As EventArgs) Handles Me.Load
         '--Laod the grid layout info from 3 levels, ensure user will seem the same layout from last time
         Try
             Me.GridEX1.LoadLayout(Me.IsolatedFileName)
@@ -204,7 +223,7 @@ Public Class CDUI
                         Exit Select
                     End If
 
-                    Dim cdp As CD = CD.GetCDTemplate()
+                    Dim cdp As velvatix.BO.FA.CD = velvatix.BO.FA.CD.GetCDTemplate()
                     ' The work is done in DialogClosed, wired here before the dialog is shown.
                     Using frm As New DepreciateAsset(cdp, assetCodeList)
                         AddHandler frm.FormClosing, AddressOf Me.DialogClosed
@@ -241,7 +260,7 @@ Public Class CDUI
                     ' selection passed in.
                     Dim assetIdList As List(Of String) = dia.GetSelectedAssets()
 
-                    Dim cdProfile As CD = dia._cdProfile
+                    Dim cdProfile As velvatix.BO.FA.CD = dia._cdProfile
 
                     '--Get Ji ready to accept newly created ACLines
                     Dim newJI As JI = JI.NewSystemGeneratedJI("DPRCN")

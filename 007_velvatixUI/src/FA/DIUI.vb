@@ -12,6 +12,25 @@ Namespace FA
 Public Class DIUI
     Inherits UISheetDGV
 
+    ''' <summary>The ledger the assets are listed from: "A" the asset records, another the assets of that budget ledger.</summary>
+    Private _LDG As String
+    ''' <summary>The assets the list is narrowed to; Nothing lists them all.</summary>
+    Private _assetIds As List(Of String)
+
+    ''' <summary>
+    ''' Lists the assets of the current ledger, narrowed to those the id names (codes apart by
+    ''' commas) where it names any.
+    ''' </summary>
+    Public Sub New(ByVal args As velvatixCmdArgs)
+        InitializeComponent()
+        SecurityKey = GetType(DI).ToString
+        _LDG = velvatix.Helper.Context.velvatixContext.CurrentLDG
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then
+            _assetIds = args.ID.Split(","c).Select(Function(code) code.Trim).ToList
+        End If
+    End Sub
+
+
 #Region "OVERRIDE"
     Public Overrides Function GetIdValue() As Object
         Return "DisposeAssets"
@@ -65,7 +84,7 @@ Public Class DIUI
                                         New GridExCol("AnalF8"), _
                                         New GridExCol("AnalF9")}
 
-    Private Sub DIUI_Load(sender As Object, e As EventArgs)
+    Private Sub DIUI_Load(sender As Object, e As EventArgs) Handles Me.Load
         '--Laod the grid layout info from 3 levels, ensure user will seem the same layout from last time
         Try
             Me.GridEX1.LoadLayout(Me.IsolatedFileName)
@@ -155,8 +174,8 @@ Public Class DIUI
                     Dim diTemplate As DI = DI.GetDITemplate(_LDG)
 
                     Using frm As New DisposeAsset(diTemplate, assetCodeList)
-                        ' This class does not override DialogClosed, so the base handler deals
-                        ' with the closed dialog.
+                        ' The disposal itself is done in DialogClosed, wired here before the
+                        ' dialog is shown.
                         AddHandler frm.FormClosing, AddressOf Me.DialogClosed
                         frm.ShowDialog()
                     End Using
@@ -168,6 +187,40 @@ Public Class DIUI
             SendMsg(ex)
         End Try
         Me.Cursor = Cursors.Arrow
+    End Sub
+
+    ''' <summary>
+    ''' A DisposeAsset dialog closed with OK disposes of its assets into a new journal, which the
+    ''' journal screen opens to post; one closed any other way does nothing.
+    ''' </summary>
+    Public Overrides Sub DialogClosed(Sender As Object, e As FormClosingEventArgs)
+        If Sender Is Nothing Then Exit Sub
+        Try
+            If TypeOf Sender Is DisposeAsset Then
+                Dim dia As DisposeAsset = DirectCast(Sender, DisposeAsset)
+                If dia.DialogResult <> DialogResult.OK Then Exit Sub
+
+                Me.Cursor = Cursors.WaitCursor
+                Dim newJI As velvatix.BO.LA.JI = velvatix.BO.LA.JI.NewSystemGeneratedJI("DISPO")
+                Dim msg As String = String.Empty
+                ' Assets that can not be disposed of are told in msg; the others are still
+                ' disposed of.
+                dia._disposalProfile.DisposeAssets(dia.GetSelectedAssets(), newJI, msg)
+                If Not String.IsNullOrEmpty(msg) Then ConfirmDialog.ShowError(msg)
+                Me.Cursor = Cursors.Arrow
+
+                Me.RefreshUIPart()
+                If newJI.Count = 0 Then
+                    Me.SendMsg(SatResourceProxy.ResStr("No transaction generated"))
+                Else
+                    Me.SendCmd("JI", New velvatix.UI.LA.JIWrapper With {._JI = newJI, ._Source = velvatix.BO.LA.JISource.Dispose_Assets})
+                End If
+            Else
+                MyBase.DialogClosed(Sender, e)
+            End If
+        Catch ex As Exception
+            Me.SendMsg(ex)
+        End Try
     End Sub
 #End Region
 

@@ -15,7 +15,13 @@ Partial Public Class RGUI
         End Set
     End Property
 
-    Private Sub LDUI_Load(sender As Object, e As System.EventArgs)
+    ''' <summary>The screen shows the ledger's definition (a new one where none is kept yet).</summary>
+    Public Sub New()
+        InitializeComponent()
+        _LD = velvatix.BO.LA.LD.GetLD()
+    End Sub
+
+    Private Sub LDUI_Load(sender As Object, e As System.EventArgs) Handles Me.Load
         ' The error provider follows the binding source, so it tracks whichever object BindBO sets
         ' later.
         ErrorProvider1.DataSource = LDBindingSource
@@ -25,7 +31,7 @@ Partial Public Class RGUI
         BindBO()
         Me.UIReset()
     End Sub
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
         ' The pending command is carried in WP.Tag.
         Dim cmd As Object = WP.Tag
         Select Case _state

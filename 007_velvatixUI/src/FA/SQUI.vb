@@ -8,6 +8,27 @@ Namespace FA
 Partial Public Class SQUI
     Inherits UISheetDGV
 
+    ''' <summary>The depreciation plan's columns (the depreciation screen shows them too) and the inquiry's.</summary>
+    Friend Shared GridExCol_CDPlan As GridExCol()
+    Private Shared GridExCol_SQ As GridExCol()
+
+    ''' <summary>The asset whose ledger lines are shown; "_#AST#_" until one is picked.</summary>
+    Private _assetCode As String
+
+    ''' <summary>
+    ''' The asset code among the arguments opens its ledger lines; without one the asset picker
+    ''' opens first. The sheet starts on an empty list of ledger lines, whose commands the action
+    ''' bar takes.
+    ''' </summary>
+    Public Sub New(ByVal args As velvatixCmdArgs)
+        InitializeComponent()
+        _List = velvatix.BO.LA.LQList.EmptyLQList()
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then
+            _assetCode = args.ID.Trim
+        Else
+            _assetCode = "_#AST#_"
+        End If
+    End Sub
 
     ''' <summary>
     ''' Runs once per type, so every SQUI instance shares these two column layouts. The date and
@@ -16,14 +37,14 @@ Partial Public Class SQUI
     Shared Sub New()
         GridExCol_CDPlan = New GridExCol() _
         {New GridExCol("Year", False), _
-        New GridExCol("Period", String.Empty, Context.velvatixContext.FormatStr_Date(), False), _
-        New GridExCol("PlanAmount", String.Empty, Context.velvatixContext.FormatStr_FinanceAmount(), AggregateFunction.Sum, False), _
-        New GridExCol("PlanAmountCummulative", String.Empty, Context.velvatixContext.FormatStr_FinanceAmount(), AggregateFunction.Sum, False), _
-        New GridExCol("ActualAmountCummulative", String.Empty, Context.velvatixContext.FormatStr_FinanceAmount(), AggregateFunction.Sum, False), _
-        New GridExCol("PlanOtherAmt", String.Empty, Context.velvatixContext.FormatStr_OtherAmount(), AggregateFunction.Sum, False), _
-        New GridExCol("PlanOtherAmtCummulative", String.Empty, Context.velvatixContext.FormatStr_OtherAmount(), AggregateFunction.Sum, False), _
-        New GridExCol("ActualOtherAmtCummulative", String.Empty, Context.velvatixContext.FormatStr_OtherAmount(), AggregateFunction.Sum, False), _
-        New GridExCol("Factor", String.Empty, Context.velvatixContext.FormatStr_BusinessValue(), AggregateFunction.Sum, False)}
+        New GridExCol("Period", String.Empty, velvatix.Helper.Context.velvatixContext.FormatStr_Date(), False), _
+        New GridExCol("PlanAmount", String.Empty, velvatix.Helper.Context.velvatixContext.FormatStr_FinanceAmount(), AggregateFunction.Sum, False), _
+        New GridExCol("PlanAmountCummulative", String.Empty, velvatix.Helper.Context.velvatixContext.FormatStr_FinanceAmount(), AggregateFunction.Sum, False), _
+        New GridExCol("ActualAmountCummulative", String.Empty, velvatix.Helper.Context.velvatixContext.FormatStr_FinanceAmount(), AggregateFunction.Sum, False), _
+        New GridExCol("PlanOtherAmt", String.Empty, velvatix.Helper.Context.velvatixContext.FormatStr_OtherAmount(), AggregateFunction.Sum, False), _
+        New GridExCol("PlanOtherAmtCummulative", String.Empty, velvatix.Helper.Context.velvatixContext.FormatStr_OtherAmount(), AggregateFunction.Sum, False), _
+        New GridExCol("ActualOtherAmtCummulative", String.Empty, velvatix.Helper.Context.velvatixContext.FormatStr_OtherAmount(), AggregateFunction.Sum, False), _
+        New GridExCol("Factor", String.Empty, velvatix.Helper.Context.velvatixContext.FormatStr_BusinessValue(), AggregateFunction.Sum, False)}
 
 
 
@@ -31,18 +52,18 @@ Partial Public Class SQUI
         ' a total of exchange rates has no meaning.
         GridExCol_SQ = New GridExCol() _
         {New GridExCol("Period", False), _
-        New GridExCol("TransDate", String.Empty, Context.velvatixContext.FormatStr_Date(), False), _
+        New GridExCol("TransDate", String.Empty, velvatix.Helper.Context.velvatixContext.FormatStr_Date(), False), _
         New GridExCol("Descriptn", True), _
         New GridExCol("AssetInd", False), _
         New GridExCol("AssetSub", False), _
-        New GridExCol("Debit", String.Empty, Context.velvatixContext.FormatStr_FinanceAmount(), AggregateFunction.Sum, False), _
-        New GridExCol("Credit", String.Empty, Context.velvatixContext.FormatStr_FinanceAmount(), AggregateFunction.Sum, False), _
+        New GridExCol("Debit", String.Empty, velvatix.Helper.Context.velvatixContext.FormatStr_FinanceAmount(), AggregateFunction.Sum, False), _
+        New GridExCol("Credit", String.Empty, velvatix.Helper.Context.velvatixContext.FormatStr_FinanceAmount(), AggregateFunction.Sum, False), _
         New GridExCol("AccntCode", False), _
         New GridExCol("JrnalNo", False), _
         New GridExCol("JrnalLine", False), _
-        New GridExCol("OtherAmt", String.Empty, Context.velvatixContext.FormatStr_OtherAmount(), AggregateFunction.Sum, False) With {._hide = True}, _
+        New GridExCol("OtherAmt", String.Empty, velvatix.Helper.Context.velvatixContext.FormatStr_OtherAmount(), AggregateFunction.Sum, False) With {._hide = True}, _
         New GridExCol("ConvCode", False) With {._hide = True}, _
-        New GridExCol("ConvRate", String.Empty, Context.velvatixContext.FormatStr_OtherAmount(), AggregateFunction.Average, False) With {._hide = True}, _
+        New GridExCol("ConvRate", String.Empty, velvatix.Helper.Context.velvatixContext.FormatStr_OtherAmount(), AggregateFunction.Average, False) With {._hide = True}, _
         New GridExCol("AnalT0", "T0", True), _
         New GridExCol("AnalT1", "T1", True), _
         New GridExCol("AnalT2", "T2", True), _
@@ -88,7 +109,7 @@ Partial Public Class SQUI
     ''' If the saved layout cannot be loaded, the columns are rebuilt from GridExCol_SQ. A failure
     ''' in that fallback is swallowed so the screen still opens.
     ''' </summary>
-    Private Sub SQUI_Load(sender As Object, e As System.EventArgs)
+    Private Sub SQUI_Load(sender As Object, e As System.EventArgs) Handles Me.Load
 
         Try
             ' Commands are removed and added before MakeupMyButtons, which builds the buttons from
@@ -111,7 +132,7 @@ Partial Public Class SQUI
         Catch ex As Exception
             Try
                 SetGridGlobalProperties(GridEX1)
-                ArrangeMyColumnsWithLayout(GridEX1, GridExCol_SQ)
+                DGVExtension.ArrangeMyColumnsWithLayout(GridEX1, GridExCol_SQ)
                 Localization.Localize(GridEX1)
                 GridEX1.DecorateMeWithLayout(GridExCol_SQ)
             Catch ex_inner As Exception
@@ -336,7 +357,7 @@ Partial Public Class SQUI
                     If _ji.Count = 0 Then
                         SendMsg(SatResourceProxy.ResStr("No transaction generated"))
                     Else
-                        SendCmd("JI", New LA.JIWrapper() With {._JI = _ji, ._Source = LA.JISource.Calculate_Depreciation})
+                        SendCmd("JI", New LA.JIWrapper() With {._JI = _ji, ._Source = velvatix.BO.LA.JISource.Calculate_Depreciation})
                     End If
 
                     Return

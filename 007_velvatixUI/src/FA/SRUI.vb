@@ -18,7 +18,13 @@ Public Class SRUI
     End Property
 
 #Region "Load"
-    Private Sub SRUI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    ''' <summary>The screen starts on a blank record.</summary>
+    Public Sub New()
+        InitializeComponent()
+        _SR = SR.BlankSR()
+    End Sub
+
+    Private Sub SRUI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Call BindBO()
         Call UIReset()
         Call DecorateTextBoxes()
@@ -44,7 +50,7 @@ Public Class SRUI
 
 #Region "Database Operations"
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
         Dim sCommand As Object = WP.Tag
         ' Complete runs only when the save succeeds, so a failed save leaves the screen in the
         ' accept state.
