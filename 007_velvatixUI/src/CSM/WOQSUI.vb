@@ -37,7 +37,7 @@ Partial Public Class WOQSUI
             SendMsg(ex)
         End Try
         If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then _selectedID = args.ID
-        _workingMode = WorkingMode.StandAlone
+        _workingMode = BO.SQLBuilder.WorkingMode.StandAlone
     End Sub
 
     Private Sub WOSUI_Load(sender As Object, e As EventArgs) Handles Me.Load

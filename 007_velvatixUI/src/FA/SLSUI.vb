@@ -20,21 +20,15 @@ Public Class SLSUI
     End Property
 
     ''' <summary>
-    ''' The selection starts on the asset listing's query (the user's saved one the id names, once
-    ''' listed); its reports are of the asset listing's layouts (SL).
+    ''' The selection opens the user's saved asset listing the id names, once listed; its reports
+    ''' are of the asset listing's layouts (SL).
     ''' </summary>
     Public Sub New(ByVal args As velvatixCmdArgs)
         InitializeComponent()
         SecurityKey = GetType(velvatix.BO.FA.AR).ToString
         _ReportLayoutType = "SL"
-        ' A query that can not be built is told, and the part closes for want of one.
-        Try
-            _QD = BO.SQLBuilder.QDFactory.BuildAssetListing()
-        Catch ex As Exception
-            SendMsg(ex)
-        End Try
         If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then _selectedID = args.ID
-        _workingMode = WorkingMode.StandAlone
+        _workingMode = BO.SQLBuilder.WorkingMode.StandAlone
     End Sub
 
     Private Sub SLSUI_Load(sender As Object, e As EventArgs) Handles Me.Load
