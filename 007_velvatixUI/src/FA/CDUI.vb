@@ -31,7 +31,6 @@ Public Class CDUI
         End If
     End Sub
 
-
 #Region "OVERRIDE"
     Public Overrides Function GetIdValue() As Object
         Return "CalculateDepreciation"

@@ -30,7 +30,6 @@ Public Class DIUI
         End If
     End Sub
 
-
 #Region "OVERRIDE"
     Public Overrides Function GetIdValue() As Object
         Return "DisposeAssets"
