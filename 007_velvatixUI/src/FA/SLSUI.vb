@@ -19,7 +19,19 @@ Public Class SLSUI
         End Get
     End Property
 
-    Private Sub SLSUI_Load(sender As Object, e As EventArgs)
+    ''' <summary>
+    ''' The selection opens the user's saved asset listing the id names, once listed; its reports
+    ''' are of the asset listing's layouts (SL).
+    ''' </summary>
+    Public Sub New(ByVal args As velvatixCmdArgs)
+        InitializeComponent()
+        SecurityKey = GetType(velvatix.BO.FA.AR).ToString
+        _ReportLayoutType = "SL"
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then _selectedID = args.ID
+        _workingMode = BO.SQLBuilder.WorkingMode.StandAlone
+    End Sub
+
+    Private Sub SLSUI_Load(sender As Object, e As EventArgs) Handles Me.Load
 
     End Sub
 
