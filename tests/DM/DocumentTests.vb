@@ -90,6 +90,7 @@ Namespace DM
             Assert.True(DOL.Exists(id, "JE#1"))
             Assert.Equal(1, DOLs.GetNumberOfDOLs_ByReference("JE#1"))
             Dim listed = DOLs.GetDOLs("SELECT * FROM velvatix_DOL WHERE DTB = 'SQ1' AND REFERENCE = 'JE#1'")
+            Assert.Equal(docLink.Id, DOLs.GetDOLs("SELECT * FROM velvatix_DOL WHERE DTB = @DTB AND REFERENCE = @REFERENCE", "JE#1").Single().Id)
             Assert.Equal("first", File.ReadAllText(listed.Single().GetDocURL))
             Assert.Equal(1, DOL.DeleteRange({docLink.Id}))
             Assert.Equal(0, DOLs.GetNumberOfDOLs_ByReference("JE#1"))

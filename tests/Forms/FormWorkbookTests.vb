@@ -75,6 +75,7 @@ Namespace UserForms
         Public Sub A_panels_named_cells_become_controls_as_their_comment_or_format_says_placed_in_pixels()
             Dim reader As New XlsInfoReader(Workbook(), False)
             Assert.Equal({"panel_main"}, reader.GetPanelInfos().Select(Function(p) p.PanelName))
+            Assert.Equal({"Account", "Amount", "Note"}, reader.GetPanelInfos()(0).CellInfos.Select(Function(c) c.Name))
             Dim cells = reader.GetCellInfos("panel_main")
             Assert.Equal({"Account", "Amount", "Note"}, cells.Select(Function(c) c.Name))
             Dim account = cells(0)
@@ -90,6 +91,7 @@ Namespace UserForms
             Assert.True(cells(2).Locked)
             Assert.Equal(String.Empty, account.Notes)
             Assert.Equal("Amount", reader.ReadCellInfo("Amount").Name)
+            Assert.Equal({"12.50", "S1_R3_C2"}, {reader.ReadCellInfo(1, 3, 2).Text, reader.ReadCellInfo(1, 3, 2).CellCoordinate})
             Assert.Null(reader.ReadCellInfo("panel_main"))
         End Sub
 
@@ -148,6 +150,15 @@ Namespace UserForms
             Assert.Equal(3, commands(0).Image.Height)
             Assert.Null(commands(1).Image)
             Assert.Empty(ColumnURLCommand.RestoreCommandsFromXML(Nothing))
+        End Sub
+
+        <Fact>
+        Public Sub A_grids_delete_command_runs_with_the_rows_values_and_silently_once_confirmed()
+            Dim command As New URLCommand With {.CommandText = "lanletec://JE?id=[Ref]&confirmation=Sure"}
+            Assert.Equal(command.CommandText, command.Command())
+            command.DecoratedCommandText = "lanletec://JE?id=7&confirmation=Sure"
+            Assert.Equal({"JE", "7", "Sure"}, {command.CreateCmdArgs().ShortCut, command.CreateCmdArgs().ID, command.CreateCmdArgs().GetConfirmationText})
+            Assert.Equal(String.Empty, command.CreateSilentCmdArgs().GetConfirmationText)
         End Sub
     End Class
 End Namespace

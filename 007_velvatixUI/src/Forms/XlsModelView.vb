@@ -175,7 +175,7 @@ Partial Friend Class XlsModelView
             For Each area As TXlsNamedRange In areas
                 For row As Integer = area.Top To area.Bottom
                     For col As Integer = area.Left To area.Right
-                        ' Keys must match CellInfo.ToString() for the lookup in
+                        ' Keys must match CellInfo.CellCoordinate for the lookup in
                         ' MarkingEditableCells to hit. Example: an area on sheet 1 spanning rows
                         ' 46-47 and columns 5-6 gives S1_R46_C5, S1_R46_C6, S1_R47_C5 and
                         ' S1_R47_C6.
@@ -206,7 +206,7 @@ Partial Friend Class XlsModelView
 
         ' Once an area list is set, any cell outside it is locked, whatever the sheet says.
         For Each myCell As velvatix.BO.Forms.CellInfo In thelist
-            If theEditableCells.Contains(myCell.ToString()) Then
+            If theEditableCells.Contains(myCell.CellCoordinate) Then
                 myCell.Locked = False
             Else
                 myCell.Locked = True
