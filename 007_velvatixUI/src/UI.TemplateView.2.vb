@@ -22,6 +22,7 @@ End Class
 ''' </summary>
 Public Class TemplateInfoList
     Inherits List(Of IO.FileInfo)
+    Implements velvatix.BO.IQueryWorkSheet
 
     Public Shared Function GetInfoList() As TemplateInfoList
         Dim list As New TemplateInfoList
@@ -36,4 +37,37 @@ Public Class TemplateInfoList
         list.AddRange(Me.Where(Function(f) f.Name.IndexOf(text, StringComparison.OrdinalIgnoreCase) >= 0))
         Return list
     End Function
+
+    Public Function myFullName() As String Implements velvatix.BO.IQueryWorkSheet.myFullName
+        Return GetType(TemplateInfoList).ToString
+    End Function
+
+    Public Function myCommands() As String() Implements velvatix.BO.IQueryWorkSheet.myCommands
+        Return {"Download", "Upload", "Delete", "Seperator", "Refresh"}
+    End Function
+
+    Public Function CommandOf(ByVal shortcut As String) As String Implements velvatix.BO.IQueryWorkSheet.CommandOf
+        Return velvatix.Helper.Action.CommandOf(shortcut)
+    End Function
+
+    Public Function ExtendedDescriptn() As String Implements velvatix.BO.IQueryWorkSheet.ExtendedDescriptn
+        Return velvatix.BO.FlexcelRepository.GetTemplateFolder()
+    End Function
+
+    Public Function IconName() As String Implements velvatix.BO.IQueryWorkSheet.IconName
+        Return "imgDocument"
+    End Function
+
+    Public Function IsolatedFileName() As String Implements velvatix.BO.IQueryWorkSheet.IsolatedFileName
+        Return "TemplateView"
+    End Function
+
+    ''' <summary>Templates are not posted; none is.</summary>
+    Public Function PostRevision(Optional ByVal zPostOption As Boolean = False) As Object Implements velvatix.BO.IQueryWorkSheet.PostRevision
+        Return 0
+    End Function
+
+    ''' <summary>Listing files takes no lock, so there is none to release.</summary>
+    Public Sub UnlockAll() Implements velvatix.BO.IQueryWorkSheet.UnlockAll
+    End Sub
 End Class

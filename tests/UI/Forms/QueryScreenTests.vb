@@ -1,0 +1,127 @@
+Imports System.Data.SqlClient
+Imports System.Security.Principal
+Imports Gizmox.WebGUI.Forms
+Imports velvatix.BO
+Imports velvatix.BO.SQLBuilder
+Imports velvatix.Tests.Helper
+
+Namespace UI.Forms
+    ''' <summary>
+    ''' The query and report screens opened by their codes (entity UFM): a query designed on a
+    ''' schema of the item master, saved, listed, run to a grid and to a report preview; the
+    ''' templates listed and searched.
+    ''' </summary>
+    Public Class QueryScreenTests
+        Implements IDisposable
+
+        Friend Const Entity As String = "UFM"
+        Private Shared _installed As Boolean
+        Private ReadOnly _context As New ClientContextScope("DTB", Entity, "_Principal_", New GenericPrincipal(New GenericIdentity("TESTER"), {}))
+
+        Public Sub New()
+            If Not _installed Then
+                DBO.VerifyAndRepair_CurrentEntity()
+                Execute("DELETE FROM velvatix_PB_IR WHERE DTB = @p0", Entity)
+                For Each item In {"U1", "U2", "V1"}
+                    Execute("INSERT INTO velvatix_PB_IR (DTB, ITEM_CODE, DESCRIPTN) VALUES (@p0, @p1, @p2)", Entity, item, "Item " & item)
+                Next
+                If QDA.KeyDuplicated("UFMITM") Then QDA.DeleteQDA("UFMITM")
+                Dim schema = QDA.NewQDA("UFMITM")
+                Dim table As New DBTable(DBTable.GetTableInfos("").First(Function(t) t.Code.Equals("velvatix_PB_IR", StringComparison.OrdinalIgnoreCase)), "")
+                schema.Descriptn = "Items"
+                schema.FieldText = table.MySchemaText("UFMITM")
+                schema.FromText = table.MySourceText("UFMITM")
+                schema.Save()
+            End If
+            _installed = True
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            _context.Dispose()
+        End Sub
+
+        Friend Shared Sub Execute(ByVal sql As String, ParamArray values() As Object)
+            Using cn As ConnectionManager = ConnectionManager.GetManager
+                Using cm As SqlCommand = cn.Connection.CreateCommand
+                    cm.CommandText = sql
+                    For i = 0 To values.Length - 1
+                        cm.Parameters.AddWithValue("@p" & i, values(i))
+                    Next
+                    cm.ExecuteNonQuery()
+                End Using
+            End Using
+        End Sub
+
+        ''' <summary>A query of the item codes, those beginning with the filter's text.</summary>
+        Friend Shared Function ItemQuery(ByVal id As String, ByVal filter As String) As QD
+            If QD.KeyDuplicated(id) Then QD.DeleteQD(id)
+            Dim query = QD.NewQD(id)
+            query.AnalQ0 = "UFMITM"
+            query.Descriptn = "Items " & filter
+            Dim code = QDLocalizer.GetDecorateTableByCode("UFMITM").First(Function(f) f.MyCode = "UFMITM\ITEM_CODE")
+            query.AddSelectedField(New Field("", code.MyCode, code.Description, code.FType))
+            query.AddFilter(New Field("", code.MyCode, code.Description, code.FType)).FilterFrom = filter
+            Return query.Save()
+        End Function
+
+        <Fact>
+        Public Sub A_query_saved_is_listed_and_runs_to_a_grid_and_to_a_report_preview()
+            ItemQuery("UFMQ1", "U*")
+            QDInfoList.InvalidateCache()
+
+            Dim list = Screen.Open("QDL")
+            Assert.Contains(list.All(Of ListView)().Single().Items.Cast(Of ListViewItem), Function(i) i.SubItems.Cast(Of ListViewItem.ListViewSubItem).Any(Function(c) c.Text = "UFMQ1"))
+
+            Dim result = Screen.Open("QDEX", bo:=QD.GetQD("UFMQ1"))
+            Dim rows = DirectCast(result.Find(Of DataGridView)("GridEx1").DataSource, DataTable)
+            Assert.Equal({"U1", "U2"}, rows.Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0)).Trim).OrderBy(Function(c) c))
+            Assert.Equal("QD:UFMQ1", result.Part.GetIdValue())
+
+            Dim preview = Screen.Open("DGUI", bo:=QD.GetQD("UFMQ1"))
+            Assert.Equal("UFMQ1", preview.Part.ExtendedDescriptn)
+            Assert.NotNull(preview.Field(Of FlexCel.XlsAdapter.XlsFile)("_xls"))
+        End Sub
+
+        <Fact>
+        Public Sub The_selection_screen_asks_the_querys_filters_and_the_analyser_its_fields()
+            ItemQuery("UFMQ2", "V*")
+            Dim selection = Screen.Open("QDSUI", bo:=QD.GetQD("UFMQ2"))
+            Assert.Equal("V*", selection.Field(Of QD)("_QD").Filters(0).FilterFrom)
+
+            Dim analyser = Screen.Open("ANALYSERUI", bo:=QD.GetQD("UFMQ2"))
+            Dim grid = analyser.Find(Of ListView)("GridEx1")
+            Assert.Equal(1, DirectCast(grid.DataSource, DataTable).Rows.Count)
+            Assert.StartsWith("UFMQ2@" & Entity, analyser.Part.ExtendedDescriptn)
+        End Sub
+
+        <Fact>
+        Public Sub A_report_of_data_handed_over_is_previewed_with_its_template_and_one_without_data_shows_nothing()
+            Dim table As New DataTable("Lines")
+            table.Columns.Add("Item")
+            table.Rows.Add("U1")
+            Dim preview = Screen.Open("DGUI", bo:=New RD_ParamsBag With {.RdCode = "UFMRD", .Data = table})
+            Assert.Equal("UFMRD", preview.Part.ExtendedDescriptn)
+            Assert.NotNull(preview.Field(Of FlexCel.XlsAdapter.XlsFile)("_xls"))
+
+            Dim empty = Screen.Open("DGUI", bo:=New RD_ParamsBag With {.RdCode = "UFMRD"})
+            Assert.Null(empty.Field(Of FlexCel.XlsAdapter.XlsFile)("_xls"))
+        End Sub
+
+        <Fact>
+        Public Sub The_templates_are_listed_and_a_search_narrows_them()
+            Dim folder = FlexcelRepository.GetTemplateFolder()
+            IO.Directory.CreateDirectory(folder)
+            For Each name In {"UFMA", "UFMB"}
+                Dim xls As New FlexCel.XlsAdapter.XlsFile(True)
+                xls.Save(IO.Path.Combine(folder, name & ".template.xls"))
+            Next
+            Dim view = Screen.Open("TV")
+            Dim listed = view.Field(Of Object)("_List")
+            Assert.Contains(DirectCast(listed, TemplateInfoList), Function(f) f.Name = "UFMA.template.xls")
+            Dim search As New GetUserInputValue With {.DialogResult = DialogResult.OK}
+            search.TextBox1.Text = "UFMB"
+            view.Part.DialogClosed(search, New FormClosingEventArgs(CloseReason.UserClosing, False))
+            Assert.Equal({"UFMB.template.xls"}, DirectCast(view.Field(Of Object)("_List"), TemplateInfoList).Select(Function(f) f.Name))
+        End Sub
+    End Class
+End Namespace
