@@ -28,7 +28,8 @@ start)
             >"$RUN/mariadb-install.log" 2>&1 || { cat "$RUN/mariadb-install.log"; exit 1; }
     fi
     if ! mariadb-admin --socket="$SOCK" ping >/dev/null 2>&1; then
-        mariadbd --no-defaults --datadir="$RUN/mariadb" --socket="$SOCK" --skip-networking \
+        mkdir -p "$RUN/tmp"   # temporary tables of their own: instances of other working trees share /tmp
+        mariadbd --no-defaults --datadir="$RUN/mariadb" --tmpdir="$RUN/tmp" --socket="$SOCK" --skip-networking \
             --user="$ME" --pid-file="$RUN/mariadb.pid" --log-error="$RUN/mariadb.log" \
             --lower-case-table-names=1 --sql-mode=MSSQL,NO_BACKSLASH_ESCAPES \
             --character-set-server=utf8mb4 --collation-server=utf8mb4_general_ci </dev/null >/dev/null 2>&1 9>&- &
