@@ -124,7 +124,7 @@ Public Class SearchDlg
 
     End Sub
 
-    Private Sub GenerateJrnal_KeyDown(sender As Object, e As KeyPressEventArgs) Handles Me.KeyPress
+    Private Sub GenerateJrnal_KeyDown(sender As Object, e As Gizmox.WebGUI.Forms.KeyPressEventArgs) Handles Me.KeyPress
 
         Select Case e.KeyChar
 
@@ -132,12 +132,12 @@ Public Class SearchDlg
             Case "v"c
                 btnOK.PerformClick()
 
-            Case ChrW(Keys.Escape)
+            Case ChrW(Gizmox.WebGUI.Forms.Keys.Escape)
 
                 Me.DialogResult = DialogResult.Cancel
                 Me.Close()
 
-            Case ChrW(Keys.Enter)
+            Case ChrW(Gizmox.WebGUI.Forms.Keys.Enter)
                 Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
 
         End Select

@@ -134,7 +134,7 @@ Namespace Forms
 
         ''' <summary>Gets <see cref="Gizmox.WebGUI.Common.Resources.ResourceHandle" /> for specific item</summary>
         ''' <param name="objItem">Current item</param>
-        Public Overrides Function GetItemImage(objItem As Object) As Common.Resources.ResourceHandle
+        Public Overrides Function GetItemImage(objItem As Object) As Gizmox.WebGUI.Common.Resources.ResourceHandle
             ' Same rule as colours: one-column mode only, and any failure returns the base image.
             If _oneColumnCombo AndAlso objItem IsNot Nothing AndAlso Not String.IsNullOrWhiteSpace(_imageMember) Then
                 Try
@@ -210,6 +210,15 @@ Namespace Forms
             DataEntryForm?.EnterEditor(Me)
         End Sub
 
+        ''' <summary>The columns of a lookup table by name, with their positions.</summary>
+        Friend Shared Function MyColumnHeaders(dt As DataTable) As Dictionary(Of String, Integer)
+            Dim dic As New Dictionary(Of String, Integer)
+            For Each col As DataColumn In dt.Columns
+                dic.Add(col.ColumnName, col.Ordinal)
+            Next
+            Return dic
+        End Function
+
         Friend Shared Sub TrimColumn(dt As DataTable, columnName As String) 'trim subject code,name' of not, combo box can not match with values
             Dim dr As DataRow
 
@@ -237,7 +246,7 @@ Namespace Forms
         ''' Hold a reference to related CellInfo
         ''' </summary>
         ''' <returns></returns>
-        Public Property MyCellinfo As CellInfo
+        Public Property MyCellinfo As CellInfo Implements IpbsEditor.MyCellinfo
             Get
                 Return _myCellInfo
             End Get
@@ -456,7 +465,7 @@ Namespace Forms
             FlatStyle = FlatStyle.Flat
         End Sub
 
-        Protected Overrides Sub RenderCellValue(objContext As Common.Interfaces.IContext, objWriter As Common.Interfaces.IAttributeWriter, objFormatedValue As Object)
+        Protected Overrides Sub RenderCellValue(objContext As Gizmox.WebGUI.Common.Interfaces.IContext, objWriter As Gizmox.WebGUI.Common.Interfaces.IAttributeWriter, objFormatedValue As Object)
             ' The first render binds the list lazily. The raw value is saved and cleared before
             ' binding, then matched against the new items by ToString. If nothing matches, the
             ' cell stays Nothing.
@@ -611,7 +620,7 @@ Namespace Forms
                 If Not String.IsNullOrEmpty(MyCellInfo.CurrentLookupTag) Then
                     Dim dt As DataTable = velvatixCombo.ReadDataTableFrom_XLB_EB_Tag(MyCellInfo.CurrentLookupTag)
                     Me.DataSource = dt
-                    Dim ColumnInfo As Dictionary(Of String, Integer) = MyColumnHeaders(dt)
+                    Dim ColumnInfo As Dictionary(Of String, Integer) = velvatixCombo.MyColumnHeaders(dt)
 
                     TextLogger.Debug("Assign datatable to lookup datasource")
                     If ColumnInfo.Count > 1 Then
