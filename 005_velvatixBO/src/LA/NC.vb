@@ -215,6 +215,8 @@ Public Class NC
 
     Public Shared Sub DeleteNC(ByVal category As String, ByVal code As String)
         DataPortal.Delete(New Criteria(category, code))
+        ' Exists answers from the cached list, which a delete makes stale as a save does.
+        NCInfoList.InvalidateCache()
     End Sub
 
 

@@ -2,6 +2,10 @@ Namespace LA
 Public Class JEJD
     Inherits cmdUIPart
 
+    Public Sub New(ByVal args As velvatix.Helper.velvatixCmdArgs)
+        InitializeComponent()
+    End Sub
+
     Public Overrides Function GetIdValue() As Object
 
         Return "JEJD"

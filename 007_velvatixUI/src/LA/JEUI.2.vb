@@ -13,7 +13,7 @@ Partial Public Class JEUI
 
 #Region "Loading Objects"
 
-    Private _journal As Journal
+    Private _journal As J
 
     ''' <summary>
     ''' The journal header started on JEJD comes as the arguments' object (JED); a held journal

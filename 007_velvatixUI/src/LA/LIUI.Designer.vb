@@ -2,7 +2,6 @@ Namespace LA
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class LIUI
     Inherits velvatix.UI.UIGenPart
-    Private components As System.ComponentModel.IContainer
 
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)

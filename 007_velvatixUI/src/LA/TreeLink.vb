@@ -6,6 +6,16 @@ Namespace LA
 Public Class TreeLink
     Inherits QueryLink
 
+    ''' <summary>
+    ''' The table is the line's interface source, which the line screen sets once it binds its
+    ''' line (after this loads): a link without it yet keeps its text box shown.
+    ''' </summary>
+    Private Sub TreeLink_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        If DesignMode OrElse LinkTextBox Is Nothing OrElse Not String.IsNullOrEmpty(LinkSourceCode) Then Return
+        LinkTextBox.Visible = True
+        Visible = True
+    End Sub
+
     Protected Overrides Sub RouteCommand(ByVal cmd As String)
         If cmd <> "Query" OrElse String.IsNullOrEmpty(LinkSourceCode) Then
             MyBase.RouteCommand(cmd)

@@ -1,0 +1,90 @@
+Imports System.Security.Principal
+Imports Gizmox.WebGUI.Forms
+Imports velvatix.Helper
+Imports velvatix.Tests.Helper
+Imports velvatix.Tests.LA
+Imports velvatix.UI
+Imports SWF = System.Windows.Forms
+
+Namespace UI.LA
+    ''' <summary>
+    ''' The ledger's screens as a user meets them, on the SQL Server stand-in under Xvfb: a part made
+    ''' by UIPartFactory.GetPart for its code and hosted by PartHostingForm.ShowPartForm; its
+    ''' commands run, boxes typed into and left, the commit key (v) pressed, its host's status line
+    ''' read. Entity ULA, ledger A in period 3 of 2024, user TESTER, with the accounts and journal
+    ''' type the tests enter journals on.
+    ''' </summary>
+    Public MustInherit Class LedgerScreens
+        Implements IDisposable
+
+        Private Shared _installed As Boolean
+        Private ReadOnly _context As New ClientContextScope("DTB", "ULA", "LDG", "A")
+        Private ReadOnly _user As IPrincipal = Csla.ApplicationContext.User
+
+        Protected Sub New()
+            For Each key In {"CP", "MNP"}
+                _context.Set(key, Csla.ApplicationContext.ClientContext(key))
+            Next
+            Csla.ApplicationContext.User = New GenericPrincipal(New GenericIdentity("TESTER"), {})
+            If Not _installed Then Global.velvatix.BO.DBO.VerifyAndRepair_CurrentEntity()
+            _installed = True
+            Ledger.Define("A", "2024003")
+            Ledger.Account("1111", "Cash")
+            Ledger.Account("5111", "Sales")
+            Ledger.JournalType("JV", "Journal voucher")
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            For Each window As SWF.Form In SWF.Application.OpenForms.Cast(Of SWF.Form)().ToList()
+                window.Close()
+            Next
+            Csla.ApplicationContext.User = _user
+            _context.Dispose()
+        End Sub
+
+        ''' <summary>The screen of the code, made and hosted as the host's LaunchCmd does.</summary>
+        Protected Shared Function Open(code As String, Optional args As velvatixCmdArgs = Nothing) As UIPart
+            Dim part = UIPartFactory.GetPart(code, If(args, New velvatixCmdArgs(code)))
+            Assert.NotNull(part)
+            PartHostingForm.ShowPartForm(part, False)
+            SWF.Application.DoEvents()
+            Return part
+        End Function
+
+        ''' <summary>A command of the screen's action bar.</summary>
+        Protected Shared Sub Command(part As UIPart, cmd As String)
+            part.LaunchPartCommand(cmd)
+            SWF.Application.DoEvents()
+        End Sub
+
+        ''' <summary>The commit key: the keys typed are taken, or the entry saved.</summary>
+        Protected Shared Sub Commit(part As UIPart)
+            part.velvatixKeyDownHandler(part, New KeyPressEventArgs("v"c))
+            SWF.Application.DoEvents()
+        End Sub
+
+        ''' <summary>Text typed into the box, which is left: its binding takes the text.</summary>
+        Protected Shared Sub Type(part As Control, box As String, value As String)
+            Dim field = DialogAnswer.Find(Of TextBoxBase)(part, box)
+            Assert.NotNull(field)
+            field.Text = value
+            For Each b As Binding In field.DataBindings
+                b.WriteValue()
+            Next
+        End Sub
+
+        Protected Shared Function Shown(part As Control, box As String) As String
+            Return DialogAnswer.Find(Of Control)(part, box).Text
+        End Function
+
+        ''' <summary>The last message the screen's host shows.</summary>
+        Protected Shared Function Told(part As UIPart) As String
+            Return CStr(DialogAnswer.Find(Of StatusBar)(part.Form, "StatusStrip1").Panels(0).Tag)
+        End Function
+
+        ''' <summary>Answers the next confirmation with OK.</summary>
+        Protected Shared Sub ConfirmNext()
+            DialogAnswer.Next(Of ConfirmDialog)(Sub(d) DialogAnswer.Find(Of Button)(d, "btnOK").PerformClick())
+        End Sub
+    End Class
+End Namespace
