@@ -2,6 +2,7 @@ Namespace LA
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class CNTUI
     Inherits velvatix.UI.UIGenPart
+    Private components As System.ComponentModel.IContainer
 
     'Component overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _

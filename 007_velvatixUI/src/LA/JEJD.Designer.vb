@@ -2,6 +2,7 @@ Namespace LA
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class JEJD
     Inherits velvatix.UI.cmdUIPart
+    Private components As System.ComponentModel.IContainer
 
     'UserControl overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _

@@ -2,6 +2,7 @@ Namespace LA
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class JEUI
   Inherits cmdUIPart
+  Private components As System.ComponentModel.IContainer
   'Required by the Web GUI Forms Designer
   <System.Diagnostics.DebuggerStepThrough()> _
   Private Sub InitializeComponent()
