@@ -4,6 +4,7 @@ Imports Gizmox.WebGUI.Forms
 Imports velvatix.BO
 Imports velvatix.BO.SQLBuilder
 Imports velvatix.Tests.Helper
+Imports velvatix.UI
 
 Namespace UI.Forms
     ''' <summary>
@@ -59,8 +60,8 @@ Namespace UI.Forms
             query.AnalQ0 = "UFMITM"
             query.Descriptn = "Items " & filter
             Dim code = QDLocalizer.GetDecorateTableByCode("UFMITM").First(Function(f) f.MyCode = "UFMITM\ITEM_CODE")
-            query.AddSelectedField(New Field("", code.MyCode, code.Description, code.FType))
-            query.AddFilter(New Field("", code.MyCode, code.Description, code.FType)).FilterFrom = filter
+            query.AddSelectedField(New SQLBuilder.Field("", code.MyCode, code.Description, code.FType))
+            query.AddFilter(New SQLBuilder.Field("", code.MyCode, code.Description, code.FType)).FilterFrom = filter
             Return query.Save()
         End Function
 

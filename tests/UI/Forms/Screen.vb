@@ -19,8 +19,12 @@ Namespace UI.Forms
         End Sub
 
         Public Shared Function Open(code As String, Optional id As String = "", Optional bo As Object = Nothing) As Screen
-            Dim args = If(bo Is Nothing, New velvatixCmdArgs(code, id), New velvatixCmdArgs(code, bo))
-            Dim part = UIPartFactory.GetPart(code, args)
+            Return Open(If(bo Is Nothing, New velvatixCmdArgs(code, id), New velvatixCmdArgs(code, bo)))
+        End Function
+
+        ''' <summary>The screen a link opens (lanletec://CODE?id=...&amp;p1=...).</summary>
+        Public Shared Function Open(args As velvatixCmdArgs) As Screen
+            Dim part = UIPartFactory.GetPart(args.ShortCut, args)
             PartHostingForm.ShowPartForm(part, False)
             SWF.Application.DoEvents()
             Return New Screen(part)

@@ -1,0 +1,53 @@
+Imports System.Security.Principal
+Imports velvatix.BO
+Imports velvatix.BO.Gadget
+Imports velvatix.Tests.Helper
+Imports velvatix.UI.Gadget
+
+Namespace UI.Forms
+    ''' <summary>
+    ''' The dashboard opened by its code (entity UFM): a dashboard named by its link text with a
+    ''' variable set from the link, a grid gadget listing its query under the dashboard's
+    ''' variables, an unknown gadget shown as its error.
+    ''' </summary>
+    Public Class DashboardScreenTests
+        Implements IDisposable
+
+        Private Const Entity As String = QueryScreenTests.Entity
+        Private ReadOnly _context As New ClientContextScope("DTB", Entity, "_Principal_", New GenericPrincipal(New GenericIdentity("TESTER"), {}))
+
+        Public Sub New()
+            Using New QueryScreenTests()
+            End Using
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            _context.Dispose()
+        End Sub
+
+        <Fact>
+        Public Sub A_dashboard_opens_by_its_name_and_a_grid_gadget_lists_its_query()
+            QueryScreenTests.ItemQuery("UFMQ3", "U*")
+            Dim board = DDB.BlankDDB()
+            board.Description = "UFM items"
+            board.Save()
+            DDBInfoList.InvalidateCache()
+            Dim dashboard = DirectCast(Screen.Open(New Global.velvatix.Helper.velvatixCmdArgs("lanletec://DDB?id=UFM items&p1=2024")).Part, DDBUI)
+            Assert.Equal({"UFM items", "2024"}, {dashboard.MyDDB.Description, dashboard.MyDDB.P1})
+
+            Dim gadget = GadgetLoader.CreateGadget(GetType(GridGadget).ToString, "9301", <Gadget header="Items"><QD>UFMQ3</QD></Gadget>)
+            Assert.IsType(Of GridGadget)(gadget)
+            gadget.RefreshUI()
+            Dim rows = DirectCast(DirectCast(gadget, GridGadget).Grid.DataSource, DataTable)
+            Assert.Equal(2, rows.Rows.Count)
+            Assert.Equal("UFMQ3", GadgetInfoList.GetGadgetInfo("9301").Settings.<QD>.Value)
+        End Sub
+
+        <Fact>
+        Public Sub A_gadget_of_an_unknown_id_is_shown_as_its_error()
+            Dim gadget = GadgetLoader.LoadGadget(GetType(GridGadget).ToString, "UFM-none")
+            Assert.IsType(Of ErrorGadget)(gadget)
+            Assert.Null(GadgetLoader.LoadGadget("velvatix.UI.Gadget.NoSuchGadget", "1"))
+        End Sub
+    End Class
+End Namespace

@@ -1,0 +1,83 @@
+Imports System.IO
+Imports System.Security.Principal
+Imports Gizmox.WebGUI.Forms
+Imports velvatix.BO
+Imports velvatix.BO.DM
+Imports velvatix.Tests.Helper
+Imports velvatix.UI.DM
+
+Namespace UI.Forms
+    ''' <summary>
+    ''' The document links opened by their code (entity UFM): a document uploaded and linked to a
+    ''' reference listed on the reference's screen, ticked links deleted once confirmed, a link of
+    ''' another reference refused.
+    ''' </summary>
+    Public Class DocumentScreenTests
+        Implements IDisposable
+
+        Private Const Entity As String = QueryScreenTests.Entity
+        Private Shared _installed As Boolean
+        Private ReadOnly _context As New ClientContextScope("DTB", Entity, "_Principal_", New GenericPrincipal(New GenericIdentity("TESTER"), {}))
+        Private Shared ReadOnly Folder As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "UFM-documents")
+
+        Public Sub New()
+            If Not _installed Then
+                DBO.VerifyAndRepair_CurrentEntity()
+                For Each table In {"velvatix_DMD", "velvatix_DOC", "velvatix_DOL"}
+                    QueryScreenTests.Execute("DELETE FROM " & table & " WHERE DTB = @p0", Entity)
+                Next
+                DOCInfoList.InvalidateCache()
+                DOLInfoList.InvalidateCache()
+                Directory.CreateDirectory(Folder)
+                Dim settings = DMD.NewDMD()
+                settings.StorageLoc = Path.Combine(Folder, "store")
+                settings.Save()
+            End If
+            _installed = True
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            _context.Dispose()
+        End Sub
+
+        Private Shared Function Upload(reference As String) As DOL
+            Dim fileName = Path.Combine(Folder, reference.Replace("#", "-") & ".txt")
+            File.WriteAllText(fileName, reference)
+            Dim item = DOL.NewDOL(True)
+            item.DocId = DOC.SubmitFile(fileName, False, False)
+            item.Reference = reference
+            item.TransType = "JE"
+            Return item.Save()
+        End Function
+
+        <Fact>
+        Public Sub A_references_documents_are_listed_and_ticked_links_deleted_once_confirmed()
+            Dim first = Upload("UFM#1")
+            Upload("UFM#2")
+            Dim links = Screen.Open("DQUI", bo:=New DQ_ParamsBag With {.Reference = "UFM#1", .TransType = "JE"})
+            Dim listed = DirectCast(links.Field(Of Object)("_List"), DOLs)
+            Assert.Equal({first.Id}, listed.Select(Function(l) l.Id))
+            Assert.Equal("Documents related to UFM#1", links.Part.ExtendedDescriptn)
+
+            Dim view = links.Find(Of ListView)("ListView1")
+            view.Items(0).Checked = True
+            Screen.Answer(True)
+            links.Run("Delete")
+            Assert.False(DOL.Exists(first.DocId, "UFM#1"))
+            Assert.Empty(DirectCast(links.Field(Of Object)("_List"), DOLs))
+        End Sub
+
+        <Fact>
+        Public Sub Every_link_of_the_entity_is_listed_without_a_reference_but_none_deleted_there()
+            Dim other = Upload("UFM#3")
+            Dim links = Screen.Open("DLUI")
+            Assert.Contains(DirectCast(links.Field(Of Object)("_List"), DOLs), Function(l) l.Id = other.Id)
+            Dim view = links.Find(Of ListView)("ListView1")
+            For Each item As ListViewItem In view.Items
+                item.Checked = True
+            Next
+            links.Run("Delete")
+            Assert.True(DOL.Exists(other.DocId, "UFM#3"))
+        End Sub
+    End Class
+End Namespace

@@ -1,0 +1,115 @@
+Imports System.Security.Principal
+Imports Gizmox.WebGUI.Forms
+Imports NPOI.HSSF.UserModel
+Imports velvatix.BO
+Imports velvatix.BO.SQLBuilder
+Imports velvatix.Tests.Helper
+Imports velvatix.UI.Forms
+
+Namespace UI.Forms
+    ''' <summary>
+    ''' The user forms opened by their codes (entity UFM): form UFMF's workbook (cells Reference and
+    ''' DocValue1 the user fills, a check refusing a document without a reference) filled on
+    ''' FORMUI and saved as a document, listed, opened again; the same form on FORMUC.
+    ''' </summary>
+    Public Class FormScreenTests
+        Implements IDisposable
+
+        Private Const Entity As String = QueryScreenTests.Entity
+        Private Shared _installed As Boolean
+        Private ReadOnly _context As New ClientContextScope("DTB", Entity, "_Principal_", New GenericPrincipal(New GenericIdentity("TESTER"), {}))
+
+        Public Sub New()
+            If Not _installed Then
+                DBO.VerifyAndRepair_CurrentEntity()
+                QueryScreenTests.Execute("DELETE FROM velvatix_PFD WHERE DTB = @p0", Entity)
+                If PBF.KeyDuplicated("UFMF") Then PBF.DeletePBF("UFMF")
+                Dim form = PBF.NewPBF("UFMF")
+                form.Descriptn = "Expense claim"
+                form.FormFormat = "X"
+                form.ReportTemplate = "UFMF"
+                form.ValidationRange = "Checks"
+                form.Save()
+                PBFInfoList.InvalidateCache()
+                SaveTemplate()
+            End If
+            _installed = True
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            _context.Dispose()
+        End Sub
+
+        ''' <summary>B2 Reference and B3 DocValue1 open to the user; Checks (A5:B6) flags E while B2 is empty.</summary>
+        Private Shared Sub SaveTemplate()
+            Dim book As New HSSFWorkbook()
+            Dim sheet = book.CreateSheet("Form")
+            Dim open = book.CreateCellStyle()
+            open.IsLocked = False
+            For r = 0 To 6
+                sheet.CreateRow(r).Height = 300
+            Next
+            sheet.GetRow(1).CreateCell(0).SetCellValue("Reference")
+            sheet.GetRow(1).CreateCell(1).CellStyle = open
+            sheet.GetRow(2).CreateCell(0).SetCellValue("Amount")
+            sheet.GetRow(2).CreateCell(1).CellStyle = open
+            sheet.GetRow(4).CreateCell(0).SetCellValue("Flag")
+            sheet.GetRow(4).CreateCell(1).SetCellValue("Message")
+            sheet.GetRow(5).CreateCell(0).SetCellFormula("IF(B2="""",""E"","""")")
+            sheet.GetRow(5).CreateCell(1).SetCellValue("A claim needs its reference")
+            For Each name In {New String() {"Reference", "Form!$B$2"}, New String() {"DocValue1", "Form!$B$3"}, New String() {"Checks", "Form!$A$5:$B$6"}}
+                Dim defined = book.CreateName()
+                defined.NameName = name(0)
+                defined.RefersToFormula = name(1)
+            Next
+            Dim folder = FlexcelRepository.GetTemplateFolder()
+            IO.Directory.CreateDirectory(folder)
+            Using fs As New IO.FileStream(IO.Path.Combine(folder, "UFMF.template.xls"), IO.FileMode.Create)
+                book.Write(fs)
+            End Using
+            FlexelReporter.InvalidateTemplateCached("UFMF")
+        End Sub
+
+        Private Shared Function Documents() As List(Of PFDInfo)
+            Return PFDInfoList.GetPFDInfoListByQd(QDFactory.BuildPFD_Inquiry("UFMF")).Cast(Of PFDInfo).ToList
+        End Function
+
+        <Fact>
+        Public Sub A_form_filled_on_its_workbook_is_saved_as_a_document_listed_and_opened_again()
+            Dim form = Screen.Open("USERFORM", "UFMF")
+            Screen.Type(form.Find(Of TextBox)("s1_r2_c2"), "UFM-R1")
+            Screen.Type(form.Find(Of TextBox)("s1_r3_c2"), "42")
+            form.Run("SaveForm")
+            Dim saved = Documents().Single(Function(d) d.Reference = "UFM-R1")
+            Assert.Equal(42D, saved.DocValue1)
+            Assert.Equal(saved.FormDataId, form.Field(Of Integer)("_formDataId"))
+
+            Dim list = Screen.Open("FORM:UFMF")
+            Assert.Contains(DirectCast(list.Field(Of Object)("_List"), PFDInfoList).Cast(Of PFDInfo), Function(d) d.FormDataId = saved.FormDataId)
+
+            Dim again = Screen.Open("FORM", CStr(saved.FormDataId))
+            Assert.Equal("UFM-R1", again.Find(Of TextBox)("s1_r2_c2").Text)
+            Assert.Equal("UFMF:" & saved.FormDataId, again.Part.ExtendedDescriptn)
+        End Sub
+
+        <Fact>
+        Public Sub A_document_the_forms_checks_flag_as_an_error_is_not_saved()
+            Dim before = Documents().Count
+            Dim form = Screen.Open("PBSFORM", "UFMF")
+            Screen.Type(form.Find(Of TextBox)("s1_r3_c2"), "7")
+            form.Run("SaveForm")
+            Assert.Equal(before, Documents().Count)
+            Assert.Equal(0, form.Field(Of Integer)("_formDataId"))
+            Assert.Contains("A claim needs its reference", form.Message)
+        End Sub
+
+        <Fact>
+        Public Sub The_layout_form_shows_an_editor_for_each_named_cell()
+            Dim form = Screen.Open("FORM45", "UFMF")
+            Dim userForm = form.Field(Of UserForm)("_userform")
+            Assert.IsType(Of XlsUserForm)(userForm)
+            Assert.Contains(form.All(Of Control)().OfType(Of IpbsEditor)(), Function(e) e.GetValueID() = "Reference")
+            Assert.Equal("FORM45:UFMF", form.Part.GetIdValue())
+        End Sub
+    End Class
+End Namespace
