@@ -1,12 +1,9 @@
 Imports System.Runtime.CompilerServices
-Imports FlexCel.Core
 Imports FlexCel.XlsAdapter
 
 ''' <summary>
 ''' What the screens ask of a filled report workbook: the names it defines, the lookup lists it
-''' hands back to a form (names beginning "lku__"), and the workbook kept as a PDF report file;
-' what a user form asks of its workbook: its cells and one-cell names read and written, rows
-' added and deleted, the add-in prefix taken off its formulas, its validation rules.
+''' hands back to a form (names beginning "lku__"), and the workbook kept as a PDF report file.
 ''' </summary>
 Public Module XlsExtensions
 
@@ -24,19 +21,29 @@ Public Module XlsExtensions
         Return xls.GetNames.Where(Function(n) n.StartsWith("lku__", StringComparison.OrdinalIgnoreCase)).ToList
     End Function
 
+    ''' <summary>
+    ''' Writes every visible sheet to a PDF file of the report folder named after the template and
+    ''' range ("template#range" with a time stamp), and gives its full name.
+    ''' </summary>
     <Extension()> _
-    Public Function GetNameRanges(xls As XlsFile) As List(Of TXlsNamedRange)
-        Return Enumerable.Range(1, xls.NamedRangeCount).Select(Function(i) xls.GetNamedRange(i)).ToList
+    Public Function SaveAsPdf(xls As XlsFile, templateCode As String, outputRange As String) As String
+        Dim fileName As String = velvatix.BO.FlexcelRepository.GetReportPdfFileNameWithTimeStamp(
+            If(String.IsNullOrEmpty(outputRange), templateCode, String.Format("{0}#{1}", templateCode, outputRange)))
+        Dim pdf As New FlexCel.Render.FlexCelPdfExport With {.Workbook = xls, .AllowOverwritingFiles = True, .Compress = True}
+        Using fs As New IO.FileStream(fileName, IO.FileMode.Create)
+            pdf.BeginExport(fs)
+            pdf.ExportAllVisibleSheets(True, templateCode)
+            pdf.EndExport()
+        End Using
+        Return fileName
     End Function
 
-    ''' <summary>The value of each one-cell name (a formula's result), as text, by name.</summary>
+    ' What a user form asks of its workbook: its cells and one-cell names read and written, rows
+    ' added and deleted, the add-in prefix taken off its formulas, its validation rules.
+
     <Extension()> _
-    Public Function GetSingleNameRange2Dic(xls As XlsFile) As Dictionary(Of String, String)
-        Dim result As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
-        For Each range As TXlsNamedRange In xls.GetNameRanges().Where(Function(r) r.IsOneCell)
-            If Not result.ContainsKey(range.Name) Then result.Add(range.Name, xls.ReadCell(If(range.SheetIndex > 0, range.SheetIndex, xls.ActiveSheet), range.Left, range.Top))
-        Next
-        Return result
+    Public Function GetNameRanges(xls As XlsFile) As List(Of FlexCel.Core.TXlsNamedRange)
+        Return Enumerable.Range(1, xls.NamedRangeCount).Select(Function(i) xls.GetNamedRange(i)).ToList
     End Function
 
     ''' <summary>The value of a cell (a formula's result) as text; dates and numbers as the invariant culture writes them.</summary>
@@ -44,7 +51,7 @@ Public Module XlsExtensions
     Public Function ReadCell(xls As XlsFile, sheet As Integer, col As Integer, row As Integer) As String
         Dim xf As Integer
         Dim value As Object = xls.GetCellValue(sheet, row, col, xf)
-        If TypeOf value Is TFormula Then value = DirectCast(value, TFormula).Result
+        If TypeOf value Is FlexCel.Core.TFormula Then value = DirectCast(value, FlexCel.Core.TFormula).Result
         Return Convert.ToString(value, Globalization.CultureInfo.InvariantCulture)
     End Function
 
@@ -56,7 +63,7 @@ Public Module XlsExtensions
     ''' <summary>Writes the value to the cell of a one-cell name; a name that is not there is left.</summary>
     <Extension()> _
     Public Sub WriteCellValue(xls As XlsFile, name As String, value As Object)
-        Dim range As TXlsNamedRange = xls.GetNamedRange(name, 0)
+        Dim range As FlexCel.Core.TXlsNamedRange = xls.GetNamedRange(name, 0)
         If range Is Nothing OrElse Not range.IsOneCell Then Exit Sub
         xls.SetCellValue(If(range.SheetIndex > 0, range.SheetIndex, xls.ActiveSheet), range.Top, range.Left, value)
     End Sub
@@ -73,25 +80,20 @@ Public Module XlsExtensions
         Return copy
     End Function
 
-    <Extension()> _
-    Public Function SerializeXls(xls As XlsFile) As String
-        Return velvatix.BO.PFD.SerializeXls(xls)
-    End Function
-
     ''' <summary>
     ''' Inserts a row of the active sheet under row afterRow, made like row sampleRow (its
     ''' formats and formulas).
     ''' </summary>
     <Extension()> _
     Public Sub InsertRows(xls As XlsFile, afterRow As Integer, sampleRow As Integer)
-        Dim sample As New TXlsCellRange(sampleRow, 1, sampleRow, Math.Max(1, xls.ColCount))
-        xls.InsertAndCopyRange(sample, afterRow + 1, 1, 1, TFlxInsertMode.ShiftRowDown, TRangeCopyMode.OnlyFormulas, xls, xls.ActiveSheet)
+        Dim sample As New FlexCel.Core.TXlsCellRange(sampleRow, 1, sampleRow, Math.Max(1, xls.ColCount))
+        xls.InsertAndCopyRange(sample, afterRow + 1, 1, 1, FlexCel.Core.TFlxInsertMode.ShiftRowDown, FlexCel.Core.TRangeCopyMode.OnlyFormulas, xls, xls.ActiveSheet)
     End Sub
 
     ''' <summary>Deletes a row of the active sheet; the rows under it move up.</summary>
     <Extension()> _
     Public Sub DeleteRows(xls As XlsFile, row As Integer)
-        xls.DeleteRange(New TXlsCellRange(row, 1, row, Math.Max(1, xls.ColCount)), TFlxInsertMode.ShiftRowDown)
+        xls.DeleteRange(New FlexCel.Core.TXlsCellRange(row, 1, row, Math.Max(1, xls.ColCount)), FlexCel.Core.TFlxInsertMode.ShiftRowDown)
     End Sub
 
     ''' <summary>
@@ -109,10 +111,10 @@ Public Module XlsExtensions
             For row As Integer = 1 To rows
                 For col As Integer = 1 To cols
                     Dim xf As Integer
-                    Dim formula = TryCast(xls.GetCellValue(sheet, row, col, xf), TFormula)
+                    Dim formula = TryCast(xls.GetCellValue(sheet, row, col, xf), FlexCel.Core.TFormula)
                     If formula Is Nothing OrElse Not prefix.IsMatch(formula.Text) Then Continue For
                     Try
-                        xls.SetCellValue(sheet, row, col, New TFormula(prefix.Replace(formula.Text, String.Empty)))
+                        xls.SetCellValue(sheet, row, col, New FlexCel.Core.TFormula(prefix.Replace(formula.Text, String.Empty)))
                     Catch ex As Exception
                         velvatix.Helper.TextLogger.Log(ex)
                     End Try
@@ -141,23 +143,6 @@ Public Module XlsExtensions
                 .Severity = If(flag = "E", Csla.Validation.RuleSeverity.Error, Csla.Validation.RuleSeverity.Warning)})
         Next
         Return result
-    End Function
-
-    ''' <summary>
-    ''' Writes every visible sheet to a PDF file of the report folder named after the template and
-    ''' range ("template#range" with a time stamp), and gives its full name.
-    ''' </summary>
-    <Extension()> _
-    Public Function SaveAsPdf(xls As XlsFile, templateCode As String, outputRange As String) As String
-        Dim fileName As String = velvatix.BO.FlexcelRepository.GetReportPdfFileNameWithTimeStamp(
-            If(String.IsNullOrEmpty(outputRange), templateCode, String.Format("{0}#{1}", templateCode, outputRange)))
-        Dim pdf As New FlexCel.Render.FlexCelPdfExport With {.Workbook = xls, .AllowOverwritingFiles = True, .Compress = True}
-        Using fs As New IO.FileStream(fileName, IO.FileMode.Create)
-            pdf.BeginExport(fs)
-            pdf.ExportAllVisibleSheets(True, templateCode)
-            pdf.EndExport()
-        End Using
-        Return fileName
     End Function
 
 End Module
