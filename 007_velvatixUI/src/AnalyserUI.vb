@@ -61,13 +61,13 @@ Public Class AnalyserUI
         DecorateActionBar()
         Try
             LoadDataFromQD(_QD)
-            RetrieveStructure(GridEx1)
+            ListViewExtension.RetrieveStructure(GridEx1)
             ' A saved layout sets the captions and currency formats. Any error while applying it
             ' falls back to the plain preview decoration.
             If Not String.IsNullOrEmpty(_QD.Layout) Then
                 Try
-                    DecorateColumnCaption(GridEx1, True)
-                    DecorateCurrencyColumnFormat(GridEx1)
+                    ListViewExtension.DecorateColumnCaption(GridEx1, True)
+                    ListViewExtension.DecorateCurrencyColumnFormat(GridEx1)
                 Catch ex As Exception
                     DecoratePreviewList(GridEx1)
                 End Try
@@ -79,8 +79,8 @@ Public Class AnalyserUI
 
             MarkTree(_QD)
 
-            RemoveAllFilters(GridEx1)
-            SetFirstCurrentCell(GridEx1)
+            ListViewExtension.RemoveAllFilters(GridEx1)
+            ListViewExtension.SetFirstCurrentCell(GridEx1)
             _specButtons.ExtendedDesc.Text = Me.ExtendedDescriptn
         Catch ex As Exception
             ConfirmDialog.ShowError(ex)
@@ -141,10 +141,10 @@ Public Class AnalyserUI
     Private Sub Reload()
         Try
             LoadDataFromQD(_QD)
-            RetrieveStructure(GridEx1)
+            ListViewExtension.RetrieveStructure(GridEx1)
             DecoratePreviewList(GridEx1)
 
-            RemoveAllFilters(GridEx1)
+            ListViewExtension.RemoveAllFilters(GridEx1)
             ' This moves the first column to the end, so with 5 columns, column 0 is shown at
             ' position 4.
             GridEx1.Columns(0).DisplayIndex = GridEx1.Columns.Count - 1
@@ -178,7 +178,7 @@ Public Class AnalyserUI
         Try
             Select Case cmd
                 Case "NoFilter"
-                    RemoveAllFilters(GridEx1)
+                    ListViewExtension.RemoveAllFilters(GridEx1)
                 Case "cmnSaveLayout"
                     If Not _QD Is Nothing AndAlso QD.Exists(_QD.QdId) Then
                         Dim MemoryStream As New MemoryStream

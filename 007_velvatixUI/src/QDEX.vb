@@ -97,7 +97,7 @@ Public Class QDEX
 
             ' Filters are removed after the layout is applied, so saved filters cannot hide rows
             ' when the result opens.
-            SetFirstCurrentCell(GridEx1)
+            DGVExtension.SetFirstCurrentCell(GridEx1)
 
 			DecorateTitleFrame()
 		Catch ex As Exception

@@ -57,17 +57,17 @@ Public Class QDRUI
 			ActionBar1.SpecCmd1 = "NoFilter"
 			ActionBar1.SpecCmd2 = "Refresh"
 			ActionBar1.MakeupMyButtons()
-			LoadLayout(ListView1, IsolatedFileName)
-			DecorateMeWithLayout(ListView1, GridExCol_QDR)
+			ListViewExtension.LoadLayout(ListView1, IsolatedFileName)
+			ListViewExtension.DecorateMeWithLayout(ListView1, GridExCol_QDR)
 		Catch ex As Exception
 			' If the saved layout fails to load, the columns are rearranged from GridExCol_QDR
 			' before decorating.
-			ArrangeMyColumnsWithLayout(ListView1, GridExCol_QDR)
-			DecorateMeWithLayout(ListView1, GridExCol_QDR)
+			ListViewExtension.ArrangeMyColumnsWithLayout(ListView1, GridExCol_QDR)
+			ListViewExtension.DecorateMeWithLayout(ListView1, GridExCol_QDR)
 		End Try
 		' This runs after either path, so the list always opens with no filters.
-		RemoveAllFilters(ListView1)
-		SetFirstCurrentCell(ListView1)
+		ListViewExtension.RemoveAllFilters(ListView1)
+		ListViewExtension.SetFirstCurrentCell(ListView1)
 		HideSelectColumn(ListView1)
 		CmsListView1.TargetList = ListView1
 	End Sub
@@ -79,7 +79,7 @@ Public Class QDRUI
 					' The layout is saved before the selection part is opened, so column changes
 					' are kept.
 					If _SaveLayoutOnClose AndAlso Not IsNothing(_List) Then
-						SaveLayout(ListView1, IsolatedFileName)
+						ListViewExtension.SaveLayout(ListView1, IsolatedFileName)
 					End If
 					Dim QDCode = Me.GetCurrentQDInfo.Code
 					' The query is reloaded by code, and QDSUI receives a clone of it rather than
