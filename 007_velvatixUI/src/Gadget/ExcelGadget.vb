@@ -1049,7 +1049,7 @@ exit_sub:
             htmlDoc = htmlDoc.Replace(phbLink.Value, String.Format("href=""#"" onclick=""Lanletec_Link('LinkInfo','{0}');""", pblink))
         Next
 
-        Dim appPath As String = Context.HttpContext.Request.ApplicationPath
+        Dim appPath As String = Gizmox.WebGUI.Forms.VWGContext.Current.HttpContext.Request.ApplicationPath
         If appPath.EndsWith("/") Then
             htmlDoc = Regex.Replace(htmlDoc, "link\:\/\/|file\:\/\/", String.Format("{0}Resources/UserData/", appPath))
         Else

@@ -183,7 +183,7 @@ Public Class HtmlGadget
             Dim strUrl As String = Compressor.Decompress(velvatix.Helper.StrUtilities.Nz(_settings.Descendants(URL).Value, String.Empty))
 
             If strUrl.MatchesRegExp("^link\:\/\/|^file\:\/\/", True) Then
-                Dim strAppPath As String = Context.HttpContext.Request.ApplicationPath
+                Dim strAppPath As String = Gizmox.WebGUI.Forms.VWGContext.Current.HttpContext.Request.ApplicationPath
                 If strAppPath.EndsWith("/") Then
                     strUrl = Regex.Replace(strUrl, "^link\:\/\/|^file\:\/\/", String.Concat(strAppPath, "Resources/UserData/"))
                 Else
@@ -271,7 +271,7 @@ L0:
 
         Next
 
-        strAppPath = Context.HttpContext.Request.ApplicationPath
+        strAppPath = Gizmox.WebGUI.Forms.VWGContext.Current.HttpContext.Request.ApplicationPath
         If strAppPath.EndsWith("/") Then
             htmlDoc = Regex.Replace(htmlDoc, "link\:\/\/|file\:\/\/", String.Concat(strAppPath, "Resources/UserData/"))
         Else
