@@ -11,6 +11,7 @@ Namespace HR
 <Serializable()> _
 Public Class ADH
     Inherits BusinessBase(Of ADH)
+    Implements IGenPartObject
 
 #Region " Business Properties "
 
@@ -581,6 +582,36 @@ Public Class ADH
         ADHInfoList.InvalidateCache()
         ADEInfoList.InvalidateCache()
     End Sub
+
+#End Region
+
+#Region " IGenPartObject "
+
+    ''' <summary>The screen's Copy: the id is the new key.</summary>
+    Public Function CloneBO(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
+        Return CloneADH(newId)
+    End Function
+
+    ''' <summary>The screen's Find and navigation: the id is the key as ToString gives it.</summary>
+    Public Function getBO1(ByVal id As String) As Object Implements IGenPartObject.GetBO
+        Return GetADH(id)
+    End Function
+
+    Public Function myCommands() As String() Implements IGenPartObject.myCommands
+        Return {Action._Create, Action._Amend, Action._Examine, Action._Delete, Action._Copy, "|", "Detail", "Print", "Report", "Excel", "|", Action._TransferIn, "|", Action._Document}
+    End Function
+
+    Public Function myFullName() As String Implements IGenPartObject.myFullName
+        Return Me.GetType.ToString
+    End Function
+
+    Public Function myName() As String Implements IGenPartObject.myName
+        Return "ADH"
+    End Function
+
+    Public Function myQueryList() As System.Collections.IList Implements IGenPartObject.myQueryList
+        Return ADHInfoList.GetADHInfoList
+    End Function
 
 #End Region
 

@@ -10,6 +10,7 @@ Namespace HR
 <Serializable()> _
 Public Class ALW
     Inherits BusinessBase(Of ALW)
+    Implements IGenPartObject
 
 #Region " Business Properties "
 
@@ -377,6 +378,37 @@ Public Class ALW
         End Using
         ALWInfoList.InvalidateCache()
     End Sub
+
+#End Region
+
+#Region " IGenPartObject "
+
+    ''' <summary>The screen's Copy: the id is the new key.</summary>
+    Public Function CloneBO(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
+        Return CloneALW(newId)
+    End Function
+
+    ''' <summary>The screen's Find and navigation: the id is the key as ToString gives it.</summary>
+    Public Function getBO1(ByVal id As String) As Object Implements IGenPartObject.GetBO
+        Dim parts As String() = SplitId(id)
+        Return GetALW(parts(0), parts(1))
+    End Function
+
+    Public Function myCommands() As String() Implements IGenPartObject.myCommands
+        Return Action.StandardReferenceCommands()
+    End Function
+
+    Public Function myFullName() As String Implements IGenPartObject.myFullName
+        Return Me.GetType.ToString
+    End Function
+
+    Public Function myName() As String Implements IGenPartObject.myName
+        Return "ALW"
+    End Function
+
+    Public Function myQueryList() As System.Collections.IList Implements IGenPartObject.myQueryList
+        Return ALWInfoList.GetALWInfoList
+    End Function
 
 #End Region
 

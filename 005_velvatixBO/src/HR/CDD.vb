@@ -10,6 +10,7 @@ Namespace HR
 <Serializable()> _
 Public Class CDD
     Inherits BusinessBase(Of CDD)
+    Implements IGenPartObject
 
 #Region " Business Properties "
 
@@ -889,6 +890,36 @@ Public Class CDD
         End Using
         CDDInfoList.InvalidateCache()
     End Sub
+
+#End Region
+
+#Region " IGenPartObject "
+
+    ''' <summary>The screen's Copy: the id is the new key.</summary>
+    Public Function CloneBO(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
+        Return CloneCDD(newId)
+    End Function
+
+    ''' <summary>The screen's Find and navigation: the id is the key as ToString gives it.</summary>
+    Public Function getBO1(ByVal id As String) As Object Implements IGenPartObject.GetBO
+        Return GetCDD(id)
+    End Function
+
+    Public Function myCommands() As String() Implements IGenPartObject.myCommands
+        Return {Action._Create, Action._Amend, Action._Examine, Action._Delete, Action._Copy, "|", "Hired", "Reject", "|", Action._TransferIn, "|", Action._Document}
+    End Function
+
+    Public Function myFullName() As String Implements IGenPartObject.myFullName
+        Return Me.GetType.ToString
+    End Function
+
+    Public Function myName() As String Implements IGenPartObject.myName
+        Return "CDD"
+    End Function
+
+    Public Function myQueryList() As System.Collections.IList Implements IGenPartObject.myQueryList
+        Return CDDInfoList.GetCDDInfoList
+    End Function
 
 #End Region
 

@@ -10,6 +10,7 @@ Namespace HR
 <Serializable()> _
 Public Class EAD
     Inherits BusinessBase(Of EAD)
+    Implements IGenPartObject
 
 #Region " Business Properties "
 
@@ -629,6 +630,36 @@ Public Class EAD
         End Using
         EADInfoList.InvalidateCache()
     End Sub
+
+#End Region
+
+#Region " IGenPartObject "
+
+    ''' <summary>The screen's Copy: the id is the new key.</summary>
+    Public Function CloneBO(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
+        Return CloneEAD(newId)
+    End Function
+
+    ''' <summary>The screen's Find and navigation: the id is the key as ToString gives it.</summary>
+    Public Function getBO1(ByVal id As String) As Object Implements IGenPartObject.GetBO
+        Return GetEAD(id.ToInteger)
+    End Function
+
+    Public Function myCommands() As String() Implements IGenPartObject.myCommands
+        Return {Action._Create, Action._Amend, Action._Examine, Action._Delete, Action._Copy, "|", "Lock", "UnLock", "|", Action._TransferIn, "|", Action._Document}
+    End Function
+
+    Public Function myFullName() As String Implements IGenPartObject.myFullName
+        Return Me.GetType.ToString
+    End Function
+
+    Public Function myName() As String Implements IGenPartObject.myName
+        Return "EAD"
+    End Function
+
+    Public Function myQueryList() As System.Collections.IList Implements IGenPartObject.myQueryList
+        Return EADInfoList.GetEADInfoList
+    End Function
 
 #End Region
 

@@ -10,6 +10,7 @@ Namespace HR
 <Serializable()> _
 Public Class ECV
     Inherits BusinessBase(Of ECV)
+    Implements IGenPartObject
 
 #Region " Business Properties "
 
@@ -314,6 +315,36 @@ Public Class ECV
         End Using
         ECVInfoList.InvalidateCache()
     End Sub
+
+#End Region
+
+#Region " IGenPartObject "
+
+    ''' <summary>The screen's Copy: the id is the new key.</summary>
+    Public Function CloneBO(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
+        Return CloneECV(newId)
+    End Function
+
+    ''' <summary>The screen's Find and navigation: the id is the key as ToString gives it.</summary>
+    Public Function getBO1(ByVal id As String) As Object Implements IGenPartObject.GetBO
+        Return GetECV(id.ToInteger)
+    End Function
+
+    Public Function myCommands() As String() Implements IGenPartObject.myCommands
+        Return Action.StandardReferenceCommands()
+    End Function
+
+    Public Function myFullName() As String Implements IGenPartObject.myFullName
+        Return Me.GetType.ToString
+    End Function
+
+    Public Function myName() As String Implements IGenPartObject.myName
+        Return "ECV"
+    End Function
+
+    Public Function myQueryList() As System.Collections.IList Implements IGenPartObject.myQueryList
+        Return ECVInfoList.GetECVInfoList
+    End Function
 
 #End Region
 

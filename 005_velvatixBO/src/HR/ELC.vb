@@ -11,6 +11,7 @@ Namespace HR
 <Serializable()> _
 Public Class ELC
     Inherits BusinessBase(Of ELC)
+    Implements IGenPartObject
 
 #Region " Business Properties "
 
@@ -1731,6 +1732,36 @@ Public Class ELC
         End Using
         ELCInfoList.InvalidateCache()
     End Sub
+
+#End Region
+
+#Region " IGenPartObject "
+
+    ''' <summary>The screen's Copy: the id is the new key.</summary>
+    Public Function CloneBO(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
+        Return CloneELC(newId)
+    End Function
+
+    ''' <summary>The screen's Find and navigation: the id is the key as ToString gives it.</summary>
+    Public Function getBO1(ByVal id As String) As Object Implements IGenPartObject.GetBO
+        Return GetELC(id)
+    End Function
+
+    Public Function myCommands() As String() Implements IGenPartObject.myCommands
+        Return {Action._Create, Action._Amend, Action._Examine, Action._Delete, Action._Copy, "|", "NewRevision", "Release", "Print", "ExcelF", "Word", "|", Action._TransferIn, "|", Action._Document}
+    End Function
+
+    Public Function myFullName() As String Implements IGenPartObject.myFullName
+        Return Me.GetType.ToString
+    End Function
+
+    Public Function myName() As String Implements IGenPartObject.myName
+        Return "ELC"
+    End Function
+
+    Public Function myQueryList() As System.Collections.IList Implements IGenPartObject.myQueryList
+        Return ELCInfoList.GetELCInfoList
+    End Function
 
 #End Region
 

@@ -11,6 +11,7 @@ Namespace HR
 <Serializable()> _
 Public Class EPD
     Inherits BusinessBase(Of EPD)
+    Implements IGenPartObject
 
 #Region " Business Properties "
 
@@ -254,6 +255,37 @@ Public Class EPD
         End Using
         EPDInfoList.InvalidateCache()
     End Sub
+
+#End Region
+
+#Region " IGenPartObject "
+
+    ''' <summary>The screen's Copy: the id is the new key.</summary>
+    Public Function CloneBO(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
+        Return CloneEPD(newId)
+    End Function
+
+    ''' <summary>The screen's Find and navigation: the id is the key as ToString gives it.</summary>
+    Public Function getBO1(ByVal id As String) As Object Implements IGenPartObject.GetBO
+        Dim parts As String() = SplitId(id)
+        Return GetEPD(parts(0).ToInteger, parts(1).ToInteger)
+    End Function
+
+    Public Function myCommands() As String() Implements IGenPartObject.myCommands
+        Return Action.StandardReferenceCommands()
+    End Function
+
+    Public Function myFullName() As String Implements IGenPartObject.myFullName
+        Return Me.GetType.ToString
+    End Function
+
+    Public Function myName() As String Implements IGenPartObject.myName
+        Return "EPD"
+    End Function
+
+    Public Function myQueryList() As System.Collections.IList Implements IGenPartObject.myQueryList
+        Return EPDInfoList.GetEPDInfoList
+    End Function
 
 #End Region
 

@@ -12,6 +12,7 @@ Namespace HR
 <Serializable()> _
 Public Class EPH
     Inherits BusinessBase(Of EPH)
+    Implements IGenPartObject
 
 #Region " Business Properties "
 
@@ -354,6 +355,37 @@ Public Class EPH
         EPHInfoList.InvalidateCache()
         EPDInfoList.InvalidateCache()
     End Sub
+
+#End Region
+
+#Region " IGenPartObject "
+
+    ''' <summary>The screen's Copy: the id is the new key.</summary>
+    Public Function CloneBO(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
+        Return CloneEPH(newId)
+    End Function
+
+    ''' <summary>The screen's Find and navigation: the id is the key as ToString gives it.</summary>
+    Public Function getBO1(ByVal id As String) As Object Implements IGenPartObject.GetBO
+        Dim parts As String() = SplitId(id)
+        Return GetEPH(parts(0), parts(1))
+    End Function
+
+    Public Function myCommands() As String() Implements IGenPartObject.myCommands
+        Return Action.StandardReferenceCommands()
+    End Function
+
+    Public Function myFullName() As String Implements IGenPartObject.myFullName
+        Return Me.GetType.ToString
+    End Function
+
+    Public Function myName() As String Implements IGenPartObject.myName
+        Return "EPH"
+    End Function
+
+    Public Function myQueryList() As System.Collections.IList Implements IGenPartObject.myQueryList
+        Return EPHInfoList.GetEPHInfoList
+    End Function
 
 #End Region
 

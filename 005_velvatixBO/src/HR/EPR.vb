@@ -11,6 +11,7 @@ Namespace HR
 <Serializable()> _
 Public Class EPR
     Inherits BusinessBase(Of EPR)
+    Implements IGenPartObject
 
 #Region " Business Properties "
 
@@ -1098,6 +1099,12 @@ Public Class EPR
         _DTB = Context.velvatixContext.CurrentBECode
     End Sub
 
+    Public Shared Function BlankEPR() As EPR
+        Dim item As New EPR
+        item.ValidationRules.CheckRules()
+        Return item
+    End Function
+
     Public Shared Function NewEPR(ByVal jrnalNo As Integer, ByVal jrnalLine As Integer) As EPR
         If KeyDuplicated(jrnalNo, jrnalLine) Then
             ExceptionThower.BusinessRuleStop("{0} {1} exists already", SatResourceProxy.ResStr("EPR"), jrnalNo & ":" & jrnalLine)
@@ -1374,6 +1381,37 @@ Public Class EPR
         End Using
         EPRInfoList.InvalidateCache()
     End Sub
+
+#End Region
+
+#Region " IGenPartObject "
+
+    ''' <summary>The screen's Copy: the id is the new key.</summary>
+    Public Function CloneBO(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
+        Return CloneEPR(newId)
+    End Function
+
+    ''' <summary>The screen's Find and navigation: the id is the key as ToString gives it.</summary>
+    Public Function getBO1(ByVal id As String) As Object Implements IGenPartObject.GetBO
+        Dim parts As String() = SplitId(id)
+        Return GetEPR(parts(0).ToInteger, parts(1).ToInteger)
+    End Function
+
+    Public Function myCommands() As String() Implements IGenPartObject.myCommands
+        Return {Action._Create, Action._Amend, Action._Examine, Action._Delete, Action._Copy, "|", "Approve", "Reset", "|", Action._TransferIn, "|", Action._Document}
+    End Function
+
+    Public Function myFullName() As String Implements IGenPartObject.myFullName
+        Return Me.GetType.ToString
+    End Function
+
+    Public Function myName() As String Implements IGenPartObject.myName
+        Return "EPR"
+    End Function
+
+    Public Function myQueryList() As System.Collections.IList Implements IGenPartObject.myQueryList
+        Return EPRInfoList.GetEPRInfoList
+    End Function
 
 #End Region
 

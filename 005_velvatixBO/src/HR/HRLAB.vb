@@ -15,6 +15,7 @@ Namespace HR
 <Serializable()> _
 Public Class HRLAB
     Inherits BusinessBase(Of HRLAB)
+    Implements IGenPartObject
 
     Friend Const VELVATIX_TB As String = "HLB"
     Friend Const KEY_FIELDS As String = "HRLAB"
@@ -1458,6 +1459,36 @@ Public Class HRLAB
     Protected Overrides Sub DataPortal_Update()
         DataPortal_Insert()
     End Sub
+
+#End Region
+
+#Region " IGenPartObject "
+
+    ''' <summary>The screen's Copy: the id is the new key.</summary>
+    Public Function CloneBO(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
+        Return Clone()
+    End Function
+
+    ''' <summary>The screen's Find and navigation: the id is the key as ToString gives it.</summary>
+    Public Function getBO1(ByVal id As String) As Object Implements IGenPartObject.GetBO
+        Return GetLBL()
+    End Function
+
+    Public Function myCommands() As String() Implements IGenPartObject.myCommands
+        Return {Action._Amend}
+    End Function
+
+    Public Function myFullName() As String Implements IGenPartObject.myFullName
+        Return Me.GetType.ToString
+    End Function
+
+    Public Function myName() As String Implements IGenPartObject.myName
+        Return "HRLAB"
+    End Function
+
+    Public Function myQueryList() As System.Collections.IList Implements IGenPartObject.myQueryList
+        Return Nothing
+    End Function
 
 #End Region
 

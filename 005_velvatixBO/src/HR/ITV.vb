@@ -10,6 +10,7 @@ Namespace HR
 <Serializable()> _
 Public Class ITV
     Inherits BusinessBase(Of ITV)
+    Implements IGenPartObject
 
 #Region " Business Properties "
 
@@ -562,6 +563,36 @@ Public Class ITV
         ITVInfoList.InvalidateCache()
         IVDInfoList.InvalidateCache()
     End Sub
+
+#End Region
+
+#Region " IGenPartObject "
+
+    ''' <summary>The screen's Copy: the id is the new key.</summary>
+    Public Function CloneBO(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
+        Return CloneITV(newId)
+    End Function
+
+    ''' <summary>The screen's Find and navigation: the id is the key as ToString gives it.</summary>
+    Public Function getBO1(ByVal id As String) As Object Implements IGenPartObject.GetBO
+        Return GetITV(id.ToInteger)
+    End Function
+
+    Public Function myCommands() As String() Implements IGenPartObject.myCommands
+        Return {Action._Create, Action._Amend, Action._Examine, Action._Delete, Action._Copy, "|", "CancelInterview", "|", Action._TransferIn, "|", Action._Document}
+    End Function
+
+    Public Function myFullName() As String Implements IGenPartObject.myFullName
+        Return Me.GetType.ToString
+    End Function
+
+    Public Function myName() As String Implements IGenPartObject.myName
+        Return "ITV"
+    End Function
+
+    Public Function myQueryList() As System.Collections.IList Implements IGenPartObject.myQueryList
+        Return ITVInfoList.GetITVInfoList
+    End Function
 
 #End Region
 

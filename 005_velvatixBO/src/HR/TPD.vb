@@ -10,6 +10,7 @@ Namespace HR
 <Serializable()> _
 Public Class TPD
     Inherits BusinessBase(Of TPD)
+    Implements IGenPartObject
 
 #Region " Business Properties "
 
@@ -397,6 +398,38 @@ Public Class TPD
         End Using
         TPDInfoList.InvalidateCache()
     End Sub
+
+#End Region
+
+#Region " IGenPartObject "
+
+    ''' <summary>The screen's Copy: the id is the new key.</summary>
+    Public Function CloneBO(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
+        Dim parts As String() = If(newId, String.Empty).Split(":"c)
+        Return CloneTPD(parts(0).Trim, If(parts.Length > 1, parts(1).Trim, String.Empty))
+    End Function
+
+    ''' <summary>The screen's Find and navigation: the id is the key as ToString gives it.</summary>
+    Public Function getBO1(ByVal id As String) As Object Implements IGenPartObject.GetBO
+        Dim parts As String() = If(id, String.Empty).Split(":"c)
+        Return GetTPD(parts(0).Trim, If(parts.Length > 1, parts(1), String.Empty).ToInteger)
+    End Function
+
+    Public Function myCommands() As String() Implements IGenPartObject.myCommands
+        Return Action.StandardReferenceCommands()
+    End Function
+
+    Public Function myFullName() As String Implements IGenPartObject.myFullName
+        Return Me.GetType.ToString
+    End Function
+
+    Public Function myName() As String Implements IGenPartObject.myName
+        Return "TPD"
+    End Function
+
+    Public Function myQueryList() As System.Collections.IList Implements IGenPartObject.myQueryList
+        Return TPDInfoList.GetTPDInfoList
+    End Function
 
 #End Region
 

@@ -11,6 +11,7 @@ Namespace HR
 <Serializable()> _
 Public Class TSH
     Inherits BusinessBase(Of TSH)
+    Implements IGenPartObject
 
 #Region " Business Properties "
 
@@ -671,6 +672,36 @@ Public Class TSH
         End Using
         TSHInfoList.InvalidateCache()
     End Sub
+
+#End Region
+
+#Region " IGenPartObject "
+
+    ''' <summary>The screen's Copy: the id is the new key.</summary>
+    Public Function CloneBO(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
+        Return CloneTSH(newId)
+    End Function
+
+    ''' <summary>The screen's Find and navigation: the id is the key as ToString gives it.</summary>
+    Public Function getBO1(ByVal id As String) As Object Implements IGenPartObject.GetBO
+        Return GetTSH(id.ToInteger)
+    End Function
+
+    Public Function myCommands() As String() Implements IGenPartObject.myCommands
+        Return {Action._Create, Action._Amend, Action._Examine, Action._Delete, "|", "Approve", "|", Action._TransferIn, "|", Action._Document}
+    End Function
+
+    Public Function myFullName() As String Implements IGenPartObject.myFullName
+        Return Me.GetType.ToString
+    End Function
+
+    Public Function myName() As String Implements IGenPartObject.myName
+        Return "TSH"
+    End Function
+
+    Public Function myQueryList() As System.Collections.IList Implements IGenPartObject.myQueryList
+        Return TSHInfoList.GetTSHInfoList
+    End Function
 
 #End Region
 

@@ -26,7 +26,26 @@ Public Class ADEUI
 #Region "Local Private Variables"
     Private WithEvents miniSOH As Gizmox.WebGUI.Forms.Button
     'System enter this page if no new BO is created, so either new BO or should be populated.
-    Private Sub ADEUI_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+
+    ''' <summary>The advance header whose lines the screen shows and new lines go to.</summary>
+    Private _ADH As ADHInfo
+
+    ''' <summary>
+    ''' Opens on the line the arguments name, else on a blank one, under the advance header the
+    ''' arguments hand over (the header screen's Detail), else under the line's own header.
+    ''' </summary>
+    Public Sub New(args As velvatixCmdArgs)
+        InitializeComponent()
+        miniSOH = New Gizmox.WebGUI.Forms.Button With {.Name = "miniSOH"}
+        _ADE = ADE.BlankADE
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then _obj = _obj.GetBO(args.ID)
+        If args IsNot Nothing AndAlso TypeOf args.BO Is ADHInfo Then
+            _ADH = args.BO
+        ElseIf Not String.IsNullOrEmpty(_ADE.AdvNo) Then
+            _ADH = ADHInfoList.GetADHInfo(_ADE.AdvNo)
+        End If
+    End Sub
+    Private Sub ADEUI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Index 0 puts the header button first among the special buttons.
         _specButtons.insert(0, miniSOH)
         miniSOH.Text = "Select Advance header"
@@ -40,7 +59,7 @@ Public Class ADEUI
     End Sub
 
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles MyBase.onCommandCommit
         Dim complete_cmd As Object = WP.Tag
         ' WP.Tag holds the command saved by RouteCommand. In DataAccept state the command
         ' completes only if the save succeeds, otherwise the form stays in edit.

@@ -26,12 +26,21 @@ Public Class ADHUI
         End Set
     End Property
 
-    Private Sub ADHUI_Load(sender As Object, e As EventArgs)
+    ''' <summary>
+    ''' Opens on the advance the arguments name, else on a blank one.
+    ''' </summary>
+    Public Sub New(args As velvatix.Helper.velvatixCmdArgs)
+        InitializeComponent()
+        _ADH = velvatix.BO.HR.ADH.BlankADH
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then _obj = _obj.GetBO(args.ID)
+    End Sub
+
+    Private Sub ADHUI_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         BindBO()
         MyBase.UIReset()
     End Sub
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles MyBase.onCommandCommit
 
         Dim _lastCmd = Me.WP.Tag
 
@@ -78,7 +87,7 @@ Public Class ADHUI
                 Case "Detail"
                     ' Detail opens only for a record that still exists in the store.
                     If _ADH Is Nothing OrElse BO.HR.ADH.Exists(_ADH.AdvNo) = False Then Exit Try
-                    Dialog("ADEQ", BO.HR.ADHInfoList.GetADHInfo(_ADH.AdvNo), Nothing)
+                    Dialog("ADE", BO.HR.ADHInfoList.GetADHInfo(_ADH.AdvNo), Nothing)
 
                 Case Else
                     MyBase.RouteCommand(cmd)

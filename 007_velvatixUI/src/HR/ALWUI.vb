@@ -19,14 +19,23 @@ Public Class ALWUI
             _Obj = Value
         End Set
     End Property
+
+    ''' <summary>
+    ''' Opens on the allowance the arguments name, else on a blank one.
+    ''' </summary>
+    Public Sub New(args As velvatix.Helper.velvatixCmdArgs)
+        InitializeComponent()
+        _ALW = velvatix.BO.HR.ALW.BlankALW
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then _obj = _obj.GetBO(args.ID)
+    End Sub
 #End Region
 
-    Private Sub ALWUI_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ALWUI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         BindBO()
         UIReset()
     End Sub
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles MyBase.onCommandCommit
         Dim _command As Object = Me.WP.Tag
         ' In the accept state the command completes only when the save succeeds; a failed save
         ' leaves it open for correction.

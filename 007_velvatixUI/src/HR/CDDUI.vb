@@ -14,6 +14,15 @@ Public Class CDDUI
         End Set
     End Property
 
+    ''' <summary>
+    ''' Opens on the candidate the arguments name, else on a blank one.
+    ''' </summary>
+    Public Sub New(args As velvatix.Helper.velvatixCmdArgs)
+        InitializeComponent()
+        _CDD = velvatix.BO.HR.CDD.BlankCDD
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then _obj = _obj.GetBO(args.ID)
+    End Sub
+
     Public Overrides ReadOnly Property PartTitle() As String
         Get
             Return Helper.SatResourceProxy.ResStr("CDD")
@@ -34,7 +43,7 @@ Public Class CDDUI
 
 #Region "CRUD"
     'Save Command 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles MyBase.onCommandCommit
         ' WP.Tag holds the pending command, which picks the save path and decides whether the
         ' cached list is dropped.
         Dim SaveCmd As String = CStr(Me.WP.Tag)

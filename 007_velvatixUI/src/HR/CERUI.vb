@@ -26,6 +26,28 @@ Public Class CERUI
 
     Dim WithEvents miniEmployee As Gizmox.WebGUI.Forms.Button
 
+    ''' <summary>The employee whose certificates the screen lists and new ones belong to.</summary>
+    Private _emp As EMPInfo
+
+    ''' <summary>
+    ''' Opens on the certificate the arguments name, else on a blank one, for the employee the
+    ''' arguments hand over (the employee screen's button), else for the certificate's own employee.
+    ''' </summary>
+    Public Sub New(args As velvatixCmdArgs)
+        InitializeComponent()
+        miniEmployee = New Gizmox.WebGUI.Forms.Button With {.Name = "miniEmployee"}
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then
+            _CER = CER.GetCER(args.ID)
+        Else
+            _CER = CER.BlankCER
+        End If
+        If args IsNot Nothing AndAlso TypeOf args.BO Is EMPInfo Then
+            _emp = args.BO
+        Else
+            _emp = EMPInfoList.GetEMPInfo(_CER.EmplCode)
+        End If
+    End Sub
+
 
 #End Region
 
@@ -33,7 +55,7 @@ Public Class CERUI
     ''' The employee button goes first among the special buttons. The object is bound before the
     ''' mode is chosen: a new certificate opens for amending, an existing one in reset mode.
     ''' </summary>
-    Private Sub CERUI_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CERUI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         _specButtons.insert(0, miniEmployee)
         miniEmployee.Image = velvatixRes.ResImg("miniLookup", False, Nothing)
 
@@ -140,7 +162,7 @@ Public Class CERUI
     ''' completes only after a successful save, so a failed save keeps the screen in edit mode for
     ''' correction.
     ''' </summary>
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles MyBase.onCommandCommit
         Dim cmd As Object = WP.Tag
 
         If _state = State.DataAccept Then

@@ -27,18 +27,37 @@ Public Class EADUI
         End Set
     End Property
 
+    ''' <summary>The appraisal whose lines the screen shows and new lines go to.</summary>
+    Private _info As EAHInfo
+
+    ''' <summary>
+    ''' Opens on the line the arguments name, else on a blank one, under the appraisal the arguments
+    ''' hand over, else under the line's own appraisal.
+    ''' </summary>
+    Public Sub New(args As velvatixCmdArgs)
+        InitializeComponent()
+        miniAppraisal = New Button With {.Name = "miniAppraisal"}
+        _EAD = EAD.BlankEAD
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then _obj = _obj.GetBO(args.ID)
+        If args IsNot Nothing AndAlso TypeOf args.BO Is EAHInfo Then
+            _info = args.BO
+        ElseIf _EAD.AppraisalNo <> 0 Then
+            _info = EAHInfoList.GetEAHInfo(_EAD.AppraisalNo)
+        End If
+    End Sub
+
     ''' <summary>
     ''' Screen for the lines of one appraisal. The chosen appraisal is held in _info and limits
     ''' navigation, new lines and the browse list.
     ''' </summary>
-    Private Sub EAHUI_Load(sender As Object, e As EventArgs)
+    Private Sub EAHUI_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         _specButtons.insert(0, miniAppraisal)
         miniAppraisal.Width = 200
         BindBO()
         UIReset()
     End Sub
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles MyBase.onCommandCommit
         ' WP.Tag holds the last routed command, set in RouteCommand.
         Dim cmd As Object = WP.Tag
         ' Complete runs only if the save succeeded, so a failed save leaves the screen where it

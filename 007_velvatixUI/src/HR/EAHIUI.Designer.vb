@@ -15,6 +15,9 @@ Partial Class EAHIUI
     End Sub
 
     'Required by the Web Form Designer
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         '

@@ -20,8 +20,23 @@ Partial Public Class EAHUI
             _obj = value
         End Set
     End Property
+
+    ''' <summary>The employee whose appraisals the screen lists and new ones are for; none lists all.</summary>
+    Private _emp As EMPInfo
+
+    ''' <summary>
+    ''' Opens on the appraisal the arguments name, else on a blank one, for the employee the
+    ''' arguments hand over.
+    ''' </summary>
+    Public Sub New(args As velvatixCmdArgs)
+        InitializeComponent()
+        miniEmployee = New Gizmox.WebGUI.Forms.Button With {.Name = "miniEmployee"}
+        _EAH = EAH.BlankEAH
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then _obj = _obj.GetBO(args.ID)
+        If args IsNot Nothing AndAlso TypeOf args.BO Is EMPInfo Then _emp = args.BO
+    End Sub
 #Region "EVent and constructor"
-    Private Sub EAHUI_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub EAHUI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The employee button goes first among the special buttons and is labelled by UpdateEmp
         ' inside BindBO.
         _specButtons.insert(0, miniEmployee)
@@ -31,7 +46,7 @@ Partial Public Class EAHUI
     End Sub
 #End Region
 #Region "Command Handle"
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles MyBase.onCommandCommit
         Dim cmd As Object = WP.Tag
         ' In DataAccept state the command completes only if the save succeeds; a failed save
         ' leaves the record in edit.

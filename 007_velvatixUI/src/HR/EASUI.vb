@@ -23,7 +23,29 @@ Partial Public Class EASUI
 
     Private WithEvents miniEmployee As Gizmox.WebGUI.Forms.Button
 
-    Private Sub EASUI_Load(sender As Object, e As EventArgs)
+    ''' <summary>The employee whose records the screen lists and new ones belong to.</summary>
+    Private _emp As velvatix.BO.HR.EMPInfo
+
+    ''' <summary>
+    ''' Opens on the asset line the arguments name, else on a blank one, for the employee the arguments
+    ''' hand over (the employee screen's button), else for the record's own employee.
+    ''' </summary>
+    Public Sub New(args As velvatix.Helper.velvatixCmdArgs)
+        InitializeComponent()
+        miniEmployee = New Gizmox.WebGUI.Forms.Button With {.Name = "miniEmployee"}
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then
+            _EAS = velvatix.BO.HR.EAS.GetEAS(args.ID)
+        Else
+            _EAS = velvatix.BO.HR.EAS.BlankEAS
+        End If
+        If args IsNot Nothing AndAlso TypeOf args.BO Is velvatix.BO.HR.EMPInfo Then
+            _emp = args.BO
+        Else
+            _emp = velvatix.BO.HR.EMPInfoList.GetEMPInfo(_EAS.EmplCode)
+        End If
+    End Sub
+
+    Private Sub EASUI_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Insert at position 0 so the employee button comes first among the special buttons.
         _specButtons.insert(0, Me.miniEmployee)
         miniEmployee.Image = UI.velvatixRes.ResImg("miniLookup", False, Nothing)
@@ -50,7 +72,7 @@ Partial Public Class EASUI
         _isFirstLoad = False
     End Sub
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles MyBase.onCommandCommit
         ' WP.Tag holds the last command, stored by RouteCommand before dispatch.
         Dim _c = WP.Tag
         ' Save only in DataAccept state, and complete only if the save succeeded, so a failed save

@@ -26,6 +26,21 @@ Public Class EAWUI
 
     Private WithEvents miniWLO As Button
 
+
+    ''' <summary>The working location whose assignments the screen lists; none or an empty one lists all.</summary>
+    Private _wlo As WLOInfo
+
+    ''' <summary>
+    ''' Opens on the assignment the arguments name, else on a blank one, for the working location
+    ''' the arguments hand over.
+    ''' </summary>
+    Public Sub New(args As velvatixCmdArgs)
+        InitializeComponent()
+        miniWLO = New Button With {.Name = "miniWLO"}
+        _EAW = EAW.BlankEAW
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then _obj = _obj.GetBO(args.ID)
+        If args IsNot Nothing AndAlso TypeOf args.BO Is WLOInfo Then _wlo = args.BO
+    End Sub
     Private Sub EAWUI_Load(sender As Object, e As EventArgs) Handles Me.Load
         ' The button is put first in the special buttons. BindBO then calls UpdateWLO, which
         ' replaces the caption set just below with the current location or the "ALL" text.
@@ -37,7 +52,7 @@ Public Class EAWUI
     End Sub
 
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles MyBase.onCommandCommit
         Dim p = WP.Tag
         Select Case _state
             Case State.DataAccept

@@ -27,6 +27,28 @@ Public Class ECVUI
     End Property
     Private WithEvents miniEmployee As Button
 
+    ''' <summary>The employee whose records the screen lists and new ones belong to.</summary>
+    Private _emp As velvatix.BO.HR.EMPInfo
+
+    ''' <summary>
+    ''' Opens on the CV page the arguments name, else on a blank one, for the employee the arguments
+    ''' hand over (the employee screen's button), else for the record's own employee.
+    ''' </summary>
+    Public Sub New(args As velvatix.Helper.velvatixCmdArgs)
+        InitializeComponent()
+        miniEmployee = New Gizmox.WebGUI.Forms.Button With {.Name = "miniEmployee"}
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then
+            _ECV = velvatix.BO.HR.ECV.GetECV(args.ID)
+        Else
+            _ECV = velvatix.BO.HR.ECV.BlankECV
+        End If
+        If args IsNot Nothing AndAlso TypeOf args.BO Is velvatix.BO.HR.EMPInfo Then
+            _emp = args.BO
+        Else
+            _emp = velvatix.BO.HR.EMPInfoList.GetEMPInfo(_ECV.EmplCode)
+        End If
+    End Sub
+
     Private Sub ECVUI_Load(sender As Object, e As EventArgs) Handles Me.Load
 
 
@@ -54,7 +76,7 @@ Public Class ECVUI
         _isFirstLoad = False
     End Sub
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles MyBase.onCommandCommit
         Dim afterCmd = Me.WP.Tag
 
         ''Save data
@@ -257,7 +279,7 @@ Public Class ECVUI
         Dim myList = Me.myQueryList()
         Dim ods As New ObjectShredder(Of ECVInfo)
         Dim dst As New List(Of DataTable)
-        dst.Add(ods.Shred(myList, Nothing, Data.LoadOption.OverwriteChanges))
+        dst.Add(ods.Shred(myList, Nothing, System.Data.LoadOption.OverwriteChanges))
         Return dst
     End Function
 

@@ -15,6 +15,9 @@ Partial Class EEVSUI
     ' NOTE: The following procedure is required by the Part Designer
     ' It can be modified using the Part Designer.  
     ' Do not modify it using the code editor.
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         components = New System.ComponentModel.Container

@@ -1,7 +1,7 @@
 Imports velvatix.Helper
 
 Namespace HR
-Public Class EEVUI
+Partial Public Class EEVUI
 
     Public Overrides ReadOnly Property PartTitle As String
         Get
@@ -26,6 +26,34 @@ Public Class EEVUI
 
     Private WithEvents miniEmployee As Gizmox.WebGUI.Forms.Button
 
+
+    ''' <summary>The employee whose events the screen lists and new ones belong to.</summary>
+    Private _emp As velvatix.BO.HR.EMPInfo
+
+    ''' <summary>The code of the employee the button shows; empty until one is chosen.</summary>
+    Private _currentEmp As String = String.Empty
+
+    ''' <summary>The event type the fields were last laid out for.</summary>
+    Private oldType As String = String.Empty
+
+    ''' <summary>
+    ''' Opens on the event the arguments name, else on a blank one, for the employee the arguments
+    ''' hand over (the employee screen's button).
+    ''' </summary>
+    Public Sub New(args As velvatixCmdArgs)
+        InitializeComponent()
+        miniEmployee = New Gizmox.WebGUI.Forms.Button With {.Name = "miniEmployee"}
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then
+            _EEV = velvatix.BO.HR.EEV.GetEEV(args.ID)
+        Else
+            _EEV = velvatix.BO.HR.EEV.BlankEEV
+        End If
+        If args IsNot Nothing AndAlso TypeOf args.BO Is velvatix.BO.HR.EMPInfo Then
+            _emp = args.BO
+        Else
+            _emp = velvatix.BO.HR.EMPInfo.EmptyEMPInfo(String.Empty)
+        End If
+    End Sub
     ''' <summary>
     ''' Hides the value, date and description fields and their labels. The asset and analysis fields
     ''' are left as they are.
@@ -78,7 +106,7 @@ Public Class EEVUI
         EvDesc5Label.Visible = False
     End Sub
 
-    Private Sub EEVUI_Load(sender As Object, e As EventArgs)
+    Private Sub EEVUI_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Inserted at index 0 so this button comes first among the special buttons.
         _specButtons.insert(0, miniEmployee)
         miniEmployee.Image = velvatixRes.ResImg("miniLookup", False, Nothing)
@@ -299,7 +327,7 @@ Public Class EEVUI
         Me.Update()
     End Sub
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles MyBase.onCommandCommit
         ' The pending command is carried in WP.Tag and passed on unchanged to Complete or Execute.
         Dim strCmd As String = WP.Tag
         If _state = State.DataAccept Then

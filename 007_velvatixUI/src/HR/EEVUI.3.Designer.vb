@@ -1,5 +1,4 @@
 Namespace HR
-<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Class EEVUI
     Inherits velvatix.UI.UIGenPart
 

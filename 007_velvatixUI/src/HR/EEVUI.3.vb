@@ -255,7 +255,7 @@ Partial Public Class EEVUI
         End Try
     End Sub
 
-    Private Sub EventTypeKryptonTextBox_Validated(sender As Object, e As System.EventArgs)
+    Private Sub EventTypeKryptonTextBox_Validated(sender As Object, e As System.EventArgs) Handles EventTypeKryptonTextBox.TextChangedQueued
         DecorateForm()
     End Sub
 

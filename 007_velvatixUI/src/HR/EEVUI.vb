@@ -3,7 +3,7 @@ Namespace HR
 ''' <summary>
 ''' Employee event entry screen; fields write to EEV only on validation.
 ''' </summary>
-Public Class EEVUI
+Partial Public Class EEVUI
 
 End Class
 

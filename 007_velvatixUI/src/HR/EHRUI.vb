@@ -25,6 +25,28 @@ Public Class EHRUI
     End Property
     'search button in searchcriteria lookup employee
     Private WithEvents miniEmployee As Button
+
+    ''' <summary>The employee whose records the screen lists and new ones belong to.</summary>
+    Private _emp As velvatix.BO.HR.EMPInfo
+
+    ''' <summary>
+    ''' Opens on the health record the arguments name, else on a blank one, for the employee the arguments
+    ''' hand over (the employee screen's button), else for the record's own employee.
+    ''' </summary>
+    Public Sub New(args As velvatix.Helper.velvatixCmdArgs)
+        InitializeComponent()
+        miniEmployee = New Gizmox.WebGUI.Forms.Button With {.Name = "miniEmployee"}
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then
+            _EHR = velvatix.BO.HR.EHR.GetEHR(args.ID)
+        Else
+            _EHR = velvatix.BO.HR.EHR.BlankEHR
+        End If
+        If args IsNot Nothing AndAlso TypeOf args.BO Is velvatix.BO.HR.EMPInfo Then
+            _emp = args.BO
+        Else
+            _emp = velvatix.BO.HR.EMPInfoList.GetEMPInfo(_EHR.EmplCode)
+        End If
+    End Sub
 #End Region
 
 #Region "Process Instruction"
@@ -64,7 +86,7 @@ Public Class EHRUI
         _isFirstLoad = False
     End Sub
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles MyBase.onCommandCommit
         Dim cmd = WP.Tag()
         ' In the accept state the command completes only if the save succeeded. On a failed save
         ' the form stays in the accept state, and SaveEHR has already shown the error.

@@ -25,7 +25,31 @@ Namespace HR
 			End Set
 		End Property
 
-		Private Sub ELCUI_Load(sender As Object, e As EventArgs)
+		Private WithEvents miniEmployee As Gizmox.WebGUI.Forms.Button
+
+		''' <summary>The employee whose contracts the screen lists and new ones belong to.</summary>
+		Private _emp As BO.HR.EMPInfo
+
+		''' <summary>
+		''' Opens on the contract the arguments name, else on a blank one, for the employee the
+		''' arguments hand over (the employee screen's button), else for the contract's own employee.
+		''' </summary>
+		Public Sub New(args As velvatixCmdArgs)
+			InitializeComponent()
+			miniEmployee = New Gizmox.WebGUI.Forms.Button With {.Name = "miniEmployee"}
+			If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then
+				_ELC = BO.HR.ELC.GetELC(args.ID)
+			Else
+				_ELC = BO.HR.ELC.BlankELC
+			End If
+			If args IsNot Nothing AndAlso TypeOf args.BO Is BO.HR.EMPInfo Then
+				_emp = args.BO
+			Else
+				_emp = BO.HR.EMPInfoList.GetEMPInfo(_ELC.EmplCode)
+			End If
+		End Sub
+
+		Private Sub ELCUI_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 			_specButtons.insert(0, miniEmployee)
 			miniEmployee.Width = 200
 
@@ -175,7 +199,7 @@ Namespace HR
 
 		End Sub
 
-		Private Sub CommitCommand()
+		Private Sub CommitCommand() Handles MyBase.onCommandCommit
 			Dim cmd = WP.Tag
 			' Only a True result from SaveELC completes the command; a failed save leaves the
 			' screen in its current state so the user can correct and retry.

@@ -255,7 +255,7 @@ Partial Public Class ELCUI
         End Select
     End Sub
 
-    Private Sub MarketKryptonTextBox_Enter(sender As Object, e As EventArgs)
+    Private Sub MarketKryptonTextBox_Enter(sender As Object, e As EventArgs) Handles ElcValue01KryptonTextBox.Enter, IssuedDateKryptonTextBox.Enter
         ' The page holding the field is brought into view only while amending.
         If Me._uiStage = PartStages.amend Then
             TabControlExtension.ShowPageContainsControl(sender)

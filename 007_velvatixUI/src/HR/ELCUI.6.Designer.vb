@@ -1,5 +1,4 @@
 Namespace HR
-<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class ELCUI
   Friend WithEvents Value0KryptonTextBox As Gizmox.WebGUI.Forms.TextBox
   Friend WithEvents ELCBindingSource As Gizmox.WebGUI.Forms.BindingSource

@@ -1,5 +1,4 @@
 Namespace HR
-<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class ELCUI
     Inherits velvatix.UI.UIGenPart
 

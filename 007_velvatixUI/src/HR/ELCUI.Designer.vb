@@ -3,6 +3,9 @@ Namespace HR
 Partial Class ELCUI
     Inherits velvatix.UI.UIGenPart
 
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
     'NOTE: The following procedure is required by the WebGUI Form Designer
     'It can be modified using the WebGUI Form Designer.  
     'Do not modify it using the code editor.

@@ -23,7 +23,7 @@ Partial Public Class EMPUI
 
 #Region "Event Handler"
 
-    Private Sub EMPUI_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub EMPUI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         EMPNavigator.SelectedItem = navGeneral
 
         If Permission.isPermited(GetType(velvatix.BO.HR.CER).ToClassSchemaName) Then
@@ -85,7 +85,7 @@ Partial Public Class EMPUI
 #End Region
 
 #Region "Private Methods"
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles MyBase.onCommandCommit
         Dim cmd = WP.Tag
         ' Only the DataAccept state saves, and Complete runs only when SaveEMPL returns True, so a
         ' failed save leaves the screen as it was.

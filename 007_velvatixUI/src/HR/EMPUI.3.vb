@@ -198,7 +198,7 @@ Partial Public Class EMPUI
     End Sub
 
   
-    Private Sub MarketKryptonTextBox_Enter(sender As Object, e As EventArgs)
+    Private Sub MarketKryptonTextBox_Enter(sender As Object, e As EventArgs) Handles EmpDesc0KryptonTextBox.Enter, SuspendKryptonTextBox.Enter
         ' Switching pages only after binding stops focus changes during data loading from moving
         ' the user to another page.
         If _uiStage = PartStages.BindedData Then

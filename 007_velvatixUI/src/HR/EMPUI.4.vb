@@ -10,6 +10,36 @@ Partial Public Class EMPUI
   Inherits UIGenPart
 #Region " Declaration "
 
+    ''' <summary>The buttons that open the employee's records (certificates, assets, CV, events, contracts, relatives, insurance, health).</summary>
+    Private WithEvents miniCER As Gizmox.WebGUI.Forms.Button
+    Private WithEvents miniEAS As Gizmox.WebGUI.Forms.Button
+    Private WithEvents miniECV As Gizmox.WebGUI.Forms.Button
+    Private WithEvents miniEEV As Gizmox.WebGUI.Forms.Button
+    Private WithEvents miniELC As Gizmox.WebGUI.Forms.Button
+    Private WithEvents miniESN As Gizmox.WebGUI.Forms.Button
+    Private WithEvents miniINS As Gizmox.WebGUI.Forms.Button
+    Private WithEvents miniEHR As Gizmox.WebGUI.Forms.Button
+
+    ''' <summary>The recruitment candidate the new employee is hired from, saved with the employee.</summary>
+    Private _cdd As CDD
+
+    ''' <summary>
+    ''' Opens on the employee the arguments name, else on a blank one.
+    ''' </summary>
+    Public Sub New(args As velvatixCmdArgs)
+        InitializeComponent()
+        miniCER = New Gizmox.WebGUI.Forms.Button With {.Name = "miniCER"}
+        miniEAS = New Gizmox.WebGUI.Forms.Button With {.Name = "miniEAS"}
+        miniECV = New Gizmox.WebGUI.Forms.Button With {.Name = "miniECV"}
+        miniEEV = New Gizmox.WebGUI.Forms.Button With {.Name = "miniEEV"}
+        miniELC = New Gizmox.WebGUI.Forms.Button With {.Name = "miniELC"}
+        miniESN = New Gizmox.WebGUI.Forms.Button With {.Name = "miniESN"}
+        miniINS = New Gizmox.WebGUI.Forms.Button With {.Name = "miniINS"}
+        miniEHR = New Gizmox.WebGUI.Forms.Button With {.Name = "miniEHR"}
+        _EMP = EMP.BlankEMP
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then _obj = _obj.GetBO(args.ID)
+    End Sub
+
 #End Region
 
     Public Overrides Sub DialogClosed(ByVal Sender As Object, ByVal e As Gizmox.WebGUI.Forms.FormClosingEventArgs)

@@ -8,7 +8,6 @@ Imports velvatix.PBO.HR
 
 
 Namespace HR
-<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class EMPUI
   Inherits UIGenPart
 #Region " Declaration "

@@ -17,10 +17,19 @@ Public Class EPDUI
         End Set
     End Property
 
+    ''' <summary>
+    ''' Opens on the posting profile line the arguments name, else on a blank one.
+    ''' </summary>
+    Public Sub New(args As velvatix.Helper.velvatixCmdArgs)
+        InitializeComponent()
+        _EPD = velvatix.BO.HR.EPD.BlankEPD
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then _obj = _obj.GetBO(args.ID)
+    End Sub
+
     ' ----------------------------------------------------------------------
     ' UI Load and initial set up
     ' ----------------------------------------------------------------------
-    Private Sub EPDUI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub EPDUI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Initialise the source lookup
         SourceLink.LinkSource = BO.BOFactory.GetPropInfoList(GetType(BO.HR.EEVInfo))
 
@@ -41,7 +50,7 @@ Public Class EPDUI
 
     End Sub
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles MyBase.onCommandCommit
         Dim cmd As Object = WP.Tag
 
         ' If the form is in DataAccept State, you want to save before completion, otherwise just execute the command

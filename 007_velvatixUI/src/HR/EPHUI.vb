@@ -18,12 +18,21 @@ Public Class EPHUI
             Me._obj = value
         End Set
     End Property
-    Private Sub EPHUI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+
+    ''' <summary>
+    ''' Opens on the posting profile the arguments name, else on a blank one.
+    ''' </summary>
+    Public Sub New(args As velvatix.Helper.velvatixCmdArgs)
+        InitializeComponent()
+        _EPH = velvatix.BO.HR.EPH.BlankEPH
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then _obj = _obj.GetBO(args.ID)
+    End Sub
+    Private Sub EPHUI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         LinkSCRContext.LinkSource = BO.CLSInfoList.GetCLSInfoList
         BindBO()
         UIReset()
     End Sub
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles MyBase.onCommandCommit
         ' WP.Tag holds the name of the pending command.
         Dim cmd As Object = WP.Tag
         If _state = State.DataAccept Then

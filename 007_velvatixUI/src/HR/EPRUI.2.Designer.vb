@@ -1,6 +1,5 @@
 Imports Gizmox.WebGUI.Forms
 Namespace HR
-<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class EPRUI
     Inherits velvatix.UI.UIGenPart
 

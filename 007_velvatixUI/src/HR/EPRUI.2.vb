@@ -3,7 +3,6 @@ Imports velvatix.UsrMan
 Imports Gizmox.WebGUI.Forms
 
 Namespace HR
-<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Public Class EPRUI
     Inherits velvatix.UI.UIGenPart
 
@@ -355,7 +354,7 @@ Partial Public Class EPRUI
     ''' record is saved first, and Complete runs only when the save succeeds. A failed save
     ''' therefore leaves the form in DataAccept so the user can correct the data and retry.
     ''' </summary>
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles MyBase.onCommandCommit
         ' This holds only if RouteCommand ran before this call, because RouteCommand is what sets
         ' WP.Tag.
         Dim cmd As String = WP.Tag

@@ -82,7 +82,7 @@ Partial Public Class EPRUI
         End Select
     End Sub
 
-    Private Sub MarketKryptonTextBox_Enter(sender As Object, e As EventArgs)
+    Private Sub MarketKryptonTextBox_Enter(sender As Object, e As EventArgs) Handles PeriodKryptonTextBox.Enter
         ' Tabs are not switched while the layout is changing, so focus moves made during layout do
         ' not bring pages forward.
         If _uiStage <> PartStages.ContentLayoutChanging Then

@@ -2,11 +2,28 @@ Imports velvatix.Helper
 Imports Gizmox.WebGUI.Forms
 
 Namespace HR
-Public Class EPRUI
+Partial Public Class EPRUI
     Inherits UIGenPart
 
     Public Sub New()
+        InitializeComponent()
         AddHandler ExtDate1KryptonTextBox.Enter, AddressOf MarketKryptonTextBox_Enter
+        miniEmployee = New Button With {.Name = "miniEmployee"}
+        _EPR = BO.HR.EPR.BlankEPR
+    End Sub
+
+    ''' <summary>
+    ''' Opens on the payroll entry the arguments name ("journal:line"), else on a blank one, for the
+    ''' employee the arguments hand over, else for the entry's own employee.
+    ''' </summary>
+    Public Sub New(args As velvatixCmdArgs)
+        Me.New()
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then _obj = _obj.GetBO(args.ID)
+        If args IsNot Nothing AndAlso TypeOf args.BO Is BO.HR.EMPInfo Then
+            _emp = args.BO
+        ElseIf Not String.IsNullOrEmpty(_EPR.EmplCode) Then
+            _emp = BO.HR.EMPInfoList.GetEMPInfo(_EPR.EmplCode)
+        End If
     End Sub
 
     Public Overrides ReadOnly Property PartTitle() As String
@@ -16,6 +33,9 @@ Public Class EPRUI
     End Property
 
     Private WithEvents miniEmployee As Button
+
+    ''' <summary>The employee whose payroll entries the screen lists and new ones are for.</summary>
+    Private _emp As BO.HR.EMPInfo
     Private Property _EPR() As BO.HR.EPR
         Get
             Return _obj
@@ -25,7 +45,7 @@ Public Class EPRUI
         End Set
     End Property
 
-    Private Sub EPRUI_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub EPRUI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Inserting at index 0 puts the employee button ahead of the other toolbar buttons.
         _specButtons.insert(0, miniEmployee)
         miniEmployee.FlatStyle = FlatStyle.Flat

@@ -34,7 +34,26 @@ Public Class ESNUI
 
     Private WithEvents miniEmployee As Button
 
-    Private Sub ESNUI_Load(sender As Object, e As EventArgs)
+    ''' <summary>
+    ''' Opens on the relative the arguments name, else on a blank one, for the employee the arguments
+    ''' hand over (the employee screen's button), else for the record's own employee.
+    ''' </summary>
+    Public Sub New(args As velvatix.Helper.velvatixCmdArgs)
+        InitializeComponent()
+        miniEmployee = New Gizmox.WebGUI.Forms.Button With {.Name = "miniEmployee"}
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then
+            _ESN = velvatix.BO.HR.ESN.GetESN(args.ID)
+        Else
+            _ESN = velvatix.BO.HR.ESN.BlankESN
+        End If
+        If args IsNot Nothing AndAlso TypeOf args.BO Is velvatix.BO.HR.EMPInfo Then
+            _emp = args.BO
+        Else
+            _emp = velvatix.BO.HR.EMPInfoList.GetEMPInfo(_ESN.EmplCode)
+        End If
+    End Sub
+
+    Private Sub ESNUI_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         CNTLink1.LinkSourceCode = "CNT"
 
         _specButtons.insert(0, miniEmployee)
@@ -62,7 +81,7 @@ Public Class ESNUI
         _isFirstLoad = False
     End Sub
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles MyBase.onCommandCommit
 
         Dim cmd = WP.Tag
         ' In the DataAccept state, Complete only runs when the save succeeds. A failed save leaves

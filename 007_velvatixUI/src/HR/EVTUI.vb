@@ -19,12 +19,21 @@ Public Class EVTUI
         End Set
     End Property
 
-    Private Sub EVTUI_Load(ByVal sender As Object, ByVal e As EventArgs)
+    ''' <summary>
+    ''' Opens on the event type the arguments name, else on a blank one.
+    ''' </summary>
+    Public Sub New(args As velvatix.Helper.velvatixCmdArgs)
+        InitializeComponent()
+        _EVT = velvatix.BO.HR.EVT.BlankEVT
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then _obj = _obj.GetBO(args.ID)
+    End Sub
+
+    Private Sub EVTUI_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         BindBO()
         UIReset()
     End Sub
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles MyBase.onCommandCommit
         'use in grid sense
         Dim cmd As Object = WP.Tag
         ' Only in DataAccept is the object saved, and the command completes only if the save

@@ -24,11 +24,19 @@ Partial Public Class HRBDUI
             _obj = Value
         End Set
     End Property
+
+    ''' <summary>
+    ''' Opens on a new definition; Load puts the stored one in its place where there is one.
+    ''' </summary>
+    Public Sub New()
+        InitializeComponent()
+        _HRBD = velvatix.BO.HR.HRBD.NewHRBD
+    End Sub
     ''' <summary>
     ''' Loads the stored definition only if one exists. Otherwise the binding source gets whatever
     ''' _obj already holds; a new definition is created only by Amend or NewBO.
     ''' </summary>
-    Private Sub LDUI_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub LDUI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         If BO.HR.HRBD.Exists Then
             _HRBD = BO.HR.HRBD.GetHRBD
@@ -38,7 +46,7 @@ Partial Public Class HRBDUI
         UIReset()
 
     End Sub
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles MyBase.onCommandCommit
 
         Dim cmd As Object
         cmd = WP.Tag

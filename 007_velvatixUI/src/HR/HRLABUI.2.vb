@@ -20,8 +20,16 @@ Partial Public Class HRLABUI : Inherits velvatix.UI.UIGenPart
         End Set
     End Property
 
+    ''' <summary>
+    ''' Opens on the labels of the business entity.
+    ''' </summary>
+    Public Sub New()
+        InitializeComponent()
+        _HRLAB = velvatix.BO.HR.HRLAB.GetLBL
+    End Sub
 
-    Private Sub POLabelsUI_Load(sender As Object, e As EventArgs)
+
+    Private Sub POLabelsUI_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         BindBO()
         MyBase.UIReset()
         Navigator.SelectedIndex = Navigator.TabPages.IndexOf(navCER)
@@ -31,7 +39,7 @@ Partial Public Class HRLABUI : Inherits velvatix.UI.UIGenPart
     ''' In the accept state Complete runs only after a successful save, so a failed save keeps the
     ''' screen open with its edits. Any other state runs the command held in WP.Tag.
     ''' </summary>
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles MyBase.onCommandCommit
         Dim OWT = WP.Tag
         If _state = State.DataAccept Then
             If SaveHRLabels() Then Complete(CStr(OWT))

@@ -24,6 +24,15 @@ Namespace HR
                 _obj = value
             End Set
         End Property
+
+        ''' <summary>
+        ''' Opens on the recruitment request the arguments name, else on a blank one.
+        ''' </summary>
+        Public Sub New(args As velvatix.Helper.velvatixCmdArgs)
+            InitializeComponent()
+            _HRQ = velvatix.BO.HR.HRQ.BlankHRQ
+            If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then _obj = _obj.GetBO(args.ID)
+        End Sub
 #End Region
 
         Private Sub HRQUI_Load(sender As Object, e As System.EventArgs) Handles Me.Load
@@ -31,7 +40,7 @@ Namespace HR
             UIReset()
         End Sub
 
-        Private Sub CommitCommand()
+        Private Sub CommitCommand() Handles MyBase.onCommandCommit
             Dim sCmd = WP.Tag
             ' In DataAccept state the command completes only if the save succeeded; a failed save
             ' leaves the screen as it is, with the error already reported by SaveHRQ.

@@ -12,6 +12,9 @@ Partial Class INSUI
         MyBase.Dispose(disposing)
     End Sub
 
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
     'NOTE: The following procedure is required by the Web Form Designer
     'It can be modified using the Web Form Designer.  
     'Do not modify it using the code editor.

@@ -13,6 +13,28 @@ Namespace HR
 
     Private WithEvents miniEmployee As Gizmox.WebGUI.Forms.Button
 
+    ''' <summary>The employee whose records the screen lists and new ones belong to.</summary>
+    Private _emp As velvatix.BO.HR.EMPInfo
+
+    ''' <summary>
+    ''' Opens on the insurance the arguments name, else on a blank one, for the employee the arguments
+    ''' hand over (the employee screen's button), else for the record's own employee.
+    ''' </summary>
+    Public Sub New(args As velvatix.Helper.velvatixCmdArgs)
+        InitializeComponent()
+        miniEmployee = New Gizmox.WebGUI.Forms.Button With {.Name = "miniEmployee"}
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then
+            _INS = velvatix.BO.HR.INS.GetINS(args.ID)
+        Else
+            _INS = velvatix.BO.HR.INS.BlankINS
+        End If
+        If args IsNot Nothing AndAlso TypeOf args.BO Is velvatix.BO.HR.EMPInfo Then
+            _emp = args.BO
+        Else
+            _emp = velvatix.BO.HR.EMPInfoList.GetEMPInfo(_INS.EmplCode)
+        End If
+    End Sub
+
     ''' <summary>
     ''' Typed view of the base class's _obj. Setting it replaces the object the base class saves,
     ''' cancels and queries, so BindBO must follow any assignment.
@@ -27,7 +49,7 @@ Namespace HR
     End Property
 
         Private Sub INSUI_Load(ByVal sender As Object, _
-                           ByVal e As System.EventArgs)
+                           ByVal e As System.EventArgs) Handles MyBase.Load
 
             ' Index 0 puts the employee button ahead of the inherited special buttons. Its fixed
             ' width of 200 with AutoEllipsis cuts long names short instead of widening the bar.
@@ -179,7 +201,7 @@ Namespace HR
       _isFirstLoad = False
     End Sub
 
-        Private Sub CommitCommand()
+        Private Sub CommitCommand() Handles MyBase.onCommandCommit
             Dim cmd = WP.Tag
             If _state = UIGenPart.state.DataAccept Then
                 If SaveINS() Then

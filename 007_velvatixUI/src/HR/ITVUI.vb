@@ -29,6 +29,23 @@ Public Class ITVUI
         End Set
     End Property
 
+    Private WithEvents miniEmployee As Gizmox.WebGUI.Forms.Button
+
+    ''' <summary>The candidate whose interviews the screen lists and new ones are for; none lists all.</summary>
+    Private _cdd As CDDInfo
+
+    ''' <summary>
+    ''' Opens on the interview the arguments name, else on a blank one, for the candidate the
+    ''' arguments hand over.
+    ''' </summary>
+    Public Sub New(args As velvatixCmdArgs)
+        InitializeComponent()
+        miniEmployee = New Gizmox.WebGUI.Forms.Button With {.Name = "miniEmployee"}
+        _ITV = ITV.BlankITV
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then _obj = _obj.GetBO(args.ID)
+        If args IsNot Nothing AndAlso TypeOf args.BO Is CDDInfo Then _cdd = args.BO
+    End Sub
+
     Private Sub ITVUI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Puts the employee caption button first among the special buttons.
         MyBase._specButtons.insert(0, miniEmployee)
@@ -96,7 +113,7 @@ Public Class ITVUI
         _isFirstLoad = False
     End Sub
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles MyBase.onCommandCommit
         Dim cmd = Me.WP.Tag
         ' Save runs only in the DataAccept state, and Complete runs only if the save succeeded; a
         ' failed save has already shown its error and leaves the screen in edit.

@@ -29,6 +29,27 @@ Public Class IVDUI
         End Set
     End Property
 
+    Private WithEvents miniInterview As Gizmox.WebGUI.Forms.Button
+
+    ''' <summary>The interview whose detail lines the screen shows and new lines go to.</summary>
+    Private _info As ITVInfo
+
+    ''' <summary>
+    ''' Opens on the detail line the arguments name, else on a blank one, under the interview the
+    ''' arguments hand over, else under the line's own interview.
+    ''' </summary>
+    Public Sub New(args As velvatixCmdArgs)
+        InitializeComponent()
+        miniInterview = New Gizmox.WebGUI.Forms.Button With {.Name = "miniInterview"}
+        _IVD = IVD.BlankIVD
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then _obj = _obj.GetBO(args.ID)
+        If args IsNot Nothing AndAlso TypeOf args.BO Is ITVInfo Then
+            _info = args.BO
+        ElseIf _IVD.ItvNo <> 0 Then
+            _info = ITVInfoList.GetITVInfo(_IVD.ItvNo)
+        End If
+    End Sub
+
 #End Region
 
 #Region "Page Life Cycle"
@@ -51,7 +72,7 @@ Public Class IVDUI
 
     End Sub
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles MyBase.onCommandCommit
         Dim cmd = WP.Tag
         ' In DataAccept the command completes only after a successful save; on failure the form
         ' stays in the same state.

@@ -22,13 +22,22 @@ Partial Public Class TPDUI
         End Set
     End Property
 
-    Private Sub TPDUI_Load(sender As Object, e As System.EventArgs)
+    ''' <summary>
+    ''' Opens on the preset line the arguments name, else on a blank one.
+    ''' </summary>
+    Public Sub New(args As velvatix.Helper.velvatixCmdArgs)
+        InitializeComponent()
+        _TPD = velvatix.BO.HR.TPD.BlankTPD
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then _obj = _obj.GetBO(args.ID)
+    End Sub
+
+    Private Sub TPDUI_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         Me.BindBO()
         Me.UIReset()
     End Sub
 
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles MyBase.onCommandCommit
         Dim cmd As Object = WP.Tag
         ' Only a pending accept saves first. If the save fails, Complete is skipped, so the screen
         ' stays in accept state with the user's edits. Any other state runs the command held in

@@ -10,6 +10,9 @@ Partial Class TPHUI
         MyBase.Dispose(disposing)
     End Sub
 
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
     'NOTE: The following procedure is required by the Component Designer
     'It can be modified using the Component Designer.
     'Do not modify it using the code editor.

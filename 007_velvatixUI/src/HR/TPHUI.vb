@@ -36,11 +36,20 @@ Partial Public Class TPHUI
         End Set
     End Property
 
+    ''' <summary>
+    ''' Opens on the timesheet preset the arguments name, else on a blank one.
+    ''' </summary>
+    Public Sub New(args As velvatix.Helper.velvatixCmdArgs)
+        InitializeComponent()
+        _TPH = velvatix.BO.HR.TPH.BlankTPH
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then _obj = _obj.GetBO(args.ID)
+    End Sub
+
 
 #End Region
 
 #Region "Private Functions etc"
-    Private Sub TPHUI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TPHUI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' Standard Code
         BindBO()
@@ -54,7 +63,7 @@ Partial Public Class TPHUI
 #Region "Overrides of UIGenPart"
 
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles MyBase.onCommandCommit
         Dim CallingCommand = Me.WP.Tag
 
         ' Only a pending data entry is saved first, and if the save fails Complete is skipped so

@@ -93,6 +93,9 @@ Partial Class TSHUI
     Friend WithEvents ApprDateTextBox As Gizmox.WebGUI.Forms.TextBox
     Friend WithEvents CalendarLink1 As velvatix.UI.CalendarLink
     Friend WithEvents BindingSourceRefresh1 As BindingSourceRefresh
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()

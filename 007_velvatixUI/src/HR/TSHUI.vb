@@ -27,7 +27,26 @@ Partial Public Class TSHUI
         End Set
     End Property
 
-    Private Sub TSHUI_Load(sender As Object, e As System.EventArgs)
+    ''' <summary>The employee whose timesheet lines the screen lists and new ones are for.</summary>
+    Private _emp As EMPInfo
+
+    ''' <summary>
+    ''' Opens on the timesheet line the arguments name, else on a blank one, for the employee the
+    ''' arguments hand over, else for the line's own employee.
+    ''' </summary>
+    Public Sub New(args As velvatixCmdArgs)
+        InitializeComponent()
+        miniEmployee = New Gizmox.WebGUI.Forms.Button With {.Name = "miniEmployee"}
+        _TSH = TSH.BlankTSH
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then _obj = _obj.GetBO(args.ID)
+        If args IsNot Nothing AndAlso TypeOf args.BO Is EMPInfo Then
+            _emp = args.BO
+        ElseIf Not String.IsNullOrEmpty(_TSH.EmplCode) Then
+            _emp = EMPInfoList.GetEMPInfo(_TSH.EmplCode)
+        End If
+    End Sub
+
+    Private Sub TSHUI_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         ' The employee button goes first among the special buttons.
         Me._specButtons.insert(0, Me.miniEmployee)
         Me.miniEmployee.Image = velvatixRes.ResImg("miniLookup", False, Nothing)
@@ -92,7 +111,7 @@ Partial Public Class TSHUI
         _isFirstLoad = False
         Return
     End Sub
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles MyBase.onCommandCommit
         ' The command was stored in the tag by RouteCommand, so it is read back here rather than
         ' passed in.
         Dim cmmand = Me.WP.Tag

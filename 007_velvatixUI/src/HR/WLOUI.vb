@@ -16,6 +16,15 @@ Public Class WLOUI
         End Set
 End Property
 
+''' <summary>
+''' Opens on the working location the arguments name, else on a blank one.
+''' </summary>
+Public Sub New(args As velvatix.Helper.velvatixCmdArgs)
+    InitializeComponent()
+    _WLO = velvatix.BO.HR.WLO.BlankWLO
+    If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then _obj = _obj.GetBO(args.ID)
+End Sub
+
     Private Sub WLOUI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         BindBO()
 
@@ -27,7 +36,7 @@ End Property
         End If
     End Sub
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles MyBase.onCommandCommit
         Dim cmd = WP.Tag
         ' Only the data-accept state saves here, and Complete runs only after a successful save,
         ' so a failed save leaves the screen in edit with the user's input kept.
