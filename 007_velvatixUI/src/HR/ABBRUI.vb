@@ -21,7 +21,10 @@ Partial Public Class ABBRUI
 
 #End Region
 
-    Private Sub ABBRUI_Load(sender As Object, e As EventArgs)
+    ''' <summary>The abbreviations the grid edits, as saved; rows added or removed in the grid go with them.</summary>
+    Private _abbr As New BindingList(Of ABBR)(TSAbbreviation.GetAbbrList.ToList)
+
+    Private Sub ABBRUI_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ABBRBindingSource.DataSource = _abbr
         ' The grid structure is retrieved before the saved layout is loaded. Any layout load
         ' failure is ignored, so the grid keeps the retrieved structure.

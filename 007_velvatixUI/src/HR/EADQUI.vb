@@ -48,6 +48,22 @@ Partial Public Class EADQUI
         Return "EADQUI"
     End Function
 
+    ''' <summary>The appraisal whose lines the screen lists.</summary>
+    Private _appraisalNo As Integer
+
+    ''' <summary>
+    ''' Lists the lines of the appraisal the arguments hand over (the appraisals list's Detail), else
+    ''' of the one they name.
+    ''' </summary>
+    Public Sub New(args As velvatixCmdArgs)
+        InitializeComponent()
+        If args IsNot Nothing AndAlso TypeOf args.BO Is EAHInfo Then
+            _appraisalNo = CType(args.BO, EAHInfo).AppraisalNo
+        ElseIf args IsNot Nothing Then
+            _appraisalNo = args.ID.ToInteger
+        End If
+    End Sub
+
     ''' <summary>
     ''' Tries the saved per-user layout first. If that fails, it rebuilds the default layout from
     ''' GridExCol_EADQ, localizes it and decorates it. A failure in that fallback is only logged, so

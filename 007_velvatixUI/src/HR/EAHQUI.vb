@@ -72,6 +72,21 @@ Public Class EAHQUI
         New GridExCol("AnalL9", False) _
     }
 
+    ''' <summary>The employee whose appraisals the screen lists where no query is given.</summary>
+    Private _emplCode As String = String.Empty
+
+    ''' <summary>
+    ''' Lists the appraisals of the query the arguments hand over (the selection screen's Extract), else
+    ''' those of the employee they name.
+    ''' </summary>
+    Public Sub New(args As velvatixCmdArgs)
+        InitializeComponent()
+        If args IsNot Nothing Then
+            If TypeOf args.BO Is BO.SQLBuilder.QD Then _qd = args.BO
+            _emplCode = args.ID
+        End If
+    End Sub
+
     ''' <summary>
     ''' The saved layout is tried first. If it cannot be applied, the grid is rebuilt from the
     ''' default column list, localized, then decorated. A failure there is only logged, so the

@@ -13,7 +13,7 @@ Partial Public Class EEVQUI
     ''' when the bound event type names them. The format "#,###.##" shows 1234.5 as 1,234.5 and
     ''' shows zero as blank.
     ''' </summary>
-    Private Shared GridExCol_EEVQ As GridExCol() = {New GridExCol("LineNo", False), _
+    Friend Shared GridExCol_EEVQ As GridExCol() = {New GridExCol("LineNo", False), _
         New GridExCol("EventType", False), _
         New GridExCol("EmplCode", False), _
         New GridExCol("EmplName", False), _
@@ -92,6 +92,29 @@ Partial Public Class EEVQUI
     Public Overrides Function GetIdValue() As Object
         Return "EEVQUI"
     End Function
+    ''' <summary>The employee whose events the screen lists where no query is given.</summary>
+    Private _emplCode As String = String.Empty
+
+    ''' <summary>The layout the arguments' "layout" entry names; the screen's own where none.</summary>
+    Private _theLayout As String
+
+    ''' <summary>Where a screen this one opens shows: the "window" value of its arguments.</summary>
+    Private Enum uiPosition
+        popup = 1
+    End Enum
+
+    ''' <summary>
+    ''' Lists the events of the query the arguments hand over (the selection screen's Extract), else
+    ''' those of the employee they name.
+    ''' </summary>
+    Public Sub New(args As velvatixCmdArgs)
+        InitializeComponent()
+        If args IsNot Nothing Then
+            If TypeOf args.BO Is BO.SQLBuilder.QD Then _qd = args.BO
+            _emplCode = args.ID
+        End If
+    End Sub
+
     ''' <summary>
     ''' If the saved layout cannot be loaded, the grid is rebuilt from GridExCol_EEVQ in this order:
     ''' global settings, column order, localized headers, then decoration. A failure in that

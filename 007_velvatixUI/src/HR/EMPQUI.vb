@@ -54,12 +54,24 @@ Partial Public Class EMPQUI
 #End Region
 
 #Region " Form Methods "
+    ''' <summary>The layout the grid is kept under; the screen's own where none is named.</summary>
+    Private _layout As String
+
+    ''' <summary>
+    ''' Lists the employees of the query the arguments hand over, else those their related data
+    ''' filters (see RefreshUIPart).
+    ''' </summary>
+    Public Sub New(args As velvatixCmdArgs)
+        InitializeComponent()
+        If args IsNot Nothing AndAlso TypeOf args.BO Is BO.SQLBuilder.QD Then _qd = args.BO
+    End Sub
+
     ''' <summary>
     ''' A failed saved-layout load falls back to building the grid from GridExCol_EMPQ; if that
     ''' fails too, the error is only logged, and the caption, current-cell and button steps below
     ''' still run.
     ''' </summary>
-    Private Sub EMPQUI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub EMPQUI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             LoadLayout()
             DecorateMeWithLayout(GridEX1, GridExCol_EMPQ)
@@ -70,7 +82,7 @@ Partial Public Class EMPQUI
                 Localize(GridEX1)
                 DecorateMeWithLayout(GridEX1, GridExCol_EMPQ)
             Catch ex1 As Exception
-                Log(ex1)
+                TextLogger.Log(ex1)
             End Try
         End Try
 

@@ -44,7 +44,20 @@ Partial Public Class EPHQUI
         Return "EPHQUI"
     End Function
 
-    Private Sub EEVQUI_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    ''' <summary>The posting profile whose pending events the screen lists.</summary>
+    Private _ephCode As String = String.Empty
+
+    ''' <summary>The event type the columns were last labelled for.</summary>
+    Private oldType As String
+
+    ''' <summary>
+    ''' Lists the events that the first posting profile has yet to post; Query picks another.
+    ''' </summary>
+    Public Sub New(args As velvatixCmdArgs)
+        InitializeComponent()
+    End Sub
+
+    Private Sub EEVQUI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             Call DecorateActionBar()
 
@@ -394,7 +407,7 @@ Partial Public Class EPHQUI
                         Dim eevis As List(Of EEVInfo) = CType(cd.GetAttachedData(), List(Of EEVInfo))
                         'Handle the processing list
                         Dim keys As List(Of String) = (From eev As EEVInfo In eevis
-                                                       Select eev.LineNo).ToList()
+                                                       Select CStr(eev.LineNo)).ToList()
                         Dim sResult As String = String.Empty
                         Me.Cursor = Cursors.WaitCursor
                         For Each eph As EPHInfo In EPHInfoList.GetEventProcessors(_ephCode)

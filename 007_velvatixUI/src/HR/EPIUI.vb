@@ -47,12 +47,26 @@ Partial Public Class EPIUI : Inherits velvatix.UI.UISheetDGV
         ActionBar1.MakeupMyButtons()
     End Sub
 
+    ''' <summary>The title the import is shown and its layout kept under; the screen's own where empty.</summary>
+    Private _customTitle As String = String.Empty
+
+    ''' <summary>The payroll rows a command hands over to import, instead of a file.</summary>
+    Private _dashBoardData As DataTable
+
+    ''' <summary>
+    ''' Imports the payroll rows the arguments hand over (a command's data), else waits for a file.
+    ''' </summary>
+    Public Sub New(args As velvatixCmdArgs)
+        InitializeComponent()
+        If args IsNot Nothing AndAlso TypeOf args.BO Is DataTable Then _dashBoardData = args.BO
+    End Sub
+
     ''' <summary>
     ''' If the saved layout fails to load, the layout is built from the EPRQ column set instead. A
     ''' failure there is only logged, so the screen still opens and the first cell and captions are
     ''' still set.
     ''' </summary>
-    Private Sub EPIUI_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub EPIUI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If Me.DesignMode Then Exit Sub
         Try
             'CMD Buttons

@@ -13,7 +13,7 @@ Partial Public Class EPRQUI
     ''' and are shown only by DecorateColLabel when slot NN has a label. The ValueNN columns stay
     ''' hidden and only have their header renamed.
     ''' </summary>
-    Private Shared GridExCol_EPRQ As GridExCol() = {
+    Friend Shared GridExCol_EPRQ As GridExCol() = {
         New GridExCol("JrnalNo", False),
         New GridExCol("EmplCode", False),
         New GridExCol("FirstName", False),
@@ -116,6 +116,21 @@ Partial Public Class EPRQUI
         Return "EPRQUI"
     End Function
 #End Region
+    ''' <summary>The employee whose payroll entries the screen lists where no query is given.</summary>
+    Private _emplCode As String = String.Empty
+
+    ''' <summary>
+    ''' Lists the payroll entries of the query the arguments hand over (the selection screen's Extract), else
+    ''' those of the employee they name.
+    ''' </summary>
+    Public Sub New(args As velvatixCmdArgs)
+        InitializeComponent()
+        If args IsNot Nothing Then
+            If TypeOf args.BO Is BO.SQLBuilder.QD Then _qd = args.BO
+            _emplCode = args.ID
+        End If
+    End Sub
+
     ''' <summary>
     ''' Restores the saved layout first. DecorateColLabel runs after it, so configured labels and
     ''' SValue visibility override whatever the layout stored. Field authorization is applied last,

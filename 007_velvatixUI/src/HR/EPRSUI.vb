@@ -23,7 +23,24 @@ Partial Public Class EPRSUI
         End Get
     End Property
 
-    Private Sub EPRSUI_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    ''' <summary>
+    ''' Opens on the payroll inquiry; the arguments may name one of the user's saved queries instead.
+    ''' </summary>
+    Public Sub New(ByVal Args As velvatixCmdArgs)
+        InitializeComponent()
+        _ReportLayoutType = "EPR"
+        SecurityKey = GetType(BO.HR.EPR).ToString
+        Try
+            _QD = BO.SQLBuilder.QDFactory.BuildPayrollInquiry()
+        Catch ex As Exception
+            SendMsg(ex)
+        End Try
+        If Args IsNot Nothing AndAlso Not String.IsNullOrEmpty(Args.ID) Then
+            _selectedID = Args.ID
+        End If
+    End Sub
+
+    Private Sub EPRSUI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
     End Sub
 

@@ -100,13 +100,24 @@ Partial Public Class LVAUI
         New GridExCol("ApprBy", False), _
         New GridExCol("ApprNotes", False)}
 
+    ''' <summary>The employee whose leaves the screen lists; the user's staff where none.</summary>
+    Private _emplCode As String = String.Empty
+
+    ''' <summary>
+    ''' Lists the leave requests of the employee the arguments name, else of the user's staff.
+    ''' </summary>
+    Public Sub New(args As velvatixCmdArgs)
+        InitializeComponent()
+        If args IsNot Nothing Then _emplCode = args.ID
+    End Sub
+
     ''' <summary>
     ''' TVAUI_Load
     ''' </summary>
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub TVAUI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TVAUI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Try
             ' When the saved layout cannot be loaded, the grid is rebuilt from GridExCol_TSHQ. A

@@ -11,6 +11,25 @@ Public Class TSAUI
     ''' </summary>
     Private Shared GridExCol_TSAQ As GridExCol()
 
+    ''' <summary>The period (yyyyppp) whose timesheets the screen shows.</summary>
+    Private _period As String
+
+    ''' <summary>The employees whose timesheets the screen shows; every one with entries where empty.</summary>
+    Private _emplCode As String = String.Empty
+
+    ''' <summary>
+    ''' Shows the timesheets of the period the arguments name, else of the current one, for the
+    ''' employees their related data names (emplcode).
+    ''' </summary>
+    Public Sub New(args As Helper.velvatixCmdArgs)
+        InitializeComponent()
+        _period = Today.ToSunPeriod
+        If args IsNot Nothing Then
+            If Not String.IsNullOrEmpty(args.ID) Then _period = args.ID
+            _emplCode = args.GetValueByKey("emplcode", String.Empty)
+        End If
+    End Sub
+
     Private ReadOnly Property _TSAs As BO.HR.TSAInfoList
         Get
             Return DirectCast(_List, BO.HR.TSAInfoList)

@@ -55,11 +55,26 @@ Public Partial Class TSHQUI
     End Function
 #End Region
 
+    ''' <summary>The employee whose timesheet lines the screen lists where no query is given.</summary>
+    Private _emplCode As String = String.Empty
+
+    ''' <summary>
+    ''' Lists the timesheet lines of the query the arguments hand over (the selection screen's Extract), else
+    ''' those of the employee they name.
+    ''' </summary>
+    Public Sub New(args As velvatixCmdArgs)
+        InitializeComponent()
+        If args IsNot Nothing Then
+            If TypeOf args.BO Is BO.SQLBuilder.QD Then _qd = args.BO
+            _emplCode = args.ID
+        End If
+    End Sub
+
     ''' <summary>
     ''' The saved layout is tried first; if loading or decorating it fails, the grid falls back to
     ''' the default column setup, and a failure there is only logged.
     ''' </summary>
-    Private Sub TSHQUI_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TSHQUI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             Call LoadLayout()
             Call DGVExtension.DecorateMeWithLayout(GridEX1, GridExCol_TSHQ)
@@ -198,7 +213,7 @@ Public Partial Class TSHQUI
 
         Dim _tempList As List(Of RDInfo) = RDInfoList.GetRDInfoList().Where(Function(info) info.LayoutType = "TSH").ToList()
 
-        ValueSelector.SelectValueNondialog(Of RDInfo)(_tempList, Me, _
+        ValueSelector.SelectValueNondialog(_tempList, Me, _
                                                       SatResourceProxy.ResStr("Please select one layout below") _
                                                       , "FlexcelSelectTemplate", cmd, Nothing, "")
     End Sub

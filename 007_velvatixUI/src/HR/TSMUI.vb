@@ -28,7 +28,37 @@ Partial Public Class TSMUI
 
     Private WithEvents miniEmployee As Button
 
-    Private Sub TSMUI_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    ''' <summary>The employee whose monthly timesheet the screen shows.</summary>
+    Private _emp As EMPInfo
+
+    ''' <summary>The employee's timesheet lines of the period shown.</summary>
+    Private _tsms As TSMs
+
+    ''' <summary>The period (yyyyppp) to load; the current one where empty.</summary>
+    Private prd As String = String.Empty
+
+    ''' <summary>The workbook of the last report run for the browser tabs.</summary>
+    Private _xls As FlexCel.XlsAdapter.XlsFile
+
+    ''' <summary>True while the abbreviation picker a "?" opened waits for its answer.</summary>
+    Private _questioning As Boolean
+
+    ''' <summary>
+    ''' Shows the timesheet of the employee and period the arguments' related data name (emplcode,
+    ''' period), else the signed-in user's own for the current period.
+    ''' </summary>
+    Public Sub New(args As velvatixCmdArgs)
+        InitializeComponent()
+        miniEmployee = New Button With {.Name = "miniEmployee"}
+        Dim emplCode As String = velvatix.Helper.Context.velvatixContext.EmplCode
+        If args IsNot Nothing Then
+            emplCode = args.GetValueByKey("emplcode", emplCode)
+            prd = args.GetValueByKey("period", String.Empty)
+        End If
+        _emp = EMPInfoList.GetEMPInfo(emplCode)
+    End Sub
+
+    Private Sub TSMUI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' Puts the employee button first among the special buttons.
         _specButtons.insert(0, miniEmployee)
@@ -736,7 +766,7 @@ Partial Public Class TSMUI
     Protected Overrides Sub ReadFile(ByRef Msg As String)
         If My.Computer.FileSystem.FileExists(_IFileName) Then
             Dim Reader As velvatix.BO.ExcelReader = New velvatix.BO.ExcelReader(_IFileName)
-            Dim dt As Data.DataTable = Reader.ReadMappingRanges("")
+            Dim dt As System.Data.DataTable = Reader.ReadMappingRanges("")
 
             _tsms = dt.Build_TSMs(_emp.EmplCode, _tsms.Period)
 
@@ -848,7 +878,7 @@ Partial Public Class TSMUI
         ' A lock overrides the status image, and "Approve" also matches "Approved".
         If _tsms IsNot Nothing AndAlso _tsms.IsLocked Then
 
-            Return ResImg("miniLock.png", True, Nothing)
+            Return velvatixRes.ResImg("miniLock.png", True, Nothing)
 
         ElseIf pStatus.MatchesRegExp("Approve", True) Then
             Return MyBase.GetImage_ByStatus("Green")
@@ -1190,7 +1220,7 @@ Partial Public Class TSMUI
             If TypeOf Sender Is ValueSelector Then
                 Dim dlg As ValueSelector = Sender
 
-                If dlg.DialogResult = DialogResult.OK Then
+                If dlg.DialogResult = Gizmox.WebGUI.Forms.DialogResult.OK Then
                     Select Case dlg.Name
                         Case "FlexcelOuputForm"
                             Dim code As String = dlg.Code
@@ -1271,7 +1301,7 @@ Partial Public Class TSMUI
             ElseIf TypeOf Sender Is ReclassifyDlg Then
                 Dim dlg As ReclassifyDlg = Sender
                 Dim selectedTSH As List(Of TSHInfo) = dlg._selectedTSH
-                If dlg.DialogResult = DialogResult.OK Then
+                If dlg.DialogResult = Gizmox.WebGUI.Forms.DialogResult.OK Then
                     ' Compares with the value shown when the dialog opened, so untouched fields
                     ' are left alone even where the selected entries differ among themselves.
                     ' Example: with Ts3 shown as "A" and changed to "B", each selected entry whose
@@ -1367,7 +1397,7 @@ Partial Public Class TSMUI
 
             ElseIf TypeOf Sender Is ApprovalDlg Then
                 Dim dlg As ApprovalDlg = Sender
-                If dlg.DialogResult = DialogResult.OK Then
+                If dlg.DialogResult = Gizmox.WebGUI.Forms.DialogResult.OK Then
                     Select Case dlg.Name
                         Case "Approve"
                             Me.Cursor = Cursors.WaitCursor
@@ -1389,7 +1419,7 @@ Partial Public Class TSMUI
                 End If
             ElseIf TypeOf Sender Is LookupDlg Then
                 Dim dlg As LookupDlg = Sender
-                If dlg.DialogResult = DialogResult.OK Then
+                If dlg.DialogResult = Gizmox.WebGUI.Forms.DialogResult.OK Then
                     Dim ts As String = dlg.InputTextBox.Text.Trim
                     Dim msg As String = String.Empty
 
