@@ -8,6 +8,7 @@ Namespace HR
 <Serializable()> _
 Public Class ADHInfo
     Inherits ReadOnlyBase(Of ADHInfo)
+    Implements IComparable
 
     Friend _advNo As String = String.Empty
     Friend _advDate As SmartDate
@@ -210,6 +211,14 @@ Public Class ADHInfo
             ._extDesc3 = dr.GetString("EXT_DESC3").Trim
         End With
         Return item
+    End Function
+
+    ''' <summary>
+    ''' Orders the entries by key as text (ToString), as a screen's Next and Previous walk its list:
+    ''' 1 where this entry comes after the key given.
+    ''' </summary>
+    Public Function CompareTo(ByVal obj As Object) As Integer Implements IComparable.CompareTo
+        Return Math.Sign(String.Compare(ToString, Convert.ToString(obj)))
     End Function
 
 End Class

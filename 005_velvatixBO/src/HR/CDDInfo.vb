@@ -8,6 +8,7 @@ Namespace HR
 <Serializable()> _
 Public Class CDDInfo
     Inherits ReadOnlyBase(Of CDDInfo)
+    Implements IComparable
 
     Friend _cddCode As String = String.Empty
     Friend _cddName As String = String.Empty
@@ -376,6 +377,14 @@ Public Class CDDInfo
             ._cddStatus = dr.GetString("CDD_STATUS").Trim
         End With
         Return item
+    End Function
+
+    ''' <summary>
+    ''' Orders the entries by key as text (ToString), as a screen's Next and Previous walk its list:
+    ''' 1 where this entry comes after the key given.
+    ''' </summary>
+    Public Function CompareTo(ByVal obj As Object) As Integer Implements IComparable.CompareTo
+        Return Math.Sign(String.Compare(ToString, Convert.ToString(obj)))
     End Function
 
 End Class

@@ -8,6 +8,7 @@ Namespace HR
 <Serializable()> _
 Public Class CERInfo
     Inherits ReadOnlyBase(Of CERInfo)
+    Implements IComparable
 
     Friend _cerNo As String = String.Empty
     Friend _emplCode As String = String.Empty
@@ -159,6 +160,14 @@ Public Class CERInfo
             ._extDesc9 = dr.GetString("EXT_DESC9").Trim
         End With
         Return item
+    End Function
+
+    ''' <summary>
+    ''' Orders the entries by key as text (ToString), as a screen's Next and Previous walk its list:
+    ''' 1 where this entry comes after the key given.
+    ''' </summary>
+    Public Function CompareTo(ByVal obj As Object) As Integer Implements IComparable.CompareTo
+        Return Math.Sign(String.Compare(ToString, Convert.ToString(obj)))
     End Function
 
 End Class

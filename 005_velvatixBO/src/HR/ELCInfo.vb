@@ -8,6 +8,7 @@ Namespace HR
 <Serializable()> _
 Public Class ELCInfo
     Inherits ReadOnlyBase(Of ELCInfo)
+    Implements IComparable
 
     Friend _ctrNo As String = String.Empty
     Friend _version As Integer
@@ -807,6 +808,14 @@ Public Class ELCInfo
             ._approvalNotes = dr.GetString("APPROVAL_NOTES").Trim
         End With
         Return item
+    End Function
+
+    ''' <summary>
+    ''' Orders the entries by key as text (ToString), as a screen's Next and Previous walk its list:
+    ''' 1 where this entry comes after the key given.
+    ''' </summary>
+    Public Function CompareTo(ByVal obj As Object) As Integer Implements IComparable.CompareTo
+        Return Math.Sign(String.Compare(ToString, Convert.ToString(obj)))
     End Function
 
 End Class

@@ -8,6 +8,7 @@ Namespace HR
 <Serializable()> _
 Public Class EMPInfo
     Inherits ReadOnlyBase(Of EMPInfo)
+    Implements IComparable
 
     Friend _emplCode As String = String.Empty
     Friend _firstName As String = String.Empty
@@ -251,6 +252,14 @@ Public Class EMPInfo
             ._dataAccessGroup = dr.GetString("DAG").Trim
         End With
         Return item
+    End Function
+
+    ''' <summary>
+    ''' Orders the entries by key as text (ToString), as a screen's Next and Previous walk its list:
+    ''' 1 where this entry comes after the key given.
+    ''' </summary>
+    Public Function CompareTo(ByVal obj As Object) As Integer Implements IComparable.CompareTo
+        Return Math.Sign(String.Compare(ToString, Convert.ToString(obj)))
     End Function
 
 End Class

@@ -8,6 +8,7 @@ Namespace HR
 <Serializable()> _
 Public Class EPDInfo
     Inherits ReadOnlyBase(Of EPDInfo)
+    Implements IComparable
 
     Friend _ephId As Integer
     Friend _lineNo As Integer
@@ -58,6 +59,14 @@ Public Class EPDInfo
             ._target = dr.GetString("TARGET").Trim
         End With
         Return item
+    End Function
+
+    ''' <summary>
+    ''' Orders the entries by key as text (ToString), as a screen's Next and Previous walk its list:
+    ''' 1 where this entry comes after the key given.
+    ''' </summary>
+    Public Function CompareTo(ByVal obj As Object) As Integer Implements IComparable.CompareTo
+        Return Math.Sign(String.Compare(ToString, Convert.ToString(obj)))
     End Function
 
 End Class

@@ -9,6 +9,7 @@ Namespace HR
 <Serializable()> _
 Public Class EPHInfo
     Inherits ReadOnlyBase(Of EPHInfo)
+    Implements IComparable
 
     Friend _ephCode As String = String.Empty
     Friend _ephSub As String = String.Empty
@@ -151,6 +152,14 @@ Public Class EPHInfo
             ._suspend = dr.GetString("SUSPEND").Trim
         End With
         Return item
+    End Function
+
+    ''' <summary>
+    ''' Orders the entries by key as text (ToString), as a screen's Next and Previous walk its list:
+    ''' 1 where this entry comes after the key given.
+    ''' </summary>
+    Public Function CompareTo(ByVal obj As Object) As Integer Implements IComparable.CompareTo
+        Return Math.Sign(String.Compare(ToString, Convert.ToString(obj)))
     End Function
 
 End Class

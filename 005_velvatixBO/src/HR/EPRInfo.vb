@@ -8,6 +8,7 @@ Namespace HR
 <Serializable()> _
 Public Class EPRInfo
     Inherits ReadOnlyBase(Of EPRInfo)
+    Implements IComparable
 
     Friend _jrnalNo As Integer
     Friend _jrnalLine As Integer
@@ -546,6 +547,14 @@ Public Class EPRInfo
             ._postingNotes = dr.GetString("POSTING_NOTES").Trim
         End With
         Return item
+    End Function
+
+    ''' <summary>
+    ''' Orders the entries by key as text (ToString), as a screen's Next and Previous walk its list:
+    ''' 1 where this entry comes after the key given.
+    ''' </summary>
+    Public Function CompareTo(ByVal obj As Object) As Integer Implements IComparable.CompareTo
+        Return Math.Sign(String.Compare(ToString, Convert.ToString(obj)))
     End Function
 
 End Class

@@ -8,6 +8,7 @@ Namespace HR
 <Serializable()> _
 Public Class HRQInfo
     Inherits ReadOnlyBase(Of HRQInfo)
+    Implements IComparable
 
     Friend _reqId As Integer
     Friend _reqNo As String = String.Empty
@@ -231,6 +232,14 @@ Public Class HRQInfo
             ._reqReason4 = dr.GetString("REQ_REASON4").Trim
         End With
         Return item
+    End Function
+
+    ''' <summary>
+    ''' Orders the entries by key as text (ToString), as a screen's Next and Previous walk its list:
+    ''' 1 where this entry comes after the key given.
+    ''' </summary>
+    Public Function CompareTo(ByVal obj As Object) As Integer Implements IComparable.CompareTo
+        Return Math.Sign(String.Compare(ToString, Convert.ToString(obj)))
     End Function
 
 End Class

@@ -8,6 +8,7 @@ Namespace HR
 <Serializable()> _
 Public Class TPDInfo
     Inherits ReadOnlyBase(Of TPDInfo)
+    Implements IComparable
 
     Friend _presetCode As String = String.Empty
     Friend _lineNo As Integer
@@ -138,6 +139,14 @@ Public Class TPDInfo
             ._unit = dr.GetString("UNIT").Trim
         End With
         Return item
+    End Function
+
+    ''' <summary>
+    ''' Orders the entries by key as text (ToString), as a screen's Next and Previous walk its list:
+    ''' 1 where this entry comes after the key given.
+    ''' </summary>
+    Public Function CompareTo(ByVal obj As Object) As Integer Implements IComparable.CompareTo
+        Return Math.Sign(String.Compare(ToString, Convert.ToString(obj)))
     End Function
 
 End Class

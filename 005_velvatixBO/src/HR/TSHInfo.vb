@@ -8,6 +8,7 @@ Namespace HR
 <Serializable()> _
 Public Class TSHInfo
     Inherits ReadOnlyBase(Of TSHInfo)
+    Implements IComparable
 
     Friend _lineNo As Integer
     Friend _emplCode As String = String.Empty
@@ -296,6 +297,14 @@ Public Class TSHInfo
             ._locked = dr.GetString("LOCKED").Trim
         End With
         Return item
+    End Function
+
+    ''' <summary>
+    ''' Orders the entries by key as text (ToString), as a screen's Next and Previous walk its list:
+    ''' 1 where this entry comes after the key given.
+    ''' </summary>
+    Public Function CompareTo(ByVal obj As Object) As Integer Implements IComparable.CompareTo
+        Return Math.Sign(String.Compare(ToString, Convert.ToString(obj)))
     End Function
 
 End Class

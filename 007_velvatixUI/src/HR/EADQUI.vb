@@ -105,8 +105,8 @@ Partial Public Class EADQUI
     ''' that call returns.
     ''' </summary>
     Private Function GetCurrentEADInfo() As EADInfo
-        If GridEX1.CurrentRow IsNot Nothing AndAlso DataRow(GridEX1.CurrentRow) IsNot Nothing Then
-            Return CType(DataRow(GridEX1.CurrentRow), EADInfo)
+        If GridEX1.CurrentRow IsNot Nothing AndAlso DGVExtension.DataRow(GridEX1.CurrentRow) IsNot Nothing Then
+            Return CType(DGVExtension.DataRow(GridEX1.CurrentRow), EADInfo)
         Else
             ExceptionThower.BusinessRuleStop("Please select a row to work with")
         End If
@@ -120,8 +120,8 @@ Partial Public Class EADQUI
     Private Function GetSelectedEADEntries() As List(Of EADInfo)
         Dim rt As New List(Of EADInfo)
         For Each row As DataGridViewRow In GridEX1.GetCheckedRows
-            If row IsNot Nothing AndAlso DataRow(row) IsNot Nothing AndAlso TypeOf DataRow(row) Is EADInfo Then
-                rt.Add(CType(DataRow(row), EADInfo))
+            If row IsNot Nothing AndAlso DGVExtension.DataRow(row) IsNot Nothing AndAlso TypeOf DGVExtension.DataRow(row) Is EADInfo Then
+                rt.Add(CType(DGVExtension.DataRow(row), EADInfo))
             End If
         Next
         If rt.Count = 0 Then

@@ -95,19 +95,19 @@ Public Class EAHQUI
     Private Sub EAHQUI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Try
             LoadLayout()
-            DecorateMeWithLayout(Me.GridEX1, GridExCol_EAHQ)
+            DGVExtension.DecorateMeWithLayout(Me.GridEX1, GridExCol_EAHQ)
         Catch ex As Exception
             Try
                 SetGridGlobalProperties(Me.GridEX1)
-                ArrangeMyColumnsWithLayout(Me.GridEX1, GridExCol_EAHQ)
+                DGVExtension.ArrangeMyColumnsWithLayout(Me.GridEX1, GridExCol_EAHQ)
                 Localization.Localize(Me.GridEX1)
-                DecorateMeWithLayout(Me.GridEX1, GridExCol_EAHQ)
+                DGVExtension.DecorateMeWithLayout(Me.GridEX1, GridExCol_EAHQ)
             Catch ex2 As Exception
                 TextLogger.Log(ex2)
             End Try
         End Try
         ' This runs whatever the layout outcome, so row commands have a current cell to work from.
-        SetFirstCurrentCell(Me.GridEX1)
+        DGVExtension.SetFirstCurrentCell(Me.GridEX1)
         _specButtons.btnQuery.Visible = False
     End Sub
 
@@ -127,7 +127,7 @@ Public Class EAHQUI
         End If
 
         BindBO()
-        SetFirstCurrentCell(Me.GridEX1)
+        DGVExtension.SetFirstCurrentCell(Me.GridEX1)
 
         MyBase.UIReset()
         Me.Cursor = Cursors.Arrow
@@ -139,8 +139,8 @@ Public Class EAHQUI
     ''' select a row.
     ''' </summary>
     Private Function GetCurrentEAHInfo() As EAHInfo
-        If (Me.GridEX1.CurrentRow IsNot Nothing AndAlso DataRow(Me.GridEX1.CurrentRow) IsNot Nothing) Then
-            Return DirectCast(DataRow(Me.GridEX1.CurrentRow), EAHInfo)
+        If (Me.GridEX1.CurrentRow IsNot Nothing AndAlso DGVExtension.DataRow(Me.GridEX1.CurrentRow) IsNot Nothing) Then
+            Return DirectCast(DGVExtension.DataRow(Me.GridEX1.CurrentRow), EAHInfo)
         End If
         ExceptionThower.BusinessRuleStop("Please select a row to work with")
         Return Nothing
@@ -156,8 +156,8 @@ Public Class EAHQUI
         'get collection of multi-select
         For Each dgvr As DataGridViewRow In DGVExtension.GetCheckedRows(Me.GridEX1)
             ' Rows bound to anything other than EAHInfo are skipped.
-            If (dgvr IsNot Nothing AndAlso DataRow(dgvr) IsNot Nothing AndAlso TypeOf DataRow(dgvr) Is EAHInfo) Then
-                sel1.Add(DirectCast(DataRow(dgvr), EAHInfo))
+            If (dgvr IsNot Nothing AndAlso DGVExtension.DataRow(dgvr) IsNot Nothing AndAlso TypeOf DGVExtension.DataRow(dgvr) Is EAHInfo) Then
+                sel1.Add(DirectCast(DGVExtension.DataRow(dgvr), EAHInfo))
             End If
         Next
 

@@ -74,20 +74,20 @@ Partial Public Class EMPQUI
     Private Sub EMPQUI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             LoadLayout()
-            DecorateMeWithLayout(GridEX1, GridExCol_EMPQ)
+            DGVExtension.DecorateMeWithLayout(GridEX1, GridExCol_EMPQ)
         Catch ex As Exception
             Try
                 SetGridGlobalProperties(GridEX1)
-                ArrangeMyColumnsWithLayout(GridEX1, GridExCol_EMPQ)
+                DGVExtension.ArrangeMyColumnsWithLayout(GridEX1, GridExCol_EMPQ)
                 Localize(GridEX1)
-                DecorateMeWithLayout(GridEX1, GridExCol_EMPQ)
+                DGVExtension.DecorateMeWithLayout(GridEX1, GridExCol_EMPQ)
             Catch ex1 As Exception
                 TextLogger.Log(ex1)
             End Try
         End Try
 
-        DecorateColumnCaption(GridEX1)
-        SetFirstCurrentCell(GridEX1)
+        DGVExtension.DecorateColumnCaption(GridEX1)
+        DGVExtension.SetFirstCurrentCell(GridEX1)
         _specButtons.btnQuery.Visible = False
     End Sub
     Public Overrides Sub RefreshUIPart()
@@ -111,15 +111,15 @@ Partial Public Class EMPQUI
         End If
         BindBO()
         Me.UIReset()
-        ShowSelectColumn(GridEX1)
+        DGVExtension.ShowSelectColumn(GridEX1)
         Cursor = Cursors.Arrow
 
     End Sub
 
     Private Function GetCurrentEMPInfo() As BO.HR.EMPInfo
         If GridEX1.CurrentRow IsNot Nothing Then
-            If DataRow(GridEX1.CurrentRow) IsNot Nothing Then
-                Return DataRow(GridEX1.CurrentRow)
+            If DGVExtension.DataRow(GridEX1.CurrentRow) IsNot Nothing Then
+                Return DGVExtension.DataRow(GridEX1.CurrentRow)
             End If
         End If
         ' Nothing is returned only if BusinessRuleStop returns control.
@@ -135,9 +135,9 @@ Partial Public Class EMPQUI
         Dim lst As New List(Of BO.HR.EMPInfo)
         For Each row As DataGridViewRow In GridEX1.GetCheckedRows
             If row IsNot Nothing Then
-                If DataRow(row) IsNot Nothing Then
-                    If TypeOf (DataRow(row)) Is BO.HR.EMPInfo Then
-                        lst.Add(DataRow(row))
+                If DGVExtension.DataRow(row) IsNot Nothing Then
+                    If TypeOf (DGVExtension.DataRow(row)) Is BO.HR.EMPInfo Then
+                        lst.Add(DGVExtension.DataRow(row))
                     End If
                 End If
             End If

@@ -246,8 +246,8 @@ Partial Public Class EPHQUI
         Me.Cursor = Cursors.Arrow
     End Sub
     Private Function GetCurrentEEVInfo() As EEVInfo
-        If Me.GridEX1.CurrentRow IsNot Nothing AndAlso DataRow(Me.GridEX1.CurrentRow) IsNot Nothing Then
-            Return DataRow(Me.GridEX1.CurrentRow)
+        If Me.GridEX1.CurrentRow IsNot Nothing AndAlso DGVExtension.DataRow(Me.GridEX1.CurrentRow) IsNot Nothing Then
+            Return DGVExtension.DataRow(Me.GridEX1.CurrentRow)
         End If
         ExceptionThower.BusinessRuleStop("Please select a row to work with")
         Return Nothing
@@ -257,8 +257,8 @@ Partial Public Class EPHQUI
         Dim eevis As New List(Of EEVInfo)
         For Each drw As DataGridViewRow In DGVExtension.GetCheckedRows(Me.GridEX1)
             ' Rows not bound to an EEVInfo are skipped.
-            If drw IsNot Nothing AndAlso DataRow(drw) IsNot Nothing AndAlso TypeOf DataRow(drw) Is EEVInfo Then
-                eevis.Add(DirectCast(DataRow(drw), EEVInfo))
+            If drw IsNot Nothing AndAlso DGVExtension.DataRow(drw) IsNot Nothing AndAlso TypeOf DGVExtension.DataRow(drw) Is EEVInfo Then
+                eevis.Add(DirectCast(DGVExtension.DataRow(drw), EEVInfo))
             End If
         Next
         ' With no checked rows, the current row is used, so Run works on a single highlighted row.

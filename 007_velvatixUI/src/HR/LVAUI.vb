@@ -123,7 +123,7 @@ Partial Public Class LVAUI
             ' When the saved layout cannot be loaded, the grid is rebuilt from GridExCol_TSHQ. A
             ' failure in that fallback is only logged, so the screen still opens.
             GridEX1.LoadLayout(IsolatedFileName)
-            DecorateMeWithLayout(GridEX1, GridExCol_TSHQ)
+            DGVExtension.DecorateMeWithLayout(GridEX1, GridExCol_TSHQ)
         Catch ex As Exception
             Try
                 GridEX1.SetGridGlobalProperties
