@@ -541,8 +541,12 @@ Public Class TSM
         Return _cells.FirstOrDefault(Function(cell) cell.Length > 0)
     End Function
 
-    ''' <summary>The quantity of a day: the number in the cell, or the quantity of the abbreviation it holds.</summary>
+    ''' <summary>
+    ''' The quantity of a day: the number in the cell, or the quantity of the abbreviation it holds;
+    ''' none on the total line, whose cells are the sum of the others (the screen's total adds SDxx).
+    ''' </summary>
     Public Function QuantityOf(ByVal day As Integer) As Decimal
+        If _isTotalLine Then Return 0D
         Dim cell As String = _cells(day - 1)
         Dim quantity As Decimal
         If Decimal.TryParse(cell, quantity) Then Return quantity

@@ -10,6 +10,7 @@ Partial Public Class EPRUI
         AddHandler ExtDate1KryptonTextBox.Enter, AddressOf MarketKryptonTextBox_Enter
         miniEmployee = New Button With {.Name = "miniEmployee"}
         _EPR = BO.HR.EPR.BlankEPR
+        _emp = BO.HR.EMPInfo.EmptyEMPInfo(String.Empty)
     End Sub
 
     ''' <summary>

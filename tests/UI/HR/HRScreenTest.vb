@@ -22,14 +22,18 @@ Namespace UI.HR
         Private ReadOnly _context As New ClientContextScope("DTB", Entity)
         Private ReadOnly _user As IPrincipal = Csla.ApplicationContext.User
         Private ReadOnly _parts As New List(Of UIPart)
+        Private ReadOnly _errors As New List(Of Exception)
+        Private ReadOnly _onError As System.Threading.ThreadExceptionEventHandler = Sub(s, e) _errors.Add(e.Exception)
 
         Protected Sub New()
             Csla.ApplicationContext.User = New GenericPrincipal(New GenericIdentity("TESTER"), {})
             If Not _installed Then DBO.VerifyAndRepair_CurrentEntity()
             _installed = True
+            AddHandler System.Windows.Forms.Application.ThreadException, _onError
         End Sub
 
         Public Sub Dispose() Implements IDisposable.Dispose
+            RemoveHandler System.Windows.Forms.Application.ThreadException, _onError
             For Each part In _parts
                 If part.ParentForm IsNot Nothing Then part.ParentForm.Close()
             Next
@@ -42,6 +46,7 @@ Namespace UI.HR
             Dim part = UIPartFactory.GetPart(code, If(args, New velvatixCmdArgs(code)))
             PartHostingForm.ShowPartForm(part, False)
             _parts.Add(part)
+            Assert.Empty(_errors)
             Return part
         End Function
 
