@@ -39,9 +39,13 @@ Public Class TSM
         End Get
     End Property
 
-    ''' <summary>An information line (its abbreviation has no quantity) does not count in the totals.</summary>
+    ''' <summary>
+    ''' An information line (its abbreviation has no quantity) does not count in the totals, nor does
+    ''' the total line, which holds them.
+    ''' </summary>
     Public ReadOnly Property IsInformation() As Boolean
         Get
+            If _isTotalLine Then Return True
             Dim abbreviation As ABBR = Nothing
             Return TSAbbreviation.GetReverseABBRDic.TryGetValue(_tsGroup, abbreviation) AndAlso abbreviation.Qty = 0
         End Get
@@ -541,12 +545,8 @@ Public Class TSM
         Return _cells.FirstOrDefault(Function(cell) cell.Length > 0)
     End Function
 
-    ''' <summary>
-    ''' The quantity of a day: the number in the cell, or the quantity of the abbreviation it holds;
-    ''' none on the total line, whose cells are the sum of the others (the screen's total adds SDxx).
-    ''' </summary>
+    ''' <summary>The quantity of a day: the number in the cell, or the quantity of the abbreviation it holds.</summary>
     Public Function QuantityOf(ByVal day As Integer) As Decimal
-        If _isTotalLine Then Return 0D
         Dim cell As String = _cells(day - 1)
         Dim quantity As Decimal
         If Decimal.TryParse(cell, quantity) Then Return quantity
