@@ -1,0 +1,17 @@
+Namespace UI.HR
+    ''' <summary>
+    ''' The HR screens whose jobs have no test of their own yet open as the program opens them for
+    ''' their code: constructor, designer and Load run through with no error.
+    ''' </summary>
+    Public Class OpeningTests
+        Inherits HRScreenTest
+
+        <Theory>
+        <InlineData("ADHI")> <InlineData("EAHI")> <InlineData("EHR")> <InlineData("EAHQ")> <InlineData("EADQ")> <InlineData("EEVS")>
+        <InlineData("IVD")> <InlineData("HRQ")> <InlineData("LVA")> <InlineData("EPR")> <InlineData("HRLAB")> <InlineData("TSHS")>
+        <InlineData("TSHQ")> <InlineData("TPH")> <InlineData("TPD")> <InlineData("EPH")> <InlineData("EPD")> <InlineData("EPHQ")>
+        Public Sub The_screen_opens(code As String)
+            Open(code)
+        End Sub
+    End Class
+End Namespace

@@ -1,0 +1,142 @@
+Imports velvatix.BO.HR
+Imports velvatix.Helper
+Imports velvatix.UI
+
+Namespace UI.HR
+    ''' <summary>
+    ''' Screens of one record and its lines: advances and their expense lines, candidates and their
+    ''' interviews, appraisals and their lines, working locations and the employees assigned to them,
+    ''' contracts and their allowances, event types and the events entered with them, payroll entries.
+    ''' </summary>
+    Public Class RecordScreensTests
+        Inherits HRScreenTest
+
+        ''' <summary>Create through a screen: the key typed and committed, then the fields, committed.</summary>
+        Private Shared Sub Create(screen As UIPart, keyBox As String, key As String, ParamArray fields() As String)
+            Run(screen, "Create")
+            TypeIn(screen, keyBox, key)
+            Commit(screen)
+            For i = 0 To fields.Length - 1 Step 2
+                TypeIn(screen, fields(i), fields(i + 1))
+            Next
+            Commit(screen)
+        End Sub
+
+        <Fact>
+        Public Sub An_advance_is_entered_and_its_Detail_takes_expense_lines()
+            Clear("velvatix_EMP", "velvatix_ADH", "velvatix_ADE")
+            Employee("U1", "Ann", "Lee")
+            Dim advance = Open("ADH")
+            Create(advance, "AdvNoKryptonTextBox", "A1", "EmplCodeKryptonTextBox", "U1", "AdvDateKryptonTextBox", "2024-03-04")
+            Assert.Equal("U1", ADH.GetADH("A1").EmplCode)
+
+            Dim lines = Open("ADE", New velvatixCmdArgs("ADE", ADHInfoList.GetADHInfo("A1")))
+            Create(lines, "LineNoKryptonTextBox", "0", "PurposeOfExpKryptonTextBox", "Taxi", "AmountKryptonTextBox", "25")
+            Dim line = ADEInfoList.GetADEInfoListByADH_No("A1").Cast(Of ADEInfo).Single()
+            Assert.Equal("Taxi", line.PurposeOfExp)
+            Assert.Equal(25D, line.Amount)
+        End Sub
+
+        <Fact>
+        Public Sub An_expense_line_needs_its_advance_chosen_first()
+            Clear("velvatix_ADE")
+            Dim lines = Open("ADE")
+            Create(lines, "LineNoKryptonTextBox", "0", "PurposeOfExpKryptonTextBox", "Taxi")
+            Assert.Empty(ADEInfoList.GetADEInfoList())
+        End Sub
+
+        <Fact>
+        Public Sub A_candidates_interview_is_planned_for_the_candidate()
+            Clear("velvatix_CDD", "velvatix_ITV")
+            Dim candidate = Open("CDD")
+            Create(candidate, "CddCodeKryptonTextBox", "C1", "CddNameKryptonTextBox", "Mia Lee", "ApplyToKryptonTextBox", "Clerk")
+            Assert.Equal("Mia Lee", CDD.GetCDD("C1").CddName)
+
+            Dim interview = Open("ITV", New velvatixCmdArgs("ITV", CDDInfoList.GetCDDInfo("C1")))
+            Create(interview, "LineNoKryptonTextBox", "0", "InterviewerKryptonTextBox", "Bob", "IvPlaceKryptonTextBox", "Room 1")
+            Dim planned = ITVInfoList.GetMyITVInfoListByCandidate("C1").Cast(Of ITVInfo).Single()
+            Assert.Equal("Bob", planned.Interviewer)
+            Assert.Equal("Clerk", planned.ApplyTo)
+        End Sub
+
+        <Fact>
+        Public Sub An_appraisal_of_the_employee_takes_its_lines()
+            Clear("velvatix_EMP", "velvatix_EAH", "velvatix_EAD")
+            Dim ann = Employee("U1", "Ann", "Lee")
+            Dim appraisal = Open("EAH", New velvatixCmdArgs("EAH", ann))
+            Create(appraisal, "AppraisalNoKryptonTextBox", "0", "PerformanceReviewCycleKryptonTextBox", "2024")
+            Dim saved = EAHInfoList.GetEAHInfoListByEmpl("U1").Cast(Of EAHInfo).Single()
+            Assert.Equal("2024", saved.PerformanceReviewCycle)
+
+            Dim lines = Open("EAD", New velvatixCmdArgs("EAD", saved))
+            Create(lines, "LineNoKryptonTextBox", "0", "DescriptnKryptonTextBox", "Teamwork", "RatingKryptonTextBox", "4")
+            Dim line = EADInfoList.GetEADInfoListByAppraisalNo(saved.AppraisalNo).Cast(Of EADInfo).Single()
+            Assert.Equal("Teamwork", line.Descriptn)
+        End Sub
+
+        <Fact>
+        Public Sub An_employee_is_assigned_to_the_working_location_chosen()
+            Clear("velvatix_EMP", "velvatix_WLO", "velvatix_EAW")
+            Employee("U1", "Ann", "Lee")
+            Dim location = Open("WLO")
+            Create(location, "WloIdKryptonTextBox", "W1", "DescriptnKryptonTextBox", "Head office")
+            Assert.Equal("Head office", WLO.GetWLO("W1").Descriptn)
+
+            Dim assignment = Open("EAW", New velvatixCmdArgs("EAW", WLOInfoList.GetWLOInfo("W1")))
+            Create(assignment, "LineIdKryptonTextBox", "0", "EmplCodeKryptonTextBox", "U1")
+            Assert.Equal("U1", EAWInfoList.GetEAWInfoListByWLO("W1").Cast(Of EAWInfo).Single().EmplCode)
+        End Sub
+
+        <Fact>
+        Public Sub An_event_shows_the_fields_its_type_names()
+            Clear("velvatix_EMP", "velvatix_EVT", "velvatix_EEV")
+            Dim ann = Employee("U1", "Ann", "Lee")
+            Dim eventType = Open("EVT")
+            Create(eventType, "EventTypeKryptonTextBox", "RAISE", "DescriptnKryptonTextBox", "Salary raise", "NameEvValue0KryptonTextBox", "New salary")
+
+            Dim events = Open("EEV", New velvatixCmdArgs("EEV", ann))
+            Create(events, "LineNoKryptonTextBox", "0", "EventTypeKryptonTextBox", "RAISE", "EventDateKryptonTextBox", "2024-03-04", "EvValue0KryptonTextBox", "1200")
+            Dim entered = EEVInfoList.GetEEVInfoListByEmpl("U1").Cast(Of EEVInfo).Single()
+            Assert.Equal(1200D, entered.EvValue0)
+
+            Dim again = Open("EEV", New velvatixCmdArgs("EEV", CStr(entered.LineNo)))
+            Assert.Equal("New salary", Shown(again, "EvValue0Label"))
+            Assert.True(Find(Of Gizmox.WebGUI.Forms.Control)(again, "EvValue0KryptonTextBox").Visible)
+            Assert.False(Find(Of Gizmox.WebGUI.Forms.Control)(again, "EvValue1KryptonTextBox").Visible)
+        End Sub
+
+        <Fact>
+        Public Sub A_contract_of_the_employee_takes_its_allowances()
+            Clear("velvatix_EMP", "velvatix_ELC", "velvatix_ALW")
+            Dim ann = Employee("U1", "Ann", "Lee")
+            Dim contract = Open("ELC", New velvatixCmdArgs("ELC", ann))
+            Create(contract, "CtrNoKryptonTextBox", "K1", "CtrTypeKryptonTextBox", "FULL", "BaseSalaryKryptonTextBox", "1000")
+            Assert.Equal("U1", ELC.GetELC("K1").EmplCode)
+
+            Dim allowance = Open("ALW")
+            Run(allowance, "Create")
+            TypeIn(allowance, "CtrNoKryptonTextBox", "K1")
+            TypeIn(allowance, "AllowanceCodeKryptonTextBox", "MEAL")
+            Commit(allowance)
+            TypeIn(allowance, "DescriptnKryptonTextBox", "Meals")
+            Commit(allowance)
+            Assert.Equal("Meals", ALW.GetALW("K1", "MEAL").Descriptn)
+        End Sub
+
+        <Fact>
+        Public Sub A_payroll_entry_is_entered_for_the_employee()
+            Clear("velvatix_EMP", "velvatix_EPR")
+            Dim ann = Employee("U1", "Ann", "Lee")
+            Dim entry = Open("EPRE", New velvatixCmdArgs("EPRE", ann))
+            Run(entry, "Create")
+            TypeIn(entry, "JrnalNoKryptonTextBox", "0")
+            TypeIn(entry, "JrnalLineKryptonTextBox", "0")
+            Commit(entry)
+            TypeIn(entry, "DescriptnKryptonTextBox", "March pay")
+            TypeIn(entry, "Value01KryptonTextBox", "1000")
+            Commit(entry)
+            Dim saved = EPRInfoList.GetByEmpl("U1").Cast(Of EPRInfo).Single()
+            Assert.Equal("March pay", saved.Descriptn)
+        End Sub
+    End Class
+End Namespace
