@@ -23,7 +23,7 @@ Public Class TSAUI
     ''' </summary>
     Public Sub New(args As Helper.velvatixCmdArgs)
         InitializeComponent()
-        _period = Today.ToSunPeriod
+        _period = Helper.spcExtensions.ToSunPeriod(Today)
         If args IsNot Nothing Then
             If Not String.IsNullOrEmpty(args.ID) Then _period = args.ID
             _emplCode = args.GetValueByKey("emplcode", String.Empty)

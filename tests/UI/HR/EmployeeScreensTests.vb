@@ -70,6 +70,7 @@ Namespace UI.HR
         <InlineData("ECV", "velvatix_ECV", "PageNoKryptonTextBox", "0", "CompanyKryptonTextBox", "ACME")>
         <InlineData("EAS", "velvatix_EAS", "LineIdKryptonTextBox", "0", "AssetNameKryptonTextBox", "Laptop")>
         <InlineData("ESN", "velvatix_ESN", "LineNoKryptonTextBox", "0", "ContactNameKryptonTextBox", "Mia Lee")>
+        <InlineData("EHR", "velvatix_EHR", "PageNoKryptonTextBox", "0", "BloodGroupKryptonTextBox", "AB")>
         Public Sub A_record_added_from_the_employee_is_the_employees(code As String, table As String, keyBox As String, key As String, fieldBox As String, value As String)
             Clear("velvatix_EMP", table)
             Dim ann = Employee("U1", "Ann", "Lee")

@@ -7,9 +7,8 @@ Namespace UI.HR
         Inherits HRScreenTest
 
         <Theory>
-        <InlineData("ADHI")> <InlineData("EAHI")> <InlineData("EHR")> <InlineData("EAHQ")> <InlineData("EADQ")> <InlineData("EEVS")>
-        <InlineData("IVD")> <InlineData("HRQ")> <InlineData("LVA")> <InlineData("EPR")> <InlineData("HRLAB")> <InlineData("TSHS")>
-        <InlineData("TSHQ")> <InlineData("TPH")> <InlineData("TPD")> <InlineData("EPH")> <InlineData("EPD")> <InlineData("EPHQ")>
+        <InlineData("ADHI")> <InlineData("EAHI")> <InlineData("EAHQ")> <InlineData("EADQ")> <InlineData("EEVS")> <InlineData("LVA")>
+        <InlineData("EPR")> <InlineData("TSHS")> <InlineData("TSHQ")> <InlineData("EPHQ")>
         Public Sub The_screen_opens(code As String)
             Open(code)
         End Sub

@@ -138,5 +138,81 @@ Namespace UI.HR
             Dim saved = EPRInfoList.GetByEmpl("U1").Cast(Of EPRInfo).Single()
             Assert.Equal("March pay", saved.Descriptn)
         End Sub
+
+        <Fact>
+        Public Sub An_interview_takes_its_rounds()
+            Clear("velvatix_ITV", "velvatix_IVD")
+            Dim planned = ITV.NewITV(0)
+            planned.CddCode = "C1"
+            planned.Save()
+            Dim interview = ITVInfoList.GetMyITVInfoListByCandidate("C1").Cast(Of ITVInfo).Single()
+            Dim rounds = Open("IVD", New velvatixCmdArgs("IVD", interview))
+            Create(rounds, "LineNoKryptonTextBox", "0", "RoundNoKryptonTextBox", "2", "InterviewerKryptonTextBox", "Bob")
+            Assert.Equal("Bob", IVDInfoList.GetIVDInfoListByItvNo(interview.LineNo).Cast(Of IVDInfo).Single().Interviewer)
+        End Sub
+
+        <Fact>
+        Public Sub A_timesheet_preset_takes_its_lines()
+            Clear("velvatix_TPH", "velvatix_TPD")
+            Dim preset = Open("TPH")
+            Create(preset, "PresetCodeKryptonTextBox", "P1", "DescriptnKryptonTextBox", "Office week")
+            Assert.Equal("Office week", TPH.GetTPH("P1").Descriptn)
+
+            Dim lines = Open("TPD")
+            Run(lines, "Create")
+            TypeIn(lines, "PresetCodeKryptonTextBox", "P1")
+            TypeIn(lines, "LineNoKryptonTextBox", "1")
+            Commit(lines)
+            TypeIn(lines, "DescriptnKryptonTextBox", "Work")
+            TypeIn(lines, "UnitKryptonTextBox", "H")
+            Commit(lines)
+            Assert.Equal("H", TPD.GetTPD("P1", 1).Unit)
+        End Sub
+
+        <Fact>
+        Public Sub A_posting_profile_takes_its_field_lines()
+            Clear("velvatix_EPH", "velvatix_EPD")
+            Dim profile = Open("EPH")
+            Run(profile, "Create")
+            TypeIn(profile, "EphCodeKryptonTextBox", "HIRE")
+            TypeIn(profile, "EphSubKryptonTextBox", "1")
+            Commit(profile)
+            TypeIn(profile, "EventTypeKryptonTextBox", "HIRED")
+            TypeIn(profile, "TargetObjKryptonTextBox", "velvatix.BO.HR.EMP")
+            Commit(profile)
+            Dim saved = EPH.GetEPH("HIRE", "1")
+            Assert.Equal("HIRED", saved.EventType)
+
+            Dim lines = Open("EPD")
+            Run(lines, "Create")
+            TypeIn(lines, "EphIdKryptonTextBox", CStr(saved.EphId))
+            TypeIn(lines, "LineNoKryptonTextBox", "1")
+            Commit(lines)
+            TypeIn(lines, "SourceKryptonTextBox", "EvValue0")
+            TypeIn(lines, "TargetKryptonTextBox", "BaseSalary")
+            Commit(lines)
+            Assert.Equal("BaseSalary", EPDInfoList.GetEPDInfoListByEph(saved.EphId).Cast(Of EPDInfo).Single().Target)
+        End Sub
+
+        <Fact>
+        Public Sub A_recruitment_request_is_entered()
+            Clear("velvatix_HRQ")
+            Dim request = Open("HRQ")
+            Create(request, "ReqIdKryptonTextBox", "0", "ReqNoKryptonTextBox", "R-1", "QtyKryptonTextBox", "2")
+            Assert.Equal(2, HRQInfoList.GetHRQInfoList().Cast(Of HRQInfo).Single().Qty)
+        End Sub
+
+        <Fact>
+        Public Sub A_caption_given_in_the_HR_labels_shows_its_field_on_the_record_screen()
+            Dim labels = Open("HRLAB")
+            Run(labels, "Amend")
+            TypeIn(labels, "CerExtDesc0KryptonTextBox", "Grade")
+            TypeIn(labels, "CerExtDesc1KryptonTextBox", String.Empty)
+            Commit(labels)
+            Dim certificate = Open("CER")
+            Assert.Equal("Grade", Shown(certificate, "ExtDesc0Label"))
+            Assert.True(Find(Of Gizmox.WebGUI.Forms.Control)(certificate, "ExtDesc0KryptonTextBox").Visible)
+            Assert.False(Find(Of Gizmox.WebGUI.Forms.Control)(certificate, "ExtDesc1KryptonTextBox").Visible)
+        End Sub
     End Class
 End Namespace
