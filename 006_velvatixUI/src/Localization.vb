@@ -57,6 +57,7 @@ Public Module Localization
         End If
     End Sub
 
+    <System.Runtime.CompilerServices.Extension()>
     Public Sub Localize(ByRef GridEx1 As DataGridView, ByVal PartName As String)
         Dim anal As String = System.String.Empty
         Dim Cl As String = System.String.Empty

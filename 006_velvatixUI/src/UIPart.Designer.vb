@@ -13,7 +13,7 @@ Partial Class UIPart
     End Sub
 
     '為 Windows Form 設計工具的必要項
-    Private components As System.ComponentModel.IContainer
+    Protected components As System.ComponentModel.IContainer
 
     '注意: 以下為 Windows Form 設計工具所需的程序
     '可以使用 Windows Form 設計工具進行修改。

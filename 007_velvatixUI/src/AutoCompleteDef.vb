@@ -10,7 +10,7 @@ Public Class AutoCompleteDef
         ' The definition's code is the text box id's hash code as text, and every method here
         ' derives it the same way to find the same definition.
         Dim utdCode = TextBoxId.GetHashCode.ToString
-        Return TM.UTDInfoList.ContainsCode(utdCode)
+        Return BO.TM.UTDInfoList.ContainsCode(utdCode)
     End Function
 
     Public Shared Sub DefineAutoComplete(ByVal TextBoxId As String)
@@ -20,7 +20,7 @@ Public Class AutoCompleteDef
         Dim utdCode = TextBoxId.GetHashCode.ToString
         ' An existing definition is left unchanged, so calling this again for the same id saves
         ' nothing.
-        If Not TM.UTDInfoList.ContainsCode(utdCode) Then
+        If Not BO.TM.UTDInfoList.ContainsCode(utdCode) Then
             Dim utd = BO.TM.UTD.NewUTD(utdCode)
             utd.Descriptn = TextBoxId
             utd.AllowInsert = True
@@ -44,13 +44,13 @@ Public Class AutoCompleteDef
 
     Public Shared Sub DropAutoComplete(ByVal TextBoxId As String)
         Dim utdCode = TextBoxId.GetHashCode.ToString
-        If TM.UTDInfoList.ContainsCode(utdCode) Then
+        If BO.TM.UTDInfoList.ContainsCode(utdCode) Then
             ' Entries go before their definition, then both cached lists are invalidated so later
             ' lookups reload.
-            TM.UTE.DropUTE(utdCode)
-            TM.UTD.DeleteUTD(utdCode)
-            TM.UTDInfoList.InvalidateCache()
-            TM.UTEInfoList.InvalidateCache()
+            BO.TM.UTE.DropUTE(utdCode)
+            BO.TM.UTD.DeleteUTD(utdCode)
+            BO.TM.UTDInfoList.InvalidateCache()
+            BO.TM.UTEInfoList.InvalidateCache()
         End If
     End Sub
 
@@ -65,10 +65,10 @@ Public Class AutoCompleteDef
             Dim utdInf As BO.TM.UTDInfo = Nothing
             Dim utdCode = TextBoxId.GetHashCode.ToString
             Dim keyCode = pEntry.GetHashCode.ToString
-            If TM.UTDInfoList.ContainsCode(utdCode, utdInf) Then
+            If BO.TM.UTDInfoList.ContainsCode(utdCode, utdInf) Then
                 ' An entry whose hash already exists is skipped, so repeated adds keep one record.
-                If Not TM.UTE.KeyDuplicated(utdCode, keyCode) Then
-                    Dim utE = TM.UTE.NewUTE(utdCode, pEntry.GetHashCode.ToString)
+                If Not BO.TM.UTE.KeyDuplicated(utdCode, keyCode) Then
+                    Dim utE = BO.TM.UTE.NewUTE(utdCode, pEntry.GetHashCode.ToString)
                     Dim data As String = String.Empty
                     utdInf.SetSubData(TextBoxId.Leaf, pEntry, data)
                     utE.Data = data
@@ -85,9 +85,9 @@ Public Class AutoCompleteDef
             Dim utdInf As BO.TM.UTDInfo = Nothing
             Dim utdCode = TextBoxId.GetHashCode.ToString
             Dim keyCode = pEntry.GetHashCode.ToString
-            If TM.UTDInfoList.ContainsCode(utdCode, utdInf) Then
-                TM.UTE.DeleteUTE(utdInf.UtdCode, keyCode)
-                TM.UTEInfoList.InvalidateCache()
+            If BO.TM.UTDInfoList.ContainsCode(utdCode, utdInf) Then
+                BO.TM.UTE.DeleteUTE(utdInf.UtdCode, keyCode)
+                BO.TM.UTEInfoList.InvalidateCache()
             End If
         Catch ex As Exception
             TextLogger.Log(ex)

@@ -12,7 +12,7 @@ Partial Class TransImportUI
     End Sub
 
     'Required by the control designer
-    Private components As System.ComponentModel.IContainer
+    Protected components As System.ComponentModel.IContainer
 
     ' NOTE: The control designer requires a procedure called InitializeComponent
     ' The control designer can be used to modify this procedure. 

@@ -9,7 +9,7 @@ Partial Class UIGenPart
         MyBase.Dispose(disposing)
     End Sub
 
-    Private components As System.ComponentModel.IContainer
+    Protected components As System.ComponentModel.IContainer
 
     Private Sub InitializeComponent()
         Me.ConfirmPanel = New Gizmox.WebGUI.Forms.Panel()

@@ -14,7 +14,7 @@ Partial Class UIListView
     Friend WithEvents CmsListView1 As velvatix.UI.cmsListView
 
     'Required by the Windows Form Designer
-    Private components As System.ComponentModel.IContainer
+    Protected components As System.ComponentModel.IContainer
 
 
     'WARNING: The following procedure is required by the Windows Form Designer

@@ -189,14 +189,14 @@ Public Class UISheetDGV
                             ' if found 
                             If ci.ButtonName = SCmd Then
                                 'by default , the command will raise an error if it is Closed or Suspended
-                                If ci.Status = CMDStatus.enuClosed Then
+                                If ci.Status = CMDInfoStatus.Closed Then
                                     SendMsg(SatResourceProxy.ResStr("Selected Command is closed"))
                                     Exit For
                                 End If
                                 ' Suspended commands were already filtered out of cl by
                                 ' IsSuspended; this is a second gate on Status. Either Exit For
                                 ' stops the search without running anything.
-                                If ci.Status = CMDStatus.enumSuspended Then
+                                If ci.Status = CMDInfoStatus.Suspended Then
                                     SendMsg(SatResourceProxy.ResStr("Selected command is suspended"))
                                     Exit For
                                 End If
@@ -734,9 +734,9 @@ Public Class UISheetDGV
                             If Not String.IsNullOrEmpty(ccmd) Then
                                 Dim cmdinfo As CMDInfo = CMDInfoList.GetCMDInfoByID(ccmd)
                                 'by default , the command will raise an error if it is Closed or Suspended
-                                If cmdinfo.Status = CMDStatus.enuClosed Then
+                                If cmdinfo.Status = CMDInfoStatus.Closed Then
                                     SendMsg(SatResourceProxy.ResStr("Selected Command is closed"))
-                                ElseIf cmdinfo.Status = CMDStatus.enumSuspended Then
+                                ElseIf cmdinfo.Status = CMDInfoStatus.Suspended Then
                                     SendMsg(SatResourceProxy.ResStr("Selected command is suspended"))
                                 Else
                                     ' then, launch running

@@ -1753,7 +1753,7 @@ Public Class cmdUIPart
         If Not dic Is Nothing AndAlso dic.ContainsKey("show") AndAlso dic("show").MatchesRegExp("N|0", True) Then
             Dim postMode = "Post"
             If dic.ContainsKey("hold") AndAlso dic("hold").MatchesRegExp("y|1", True) Then postMode = "Hold"
-            Dim _m As PI.MI = PI.MI.Import(obj)
+            Dim _m As BO.PI.MI = BO.PI.MI.Import(obj)
             If _m.IsValid AndAlso _m.Count > 0 Then
                 Dim confirmText As String = String.Empty
                 If dic.ContainsKey("pfconfirmation") Then confirmText = dic("pfconfirmation")
@@ -1777,9 +1777,9 @@ Public Class cmdUIPart
                 End If
             Else
                 TextLogger.Log(SatResourceProxy.ResStr("Movement is not valid, run in visible mode"))
-                Dim miwrapper = New PI.MIWrapper
+                Dim miwrapper = New BO.PI.MIWrapper
                 miwrapper._MI = _m
-                miwrapper._Source = PI.MISource.INFILE
+                miwrapper._Source = BO.PI.MISource.INFILE
                 SendCmd(New velvatixCmdArgs With {._shortCut = "MIUI", ._bo = miwrapper, ._RelatedData = dic}, Nothing)
             End If
         Else
@@ -1792,7 +1792,7 @@ Public Class cmdUIPart
     End Sub
     Private Sub LaunchMImport_Confirm(ByVal data As Object)
         Dim postMode As String = data.postMode
-        Dim _m As PI.MI = data.ret
+        Dim _m As BO.PI.MI = data.ret
         Dim dic As Dictionary(Of String, String) = data.dic
         Dim triggerRefresh As Boolean = data.triggerRefresh
         Dim msg As String = String.Empty

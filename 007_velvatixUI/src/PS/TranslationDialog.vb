@@ -2,6 +2,15 @@ Imports Gizmox.WebGUI.Forms
 
 Namespace PS
 Public Class TranslationDialog
+  ''' <summary>The label a part's in-place translation edits (UIPart.Label_MouseDoubleClick); Nothing for a new vocabulary entry.</summary>
+  Friend _lb As Gizmox.WebGUI.Forms.Label = Nothing
+
+  ''' <summary>The English box, under the name the in-place translation of UIPart reads (its control is named so).</summary>
+  Friend ReadOnly Property TransTextBox As Gizmox.WebGUI.Forms.TextBox
+    Get
+      Return EnglishTextBox
+    End Get
+  End Property
 
   Private Sub GetUserInput_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
     ' Icon loading and localization are skipped while the designer hosts the form.

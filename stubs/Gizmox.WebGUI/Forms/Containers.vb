@@ -39,9 +39,9 @@ Namespace Gizmox.WebGUI.Forms
 
         ''' <summary>The padding of a scrollable control, side by side, as its older members name it.</summary>
         Public Class DockPaddingEdges
-            Private ReadOnly mobjOwner As ScrollableControl
+            Private ReadOnly mobjOwner As Control
 
-            Friend Sub New(owner As ScrollableControl)
+            Friend Sub New(owner As Control)
                 mobjOwner = owner
             End Sub
 
@@ -354,6 +354,7 @@ Namespace Gizmox.WebGUI.Forms
 
         ''' <summary>When the panels' controls validate (Visual WebGUI); each panel validates as its form does.</summary>
         Public Property AutoValidate As AutoValidate
+        Private mobjDockPadding As ScrollableControl.DockPaddingEdges
         Private ReadOnly mobjPanel1 As New SplitterPanel() With {.Dock = DockStyle.Fill}
         Private ReadOnly mobjPanel2 As New SplitterPanel() With {.Dock = DockStyle.Fill}
 
@@ -363,6 +364,13 @@ Namespace Gizmox.WebGUI.Forms
             objNative.Panel1.Controls.Add(mobjPanel1)
             objNative.Panel2.Controls.Add(mobjPanel2)
         End Sub
+
+        Public ReadOnly Property DockPadding As ScrollableControl.DockPaddingEdges
+            Get
+                If mobjDockPadding Is Nothing Then mobjDockPadding = New ScrollableControl.DockPaddingEdges(Me)
+                Return mobjDockPadding
+            End Get
+        End Property
 
         Private ReadOnly Property NativeSplit As SWF.SplitContainer
             Get

@@ -392,13 +392,6 @@ Namespace Gizmox.WebGUI.Forms
         Public Property AllowDrag As Boolean
         Public Property DragTargets As Control()
 
-        ''' <summary>The session this control lives in (Visual WebGUI).</summary>
-        Public ReadOnly Property Context As IContext
-            Get
-                Return VWGContext.Current
-            End Get
-        End Property
-
         ''' <summary>Visual WebGUI's Update(True) sends the control to the browser at once: here, repaint now.</summary>
         Public Overloads Sub Update(blnRedraw As Boolean)
             If blnRedraw Then Refresh() Else MyBase.Update()

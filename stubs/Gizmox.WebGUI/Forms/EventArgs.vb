@@ -158,6 +158,11 @@ Namespace Gizmox.WebGUI.Forms
             Data = If(e.Data Is Nothing, Nothing, New DataObjectAdapter(e.Data))
         End Sub
 
+        ''' <summary>A drag the framework itself reports (a control dropped on another): no desktop drag behind it.</summary>
+        Protected Sub New()
+            mobjNative = New SWF.DragEventArgs(Nothing, 0, 0, 0, SWF.DragDropEffects.None, SWF.DragDropEffects.None)
+        End Sub
+
         Public ReadOnly Property Data As IDataObject
         Public ReadOnly Property X As Integer
             Get
@@ -186,7 +191,7 @@ Namespace Gizmox.WebGUI.Forms
 
     ''' <summary>A drag of one control onto another (Visual WebGUI).</summary>
     Public Class DragDropEventArgs
-        Inherits EventArgs
+        Inherits DragEventArgs
 
         Public Sub New(source As Object, target As Object)
             Me.Source = source
@@ -331,6 +336,8 @@ Namespace Gizmox.WebGUI.Forms
         Public ReadOnly Property Item As ListViewItem
         Public ReadOnly Property Index As Integer
         Public ReadOnly Property SubItemIndex As Integer
+        ''' <summary>The value the cell shows; a handler may replace it with the text to show.</summary>
+        Public Property Value As Object
         Public Property ForeColor As Color
         Public Property BackColor As Color
         Public Property Font As Font

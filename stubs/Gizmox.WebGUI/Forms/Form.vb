@@ -14,6 +14,15 @@ Namespace Gizmox.WebGUI.Forms
 
     Public Class Form
         Inherits ContainerControl
+
+        ''' <summary>The session this form lives in (Visual WebGUI). Forms only: in the parts (user
+        ''' controls) the name Context is the project's own velvatix.Helper.Context.</summary>
+        Public ReadOnly Property Context As IContext
+            Get
+                Return VWGContext.Current
+            End Get
+        End Property
+
         Private ReadOnly mobjWindow As FormWindow
         Private mobjIcon As ResourceHandle
         Private mobjAcceptButton As Button

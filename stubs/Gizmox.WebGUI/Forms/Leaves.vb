@@ -990,6 +990,9 @@ Namespace Gizmox.WebGUI.Forms
             MyBase.New(objNative)
         End Sub
 
+        ''' <summary>When the box's value validates (the designer writes it); the box validates as its form does.</summary>
+        Public Property AutoValidate As AutoValidate
+
         Public Property TextAlign As HorizontalAlignment
             Get
                 Return CType(DirectCast(Native, SWF.UpDownBase).TextAlign, HorizontalAlignment)

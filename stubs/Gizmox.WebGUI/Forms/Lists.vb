@@ -501,8 +501,9 @@ Namespace Gizmox.WebGUI.Forms
         ''' <summary>Raises ItemFormatting for an item and gives it the colours and font the handlers chose.</summary>
         Friend Sub FormatItem(objItem As ListViewItem)
             Dim objArgs As New ListViewItemFormattingEventArgs(objItem, objItem.Index, 0) With {
-                .ForeColor = objItem.ForeColor, .BackColor = objItem.BackColor, .Font = If(objItem.Font, Font)}
+                .ForeColor = objItem.ForeColor, .BackColor = objItem.BackColor, .Font = If(objItem.Font, Font), .Value = objItem.Text}
             RaiseEvent ItemFormatting(Me, objArgs)
+            If Not Equals(objArgs.Value, objItem.Text) Then objItem.Text = CStr(objArgs.Value)
             objItem.ForeColor = objArgs.ForeColor
             objItem.BackColor = objArgs.BackColor
             objItem.Font = objArgs.Font

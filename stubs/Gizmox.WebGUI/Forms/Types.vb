@@ -1,5 +1,5 @@
 ' Stand-in for Visual WebGUI (Gizmox.WebGUI): the small value types and helpers of
-' Gizmox.WebGUI.Forms (Padding, BorderWidth, BorderColor, Cursor, Screen, collection bases).
+' Gizmox.WebGUI.Forms (Padding, BorderWidth, BorderColor, Cursor, Screen, collection bases, MetadataTagAttribute).
 ' Padding converts to and from the Windows Forms Padding, which does the layout.
 Imports SWF = System.Windows.Forms
 
@@ -253,6 +253,18 @@ Namespace Gizmox.WebGUI.Forms
         Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
             Return New ArrayList(GetItems()).GetEnumerator()
         End Function
+    End Class
+
+    ''' <summary>Names a form or part for the framework's metadata (the designer writes it on the class).</summary>
+    <AttributeUsage(AttributeTargets.Class)>
+    Public Class MetadataTagAttribute
+        Inherits Attribute
+
+        Public ReadOnly Property Tag As String
+
+        Public Sub New(strTag As String)
+            Tag = strTag
+        End Sub
     End Class
 
     Namespace Layout
