@@ -55,7 +55,7 @@ Partial Public Class CATEGORYUI
     End Sub
 
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
 
         ' The tag is read once here and used both as the command to run and to decide whether
         ' the cached category list must be dropped.

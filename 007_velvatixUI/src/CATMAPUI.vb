@@ -34,7 +34,7 @@ Public Class CATMAPUI
         BindBO()
         UIReset()
     End Sub
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
         Dim Cmd As Object = WP.Tag
         ' Complete runs only after a successful save, so a failed save keeps the screen in data
         ' entry for correction.

@@ -81,7 +81,7 @@ Public Class LOOKUPUI
 
 
     ' 2.2 Confirm button.
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
         Dim cmd As Object = Me.WP.Tag
         ' In DataAccept state the command stored in WP.Tag completes only after a successful save.
         ' Any other state just runs the command again.

@@ -81,6 +81,27 @@ Namespace Gizmox.WebGUI.Forms
                 Return TryCast(MyBase.Control, Control)
             End Get
         End Property
+
+        ''' <summary>A check box's CheckState shows a Boolean field, checked for True, as the framework's binding does.</summary>
+        Protected Overrides Sub OnFormat(cevent As SWF.ConvertEventArgs)
+            If cevent.DesiredType Is GetType(CheckState) AndAlso TypeOf cevent.Value Is Boolean Then
+                cevent.Value = If(CBool(cevent.Value), CheckState.Checked, CheckState.Unchecked)
+            End If
+            MyBase.OnFormat(cevent)
+        End Sub
+
+        ''' <summary>
+        ''' A value about to be written to an editable object opens the object's edit first, as the
+        ''' framework's binding does, so that the object can undo it (CancelEdit).
+        ''' </summary>
+        Protected Overrides Sub OnParse(cevent As SWF.ConvertEventArgs)
+            If cevent.DesiredType Is GetType(Boolean) AndAlso TypeOf cevent.Value Is CheckState Then
+                cevent.Value = (CType(cevent.Value, CheckState) <> CheckState.Unchecked)
+            End If
+            Dim objItem = TryCast(If(BindingManagerBase Is Nothing OrElse BindingManagerBase.Count = 0, Nothing, BindingManagerBase.Current), ComponentModel.IEditableObject)
+            If objItem IsNot Nothing Then objItem.BeginEdit()
+            MyBase.OnParse(cevent)
+        End Sub
     End Class
 
     ''' <summary>A control's data bindings, kept in its Windows Forms binding collection.</summary>

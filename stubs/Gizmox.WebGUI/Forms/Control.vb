@@ -417,6 +417,15 @@ Namespace Gizmox.WebGUI.Forms
             End Get
         End Property
 
+        ''' <summary>
+        ''' Bindings made before the control had a parent (as designers write them) find their data
+        ''' once it has one: Mono tells them only when a context changes, not when a parent comes.
+        ''' </summary>
+        Protected Overrides Sub OnParentChanged(e As EventArgs)
+            MyBase.OnParentChanged(e)
+            If MyBase.DataBindings.Count > 0 AndAlso MyBase.Parent IsNot Nothing Then OnBindingContextChanged(EventArgs.Empty)
+        End Sub
+
 #End Region
 
 #Region " Focus "

@@ -178,17 +178,20 @@ Namespace Gizmox.WebGUI.Forms
 
     Public Class FlatButtonAppearance
         Private ReadOnly mobjNative As SWF.FlatButtonAppearance
+        Private mblnTransparentBorder As Boolean
 
         Friend Sub New(objNative As SWF.FlatButtonAppearance)
             mobjNative = objNative
         End Sub
 
+        ''' <summary>The browser draws a see-through border (Visual WebGUI); the desktop button, which refuses one, keeps its own.</summary>
         Public Property BorderColor As Color
             Get
-                Return mobjNative.BorderColor
+                Return If(mblnTransparentBorder, Color.Transparent, mobjNative.BorderColor)
             End Get
             Set(value As Color)
-                mobjNative.BorderColor = value
+                mblnTransparentBorder = (value.A < 255)
+                If Not mblnTransparentBorder Then mobjNative.BorderColor = value
             End Set
         End Property
 

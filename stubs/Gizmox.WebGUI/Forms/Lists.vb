@@ -722,7 +722,7 @@ Namespace Gizmox.WebGUI.Forms
                 NativeList.Items.Clear()
                 If mobjDataSource Is Nothing Then Return
                 Dim colRows = TryCast(SWF.ListBindingHelper.GetList(mobjDataSource, mstrDataMember), IEnumerable)
-                Dim colFields = SWF.ListBindingHelper.GetListItemProperties(mobjDataSource, mstrDataMember, Nothing)
+                Dim colFields = SWF.ListBindingHelper.GetListItemProperties(SWF.ListBindingHelper.GetList(mobjDataSource, mstrDataMember))
                 If AutoGenerateColumns Then
                     mobjColumns.Clear()
                     For Each objField As PropertyDescriptor In colFields

@@ -1,0 +1,62 @@
+Imports velvatix.BO
+Imports velvatix.UI
+
+Namespace UI.Base
+    ''' <summary>
+    ''' The lookup categories' screen (CATEGORYUI, code CAT) through the commands every record
+    ''' screen offers (UIGenPart): a category created, found in the list, changed, the change
+    ''' undone, deleted; exported and read back by the import.
+    ''' </summary>
+    Public Class CategoryScreenTests
+        Inherits PartScreens
+
+        Public Sub New()
+            MyBase.New("UB2")
+            If CATEGORY.Exists("UBC") Then CATEGORY.DeleteCATEGORY("UBC")
+            CATEGORYInfoList.InvalidateCache()
+        End Sub
+
+        Private Sub CreateRegions(part As UIPart)
+            Command(part, "Create")
+            Type(part, "LookupCategoryTextBox", "UBC")
+            Commit(part)
+            Type(part, "DescriptnKryptonTextBox", "Regions")
+            Type(part, "HeaderKryptonTextBox", "Region")
+            Commit(part)
+        End Sub
+
+        <Fact>
+        Public Sub A_category_is_created_found_changed_and_deleted_through_its_screen()
+            Dim part = Open("CAT")
+            CreateRegions(part)
+            Assert.Equal("Regions", CATEGORY.GetCATEGORY("UBC").Descriptn)
+
+            Dim other = Open("CAT")
+            PickNext(Of ModalDialog.ValueSelector)("UBC")
+            Command(other, "Query")
+            Assert.Equal("Regions", Shown(other, "DescriptnKryptonTextBox"))
+
+            Command(other, "Amend")
+            Type(other, "DescriptnKryptonTextBox", "Areas")
+            Commit(other)
+            Assert.Equal("Areas", CATEGORY.GetCATEGORY("UBC").Descriptn)
+
+            ConfirmNext()
+            Command(other, "Delete")
+            Type(other, "LookupCategoryTextBox", "UBC")
+            Commit(other)
+            Assert.False(CATEGORY.Exists("UBC"))
+        End Sub
+
+        <Fact>
+        Public Sub An_undone_change_leaves_the_category_as_saved()
+            Dim part = Open("CAT")
+            CreateRegions(part)
+            Command(part, "Amend")
+            Type(part, "DescriptnKryptonTextBox", "Areas")
+            Command(part, "Escape")
+            Assert.Equal("Regions", Shown(part, "DescriptnKryptonTextBox"))
+            Assert.Equal("Regions", CATEGORY.GetCATEGORY("UBC").Descriptn)
+        End Sub
+    End Class
+End Namespace

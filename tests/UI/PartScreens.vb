@@ -1,0 +1,105 @@
+Imports System.Security.Principal
+Imports Gizmox.WebGUI.Forms
+Imports velvatix.Helper
+Imports velvatix.Tests.Helper
+Imports velvatix.UI
+Imports SWF = System.Windows.Forms
+
+Namespace UI
+    ''' <summary>
+    ''' The screens as a user meets them, for the tests of every area (tests/UI/&lt;Area&gt;): a part
+    ''' made by UIPartFactory.GetPart for its code (the class, constructor and arguments the host's
+    ''' LaunchCmd uses), shown by PartHostingForm.ShowPartForm, which hosts it (its IPartHost shows
+    ''' the part's messages in its status bar), on the entity the test names, by user TESTER, with
+    ''' the schema DBO installs.
+    ''' </summary>
+    Public MustInherit Class PartScreens
+        Implements IDisposable
+
+        Private Shared ReadOnly _installed As New HashSet(Of String)
+        Private ReadOnly _context As ClientContextScope
+        Private ReadOnly _user As IPrincipal = Csla.ApplicationContext.User
+        ''' <summary>The screens the test opened, closed when it ends.</summary>
+        Protected ReadOnly Opened As New List(Of UIPart)
+
+        Protected Sub New(entity As String)
+            _context = New ClientContextScope("DTB", entity)
+            Csla.ApplicationContext.User = New GenericPrincipal(New GenericIdentity("TESTER"), {})
+            If _installed.Add(entity) Then Global.velvatix.BO.DBO.VerifyAndRepair_CurrentEntity()
+        End Sub
+
+        Public Overridable Sub Dispose() Implements IDisposable.Dispose
+            For Each part In Opened
+                If part.Form IsNot Nothing AndAlso Not part.Form.IsDisposed Then part.Form.Close()
+            Next
+            Csla.ApplicationContext.User = _user
+            _context.Dispose()
+        End Sub
+
+        ''' <summary>Opens the screen of the code as the host does, in its own hosting form.</summary>
+        Protected Function Open(code As String, Optional args As velvatixCmdArgs = Nothing) As UIPart
+            Dim part As UIPart = UIPartFactory.GetPart(code, args)
+            Assert.NotNull(part)
+            PartHostingForm.ShowPartForm(part, False)
+            Opened.Add(part)
+            SWF.Application.DoEvents()
+            Return part
+        End Function
+
+        ''' <summary>Runs a command of the screen's action bar, as its button does.</summary>
+        Protected Shared Sub Command(part As UIPart, cmd As String)
+            part.LaunchPartCommand(cmd)
+            SWF.Application.DoEvents()
+        End Sub
+
+        ''' <summary>Types into the box and leaves it, so that its binding writes the value on.</summary>
+        Protected Shared Sub Type(part As Control, box As String, value As String)
+            Dim field = DialogAnswer.Find(Of TextBoxBase)(part, box)
+            Assert.NotNull(field)
+            field.Text = value
+            For Each b As Binding In field.DataBindings
+                b.WriteValue()
+            Next
+        End Sub
+
+        ''' <summary>The text a box shows.</summary>
+        Protected Shared Function Shown(part As Control, box As String) As String
+            Return DialogAnswer.Find(Of Control)(part, box).Text
+        End Function
+
+        ''' <summary>Confirms what the screen asks, as the user's click on its OK button does (the click gives the button the focus, which commits).</summary>
+        Protected Shared Sub Commit(part As Control)
+            DialogAnswer.Find(Of Button)(part, "btnOK").Focus()
+            SWF.Application.DoEvents()
+        End Sub
+
+        Protected Shared Sub Click(part As Control, button As String)
+            DialogAnswer.Find(Of Button)(part, button).PerformClick()
+            SWF.Application.DoEvents()
+        End Sub
+
+        ''' <summary>The last message the part's host shows (its status bar's first panel).</summary>
+        Protected Shared Function Told(part As UIPart) As String
+            Dim bar = DialogAnswer.Find(Of StatusBar)(part.Form, "StatusStrip1")
+            Return CStr(bar.Panels(0).Tag)
+        End Function
+
+        ''' <summary>
+        ''' Answers the next selector of that type (its list ListView1, its button btnOK) with the
+        ''' row whose first column shows the code, as the user picks it.
+        ''' </summary>
+        Protected Shared Sub PickNext(Of TSelector As Form)(code As String)
+            DialogAnswer.Next(Of TSelector)(
+                Sub(d)
+                    Dim list = DialogAnswer.Find(Of ListView)(d, "ListView1")
+                    list.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = code).Selected = True
+                    DialogAnswer.Find(Of Button)(d, "btnOK").PerformClick()
+                End Sub)
+        End Sub
+
+        ''' <summary>Answers the next confirmation the part asks with OK.</summary>
+        Protected Shared Sub ConfirmNext()
+            DialogAnswer.Next(Of ConfirmDialog)(Sub(d) DialogAnswer.Find(Of Button)(d, "btnOK").PerformClick())
+        End Sub
+    End Class
+End Namespace
