@@ -31,9 +31,10 @@ Public Enum PartStages
     Draft = 23
     DataLoaded = 24
     DataEntry = 25
-    Data = 26
+    Data_Entry = 26
     ContentLayoutChanging = 27
     BindedData = 28
-    BO = 29
+    BO_EDITABLE = 29
     AmendStage = 30
+    NEW_BO_DEFINE_KEY = 31
 End Enum

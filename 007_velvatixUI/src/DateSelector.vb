@@ -124,6 +124,35 @@ Partial Public Class DateSelector
         p2.ShowDialog()
     End Sub
 
+    ''' <summary>
+    ''' The modal form, for callers that wait for the date: it opens on the date the text gives and
+    ''' returns the one chosen ("2011-08-28"), or the text unchanged when cancelled.
+    ''' </summary>
+    Shared Function SelectValue(startValue As String) As String
+        Using p As New DateSelector(SmartDate.Parse(startValue).Date)
+            If p.ShowDialog() = DialogResult.OK Then Return p.MonthCalendar1.Value.ToString("yyyy-MM-dd")
+        End Using
+        Return startValue
+    End Function
+
+    ''' <summary>
+    ''' The modal form for several dates: the days of the range chosen, joined as the multi-value
+    ''' selector joins its codes ("2011-08-28|2011-08-29"), or the text unchanged when cancelled.
+    ''' </summary>
+    Shared Function SelectValues(prompt As String, startValue As String) As String
+        Using p As New DateSelector(SmartDate.Parse(startValue.Split("|"c)(0)).Date)
+            p.Text = prompt
+            If p.ShowDialog() <> DialogResult.OK Then Return startValue
+            Dim days As New List(Of String)
+            Dim day As Date = p.MonthCalendar1.SelectionStart.Date
+            Do While day <= p.MonthCalendar1.SelectionEnd.Date
+                days.Add(day.ToString("yyyy-MM-dd"))
+                day = day.AddDays(1)
+            Loop
+            Return String.Join("|", days)
+        End Using
+    End Function
+
     Public _SelectStart As SmartDate
 
 

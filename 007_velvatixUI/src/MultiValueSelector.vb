@@ -93,6 +93,18 @@ Partial Public Class MultiValueSelector
 
     End Sub
 
+    ''' <summary>
+    ''' The modal form, for callers that wait for the choice: the codes picked ("A1|B2"), or the
+    ''' starting value when cancelled.
+    ''' </summary>
+    Public Shared Function SelectValues(ByVal infoList As IEnumerable, ByVal prompt As String, ByVal startValue As String) As String
+        Using sel As New MultiValueSelector(infoList, prompt)
+            sel.oldValue = startValue
+            If sel.ShowDialog() = Gizmox.WebGUI.Forms.DialogResult.OK Then Return sel._codes
+        End Using
+        Return startValue
+    End Function
+
     Private Sub MultiValueSelector_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.ListView1.ShowSelectColumn
 

@@ -26,7 +26,7 @@ Partial Public Class UIGenPart
     Protected _currentPos, _totalPos As Integer
 
     ''' <summary>Set by Load where the start asked for a mode (i, u), which the first refresh then runs.</summary>
-    Private _isFirstLoad As Boolean
+    Protected _isFirstLoad As Boolean
 
     ''' <summary>The action box's short codes, each with the bar command it stands for.</summary>
     Private _shortCmdMap As New Dictionary(Of String, String)

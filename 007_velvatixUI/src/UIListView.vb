@@ -13,7 +13,7 @@ Public Class UIListView
     Private _currentReference As String = String.Empty
     Private _EnableDocLinkTracker As Boolean
     ''' <summary>Whether closing keeps the list's layout; a reset or clear-down drops it.</summary>
-    Private _SaveLayoutOnClose As Boolean = True
+    Protected _SaveLayoutOnClose As Boolean = True
 
 
     Public Overrides ReadOnly Property PartTitle() As String

@@ -2,8 +2,9 @@ Imports System.Runtime.CompilerServices
 Imports FlexCel.XlsAdapter
 
 ''' <summary>
-''' What the screens ask of a filled report workbook: the names it defines, the lookup lists it
-''' hands back to a form (names beginning "lku__"), and the workbook kept as a PDF report file.
+''' What the screens ask of a filled report workbook: the names it defines, the values of its
+''' one-cell names, the lookup lists it hands back to a form (names beginning "lku__"), and the
+''' workbook kept as a PDF report file.
 ''' </summary>
 Public Module XlsExtensions
 
@@ -14,6 +15,19 @@ Public Module XlsExtensions
             names.Add(xls.GetNamedRange(i).Name)
         Next
         Return names
+    End Function
+
+    ''' <summary>The workbook's one-cell names with their values as text (a form's single values).</summary>
+    <Extension()> _
+    Public Function GetSingleNameRange2Dic(xls As XlsFile) As Dictionary(Of String, String)
+        Return New velvatix.BO.ExcelReader(xls).ReadToDictionary(True).ToDictionary(
+            Function(p) p.Key, Function(p) If(p.Value Is Nothing, String.Empty, p.Value.ToString()), StringComparer.OrdinalIgnoreCase)
+    End Function
+
+    ''' <summary>The workbook as a form document keeps it (PFD.SerializeXls).</summary>
+    <Extension()> _
+    Public Function SerializeXls(xls As XlsFile) As String
+        Return velvatix.BO.PFD.SerializeXls(xls)
     End Function
 
     <Extension()> _
