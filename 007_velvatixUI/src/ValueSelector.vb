@@ -429,6 +429,23 @@ Public Class ValueSelector
         RouteCommand("SelectAll")
     End Sub
 
+    ''' <summary>
+    ''' The list a selector is given by its code: the items of a source (LinkSources: a category's
+    ''' entries, the XInfoList of code X), else the list whose screen has the code (CAT for the
+    ''' categories, as UIPartFactory.Info2Cmd names it); empty for an unknown code.
+    ''' </summary>
+    Friend Shared Function ListOfCode(code As String) As IList
+        Dim list As IList = BO.LinkSources.DetectInfoListBySourceCode(code)
+        If list.Count > 0 Then Return list
+        For Each t In GetType(BO.LinkSources).Assembly.GetTypes().Where(Function(x) x.IsClass AndAlso x.Name.EndsWith("InfoList"))
+            If UIPartFactory.Info2Cmd(t.ToString) = code Then
+                Dim factory = t.GetMethod("Get" & t.Name, BindingFlags.Public Or BindingFlags.Static, Nothing, Type.EmptyTypes, Nothing)
+                If factory IsNot Nothing Then Return CType(factory.Invoke(Nothing, Nothing), IList)
+            End If
+        Next
+        Return list
+    End Function
+
     Public Shared Function FilterInfoList(infoList As IEnumerable, filters As Dictionary(Of String, String)) As IEnumerable
         If infoList Is Nothing Then
             Return Nothing
@@ -497,6 +514,7 @@ Public Class ValueSelector
         If infoList Is Nothing Then
             Exit Sub
         End If
+        If TypeOf infoList Is String Then infoList = ListOfCode(CStr(infoList))
 
         If String.IsNullOrEmpty(Shortcommand) Then
             ' The short command derived from the list's runtime type name is also the layout key
@@ -559,6 +577,7 @@ Public Class ValueSelector
         If infoList Is Nothing Then
             Exit Sub
         End If
+        If TypeOf infoList Is String Then infoList = ListOfCode(CStr(infoList))
 
         If String.IsNullOrEmpty(Shortcommand) Then
             Shortcommand = DetectPartCommand(infoList)

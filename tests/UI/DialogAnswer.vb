@@ -23,9 +23,12 @@ Namespace UI
             AddHandler SWF.Application.Idle, handler
         End Sub
 
-        ''' <summary>The control of that name anywhere on the form.</summary>
+        ''' <summary>The control of that name anywhere on the form (headers of headered panels too).</summary>
         Public Shared Function Find(Of TControl As Gizmox.WebGUI.Forms.Control)(form As Gizmox.WebGUI.Forms.Control, name As String) As TControl
-            For Each child As Gizmox.WebGUI.Forms.Control In form.Controls
+            Dim children = form.Controls.Cast(Of Gizmox.WebGUI.Forms.Control)().ToList()
+            Dim headered = TryCast(form, Gizmox.WebGUI.Forms.HeaderedPanel)
+            If headered IsNot Nothing AndAlso headered.Header IsNot Nothing Then children.Add(headered.Header)
+            For Each child As Gizmox.WebGUI.Forms.Control In children
                 If child.Name = name AndAlso TypeOf child Is TControl Then Return DirectCast(child, TControl)
                 Dim found = Find(Of TControl)(child, name)
                 If found IsNot Nothing Then Return found

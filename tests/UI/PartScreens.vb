@@ -52,10 +52,11 @@ Namespace UI
             SWF.Application.DoEvents()
         End Sub
 
-        ''' <summary>Types into the box and leaves it, so that its binding writes the value on.</summary>
+        ''' <summary>Types into the box (which takes the focus) and leaves it, so that its binding writes the value on.</summary>
         Protected Shared Sub Type(part As Control, box As String, value As String)
             Dim field = DialogAnswer.Find(Of TextBoxBase)(part, box)
             Assert.NotNull(field)
+            field.Focus()
             field.Text = value
             For Each b As Binding In field.DataBindings
                 b.WriteValue()
@@ -78,6 +79,12 @@ Namespace UI
             SWF.Application.DoEvents()
         End Sub
 
+        ''' <summary>The broken rule of the field a box shows, as the bound object tells it (IDataErrorInfo).</summary>
+        Protected Shared Function RuleOf(part As Control, box As String) As String
+            Dim b As Binding = DialogAnswer.Find(Of Control)(part, box).DataBindings(0)
+            Return DirectCast(b.BindingManagerBase.Current, ComponentModel.IDataErrorInfo).Item(b.BindingMemberInfo.BindingField)
+        End Function
+
         ''' <summary>The last message the part's host shows (its status bar's first panel).</summary>
         Protected Shared Function Told(part As UIPart) As String
             Dim bar = DialogAnswer.Find(Of StatusBar)(part.Form, "StatusStrip1")
@@ -86,13 +93,14 @@ Namespace UI
 
         ''' <summary>
         ''' Answers the next selector of that type (its list ListView1, its button btnOK) with the
-        ''' row whose first column shows the code, as the user picks it.
+        ''' row that shows the code, as the user picks it.
         ''' </summary>
         Protected Shared Sub PickNext(Of TSelector As Form)(code As String)
             DialogAnswer.Next(Of TSelector)(
                 Sub(d)
                     Dim list = DialogAnswer.Find(Of ListView)(d, "ListView1")
-                    list.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = code).Selected = True
+                    list.Items.Cast(Of ListViewItem)().First(
+                        Function(i) i.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Any(Function(s) s.Text = code)).Selected = True
                     DialogAnswer.Find(Of Button)(d, "btnOK").PerformClick()
                 End Sub)
         End Sub

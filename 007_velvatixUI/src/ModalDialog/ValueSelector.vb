@@ -383,6 +383,7 @@ Public Class ValueSelector
                                        Optional ByVal ShortCommand As String = "") As String
 
         If infoList Is Nothing Then Return String.Empty
+        If TypeOf infoList Is String Then infoList = UI.ValueSelector.ListOfCode(CStr(infoList))
 
         Dim theCommand As String
         If String.IsNullOrEmpty(ShortCommand) Then

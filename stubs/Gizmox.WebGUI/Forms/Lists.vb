@@ -723,6 +723,11 @@ Namespace Gizmox.WebGUI.Forms
                 If mobjDataSource Is Nothing Then Return
                 Dim colRows = TryCast(SWF.ListBindingHelper.GetList(mobjDataSource, mstrDataMember), IEnumerable)
                 Dim colFields = SWF.ListBindingHelper.GetListItemProperties(SWF.ListBindingHelper.GetList(mobjDataSource, mstrDataMember))
+                ' A list of plain objects (List(Of Object)) shows the fields of the rows it holds.
+                If colFields.Count = 0 AndAlso colRows IsNot Nothing Then
+                    Dim objFirst = colRows.Cast(Of Object)().FirstOrDefault()
+                    If objFirst IsNot Nothing Then colFields = TypeDescriptor.GetProperties(objFirst)
+                End If
                 If AutoGenerateColumns Then
                     mobjColumns.Clear()
                     For Each objField As PropertyDescriptor In colFields
