@@ -501,8 +501,9 @@ Namespace Gizmox.WebGUI.Forms
         ''' <summary>Raises ItemFormatting for an item and gives it the colours and font the handlers chose.</summary>
         Friend Sub FormatItem(objItem As ListViewItem)
             Dim objArgs As New ListViewItemFormattingEventArgs(objItem, objItem.Index, 0) With {
-                .ForeColor = objItem.ForeColor, .BackColor = objItem.BackColor, .Font = If(objItem.Font, Font)}
+                .ForeColor = objItem.ForeColor, .BackColor = objItem.BackColor, .Font = If(objItem.Font, Font), .Value = objItem.Text}
             RaiseEvent ItemFormatting(Me, objArgs)
+            If Not Equals(objArgs.Value, objItem.Text) Then objItem.Text = CStr(objArgs.Value)
             objItem.ForeColor = objArgs.ForeColor
             objItem.BackColor = objArgs.BackColor
             objItem.Font = objArgs.Font
@@ -721,7 +722,12 @@ Namespace Gizmox.WebGUI.Forms
                 NativeList.Items.Clear()
                 If mobjDataSource Is Nothing Then Return
                 Dim colRows = TryCast(SWF.ListBindingHelper.GetList(mobjDataSource, mstrDataMember), IEnumerable)
-                Dim colFields = SWF.ListBindingHelper.GetListItemProperties(mobjDataSource, mstrDataMember, Nothing)
+                Dim colFields = SWF.ListBindingHelper.GetListItemProperties(SWF.ListBindingHelper.GetList(mobjDataSource, mstrDataMember))
+                ' A list of plain objects (List(Of Object)) shows the fields of the rows it holds.
+                If colFields.Count = 0 AndAlso colRows IsNot Nothing Then
+                    Dim objFirst = colRows.Cast(Of Object)().FirstOrDefault()
+                    If objFirst IsNot Nothing Then colFields = TypeDescriptor.GetProperties(objFirst)
+                End If
                 If AutoGenerateColumns Then
                     mobjColumns.Clear()
                     For Each objField As PropertyDescriptor In colFields
