@@ -28,6 +28,7 @@ Public Class AQUI
     Protected _accntCode As String = String.Empty
 
     Public Sub New(ByVal args As velvatixCmdArgs)
+        _List = LQList.EmptyLQList()
         If args IsNot Nothing Then _accntCode = args.ID.Trim
     End Sub
 

@@ -23,6 +23,12 @@ Partial Public Class JHUI
                                                             New GridExCol("EntryBy", False),
                                                             New GridExCol("EntryDate", False)}
 
+    ''' <summary>The held journals; the sheet's commands come from the list.</summary>
+    Public Sub New()
+        InitializeComponent()
+        _List = velvatix.BO.LA.JInfoList.GetJInfoList
+    End Sub
+
     Public Overrides Function GetIdValue() As Object
         Return "JHUI"
     End Function

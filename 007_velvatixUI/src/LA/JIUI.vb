@@ -18,10 +18,12 @@ Partial Public Class JIUI
     ''' <summary>
     ''' A journal import made elsewhere comes as the arguments' object, wrapped with its source
     ''' (JIWrapper: depreciation, disposal, a link's import that is not valid) or as the JI itself;
-    ''' any other object is data to import (a dashboard's table). Without one, a file is imported.
+    ''' any other object is data to import (a dashboard's table). Without one, a file is imported
+    ''' into an empty journal import.
     ''' </summary>
     Public Sub New(ByVal args As velvatixCmdArgs)
         InitializeComponent()
+        _List = BO.LA.JI.NewJI()
         If args Is Nothing Then Return
         _customTitle = args.Caption
         If TypeOf args.BO Is JIWrapper Then

@@ -50,6 +50,7 @@ Partial Class JQUI
     ''' <summary>Opens on the journal the id numbers, else on the last one posted.</summary>
     Public Sub New(ByVal args As velvatix.Helper.velvatixCmdArgs)
         InitializeComponent()
+        _List = velvatix.BO.LA.LQList.EmptyLQList()
         If args IsNot Nothing AndAlso velvatix.Helper.spcExtensions.isInteger(args.ID) Then
             _jrnalNo = args.ID
         Else

@@ -19,6 +19,7 @@ Public Class LQUI
     ''' </summary>
     Public Sub New(ByVal args As velvatixCmdArgs)
         InitializeComponent()
+        _List = LQList.EmptyLQList()
         If args Is Nothing Then Return
         If TypeOf args.BO Is QD Then
             _qd = args.BO

@@ -34,6 +34,7 @@ Public Partial Class LTNQUI
     Public Sub New(ByVal args As velvatixCmdArgs)
         InitializeComponent()
         _ctr = If(args Is Nothing OrElse String.IsNullOrEmpty(args.ID), "_#NA#_", args.ID)
+        _List = LTNInfoList.GetLTNInfoListByContract(_ctr)
     End Sub
 
     Public Overrides ReadOnly Property PartTitle As String

@@ -18,6 +18,7 @@ Namespace UI.LA
         Implements IDisposable
 
         Private Shared _installed As Boolean
+        Private Shared ReadOnly _shown As New List(Of PartHostingForm)
         Private ReadOnly _context As New ClientContextScope("DTB", "ULA", "LDG", "A")
         Private ReadOnly _user As IPrincipal = Csla.ApplicationContext.User
 
@@ -38,6 +39,12 @@ Namespace UI.LA
             For Each window As SWF.Form In SWF.Application.OpenForms.Cast(Of SWF.Form)().ToList()
                 window.Close()
             Next
+            ' The windows a command opened modal are closed only; they are let go here, not by the
+            ' finalizer.
+            For Each host In _shown
+                host.Dispose()
+            Next
+            _shown.Clear()
             Csla.ApplicationContext.User = _user
             _context.Dispose()
         End Sub
@@ -81,6 +88,27 @@ Namespace UI.LA
         Protected Shared Function Told(part As UIPart) As String
             Return CStr(DialogAnswer.Find(Of StatusBar)(part.Form, "StatusStrip1").Panels(0).Tag)
         End Function
+
+        ''' <summary>
+        ''' Looks at the screen the part opens next in a window of its own (a command sent to the
+        ''' host, shown modal), then closes that window.
+        ''' </summary>
+        Protected Shared Sub NextScreen(look As Action(Of UIPart))
+            Dim before = SWF.Application.OpenForms.Cast(Of SWF.Form)().ToList()
+            Dim handler As EventHandler = Nothing
+            handler = Sub(s, e)
+                          For Each window In SWF.Application.OpenForms.Cast(Of SWF.Form)().Except(before).ToList()
+                              Dim host = window.Controls.OfType(Of PartHostingForm)().FirstOrDefault()
+                              If host Is Nothing OrElse Not window.Visible Then Continue For
+                              RemoveHandler SWF.Application.Idle, handler
+                              look(host.Controls.Find("WP", True).SelectMany(Function(wp) wp.Controls.OfType(Of UIPart)()).First)
+                              host.Close()
+                              _shown.Add(host)
+                              Return
+                          Next
+                      End Sub
+            AddHandler SWF.Application.Idle, handler
+        End Sub
 
         ''' <summary>Answers the next confirmation with OK.</summary>
         Protected Shared Sub ConfirmNext()
