@@ -29,6 +29,9 @@ Public Class GDUI
         ' The profile is loaded under the same key that RouteCommand stores it back to. It must be
         ' loaded before the binding source takes _GP.
         _GP.ReadFromRepository("GD_Profile")
+        ' The screen has no box for the journal type (its code box is hidden): the debit's journal
+        ' type is GD, the screen's code, where the stored profile names none.
+        If String.IsNullOrEmpty(_GP.Code) Then _GP.Code = "GD"
         GPBindingSource.DataSource = _GP
         SetupErrorProvider()
         GPNavigator.SetNavBehaviours()

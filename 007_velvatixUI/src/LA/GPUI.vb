@@ -34,6 +34,9 @@ Public Class GPUI
         ' The stored profile is read before binding so the controls open with the last settings
         ' used.
         _GP.ReadFromRepository("GP_Profile")
+        ' The screen has no box for the journal type (its code box is hidden): the payment's journal
+        ' type is GP, the screen's code, where the stored profile names none.
+        If String.IsNullOrEmpty(_GP.Code) Then _GP.Code = "GP"
         GPBindingSource.DataSource = _GP
 
         SetupErrorProvider()

@@ -21,12 +21,19 @@ Namespace UI.LA
         Private Shared ReadOnly _shown As New List(Of PartHostingForm)
         Private ReadOnly _context As New ClientContextScope("DTB", "ULA", "LDG", "A")
         Private ReadOnly _user As IPrincipal = Csla.ApplicationContext.User
+        ''' <summary>
+        ''' Stands as the program's main form, the host a screen's commands reach once the screen
+        ''' has closed (GP and GD close before they send their journal to the grid).
+        ''' </summary>
+        Private ReadOnly _main As New PartHostingForm
+        Private ReadOnly _mainBefore As Form = VWGContext.Current.MainForm
 
         Protected Sub New()
             For Each key In {"CP", "MNP"}
                 _context.Set(key, Csla.ApplicationContext.ClientContext(key))
             Next
             Csla.ApplicationContext.User = New GenericPrincipal(New GenericIdentity("TESTER"), {})
+            VWGContext.Current.MainForm = _main
             If Not _installed Then Global.velvatix.BO.DBO.VerifyAndRepair_CurrentEntity()
             _installed = True
             Ledger.Define("A", "2024003")
@@ -45,6 +52,8 @@ Namespace UI.LA
                 host.Dispose()
             Next
             _shown.Clear()
+            VWGContext.Current.MainForm = _mainBefore
+            _main.Dispose()
             Csla.ApplicationContext.User = _user
             _context.Dispose()
         End Sub
@@ -102,8 +111,10 @@ Namespace UI.LA
                               If host Is Nothing OrElse Not window.Visible Then Continue For
                               RemoveHandler SWF.Application.Idle, handler
                               look(host.Controls.Find("WP", True).SelectMany(Function(wp) wp.Controls.OfType(Of UIPart)()).First)
-                              host.Close()
-                              _shown.Add(host)
+                              If Not host.IsDisposed Then
+                                  host.Close()
+                                  _shown.Add(host)
+                              End If
                               Return
                           Next
                       End Sub
