@@ -132,6 +132,18 @@ Partial Public Class LTNUI
 
     End Sub
 
+    ''' <summary>
+    ''' A new transaction handed over (or entered) stays open for its entry when the host refreshes
+    ''' the part after showing it; a stored one is refreshed as any record screen's.
+    ''' </summary>
+    Public Overrides Sub RefreshUIPart()
+        If _LTN.IsNew Then
+            UIAmend()
+        Else
+            MyBase.RefreshUIPart()
+        End If
+    End Sub
+
     Private Sub CommitCommand() Handles Me.onCommandCommit
         Dim rt = WP.Tag
         ' In DataAccept the part saves first and completes only if the save succeeded. In any

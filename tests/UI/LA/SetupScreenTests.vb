@@ -1,0 +1,113 @@
+Imports Gizmox.WebGUI.Forms
+Imports velvatix.BO.LA
+Imports velvatix.Helper
+Imports velvatix.Helper.Context
+Imports velvatix.Tests.LA
+Imports velvatix.UI
+
+Namespace UI.LA
+    ''' <summary>
+    ''' The ledger's definition (LD) amended, the budget (ledger) changed (CB), a journal imported
+    ''' and posted (JI) or only looked at (its preview), a loan's transaction entered from its
+    ''' contract's inquiry (LTNQ, LTN), a ledger interface asked to test its source's periods (LI).
+    ''' </summary>
+    Public Class SetupScreenTests
+        Inherits LedgerScreens
+
+        <Fact>
+        Public Sub The_ledger_definition_is_amended_to_another_current_period()
+            Dim part = Open("LD")
+            Command(part, "Amend")
+            Type(part, "CurrentPeriodTextBox", "004/2024")
+            Commit(part)
+            LDInfo.InvalidateCache()
+            Assert.Equal("004/2024", LDInfo.GetLDInfo.CurrentPeriod.Text)
+        End Sub
+
+        <Fact>
+        Public Sub The_budget_changes_to_another_ledger_and_refuses_the_hold_ledger()
+            Ledger.Define("B", "2024003")
+            Ledger.Define("A", "2024003")
+            Dim part = Open("CB")
+            Type(part, "LDGTextBox", "H")
+            DialogAnswer.Find(Of Button)(part, "btnCHANGELEDGER").PerformClick()
+            Assert.Equal("A", velvatixContext.CurrentLDG)
+            Type(part, "LDGTextBox", "B")
+            DialogAnswer.Find(Of Button)(part, "btnCHANGELEDGER").PerformClick()
+            Assert.Equal("B", velvatixContext.CurrentLDG)
+        End Sub
+
+        Private Shared Function Lines(ParamArray rows()() As Object) As DataTable
+            Dim data As New DataTable
+            For Each name In {"AccntCode", "D_C", "Amount", "Treference", "JrnalType"}
+                data.Columns.Add(name)
+            Next
+            For Each row In rows
+                data.Rows.Add(row)
+            Next
+            Return data
+        End Function
+
+        Private Shared Function Highest() As Integer
+            JInfoTable.InvalidateCache()
+            Return JInfoTable.HighestJournal()
+        End Function
+
+        <Fact>
+        Public Sub A_journal_import_is_posted_and_a_preview_is_not()
+            Dim data = Lines({"1111", "D", "30", "UI1", "JV"}, {"5111", "C", "30", "UI1", "JV"})
+            Dim preview = Open("JI", New velvatixCmdArgs("JI", New velvatix.UI.LA.JIWrapper With {._JI = JI.Import(data), ._Source = JISource.PreviewOnly}))
+            Dim before = Highest()
+            Command(preview, "Post")
+            Assert.Equal(before, Highest())
+
+            Dim import = Open("JI", New velvatixCmdArgs("JI", CObj(data)))
+            Assert.Equal(2, CType(DialogAnswer.Find(Of DataGridView)(import, "GridEX1").DataSource, BindingSource).List.OfType(Of JILine).Count)
+            Command(import, "Post")
+            Dim posted = Highest()
+            Assert.NotEqual(before, posted)
+            Assert.Equal({"1111", "5111"}, LQList.GetByDic(New Dictionary(Of String, String) From {{"JrnalNo", posted.ToString}}).Cast(Of LQ).Select(Function(l) l.AccntCode))
+        End Sub
+
+        <Fact>
+        Public Sub A_loan_transaction_is_entered_from_its_contracts_inquiry()
+            If Not velvatix.BO.RE.CTR.Exists("UL1") Then velvatix.BO.RE.CTR.NewCTR("UL1").Save()
+            For Each earlier As LTNInfo In LTNInfoList.GetLTNInfoListByContract("UL1").ToList
+                LTN.DeleteLTN(earlier.LineId)
+            Next
+            Dim inquiry = Open("LTNQ", New velvatixCmdArgs("LTNQ", "UL1"))
+            NextScreen(Sub(entry)
+                           Type(entry, "TransDateKryptonTextBox", "2024-03-15")
+                           Type(entry, "TransAmountKryptonTextBox", "500")
+                           Commit(entry)
+                       End Sub)
+            Command(inquiry, "Create")
+            LTNInfoList.InvalidateCache()
+            Dim entered = LTNInfoList.GetLTNInfoListByContract("UL1").Cast(Of LTNInfo).Single
+            Assert.Equal(500D, entered.TransAmount)
+        End Sub
+
+        <Fact>
+        Public Sub A_ledger_interface_tests_the_periods_of_its_source()
+            If LI.KeyDuplicated("UT") Then LI.DeleteLI("UT")
+            Dim part = Open("LI")
+            Command(part, "Test")
+            Assert.Equal("For testing ,you need to select an interface line first", Told(part))
+
+            Dim definition = LI.NewLI("UT")
+            definition.LookUp = "_LEDGER"
+            definition.Save()
+            Command(part, "Examine")
+            Type(part, "LiCodeTextBox", "UT")
+            Commit(part)
+            Dim offered As List(Of String) = Nothing
+            DialogAnswer.Next(Of RangeSelector)(
+                Sub(selector)
+                    offered = selector._List.OfType(Of IInfo).Select(Function(p) p.Code).ToList
+                    DialogAnswer.Find(Of Button)(selector, "btnCancel").PerformClick()
+                End Sub)
+            Command(part, "Test")
+            Assert.Contains("003/2024", offered)
+        End Sub
+    End Class
+End Namespace
