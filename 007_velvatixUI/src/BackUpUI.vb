@@ -20,7 +20,7 @@ Public Class BackUpUI
         End Get
     End Property
 
-    Private Sub Backup_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Backup_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         DbIdTextBox.Focus()
         With _specButtons
             .btnQuery.Visible = False
@@ -78,7 +78,7 @@ Public Class BackUpUI
 
                     Me.Cursor = Gizmox.WebGUI.Forms.Cursors.WaitCursor
 
-                    result = BR.Launch(args)
+                    result = BO.ENU.BR.Launch(args)
                     reportMsg = String.Format(SatResourceProxy.ResStr("Backup completed: {0}{1}"), Environment.NewLine, result)
                     SendMsg(reportMsg)
                     ConfirmDialog.Confirm(reportMsg)

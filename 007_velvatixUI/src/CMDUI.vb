@@ -22,7 +22,13 @@ Public Class CMDUI
 #End Region
 
 #Region "UI Events - Load form"
-    Private Sub CMDUI_Load(sender As System.Object, e As System.EventArgs)
+    Public Sub New(ByVal args As velvatixCmdArgs)
+        InitializeComponent()
+        _CMD = velvatix.BO.CMD.BlankCMD
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then _obj = _obj.GetBO(args.ID)
+    End Sub
+
+    Private Sub CMDUI_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         LinkSCRContext.LinkSource = velvatix.BO.CLSInfoList.GetCLSInfoList
         Dim lst As velvatix.Helper.Connections = velvatix.Helper.Connections.GetConnectionList
         Dim odbcs As velvatix.Helper.CONInfo
@@ -43,7 +49,7 @@ Public Class CMDUI
 #End Region
 
 #Region "UI commit command"
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles MyBase.onCommandCommit
         Dim cmd = WP.Tag
 
         ' In DataAccept, Complete runs only after a successful save. A failed save shows its
@@ -131,7 +137,7 @@ Public Class CMDUI
     Protected Overrides Function GetBO() As Boolean
         Dim result As Boolean = False
         Try
-            _CMD = velvatix.BO.CMD.NewCMD(CmdIdKryptonTextBox.Text.Trim, CmdSequenceKryptonTextBox.Text.Trim)
+            _CMD = velvatix.BO.CMD.GetCMD(CmdIdKryptonTextBox.Text.Trim, CmdSequenceKryptonTextBox.Text.Trim)
             result = True
             BindBO()
         Catch ex As Exception

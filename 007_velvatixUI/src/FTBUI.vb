@@ -23,12 +23,18 @@ Partial Public Class FTBUI
     End Set
   End Property
 
-  Private Sub FTBUI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+  Public Sub New(ByVal args As velvatixCmdArgs)
+    InitializeComponent()
+    _FTB = velvatix.BO.FTB.BlankFTB
+    If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then _obj = _obj.GetBO(args.ID)
+  End Sub
+
+  Private Sub FTBUI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
     BindBO()
     Me.UIReset()
   End Sub
 
-  Private Sub CommitCommand()
+  Private Sub CommitCommand() Handles MyBase.onCommandCommit
     Dim command As Object = Me.WP.Tag
     ' While accepting data, the command in WP.Tag completes only if the save succeeds. A failed
     ' save leaves the screen in its current state.

@@ -11,7 +11,10 @@ Public Class NPUI
 		End Get
 	End Property
 
-	Private Sub NPUI_Load(sender As Object, e As System.EventArgs)
+	''' <summary>The ledger's current period, which the new one follows.</summary>
+	Private ReadOnly _cp As SmartPeriod = BO.LA.LDInfo.CurrentPeriod
+
+	Private Sub NPUI_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
 		TextCP.Text = _cp.Text
 		TextNP.Focus()
 

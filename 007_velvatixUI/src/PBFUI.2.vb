@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Its controls and UIGenPart base type are declared in PBFUI.Designer.vb.
 ''' </summary>
-Public Class PBFUI
+Partial Public Class PBFUI
 
 #Region "Generated Code"
 #Region "Template"

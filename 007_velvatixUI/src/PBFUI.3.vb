@@ -26,14 +26,20 @@ Partial Public Class PBFUI
         End Set
     End Property
 
-    Private Sub PBFUI_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Public Sub New(ByVal args As velvatixCmdArgs)
+        InitializeComponent()
+        _PBF = PBF.BlankPBF
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then _obj = _obj.GetBO(args.ID)
+    End Sub
+
+    Private Sub PBFUI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         SetNavBehaviours(PBFNavigator)
         PBFNavigator.SelectedTab = navForm
         BindBO()
         UIReset()
     End Sub
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles MyBase.onCommandCommit
         Dim cmd As Object = WP.Tag
         ' Accepting saves and completes the command; in any other state the command is executed
         ' instead.
@@ -192,9 +198,9 @@ Partial Public Class PBFUI
         End Try
     End Sub
 
-    Private Sub MarketKryptonTextBox_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles DocValue1NameKryptonTextBox.Enter
+    Private Sub MarketKryptonTextBox_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles DocValue1NameKryptonTextBox.Enter, P1KryptonTextBox.Enter
         ' Only while editing is the tab holding this field brought into view.
-        If _uiStage = PartStages.Edit Then
+        If _uiStage = PartStages.StartEdit Then
             velvatix.UI.TabControlExtension.ShowPageContainsControl(DirectCast(sender, Gizmox.WebGUI.Forms.Control))
         End If
     End Sub

@@ -10,6 +10,6 @@ Imports velvatix.BO
 ''' <summary>
 ''' Partial class; its controls and PBF field bindings are set up in InitializeComponent.
 ''' </summary>
-Public Class PBFUI
+Partial Public Class PBFUI
 
 End Class

@@ -29,12 +29,18 @@ Partial Public Class PFAUI
         End Set
     End Property
 
-    Private Sub PFAUI_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Public Sub New(ByVal args As velvatixCmdArgs)
+        InitializeComponent()
+        _PFA = PFA.BlankPFA
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then _obj = _obj.GetBO(args.ID)
+    End Sub
+
+    Private Sub PFAUI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         BindBO()
         UIReset()
     End Sub
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles MyBase.onCommandCommit
         ' WP.Tag holds the pending command. In the data-accept state it completes only after a
         ' successful save; otherwise it runs directly.
         Dim cmd As Object = WP.Tag
@@ -131,7 +137,7 @@ Partial Public Class PFAUI
 
         ' The follow-up action lookup offers only actions with the same Pbf Code as the current
         ' record, so this list must be rebuilt whenever _PFA is replaced.
-        Dim pfaInfoList = (From info In PFAInfoList.GetPFAInfoList() Where info.PbfCode = _PFA.PbfCode).ToList()
+        Dim pfaInfoList = (From info In BO.PFAInfoList.GetPFAInfoList() Where info.PbfCode = _PFA.PbfCode).ToList()
 
         QueryLink3.LinkSource = pfaInfoList
 

@@ -266,4 +266,6 @@ Partial Class PasswordRulesUI
     Friend WithEvents MustHaveSpecialSymbolCheckBox As Gizmox.WebGUI.Forms.CheckBox
     Friend WithEvents MustHaveNumberCheckBox As Gizmox.WebGUI.Forms.CheckBox
     Friend WithEvents DonotUseOldPasswordCheckBox As Gizmox.WebGUI.Forms.CheckBox
+    Friend WithEvents MaximumPasswordAgeTextEdit As Gizmox.WebGUI.Forms.TextBox
+    Friend WithEvents MinimumPasswordLengthTextEdit As Gizmox.WebGUI.Forms.TextBox
 End Class

@@ -4,6 +4,11 @@ Public Class PasswordRulesUI
 
 	Inherits UIGenPart
 
+	Public Sub New(ByVal args As velvatix.Helper.velvatixCmdArgs)
+		InitializeComponent()
+		_PasswordRules = UsrMan.PasswordRules.GetPasswordRules
+	End Sub
+
 	Public Overrides ReadOnly Property PartTitle() As String
 		Get
 			Return ResStr("Password Settings")
@@ -17,13 +22,13 @@ Public Class PasswordRulesUI
 			_obj = value
 		End Set
 	End Property
-	Private Sub LDUI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub LDUI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 		_PasswordRules = UsrMan.PasswordRules.GetPasswordRules
 		BindBO()
 		UIReset()
 	End Sub
 
-	Private Sub CommitCommand()
+	Private Sub CommitCommand() Handles MyBase.onCommandCommit
 		' WP.Tag holds the command that started the edit, stored by RouteCommand (for example
 		' "Amend"), and is passed on to Complete or Execute.
 		Dim otg = WP.Tag

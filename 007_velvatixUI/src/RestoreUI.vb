@@ -34,7 +34,7 @@ Public Class RestoreUI
         End Get
     End Property
 
-    Private Sub Restore_Load(sender As Object, e As EventArgs)
+    Private Sub Restore_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         _specButtons.btnQuery.Visible = False
         _specButtons.btnNext.Visible = False
         _specButtons.btnPrevious.Visible = False
@@ -63,7 +63,7 @@ Public Class RestoreUI
     Private Sub DecorateLedgers()
         ' "Actual" is greyed out rather than hidden when the backup has no "L" ledger. The other
         ' ledgers are hidden when their letter is absent.
-        chkLDGA.Enabled = _ldgList.Contains("L")
+        chkLDGA.Enabled = _ldgList.Contains("A")
 
         chkLDGB.Visible = _ldgList.Contains("B")
         chkLDGC.Visible = _ldgList.Contains("C")
@@ -123,7 +123,7 @@ Public Class RestoreUI
                     End If
                     ' Nothing is restored here; the work runs in DialogClosed when the dialog
                     ' named "Restore" returns OK.
-                    ConfirmDialog.Confirm1("Restore", , Me, msg)
+                    ConfirmDialog.Confirm1("Restore", Nothing, Me, msg)
 
                 Case "Escape"
                     Close()
@@ -252,7 +252,7 @@ Public Class RestoreUI
                     ' PS.DBInfoList. Its database objects are installed first, and that message
                     ' leads the result text.
                     If Not velvatixContext.CurrentBECode.Equals(reqID) Then
-                        If Not PS.DBInfoList.ContainsCode(reqID) Then
+                        If Not BO.PS.DBInfoList.ContainsCode(reqID) Then
                             ExceptionThower.BusinessRuleStop("CDUIInvalidDTB")
                         End If
                         msg = DBO.Install_Entity_DBOs_If_Needed(reqID)
@@ -266,7 +266,7 @@ Public Class RestoreUI
 
                     SendMsg(SatResourceProxy.ResStr("Restore complete. Details: {0}{1}"), Environment.NewLine, msg)
                     ' Closing this result dialog closes the whole part.
-                    ConfirmDialog.Confirm1("Restore_Result", , Me, msg)
+                    ConfirmDialog.Confirm1("Restore_Result", Nothing, Me, msg)
                     Exit Try
                 End If
                 MyBase.DialogClosed(Sender, e)
@@ -293,7 +293,7 @@ Public Class RestoreUI
         Me.Cursor = Cursors.Arrow
     End Sub
 
-    Private _ldgList As String
+    Private _ldgList As New List(Of String)
 
     Private Sub btnUpload_Click(sender As Object, e As EventArgs) Handles btnUpload.Click
         Using ofd As New OpenFileDialog

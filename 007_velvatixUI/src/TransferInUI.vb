@@ -20,6 +20,38 @@ Partial Public Class TransferInUI
 
     Private WithEvents cmsDataGridView1 As cmsDataGridView
 
+    ''' <summary>The type (or user data table) the rows go into.</summary>
+    Private _dataName As String = String.Empty
+    ''' <summary>The rows to import: handed in by the caller or read from an uploaded file.</summary>
+    Private _data As DataTable
+    ''' <summary>The objects the rows stand for, not yet saved.</summary>
+    Private _list As List(Of Object)
+    Private _isUserTableData As Boolean
+    Private _isPreviewOnly As Boolean
+    Private _IFileName As String = String.Empty
+    ''' <summary>Which rows are taken: i for new keys, u for stored ones ("mode" of the related data).</summary>
+    Private _mode As String = "iu"
+    ''' <summary>A column numbered from _start by _seed for rows without a number.</summary>
+    Private _autoIndexColumn As String = String.Empty
+    Private _start As Integer = 1
+    Private _seed As Integer = 1
+
+    ''' <summary>
+    ''' The ID names the type (or user data table); the BO, where there is one, is the table to
+    ''' import; the related data carries the calling form's action (pfaction...) and the mode.
+    ''' </summary>
+    Public Sub New(ByVal args As velvatixCmdArgs)
+        InitializeComponent()
+        cmsDataGridView1 = New cmsDataGridView With {.TargetDGV = DataGridView1}
+        ActionBar1.Cmds = {"Import", "View", "TransferIn"}
+        If args Is Nothing Then Return
+        _dataName = args.ID
+        _data = TryCast(args._bo, DataTable)
+        _dic = TryCast(args._RelatedData, Dictionary(Of String, String))
+        If _dic IsNot Nothing AndAlso _dic.ContainsKey("mode") Then _mode = _dic("mode")
+        _isUserTableData = BOFactory.GetBOType(_dataName) Is Nothing AndAlso TBDInfoList.GetTBDInfoList.Any(Function(t) t.Code.Equals(_dataName, StringComparison.OrdinalIgnoreCase))
+    End Sub
+
 #Region "Part "
     ''' <summary>
     ''' The id is the data name in upper case, so names that differ only in case share one id.
@@ -54,7 +86,7 @@ Partial Public Class TransferInUI
 #Region "Events"
 
 
-    Private Sub TransferInUI_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TransferInUI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If _isUserTableData Then
             Me.DataGridView1.DataSource = _data
         Else
@@ -133,7 +165,7 @@ Partial Public Class TransferInUI
         If Not Sender Is Nothing AndAlso TypeOf Sender Is ConfirmDialog Then
             Dim dlg As ConfirmDialog = Sender
             If dlg.Name = "TransferIn" Then
-                If dlg.DialogResult = DialogResult.Yes Then
+                If dlg.DialogResult = DialogResult.OK Then
                     RouteCommand("TransferIn_Confirmed")
                 End If
             End If

@@ -121,6 +121,7 @@ Partial Class CPUI
         Me.txtNewPass = New Gizmox.WebGUI.Forms.TextBox()
         Me.txtNewPass2 = New Gizmox.WebGUI.Forms.TextBox()
         Me.btnChangePassword = New Gizmox.WebGUI.Forms.Button()
+        Me.ErrorProvider1 = New Gizmox.WebGUI.Forms.ErrorProvider()
         Me.Part.SuspendLayout()
         Me.SuspendLayout()
         '
@@ -214,4 +215,5 @@ Partial Class CPUI
     Friend WithEvents NEWPASS2 As Gizmox.WebGUI.Forms.Label
     Friend WithEvents NEWPASS1 As Gizmox.WebGUI.Forms.Label
     Friend WithEvents OLDPASS As Gizmox.WebGUI.Forms.Label
+    Friend WithEvents ErrorProvider1 As Gizmox.WebGUI.Forms.ErrorProvider
 End Class

@@ -74,7 +74,7 @@ Public Class CDUI
         Me.DbIdTextBox.Select()
     End Sub
 
-    Private Sub CDUI_Load(sender As Object, e As EventArgs)
+    Private Sub CDUI_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         DbIdTextBox.Text = velvatixContext.CurrentBECode
         _specButtons.btnQuery.Visible = False
         DbIdTextBox.Focus()
@@ -82,6 +82,9 @@ Public Class CDUI
 End Class
 
 Public Class CPUI
+    ''' <summary>What the part changes, as its messages name it.</summary>
+    Private ReadOnly _boUIName As String = SatResourceProxy.ResStr("Password")
+
     Public Overrides Function isPermited() As Boolean
         Return True
     End Function
@@ -128,7 +131,7 @@ Public Class CPUI
         Me.txtOldPass.Focus()
     End Sub
 
-    Private Sub CPUI_Load(sender As Object, e As EventArgs)
+    Private Sub CPUI_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.txtOldPass.Focus()
     End Sub
 

@@ -25,7 +25,12 @@ Partial Public Class DAUI
         End Get
     End Property
 
-    Private Sub DAUI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Public Sub New()
+        InitializeComponent()
+        _DA = DA.BlankDA
+    End Sub
+
+    Private Sub DAUI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         bindBO()
         MyBase.UIReset()
         KryptonDataGridView1.AllowUserToAddRows = False
@@ -41,7 +46,7 @@ Partial Public Class DAUI
     End Sub
 #Region "UI"
 
-    Private Sub commitCommand()
+    Private Sub commitCommand() Handles MyBase.onCommandCommit
         Dim strCmd As Object = WP.Tag
         ' In the accept state the command completes only when the save succeeds; otherwise the
         ' command runs directly.

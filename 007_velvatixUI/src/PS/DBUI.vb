@@ -27,12 +27,18 @@ Namespace PS
         End Property
 
 
-        Private Sub DBUI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Public Sub New(ByVal args As velvatixCmdArgs)
+            InitializeComponent()
+            _DB = velvatix.BO.PS.DB.BlankDB
+            If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then _obj = _obj.GetBO(args.ID)
+        End Sub
+
+        Private Sub DBUI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
             BindBO()
             UIReset()
         End Sub
 
-        Private Sub CommitCommand()
+        Private Sub CommitCommand() Handles MyBase.onCommandCommit
             ' The pending command travels in WP.Tag; in DataAccept state it completes only when
             ' the save succeeds, so a failed save leaves the screen in edit.
             Dim cmd = WP.Tag

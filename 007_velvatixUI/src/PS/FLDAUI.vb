@@ -18,6 +18,16 @@ Partial Public Class FLDAUI
             New GridExCol("CanWrite", True) With {._ColorBG = Color.LightYellow},
             New GridExCol("TypeCode", False), New GridExCol("FieldName", False)}
 
+    Private _operatorGroup As String
+    Private _originalList As FieldAuthorizators
+
+    ''' <summary>The list of the operator group the arguments name, filled by the first refresh.</summary>
+    Public Sub New(ByVal args As velvatixCmdArgs)
+        InitializeComponent()
+        _List = FieldAuthorizators.EmptyAuthorizators()
+        If args IsNot Nothing Then _operatorGroup = args.ID
+    End Sub
+
     Public Overrides Function GetIdValue() As Object
         Return "FLDAUI"
     End Function
@@ -33,7 +43,7 @@ Partial Public Class FLDAUI
         End Get
     End Property
 
-    Private Sub FLDAUI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub FLDAUI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             DGVExtension.LoadLayout(Me.GridEX1, Me.IsolatedFileName)
             DGVExtension.DecorateMeWithLayout(Me.GridEX1, GridEXCol_FLDA)

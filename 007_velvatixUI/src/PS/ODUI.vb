@@ -18,12 +18,17 @@ Partial Public Class ODUI
         End Set
     End Property
 
-    Private Sub ODUI_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Public Sub New()
+        InitializeComponent()
+        _OD = OD.BlankOD
+    End Sub
+
+    Private Sub ODUI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         BindBO()
         UIReset()
     End Sub
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles MyBase.onCommandCommit
         Dim s As Object = WP.Tag
         ' In the accept state the pending command in WP.Tag is completed only if the save
         ' succeeds; otherwise it is executed.

@@ -21,7 +21,13 @@ Public Class OGUI
             _obj = value
         End Set
     End Property
-    Private Sub OGUI_Load(sender As Object, e As EventArgs)
+    Public Sub New(ByVal args As velvatixCmdArgs)
+        InitializeComponent()
+        _OG = OG.BlankOG
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then _obj = _obj.GetBO(args.ID)
+    End Sub
+
+    Private Sub OGUI_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         BindBO()
         UIReset()
     End Sub
@@ -32,7 +38,7 @@ Public Class OGUI
         End Get
     End Property
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles MyBase.onCommandCommit
         Dim cmd As Object = WP.Tag
         If _state = velvatix.UI.UIGenPart.State.DataAccept Then
             If SaveOG() Then

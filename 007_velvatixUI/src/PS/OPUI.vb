@@ -60,6 +60,11 @@ Partial Public Class OPUI
         End Try
     End Sub
 
+    Public Sub New()
+        InitializeComponent()
+        _OP = OP.BlankOP
+    End Sub
+
     Private Sub OPUI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         BindBO()
         UIReset()
@@ -117,7 +122,7 @@ Partial Public Class OPUI
 
     End Sub
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles MyBase.onCommandCommit
         Dim cmd As Object = WP.Tag
         ' In the accept state the pending command in WP.Tag completes only if the save succeeded.
         If _state = State.DataAccept Then

@@ -9,6 +9,20 @@ Partial Class VOCAQUI
     Inherits UISheetDGV
 
 
+    ''' <summary>The item and its translations; only the translations are edited.</summary>
+    Private Shared GridExCol_VOCAQ As GridExCol() = {
+        New GridExCol("VocaItem", False),
+        New GridExCol("English", True),
+        New GridExCol("Vietnamese", True),
+        New GridExCol("Russian", True),
+        New GridExCol("Translation4", True),
+        New GridExCol("Translation5", True)}
+
+    Public Sub New(ByVal args As velvatixCmdArgs)
+        InitializeComponent()
+        _List = BO.PS.VOCAs.GetVOCAs()
+    End Sub
+
     Public Overrides Function GetIdValue() As Object
 
         Return "VOCAQUI"
@@ -77,7 +91,7 @@ Partial Class VOCAQUI
 
     End Sub
 
-    Private Sub VOCAUI_Load(sender As Object, e As EventArgs)
+    Private Sub VOCAUI_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         If Me.DesignMode Then
             Return
         End If
@@ -211,8 +225,8 @@ Partial Class VOCAQUI
 
     Private Function GetCurrentVOCA() As VOCA
 
-        If Not GridEX1.CurrentRow Is Nothing AndAlso DataRow(GridEX1.CurrentRow) IsNot Nothing Then
-            Return CType(DataRow(GridEX1.CurrentRow), VOCA)
+        If Not GridEX1.CurrentRow Is Nothing AndAlso DGVExtension.DataRow(GridEX1.CurrentRow) IsNot Nothing Then
+            Return CType(DGVExtension.DataRow(GridEX1.CurrentRow), VOCA)
         Else
             ExceptionThower.BusinessRuleStop("Please select a row to work with")
         End If
@@ -224,9 +238,9 @@ Partial Class VOCAQUI
     Private Function GetSelectedVOCAs() As List(Of VOCA)
 
         Dim L As New List(Of VOCA)
-        For Each r As Gizmox.WebGUI.Forms.DataGridViewRow In GetCheckedRows(GridEX1)
-            If Not r Is Nothing AndAlso DataRow(r) IsNot Nothing AndAlso TypeOf DataRow(r) Is VOCA Then
-                L.Add(CType(DataRow(r), VOCA))
+        For Each r As Gizmox.WebGUI.Forms.DataGridViewRow In DGVExtension.GetCheckedRows(GridEX1)
+            If Not r Is Nothing AndAlso DGVExtension.DataRow(r) IsNot Nothing AndAlso TypeOf DGVExtension.DataRow(r) Is VOCA Then
+                L.Add(CType(DGVExtension.DataRow(r), VOCA))
             End If
         Next
 
@@ -259,6 +273,11 @@ Partial Class VOCAQUI
                         VOCA.DeleteVOCA(v.VocaItem)
                     Next
 
+                    Me.RefreshUIPart()
+                    Exit Sub
+                ElseIf cfd.DialogResult = Gizmox.WebGUI.Forms.DialogResult.OK AndAlso cfd.Name = "Approve" Then
+                    ' The translations changed in the grid are stored.
+                    _List.PostRevision(True)
                     Me.RefreshUIPart()
                     Exit Sub
                 Else
