@@ -47,6 +47,11 @@ Public Class XlsInfoReader
         Return OnSheet(SheetOf(range), Function() CellInfo.Read(_xls, range.Top, range.Left, 1, 1, range.Name, String.Empty, _isReadonly))
     End Function
 
+    ''' <summary>The control of a cell given by place (a cell of a table's rows), placed from the sheet's first cell.</summary>
+    Public Function ReadCellInfo(ByVal sheet As Integer, ByVal row As Integer, ByVal col As Integer) As CellInfo
+        Return OnSheet(sheet, Function() CellInfo.Read(_xls, row, col, 1, 1, String.Empty, String.Empty, _isReadonly))
+    End Function
+
     ''' <summary>The controls of the form within a range name (all of them for an empty one), by row and column.</summary>
     Public Function GetCellInfos(Optional ByVal rangeName As String = "") As List(Of CellInfo)
         Dim area As TXlsNamedRange = If(String.IsNullOrEmpty(rangeName), Nothing, _xls.GetNamedRange(rangeName, 0))
@@ -64,7 +69,7 @@ Public Class XlsInfoReader
     ''' <summary>The panels of the form: the names beginning panel_.</summary>
     Public Function GetPanelInfos() As List(Of PanelInfo)
         Return (From range In Names() Where Regex.IsMatch(range.Name, PanelPrefix, RegexOptions.IgnoreCase) AndAlso Not range.IsOneCell
-                Select New PanelInfo(range)).ToList
+                Select New PanelInfo(range, GetCellInfos(range.Name))).ToList
     End Function
 
     ''' <summary>The tables of the blocks whose names match the pattern (case ignored), e.g. ^t_|^grid_.</summary>
@@ -94,10 +99,19 @@ End Class
 <Serializable()> _
 Public Class PanelInfo
     Private ReadOnly _panelName As String
+    Private ReadOnly _cellInfos As List(Of CellInfo)
 
-    Friend Sub New(ByVal range As TXlsNamedRange)
+    Friend Sub New(ByVal range As TXlsNamedRange, ByVal cellInfos As List(Of CellInfo))
         _panelName = range.Name
+        _cellInfos = cellInfos
     End Sub
+
+    ''' <summary>The controls of the panel, placed from its top left cell.</summary>
+    Public ReadOnly Property CellInfos() As List(Of CellInfo)
+        Get
+            Return _cellInfos
+        End Get
+    End Property
 
     Public ReadOnly Property PanelName() As String
         Get

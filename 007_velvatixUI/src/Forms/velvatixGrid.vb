@@ -89,7 +89,7 @@ Namespace Forms
                 If oDic.ContainsKey(oGdvColumn.DataPropertyName) Then
                     Dim oCellInfo As CellInfo = oDic(oGdvColumn.DataPropertyName).SampleCellInfo
                     If oCellInfo IsNot Nothing Then
-                        oGdvColumn.DefaultCellStyle.Alignment = oCellInfo.ContentAlignment
+                        oGdvColumn.DefaultCellStyle.Alignment = CType(oCellInfo.ContentAlignment, DataGridViewContentAlignment)
                         If oCellInfo.Format IsNot Nothing Then oGdvColumn.DefaultCellStyle.Format = oCellInfo.Format.Format
                     End If
                     oGdvColumn.Tag = oDic(oGdvColumn.DataPropertyName)
@@ -277,7 +277,7 @@ Namespace Forms
             Return _readOnlyColumns
         End Function
 
-        Public Function SaveSettings() As System.Xml.Linq.XElement
+        Public Function SaveSettings() As System.Xml.Linq.XElement Implements IpbsEditor.SaveSettings
             Return Nothing
         End Function
 
@@ -286,7 +286,7 @@ Namespace Forms
         ''' object type. Commands are always rebuilt; absent attributes give empty text, no
         ''' confirmation and no immediate run.
         ''' </summary>
-        Public Sub RestoreSettings(settingXML As System.Xml.Linq.XElement)
+        Public Sub RestoreSettings(settingXML As System.Xml.Linq.XElement) Implements IpbsEditor.RestoreSettings
             Dim gridLayout As String
             Dim customEditor As String
 
@@ -403,10 +403,8 @@ Namespace Forms
                     oGdvColumn.ReadOnly = Not oDic(oGdvColumn.DataPropertyName).Editable
                     oGdvColumn.SortMode = DataGridViewColumnSortMode.NotSortable
                     If _useCellColor Then
-                        ' With cell colour on, SampleCellInfo must be an ExcelUIInfo for the cast
-                        ' to succeed.
-                        oGdvColumn.DefaultCellStyle.BackColor = CType(oDic(oGdvColumn.DataPropertyName).SampleCellInfo, ExcelUIInfo).BackColor
-                        oGdvColumn.DefaultCellStyle.ForeColor = CType(oDic(oGdvColumn.DataPropertyName).SampleCellInfo, ExcelUIInfo).ForeColor
+                        oGdvColumn.DefaultCellStyle.BackColor = oDic(oGdvColumn.DataPropertyName).SampleCellInfo.BackColor
+                        oGdvColumn.DefaultCellStyle.ForeColor = oDic(oGdvColumn.DataPropertyName).SampleCellInfo.ForeColor
                     End If
                 End If
             Next
@@ -415,7 +413,7 @@ Namespace Forms
         End Sub
 
 
-        Public Shadows Function RowCount() As Integer Implements IpbsEditor.RowCount
+        Public Shadows Function RowCount() As Integer Implements ITabularControl.RowCount
             Return MyBase.RowCount
         End Function
 
@@ -423,7 +421,7 @@ Namespace Forms
         ''' RowId is a grid row index; GetExcelRowIndex maps it to the sheet row. Unbound rows such
         ''' as the new-row line are skipped.
         ''' </summary>
-        Public Sub ReloadRowFromXls(_Xls As FlexCel.XlsAdapter.XlsFile, RowId As Integer) Implements IpbsEditor.ReloadRowFromXls
+        Public Sub ReloadRowFromXls(_Xls As FlexCel.XlsAdapter.XlsFile, RowId As Integer) Implements ITabularControl.ReloadRowFromXls
             Dim oSheetIdx As Integer = MyGridInfo.SheetIdx
             Dim ExcelRowId As Integer = MyGridInfo.GetExcelRowIndex(RowId)
 
@@ -499,7 +497,7 @@ Namespace Forms
                 oList.Add(CurrentRow.Index)
                 Return oList
             End If
-            Return (From idx As DataGridViewRow In sc Select idx.Index).ToList
+            Return (From idx As DataGridViewRow In sc.Cast(Of DataGridViewRow)() Select idx.Index).ToList
         End Function
 
         Private Function GetSelectedIndices1() As List(Of Integer) Implements ITabularControl.GetSelectedIndices
@@ -507,7 +505,7 @@ Namespace Forms
         End Function
 
 
-        Public ReadOnly Property IsValid As Boolean Implements IpbsEditor.IsValid
+        Public ReadOnly Property IsValid As Boolean Implements ITabularControl.IsValid
             Get
                 Return _hasError
 
@@ -524,7 +522,7 @@ Namespace Forms
         End Function
 
         Private _hasError As Boolean = True
-        Public Property DeleteCommand As New URLCommand
+        Public Property DeleteCommand As New URLCommand Implements ITabularControl.DeleteCommand
         Public Property InsertUpdateCommand As New URLCommand
         Public Property SelectCommand As New URLCommand
 
