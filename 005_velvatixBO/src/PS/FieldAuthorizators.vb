@@ -61,12 +61,12 @@ Public Class FieldAuthorizators
     End Function
 
     ''' <summary>
-    ''' Builds the list of fields
+    ''' Builds the list of fields, of the business objects of this assembly and the other BO assemblies
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub Build()
         Dim _allfields As New Dictionary(Of String, Boolean)
-        For Each _a As System.Reflection.Assembly In velvatixAssemblies.GetLanletec_BO_Assemblies
+        For Each _a As System.Reflection.Assembly In {GetType(FieldAuthorizators).Assembly}.Concat(velvatixAssemblies.GetLanletec_BO_Assemblies).Distinct
             For Each _t As System.Type In _a.GetTypes
                 ' Only the direct base type is checked, by name prefix, so classes deriving from
                 ' BusinessBase through an intermediate class are skipped.
