@@ -51,6 +51,34 @@ Namespace UI.Sys
             SWF.Application.DoEvents()
         End Sub
 
+        ''' <summary>The native controls of that type in a native window (the file dialogs of the stand-in are native).</summary>
+        Public Shared Function NativeAll(Of T As SWF.Control)(c As SWF.Control) As List(Of T)
+            Dim l As New List(Of T)
+            For Each child As SWF.Control In c.Controls
+                If TypeOf child Is T Then l.Add(DirectCast(child, T))
+                l.AddRange(NativeAll(Of T)(child))
+            Next
+            Return l
+        End Function
+
+        ''' <summary>
+        ''' Answers with OK the next confirmation the part waits for (ConfirmDialog.Confirm), while
+        ''' another one it left open is still closing.
+        ''' </summary>
+        Public Shared Sub ConfirmNextWaiting()
+            Dim handler As EventHandler = Nothing
+            handler = Sub(s, e)
+                          For Each window In SWF.Application.OpenForms.Cast(Of SWF.Form)().ToList()
+                              Dim dialog = window.Controls.OfType(Of ConfirmDialog)().FirstOrDefault()
+                              If dialog Is Nothing OrElse Not window.Visible OrElse Not window.Modal Then Continue For
+                              RemoveHandler SWF.Application.Idle, handler
+                              DialogAnswer.Find(Of Button)(dialog, "btnOK").PerformClick()
+                              Return
+                          Next
+                      End Sub
+            AddHandler SWF.Application.Idle, handler
+        End Sub
+
         ''' <summary>Password rules that any password keeps.</summary>
         Public Shared Sub LooseRules()
             Dim rules = PasswordRules.GetPasswordRules
