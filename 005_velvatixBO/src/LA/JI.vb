@@ -91,6 +91,16 @@ Public Class JI
         Return journal
     End Function
 
+    ''' <summary>
+    ''' The journal of the lines a transfer made (TM.SJI, a table of journal line fields), for the
+    ''' ledger ldg where one is given.
+    ''' </summary>
+    Public Shared Function BuildJIFromSJI(ByVal sji As DataTable, ByVal ldg As String) As JI
+        Dim journal As JI = Import(sji)
+        If Not String.IsNullOrEmpty(ldg) Then journal.LDG = ldg
+        Return journal
+    End Function
+
     ''' <summary>The journal of an XML data file, as the journal screens export their lines.</summary>
     Public Shared Function Import(ByVal fileName As String, Optional ByVal autoConvert As Boolean = True) As JI
         Dim data As New DataSet

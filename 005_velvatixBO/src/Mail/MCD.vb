@@ -14,6 +14,7 @@ Namespace Mail
 <Serializable()> _
 Public Class MCD
     Inherits BusinessBase(Of MCD)
+    Implements IGenPartObject
 
 #Region " Business Properties "
 
@@ -603,6 +604,33 @@ Public Class MCD
         Return item
     End Function
 
+#End Region
+
+#Region " IGenPartObject "
+    Public Function myCommands() As String() Implements IGenPartObject.myCommands
+        Return velvatix.Helper.Action.StandardReferenceCommands().Concat({"|", "Test", "Design"}).ToArray
+    End Function
+
+    Public Function myName() As String Implements IGenPartObject.myName
+        Return "MCD"
+    End Function
+
+    Public Function myFullName() As String Implements IGenPartObject.myFullName
+        Return Me.GetType.ToString
+    End Function
+
+    Public Function myQueryList() As System.Collections.IList Implements IGenPartObject.myQueryList
+        Return MCDInfoList.GetMCDInfoList()
+    End Function
+
+    ''' <summary>The id is the mailing definition code.</summary>
+    Private Function GetBOById(ByVal id As String) As Object Implements IGenPartObject.GetBO
+        Return GetMCD(id)
+    End Function
+
+    Private Function CloneBOById(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
+        Return CloneMCD(newId)
+    End Function
 #End Region
 
 #Region " Data Access "

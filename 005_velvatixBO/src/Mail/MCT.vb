@@ -11,6 +11,7 @@ Namespace Mail
 <Serializable()> _
 Public Class MCT
     Inherits BusinessBase(Of MCT)
+    Implements IGenPartObject
 
 #Region " Business Properties "
 
@@ -164,6 +165,33 @@ Public Class MCT
         Return item
     End Function
 
+#End Region
+
+#Region " IGenPartObject "
+    Public Function myCommands() As String() Implements IGenPartObject.myCommands
+        Return velvatix.Helper.Action.StandardReferenceCommands()
+    End Function
+
+    Public Function myName() As String Implements IGenPartObject.myName
+        Return "MCT"
+    End Function
+
+    Public Function myFullName() As String Implements IGenPartObject.myFullName
+        Return Me.GetType.ToString
+    End Function
+
+    Public Function myQueryList() As System.Collections.IList Implements IGenPartObject.myQueryList
+        Return MCTInfoList.GetMCTInfoList()
+    End Function
+
+    ''' <summary>The id is the template code.</summary>
+    Private Function GetBOById(ByVal id As String) As Object Implements IGenPartObject.GetBO
+        Return GetMCT(id)
+    End Function
+
+    Private Function CloneBOById(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
+        Return CloneMCT(newId)
+    End Function
 #End Region
 
 #Region " Data Access "

@@ -13,6 +13,7 @@ Namespace Mail
 <Serializable()> _
 Public Class MSGO
     Inherits BusinessBase(Of MSGO)
+    Implements IGenPartObject
 
 #Region " Business Properties "
 
@@ -239,6 +240,33 @@ Public Class MSGO
         Return item
     End Function
 
+#End Region
+
+#Region " IGenPartObject "
+    Public Function myCommands() As String() Implements IGenPartObject.myCommands
+        Return velvatix.Helper.Action.StandardReferenceCommands().Concat({"|", "Send"}).ToArray
+    End Function
+
+    Public Function myName() As String Implements IGenPartObject.myName
+        Return "MSGO"
+    End Function
+
+    Public Function myFullName() As String Implements IGenPartObject.myFullName
+        Return Me.GetType.ToString
+    End Function
+
+    Public Function myQueryList() As System.Collections.IList Implements IGenPartObject.myQueryList
+        Return MSGOInfoList.GetMSGOInfoList()
+    End Function
+
+    ''' <summary>The id is the message number.</summary>
+    Private Function GetBOById(ByVal id As String) As Object Implements IGenPartObject.GetBO
+        Return GetMSGO(CInt(id))
+    End Function
+
+    Private Function CloneBOById(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
+        Return CloneMSGO(CInt(newId))
+    End Function
 #End Region
 
 #Region " Data Access "

@@ -12,6 +12,7 @@ Namespace Mail
 <Serializable()> _
 Public Class MSGOInfoList
     Inherits ReadOnlyListBase(Of MSGOInfoList, MSGOInfo)
+    Implements IQueryWorkSheet
 
     Private Shared _list As MSGOInfoList
     Private Shared _DTB As String = String.Empty
@@ -81,6 +82,44 @@ Public Class MSGOInfoList
         ContainsCode(pMsgId, info)
         Return info
     End Function
+
+#Region " IQueryWorkSheet "
+
+    Public Function CommandOf(ByVal shortcut As String) As String Implements IQueryWorkSheet.CommandOf
+        Return Action.CommandOf(shortcut)
+    End Function
+
+    Public Function ExtendedDescriptn() As String Implements IQueryWorkSheet.ExtendedDescriptn
+        Return String.Empty
+    End Function
+
+    Public Function IconName() As String Implements IQueryWorkSheet.IconName
+        Return "Outbox"
+    End Function
+
+    Public Function IsolatedFileName() As String Implements IQueryWorkSheet.IsolatedFileName
+        Return "MSGO"
+    End Function
+
+    ''' <summary>The outbox writes, approves and sends its messages.</summary>
+    Public Function myCommands() As String() Implements IQueryWorkSheet.myCommands
+        Return New String() {"Create", "Amend", "Examine", "Delete", "|", "Approve", "Send"}
+    End Function
+
+    Public Function myFullName() As String Implements IQueryWorkSheet.myFullName
+        Return GetType(MSGO).ToString
+    End Function
+
+    ''' <summary>The list is read-only: nothing to post.</summary>
+    Public Function PostRevision(Optional ByVal zPostOption As Boolean = False) As Object Implements IQueryWorkSheet.PostRevision
+        Return 0
+    End Function
+
+    ''' <summary>The list locks nothing.</summary>
+    Public Sub UnlockAll() Implements IQueryWorkSheet.UnlockAll
+    End Sub
+
+#End Region
 
     <Serializable()> _
     Private Class FilterCriteria

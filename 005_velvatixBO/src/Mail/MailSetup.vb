@@ -6,10 +6,13 @@ Namespace Mail
 ''' <summary>
 ''' The mail set-up of the business entity: the SMTP server mail leaves through, the POP3 mailbox
 ''' it is read from, the sender and copy addresses and the mail domain. It is kept as one entry of
-''' the entity's MLS repository (velvatix_RFMSC), saved with the repository's Encrypt flag.
+''' the entity's MLS repository (velvatix_RFMSC), saved with the repository's Encrypt flag. The
+''' mail set-up screen edits it as its business object.
 ''' </summary>
 <Serializable()> _
 Public Class MailSetup
+    Inherits Csla.Core.BusinessBase
+    Implements IGenPartObject
 
     Private Const Key As String = "MailSetup"
 
@@ -60,6 +63,37 @@ Public Class MailSetup
         Dim own As String = UsrMan.ODInfoList.GetODInfo(Context.velvatixContext.CurrentUserCode).Email.Trim
         Return own.Nz(SenderEmail).Nz(SMTP.UserName)
     End Function
+
+    Protected Overrides Function GetIdValue() As Object
+        Return Key
+    End Function
+
+#Region " IGenPartObject "
+    ''' <summary>The set-up is amended and its connections tested; there is one for the entity.</summary>
+    Public Function myCommands() As String() Implements IGenPartObject.myCommands
+        Return New String() {"Amend", "|", "Test"}
+    End Function
+
+    Public Function myName() As String Implements IGenPartObject.myName
+        Return "MailSetup"
+    End Function
+
+    Public Function myFullName() As String Implements IGenPartObject.myFullName
+        Return Me.GetType.ToString
+    End Function
+
+    Public Function myQueryList() As System.Collections.IList Implements IGenPartObject.myQueryList
+        Return Nothing
+    End Function
+
+    Public Function GetBO(ByVal id As String) As Object Implements IGenPartObject.GetBO
+        Return GetMailSetup()
+    End Function
+
+    Public Function CloneBO(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
+        Return GetMailSetup()
+    End Function
+#End Region
 
 End Class
 

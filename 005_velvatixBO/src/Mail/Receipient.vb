@@ -64,6 +64,46 @@ End Class
 <Serializable()> _
 Public Class MaillingList
     Inherits List(Of Receipient)
+    Implements IQueryWorkSheet
+
+#Region " IQueryWorkSheet "
+
+    Public Function CommandOf(ByVal shortcut As String) As String Implements IQueryWorkSheet.CommandOf
+        Return velvatix.Helper.Action.CommandOf(shortcut)
+    End Function
+
+    Public Function ExtendedDescriptn() As String Implements IQueryWorkSheet.ExtendedDescriptn
+        Return String.Empty
+    End Function
+
+    Public Function IconName() As String Implements IQueryWorkSheet.IconName
+        Return "Mail"
+    End Function
+
+    Public Function IsolatedFileName() As String Implements IQueryWorkSheet.IsolatedFileName
+        Return "MCR"
+    End Function
+
+    ''' <summary>The run screen previews a recipient's mail and runs the mailing for those checked.</summary>
+    Public Function myCommands() As String() Implements IQueryWorkSheet.myCommands
+        Return New String() {"Preview", "Run"}
+    End Function
+
+    Public Function myFullName() As String Implements IQueryWorkSheet.myFullName
+        Return GetType(MCD).ToString
+    End Function
+
+    ''' <summary>The list is read-only: nothing to post.</summary>
+    Public Function PostRevision(Optional ByVal zPostOption As Boolean = False) As Object Implements IQueryWorkSheet.PostRevision
+        Return 0
+    End Function
+
+    ''' <summary>The list locks nothing.</summary>
+    Public Sub UnlockAll() Implements IQueryWorkSheet.UnlockAll
+    End Sub
+
+#End Region
+
 End Class
 
 End Namespace

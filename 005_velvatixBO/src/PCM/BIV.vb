@@ -14,6 +14,7 @@ Namespace PCM
 <Serializable()> _
 Public Class BIV
     Inherits BusinessBase(Of BIV)
+    Implements IGenPartObject
 
 #Region " Business Properties "
 
@@ -562,6 +563,33 @@ Public Class BIV
         ApprDate = String.Empty
     End Sub
 
+#End Region
+
+#Region " IGenPartObject "
+    Public Function myCommands() As String() Implements IGenPartObject.myCommands
+        Return velvatix.Helper.Action.StandardReferenceCommands().Concat({"|", "Approve", "ZView"}).ToArray
+    End Function
+
+    Public Function myName() As String Implements IGenPartObject.myName
+        Return "BIV"
+    End Function
+
+    Public Function myFullName() As String Implements IGenPartObject.myFullName
+        Return Me.GetType.ToString
+    End Function
+
+    Public Function myQueryList() As System.Collections.IList Implements IGenPartObject.myQueryList
+        Return BIVInfoList.GetBIVInfoList()
+    End Function
+
+    ''' <summary>The id is the value's number; a copy is made for the budget item newId names.</summary>
+    Public Function GetBO(ByVal id As String) As Object Implements IGenPartObject.GetBO
+        Return GetBIV(CInt(id))
+    End Function
+
+    Public Function CloneBO(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
+        Return CloneBIV(newId)
+    End Function
 #End Region
 
 #Region " Data Access "

@@ -12,6 +12,7 @@ Namespace PCM
 <Serializable()> _
 Public Class BIVInfoList
     Inherits ReadOnlyListBase(Of BIVInfoList, BIVInfo)
+    Implements IQueryWorkSheet
 
     Private Shared _list As BIVInfoList
     Private Shared _DTB As String = String.Empty
@@ -82,6 +83,44 @@ Public Class BIVInfoList
     Public Function ToReportDataset() As List(Of DataTable)
         Return New List(Of DataTable) From {New ObjectShredder(Of BIVInfo)().Shred(Me, Nothing, LoadOption.OverwriteChanges)}
     End Function
+
+#Region " IQueryWorkSheet "
+
+    Public Function CommandOf(ByVal shortcut As String) As String Implements IQueryWorkSheet.CommandOf
+        Return Action.CommandOf(shortcut)
+    End Function
+
+    Public Function ExtendedDescriptn() As String Implements IQueryWorkSheet.ExtendedDescriptn
+        Return String.Empty
+    End Function
+
+    Public Function IconName() As String Implements IQueryWorkSheet.IconName
+        Return "Budget"
+    End Function
+
+    Public Function IsolatedFileName() As String Implements IQueryWorkSheet.IsolatedFileName
+        Return "BIV"
+    End Function
+
+    ''' <summary>The budget inquiry adds, changes and approves the values of its item and reports them.</summary>
+    Public Function myCommands() As String() Implements IQueryWorkSheet.myCommands
+        Return New String() {"Create", "Amend", "Examine", "Delete", "|", "Approve", "|", "Report", "Excel"}
+    End Function
+
+    Public Function myFullName() As String Implements IQueryWorkSheet.myFullName
+        Return GetType(BIV).ToString
+    End Function
+
+    ''' <summary>The list is read-only: nothing to post.</summary>
+    Public Function PostRevision(Optional ByVal zPostOption As Boolean = False) As Object Implements IQueryWorkSheet.PostRevision
+        Return 0
+    End Function
+
+    ''' <summary>The list locks nothing.</summary>
+    Public Sub UnlockAll() Implements IQueryWorkSheet.UnlockAll
+    End Sub
+
+#End Region
 
     <Serializable()> _
     Private Class FilterCriteria

@@ -11,6 +11,7 @@ Namespace PCM
 <Serializable()> _
 Public Class CMBD
     Inherits BusinessBase(Of CMBD)
+    Implements IGenPartObject
 
 #Region " Business Properties "
 
@@ -270,6 +271,34 @@ Public Class CMBD
         End Set
     End Property
 
+#End Region
+
+#Region " IGenPartObject "
+    ''' <summary>One record of the entity: it is amended, not created, copied or deleted.</summary>
+    Public Function myCommands() As String() Implements IGenPartObject.myCommands
+        Return New String() {"Amend"}
+    End Function
+
+    Public Function myName() As String Implements IGenPartObject.myName
+        Return "CMBD"
+    End Function
+
+    Public Function myFullName() As String Implements IGenPartObject.myFullName
+        Return Me.GetType.ToString
+    End Function
+
+    Public Function myQueryList() As System.Collections.IList Implements IGenPartObject.myQueryList
+        Return Nothing
+    End Function
+
+    ''' <summary>The entity has one business definition: any id gives it.</summary>
+    Public Function GetBO(ByVal id As String) As Object Implements IGenPartObject.GetBO
+        Return GetCMBD()
+    End Function
+
+    Public Function CloneBO(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
+        Return GetCMBD()
+    End Function
 #End Region
 
     Protected Overrides Function GetIdValue() As Object

@@ -14,6 +14,7 @@ Namespace PCM
 <Serializable()> _
 Public Class CMM
     Inherits BusinessBase(Of CMM)
+    Implements IGenPartObject
 
 #Region " Business Properties "
 
@@ -541,6 +542,35 @@ Public Class CMM
         Return item
     End Function
 
+#End Region
+
+#Region " IGenPartObject "
+    Public Function myCommands() As String() Implements IGenPartObject.myCommands
+        Return velvatix.Helper.Action.StandardReferenceCommands().Concat({"|", "Approve", "NewRevision"}).ToArray
+    End Function
+
+    Public Function myName() As String Implements IGenPartObject.myName
+        Return "CMM"
+    End Function
+
+    Public Function myFullName() As String Implements IGenPartObject.myFullName
+        Return Me.GetType.ToString
+    End Function
+
+    Public Function myQueryList() As System.Collections.IList Implements IGenPartObject.myQueryList
+        Return CMMInfoList.GetCMMInfoList()
+    End Function
+
+    ''' <summary>The id is the key as ToString writes it (order:line).</summary>
+    Public Function GetBO(ByVal id As String) As Object Implements IGenPartObject.GetBO
+        Dim keys As String() = (id & ":").Split(":"c)
+        Return GetCMM(keys(0), CInt(keys(1)))
+    End Function
+
+    Public Function CloneBO(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
+        Dim keys As String() = (newId & ":").Split(":"c)
+        Return CloneCMM(keys(0), CInt(keys(1)))
+    End Function
 #End Region
 
 #Region " Data Access "

@@ -12,6 +12,7 @@ Namespace PCM
 <Serializable()> _
 Public Class FCA
     Inherits BusinessBase(Of FCA)
+    Implements IGenPartObject
 
 #Region " Business Properties "
 
@@ -560,6 +561,33 @@ Public Class FCA
         ApprDate = String.Empty
     End Sub
 
+#End Region
+
+#Region " IGenPartObject "
+    Public Function myCommands() As String() Implements IGenPartObject.myCommands
+        Return velvatix.Helper.Action.StandardReferenceCommands().Concat({"|", "Approve", "ZView"}).ToArray
+    End Function
+
+    Public Function myName() As String Implements IGenPartObject.myName
+        Return "FCA"
+    End Function
+
+    Public Function myFullName() As String Implements IGenPartObject.myFullName
+        Return Me.GetType.ToString
+    End Function
+
+    Public Function myQueryList() As System.Collections.IList Implements IGenPartObject.myQueryList
+        Return FCAInfoList.GetFCAInfoList()
+    End Function
+
+    ''' <summary>The id is the adjustment's number; a copy is made for the WBS item newId names.</summary>
+    Public Function GetBO(ByVal id As String) As Object Implements IGenPartObject.GetBO
+        Return GetFCA(CInt(id))
+    End Function
+
+    Public Function CloneBO(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
+        Return CloneFCA(newId)
+    End Function
 #End Region
 
 #Region " Data Access "

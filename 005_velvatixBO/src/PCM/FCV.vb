@@ -12,6 +12,7 @@ Namespace PCM
 <Serializable()> _
 Public Class FCV
     Inherits BusinessBase(Of FCV)
+    Implements IGenPartObject
 
 #Region " Business Properties "
 
@@ -593,6 +594,33 @@ Public Class FCV
         ApprDate = String.Empty
     End Sub
 
+#End Region
+
+#Region " IGenPartObject "
+    Public Function myCommands() As String() Implements IGenPartObject.myCommands
+        Return velvatix.Helper.Action.StandardReferenceCommands().Concat({"|", "ZView"}).ToArray
+    End Function
+
+    Public Function myName() As String Implements IGenPartObject.myName
+        Return "FCV"
+    End Function
+
+    Public Function myFullName() As String Implements IGenPartObject.myFullName
+        Return Me.GetType.ToString
+    End Function
+
+    Public Function myQueryList() As System.Collections.IList Implements IGenPartObject.myQueryList
+        Return FCVInfoList.GetFCVInfoList()
+    End Function
+
+    ''' <summary>The id is the forecast's number; a copy is made for the WBS item newId names.</summary>
+    Public Function GetBO(ByVal id As String) As Object Implements IGenPartObject.GetBO
+        Return GetFCV(CInt(id))
+    End Function
+
+    Public Function CloneBO(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
+        Return CloneFCV(newId)
+    End Function
 #End Region
 
 #Region " Data Access "

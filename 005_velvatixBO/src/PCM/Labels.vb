@@ -11,6 +11,7 @@ Namespace PCM
 <Serializable()> _
 Public Class Labels
     Inherits BusinessBase(Of Labels)
+    Implements IGenPartObject
 
 #Region " Business Properties "
 
@@ -315,6 +316,34 @@ Public Class Labels
         End Set
     End Property
 
+#End Region
+
+#Region " IGenPartObject "
+    ''' <summary>One record of the entity: it is amended, not created, copied or deleted.</summary>
+    Public Function myCommands() As String() Implements IGenPartObject.myCommands
+        Return New String() {"Amend"}
+    End Function
+
+    Public Function myName() As String Implements IGenPartObject.myName
+        Return "Labels"
+    End Function
+
+    Public Function myFullName() As String Implements IGenPartObject.myFullName
+        Return Me.GetType.ToString
+    End Function
+
+    Public Function myQueryList() As System.Collections.IList Implements IGenPartObject.myQueryList
+        Return Nothing
+    End Function
+
+    ''' <summary>The entity has one set of labels: any id gives it.</summary>
+    Public Function GetBO(ByVal id As String) As Object Implements IGenPartObject.GetBO
+        Return GetLabels()
+    End Function
+
+    Public Function CloneBO(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
+        Return GetLabels()
+    End Function
 #End Region
 
     Protected Overrides Function GetIdValue() As Object

@@ -14,6 +14,7 @@ Namespace PCM
 <Serializable()> _
 Public Class WBI
     Inherits BusinessBase(Of WBI)
+    Implements IGenPartObject
 
 #Region " Business Properties "
 
@@ -491,6 +492,33 @@ Public Class WBI
         Return item
     End Function
 
+#End Region
+
+#Region " IGenPartObject "
+    Public Function myCommands() As String() Implements IGenPartObject.myCommands
+        Return velvatix.Helper.Action.StandardReferenceCommands().Concat({"|", "UnLock"}).ToArray
+    End Function
+
+    Public Function myName() As String Implements IGenPartObject.myName
+        Return "WBI"
+    End Function
+
+    Public Function myFullName() As String Implements IGenPartObject.myFullName
+        Return Me.GetType.ToString
+    End Function
+
+    Public Function myQueryList() As System.Collections.IList Implements IGenPartObject.myQueryList
+        Return WBIInfoList.GetWBIInfoList()
+    End Function
+
+    ''' <summary>The id is the WBS item's id.</summary>
+    Private Function GetBOById(ByVal id As String) As Object Implements IGenPartObject.GetBO
+        Return GetWBI(id)
+    End Function
+
+    Private Function CloneBOById(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
+        Return CloneWBI(newId)
+    End Function
 #End Region
 
 #Region " Data Access "

@@ -13,7 +13,7 @@ Public Module QDFactory
     Public ReadOnly Tables As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase) From {
         {"_ME", "velvatix_PI_ME"}, {"_IR", "velvatix_PB_IR"}, {"_PFD", "velvatix_PFD"}, {"_LEDGER", "velvatix_LA_LEDGER"},
         {"_EMP", "velvatix_EMP"}, {"_TSH", "velvatix_TSH"}, {"_RQH", "velvatix_RQH"}, {"_SOH", "velvatix_SOH"},
-        {"_SOD", "velvatix_SOD"}, {"_WO", "velvatix_CSM_WO"}, {"_POH", "velvatix_POH"}}
+        {"_SOD", "velvatix_SOD"}, {"_WO", "velvatix_CSM_WO"}, {"_POH", "velvatix_POH"}, {"_WFT", "velvatix_WFT"}}
 
     Private Function FixedFilter(ByVal qd As QD, ByVal path As String, ByVal value As String) As QD
         Dim filter As Field = qd.AddFilter(path, String.Empty, value, String.Empty)
@@ -102,6 +102,38 @@ Public Module QDFactory
     Public Function BuildWorkOrderInquiryByDic(ByVal dic As Dictionary(Of String, String)) As QD
         Return FixedFilters(QD.NewSystemQD("WO01", SatResourceProxy.ResStr("Work Order Inquiry"), "_WO"), dic)
     End Function
+
+    ''' <summary>
+    ''' The workflow tasks (velvatix_WFT) the task list shows in its mode: PEN the pending ones, DON
+    ''' those released or rejected, ALL every task; any other mode shows the pending ones.
+    ''' </summary>
+    Public Function BuildWF_Base(ByVal showMode As String) As QD
+        Dim result As QD = QD.NewSystemQD("WF01", SatResourceProxy.ResStr("Workflow Tasks"), "_WFT")
+        Select Case If(showMode, String.Empty).ToUpper
+            Case "ALL"
+            Case "DON"
+                FixedFilter(result, "_WFT\TASK_STATUS", WF.WorkFlow.Released)
+                FixedFilter(result, "_WFT\TASK_STATUS", WF.WorkFlow.Rejected)
+            Case Else
+                FixedFilter(result, "_WFT\TASK_STATUS", WF.WorkFlow.Pending)
+        End Select
+        Return result
+    End Function
+
+    ''' <summary>
+    ''' Narrows a task query to the tasks of the working locations where the user may release or
+    ''' reject them (MyCompany.MyWLOs_WorkFlow); a user of no such location is given no task.
+    ''' </summary>
+    Public Sub AddFixedFilters_WorkFlowTask(ByVal qd As QD)
+        Dim locations As List(Of String) = MyCompany.MyWLOs_WorkFlow(False)
+        If locations.Count = 0 Then
+            FixedFilter(qd, "_WFT\TASK_ID", "0")
+        Else
+            For Each location As String In locations
+                FixedFilter(qd, "_WFT\WLO_ID", location)
+            Next
+        End If
+    End Sub
 
     ''' <summary>
     ''' A query a screen saved for its user (compressed XML in the entity's repository under the

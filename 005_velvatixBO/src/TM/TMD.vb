@@ -14,6 +14,7 @@ Namespace TM
 <Serializable()> _
 Public Class TMD
     Inherits BusinessBase(Of TMD)
+    Implements IGenPartObject
 
 #Region " Business Properties "
 
@@ -296,6 +297,33 @@ Public Class TMD
         Return item
     End Function
 
+#End Region
+
+#Region " IGenPartObject "
+    Public Function myCommands() As String() Implements IGenPartObject.myCommands
+        Return velvatix.Helper.Action.StandardReferenceCommands().Concat({"|", "Test"}).ToArray
+    End Function
+
+    Public Function myName() As String Implements IGenPartObject.myName
+        Return "TMD"
+    End Function
+
+    Public Function myFullName() As String Implements IGenPartObject.myFullName
+        Return Me.GetType.ToString
+    End Function
+
+    Public Function myQueryList() As System.Collections.IList Implements IGenPartObject.myQueryList
+        Return TMDInfoList.GetTMDInfoList()
+    End Function
+
+    ''' <summary>The id is the transfer definition code.</summary>
+    Private Function GetBOById(ByVal id As String) As Object Implements IGenPartObject.GetBO
+        Return GetTMD(id)
+    End Function
+
+    Private Function CloneBOById(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
+        Return CloneTMD(newId)
+    End Function
 #End Region
 
 #Region " Data Access "

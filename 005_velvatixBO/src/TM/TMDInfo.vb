@@ -143,12 +143,37 @@ Public Class TMDInfo
         End Get
     End Property
 
+    <NonSerialized()> Private _linkedQD As SQLBuilder.QD
+
+    ''' <summary>The query of the definition, kept with this entry so that its criteria can be set.</summary>
+    Public ReadOnly Property LinkedQD() As SQLBuilder.QD
+        Get
+            If _linkedQD Is Nothing AndAlso _qdId.Length > 0 Then _linkedQD = SQLBuilder.QD.GetQD(_qdId)
+            Return _linkedQD
+        End Get
+    End Property
+
+    Private ReadOnly Property CriteriaKey() As String
+        Get
+            Return "TMD:" & _tmdCode
+        End Get
+    End Property
+
     ''' <summary>
-    ''' The rows of the query (pParams, the periods, entity and ledger as its parameters) less those
-    ''' the exclusion rule matches.
+    ''' Keeps the linked query as it stands (the filters the user set on it) for this session's runs
+    ''' of the definition.
+    ''' </summary>
+    Public Sub SaveCriteria()
+        If LinkedQD IsNot Nothing Then Csla.ApplicationContext.ClientContext(CriteriaKey) = LinkedQD.ToXElement()
+    End Sub
+
+    ''' <summary>
+    ''' The rows of the query (as saved by SaveCriteria, else as stored; pParams, the periods,
+    ''' entity and ledger as its parameters) less those the exclusion rule matches.
     ''' </summary>
     Private Function SourceRows(ByVal pParams As Dictionary(Of String, String)) As DataTable
-        Dim qd As SQLBuilder.QD = MyQD
+        Dim saved As XElement = TryCast(Csla.ApplicationContext.ClientContext(CriteriaKey), XElement)
+        Dim qd As SQLBuilder.QD = If(saved IsNot Nothing, SQLBuilder.QD.FromXElement(saved), MyQD)
         If qd Is Nothing Then ExceptionThower.BusinessRuleStop(SatResourceProxy.ResStr("Transfer definition {0} has no query"), _tmdCode)
         qd.Parameters("FROM_PERIOD") = _fromPeriod
         qd.Parameters("TO_PERIOD") = _toPeriod

@@ -15,6 +15,7 @@ Namespace TM
 <Serializable()> _
 Public Class TML
     Inherits BusinessBase(Of TML)
+    Implements IGenPartObject
 
 #Region " Business Properties "
 
@@ -780,6 +781,34 @@ Public Class TML
         Return item
     End Function
 
+#End Region
+
+#Region " IGenPartObject "
+    Public Function myCommands() As String() Implements IGenPartObject.myCommands
+        Return velvatix.Helper.Action.StandardReferenceCommands().Concat({"|", "Test"}).ToArray
+    End Function
+
+    Public Function myName() As String Implements IGenPartObject.myName
+        Return "TML"
+    End Function
+
+    Public Function myFullName() As String Implements IGenPartObject.myFullName
+        Return Me.GetType.ToString
+    End Function
+
+    Public Function myQueryList() As System.Collections.IList Implements IGenPartObject.myQueryList
+        Return TMLInfoList.GetTMLInfoList()
+    End Function
+
+    ''' <summary>The id is the key as ToString writes it (definition:line).</summary>
+    Private Function GetBOById(ByVal id As String) As Object Implements IGenPartObject.GetBO
+        Return GetBO(id)
+    End Function
+
+    Private Function CloneBOById(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
+        Dim keys As String() = (newId & ":").Split(":"c)
+        Return CloneTML(keys(0), keys(1))
+    End Function
 #End Region
 
 #Region " Data Access "

@@ -13,6 +13,7 @@ Namespace TM
 <Serializable()> _
 Public Class TMR
     Inherits BusinessBase(Of TMR)
+    Implements IGenPartObject
 
 #Region " Business Properties "
 
@@ -453,6 +454,33 @@ Public Class TMR
         Return item
     End Function
 
+#End Region
+
+#Region " IGenPartObject "
+    Public Function myCommands() As String() Implements IGenPartObject.myCommands
+        Return velvatix.Helper.Action.StandardReferenceCommands().Concat({"|", "Test"}).ToArray
+    End Function
+
+    Public Function myName() As String Implements IGenPartObject.myName
+        Return "TMR"
+    End Function
+
+    Public Function myFullName() As String Implements IGenPartObject.myFullName
+        Return Me.GetType.ToString
+    End Function
+
+    Public Function myQueryList() As System.Collections.IList Implements IGenPartObject.myQueryList
+        Return TMRInfoList.GetTMRInfoList()
+    End Function
+
+    ''' <summary>The id is the ratio code.</summary>
+    Private Function GetBOById(ByVal id As String) As Object Implements IGenPartObject.GetBO
+        Return GetTMR(id)
+    End Function
+
+    Private Function CloneBOById(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
+        Return CloneTMR(newId)
+    End Function
 #End Region
 
 #Region " Data Access "

@@ -13,6 +13,7 @@ Namespace TM
 <Serializable()> _
 Public Class UTD
     Inherits BusinessBase(Of UTD)
+    Implements IGenPartObject
 
 #Region " Business Properties "
 
@@ -222,6 +223,33 @@ Public Class UTD
         Return item
     End Function
 
+#End Region
+
+#Region " IGenPartObject "
+    Public Function myCommands() As String() Implements IGenPartObject.myCommands
+        Return velvatix.Helper.Action.StandardReferenceCommands()
+    End Function
+
+    Public Function myName() As String Implements IGenPartObject.myName
+        Return "UTD"
+    End Function
+
+    Public Function myFullName() As String Implements IGenPartObject.myFullName
+        Return Me.GetType.ToString
+    End Function
+
+    Public Function myQueryList() As System.Collections.IList Implements IGenPartObject.myQueryList
+        Return UTDInfoList.GetUTDInfoList()
+    End Function
+
+    ''' <summary>The id is the user table code.</summary>
+    Private Function GetBOById(ByVal id As String) As Object Implements IGenPartObject.GetBO
+        Return GetUTD(id)
+    End Function
+
+    Private Function CloneBOById(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
+        Return CloneUTD(newId)
+    End Function
 #End Region
 
 #Region " Data Access "

@@ -123,7 +123,8 @@ Public Class UTDInfo
     ''' <summary>The fields of the table, in schema order.</summary>
     Public Function GetMyFields() As List(Of UserTableField)
         Return (From f In FieldElements() Select New UserTableField With {._fieldId = f.@fieldId, ._caption = If(f.@caption, String.Empty),
-                ._fieldType = If(f.@fieldType, String.Empty), ._lookup = If(f.@lookup, String.Empty), .IsPK = f.@IsPK = "Y"}).ToList
+                ._fieldType = If(f.@fieldType, String.Empty), ._lookup = If(f.@lookup, String.Empty), .IsPK = f.@IsPK = "Y",
+                .IsReadonly = f.@readonly = "Y"}).ToList
     End Function
 
     Public Function GetField(ByVal pFieldId As String) As UserTableField

@@ -1,7 +1,8 @@
 Namespace Global.velvatix.UsrMan
 ''' <summary>
 ''' One field of a user table (TM.UTDInfo.GetMyFields, GetField): its id, caption, type, the lookup
-''' that selects its values, and whether it is part of the key.
+''' that selects its values, whether it is part of the key, and whether the entry screen may
+''' change it.
 ''' </summary>
 <Serializable()> _
 Public Class UserTableField
@@ -10,5 +11,6 @@ Public Class UserTableField
     Public _fieldType As String = String.Empty
     Public _lookup As String = String.Empty
     Public IsPK As Boolean
+    Public IsReadonly As Boolean
 End Class
 End Namespace

@@ -12,6 +12,7 @@ Namespace WF
 <Serializable()> _
 Public Class WDE
     Inherits BusinessBase(Of WDE)
+    Implements IGenPartObject
 
 #Region " Business Properties "
 
@@ -173,6 +174,33 @@ Public Class WDE
         Return item
     End Function
 
+#End Region
+
+#Region " IGenPartObject "
+    Public Function myCommands() As String() Implements IGenPartObject.myCommands
+        Return velvatix.Helper.Action.StandardReferenceCommands().Concat({"|", "Dictionary"}).ToArray
+    End Function
+
+    Public Function myName() As String Implements IGenPartObject.myName
+        Return "WDE"
+    End Function
+
+    Public Function myFullName() As String Implements IGenPartObject.myFullName
+        Return Me.GetType.ToString
+    End Function
+
+    Public Function myQueryList() As System.Collections.IList Implements IGenPartObject.myQueryList
+        Return WDEInfoList.GetWDEInfoList()
+    End Function
+
+    ''' <summary>The id is the expression code.</summary>
+    Private Function GetBOById(ByVal id As String) As Object Implements IGenPartObject.GetBO
+        Return GetWDE(id)
+    End Function
+
+    Private Function CloneBOById(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
+        Return CloneWDE(newId)
+    End Function
 #End Region
 
 #Region " Data Access "

@@ -17,6 +17,7 @@ Namespace WF
 <Serializable()> _
 Public Class WDT
     Inherits BusinessBase(Of WDT)
+    Implements IGenPartObject
 
 #Region " Business Properties "
 
@@ -949,6 +950,34 @@ Public Class WDT
         Return item
     End Function
 
+#End Region
+
+#Region " IGenPartObject "
+    Public Function myCommands() As String() Implements IGenPartObject.myCommands
+        Return velvatix.Helper.Action.StandardReferenceCommands()
+    End Function
+
+    Public Function myName() As String Implements IGenPartObject.myName
+        Return "WDT"
+    End Function
+
+    Public Function myFullName() As String Implements IGenPartObject.myFullName
+        Return Me.GetType.ToString
+    End Function
+
+    Public Function myQueryList() As System.Collections.IList Implements IGenPartObject.myQueryList
+        Return WDTInfoList.GetWDTInfoListByWHD(_wfCode)
+    End Function
+
+    ''' <summary>The id is the key as ToString writes it (workflow:step); the list is of the steps of its workflow.</summary>
+    Private Function GetBOById(ByVal id As String) As Object Implements IGenPartObject.GetBO
+        Return GetBO(id)
+    End Function
+
+    Private Function CloneBOById(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
+        Dim keys As String() = (newId & ":").Split(":"c)
+        Return CloneWDT(keys(0), keys(1))
+    End Function
 #End Region
 
 #Region " Data Access "

@@ -14,6 +14,7 @@ Namespace WF
 <Serializable()> _
 Public Class WFT
     Inherits BusinessBase(Of WFT)
+    Implements IGenPartObject
 
 #Region " Business Properties "
 
@@ -394,6 +395,33 @@ Public Class WFT
         Return item
     End Function
 
+#End Region
+
+#Region " IGenPartObject "
+    Public Function myCommands() As String() Implements IGenPartObject.myCommands
+        Return velvatix.Helper.Action.StandardReferenceCommands()
+    End Function
+
+    Public Function myName() As String Implements IGenPartObject.myName
+        Return "WFT"
+    End Function
+
+    Public Function myFullName() As String Implements IGenPartObject.myFullName
+        Return Me.GetType.ToString
+    End Function
+
+    Public Function myQueryList() As System.Collections.IList Implements IGenPartObject.myQueryList
+        Return WFTInfoList.GetWFTInfoList()
+    End Function
+
+    ''' <summary>The id is the task number.</summary>
+    Private Function GetBOById(ByVal id As String) As Object Implements IGenPartObject.GetBO
+        Return GetWFT(CInt(id))
+    End Function
+
+    Private Function CloneBOById(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
+        Return CloneWFT(CInt(newId))
+    End Function
 #End Region
 
 #Region " Data Access "

@@ -12,6 +12,7 @@ Namespace WF
 <Serializable()> _
 Public Class WFTInfoList
     Inherits ReadOnlyListBase(Of WFTInfoList, WFTInfo)
+    Implements IQueryWorkSheet
 
     Private Shared _list As WFTInfoList
     Private Shared _DTB As String = String.Empty
@@ -83,11 +84,54 @@ Public Class WFTInfoList
         Return GetWFTInfoList().Where(Function(t) t.WorkflowItem = pFormDataId).ToList
     End Function
 
+    ''' <summary>A list of no task, for a task screen before its query has run.</summary>
+    Public Shared Function EmptyWFTInfoList() As WFTInfoList
+        Return ListOf(New List(Of WFTInfo))
+    End Function
+
     ''' <summary>The tasks whose TASK_ID the query's rows give, in the query's order.</summary>
     Public Shared Function GetWFTInfoListByQD(ByVal pQD As SQLBuilder.QD) As WFTInfoList
         Dim ids As List(Of Integer) = (From row As DataRow In pQD.Extract(String.Empty, "WFT").Rows Select CInt(row("TASK_ID"))).ToList
         Return ListOf(From id In ids Join info In GetWFTInfoList() On id Equals info.TaskId Select info)
     End Function
+
+#Region " IQueryWorkSheet "
+
+    Public Function CommandOf(ByVal shortcut As String) As String Implements IQueryWorkSheet.CommandOf
+        Return Action.CommandOf(shortcut)
+    End Function
+
+    Public Function ExtendedDescriptn() As String Implements IQueryWorkSheet.ExtendedDescriptn
+        Return String.Empty
+    End Function
+
+    Public Function IconName() As String Implements IQueryWorkSheet.IconName
+        Return "Task"
+    End Function
+
+    Public Function IsolatedFileName() As String Implements IQueryWorkSheet.IsolatedFileName
+        Return "WFT"
+    End Function
+
+    ''' <summary>The task list opens a task's document and releases or rejects its tasks.</summary>
+    Public Function myCommands() As String() Implements IQueryWorkSheet.myCommands
+        Return New String() {"Examine", "|", "Release", "Reject"}
+    End Function
+
+    Public Function myFullName() As String Implements IQueryWorkSheet.myFullName
+        Return GetType(WFT).ToString
+    End Function
+
+    ''' <summary>The list is read-only: nothing to post.</summary>
+    Public Function PostRevision(Optional ByVal zPostOption As Boolean = False) As Object Implements IQueryWorkSheet.PostRevision
+        Return 0
+    End Function
+
+    ''' <summary>The list locks nothing.</summary>
+    Public Sub UnlockAll() Implements IQueryWorkSheet.UnlockAll
+    End Sub
+
+#End Region
 
     <Serializable()> _
     Private Class FilterCriteria

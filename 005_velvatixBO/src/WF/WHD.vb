@@ -13,6 +13,7 @@ Namespace WF
 <Serializable()> _
 Public Class WHD
     Inherits BusinessBase(Of WHD)
+    Implements IGenPartObject
 
 #Region " Business Properties "
 
@@ -431,6 +432,33 @@ Public Class WHD
         Return item
     End Function
 
+#End Region
+
+#Region " IGenPartObject "
+    Public Function myCommands() As String() Implements IGenPartObject.myCommands
+        Return velvatix.Helper.Action.StandardReferenceCommands().Concat({"|", "Detail"}).ToArray
+    End Function
+
+    Public Function myName() As String Implements IGenPartObject.myName
+        Return "WHD"
+    End Function
+
+    Public Function myFullName() As String Implements IGenPartObject.myFullName
+        Return Me.GetType.ToString
+    End Function
+
+    Public Function myQueryList() As System.Collections.IList Implements IGenPartObject.myQueryList
+        Return WHDInfoList.GetWHDInfoList()
+    End Function
+
+    ''' <summary>The id is the workflow code.</summary>
+    Private Function GetBOById(ByVal id As String) As Object Implements IGenPartObject.GetBO
+        Return GetWHD(id)
+    End Function
+
+    Private Function CloneBOById(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
+        Return CloneWHD(newId)
+    End Function
 #End Region
 
 #Region " Data Access "

@@ -32,7 +32,7 @@ Public Class MAILUI
         UIReset()
     End Sub
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
         Dim cmd As String = WP.Tag
         ' In the accept state the command completes only after a successful save. A failed save
         ' leaves the screen open.

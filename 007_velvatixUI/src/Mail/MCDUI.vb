@@ -25,13 +25,26 @@ Public Class MCDUI
         End Set
     End Property
 
+    ''' <summary>Opens the record the id names; without one (or one not on file) a blank record.</summary>
+    Public Sub New(ByVal args As velvatix.Helper.velvatixCmdArgs)
+        InitializeComponent()
+        _MCD = MCD.BlankMCD()
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then
+            Try
+                _MCD = MCD.GetMCD(args.ID.Trim)
+            Catch ex As Exception
+                velvatix.Helper.TextLogger.Log(ex)
+            End Try
+        End If
+    End Sub
+
 #End Region
 #Region " COMMAND HANDLING "
-    Private Sub MCDUI_Load(sender As Object, e As System.EventArgs)
+    Private Sub MCDUI_Load(sender As Object, e As System.EventArgs) Handles Me.Load
         Me.BindBO()
         Me.UIReset()
     End Sub
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
         Dim cmd As Object = Me.WP.Tag
 
         ' In DataAccept state the command completes only when the save succeeds, so a failed save

@@ -10,6 +10,28 @@ Partial Class MCRUNUI
     Private _currentMCDCode As String
 
     Private _info As MCDInfo
+    Private _params As Dictionary(Of String, String)
+    Private _firstLoad As Boolean = True
+
+    ''' <summary>
+    ''' Lists the recipients of the mailing definition handed on (the mail generation's profile,
+    ''' with the filters set there) or of the one the id names; without either the screen asks for
+    ''' one. The arguments' data are the query's parameters.
+    ''' </summary>
+    Public Sub New(ByVal args As velvatixCmdArgs)
+        InitializeComponent()
+        SecurityKey = GetType(MCD).ToString
+        _List = New MaillingList
+        _currentMCDCode = "#_NA_#"
+        If args Is Nothing Then Return
+        If TypeOf args.BO Is MCDInfo Then
+            _info = CType(args.BO, MCDInfo)
+            _currentMCDCode = _info.Code
+        ElseIf Not String.IsNullOrEmpty(args.ID) Then
+            _currentMCDCode = args.ID.Trim
+        End If
+        _params = args.GetDictionary()
+    End Sub
 
     Private Function CurrentMCDInfo() As MCDInfo
         ' Reloads only when nothing is cached or the cached info does not match the current code.
@@ -46,7 +68,7 @@ Partial Class MCRUNUI
         End Get
     End Property
 
-    Private Sub MailingListUI_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub MailingListUI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         If Me.DesignMode Then Return
         ' Both buttons route to the data source selector in RouteCommand.
         _specButtons.btnQuery.Visible = True

@@ -25,11 +25,24 @@ Public Class MCTUI
     End Set
   End Property
 
+    ''' <summary>Opens the record the id names; without one (or one not on file) a blank record.</summary>
+    Public Sub New(ByVal args As velvatix.Helper.velvatixCmdArgs)
+        InitializeComponent()
+        _MCT = BO.Mail.MCT.BlankMCT()
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then
+            Try
+                _MCT = BO.Mail.MCT.GetMCT(args.ID.Trim)
+            Catch ex As Exception
+                velvatix.Helper.TextLogger.Log(ex)
+            End Try
+        End If
+    End Sub
+
 #End Region
 
 #Region " Events"
 
-  Private Sub MCTUI_Load(sender As System.Object, e As System.EventArgs)
+  Private Sub MCTUI_Load(sender As System.Object, e As System.EventArgs) Handles Me.Load
     BindBO()
     UIReset()
   End Sub
@@ -39,7 +52,7 @@ Public Class MCTUI
 #Region " State Machine"
 
   ' pass through to Exec or Complete as appropriate
-  Private Sub CommitCommand()
+  Private Sub CommitCommand() Handles Me.onCommandCommit
     Dim cmd = WP.Tag
     If _state = State.DataAccept Then
       ' If the save fails, stay in the edit state so the user can correct the data; Complete runs

@@ -19,7 +19,20 @@ Public Class MSGOUI
             _obj = value
         End Set
     End Property
-    Private Sub MSGOUI_Load(sender As Object, e As EventArgs)
+
+    ''' <summary>Opens the record the id names; without one (or one not on file) a blank record.</summary>
+    Public Sub New(ByVal args As velvatix.Helper.velvatixCmdArgs)
+        InitializeComponent()
+        _MSGO = MSGO.BlankMSGO()
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then
+            Try
+                _MSGO = MSGO.GetMSGO(CInt(args.ID.Trim))
+            Catch ex As Exception
+                velvatix.Helper.TextLogger.Log(ex)
+            End Try
+        End If
+    End Sub
+    Private Sub MSGOUI_Load(sender As Object, e As EventArgs) Handles Me.Load
         BindBO()
         If _dic Is Nothing Then
             UIReset()
@@ -27,7 +40,7 @@ Public Class MSGOUI
             UIAmend()
         End If
     End Sub
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
         Dim cmd As Object = WP.Tag
         ' In DataAccept state the command runs only after a successful save; a failed save leaves
         ' the screen as it is.

@@ -51,10 +51,20 @@ Partial Public Class MSGOUTBOXUI
 
     End Sub
 
+    ''' <summary>The outbox as the host opens it: the pending messages.</summary>
+    Public Sub New(ByVal args As velvatixCmdArgs)
+        Me.New()
+        SecurityKey = GetType(MSGO).ToString
+        _List = MSGOInfoList.GetMSGOInfoList
+    End Sub
+
+    ''' <summary>The list shown: the name of the All, Sent or Pending button last pressed.</summary>
+    Private _currentList As String = String.Empty
+
     ' The button bar of the PartPanel
-    Private WithEvents btsAll As Gizmox.WebGUI.Forms.Button
-    Private WithEvents btsSent As Gizmox.WebGUI.Forms.Button
-    Private WithEvents btsPending As Gizmox.WebGUI.Forms.Button
+    Private WithEvents btsAll As New Gizmox.WebGUI.Forms.Button
+    Private WithEvents btsSent As New Gizmox.WebGUI.Forms.Button
+    Private WithEvents btsPending As New Gizmox.WebGUI.Forms.Button
 
 #End Region
 
@@ -92,6 +102,7 @@ Partial Public Class MSGOUTBOXUI
 
         ' Whole-row selection makes the current row stand for one whole message.
         GridEX1.SelectionMode = DataGridViewSelectionMode.FullRowSelect
+        DecorateTitleFrame()
     End Sub
 
 #End Region

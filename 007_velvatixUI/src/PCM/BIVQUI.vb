@@ -6,6 +6,18 @@ Public Class BIVQUI
 
 
 #Region "UI Parts details"
+    ''' <summary>The work-breakdown item whose budget values are listed; "_#NA#_" until one is picked.</summary>
+    Private _wbsId As String = "_#NA#_"
+    Private Shared GridExCol_BIV() As GridExCol
+
+    ''' <summary>The budget values of the work-breakdown item the id names; without one the screen asks for an item.</summary>
+    Public Sub New(ByVal args As velvatixCmdArgs)
+        InitializeComponent()
+        SecurityKey = GetType(BO.PCM.BIV).ToString
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then _wbsId = args.ID.Trim
+        _List = BO.PCM.BIVInfoList.GetBIVInfoListByWbsId(_wbsId)
+    End Sub
+
     Public Overrides ReadOnly Property PartTitle() As String
         Get
             Return velvatix.Helper.SatResourceProxy.ResStr("Budget Inquiry")

@@ -23,7 +23,30 @@ Public Class BIVUI
         End Set
     End Property
 
-    Private Sub BIVUI_Load(sender As Object, e As EventArgs)
+    ''' <summary>Set where the screen is opened with a value to amend; a save (or its failure) clears it.</summary>
+    Private _OpenInAmendMode As Boolean
+
+    ''' <summary>
+    ''' Opens the value handed on, for amending (as the inquiry hands a new or chosen one on), or
+    ''' the one the id names; a blank one otherwise.
+    ''' </summary>
+    Public Sub New(ByVal args As velvatix.Helper.velvatixCmdArgs)
+        InitializeComponent()
+        _BIV = BO.PCM.BIV.NewBIV(0)
+        If args Is Nothing Then Return
+        If TypeOf args.BO Is BO.PCM.BIV Then
+            _BIV = CType(args.BO, BO.PCM.BIV)
+            _OpenInAmendMode = True
+        ElseIf Not String.IsNullOrEmpty(args.ID) Then
+            Try
+                _BIV = BO.PCM.BIV.GetBIV(CInt(args.ID.Trim))
+            Catch ex As Exception
+                velvatix.Helper.TextLogger.Log(ex)
+            End Try
+        End If
+    End Sub
+
+    Private Sub BIVUI_Load(sender As Object, e As EventArgs) Handles Me.Load
         BindBO()
         DecorateLabels()
         If _OpenInAmendMode Then
@@ -76,7 +99,7 @@ Public Class BIVUI
         End If
     End Sub
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
         Dim mode = CStr(WP.Tag)
         If _state = State.DataAccept Then
             If SaveBIV() Then Me.Complete(mode)

@@ -19,18 +19,24 @@ Public Class CMBDUI
         End Set
     End Property
 
+    ''' <summary>The entity has one business definition: the screen shows it as stored (empty where it is not yet).</summary>
+    Public Sub New()
+        InitializeComponent()
+        _CMBD = velvatix.BO.PCM.CMBD.GetCMBD()
+    End Sub
+
 #Region "Form Event Handlers"
     ''' <summary>
     ''' The object is bound before UIReset, so the reset works on bound controls.
     ''' </summary>
-    Private Sub CMBDUI_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CMBDUI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         BindBO()
         UIReset()
     End Sub
 #End Region
 
 #Region "Command Handling"
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
         Dim cmd As Object = Me.WP.Tag
         If _state = State.DataAccept Then
             ' Complete runs only after a successful save; on failure the screen stays in data

@@ -31,6 +31,30 @@ Public Class CMMUI
     End Set
   End Property
 
+  ''' <summary>Set where the screen is opened with a commitment to amend; a save (or its failure) clears it.</summary>
+  Private _OpenInAmendMode As Boolean
+
+  ''' <summary>
+  ''' Opens the commitment handed on, for amending (as the inquiry hands a new or chosen one on), or
+  ''' the one the id names (order:line); a blank one otherwise.
+  ''' </summary>
+  Public Sub New(ByVal args As velvatix.Helper.velvatixCmdArgs)
+    InitializeComponent()
+    _CMM = BO.PCM.CMM.NewCMM(String.Empty, 0)
+    If args Is Nothing Then Return
+    If TypeOf args.BO Is BO.PCM.CMM Then
+      _CMM = CType(args.BO, BO.PCM.CMM)
+      _OpenInAmendMode = True
+    ElseIf Not String.IsNullOrEmpty(args.ID) Then
+      Try
+        Dim keys As String() = (args.ID.Trim & ":0").Split(":"c)
+        _CMM = BO.PCM.CMM.GetCMM(keys(0), CInt(keys(1)))
+      Catch ex As Exception
+        velvatix.Helper.TextLogger.Log(ex)
+      End Try
+    End If
+  End Sub
+
   Private Sub CMMUI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
     BindBO()
     UIReset()
@@ -112,7 +136,7 @@ Public Class CMMUI
 
 #Region " = = = == CMD = = = == "
 
-  Private Sub CommitCommand()
+  Private Sub CommitCommand() Handles Me.onCommandCommit
     ' RouteCommand keeps the last command in WP.Tag. Committing completes that same command.
     Dim cmd = WP.Tag
     If _state = State.DataAccept Then

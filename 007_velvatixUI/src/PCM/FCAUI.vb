@@ -41,13 +41,36 @@ Public Class FCAUI
             _obj = value
         End Set
     End Property
+
+    ''' <summary>Set where the screen is opened with a adjustment to amend; a save (or its failure) clears it.</summary>
+    Private _OpenInAmendMode As Boolean
+
+    ''' <summary>
+    ''' Opens the adjustment handed on, for amending (as the inquiry hands a new or chosen one on), or
+    ''' the one the id names; a blank one otherwise.
+    ''' </summary>
+    Public Sub New(ByVal args As velvatix.Helper.velvatixCmdArgs)
+        InitializeComponent()
+        _FCA = FCA.NewFCA(0)
+        If args Is Nothing Then Return
+        If TypeOf args.BO Is FCA Then
+            _FCA = CType(args.BO, FCA)
+            _OpenInAmendMode = True
+        ElseIf Not String.IsNullOrEmpty(args.ID) Then
+            Try
+                _FCA = FCA.GetFCA(CInt(args.ID.Trim))
+            Catch ex As Exception
+                velvatix.Helper.TextLogger.Log(ex)
+            End Try
+        End If
+    End Sub
 #End Region
 
 #Region "UI Events"
     ''' <summary>
     ''' Form Load Event Handler
     ''' </summary>   
-    Private Sub FCAUI_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub FCAUI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         'populate BO
         BindBO()
 
@@ -129,7 +152,7 @@ Public Class FCAUI
         End If
      End Sub
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
         Dim cmd As Object = WP.Tag
         ' On accept, the command completes only if the save succeeded. Amend mode is cleared
         ' whether or not the save worked.

@@ -25,10 +25,33 @@ Public Class FCVUI
             _obj = value
         End Set
     End Property
+
+    ''' <summary>Set where the screen is opened with a forecast to amend; a save (or its failure) clears it.</summary>
+    Private _OpenInAmendMode As Boolean
+
+    ''' <summary>
+    ''' Opens the forecast handed on, for amending (as the inquiry hands a new or chosen one on), or
+    ''' the one the id names; a blank one otherwise.
+    ''' </summary>
+    Public Sub New(ByVal args As velvatix.Helper.velvatixCmdArgs)
+        InitializeComponent()
+        _FCV = velvatix.BO.PCM.FCV.BlankFCV()
+        If args Is Nothing Then Return
+        If TypeOf args.BO Is velvatix.BO.PCM.FCV Then
+            _FCV = CType(args.BO, velvatix.BO.PCM.FCV)
+            _OpenInAmendMode = True
+        ElseIf Not String.IsNullOrEmpty(args.ID) Then
+            Try
+                _FCV = velvatix.BO.PCM.FCV.GetFCV(CInt(args.ID.Trim))
+            Catch ex As Exception
+                velvatix.Helper.TextLogger.Log(ex)
+            End Try
+        End If
+    End Sub
 #End Region
 
 #Region " Generic Overrides "
-    Private Sub FCVUI_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub FCVUI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         BindBO()
         DecorateLabels()
         If _OpenInAmendMode Then
@@ -100,7 +123,7 @@ Public Class FCVUI
         End If
     End Sub
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
         Dim cmd As Object = Me.WP.Tag
         ' In DataAccept state the record is saved and the pending command completed; in any other
         ' state the stored command is executed.

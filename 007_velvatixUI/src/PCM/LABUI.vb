@@ -19,12 +19,18 @@ Public Class LABUI
         End Set
     End Property
 
-    Private Sub PCMLabelsUI_Load(ByVal sender As Object, ByVal e As EventArgs)
+    ''' <summary>The entity has one labels: the screen shows it as stored (empty where it is not yet).</summary>
+    Public Sub New()
+        InitializeComponent()
+        _Labels = LI.Labels.GetLabels
+    End Sub
+
+    Private Sub PCMLabelsUI_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
         BindBO()
         UIReset()
     End Sub
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
         Dim command As Object = WP.Tag
         ' Saving happens only when accepting data, and Complete runs only if the save succeeded,
         ' so a failed save leaves the edit open with the command unfinished.

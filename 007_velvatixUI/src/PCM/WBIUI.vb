@@ -22,7 +22,30 @@ Public Class WBIUI
         End Set
     End Property
 
-    Private Sub WBIUI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    ''' <summary>Set where the screen is opened with a item to amend; a save (or its failure) clears it.</summary>
+    Private _OpenInAmendMode As Boolean
+
+    ''' <summary>
+    ''' Opens the item handed on, for amending (as the inquiry hands a new or chosen one on), or
+    ''' the one the id names; a blank one otherwise.
+    ''' </summary>
+    Public Sub New(ByVal args As velvatix.Helper.velvatixCmdArgs)
+        InitializeComponent()
+        _WBI = WBI.BlankWBI()
+        If args Is Nothing Then Return
+        If TypeOf args.BO Is WBI Then
+            _WBI = CType(args.BO, WBI)
+            _OpenInAmendMode = True
+        ElseIf Not String.IsNullOrEmpty(args.ID) Then
+            Try
+                _WBI = WBI.GetWBI(args.ID.Trim)
+            Catch ex As Exception
+                velvatix.Helper.TextLogger.Log(ex)
+            End Try
+        End If
+    End Sub
+
+    Private Sub WBIUI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         ActionBar1.ShortCmdMap = _
             <maps partID="WBI">
                 <map shortCmd="C" barCmd="Create"/>
@@ -61,7 +84,7 @@ Public Class WBIUI
         End If
     End Sub
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
         Dim cmd As Object = WP.Tag
         If _state = State.DataAccept Then
             If SaveWBI() Then

@@ -46,6 +46,12 @@ Partial Public Class MCDSUI
     End Property
 
     Private _MCDList As MCDInfoList
+
+    ''' <summary>Lists the mailing definitions to pick one, set its query's filters and run it.</summary>
+    Public Sub New(ByVal args As velvatixCmdArgs)
+        InitializeComponent()
+    End Sub
+
     Private Sub MCDSUI_Load(sender As Object, e As EventArgs) Handles Me.Load
         _MCDList = MCDInfoList.GetMCDInfoList
 

@@ -26,12 +26,25 @@ Public Class TMDUI
         End Set
     End Property
 
-    Private Sub TMDUI_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    ''' <summary>Opens the record the id names; without one (or one not on file) a blank record.</summary>
+    Public Sub New(ByVal args As velvatix.Helper.velvatixCmdArgs)
+        InitializeComponent()
+        _TMD = TMD.BlankTMD()
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then
+            Try
+                _TMD = TMD.GetTMD(args.ID.Trim)
+            Catch ex As Exception
+                velvatix.Helper.TextLogger.Log(ex)
+            End Try
+        End If
+    End Sub
+
+    Private Sub TMDUI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Me.BindBO()
         Me.UIReset()
     End Sub
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
         Dim Command As Object = Me.WP.Tag
         If Me._state = UIGenPart.State.DataAccept Then
             If Me.SaveTMD() Then Me.Complete(Command)

@@ -1,7 +1,6 @@
 Imports Gizmox.WebGUI.Forms
 
 Namespace TM
-<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class TMLUI
     Inherits Global.velvatix.UI.UIGenPart
 

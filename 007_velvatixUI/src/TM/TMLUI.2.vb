@@ -11,7 +11,23 @@ Partial Public Class TMLUI
 
 #Region "UI"
 
-    Private Sub TMLUI_Load(sender As Object, e As EventArgs)
+    ''' <summary>
+    ''' Opens the transfer line the id names (definition:line); without one (or one not on file) a
+    ''' blank line.
+    ''' </summary>
+    Public Sub New(ByVal args As velvatix.Helper.velvatixCmdArgs)
+        InitializeComponent()
+        _TML = TML.BlankTML()
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then
+            Try
+                _TML = TML.GetBO(args.ID.Trim)
+            Catch ex As Exception
+                velvatix.Helper.TextLogger.Log(ex)
+            End Try
+        End If
+    End Sub
+
+    Private Sub TMLUI_Load(sender As Object, e As EventArgs) Handles Me.Load
 
         '1.get and Bind tml
         BindBO()
@@ -26,7 +42,7 @@ Partial Public Class TMLUI
         Dim BOnd As NDInfo = Nothing
         ' BOnd is filled by reference when the code is found. Its Description is read only on a
         ' hit, so a value left over from an earlier check is never shown.
-        If LA.NDInfoList.ContainsCode("T0", BOnd) Then
+        If BO.LA.NDInfoList.ContainsCode("T0", BOnd) Then
             AnalT0TextBox.Visible = True
             AnalT0Label.Visible = True
             AnalT0Label.Text = BOnd.Description
@@ -34,7 +50,7 @@ Partial Public Class TMLUI
             AnalT0TextBox.Visible = False
             AnalT0Label.Visible = False
         End If
-        If LA.NDInfoList.ContainsCode("T1", BOnd) Then
+        If BO.LA.NDInfoList.ContainsCode("T1", BOnd) Then
             AnalT1TextBox.Visible = True
             AnalT1Label.Visible = True
             AnalT1Label.Text = BOnd.Description
@@ -42,7 +58,7 @@ Partial Public Class TMLUI
             AnalT1TextBox.Visible = False
             AnalT1Label.Visible = False
         End If
-        If LA.NDInfoList.ContainsCode("T2", BOnd) Then
+        If BO.LA.NDInfoList.ContainsCode("T2", BOnd) Then
             AnalT2TextBox.Visible = True
             AnalT2Label.Visible = True
             AnalT2Label.Text = BOnd.Description
@@ -50,7 +66,7 @@ Partial Public Class TMLUI
             AnalT2TextBox.Visible = False
             AnalT2Label.Visible = False
         End If
-        If LA.NDInfoList.ContainsCode("T3", BOnd) Then
+        If BO.LA.NDInfoList.ContainsCode("T3", BOnd) Then
             AnalT3TextBox.Visible = True
             AnalT3Label.Visible = True
             AnalT3Label.Text = BOnd.Description
@@ -58,7 +74,7 @@ Partial Public Class TMLUI
             AnalT3TextBox.Visible = False
             AnalT3Label.Visible = False
         End If
-        If LA.NDInfoList.ContainsCode("T4", BOnd) Then
+        If BO.LA.NDInfoList.ContainsCode("T4", BOnd) Then
             AnalT4TextBox.Visible = True
             AnalT4Label.Visible = True
             AnalT4Label.Text = BOnd.Description
@@ -66,7 +82,7 @@ Partial Public Class TMLUI
             AnalT4TextBox.Visible = False
             AnalT4Label.Visible = False
         End If
-        If LA.NDInfoList.ContainsCode("T5", BOnd) Then
+        If BO.LA.NDInfoList.ContainsCode("T5", BOnd) Then
             AnalT5TextBox.Visible = True
             AnalT5Label.Visible = True
             AnalT5Label.Text = BOnd.Description
@@ -74,7 +90,7 @@ Partial Public Class TMLUI
             AnalT5TextBox.Visible = False
             AnalT5Label.Visible = False
         End If
-        If LA.NDInfoList.ContainsCode("T6", BOnd) Then
+        If BO.LA.NDInfoList.ContainsCode("T6", BOnd) Then
             AnalT6TextBox.Visible = True
             AnalT6Label.Visible = True
             AnalT6Label.Text = BOnd.Description
@@ -82,7 +98,7 @@ Partial Public Class TMLUI
             AnalT6TextBox.Visible = False
             AnalT6Label.Visible = False
         End If
-        If LA.NDInfoList.ContainsCode("T7", BOnd) Then
+        If BO.LA.NDInfoList.ContainsCode("T7", BOnd) Then
             AnalT7TextBox.Visible = True
             AnalT7Label.Visible = True
             AnalT7Label.Text = BOnd.Description
@@ -90,7 +106,7 @@ Partial Public Class TMLUI
             AnalT7TextBox.Visible = False
             AnalT7Label.Visible = False
         End If
-        If LA.NDInfoList.ContainsCode("T8", BOnd) Then
+        If BO.LA.NDInfoList.ContainsCode("T8", BOnd) Then
             AnalT8TextBox.Visible = True
             AnalT8Label.Visible = True
             AnalT8Label.Text = BOnd.Description
@@ -98,7 +114,7 @@ Partial Public Class TMLUI
             AnalT8TextBox.Visible = False
             AnalT8Label.Visible = False
         End If
-        If LA.NDInfoList.ContainsCode("T9", BOnd) Then
+        If BO.LA.NDInfoList.ContainsCode("T9", BOnd) Then
             AnalT9TextBox.Visible = True
             AnalT9Label.Visible = True
             AnalT9Label.Text = BOnd.Description
@@ -108,7 +124,7 @@ Partial Public Class TMLUI
         End If
 
         '4.Dynamically apply value titles
-        Dim theLex As LEX = LA.LEX.GetLEX
+        Dim theLex As LEX = BO.LA.LEX.GetLEX
         ' An amount field and its label appear only when a conversion code is configured, and the
         ' label shows that code.
         If String.IsNullOrEmpty(theLex.Cv4ConvCode) Then
@@ -218,7 +234,7 @@ Partial Public Class TMLUI
 
     End Sub
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
         Dim theCmd As Object = WP.Tag
         ' In the DataAccept state the save path returns here, so the list cache invalidation below
         ' runs only for commands passed to Execute. Complete runs only when the save succeeded; on

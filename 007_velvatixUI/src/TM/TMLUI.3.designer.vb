@@ -1,5 +1,4 @@
 Namespace TM
-<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class TMLUI
     Inherits velvatix.UI.UIGenPart
 

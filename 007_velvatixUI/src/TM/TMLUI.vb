@@ -11,8 +11,8 @@ Partial Public Class TMLUI
         ' and RatioValue get a Sum aggregate with the finance amount format. TransDate uses the
         ' date format.
         GridExCol_TML = _
-            {New GridExCol("SourceAmount", String.Empty, velvatix.Helper.Context.velvatixContext.FormatStr_FinanceAmount, UI.AggregateFunction.Sum, False), _
-            New GridExCol("RatioValue", String.Empty, velvatix.Helper.Context.velvatixContext.FormatStr_FinanceAmount, UI.AggregateFunction.Sum, False), _
+            {New GridExCol("SourceAmount", String.Empty, velvatix.Helper.Context.velvatixContext.FormatStr_FinanceAmount, AggregateFunction.Sum, False), _
+            New GridExCol("RatioValue", String.Empty, velvatix.Helper.Context.velvatixContext.FormatStr_FinanceAmount, AggregateFunction.Sum, False), _
             New GridExCol("Treference", False), _
             New GridExCol("Period", False), _
             New GridExCol("TransDate", String.Empty, velvatix.Helper.Context.velvatixContext.FormatStr_Date, False), _

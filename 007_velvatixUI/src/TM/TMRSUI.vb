@@ -10,6 +10,9 @@ Namespace TM
 Public Class TMRSUI
     Inherits velvatix.UI.UIPart
     Dim _current As Integer
+    ''' <summary>The transfer definitions listed to pick one from.</summary>
+    Private _tmdList As velvatix.BO.TM.TMDInfoList
+    Private Shared DefaultShortCmdMap As XElement
     ''' <summary>
     ''' Runs once for the type, before the first screen is built. The XML literal supplies the
     ''' short-command to bar-command map.

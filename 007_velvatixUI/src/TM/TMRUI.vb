@@ -18,6 +18,19 @@ Public Class TMRUI
         End Set
     End Property
 
+    ''' <summary>Opens the record the id names; without one (or one not on file) a blank record.</summary>
+    Public Sub New(ByVal args As velvatix.Helper.velvatixCmdArgs)
+        InitializeComponent()
+        _TMR = BO.TM.TMR.BlankTMR()
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then
+            Try
+                _TMR = BO.TM.TMR.GetTMR(args.ID.Trim)
+            Catch ex As Exception
+                velvatix.Helper.TextLogger.Log(ex)
+            End Try
+        End If
+    End Sub
+
     Private Sub TMRUI_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Call BindBO()
         Call UIReset()
@@ -109,7 +122,7 @@ Public Class TMRUI
 
     End Sub
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
         Dim sCmd As Object = Me.WP.Tag
         ' In the accept state the command is finished only when the save succeeds; on failure the
         ' message is shown and the form stays in edit.

@@ -10,13 +10,32 @@ Imports velvatix.UI.Helper
 Namespace TM
 Public Class TMRUNUI
 
-    Private _specButtons As CommandButtons
 
     Private _currentTMDCode As String
     Private _params As Dictionary(Of String, String)
     Private _data As DataTable
 
     Private _info As TMDInfo
+    Private _firstLoad As Boolean = True
+
+    ''' <summary>
+    ''' Runs the transfer definition handed on (the run selection's profile, with the filters set
+    ''' there) or the one the id names; without either the screen asks for one. The arguments'
+    ''' data are the query's parameters.
+    ''' </summary>
+    Public Sub New(ByVal args As velvatixCmdArgs)
+        InitializeComponent()
+        SecurityKey = GetType(TMD).ToString
+        _currentTMDCode = "#_NA_#"
+        If args Is Nothing Then Return
+        If TypeOf args.BO Is TMDInfo Then
+            _info = CType(args.BO, TMDInfo)
+            _currentTMDCode = _info.TmdCode
+        ElseIf Not String.IsNullOrEmpty(args.ID) Then
+            _currentTMDCode = args.ID.Trim
+        End If
+        _params = args.GetDictionary()
+    End Sub
 
     Private Function CurrentTMDInfo() As TMDInfo
         ' The cached info is reused only while _info.Equals(_currentTMDCode) holds; otherwise it

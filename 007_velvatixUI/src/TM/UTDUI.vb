@@ -34,13 +34,26 @@ Public Class UTDUI
         End Set
     End Property
 
+    ''' <summary>Opens the record the id names; without one (or one not on file) a blank record.</summary>
+    Public Sub New(ByVal args As velvatix.Helper.velvatixCmdArgs)
+        InitializeComponent()
+        _UTD = UTD.BlankUTD()
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then
+            Try
+                _UTD = UTD.GetUTD(args.ID.Trim)
+            Catch ex As Exception
+                velvatix.Helper.TextLogger.Log(ex)
+            End Try
+        End If
+    End Sub
 
-    Private Sub UTDUI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+
+    Private Sub UTDUI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         BindBO()
         Me.UIReset()
     End Sub
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
 
 
         Dim cmd As Object = Me.WP.Tag

@@ -20,6 +20,16 @@ Partial Public Class UTEUI
 
     Private _utdCode As String
     Private _info As UTDInfo
+    ''' <summary>Whether closing keeps the grid's layout; a layout reset drops it.</summary>
+    Private _SaveLayoutOnClose As Boolean = True
+
+    ''' <summary>The entries of the user table the id names; without one the screen asks for a table.</summary>
+    Public Sub New(ByVal args As velvatixCmdArgs)
+        InitializeComponent()
+        SecurityKey = GetType(UTE).ToString
+        _utdCode = "_#UTD#_"
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then _utdCode = args.ID.Trim
+    End Sub
 
     ''' <summary>
     ''' Cached per table code. After _utdCode changes, the first call fetches the new UTDInfo, so
@@ -86,7 +96,7 @@ Partial Public Class UTEUI
         Return ColSet
     End Function
 
-    Private Sub UTEUI_Load(sender As Object, e As EventArgs)
+    Private Sub UTEUI_Load(sender As Object, e As EventArgs) Handles Me.Load
         Me.ActionBar1.BOFullName = Me.SecurityKey
         Me.ActionBar1.AddCommand("Amend")
         Me.ActionBar1.AddCommand("Delete")
@@ -136,14 +146,14 @@ Partial Public Class UTEUI
         Catch ex As Exception
             Try
                 SetGridGlobalProperties(GridEX1)
-                ArrangeMyColumnsWithLayout(GridEX1, GetColSet())
+                DGVExtension.ArrangeMyColumnsWithLayout(GridEX1, GetColSet())
 
                 GridEX1.DecorateMeWithLayout(Me.GetColSet.ToArray)
             Catch ex1 As Exception
                 Helper.TextLogger.Log(ex1)
             End Try
         End Try
-        SetFirstCurrentCell(GridEX1)
+        DGVExtension.SetFirstCurrentCell(GridEX1)
 
         ' Download pulls rows from the table's import query, so it is unavailable when the table
         ' has none.
@@ -376,7 +386,7 @@ Partial Public Class UTEUI
                     ValueSelector.SelectValue("UTD", Me, ResStr("Select User Table Type"), cmd, Nothing, Nothing, "")
                 Case "Amend"
                     Me.UIAmend()
-                    SetFirstCurrentCell(GridEX1)
+                    DGVExtension.SetFirstCurrentCell(GridEX1)
 
 
                 Case "Delete"
@@ -401,7 +411,7 @@ Partial Public Class UTEUI
                     Me._SaveLayoutOnClose = False
 
                 Case "Select"
-                    ShowSelectColumn(Me.GridEX1)
+                    DGVExtension.ShowSelectColumn(Me.GridEX1)
                 Case "Exit", "Close"
                     If Me._SaveLayoutOnClose Then
                         DGVExtension.SaveLayout(Me.GridEX1, Me.IsolatedFileName)
@@ -432,7 +442,7 @@ Partial Public Class UTEUI
     Private Function GetSelectedRow() As List(Of DataRow)
         Dim dr As New List(Of DataRow)
 
-        For Each row As DataGridViewRow In GetCheckedRows(Me.GridEX1)
+        For Each row As DataGridViewRow In DGVExtension.GetCheckedRows(Me.GridEX1)
             If Not row Is Nothing AndAlso Not DGVExtension.DataRow(row) Is Nothing Then
                 dr.Add(DGVExtension.DataRow(row).Row)
             End If

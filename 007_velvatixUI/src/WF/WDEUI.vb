@@ -10,6 +10,19 @@ Public Class WDEUI
         End Set
     End Property
 
+    ''' <summary>Opens the record the id names; without one (or one not on file) a blank record.</summary>
+    Public Sub New(ByVal args As velvatix.Helper.velvatixCmdArgs)
+        InitializeComponent()
+        _WDE = velvatix.BO.WF.WDE.BlankWDE()
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then
+            Try
+                _WDE = velvatix.BO.WF.WDE.GetWDE(args.ID.Trim)
+            Catch ex As Exception
+                velvatix.Helper.TextLogger.Log(ex)
+            End Try
+        End If
+    End Sub
+
     Public Overrides ReadOnly Property PartTitle() As String
         Get
             Return SatResourceProxy.ResStr("WDE")
@@ -25,7 +38,7 @@ Public Class WDEUI
         'set buttons
         UIReset()
     End Sub
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
         ' WP.Tag holds the command waiting to be committed.
         Dim cmd As Object = WP.Tag
         Select Case _state

@@ -19,8 +19,34 @@ Partial Public Class WDTUI
             _obj = value
         End Set
     End Property
-    Private WithEvents miniWorkFlowHeader As Gizmox.WebGUI.Forms.Button
-    Private Sub WDTUI_Load(sender As Object, e As EventArgs)
+
+    ''' <summary>The workflow whose steps the screen shows (picked in the header selector).</summary>
+    Private _whdCode As String = String.Empty
+    Private _whd As WHDInfo
+
+    ''' <summary>
+    ''' Opens the first step of the workflow handed on (the header screen's Detail), or the step the
+    ''' id names (workflow:step); a blank step otherwise.
+    ''' </summary>
+    Public Sub New(ByVal args As velvatix.Helper.velvatixCmdArgs)
+        InitializeComponent()
+        _WDT = WDT.BlankWDT()
+        If args Is Nothing Then Return
+        If TypeOf args.BO Is WHDInfo Then
+            _whd = CType(args.BO, WHDInfo)
+            _whdCode = _whd.Code
+            Dim first As WDTInfo = WDTInfoList.GetWDTInfoListByWHD(_whdCode).FirstOrDefault
+            If first IsNot Nothing Then _WDT = WDT.GetWDT(first.WfCode, first.WfStep)
+        ElseIf Not String.IsNullOrEmpty(args.ID) Then
+            Try
+                _WDT = WDT.GetBO(args.ID.Trim)
+            Catch ex As Exception
+                velvatix.Helper.TextLogger.Log(ex)
+            End Try
+        End If
+    End Sub
+    Private WithEvents miniWorkFlowHeader As New Gizmox.WebGUI.Forms.Button With {.Name = "WorkflowHeader"}
+    Private Sub WDTUI_Load(sender As Object, e As EventArgs) Handles Me.Load
         _specButtons.Insert(0, miniWorkFlowHeader)
         velvatix.UI.TabControlExtension.SetNavBehaviours(WDTNavigator)
         WDTNavigator.SelectedTab = navGeneral
@@ -37,7 +63,7 @@ Partial Public Class WDTUI
     Protected Overrides Sub UIAmend()
         MyBase.UIAmend()
     End Sub
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
         ' RouteCommand stores the command in WP.Tag, so this reads back the command that started
         ' the current edit.
         Dim cmd = WP.Tag
@@ -261,7 +287,7 @@ Partial Public Class WDTUI
             SendMsg(ex)
         End Try
     End Sub
-    Private Sub KryptonTextBox_Enter(sender As Object, e As EventArgs)
+    Private Sub KryptonTextBox_Enter(sender As Object, e As EventArgs) Handles TimeOutKryptonTextBox.Enter
         ' Entering one of these fields while the General tab is showing switches to the Timing
         ' tab.
         If UI.TabControlExtension.SelectedPage(WDTNavigator).Equals(navGeneral) Then

@@ -3,7 +3,6 @@ Imports Gizmox.WebGUI.Common
 Imports velvatix.UI.WF
 
 Namespace WF
-<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class WDTUI
     Inherits velvatix.UI.UIGenPart
 

@@ -1,5 +1,4 @@
 Namespace WF
-<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class WDTUI
     Inherits velvatix.UI.UIGenPart
 

@@ -6,6 +6,19 @@ Namespace WF
 Partial Public Class WFTQUI
     Inherits UISheetDGV
 
+    ''' <summary>The tasks shown: PEN pending, DON released or rejected, ALL every task.</summary>
+    Private _showMode As String = "PEN"
+    Private Shared GridExCol_WFT() As GridExCol
+
+    ''' <summary>
+    ''' The tasks of the user's working locations, in the mode the id names (PEN, DON or ALL;
+    ''' pending where it names none); the arguments' data (WORKFLOW_ITEM, viewmode) narrow them.
+    ''' </summary>
+    Public Sub New(ByVal args As velvatixCmdArgs)
+        InitializeComponent()
+        SecurityKey = GetType(BO.WF.WFT).ToString
+        If args IsNot Nothing AndAlso args.ID.ToUpper.MatchesRegExp("^(PEN|DON|ALL)$") Then _showMode = args.ID.ToUpper
+    End Sub
 
     Shared Sub New()
         ' This list drives column order in the default layout. Hidden columns stay in the list so
@@ -52,23 +65,23 @@ Partial Public Class WFTQUI
         Return "WFTQUI" & _showMode
     End Function
 
-    Private Sub WFIQUI_Load(sender As System.Object, e As System.EventArgs)
+    Private Sub WFIQUI_Load(sender As System.Object, e As System.EventArgs) Handles Me.Load
         Try
             ' A saved layout is tried first. If it fails, the grid is rebuilt from the default
             ' column list and any further error is only logged.
-            LoadLayout(GridEX1, IsolatedFileName)
-            DecorateMeWithLayout(GridEX1, GridExCol_WFT)
+            DGVExtension.LoadLayout(GridEX1, IsolatedFileName)
+            DGVExtension.DecorateMeWithLayout(GridEX1, GridExCol_WFT)
         Catch ex As Exception
             Try
-                SetGridGlobalProperties(GridEX1)
-                ArrangeMyColumnsWithLayout(GridEX1, GridExCol_WFT)
+                DGVExtension.SetGridGlobalProperties(GridEX1)
+                DGVExtension.ArrangeMyColumnsWithLayout(GridEX1, GridExCol_WFT)
                 Localize(GridEX1, Me.GetIdValue.ToString)
-                DecorateMeWithLayout(GridEX1, GridExCol_WFT)
+                DGVExtension.DecorateMeWithLayout(GridEX1, GridExCol_WFT)
             Catch ex0 As Exception
-                Log(ex0)
+                TextLogger.Log(ex0)
             End Try
         End Try
-        SetFirstCurrentCell(GridEX1)
+        DGVExtension.SetFirstCurrentCell(GridEX1)
         _specButtons.btnQuery.Visible = False
         miniUnTags.Text = String.Empty
         miniUnTags.Name = "UnTag"
@@ -122,11 +135,11 @@ Partial Public Class WFTQUI
                 ActionBar1.MakeupMyButtons()
             End If
         End If
-        _List = WF.WFTInfoList.GetWFTInfoListByQD(_qd)
+        _List = BO.WF.WFTInfoList.GetWFTInfoListByQD(_qd)
         BindBO()
-        SetFirstCurrentCell(GridEX1)
+        DGVExtension.SetFirstCurrentCell(GridEX1)
         UIReset()
-        ShowSelectColumn(GridEX1)
+        DGVExtension.ShowSelectColumn(GridEX1)
         Me.Cursor = Cursors.Arrow
     End Sub
     Protected Overrides Sub RouteCommand(cmd As String)
@@ -140,7 +153,7 @@ Partial Public Class WFTQUI
                 Case "UnTags"
                     DiscretSelector.SelectValues("WF_TAGS", Me, SatResourceProxy.ResStr("Select tags to remove"), "UnTags")
                 Case "Approve", "Release"
-                    Dim INFO As WF.WFTInfo = Me.GetCurrentWFT
+                    Dim INFO As BO.WF.WFTInfo = Me.GetCurrentWFT
                     Dim msg As String = String.Empty
                     ' The dialog opens only for a task that is ready. DialogClosed checks
                     ' readiness again before approving.
@@ -158,7 +171,7 @@ Partial Public Class WFTQUI
                         dlg.ShowDialog()
                     End If
                 Case "Reject"
-                    Dim INFO As WF.WFTInfo = Me.GetCurrentWFT
+                    Dim INFO As BO.WF.WFTInfo = Me.GetCurrentWFT
                     If INFO.IsDone Then
                         SendMsg(SatResourceProxy.ResStr("Workflow Task No {0}-{1} has been marked as finished."), INFO.TaskId, INFO.Description)
                     Else
@@ -169,7 +182,7 @@ Partial Public Class WFTQUI
                         dlg.ShowDialog()
                     End If
                 Case "Examine", "Select"
-                    Dim info As WF.WFTInfo = Me.GetCurrentWFT
+                    Dim info As BO.WF.WFTInfo = Me.GetCurrentWFT
                     ' A workflow without a form code opens nothing.
                     If String.IsNullOrEmpty(info.WfInfo.PbfCode) Then
                     Else
@@ -188,7 +201,7 @@ Partial Public Class WFTQUI
         End Try
         Me.Cursor = Cursors.Arrow
     End Sub
-    Private Function GetCurrentWFT() As WF.WFTInfo
+    Private Function GetCurrentWFT() As BO.WF.WFTInfo
 
         If Not Me.GridEX1.CurrentRow Is Nothing AndAlso Not DGVExtension.DataRow(Me.GridEX1.CurrentRow) Is Nothing Then
             Return DGVExtension.DataRow(Me.GridEX1.CurrentRow)
@@ -197,8 +210,8 @@ Partial Public Class WFTQUI
         End If
         Return Nothing
     End Function
-    Private Function GetSelectedWFTInfos() As List(Of WF.WFTInfo)
-        Dim _selectedWFT As New List(Of WF.WFTInfo)
+    Private Function GetSelectedWFTInfos() As List(Of BO.WF.WFTInfo)
+        Dim _selectedWFT As New List(Of BO.WF.WFTInfo)
         For Each row As DataGridViewRow In DGVExtension.GetCheckedRows(Me.GridEX1)
             If Not row Is Nothing AndAlso Not DGVExtension.DataRow(row) Is Nothing Then
                 _selectedWFT.Add(DGVExtension.DataRow(row))
@@ -218,7 +231,7 @@ Partial Public Class WFTQUI
             ' Negative row indexes are header cells and are skipped. Done takes precedence over
             ' rejected, and rejected over important.
             If e.RowIndex >= 0 Then
-                Dim info As WF.WFTInfo = DGVExtension.DataRow(Me.GridEX1.Rows(e.RowIndex))
+                Dim info As BO.WF.WFTInfo = DGVExtension.DataRow(Me.GridEX1.Rows(e.RowIndex))
                 If info.IsDone Then
                     e.CellStyle.ForeColor = Drawing.Color.Green
                 ElseIf info.TaskStatus.MatchesRegExp("^REJECT") Then
@@ -233,9 +246,9 @@ Partial Public Class WFTQUI
     End Sub
 
 #Region "mini Tags magic"
-    Private WithEvents miniTags As Gizmox.WebGUI.Forms.Button
-    Private WithEvents miniUnTags As Gizmox.WebGUI.Forms.Button
-    Private WithEvents miniImportant As Gizmox.WebGUI.Forms.Button
+    Private WithEvents miniTags As New Gizmox.WebGUI.Forms.Button
+    Private WithEvents miniUnTags As New Gizmox.WebGUI.Forms.Button
+    Private WithEvents miniImportant As New Gizmox.WebGUI.Forms.Button
 
     Private Sub miniTags_Click(sender As Object, e As EventArgs) Handles miniTags.Click
         RouteCommand("Tags")
@@ -245,9 +258,13 @@ Partial Public Class WFTQUI
         RouteCommand("Important")
     End Sub
 
+    Private Sub miniUnTags_Click(sender As Object, e As EventArgs) Handles miniUnTags.Click
+        RouteCommand("UnTags")
+    End Sub
+
     Private Sub MarkImportancy()
-        Dim selectedWFT As List(Of WF.WFTInfo) = Me.GetSelectedWFTInfos
-        Dim selectedImportant As List(Of WF.WFTInfo) = (From item As WF.WFTInfo In selectedWFT Where item.Important = "Y").ToList
+        Dim selectedWFT As List(Of BO.WF.WFTInfo) = Me.GetSelectedWFTInfos
+        Dim selectedImportant As List(Of BO.WF.WFTInfo) = (From item As BO.WF.WFTInfo In selectedWFT Where item.Important = "Y").ToList
         ' Nothing for a Boolean is False.
         Dim HasChange As Boolean = Nothing
         ' This toggles the selection. If every selected task is already important, all are
@@ -301,7 +318,7 @@ Partial Public Class WFTQUI
         End If
     End Sub
 
-    Private Sub Run_ReleaseActions(info As Wf.WFTInfo)
+    Private Sub Run_ReleaseActions(info As BO.WF.WFTInfo)
         ' Errors are only logged, so a failing release action never blocks approval. A failure
         ' also skips the remaining actions in the list.
         Try
@@ -320,7 +337,7 @@ Partial Public Class WFTQUI
             TextLogger.Log(ex)
         End Try
     End Sub
-    Private Sub Run_RejectActions(info As Wf.WFTInfo)
+    Private Sub Run_RejectActions(info As BO.WF.WFTInfo)
         Try
             Dim RejectActions As List(Of BO.PFAInfo) = info.RejectActions
             If RejectActions.Count > 0 Then
@@ -335,7 +352,7 @@ Partial Public Class WFTQUI
             TextLogger.Log(ex)
         End Try
     End Sub
-    Private Sub Run_CompleteActions(info As Wf.WFTInfo)
+    Private Sub Run_CompleteActions(info As BO.WF.WFTInfo)
         Try
             If info.IsDone Then
                 Dim CompleteActions As New List(Of BO.PFAInfo)
@@ -399,7 +416,7 @@ Partial Public Class WFTQUI
                 End If
             ElseIf TypeOf (Sender) Is ApprovalDlg Then
                 Dim dlg As ApprovalDlg = Sender
-                Dim info As WF.WFTInfo = dlg.GetAttachedData
+                Dim info As BO.WF.WFTInfo = dlg.GetAttachedData
                 Dim msg As String = String.Empty
                 If dlg.DialogResult() = DialogResult.OK Then
                     Me.Cursor = Cursors.WaitCursor
@@ -423,7 +440,7 @@ Partial Public Class WFTQUI
                             If Not TypeOf (ex) Is LanletecException Then PFDInfo.Update_Status(info.WorkflowItem, "Error")
                             msg &= String.Format(SatResourceProxy.ResStr("Cannot release workflow task {0}-{1}. "), info.TaskId, info.Description)
                             msg &= ex.Message
-                            Log(ex)
+                            TextLogger.Log(ex)
                         End Try
                         Run_CompleteActions(info)
                     ElseIf dlg.Name = "Reject" Then
@@ -434,7 +451,7 @@ Partial Public Class WFTQUI
                         Catch ex As Exception
                             If Not TypeOf (ex) Is LanletecException Then PFDInfo.Update_Status(info.WorkflowItem, "Error")
                             msg &= String.Format(SatResourceProxy.ResStr("Cannot rejected workflow task {0}-{1}.{2}"), info.TaskId, info.Description, ex.Message)
-                            Log(ex)
+                            TextLogger.Log(ex)
                         End Try
                     Else
                         MyBase.DialogClosed(Sender, e)
@@ -450,7 +467,7 @@ Partial Public Class WFTQUI
             End If
         Catch ex As Exception
             SendMsg(ex.Message)
-            Log(ex)
+            TextLogger.Log(ex)
         End Try
 
     End Sub

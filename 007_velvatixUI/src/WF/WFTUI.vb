@@ -17,13 +17,26 @@ Public Class WFTUI
         End Set
     End Property
 
-    Private Sub WFTUI_Load(sender As Object, e As System.EventArgs)
+    ''' <summary>Opens the record the id names; without one (or one not on file) a blank record.</summary>
+    Public Sub New(ByVal args As velvatix.Helper.velvatixCmdArgs)
+        InitializeComponent()
+        _WFT = velvatix.BO.WF.WFT.BlankWFT()
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then
+            Try
+                _WFT = velvatix.BO.WF.WFT.GetWFT(CInt(args.ID.Trim))
+            Catch ex As Exception
+                velvatix.Helper.TextLogger.Log(ex)
+            End Try
+        End If
+    End Sub
+
+    Private Sub WFTUI_Load(sender As Object, e As System.EventArgs) Handles Me.Load
         BindBO()
         UIReset()
     End Sub
 
     '--------------------------------------------------------------------------------------------------
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
         Dim ax As Object = WP.Tag
         If _state = State.DataAccept Then
             ' The command completes only after a successful save. A failed save leaves the screen

@@ -22,12 +22,25 @@ Public Class WHDUI
         End Set
     End Property
 
-    Private Sub WHDUI_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    ''' <summary>Opens the record the id names; without one (or one not on file) a blank record.</summary>
+    Public Sub New(ByVal args As velvatix.Helper.velvatixCmdArgs)
+        InitializeComponent()
+        _WHD = WHD.BlankWHD()
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then
+            Try
+                _WHD = WHD.GetWHD(args.ID.Trim)
+            Catch ex As Exception
+                velvatix.Helper.TextLogger.Log(ex)
+            End Try
+        End If
+    End Sub
+
+    Private Sub WHDUI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         BindBO()
         UIReset()
     End Sub
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
         Dim aCmd = WP.Tag
         ' In the data-accept state, the command in WP.Tag completes only if the save succeeds. A
         ' failed save shows the error and leaves the screen as it is.
