@@ -392,13 +392,6 @@ Namespace Gizmox.WebGUI.Forms
         Public Property AllowDrag As Boolean
         Public Property DragTargets As Control()
 
-        ''' <summary>The session this control lives in (Visual WebGUI).</summary>
-        Public ReadOnly Property Context As IContext
-            Get
-                Return VWGContext.Current
-            End Get
-        End Property
-
         ''' <summary>Visual WebGUI's Update(True) sends the control to the browser at once: here, repaint now.</summary>
         Public Overloads Sub Update(blnRedraw As Boolean)
             If blnRedraw Then Refresh() Else MyBase.Update()
@@ -423,6 +416,15 @@ Namespace Gizmox.WebGUI.Forms
                 Return mobjDataBindings
             End Get
         End Property
+
+        ''' <summary>
+        ''' Bindings made before the control had a parent (as designers write them) find their data
+        ''' once it has one: Mono tells them only when a context changes, not when a parent comes.
+        ''' </summary>
+        Protected Overrides Sub OnParentChanged(e As EventArgs)
+            MyBase.OnParentChanged(e)
+            If MyBase.DataBindings.Count > 0 AndAlso MyBase.Parent IsNot Nothing Then OnBindingContextChanged(EventArgs.Empty)
+        End Sub
 
 #End Region
 
