@@ -17,6 +17,7 @@ Partial Public Class WFTQUI
     Public Sub New(ByVal args As velvatixCmdArgs)
         InitializeComponent()
         SecurityKey = GetType(BO.WF.WFT).ToString
+        _List = BO.WF.WFTInfoList.EmptyWFTInfoList()
         If args IsNot Nothing AndAlso args.ID.ToUpper.MatchesRegExp("^(PEN|DON|ALL)$") Then _showMode = args.ID.ToUpper
     End Sub
 
