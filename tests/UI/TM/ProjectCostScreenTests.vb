@@ -16,6 +16,8 @@ Namespace UI.TM
             WBIInfoList.InvalidateCache()
             BIVInfoList.InvalidateCache()
             FCVInfoList.InvalidateCache()
+            FCAInfoList.InvalidateCache()
+            CMMInfoList.InvalidateCache()
             Dim project = WBI.NewWBI("1")
             project.WbsCode = "UP1"
             project.WbsName = "Plant"
@@ -67,6 +69,80 @@ Namespace UI.TM
             Commit(forecast)
             Assert.Equal({"1.1", "900"}, FCVInfoList.GetFCVInfoList().Select(Function(f) f.WbsId & "").Concat(
                          FCVInfoList.GetFCVInfoList().Select(Function(f) f.Amount.ToString("0"))))
+        End Sub
+
+        <Fact>
+        Public Sub An_approved_budget_value_is_locked_and_kept_from_deletion()
+            Dim item = WBI.NewChildWBI("1")
+            item.WbsCode = "UP1-A"
+            item.IsBdgItem = True
+            item.Save()
+            Dim value = BIV.NewBudgetItemValue("1.1")
+            value.ReferenceNo = "B-1"
+            value.Amount = 500
+            value.EffectiveDate = New velvatix.Helper.SmartDate(Today).Text
+            value = value.Save()
+
+            Dim budget = Open("BIVQ", New velvatix.Helper.velvatixCmdArgs("BIVQ", "1.1"))
+            Current(budget, 0)
+            Command(budget, "Approve")
+            ConfirmShown()
+            AnswerShown(Of ApprovalDlg)(
+                Sub(d)
+                    DialogAnswer.Find(Of Gizmox.WebGUI.Forms.TextBox)(d, "ReasonKryptonTextBox").Text = "agreed"
+                    DialogAnswer.Find(Of Gizmox.WebGUI.Forms.Button)(d, "btnOK").PerformClick()
+                End Sub)
+            Assert.Equal({BIV.Approved, "agreed"}, {BIV.GetBIV(value.Id).ApprStatus, BIV.GetBIV(value.Id).ApprNotes})
+
+            Current(budget, 0)
+            Command(budget, "Delete")
+            Assert.True(BIV.Exists(value.Id))
+
+            Dim locked As Boolean
+            Dim opened = InNext(Of BIVUI)(Sub(v) locked = DialogAnswer.Find(Of Gizmox.WebGUI.Forms.TextBox)(v, "AmountKryptonTextBox").ReadOnly)
+            Current(budget, 0)
+            Command(budget, "Amend")
+            opened()
+            Assert.True(locked)
+        End Sub
+
+        <Fact>
+        Public Sub An_estimate_adjustment_is_entered_for_a_budget_item()
+            Dim item = WBI.NewChildWBI("1")
+            item.WbsCode = "UP1-A"
+            item.IsBdgItem = True
+            item.Save()
+            Dim adjustment = Open("FCA")
+            PickNext(Of ValueSelector)("1.1")
+            Command(adjustment, "Create")
+            Type(adjustment, "ReferenceNoKryptonTextBox", "A-1")
+            Type(adjustment, "AmountKryptonTextBox", "-75")
+            Commit(adjustment)
+            Assert.Equal({"1.1", "A-1"}, FCAInfoList.GetFCAInfoList().Select(Function(a) a.WbsId).Concat(FCAInfoList.GetFCAInfoList().Select(Function(a) a.ReferenceNo)))
+        End Sub
+
+        <Fact>
+        Public Sub The_business_definition_is_amended_and_a_commitment_kept()
+            Dim definition = Open("CMBD")
+            Command(definition, "Amend")
+            Type(definition, "ParameterKryptonTextBox", "WBS")
+            Type(definition, "BILevelKryptonTextBox", "2")
+            Commit(definition)
+            Assert.Equal("WBS", CMBD.GetCMBD().Parameter)
+
+            Dim commitment = Open("CMM")
+            Command(commitment, "Create")
+            Type(commitment, "PoNoKryptonTextBox", "UPO1")
+            Type(commitment, "PoLineKryptonTextBox", "1")
+            Commit(commitment)
+            Type(commitment, "DescriptnKryptonTextBox", "Steel")
+            Type(commitment, "AmountKryptonTextBox", "250")
+            PickNext(Of ValueSelector)("1")
+            Command(commitment, "WBSSelect")
+            Assert.Equal("UP1", Shown(commitment, "BudgetCodeKryptonTextBox"))
+            Type(commitment, "BudgetCodeKryptonTextBox", "UP1")
+            Commit(commitment)
+            Assert.Equal(250D, CMM.GetCMM("UPO1", 1).Amount)
         End Sub
     End Class
 End Namespace

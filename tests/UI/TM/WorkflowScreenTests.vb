@@ -106,6 +106,9 @@ Namespace UI.TM
             Assert.Equal({WorkFlow.Released, "fine"}, {task.TaskStatus, task.Notes})
             Assert.Equal("Done", PFDInfo.GetFormStatus(doc))
             Assert.Empty(Rows(Of WFTInfo)(tasks))
+
+            Dim record = Open("WFT", New velvatixCmdArgs("WFT", CStr(task.TaskId)))
+            Assert.Equal(CStr(doc), Shown(record, "WorkflowItemKryptonTextBox").Trim)
         End Sub
 
         <Fact>
