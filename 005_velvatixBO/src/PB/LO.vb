@@ -10,6 +10,7 @@ Namespace PB
 <Serializable()> _
 Public Class LO
     Inherits BusinessBase(Of LO)
+    Implements IGenPartObject
 
 #Region " Business Properties "
     Private _DTB As String = String.Empty
@@ -245,6 +246,32 @@ Public Class LO
                 Return CInt(cm.ExecuteScalar()) > 0
             End Using
         End Using
+    End Function
+#End Region
+
+#Region " IGenPartObject "
+    Public Function CloneBO(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
+        Return CloneLO(If(newId, String.Empty).Trim)
+    End Function
+
+    Public Function getBO1(ByVal id As String) As Object Implements IGenPartObject.GetBO
+        Return GetBO(id)
+    End Function
+
+    Public Function myCommands() As String() Implements IGenPartObject.myCommands
+        Return velvatix.Helper.Action.StandardReferenceCommands()
+    End Function
+
+    Public Function myFullName() As String Implements IGenPartObject.myFullName
+        Return GetType(LO).ToString
+    End Function
+
+    Public Function myName() As String Implements IGenPartObject.myName
+        Return "LO"
+    End Function
+
+    Public Function myQueryList() As IList Implements IGenPartObject.myQueryList
+        Return LOInfoList.GetLOInfoList()
     End Function
 #End Region
 

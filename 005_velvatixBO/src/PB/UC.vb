@@ -10,6 +10,7 @@ Namespace PB
 <Serializable()> _
 Public Class UC
     Inherits BusinessBase(Of UC)
+    Implements IGenPartObject
 
 #Region " Business Properties "
     Private _DTB As String = String.Empty
@@ -182,6 +183,33 @@ Public Class UC
     Private Shared Function SplitKey(ByVal ID As String) As String()
         Dim parts As String() = If(ID, String.Empty).Split(":"c)
         Return New String() {parts(0).Trim, If(parts.Length > 1, parts(1).Trim, String.Empty)}
+    End Function
+#End Region
+
+#Region " IGenPartObject "
+    ''' <summary>The new key is written "a:b", as GetBO takes it.</summary>
+    Public Function CloneBO(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
+        Return CloneUC(SplitKey(newId)(0), SplitKey(newId)(1))
+    End Function
+
+    Public Function getBO1(ByVal id As String) As Object Implements IGenPartObject.GetBO
+        Return GetBO(id)
+    End Function
+
+    Public Function myCommands() As String() Implements IGenPartObject.myCommands
+        Return velvatix.Helper.Action.StandardReferenceCommands()
+    End Function
+
+    Public Function myFullName() As String Implements IGenPartObject.myFullName
+        Return GetType(UC).ToString
+    End Function
+
+    Public Function myName() As String Implements IGenPartObject.myName
+        Return "UC"
+    End Function
+
+    Public Function myQueryList() As IList Implements IGenPartObject.myQueryList
+        Return UCInfoList.GetUCInfoList()
     End Function
 #End Region
 

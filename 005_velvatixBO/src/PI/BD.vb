@@ -12,6 +12,7 @@ Namespace PI
 <Serializable()> _
 Public Class BD
     Inherits BusinessBase(Of BD)
+    Implements IGenPartObject
 
 #Region " Business Properties "
     Private _DTB As String = String.Empty
@@ -367,6 +368,35 @@ Public Class BD
         ApplyEdit()
         Save = MyBase.Save()
         BDInfo.InvalidateCache()
+    End Function
+#End Region
+
+#Region " IGenPartObject "
+    ''' <summary>An entity has one set of settings, so a copy has no other key to go under.</summary>
+    Public Function CloneBO(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
+        Return Clone()
+    End Function
+
+    Public Function getBO1(ByVal id As String) As Object Implements IGenPartObject.GetBO
+        Return GetBD()
+    End Function
+
+    ''' <summary>The settings are amended (made when missing) and deleted, never created apart.</summary>
+    Public Function myCommands() As String() Implements IGenPartObject.myCommands
+        Return New String() {velvatix.Helper.Action._Amend, velvatix.Helper.Action._Delete, "|", velvatix.Helper.Action._Document}
+    End Function
+
+    Public Function myFullName() As String Implements IGenPartObject.myFullName
+        Return GetType(BD).ToString
+    End Function
+
+    Public Function myName() As String Implements IGenPartObject.myName
+        Return "BD"
+    End Function
+
+    ''' <summary>There is no list to pick from: the current entity has one set of settings.</summary>
+    Public Function myQueryList() As IList Implements IGenPartObject.myQueryList
+        Return Nothing
     End Function
 #End Region
 

@@ -11,6 +11,7 @@ Namespace PI
 <Serializable()> _
 Public Class MD
     Inherits BusinessBase(Of MD)
+    Implements IGenPartObject
 
 #Region " Business Properties "
     Private _DTB As String = String.Empty
@@ -611,6 +612,32 @@ Public Class MD
                 Return CInt(cm.ExecuteScalar()) > 0
             End Using
         End Using
+    End Function
+#End Region
+
+#Region " IGenPartObject "
+    Public Function CloneBO(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
+        Return CloneMD(If(newId, String.Empty).Trim)
+    End Function
+
+    Public Function getBO1(ByVal id As String) As Object Implements IGenPartObject.GetBO
+        Return GetBO(id)
+    End Function
+
+    Public Function myCommands() As String() Implements IGenPartObject.myCommands
+        Return velvatix.Helper.Action.StandardReferenceCommands()
+    End Function
+
+    Public Function myFullName() As String Implements IGenPartObject.myFullName
+        Return GetType(MD).ToString
+    End Function
+
+    Public Function myName() As String Implements IGenPartObject.myName
+        Return "MD"
+    End Function
+
+    Public Function myQueryList() As IList Implements IGenPartObject.myQueryList
+        Return MDInfoList.GetMDInfoList()
     End Function
 #End Region
 

@@ -18,6 +18,12 @@ Public Class IBUI
         End Set
     End Property
 
+    ''' <summary>Opens on a blank item balance; the key entered picks the record.</summary>
+    Public Sub New()
+        InitializeComponent()
+        _IB = velvatix.BO.PB.IB.BlankIB()
+    End Sub
+
     Public Overrides ReadOnly Property PartTitle() As String
         Get
             Return SatResourceProxy.ResStr("Item Balance")
@@ -31,7 +37,7 @@ Public Class IBUI
         UIReset()
     End Sub
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
         Dim command As Object = WP.Tag
 
         If Me._state = State.DataAccept Then

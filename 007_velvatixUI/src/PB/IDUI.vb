@@ -15,6 +15,20 @@ Partial Public Class IDUI
         End Set
     End Property
 
+    ''' <summary>
+    ''' Opens on the item description the arguments name ("item:record"), else on a blank one; the key entered
+    ''' picks the record.
+    ''' </summary>
+    Public Sub New(ByVal args As velvatix.Helper.velvatixCmdArgs)
+        InitializeComponent()
+        _args = args
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then
+            _ID = BO.PB.ID.GetBO(args.ID)
+        Else
+            _ID = BO.PB.ID.BlankID()
+        End If
+    End Sub
+
     Public Overrides ReadOnly Property PartTitle() As String
         Get
             Return Helper.SatResourceProxy.ResStr("Item Description")
@@ -22,12 +36,12 @@ Partial Public Class IDUI
     End Property
 #Region "Form Load"
 
-    Private Sub IDUI_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub IDUI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         BindBO()
         UIReset()
     End Sub
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
 
         Dim cmd As Object = Me.WP.Tag
 

@@ -27,14 +27,14 @@ Public Class IQUI
     New GridExCol("MvmntDate", False), _
     New GridExCol("RecptRef", True) With {._hide = True}, _
     New GridExCol("AuditDate", True) With {._hide = True}, _
-    New GridExCol("Received", String.Empty, Context.velvatixContext.FormatStr_BusinessValue(), AggregateFunction.Sum, False), _
-    New GridExCol("Issued", String.Empty, Context.velvatixContext.FormatStr_BusinessValue(), AggregateFunction.Sum, False), _
-    New GridExCol("Cost", String.Empty, Context.velvatixContext.FormatStr_BusinessValue(), AggregateFunction.None, True), _
-    New GridExCol("MvmntValue", String.Empty, Context.velvatixContext.FormatStr_BusinessValue(), AggregateFunction.Sum, True), _
-    New GridExCol("StdCost", String.Empty, Context.velvatixContext.FormatStr_BusinessValue(), AggregateFunction.None, False) With {._hide = True}, _
-    New GridExCol("StdValue", String.Empty, Context.velvatixContext.FormatStr_BusinessValue(), AggregateFunction.Sum, False) With {._hide = True}, _
-    New GridExCol("AveCost", String.Empty, Context.velvatixContext.FormatStr_BusinessValue(), AggregateFunction.None, False) With {._hide = True}, _
-    New GridExCol("AveValue", String.Empty, Context.velvatixContext.FormatStr_BusinessValue(), AggregateFunction.Sum, False) With {._hide = True}, _
+    New GridExCol("Received", String.Empty, velvatix.Helper.Context.velvatixContext.FormatStr_BusinessValue(), AggregateFunction.Sum, False), _
+    New GridExCol("Issued", String.Empty, velvatix.Helper.Context.velvatixContext.FormatStr_BusinessValue(), AggregateFunction.Sum, False), _
+    New GridExCol("Cost", String.Empty, velvatix.Helper.Context.velvatixContext.FormatStr_BusinessValue(), AggregateFunction.None, True), _
+    New GridExCol("MvmntValue", String.Empty, velvatix.Helper.Context.velvatixContext.FormatStr_BusinessValue(), AggregateFunction.Sum, True), _
+    New GridExCol("StdCost", String.Empty, velvatix.Helper.Context.velvatixContext.FormatStr_BusinessValue(), AggregateFunction.None, False) With {._hide = True}, _
+    New GridExCol("StdValue", String.Empty, velvatix.Helper.Context.velvatixContext.FormatStr_BusinessValue(), AggregateFunction.Sum, False) With {._hide = True}, _
+    New GridExCol("AveCost", String.Empty, velvatix.Helper.Context.velvatixContext.FormatStr_BusinessValue(), AggregateFunction.None, False) With {._hide = True}, _
+    New GridExCol("AveValue", String.Empty, velvatix.Helper.Context.velvatixContext.FormatStr_BusinessValue(), AggregateFunction.Sum, False) With {._hide = True}, _
     New GridExCol("MovDesc1", True) With {._hide = True}, _
     New GridExCol("MovDesc2", True) With {._hide = True}, _
     New GridExCol("MovDesc3", True) With {._hide = True}, _
@@ -51,6 +51,19 @@ Public Class IQUI
     New GridExCol("AnalM7", "M7", True), _
     New GridExCol("AnalM8", "M8", True), _
     New GridExCol("AnalM9", "M9", True)}
+
+  ''' <summary>The item whose movements are shown; "_#ITM#_" until the user has picked one.</summary>
+  Private _itemCode As String = "_#ITM#_"
+
+  ''' <summary>
+  ''' Opens on the item the arguments name; without one, the item list is offered first.
+  ''' </summary>
+  Public Sub New(ByVal args As velvatixCmdArgs)
+    InitializeComponent()
+    _args = args
+    SecurityKey = "velvatix.BO.PI.IA"
+    If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then _itemCode = args.ID
+  End Sub
 
   Public Overrides Function GetIdValue() As Object
     Return "IQUI"
@@ -349,6 +362,43 @@ Public Class IQUI
       SendMsg(ex)
     End Try
 
+  End Sub
+
+  ''' <summary>
+  ''' The item inquiry's own commands: another item (Query), the outputs, amending the columns the
+  ''' user may change, splitting a line and saving the allocation; the rest go to the sheet.
+  ''' </summary>
+  Protected Overrides Sub RouteCommand(ByVal cmd As String)
+    Try
+      Select Case cmd
+        Case "Query"
+          ValueSelector.SelectValue(IRInfoList.GetIRInfoList(), Me, SatResourceProxy.ResStr("Please select an item"), cmd, Nothing, Nothing, "")
+        Case "Report", "Excel", "Word"
+          FlexcelOuput(cmd)
+        Case "Amend"
+          _uiStage = PartStages.Amend
+          DGVExtension.UISheetDGV_Amend(GridEX1)
+          ApplyIQAmendingPermission()
+        Case "Split"
+          If GridEX1.CurrentRow Is Nothing OrElse DGVExtension.DataRow(GridEX1.CurrentRow) Is Nothing Then Exit Select
+          Dim line As IA = DGVExtension.DataRow(GridEX1.CurrentRow)
+          Using dlg As New InputDlg()
+            dlg.Name = cmd
+            dlg.InputLabel.Text = SatResourceProxy.ResStr("Enter spliting quantity")
+            dlg.InputTextBox.Text = CStr(Math.Abs(line.Quantity))
+            dlg._attachedData = line
+            AddHandler dlg.FormClosing, AddressOf DialogClosed
+            dlg.ShowDialog()
+          End Using
+        Case "ItemAllocation"
+          ConfirmDialog.Confirm1(cmd, _List, Me, SatResourceProxy.ResStr("Save the allocation of the movements of item {0}?"), _itemCode)
+        Case Else
+          MyBase.RouteCommand(cmd)
+      End Select
+    Catch ex As Exception
+      SendMsg(ex)
+    End Try
+    Cursor = Cursors.Arrow
   End Sub
 
   Public Overrides Sub DialogClosed(ByVal Sender As Object, ByVal e As Gizmox.WebGUI.Forms.FormClosingEventArgs)

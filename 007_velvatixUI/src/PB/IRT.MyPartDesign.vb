@@ -24,7 +24,13 @@ Namespace PB
       End Set
     End Property
 
-    Private Sub IRTUI_Load(sender As Object, e As EventArgs)
+    ''' <summary>Opens on a blank item template; the key entered picks the record.</summary>
+    Public Sub New()
+      InitializeComponent()
+      _IRT = IRT.BlankIRT()
+    End Sub
+
+    Private Sub IRTUI_Load(sender As Object, e As EventArgs) Handles MyBase.Load
       BindBO()
       UIReset()
       ' make sure any data changed in other parts is reflected here when we come back
@@ -54,7 +60,7 @@ Namespace PB
 
 #Region "Commands"
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
       Dim s As Object = WP.Tag
       If _state = State.DataAccept Then
         ' we are accepting data from a fetch or create

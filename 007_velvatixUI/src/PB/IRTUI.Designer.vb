@@ -3,6 +3,10 @@ Namespace PB
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class IRTUI
     Inherits velvatix.UI.UIGenPart
+
+    'Required by the Gizmox WebGUI Designer
+    Private components As System.ComponentModel.IContainer
+
     'NOTE: The following procedure is required by the Gizmox WebGUI Designer
     'It can be modified using the Gizmox WebGUI Designer.  
     'Do not modify it using the code editor.

@@ -5,8 +5,7 @@ Namespace PB
 ''' The attribute marks this class as designer-maintained, so edits to these fields belong in the
 ''' designer, where the layout code is kept in step with them.
 ''' </summary>
-<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
-Public Class IRTUI
+Partial Public Class IRTUI
   Inherits UIGenPart
 
 #Region "Designer"

@@ -25,8 +25,22 @@ Partial Public Class IRUI
         End Set
     End Property
 
+    ''' <summary>
+    ''' Opens on the item the arguments name (its code), else on a blank one; the key entered
+    ''' picks the record.
+    ''' </summary>
+    Public Sub New(ByVal args As velvatixCmdArgs)
+        InitializeComponent()
+        _args = args
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then
+            _IR = BO.PB.IR.GetBO(args.ID)
+        Else
+            _IR = BO.PB.IR.BlankIR()
+        End If
+    End Sub
+
 #Region " Form Events "
-    Private Sub IRUI_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub IRUI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         BindBO()
         UIReset()
         SetTextBoxLen()
@@ -66,7 +80,7 @@ Partial Public Class IRUI
 #End Region
 
 #Region " Common UI Command "
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
         Dim behaviour As Object = WP.Tag
         ' In the accept state the command completes only if the save succeeded; on failure the
         ' form stays in edit so the user can correct the data.
@@ -249,7 +263,7 @@ Partial Public Class IRUI
 #End Region
 
 #Region "Message Update"
-    Private Sub Description_LinkClicked(sender As Object, e As System.EventArgs)
+    Private Sub Description_LinkClicked(sender As Object, e As System.EventArgs) Handles lnkDescription.LinkClicked
         SendCmd("ID", String.Format("{0}:{1}", ItemCodeTextBox.Text.ToUpper.Trim, "1"))
     End Sub
 #End Region
@@ -265,9 +279,9 @@ Partial Public Class IRUI
         End Select
     End Sub
 
-    Private Sub TextBox_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TextBox_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles AnalI0TextBox.Enter, SalesAccTextBox.Enter, StdCostTextBox.Enter, TreeView1.Enter, UnitSaleTextBox.Enter
         ' Only during data entry does focusing a field bring its page forward.
-        If _uiStage = PartStages.Data_Entry Then TabControlExtension.ShowPageContainsControl(CType(sender, Gizmox.WebGUI.Forms.Control))
+        If _uiStage = PartStages.DataEntry Then TabControlExtension.ShowPageContainsControl(CType(sender, Gizmox.WebGUI.Forms.Control))
     End Sub
 
     Public Overrides Sub DialogClosed(Sender As Object, e As Gizmox.WebGUI.Forms.FormClosingEventArgs)

@@ -1,5 +1,4 @@
 Namespace PB
-<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class IRUI
     Inherits velvatix.UI.UIGenPart
 

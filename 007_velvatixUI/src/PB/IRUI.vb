@@ -20,11 +20,13 @@ Namespace PB
 Partial Public Class IRUI
     Inherits UIGenPart
 
+    'Required by the Web Form Designer
+    Private components As System.ComponentModel.IContainer
 
     <DebuggerStepThrough()> _
     Private Sub InitializeComponent()
 
-        Me.components = New ComponentModel.Container()
+        Me.components = New System.ComponentModel.Container()
         Me.WholeUnitLabel = New Gizmox.WebGUI.Forms.Label()
         Me.WholeUnitSaleLabel = New Gizmox.WebGUI.Forms.Label()
         Me.PickByXDate = New Gizmox.WebGUI.Forms.Label()

@@ -15,18 +15,24 @@ Public Class LOUI
         End Set
     End Property
 
+    ''' <summary>Opens on a blank location; the key entered picks the record.</summary>
+    Public Sub New()
+        InitializeComponent()
+        _LO = velvatix.BO.PB.LO.BlankLO()
+    End Sub
+
     Public Overrides ReadOnly Property PartTitle() As String
         Get
             Return velvatix.Helper.SatResourceProxy.ResStr("Location Definition")
         End Get
     End Property
 
-    Private Sub LOUI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub LOUI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.BindBO()
         UIReset()
     End Sub
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
         Dim cmdTag As Object = Me.WP.Tag
         ' When accepting data, Complete runs only after SaveLO succeeds, so a failed save leaves
         ' the screen in its accept state for another try.

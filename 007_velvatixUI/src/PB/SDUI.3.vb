@@ -17,11 +17,25 @@ Partial Class SDUI
         End Set
     End Property
 
+    ''' <summary>
+    ''' Opens on the sales definition the arguments name, else on a blank one; the key entered
+    ''' picks the record.
+    ''' </summary>
+    Public Sub New(ByVal args As velvatix.Helper.velvatixCmdArgs)
+        InitializeComponent()
+        _args = args
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then
+            _SD = BO.SO.SD.GetBO(args.ID)
+        Else
+            _SD = BO.SO.SD.BlankSD()
+        End If
+    End Sub
+
     Public Overrides Function GetIdValue() As Object
         Return "SDUI"
     End Function
 
-    Private Sub SDUI_Load(sender As Object, e As System.EventArgs)
+    Private Sub SDUI_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         ' The cache is dropped on every load so this screen does not reuse a list cached before it
         ' opened.
         BO.PB.CDInfoList.InvalidateCache()
@@ -140,7 +154,7 @@ Partial Class SDUI
         End If
     End Sub
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
 
         Dim tag As Object = Me.WP.Tag
         If Me._state = State.DataAccept Then
@@ -297,7 +311,7 @@ Partial Class SDUI
     End Sub
 
 
-    Private Sub MarketKryptonTextBox_Enter(sender As Object, e As EventArgs)
+    Private Sub MarketKryptonTextBox_Enter(sender As Object, e As EventArgs) Handles Cal01TextBox.Enter, HAnalM0CheckBox.Enter, HAnalM1CheckBox.Enter, HAnalM2CheckBox.Enter, HAnalM3CheckBox.Enter, HAnalM4CheckBox.Enter, HAnalM5CheckBox.Enter, HAnalM6CheckBox.Enter, HAnalM7CheckBox.Enter, HAnalM8CheckBox.Enter, HAnalM9CheckBox.Enter, ManualNosTextBox.Enter
         If Me._uiStage = PartStages.EditSTage Then
             ' While editing, entering this box brings its page into view, unless the Analysis tab
             ' is already selected.

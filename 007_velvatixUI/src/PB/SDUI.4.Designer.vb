@@ -1,5 +1,4 @@
 Namespace PB
-<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class SDUI
     Inherits velvatix.UI.UIGenPart
 

@@ -13,6 +13,9 @@ Namespace PB
     Partial Public Class SDUI
         Inherits UIGenPart
 
+        'Required by the Web Form Designer
+        Private components As System.ComponentModel.IContainer
+
         <System.Diagnostics.DebuggerStepThrough()>
         Private Sub InitializeComponent()
             Me.components = New System.ComponentModel.Container()

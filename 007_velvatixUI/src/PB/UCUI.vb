@@ -32,15 +32,29 @@ Public Class UCUI
             _obj = value
         End Set
     End Property
+
+    ''' <summary>
+    ''' Opens on the unit conversion the arguments name ("from:to"), else on a blank one; the key entered
+    ''' picks the record.
+    ''' </summary>
+    Public Sub New(ByVal args As velvatixCmdArgs)
+        InitializeComponent()
+        _args = args
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then
+            _UC = UC.GetBO(args.ID)
+        Else
+            _UC = UC.BlankUC()
+        End If
+    End Sub
 #End Region
 
 #Region "UI"
-    Private Sub BCUI_Load(sender As System.Object, e As System.EventArgs)
+    Private Sub BCUI_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         BindBO()
         UIReset()
     End Sub
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
         Dim cmd = WP.Tag
         ' In the accept state the pending edit is saved, and the command completes only when that
         ' save succeeds; a failed save shows the error and skips Complete.

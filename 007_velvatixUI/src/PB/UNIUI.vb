@@ -9,6 +9,25 @@ Imports System.Data
 Namespace PB
 
 Public Class UNIUI
+
+    ''' <summary>The lookup list the screen keeps (MARKET, UNIT_CODE...), and the image of the command that opened it.</summary>
+    Private _currentCategory As String = String.Empty
+    Private _imgKey As String = String.Empty
+
+    ''' <summary>
+    ''' Opens on a blank entry of the list the arguments name: the factory passes the list's
+    ''' category as the ID for each of its codes (LMK, UNI...).
+    ''' </summary>
+    Public Sub New(ByVal args As velvatixCmdArgs)
+        InitializeComponent()
+        _args = args
+        If args IsNot Nothing Then
+            _currentCategory = StrUtilities.Nz(args.ID, String.Empty)
+            _imgKey = args.ShortCut
+        End If
+        _LOOKUP = LOOKUP.BlankLOOKUP(_currentCategory)
+    End Sub
+
     Public Overrides Function GetIdValue() As Object
         ' The category identifies this part.
         Return _currentCategory
@@ -46,7 +65,7 @@ Public Class UNIUI
         End Set
     End Property
 
-    Private Sub LOOKUPUI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub LOOKUPUI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         BindBO()
         UIReset()
     End Sub
@@ -56,7 +75,7 @@ Public Class UNIUI
         LOOKUPInfoList.InvalidateCache()
     End Sub
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
         ' WP.Tag holds the name of the pending command.
         Dim cmd As Object = WP.Tag
         ' A save only completes the command when it succeeds; on failure the form stays in data

@@ -23,6 +23,12 @@ Public Class BDICUI
         End Set
     End Property
 
+    ''' <summary>Opens on the current entity's settings (empty ones while none are on file).</summary>
+    Public Sub New()
+        InitializeComponent()
+        _BDIC = BO.PI.BD.GetBD()
+    End Sub
+
     Public Overrides ReadOnly Property PartTitle() As String
         Get
             Return ResStr("Business Definition")
@@ -51,7 +57,7 @@ Public Class BDICUI
         End If
     End Sub
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
         Dim cmd As Object = WP.Tag
         ' In DataAccept state the command completes only when the save succeeds, so a failed save
         ' keeps the screen open.

@@ -60,6 +60,17 @@ End Class
 Public Class NQUI
 
     ''' <summary>
+    ''' Shows the movements of the query the selection screen hands on; without one, those of the
+    ''' values the caller passes (the factory puts them in _dic).
+    ''' </summary>
+    Public Sub New(ByVal Args As velvatixCmdArgs)
+        InitializeComponent()
+        _args = Args
+        SecurityKey = "velvatix.BO.PI.IA"
+        If Args IsNot Nothing Then _qd = TryCast(Args.BO, BO.SQLBuilder.QD)
+    End Sub
+
+    ''' <summary>
     ''' Column table for the grid. Received, Issued and the value columns get a footer Sum, while
     ''' Cost, StdCost and AveCost are unit costs with no aggregate. Columns flagged _hide start
     ''' hidden. AnalM0 to AnalM9 must keep these names, because ApplyIQAmendingPermission builds
@@ -75,14 +86,14 @@ Public Class NQUI
             New GridExCol("MvmntLine", False),
             New GridExCol("RecptRef", True) With {._hide = True},
             New GridExCol("AuditDate", True) With {._hide = True},
-            New GridExCol("Received", String.Empty, Context.velvatixContext.FormatStr_BusinessValue(), AggregateFunction.Sum, False),
-            New GridExCol("Issued", String.Empty, Context.velvatixContext.FormatStr_BusinessValue(), AggregateFunction.Sum, False),
-            New GridExCol("Cost", String.Empty, Context.velvatixContext.FormatStr_BusinessValue(), AggregateFunction.None, True),
-            New GridExCol("MvmntValue", String.Empty, Context.velvatixContext.FormatStr_BusinessValue(), AggregateFunction.Sum, True),
-            New GridExCol("StdCost", String.Empty, Context.velvatixContext.FormatStr_BusinessValue(), AggregateFunction.None, False) With {._hide = True},
-            New GridExCol("StdValue", String.Empty, Context.velvatixContext.FormatStr_BusinessValue(), AggregateFunction.Sum, False) With {._hide = True},
-            New GridExCol("AveCost", String.Empty, Context.velvatixContext.FormatStr_BusinessValue(), AggregateFunction.None, False) With {._hide = True},
-            New GridExCol("AveValue", String.Empty, Context.velvatixContext.FormatStr_BusinessValue(), AggregateFunction.Sum, False) With {._hide = True},
+            New GridExCol("Received", String.Empty, velvatix.Helper.Context.velvatixContext.FormatStr_BusinessValue(), AggregateFunction.Sum, False),
+            New GridExCol("Issued", String.Empty, velvatix.Helper.Context.velvatixContext.FormatStr_BusinessValue(), AggregateFunction.Sum, False),
+            New GridExCol("Cost", String.Empty, velvatix.Helper.Context.velvatixContext.FormatStr_BusinessValue(), AggregateFunction.None, True),
+            New GridExCol("MvmntValue", String.Empty, velvatix.Helper.Context.velvatixContext.FormatStr_BusinessValue(), AggregateFunction.Sum, True),
+            New GridExCol("StdCost", String.Empty, velvatix.Helper.Context.velvatixContext.FormatStr_BusinessValue(), AggregateFunction.None, False) With {._hide = True},
+            New GridExCol("StdValue", String.Empty, velvatix.Helper.Context.velvatixContext.FormatStr_BusinessValue(), AggregateFunction.Sum, False) With {._hide = True},
+            New GridExCol("AveCost", String.Empty, velvatix.Helper.Context.velvatixContext.FormatStr_BusinessValue(), AggregateFunction.None, False) With {._hide = True},
+            New GridExCol("AveValue", String.Empty, velvatix.Helper.Context.velvatixContext.FormatStr_BusinessValue(), AggregateFunction.Sum, False) With {._hide = True},
             New GridExCol("MovDesc1", True) With {._hide = True},
             New GridExCol("MovDesc2", True) With {._hide = True},
             New GridExCol("MovDesc3", True) With {._hide = True},

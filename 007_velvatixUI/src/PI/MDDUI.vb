@@ -28,7 +28,21 @@ Public Class MDDUI
         End Set
     End Property
 
-    Private Sub MDDUI_Load(sender As Object, e As EventArgs)
+    ''' <summary>
+    ''' Opens on the movement description set the arguments name (its code), else on a blank one; the key entered
+    ''' picks the record.
+    ''' </summary>
+    Public Sub New(ByVal args As velvatixCmdArgs)
+        InitializeComponent()
+        _args = args
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then
+            _MDD = MDD.GetBO(args.ID)
+        Else
+            _MDD = MDD.BlankMDD()
+        End If
+    End Sub
+
+    Private Sub MDDUI_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         BindBO()
         Me.UIReset()
     End Sub
@@ -36,7 +50,7 @@ Public Class MDDUI
 
 #Region "   Override"
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
         Dim cmd As Object = WP.Tag
         ' Saving comes first in DataAccept state, and Complete runs only if the save succeeded.
         ' Any other state runs the command directly.

@@ -30,11 +30,17 @@ Public Class MDUI
         End Set
     End Property
 
+    ''' <summary>Opens on a blank movement definition; the key entered picks the record.</summary>
+    Public Sub New()
+        InitializeComponent()
+        _MD = MD.BlankMD()
+    End Sub
+
 #End Region
 
 #Region " Activation "
 
-    Private Sub MDUI_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub MDUI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Call Me.BindBO()
         Call Me.UIReset()
         '
@@ -49,7 +55,7 @@ Public Class MDUI
 
 #Region " Save MD "
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
         Select Case _state
             Case State.DataAccept
                 ' Complete runs only after a successful save. On failure SaveMD has already shown

@@ -13,6 +13,14 @@ Namespace PI
 Public Class MEMD
     Inherits cmdUIPart
 
+    ''' <summary>The movement whose type, date and reference the user picks.</summary>
+    Private _m As M = M.NewM()
+
+    Public Sub New(args As velvatixCmdArgs)
+        InitializeComponent()
+        _args = args
+    End Sub
+
     Public Overrides ReadOnly Property PartTitle() As String
         Get
             Return ResStr("Movement Entry - Select Movement Type")
@@ -23,7 +31,7 @@ Public Class MEMD
         Return "MEMD"
     End Function
 
-    Private Sub MEMD_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MEMD_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The designer sets only the bound type; the actual object is attached here at load.
         MBindingSource.DataSource = _m
 

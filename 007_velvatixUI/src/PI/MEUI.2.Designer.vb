@@ -1,5 +1,4 @@
 Namespace PI
-<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class MEUI
     Inherits velvatix.UI.cmdUIPart
 

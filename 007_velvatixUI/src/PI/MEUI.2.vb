@@ -7,7 +7,7 @@ Imports velvatix.UI.ControlExtensions
 Imports velvatix.UI.ConfigBO
 
 Namespace PI
-Public Class MEUI
+Partial Public Class MEUI
     Inherits cmdUIPart
     Public Overrides ReadOnly Property PartTitle As String
         Get
@@ -22,10 +22,10 @@ Public Class MEUI
             Return velvatixRes.ResImg("MEUI", False, Nothing)
         End Get
     End Property
-    Private Sub MEUI_Load(sender As Object, e As EventArgs)
+    Private Sub MEUI_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Nothing below runs in the designer, so none of the setup touches _m there.
         If DesignMode Then Exit Sub
-        ReadOnlyMode(readonly1)
+        velvatix.UI.ControlExtensions.ReadOnlyMode(readonly1)
         ' The line grid is bound to the movement's own Mlines collection.
         MlinesBindingSource.DataSource = _m.Mlines
         MDLink.Text = _m.MvmntTypeInfo.Description

@@ -1,7 +1,6 @@
 Imports Gizmox.WebGUI.Forms
 Imports velvatix.UI.PI
 Namespace PI
-<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class MEUI
     Inherits velvatix.UI.cmdUIPart
 

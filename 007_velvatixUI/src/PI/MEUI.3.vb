@@ -233,10 +233,10 @@ Partial Public Class MEUI
         End If
     End Sub
 
-    Private Sub ActionBar1_BarCommand(command As String)
+    Private Sub ActionBar1_BarCommand(command As String) Handles ActionBar1.BarCommand
         RouteCommand(command)
     End Sub
-    Private Sub ActionBar1_ActionBoxCommandCommand(shortCmd As String)
+    Private Sub ActionBar1_ActionBoxCommandCommand(shortCmd As String) Handles ActionBar1.ActionBoxCommand
         SendCmd(shortCmd) ' the command name can be full name or short name
     End Sub
 
@@ -245,7 +245,7 @@ Partial Public Class MEUI
     ''' one, and RefreshUIPart runs even after an error, which also puts the screen back into view
     ''' stage.
     ''' </summary>
-    Private Sub CommitEntry(sender As Object, e As EventArgs)
+    Private Sub CommitEntry(sender As Object, e As EventArgs) Handles btnOK.Enter
         Try
             ' refresh data entered into the business object behind the grid
             Select Case btnOK.Tag
@@ -320,15 +320,15 @@ Partial Public Class MEUI
         End If
     End Sub
 
-    Private Sub QuantityTextBox_Validated(sender As Object, e As EventArgs)
+    Private Sub QuantityTextBox_Validated(sender As Object, e As EventArgs) Handles QuantityTextBox.Validated
         CheckQuantity()
     End Sub
 
-    Private Sub lnkDocumentLink_Click(sender As Object, e As EventArgs)
+    Private Sub lnkDocumentLink_Click(sender As Object, e As EventArgs) Handles lnkDocumentLink.Click
         RouteCommand("Document")
     End Sub
 
-    Private Sub MlinesBindingSource_PositionChanged(sender As Object, e As EventArgs)
+    Private Sub MlinesBindingSource_PositionChanged(sender As Object, e As EventArgs) Handles MlinesBindingSource.PositionChanged
         Try
             RefreshUIPart()
         Catch ex As Exception

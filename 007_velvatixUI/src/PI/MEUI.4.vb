@@ -2,7 +2,6 @@ Imports Gizmox.WebGUI.Forms
 Imports velvatix.Helper
 
 Namespace PI
-<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class MEUI
     Inherits velvatix.UI.cmdUIPart
 

@@ -7,6 +7,16 @@ Public Class MHUI
     Inherits UISheetDGV
 
 #Region " UIPart "
+    ''' <summary>The columns of the held movements' grid.</summary>
+    Private Shared GridExCol_MH As GridExCol() = { _
+        New GridExCol("BatchNo", False), _
+        New GridExCol("MvmntType", False), _
+        New GridExCol("MvmntRef", False), _
+        New GridExCol("MvmntDate", False), _
+        New GridExCol("Period", False), _
+        New GridExCol("HeldBy", False), _
+        New GridExCol("Lines", False)}
+
     Public Overrides ReadOnly Property PartTitle() As String
         Get
             Return SatResourceProxy.ResStr("Movements on Hold")
@@ -32,7 +42,7 @@ Public Class MHUI
     ''' If the saved layout cannot be loaded, default grid settings and column order are applied
     ''' instead. A failure there is ignored so the screen still opens.
     ''' </summary>
-    Private Sub MHUI_Load(sender As Object, e As EventArgs)
+    Private Sub MHUI_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
             DGVExtension.LoadLayout(GridEX1, IsolatedFileName)
             DGVExtension.DecorateMeWithLayout(GridEX1, GridExCol_MH)

@@ -24,11 +24,17 @@ Public Class MPUI
         End Set
     End Property
 
+    ''' <summary>Opens on a blank movement preset; the key entered picks the record.</summary>
+    Public Sub New()
+        InitializeComponent()
+        _MP = MP.BlankMP()
+    End Sub
+
 #Region " Load Subs"
     Private Sub MPUI_Load(
         ByVal sender As Object, _
         ByVal e As EventArgs _
-        )
+        ) Handles MyBase.Load
 
         Me.BindBO()
         ' DecorateTextBoxes reads _MP.MvmntType, so _MP must already be set when the screen loads.
@@ -72,7 +78,7 @@ Public Class MPUI
 
 #Region " CRUD Handlers "
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles Me.onCommandCommit
         Dim theNavigator As Object = WP.Tag
 
         ' The screen is completed only after a successful save. A failed save leaves it in

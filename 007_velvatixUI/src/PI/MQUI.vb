@@ -60,6 +60,23 @@ Partial Public Class MQUI
      New GridExCol("AnalM8", "M8", True), _
      New GridExCol("AnalM9", "M9", True)}
 
+    ''' <summary>The layout under which the movement references' list keeps its columns.</summary>
+    Private Const STR_MINFOTABLE As String = "STR_MINFOTABLE"
+
+    ''' <summary>The movement reference shown; "_#MOV#_" until the user has picked one.</summary>
+    Private _movRef As String = "_#MOV#_"
+
+    ''' <summary>
+    ''' Opens on the movement reference the arguments name; without one, the references are
+    ''' offered first.
+    ''' </summary>
+    Public Sub New(ByVal args As velvatixCmdArgs)
+        InitializeComponent()
+        _args = args
+        SecurityKey = "velvatix.BO.PI.MQ"
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then _movRef = args.ID
+    End Sub
+
 
     Public Overrides ReadOnly Property IsolatedFileName() As String
         Get
@@ -89,7 +106,7 @@ Partial Public Class MQUI
         Return "MQUI"
     End Function
 
-    Private Sub MQUI_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub MQUI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' Hooked before the design-mode exit, so the format hook is attached even in the designer.
         Me.GridEX1.HookMovementDGVFormat
