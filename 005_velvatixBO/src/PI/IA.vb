@@ -793,6 +793,24 @@ Public Class IA
         rest._mvmntValue = wholeValue - _mvmntValue
         _parent.Insert(_parent.IndexOf(Me) + 1, rest)
     End Sub
+
+    ''' <summary>
+    ''' The row that undoes this one: a new row of the batch, every quantity and value with the
+    ''' opposite sign, at the same costs.
+    ''' </summary>
+    Friend Function Reversal(ByVal batchNo As Integer, ByVal lineNo As Integer, ByVal mvmntLine As Integer) As IA
+        Dim row As IA = Clone()
+        row._batchNo = batchNo
+        row._lineNo = lineNo
+        row._mvmntLine = mvmntLine
+        row._quantity = -_quantity
+        row._mvmntValue = -_mvmntValue
+        row._amount = -_amount
+        row._val04 = -_val04
+        row._val05 = -_val05
+        row.MarkNew()
+        Return row
+    End Function
 #End Region
 
 #Region " IDocLink "

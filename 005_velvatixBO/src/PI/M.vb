@@ -631,6 +631,44 @@ Public Class M
         Next
         rows.Save()
         DeleteHeld(_batchNo)
+        RecalculateBalances(rows)
+        _mlines.MarkSaved()
+        MarkOld()
+        Return _batchNo
+    End Function
+
+    ''' <summary>
+    ''' Reverses a posted batch, since posted movements are never deleted: each of its rows is
+    ''' posted again with the opposite quantity and value under a new batch number, the lines of
+    ''' each reference numbered after its last ones, and the balances they touch are recalculated.
+    ''' Returns the new batch number.
+    ''' </summary>
+    Public Shared Function Reverse(ByVal batchNo As String) As Integer
+        Dim posted As IAList = IAList.GetByDic(New Dictionary(Of String, String) From {{"BatchNo", batchNo}})
+        If posted.Count = 0 Then ExceptionThower.BusinessRuleStop(SatResourceProxy.ResStr("There is no posted movement {0}"), batchNo)
+        Dim newBatchNo As Integer = NextBatchNo()
+        Dim rows As IAList = IAList.NewIAList()
+        Dim lastLines As New Dictionary(Of String, Integer)
+        Dim newLines As New Dictionary(Of String, Integer)
+        For Each row As IA In posted
+            Dim key As String = row.MvmntRef & ":" & row.MvmntLine
+            If Not newLines.ContainsKey(key) Then
+                If Not lastLines.ContainsKey(row.MvmntRef) Then lastLines(row.MvmntRef) = GetLastLineOfMvmntRef(row.MvmntRef, False)
+                lastLines(row.MvmntRef) += 1
+                newLines(key) = lastLines(row.MvmntRef)
+            End If
+            rows.Add(row.Reversal(newBatchNo, rows.Count + 1, newLines(key)))
+        Next
+        rows.Save()
+        RecalculateBalances(rows)
+        Return newBatchNo
+    End Function
+
+    ''' <summary>
+    ''' Recalculates the balances of every item and location the rows touch; the last receipt of
+    ''' physical stock among them gives the latest cost.
+    ''' </summary>
+    Private Shared Sub RecalculateBalances(ByVal rows As IAList)
         For Each touched In rows.GroupBy(Function(row) New With {Key row.ItemCode, Key row.Location})
             Dim receipts = touched.Where(Function(row) row.Quantity > 0 AndAlso row.MvmntTypeInfo.PhBalance).ToList()
             Dim latestCost As Decimal? = If(receipts.Count > 0, receipts.Last.Cost, CType(Nothing, Decimal?))
@@ -638,10 +676,7 @@ Public Class M
         Next
         IBInfoList.InvalidateCache()
         MQSelector.InvalidateCache()
-        _mlines.MarkSaved()
-        MarkOld()
-        Return _batchNo
-    End Function
+    End Sub
 
     ''' <summary>
     ''' A copy of the movement whose lines of assembled items are replaced by lines of their

@@ -403,7 +403,11 @@ Partial Public Class MQUI
 
     End Sub
 
+    ''' <summary>Reverses the posted batch, then shows the reference again with the reversing lines.</summary>
     Private Sub Reverse(ByVal bn As String)
+        Dim reversal As Integer = M.Reverse(bn)
+        SendMsg(SatResourceProxy.ResStr("Batch {0} is reversed by batch {1}"), bn, reversal)
+        RefreshUIPart()
     End Sub
 
     ''' <summary>
