@@ -7,6 +7,7 @@ Namespace PI
 <Serializable()> _
 Public Class MInfoList
     Inherits ReadOnlyListBase(Of MInfoList, MInfo)
+    Implements IQueryWorkSheet
 
     Private Sub New()
         ' require use of factory methods
@@ -16,6 +17,42 @@ Public Class MInfoList
     Public Shared Function GetHeldMovements() As MInfoList
         Return DataPortal.Fetch(Of MInfoList)(New Criteria(Context.velvatixContext.CurrentBECode))
     End Function
+
+#Region " IQueryWorkSheet "
+    ''' <summary>Held movements are changed by opening them in the movement entry, not in the list.</summary>
+    Public Function PostRevision(Optional ByVal zPostOption As Boolean = False) As Object Implements IQueryWorkSheet.PostRevision
+        Return 0
+    End Function
+
+    Public Function IsolatedFileName() As String Implements IQueryWorkSheet.IsolatedFileName
+        Return "MInfoList"
+    End Function
+
+    ''' <summary>Held movements take no locks, so there is none to release.</summary>
+    Public Sub UnlockAll() Implements IQueryWorkSheet.UnlockAll
+    End Sub
+
+    Public Function ExtendedDescriptn() As String Implements IQueryWorkSheet.ExtendedDescriptn
+        Return String.Empty
+    End Function
+
+    Public Function IconName() As String Implements IQueryWorkSheet.IconName
+        Return "Hold"
+    End Function
+
+    ''' <summary>The movements' name, which their permissions are keyed by.</summary>
+    Public Function myFullName() As String Implements IQueryWorkSheet.myFullName
+        Return GetType(M).ToString
+    End Function
+
+    Public Function myCommands() As String() Implements IQueryWorkSheet.myCommands
+        Return {"Select", "Delete", "|", "Report", "Excel", "|", "Refresh"}
+    End Function
+
+    Public Function CommandOf(ByVal shortcut As String) As String Implements IQueryWorkSheet.CommandOf
+        Return velvatix.Helper.Action.CommandOf(shortcut)
+    End Function
+#End Region
 
     <Serializable()> _
     Private Class Criteria

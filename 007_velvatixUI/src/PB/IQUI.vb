@@ -56,12 +56,14 @@ Public Class IQUI
   Private _itemCode As String = "_#ITM#_"
 
   ''' <summary>
-  ''' Opens on the item the arguments name; without one, the item list is offered first.
+  ''' Opens on the item the arguments name; without one, the item list is offered first and the
+  ''' grid holds no rows until an item is picked.
   ''' </summary>
   Public Sub New(ByVal args As velvatixCmdArgs)
     InitializeComponent()
     _args = args
     SecurityKey = "velvatix.BO.PI.IA"
+    _List = IAList.NewIAList()
     If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then _itemCode = args.ID
   End Sub
 

@@ -7,6 +7,12 @@ Public Class MHUI
     Inherits UISheetDGV
 
 #Region " UIPart "
+    ''' <summary>The held movements, whose permissions are keyed by the movement's name.</summary>
+    Public Sub New()
+        InitializeComponent()
+        SecurityKey = GetType(velvatix.BO.PI.M).ToString
+    End Sub
+
     ''' <summary>The columns of the held movements' grid.</summary>
     Private Shared GridExCol_MH As GridExCol() = { _
         New GridExCol("BatchNo", False), _

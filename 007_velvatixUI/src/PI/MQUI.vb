@@ -361,8 +361,8 @@ Partial Public Class MQUI
                 Case "PostReversal"
                     ' One distinct batch number reverses directly. Several ask the user, and the
                     ' choice comes back through DialogClosed under the name "PostReversal".
-                    If DirectCast(Me._List, IAList).Count = 0 Then Exit Sub
-                    Dim batchNos As List(Of String) = DirectCast(Me._List, IAList).Select(Function(line) line.BatchNo).Distinct().ToList()
+                    Dim batchNos As List(Of String) = DirectCast(Me._List, IAList).Where(Function(line) Not line.IsTotalLine).Select(Function(line) line.BatchNo).Distinct().ToList()
+                    If batchNos.Count = 0 Then Exit Sub
                     Dim batchNo As String = String.Empty
                     If batchNos.Count = 1 Then
                         batchNo = batchNos(0)

@@ -1,0 +1,207 @@
+Imports System.IO
+Imports Gizmox.WebGUI.Forms
+Imports velvatix.BO
+Imports velvatix.BO.PB
+Imports velvatix.BO.PI
+Imports velvatix.Helper
+Imports velvatix.UI
+
+Namespace UI.PI
+    ''' <summary>
+    ''' The inventory screens of PI (jobs.md 3.5): movements entered, held, posted, listed and
+    ''' inquired into, and the definitions, presets and settings they follow.
+    ''' </summary>
+    Public Class MovementScreenTests
+        Inherits PIScreens
+
+        ''' <summary>
+        ''' The movement entry as a user starts it: the type, period and reference on "ME", then
+        ''' the lines on the screen it sends on ("MED").
+        ''' </summary>
+        Private Function StartMovement(movementType As String, reference As String) As Global.velvatix.UI.PI.MEUI
+            Dim start = Open("ME")
+            Type(start, "MvmntTypeTextBox", movementType)
+            Type(start, "PeriodTextBox", Period)
+            Type(start, "MvmntRefKryptonTextBox", reference)
+            Click(start, "btnStartMovement")
+            Return Last(Of Global.velvatix.UI.PI.MEUI)()
+        End Function
+
+        Private Shared Sub AddLine(entry As UIPart, item As String, location As String, quantity As String, cost As String)
+            entry.LaunchPartCommand("Create")
+            Type(entry, "ItemCodeTextBox", item)
+            Type(entry, "LocationTextBox", location)
+            Type(entry, "QuantityTextBox", quantity)
+            Type(entry, "CostTextBox", cost)
+            entry.LaunchPartCommand("Complete")
+        End Sub
+
+        <Fact>
+        Public Sub Movement_is_entered_line_by_line_and_posted()
+            Dim entry = StartMovement("RCV", "UR1")
+            AddLine(entry, "PI-A", "L1", "10", "2")
+            AddLine(entry, "PI-C", "L2", "5", "4")
+            entry.LaunchPartCommand("Post")
+            Dim rows = IAList.GetIAListByMvmntRef("UR1")
+            Assert.Equal({10D, 5D}, rows.Select(Function(r) r.Quantity))
+            Assert.Equal({20D, 20D}, rows.Select(Function(r) r.MvmntValue))
+            Assert.Equal(10D, IB.GetIB("PI-A", "L1").Physical)
+            AssertTold("BPOSTED", rows(0).BatchNo)
+            Assert.Contains(entry, Closed)
+        End Sub
+
+        <Fact>
+        Public Sub Held_movement_is_listed_reopened_and_deleted()
+            Dim entry = StartMovement("RCV", "UH1")
+            AddLine(entry, "PI-A", "L1", "3", "1")
+            entry.LaunchPartCommand("Hold")
+            Dim held = Open("MH")
+            Dim grid = DirectCast(held, UISheetDGV).GridEX1
+            Dim rows = grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) TryCast(r.DataBoundItem, MInfo)).Where(Function(r) r IsNot Nothing).ToList()
+            Assert.Equal({"UH1"}, rows.Select(Function(r) r.MvmntRef))
+            Assert.Equal(1, rows(0).Lines)
+
+            grid.CurrentCell = grid.Rows(0).Cells(0)
+            held.LaunchPartCommand("Select")
+            Dim reopened = Last(Of Global.velvatix.UI.PI.MEUI)()
+            Assert.NotSame(entry, reopened)
+            reopened.LaunchPartCommand("Post")
+            Assert.Equal(3D, IB.GetIB("PI-A", "L1").Physical)
+            Assert.Empty(MInfoList.GetHeldMovements())
+
+            Dim other = StartMovement("RCV", "UH2")
+            AddLine(other, "PI-A", "L1", "1", "1")
+            other.LaunchPartCommand("Hold")
+            held = Open("MH")
+            grid = DirectCast(held, UISheetDGV).GridEX1
+            grid.CurrentCell = grid.Rows(0).Cells(0)
+            DialogAnswer.Next(Of ConfirmDialog)(Sub(d) DialogAnswer.Find(Of Button)(d, "btnOK").PerformClick())
+            held.LaunchPartCommand("Delete")
+            Assert.Empty(MInfoList.GetHeldMovements())
+        End Sub
+
+        <Fact>
+        Public Sub Movement_inquiry_shows_a_reference_renames_it_and_reverses_its_batch()
+            Dim entry = StartMovement("RCV", "UQ2")
+            AddLine(entry, "PI-B", "L1", "6", "1")
+            entry.LaunchPartCommand("Post")
+
+            Dim inquiry = DirectCast(Open("MQ", New velvatixCmdArgs("MQ", "UQ2")), UISheetDGV)
+            Dim rows = inquiry.GridEX1.Rows.Cast(Of DataGridViewRow)().Select(Function(r) TryCast(r.DataBoundItem, IA)).Where(Function(r) r IsNot Nothing AndAlso Not r.IsTotalLine).ToList()
+            Assert.Equal({6D}, rows.Select(Function(r) r.Quantity))
+
+            DialogAnswer.Next(Of InputDlg)(
+                Sub(d)
+                    d.InputTextBox.Text = "UQ3"
+                    DialogAnswer.Find(Of Button)(d, "btnOK").PerformClick()
+                End Sub)
+            inquiry.LaunchPartCommand("AmendReference")
+            Assert.Empty(IAList.GetIAListByMvmntRef("UQ2"))
+
+            inquiry.LaunchPartCommand("PostReversal")
+            Assert.Equal({6D, -6D}, IAList.GetIAListByMvmntRef("UQ3").Select(Function(r) r.Quantity))
+            Assert.Equal(0D, IB.GetIB("PI-B", "L1").Physical)
+        End Sub
+
+        <Fact>
+        Public Sub Inventory_inquiry_shows_the_movements_the_selection_asks_for()
+            Dim entry = StartMovement("RCV", "UN1")
+            AddLine(entry, "PI-C", "L1", "2", "5")
+            entry.LaunchPartCommand("Post")
+            Dim selection = Open("NQ")
+            selection.LaunchPartCommand("Extract")
+            Dim inquiry = Last(Of Global.velvatix.UI.PI.NQUI)()
+            Dim rows = inquiry.GridEX1.Rows.Cast(Of DataGridViewRow)().Select(Function(r) TryCast(r.DataBoundItem, IA)).Where(Function(r) r IsNot Nothing AndAlso Not r.IsTotalLine).ToList()
+            Assert.Contains(rows, Function(r) r.MvmntRef = "UN1" AndAlso r.Quantity = 2D)
+        End Sub
+
+        <Theory>
+        <InlineData("ML", "UL2", "UL2")>
+        <InlineData("IL", "UL3", "PI-A")>
+        Public Sub Listing_is_written_to_a_workbook_the_user_downloads(code As String, reference As String, expected As String)
+            Dim entry = StartMovement("RCV", reference)
+            AddLine(entry, "PI-A", "L1", "1", "1")
+            entry.LaunchPartCommand("Post")
+            Dim downloaded = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "Downloads", code & ".xls")
+            If File.Exists(downloaded) Then File.Delete(downloaded)
+            Open(code).LaunchPartCommand("Excel")
+            Dim book As New FlexCel.XlsAdapter.XlsFile(True)
+            book.Open(downloaded)
+            Dim cells As New List(Of String)
+            Dim xf As Integer
+            For row = 1 To book.RowCount
+                For col = 1 To book.ColCount
+                    cells.Add(Convert.ToString(book.GetCellValue(1, row, col, xf)))
+                Next
+            Next
+            Assert.Contains(expected, cells)
+        End Sub
+
+        <Fact>
+        Public Sub Movement_definitions_are_kept_through_their_screen()
+            Maintain(Open("MD"), {"MovementTypeTextBox=UMV"}, {"RitTextBox=R", "DescriptnTextBox=Returns"}, "Returns in",
+                     Function() If(MD.Exists("UMV"), MD.GetMD("UMV").Descriptn, Nothing))
+        End Sub
+
+        <Fact>
+        Public Sub Movement_presets_are_kept_through_their_screen()
+            Maintain(Open("MP"), {"MvmntTypeTextBox=ISS"}, {"MvmntRefTextBox=W1"}, "W2",
+                     Function() If(MP.Exists("ISS"), MP.GetMP("ISS").MvmntRef, Nothing))
+        End Sub
+
+        <Fact>
+        Public Sub Movement_descriptions_are_kept_through_their_screen()
+            Maintain(Open("MDD"), {"MddCodeKryptonTextBox=UDD"}, {"IcexMovDesc1KryptonTextBox=Driver"}, "Carrier",
+                     Function() If(MDD.Exists("UDD"), MDD.GetMDD("UDD").IcexMovDesc1, Nothing))
+        End Sub
+
+        <Fact>
+        Public Sub Inventory_settings_are_amended_through_their_screen()
+            Dim settings = Open("BDIC")
+            settings.LaunchPartCommand("Amend")
+            Type(settings, "CurrentPeriodTextBox", Period)
+            Click(settings, "btnOKAndClose")
+            Assert.Equal(New SmartPeriod(Period).Text, BD.GetBD().CurrentPeriod)
+            BD.DeleteBD()
+            BD.NewBD().Save()
+        End Sub
+
+#Region " Rules "
+        <Fact>
+        Public Sub A_movement_of_an_unknown_type_is_not_started()
+            Dim start = Open("ME")
+            Type(start, "MvmntTypeTextBox", "UZZ")
+            Type(start, "PeriodTextBox", Period)
+            Type(start, "MvmntRefKryptonTextBox", "UX1")
+            Click(start, "btnStartMovement")
+            Assert.Empty(Opened.OfType(Of Global.velvatix.UI.PI.MEUI)())
+        End Sub
+
+        <Fact>
+        Public Sub Posting_more_than_the_stock_is_refused_while_balances_are_locked()
+            Dim settings = BD.GetBD()
+            settings.LockBalance = True
+            settings.Save()
+            Try
+                Dim entry = StartMovement("ISS", "UI1")
+                AddLine(entry, "PI-A", "L1", "4", "0")
+                entry.LaunchPartCommand("Post")
+                Assert.Empty(IAList.GetIAListByMvmntRef("UI1"))
+                Assert.DoesNotContain(entry, Closed)
+            Finally
+                BD.DeleteBD()
+                BD.NewBD().Save()
+            End Try
+        End Sub
+
+        <Fact>
+        Public Sub A_line_with_an_item_not_on_file_is_not_kept()
+            Dim entry = StartMovement("RCV", "UB1")
+            AddLine(entry, "UPI-NONE", "L1", "1", "1")
+            AssertTold("mLineInvalid")
+            entry.LaunchPartCommand("Post")
+            Assert.Empty(IAList.GetIAListByMvmntRef("UB1"))
+        End Sub
+#End Region
+    End Class
+End Namespace
