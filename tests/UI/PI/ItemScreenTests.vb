@@ -77,11 +77,11 @@ Namespace UI.PI
             receipt.Post()
 
             Dim inquiry = DirectCast(Open("IQ", New velvatixCmdArgs("IQ", "PI-A")), UISheetDGV)
-            Dim rows = inquiry.GridEX1.Rows.Cast(Of DataGridViewRow)().Select(Function(r) TryCast(r.DataBoundItem, IA)).Where(Function(r) r IsNot Nothing AndAlso Not r.IsTotalLine).ToList()
+            Dim rows = RowsOf(Of IA)(inquiry.GridEX1).Where(Function(r) Not r.IsTotalLine).ToList()
             Assert.Equal({10D}, rows.Select(Function(r) r.Quantity))
             Assert.Equal(30D, rows(0).MvmntValue)
 
-            inquiry.GridEX1.CurrentCell = inquiry.GridEX1.Rows(0).Cells(0)
+            SelectRow(inquiry.GridEX1, 0)
             DialogAnswer.Next(Of InputDlg)(
                 Sub(d)
                     d.InputTextBox.Text = "4"

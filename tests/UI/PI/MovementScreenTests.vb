@@ -33,7 +33,7 @@ Namespace UI.PI
             Type(entry, "LocationTextBox", location)
             Type(entry, "QuantityTextBox", quantity)
             Type(entry, "CostTextBox", cost)
-            entry.LaunchPartCommand("Complete")
+            TabToOK(entry)
         End Sub
 
         <Fact>
@@ -57,11 +57,11 @@ Namespace UI.PI
             entry.LaunchPartCommand("Hold")
             Dim held = Open("MH")
             Dim grid = DirectCast(held, UISheetDGV).GridEX1
-            Dim rows = grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) TryCast(r.DataBoundItem, MInfo)).Where(Function(r) r IsNot Nothing).ToList()
+            Dim rows = RowsOf(Of MInfo)(grid)
             Assert.Equal({"UH1"}, rows.Select(Function(r) r.MvmntRef))
             Assert.Equal(1, rows(0).Lines)
 
-            grid.CurrentCell = grid.Rows(0).Cells(0)
+            SelectRow(grid, 0)
             held.LaunchPartCommand("Select")
             Dim reopened = Last(Of Global.velvatix.UI.PI.MEUI)()
             Assert.NotSame(entry, reopened)
@@ -74,7 +74,7 @@ Namespace UI.PI
             other.LaunchPartCommand("Hold")
             held = Open("MH")
             grid = DirectCast(held, UISheetDGV).GridEX1
-            grid.CurrentCell = grid.Rows(0).Cells(0)
+            SelectRow(grid, 0)
             DialogAnswer.Next(Of ConfirmDialog)(Sub(d) DialogAnswer.Find(Of Button)(d, "btnOK").PerformClick())
             held.LaunchPartCommand("Delete")
             Assert.Empty(MInfoList.GetHeldMovements())
@@ -87,7 +87,7 @@ Namespace UI.PI
             entry.LaunchPartCommand("Post")
 
             Dim inquiry = DirectCast(Open("MQ", New velvatixCmdArgs("MQ", "UQ2")), UISheetDGV)
-            Dim rows = inquiry.GridEX1.Rows.Cast(Of DataGridViewRow)().Select(Function(r) TryCast(r.DataBoundItem, IA)).Where(Function(r) r IsNot Nothing AndAlso Not r.IsTotalLine).ToList()
+            Dim rows = RowsOf(Of IA)(inquiry.GridEX1).Where(Function(r) Not r.IsTotalLine).ToList()
             Assert.Equal({6D}, rows.Select(Function(r) r.Quantity))
 
             DialogAnswer.Next(Of InputDlg)(
@@ -111,7 +111,7 @@ Namespace UI.PI
             Dim selection = Open("NQ")
             selection.LaunchPartCommand("Extract")
             Dim inquiry = Last(Of Global.velvatix.UI.PI.NQUI)()
-            Dim rows = inquiry.GridEX1.Rows.Cast(Of DataGridViewRow)().Select(Function(r) TryCast(r.DataBoundItem, IA)).Where(Function(r) r IsNot Nothing AndAlso Not r.IsTotalLine).ToList()
+            Dim rows = RowsOf(Of IA)(inquiry.GridEX1).Where(Function(r) Not r.IsTotalLine).ToList()
             Assert.Contains(rows, Function(r) r.MvmntRef = "UN1" AndAlso r.Quantity = 2D)
         End Sub
 
@@ -162,6 +162,7 @@ Namespace UI.PI
             Type(settings, "CurrentPeriodTextBox", Period)
             Click(settings, "btnOKAndClose")
             Assert.Equal(New SmartPeriod(Period).Text, BD.GetBD().CurrentPeriod)
+            Assert.Contains("Reset", Launched)
             BD.DeleteBD()
             BD.NewBD().Save()
         End Sub
@@ -174,7 +175,7 @@ Namespace UI.PI
             Type(start, "PeriodTextBox", Period)
             Type(start, "MvmntRefKryptonTextBox", "UX1")
             Click(start, "btnStartMovement")
-            Assert.Empty(Opened.OfType(Of Global.velvatix.UI.PI.MEUI)())
+            Assert.DoesNotContain("MED", Launched)
         End Sub
 
         <Fact>

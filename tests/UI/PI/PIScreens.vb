@@ -12,7 +12,7 @@ Namespace UI.PI
     ''' this class as its host, which keeps the messages and opens the screens a screen sends on
     ''' (MEMD's "MED", MHUI's held movement...). The master data of the PB tests (locations L1 and
     ''' L2, items PI-A to PI-C, movement types RCV, ISS, TRF, ORD, the inventory settings) is made
-    ''' where missing, and each test starts without movements or balances.
+    ''' where missing, and each test starts without movements, balances, item templates or presets.
     ''' </summary>
     Public MustInherit Class PIScreens
         Implements IDisposable, IPartHost
@@ -28,16 +28,21 @@ Namespace UI.PI
         Protected ReadOnly Opened As New List(Of UIPart)
         ''' <summary>The screens that closed themselves (a movement posted or held...).</summary>
         Protected ReadOnly Closed As New List(Of UIPart)
+        ''' <summary>The commands the screens sent to the host.</summary>
+        Protected ReadOnly Launched As New List(Of String)
 
         Protected Sub New()
             Csla.ApplicationContext.User = New GenericPrincipal(New GenericIdentity("TESTER"), {})
             If Not _installed Then Global.velvatix.BO.DBO.VerifyAndRepair_CurrentEntity()
             _installed = True
             Global.velvatix.Tests.PB.MasterData.Ensure()
-            For Each table In {"velvatix_PI_ME", "velvatix_PI_MH", "velvatix_PI_MHL", "velvatix_PB_IB"}
+            ' Without templates and presets the item and movement entries open as the tests expect.
+            For Each table In {"velvatix_PI_ME", "velvatix_PI_MH", "velvatix_PI_MHL", "velvatix_PB_IB", "velvatix_PB_IRT", "velvatix_PI_MP"}
                 Global.velvatix.Tests.PB.ItemMasterTests.Execute("DELETE FROM " & table & " WHERE DTB=@p0", Entity)
             Next
             Global.velvatix.BO.PB.IBInfoList.InvalidateCache()
+            Global.velvatix.BO.PB.IRTInfoList.InvalidateCache()
+            Global.velvatix.BO.PI.MPInfoList.InvalidateCache()
             Global.velvatix.BO.PI.MQSelector.InvalidateCache()
         End Sub
 
@@ -53,12 +58,16 @@ Namespace UI.PI
         Protected Function Open(code As String, Optional args As velvatixCmdArgs = Nothing) As UIPart
             Dim part As UIPart = UIPartFactory.GetPart(code, args)
             Assert.NotNull(part)
+            Show(part)
+            Return part
+        End Function
+
+        Private Sub Show(part As UIPart)
             PartHostingForm.ShowPartForm(part, False)
             part.WireUpTo(Me)
             Opened.Add(part)
             SWF.Application.DoEvents()
-            Return part
-        End Function
+        End Sub
 
         ''' <summary>The screen of that type opened last.</summary>
         Protected Function Last(Of T As UIPart)() As T
@@ -74,6 +83,23 @@ Namespace UI.PI
                 b.WriteValue()
             Next
         End Sub
+
+        ''' <summary>Goes on to the OK button as the user tabs to it: the movement entry commits a line there.</summary>
+        Protected Shared Sub TabToOK(part As Control)
+            DialogAnswer.Find(Of Button)(part, "btnOK").Focus()
+            SWF.Application.DoEvents()
+        End Sub
+
+        ''' <summary>Makes the row current, as the user clicks it.</summary>
+        Protected Shared Sub SelectRow(grid As DataGridView, index As Integer)
+            Dim column = grid.Columns.Cast(Of DataGridViewColumn)().First(Function(c) c.Visible)
+            grid.CurrentCell = grid.Rows(index).Cells(column.Index)
+        End Sub
+
+        ''' <summary>The business objects the grid's rows show.</summary>
+        Protected Shared Function RowsOf(Of T)(grid As DataGridView) As List(Of T)
+            Return grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.DataBoundItem).OfType(Of T)().ToList()
+        End Function
 
         Protected Shared Sub Click(part As Control, button As String)
             DialogAnswer.Find(Of Button)(part, button).PerformClick()
@@ -130,8 +156,11 @@ Namespace UI.PI
         End Sub
 
 #Region " IPartHost "
+        ''' <summary>A screen's command opens the screen of its code; one with none (Reset...) is only kept.</summary>
         Public Sub LaunchCmd(cmdShortCut As String, cmdArgs As velvatixCmdArgs, Optional FormClosingHandler As Form.FormClosingEventHandler = Nothing) Implements IPartHost.LaunchCmd
-            Open(cmdShortCut, cmdArgs)
+            Launched.Add(cmdShortCut)
+            Dim part As UIPart = UIPartFactory.GetPart(cmdShortCut, cmdArgs)
+            If part IsNot Nothing Then Show(part)
         End Sub
 
         Public Sub DisplayMsg(msg As String) Implements IPartHost.DisplayMsg
