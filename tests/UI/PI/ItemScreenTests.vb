@@ -46,7 +46,7 @@ Namespace UI.PI
         <Fact>
         Public Sub Unit_conversions_are_kept_through_their_screen()
             Maintain(Open("UC"), {"ConvertFromTextBox=UPK", "ConvertToTextBox=EA"}, {"ConvertOperatorTextBox=*", "FactorTextBox=6"}, "8",
-                     Function() If(UC.Exists("UPK", "EA"), CStr(UC.GetUC("UPK", "EA").Factor), Nothing))
+                     Function() If(UC.Exists("UPK", "EA"), CStr(CInt(UC.GetUC("UPK", "EA").Factor)), Nothing))
         End Sub
 
         <Fact>
@@ -87,8 +87,8 @@ Namespace UI.PI
                     d.InputTextBox.Text = "4"
                     DialogAnswer.Find(Of Button)(d, "btnOK").PerformClick()
                 End Sub)
-            inquiry.LaunchPartCommand("Split")
-            inquiry.LaunchPartCommand("PostRevision")
+            Command(inquiry, "Split")
+            Command(inquiry, "PostRevision")
             Assert.Equal({4D, 6D}, IAList.GetIAListByMvmntRef("UQ1").Select(Function(r) r.Quantity))
         End Sub
 
@@ -96,14 +96,16 @@ Namespace UI.PI
         <Fact>
         Public Sub An_item_without_description_is_refused_and_stays_in_entry()
             Dim items = Open("IR")
-            items.LaunchPartCommand("Create")
+            Command(items, "Create")
             DialogAnswer.Find(Of TextBox)(items, "ItemCodeTextBox").Text = "UPI-Y"
-            Click(items, "btnOKAndClose")
-            Click(items, "btnOKAndClose")
+            Commit(items)
+            Commit(items)
             Assert.False(IR.Exists("UPI-Y"))
-            Assert.False(DialogAnswer.Find(Of TextBox)(items, "DescriptnTextBox").ReadOnly)
+            Dim description = DialogAnswer.Find(Of TextBox)(items, "DescriptnTextBox")
+            Assert.False(description.ReadOnly)
+            description.Focus()
             Type(items, "DescriptnTextBox", "Washer")
-            Click(items, "btnOKAndClose")
+            Commit(items)
             Assert.True(IR.Exists("UPI-Y"))
             IR.DeleteIR("UPI-Y")
         End Sub
@@ -111,25 +113,25 @@ Namespace UI.PI
         <Fact>
         Public Sub A_key_on_file_is_not_created_again_and_one_missing_is_not_found()
             Dim locations = Open("LO")
-            locations.LaunchPartCommand("Create")
+            Command(locations, "Create")
             DialogAnswer.Find(Of TextBox)(locations, "LocationCodeTextBox").Text = "L1"
-            Click(locations, "btnOKAndClose")
+            Commit(locations)
             AssertTold("CreateAlreadyExists", SatResourceProxy.ResStr("LO"))
-            locations.LaunchPartCommand("Examine")
+            Command(locations, "Examine")
             DialogAnswer.Find(Of TextBox)(locations, "LocationCodeTextBox").Text = "UL9"
-            locations.LaunchPartCommand("Amend")
+            Command(locations, "Amend")
             AssertTold("NotExists", SatResourceProxy.ResStr("LO"), "Amend")
         End Sub
 
         <Fact>
         Public Sub A_balance_of_a_location_not_on_file_is_refused()
             Dim balances = Open("IB")
-            balances.LaunchPartCommand("Create")
+            Command(balances, "Create")
             DialogAnswer.Find(Of TextBox)(balances, "ItemCodeTextBox").Text = "PI-A"
             DialogAnswer.Find(Of TextBox)(balances, "LocationTextBox").Text = "UL9"
-            Click(balances, "btnOKAndClose")
+            Commit(balances)
             Type(balances, "BinNameTextBox", "B-09")
-            Click(balances, "btnOKAndClose")
+            Commit(balances)
             Assert.False(IB.Exists("PI-A", "UL9"))
         End Sub
 #End Region

@@ -28,12 +28,12 @@ Namespace UI.PI
         End Function
 
         Private Shared Sub AddLine(entry As UIPart, item As String, location As String, quantity As String, cost As String)
-            entry.LaunchPartCommand("Create")
+            Command(entry, "Create")
             Type(entry, "ItemCodeTextBox", item)
             Type(entry, "LocationTextBox", location)
             Type(entry, "QuantityTextBox", quantity)
             Type(entry, "CostTextBox", cost)
-            TabToOK(entry)
+            Commit(entry)
         End Sub
 
         <Fact>
@@ -41,7 +41,7 @@ Namespace UI.PI
             Dim entry = StartMovement("RCV", "UR1")
             AddLine(entry, "PI-A", "L1", "10", "2")
             AddLine(entry, "PI-C", "L2", "5", "4")
-            entry.LaunchPartCommand("Post")
+            Command(entry, "Post")
             Dim rows = IAList.GetIAListByMvmntRef("UR1")
             Assert.Equal({10D, 5D}, rows.Select(Function(r) r.Quantity))
             Assert.Equal({20D, 20D}, rows.Select(Function(r) r.MvmntValue))
@@ -54,7 +54,7 @@ Namespace UI.PI
         Public Sub Held_movement_is_listed_reopened_and_deleted()
             Dim entry = StartMovement("RCV", "UH1")
             AddLine(entry, "PI-A", "L1", "3", "1")
-            entry.LaunchPartCommand("Hold")
+            Command(entry, "Hold")
             Dim held = Open("MH")
             Dim grid = DirectCast(held, UISheetDGV).GridEX1
             Dim rows = RowsOf(Of MInfo)(grid)
@@ -62,21 +62,21 @@ Namespace UI.PI
             Assert.Equal(1, rows(0).Lines)
 
             SelectRow(grid, 0)
-            held.LaunchPartCommand("Select")
+            Command(held, "Select")
             Dim reopened = Last(Of Global.velvatix.UI.PI.MEUI)()
             Assert.NotSame(entry, reopened)
-            reopened.LaunchPartCommand("Post")
+            Command(reopened, "Post")
             Assert.Equal(3D, IB.GetIB("PI-A", "L1").Physical)
             Assert.Empty(MInfoList.GetHeldMovements())
 
             Dim other = StartMovement("RCV", "UH2")
             AddLine(other, "PI-A", "L1", "1", "1")
-            other.LaunchPartCommand("Hold")
+            Command(other, "Hold")
             held = Open("MH")
             grid = DirectCast(held, UISheetDGV).GridEX1
             SelectRow(grid, 0)
-            DialogAnswer.Next(Of ConfirmDialog)(Sub(d) DialogAnswer.Find(Of Button)(d, "btnOK").PerformClick())
-            held.LaunchPartCommand("Delete")
+            Command(held, "Delete")
+            ConfirmShown()
             Assert.Empty(MInfoList.GetHeldMovements())
         End Sub
 
@@ -84,7 +84,7 @@ Namespace UI.PI
         Public Sub Movement_inquiry_shows_a_reference_renames_it_and_reverses_its_batch()
             Dim entry = StartMovement("RCV", "UQ2")
             AddLine(entry, "PI-B", "L1", "6", "1")
-            entry.LaunchPartCommand("Post")
+            Command(entry, "Post")
 
             Dim inquiry = DirectCast(Open("MQ", New velvatixCmdArgs("MQ", "UQ2")), UISheetDGV)
             Dim rows = RowsOf(Of IA)(inquiry.GridEX1).Where(Function(r) Not r.IsTotalLine).ToList()
@@ -95,10 +95,10 @@ Namespace UI.PI
                     d.InputTextBox.Text = "UQ3"
                     DialogAnswer.Find(Of Button)(d, "btnOK").PerformClick()
                 End Sub)
-            inquiry.LaunchPartCommand("AmendReference")
+            Command(inquiry, "AmendReference")
             Assert.Empty(IAList.GetIAListByMvmntRef("UQ2"))
 
-            inquiry.LaunchPartCommand("PostReversal")
+            Command(inquiry, "PostReversal")
             Assert.Equal({6D, -6D}, IAList.GetIAListByMvmntRef("UQ3").Select(Function(r) r.Quantity))
             Assert.Equal(0D, IB.GetIB("PI-B", "L1").Physical)
         End Sub
@@ -107,9 +107,9 @@ Namespace UI.PI
         Public Sub Inventory_inquiry_shows_the_movements_the_selection_asks_for()
             Dim entry = StartMovement("RCV", "UN1")
             AddLine(entry, "PI-C", "L1", "2", "5")
-            entry.LaunchPartCommand("Post")
+            Command(entry, "Post")
             Dim selection = Open("NQ")
-            selection.LaunchPartCommand("Extract")
+            Command(selection, "Extract")
             Dim inquiry = Last(Of Global.velvatix.UI.PI.NQUI)()
             Dim rows = RowsOf(Of IA)(inquiry.GridEX1).Where(Function(r) Not r.IsTotalLine).ToList()
             Assert.Contains(rows, Function(r) r.MvmntRef = "UN1" AndAlso r.Quantity = 2D)
@@ -121,10 +121,10 @@ Namespace UI.PI
         Public Sub Listing_is_written_to_a_workbook_the_user_downloads(code As String, reference As String, expected As String)
             Dim entry = StartMovement("RCV", reference)
             AddLine(entry, "PI-A", "L1", "1", "1")
-            entry.LaunchPartCommand("Post")
+            Command(entry, "Post")
             Dim downloaded = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "Downloads", code & ".xls")
             If File.Exists(downloaded) Then File.Delete(downloaded)
-            Open(code).LaunchPartCommand("Excel")
+            Command(Open(code), "Excel")
             Dim book As New FlexCel.XlsAdapter.XlsFile(True)
             book.Open(downloaded)
             Dim cells As New List(Of String)
@@ -158,9 +158,9 @@ Namespace UI.PI
         <Fact>
         Public Sub Inventory_settings_are_amended_through_their_screen()
             Dim settings = Open("BDIC")
-            settings.LaunchPartCommand("Amend")
+            Command(settings, "Amend")
             Type(settings, "CurrentPeriodTextBox", Period)
-            Click(settings, "btnOKAndClose")
+            Commit(settings)
             Assert.Equal(New SmartPeriod(Period).Text, BD.GetBD().CurrentPeriod)
             Assert.Contains("Reset", Launched)
             BD.DeleteBD()
@@ -186,7 +186,7 @@ Namespace UI.PI
             Try
                 Dim entry = StartMovement("ISS", "UI1")
                 AddLine(entry, "PI-A", "L1", "4", "0")
-                entry.LaunchPartCommand("Post")
+                Command(entry, "Post")
                 Assert.Empty(IAList.GetIAListByMvmntRef("UI1"))
                 Assert.DoesNotContain(entry, Closed)
             Finally
@@ -200,7 +200,7 @@ Namespace UI.PI
             Dim entry = StartMovement("RCV", "UB1")
             AddLine(entry, "UPI-NONE", "L1", "1", "1")
             AssertTold("mLineInvalid")
-            entry.LaunchPartCommand("Post")
+            Command(entry, "Post")
             Assert.Empty(IAList.GetIAListByMvmntRef("UB1"))
         End Sub
 #End Region

@@ -1,44 +1,34 @@
-Imports System.Security.Principal
 Imports Gizmox.WebGUI.Forms
 Imports velvatix.Helper
-Imports velvatix.Tests.Helper
 Imports velvatix.UI
 Imports SWF = System.Windows.Forms
 
 Namespace UI.PI
     ''' <summary>
-    ''' The PI and PB screens as a user meets them, on entity UPI: each opened as the host's
-    ''' LaunchCmd opens it (UIPartFactory.GetPart, then PartHostingForm.ShowPartForm), and wired to
-    ''' this class as its host, which keeps the messages and opens the screens a screen sends on
-    ''' (MEMD's "MED", MHUI's held movement...). The master data of the PB tests (locations L1 and
-    ''' L2, items PI-A to PI-C, movement types RCV, ISS, TRF, ORD, the inventory settings) is made
-    ''' where missing, and each test starts without movements, balances, item templates or presets.
+    ''' The PI and PB screens on entity UPI, opened through the shared PartScreens. Each screen is
+    ''' wired to this class as its host, which keeps what it tells the user and opens, beside it,
+    ''' the screen of each command it sends (MEMD's "MED" with the movement, MHUI's held movement,
+    ''' NQSUI's query...). The master data of the PB tests (locations L1 and L2, items PI-A to
+    ''' PI-C, movement types RCV, ISS, TRF, ORD, the inventory settings) is made where missing, and
+    ''' each test starts without movements, balances, item templates or presets.
     ''' </summary>
     Public MustInherit Class PIScreens
-        Implements IDisposable, IPartHost
+        Inherits PartScreens
+        Implements IPartHost
 
-        Protected Const Entity As String = "UPI"
         Protected Const Period As String = "2024005"
-        Private Shared _installed As Boolean
-        Private ReadOnly _context As New ClientContextScope("DTB", Entity)
-        Private ReadOnly _user As IPrincipal = Csla.ApplicationContext.User
         ''' <summary>What the screens told the user, in order.</summary>
         Protected ReadOnly Messages As New List(Of String)
-        ''' <summary>The screens opened, by the test or by another screen, in order.</summary>
-        Protected ReadOnly Opened As New List(Of UIPart)
-        ''' <summary>The screens that closed themselves (a movement posted or held...).</summary>
-        Protected ReadOnly Closed As New List(Of UIPart)
-        ''' <summary>The commands the screens sent to the host.</summary>
+        ''' <summary>The commands the screens sent to their host, and the screens that closed themselves.</summary>
         Protected ReadOnly Launched As New List(Of String)
+        Protected ReadOnly Closed As New List(Of UIPart)
 
         Protected Sub New()
-            Csla.ApplicationContext.User = New GenericPrincipal(New GenericIdentity("TESTER"), {})
-            If Not _installed Then Global.velvatix.BO.DBO.VerifyAndRepair_CurrentEntity()
-            _installed = True
+            MyBase.New("UPI")
             Global.velvatix.Tests.PB.MasterData.Ensure()
             ' Without templates and presets the item and movement entries open as the tests expect.
             For Each table In {"velvatix_PI_ME", "velvatix_PI_MH", "velvatix_PI_MHL", "velvatix_PB_IB", "velvatix_PB_IRT", "velvatix_PI_MP"}
-                Global.velvatix.Tests.PB.ItemMasterTests.Execute("DELETE FROM " & table & " WHERE DTB=@p0", Entity)
+                Global.velvatix.Tests.PB.ItemMasterTests.Execute("DELETE FROM " & table & " WHERE DTB=@p0", "UPI")
             Next
             Global.velvatix.BO.PB.IBInfoList.InvalidateCache()
             Global.velvatix.BO.PB.IRTInfoList.InvalidateCache()
@@ -46,47 +36,28 @@ Namespace UI.PI
             Global.velvatix.BO.PI.MQSelector.InvalidateCache()
         End Sub
 
-        Public Sub Dispose() Implements IDisposable.Dispose
-            For Each part In Opened
-                If part.Form IsNot Nothing AndAlso Not part.Form.IsDisposed Then part.Form.Close()
-            Next
-            Csla.ApplicationContext.User = _user
-            _context.Dispose()
-        End Sub
-
-        ''' <summary>Opens the screen of the code as the host does, shown beside the others.</summary>
-        Protected Function Open(code As String, Optional args As velvatixCmdArgs = Nothing) As UIPart
-            Dim part As UIPart = UIPartFactory.GetPart(code, args)
-            Assert.NotNull(part)
-            Show(part)
+        ''' <summary>Opens the screen of the code as the host does, wired to this class.</summary>
+        Protected Shadows Function Open(code As String, Optional args As velvatixCmdArgs = Nothing) As UIPart
+            Dim part = MyBase.Open(code, args)
+            part.WireUpTo(Me)
             Return part
         End Function
-
-        Private Sub Show(part As UIPart)
-            PartHostingForm.ShowPartForm(part, False)
-            part.WireUpTo(Me)
-            Opened.Add(part)
-            SWF.Application.DoEvents()
-        End Sub
 
         ''' <summary>The screen of that type opened last.</summary>
         Protected Function Last(Of T As UIPart)() As T
             Return Opened.OfType(Of T)().Last()
         End Function
 
-        ''' <summary>Types into the box and leaves it, so that its binding writes the value on.</summary>
-        Protected Shared Sub Type(part As Control, box As String, value As String)
-            Dim field = DialogAnswer.Find(Of TextBox)(part, box)
-            Assert.NotNull(field)
-            field.Text = value
-            For Each b As Binding In field.DataBindings
-                b.WriteValue()
-            Next
+        ''' <summary>The screens told the user the resource's message, filled with the arguments.</summary>
+        Protected Sub AssertTold(resource As String, ParamArray args() As Object)
+            Assert.Contains(String.Format(SatResourceProxy.ResStr(resource), args), Messages)
         End Sub
 
-        ''' <summary>Goes on to the OK button as the user tabs to it: the movement entry commits a line there.</summary>
-        Protected Shared Sub TabToOK(part As Control)
-            DialogAnswer.Find(Of Button)(part, "btnOK").Focus()
+        ''' <summary>Answers with OK the question a screen shows beside itself (ConfirmDialog.Confirm1).</summary>
+        Protected Shared Sub ConfirmShown()
+            SWF.Application.DoEvents()
+            Dim dialog = SWF.Application.OpenForms.Cast(Of SWF.Form)().Where(Function(w) w.Visible).SelectMany(Function(w) w.Controls.OfType(Of ConfirmDialog)()).First()
+            DialogAnswer.Find(Of Button)(dialog, "btnOK").PerformClick()
             SWF.Application.DoEvents()
         End Sub
 
@@ -101,16 +72,6 @@ Namespace UI.PI
             Return grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.DataBoundItem).OfType(Of T)().ToList()
         End Function
 
-        Protected Shared Sub Click(part As Control, button As String)
-            DialogAnswer.Find(Of Button)(part, button).PerformClick()
-            SWF.Application.DoEvents()
-        End Sub
-
-        ''' <summary>The screens told the user the resource's message, filled with the arguments.</summary>
-        Protected Sub AssertTold(resource As String, ParamArray args() As Object)
-            Assert.Contains(String.Format(SatResourceProxy.ResStr(resource), args), Messages)
-        End Sub
-
         ''' <summary>
         ''' A record kept through its screen as a user keeps it: Create with its key, its data,
         ''' OK; found again with Examine and amended; deleted with the question answered yes.
@@ -118,40 +79,34 @@ Namespace UI.PI
         ''' that value as the business object keeps it, Nothing once the record is gone.
         ''' </summary>
         Protected Sub Maintain(part As UIPart, keys As String(), data As String(), amended As String, stored As Func(Of String))
-            part.LaunchPartCommand("Create")
+            Command(part, "Create")
             TypeKeys(part, keys)
-            Click(part, "btnOKAndClose")
-            TypeAll(part, data)
-            Click(part, "btnOKAndClose")
+            Commit(part)
+            For Each pair In data
+                Type(part, pair.Split("="c)(0), pair.Split("="c)(1))
+            Next
+            Commit(part)
             Assert.Equal(data.Last().Split("="c)(1), stored())
 
-            part.LaunchPartCommand("Examine")
+            Command(part, "Examine")
             TypeKeys(part, keys)
-            Click(part, "btnOKAndClose")
-            part.LaunchPartCommand("Amend")
+            Commit(part)
+            Command(part, "Amend")
             Type(part, data.Last().Split("="c)(0), amended)
-            Click(part, "btnOKAndClose")
+            Commit(part)
             Assert.Equal(amended, stored())
 
-            part.LaunchPartCommand("Delete")
+            ConfirmNext()
+            Command(part, "Delete")
             TypeKeys(part, keys)
-            DialogAnswer.Next(Of ConfirmDialog)(Sub(d) DialogAnswer.Find(Of Button)(d, "btnOK").PerformClick())
-            Click(part, "btnOKAndClose")
+            Commit(part)
             Assert.Null(stored())
         End Sub
 
         ''' <summary>Keys are read from their boxes (their bound properties can not be written).</summary>
-        Private Shared Sub TypeKeys(part As Control, pairs As String())
+        Protected Shared Sub TypeKeys(part As Control, pairs As String())
             For Each pair In pairs
-                Dim p = pair.Split("="c)
-                DialogAnswer.Find(Of TextBox)(part, p(0)).Text = p(1)
-            Next
-        End Sub
-
-        Private Shared Sub TypeAll(part As Control, pairs As String())
-            For Each pair In pairs
-                Dim p = pair.Split("="c)
-                Type(part, p(0), p(1))
+                DialogAnswer.Find(Of TextBox)(part, pair.Split("="c)(0)).Text = pair.Split("="c)(1)
             Next
         End Sub
 
@@ -159,8 +114,7 @@ Namespace UI.PI
         ''' <summary>A screen's command opens the screen of its code; one with none (Reset...) is only kept.</summary>
         Public Sub LaunchCmd(cmdShortCut As String, cmdArgs As velvatixCmdArgs, Optional FormClosingHandler As Form.FormClosingEventHandler = Nothing) Implements IPartHost.LaunchCmd
             Launched.Add(cmdShortCut)
-            Dim part As UIPart = UIPartFactory.GetPart(cmdShortCut, cmdArgs)
-            If part IsNot Nothing Then Show(part)
+            If UIPartFactory.GetPart(cmdShortCut, cmdArgs) IsNot Nothing Then Open(cmdShortCut, cmdArgs)
         End Sub
 
         Public Sub DisplayMsg(msg As String) Implements IPartHost.DisplayMsg
