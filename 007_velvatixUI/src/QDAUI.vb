@@ -13,7 +13,7 @@ Partial Public Class QDAUI
 
     Public Overrides ReadOnly Property Image() As Gizmox.WebGUI.Common.Resources.ResourceHandle
         Get
-            Return ResImg("DB", False, Nothing)
+            Return velvatixRes.ResImg("DB", False, Nothing)
         End Get
     End Property
 
@@ -26,7 +26,7 @@ Partial Public Class QDAUI
         End Set
     End Property
 
-    Private Sub QDAUI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub QDAUI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
         BindBO()
         UIReset()

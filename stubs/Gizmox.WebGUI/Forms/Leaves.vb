@@ -178,17 +178,20 @@ Namespace Gizmox.WebGUI.Forms
 
     Public Class FlatButtonAppearance
         Private ReadOnly mobjNative As SWF.FlatButtonAppearance
+        Private mblnTransparentBorder As Boolean
 
         Friend Sub New(objNative As SWF.FlatButtonAppearance)
             mobjNative = objNative
         End Sub
 
+        ''' <summary>The browser draws a see-through border (Visual WebGUI); the desktop button, which refuses one, keeps its own.</summary>
         Public Property BorderColor As Color
             Get
-                Return mobjNative.BorderColor
+                Return If(mblnTransparentBorder, Color.Transparent, mobjNative.BorderColor)
             End Get
             Set(value As Color)
-                mobjNative.BorderColor = value
+                mblnTransparentBorder = (value.A < 255)
+                If Not mblnTransparentBorder Then mobjNative.BorderColor = value
             End Set
         End Property
 
@@ -990,6 +993,9 @@ Namespace Gizmox.WebGUI.Forms
             MyBase.New(objNative)
         End Sub
 
+        ''' <summary>When the box's value validates (the designer writes it); the box validates as its form does.</summary>
+        Public Property AutoValidate As AutoValidate
+
         Public Property TextAlign As HorizontalAlignment
             Get
                 Return CType(DirectCast(Native, SWF.UpDownBase).TextAlign, HorizontalAlignment)
@@ -1013,15 +1019,12 @@ Namespace Gizmox.WebGUI.Forms
         Inherits UpDownBase
 
         Public Event ValueChanged As EventHandler
-        ''' <summary>The value as the user types it (Visual WebGUI).</summary>
-        Public Event CurrentValueChanged As EventHandler
+        ''' <summary>Whether the value is sent as the user types it (Visual WebGUI); here it is always.</summary>
+        Public Property CurrentValueChanged As Boolean
 
         Public Sub New()
             MyBase.New(New SWF.NumericUpDown())
-            AddHandler NativeNumeric.ValueChanged, Sub(s, e)
-                                                       RaiseEvent ValueChanged(Me, e)
-                                                       RaiseEvent CurrentValueChanged(Me, e)
-                                                   End Sub
+            AddHandler NativeNumeric.ValueChanged, Sub(s, e) RaiseEvent ValueChanged(Me, e)
         End Sub
 
         Private ReadOnly Property NativeNumeric As SWF.NumericUpDown
@@ -1039,10 +1042,14 @@ Namespace Gizmox.WebGUI.Forms
             End Set
         End Property
 
-        Public ReadOnly Property CurrentValue As Decimal
+        ''' <summary>The value as the user types it (Visual WebGUI): the value.</summary>
+        Public Property CurrentValue As Decimal
             Get
                 Return NativeNumeric.Value
             End Get
+            Set(value As Decimal)
+                NativeNumeric.Value = value
+            End Set
         End Property
 
         Public Property Increment As Decimal
