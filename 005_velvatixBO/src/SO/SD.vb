@@ -13,6 +13,7 @@ Namespace SO
 <Serializable()> _
 Public Class SD
     Inherits Csla.BusinessBase(Of SD)
+    Implements IGenPartObject
 
 #Region " Business Properties "
     Private _DTB As String
@@ -1366,6 +1367,32 @@ Public Class SD
     Public Shared Function GetBO(ByVal ID As String) As SD
         Return GetSD(ID)
     End Function
+
+#Region " IGenPartObject "
+    Public Function myCommands() As String() Implements IGenPartObject.myCommands
+        Return Action.StandardReferenceCommands()
+    End Function
+
+    Public Function myName() As String Implements IGenPartObject.myName
+        Return "SD"
+    End Function
+
+    Public Function myFullName() As String Implements IGenPartObject.myFullName
+        Return Me.GetType.ToString
+    End Function
+
+    Public Function myQueryList() As System.Collections.IList Implements IGenPartObject.myQueryList
+        Return SDInfoList.GetSDInfoList()
+    End Function
+
+    Private Function GetBOById(ByVal id As String) As Object Implements IGenPartObject.GetBO
+        Return GetSD(id)
+    End Function
+
+    Private Function CloneBO(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
+        Return CloneSD(newId)
+    End Function
+#End Region
 
     Public Shared Function Exists(ByVal transType As String) As Boolean
         Using cn As ConnectionManager = ConnectionManager.GetManager
