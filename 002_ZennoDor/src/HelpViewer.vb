@@ -60,7 +60,7 @@ Public Class HelpViewer : Inherits Gizmox.WebGUI.Forms.Form
     End Sub
 
     Private Sub HelpViewer_KeyDown(ByVal sender As Object, ByVal e As Gizmox.WebGUI.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
-        If e.KeyChar = Gizmox.WebGUI.Forms.Keys.Escape Then
+        If e.KeyChar = ChrW(Gizmox.WebGUI.Forms.Keys.Escape) Then
             Me.Close()
         End If
     End Sub

@@ -37,6 +37,7 @@ Partial Class Main
         Me.btnChangeBudget = New Gizmox.WebGUI.Forms.MenuItem()
         Me.btnRefreshRefData = New Gizmox.WebGUI.Forms.MenuItem()
         Me.btnCommand = New Gizmox.WebGUI.Forms.MenuItem()
+        Me.btnAbout = New Gizmox.WebGUI.Forms.MenuItem()
         Me.ToolTip1 = New Gizmox.WebGUI.Forms.ToolTip()
         Me.Panel1.SuspendLayout()
         Me.WorkSpace.SuspendLayout()
@@ -125,7 +126,7 @@ Partial Class Main
         '
         'ContextMenu2
         '
-        Me.ContextMenu2.MenuItems.AddRange(New Gizmox.WebGUI.Forms.MenuItem() {Me.btnExitLanletec, Me.btnChangePassword, Me.btnChangeDB, Me.btnChangeBudget, Me.btnRefreshRefData, Me.btnCommand})
+        Me.ContextMenu2.MenuItems.AddRange(New Gizmox.WebGUI.Forms.MenuItem() {Me.btnExitLanletec, Me.btnChangePassword, Me.btnChangeDB, Me.btnChangeBudget, Me.btnRefreshRefData, Me.btnCommand, Me.btnAbout})
         '
         'btnExitLanletec
         '
@@ -160,6 +161,11 @@ Partial Class Main
         '
         Me.btnCommand.Index = 5
         Me.btnCommand.Text = "Lanletec Command"
+        '
+        'btnAbout
+        '
+        Me.btnAbout.Index = 6
+        Me.btnAbout.Text = "About"
         '
         'Main
         '
@@ -196,6 +202,7 @@ Partial Class Main
     Friend WithEvents MenuItem6 As Gizmox.WebGUI.Forms.MenuItem
     Friend WithEvents btnRefreshRefData As Gizmox.WebGUI.Forms.MenuItem
     Friend WithEvents btnCommand As Gizmox.WebGUI.Forms.MenuItem
+    Friend WithEvents btnAbout As Gizmox.WebGUI.Forms.MenuItem
     Friend WithEvents commandLabel As Gizmox.WebGUI.Forms.LinkLabel
     Friend WithEvents WelcomeLabel As Gizmox.WebGUI.Forms.Label
 

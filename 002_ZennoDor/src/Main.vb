@@ -10,7 +10,7 @@ Imports Gizmox.WebGUI.Forms
 ''' Main form and IPartHost for its parts. WorkSpace shows one UIPart at a time; parts it replaces
 ''' are kept in _parts so PartClose can bring them back.
 ''' </summary>
-Public Class Main : Implements velvatix.UI.IPartHost
+Public Class Main : Implements velvatix.UI.IPartHost, velvatix.UI.IDialogClosing
 
 #Region "Init code"
     Public Sub New()
@@ -261,7 +261,7 @@ Public Class Main : Implements velvatix.UI.IPartHost
         DisplayException(e.Exception)
     End Sub
 
-    Public Sub DialogClosed(ByVal Sender As Object, ByVal e As Gizmox.WebGUI.Forms.FormClosingEventArgs)
+    Public Sub DialogClosed(ByVal Sender As Object, ByVal e As Gizmox.WebGUI.Forms.FormClosingEventArgs) Implements velvatix.UI.IPartHost.DialogClosed, velvatix.UI.IDialogClosing.DialogClosed
         Try
             ' Every exception in this block is discarded, and post-processing below still runs.
             If Sender IsNot Nothing AndAlso TypeOf Sender Is ConfirmDialog Then
@@ -390,7 +390,7 @@ Public Class Main : Implements velvatix.UI.IPartHost
             velvatix.UI.ConfirmDialog.ShowError(StatusBarPanel1.Tag.ToString())
         End If
     End Sub
-    Private Sub btnAbout_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnAbout_Click(sender As System.Object, e As System.EventArgs) Handles btnAbout.Click
         Try
             About.Popup()
         Catch ex As Exception

@@ -383,25 +383,26 @@ Public Class UIPartFactory
                         Case "CTR" : ui = New CTRUI(CmdArgs)
                         Case "CTRQ" : ui = New CRTQUI
                         ' Every lookup code opens the same UNIUI. The _ID string picks the lookup
-                        ' set under BO.LOOKUP. The caller's CmdArgs is not passed to these
+                        ' set under BO.LOOKUP, and _bo names that group (as BO.SECTION names the
+                        ' group of UNI and REJ). The caller's CmdArgs is not passed to these
                         ' screens, although the _dic step below still reads from it.
-                        Case "LMK" : ui = New UNIUI(New velvatixCmdArgs With {._ID = "MARKET", ._bo = BO.LOOKUP})
-                        Case "LPR" : ui = New UNIUI(New velvatixCmdArgs With {._ID = "PRICE_TYPE", ._bo = BO.LOOKUP})
-                        Case "LLO" : ui = New UNIUI(New velvatixCmdArgs With {._ID = "PRO_LOC", ._bo = BO.LOOKUP})
-                        Case "LPT" : ui = New UNIUI(New velvatixCmdArgs With {._ID = "PRO_TYPE", ._bo = BO.LOOKUP})
-                        Case "AGE" : ui = New UNIUI(New velvatixCmdArgs With {._ID = "PRO_AGE", ._bo = BO.LOOKUP})
-                        Case "PRS" : ui = New UNIUI(New velvatixCmdArgs With {._ID = "PRO_STATUS", ._bo = BO.LOOKUP})
-                        Case "SMT" : ui = New UNIUI(New velvatixCmdArgs With {._ID = "SALE_METH", ._bo = BO.LOOKUP})
-                        Case "FTR" : ui = New UNIUI(New velvatixCmdArgs With {._ID = "FEATURES", ._bo = BO.LOOKUP})
-                        Case "ICL" : ui = New UNIUI(New velvatixCmdArgs With {._ID = "INCLUSIONS", ._bo = BO.LOOKUP})
-                        Case "SVC" : ui = New UNIUI(New velvatixCmdArgs With {._ID = "SERVICES", ._bo = BO.LOOKUP})
-                        Case "ECT" : ui = New UNIUI(New velvatixCmdArgs With {._ID = "EV_CL_TYPE", ._bo = BO.LOOKUP})
-                        Case "CTT" : ui = New UNIUI(New velvatixCmdArgs With {._ID = "CONT_TYPE", ._bo = BO.LOOKUP})
-                        Case "BRC" : ui = New UNIUI(New velvatixCmdArgs With {._ID = "BRANCH", ._bo = BO.LOOKUP})
-                        Case "PMT" : ui = New UNIUI(New velvatixCmdArgs With {._ID = "PAY_METHOD", ._bo = BO.LOOKUP})
-                        Case "NAT" : ui = New UNIUI(New velvatixCmdArgs With {._ID = "NATIONAL", ._bo = BO.LOOKUP})
-                        Case "LCT" : ui = New UNIUI(New velvatixCmdArgs With {._ID = "LOC_TYPE", ._bo = BO.LOOKUP})
-                        Case "LCS" : ui = New UNIUI(New velvatixCmdArgs With {._ID = "LOC_STATUS", ._bo = BO.LOOKUP})
+                        Case "LMK" : ui = New UNIUI(New velvatixCmdArgs With {._ID = "MARKET", ._bo = NameOf(BO.LOOKUP)})
+                        Case "LPR" : ui = New UNIUI(New velvatixCmdArgs With {._ID = "PRICE_TYPE", ._bo = NameOf(BO.LOOKUP)})
+                        Case "LLO" : ui = New UNIUI(New velvatixCmdArgs With {._ID = "PRO_LOC", ._bo = NameOf(BO.LOOKUP)})
+                        Case "LPT" : ui = New UNIUI(New velvatixCmdArgs With {._ID = "PRO_TYPE", ._bo = NameOf(BO.LOOKUP)})
+                        Case "AGE" : ui = New UNIUI(New velvatixCmdArgs With {._ID = "PRO_AGE", ._bo = NameOf(BO.LOOKUP)})
+                        Case "PRS" : ui = New UNIUI(New velvatixCmdArgs With {._ID = "PRO_STATUS", ._bo = NameOf(BO.LOOKUP)})
+                        Case "SMT" : ui = New UNIUI(New velvatixCmdArgs With {._ID = "SALE_METH", ._bo = NameOf(BO.LOOKUP)})
+                        Case "FTR" : ui = New UNIUI(New velvatixCmdArgs With {._ID = "FEATURES", ._bo = NameOf(BO.LOOKUP)})
+                        Case "ICL" : ui = New UNIUI(New velvatixCmdArgs With {._ID = "INCLUSIONS", ._bo = NameOf(BO.LOOKUP)})
+                        Case "SVC" : ui = New UNIUI(New velvatixCmdArgs With {._ID = "SERVICES", ._bo = NameOf(BO.LOOKUP)})
+                        Case "ECT" : ui = New UNIUI(New velvatixCmdArgs With {._ID = "EV_CL_TYPE", ._bo = NameOf(BO.LOOKUP)})
+                        Case "CTT" : ui = New UNIUI(New velvatixCmdArgs With {._ID = "CONT_TYPE", ._bo = NameOf(BO.LOOKUP)})
+                        Case "BRC" : ui = New UNIUI(New velvatixCmdArgs With {._ID = "BRANCH", ._bo = NameOf(BO.LOOKUP)})
+                        Case "PMT" : ui = New UNIUI(New velvatixCmdArgs With {._ID = "PAY_METHOD", ._bo = NameOf(BO.LOOKUP)})
+                        Case "NAT" : ui = New UNIUI(New velvatixCmdArgs With {._ID = "NATIONAL", ._bo = NameOf(BO.LOOKUP)})
+                        Case "LCT" : ui = New UNIUI(New velvatixCmdArgs With {._ID = "LOC_TYPE", ._bo = NameOf(BO.LOOKUP)})
+                        Case "LCS" : ui = New UNIUI(New velvatixCmdArgs With {._ID = "LOC_STATUS", ._bo = NameOf(BO.LOOKUP)})
 
                         Case "NP" : ui = New NPUI
                         Case "OD" : ui = New ODUI
@@ -478,6 +479,8 @@ Public Class UIPartFactory
 
                         Case "SD" : ui = New SDUI(CmdArgs)
                         Case "SOS" : ui = New SOSUI(CmdArgs)
+                        ' The sales orders that SOSUI selects.
+                        Case "SOHQ" : ui = New SOHQUI(CmdArgs)
                         Case "SOI" : ui = New SOIUI(CmdArgs)
                         Case "SOH" : ui = New SOHUI(CmdArgs)
                         Case "SOD" : ui = New SODUI(CmdArgs)

@@ -4,6 +4,9 @@
 ' (Main.ashx?cmd=EMP&id=7 is "cmd=EMP id=7"), they become VWGContext.Current.Arguments, and the
 ' form runs through Application.Run. The form is ZennoDor.Main unless --form=<type name> names
 ' another; it is found by name in the assemblies beside the launcher.
+' --user=<id> names the session's user: as Visual WebGUI's logon form does before the main form
+' opens, the user logs on with the password (a line of the standard input) through the
+' application's own logon, velvatix.UsrMan.velvatixPrincipal.Login; a refused logon opens nothing.
 Imports System.IO
 Imports System.Reflection
 Imports Gizmox.WebGUI.Forms
@@ -13,13 +16,17 @@ Namespace Gizmox.WebGUI.Hosting
     Public Module Launcher
 
         Public Const DefaultForm As String = "ZennoDor.Main"
+        Public Const DefaultLogon As String = "velvatix.UsrMan.velvatixPrincipal"
 
         <STAThread()>
         Public Function Main(arrArgs As String()) As Integer
             Dim strForm = DefaultForm
+            Dim strUser As String = Nothing
             For Each strArg In arrArgs
                 If strArg.StartsWith("--form=", StringComparison.Ordinal) Then
                     strForm = strArg.Substring("--form=".Length)
+                ElseIf strArg.StartsWith("--user=", StringComparison.Ordinal) Then
+                    strUser = strArg.Substring("--user=".Length)
                 Else
                     AddQuery(VWGContext.Current.Arguments, strArg)
                 End If
@@ -28,6 +35,10 @@ Namespace Gizmox.WebGUI.Hosting
             If objType Is Nothing Then
                 Console.Error.WriteLine("No form {0} in the assemblies beside the launcher.", strForm)
                 Return 2
+            End If
+            If strUser IsNot Nothing AndAlso Not LogOn(strUser, Console.In.ReadLine()) Then
+                Console.Error.WriteLine("Logon refused for {0}.", strUser)
+                Return 3
             End If
             Try
                 Application.Run(DirectCast(Activator.CreateInstance(objType), Form))
@@ -48,6 +59,21 @@ Namespace Gizmox.WebGUI.Hosting
                 colArgs.Add(strKey, strValue)
             Next
         End Sub
+
+        ''' <summary>The session's user logs on through the application's logon; the session is then logged on.</summary>
+        Public Function LogOn(strUser As String, strPassword As String) As Boolean
+            Dim objLogon = FindType(DefaultLogon)
+            If objLogon Is Nothing Then
+                Console.Error.WriteLine("No logon {0} in the assemblies beside the launcher.", DefaultLogon)
+                Return False
+            End If
+            Try
+                VWGContext.Current.IsLoggedOn = CBool(objLogon.GetMethod("Login").Invoke(Nothing, {strUser, If(strPassword, "")}))
+            Catch ex As TargetInvocationException When ex.InnerException IsNot Nothing
+                Console.Error.WriteLine(ex.InnerException.Message)
+            End Try
+            Return VWGContext.Current.IsLoggedOn
+        End Function
 
         ''' <summary>A type by its full name, in the loaded assemblies or those beside the launcher.</summary>
         Private Function FindType(strName As String) As Type
