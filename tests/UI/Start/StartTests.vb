@@ -1,0 +1,112 @@
+Imports System.IO
+Imports System.Security.Principal
+Imports Gizmox.WebGUI.Forms
+Imports velvatix.BO
+Imports velvatix.Helper
+Imports velvatix.Tests.Helper
+Imports velvatix.UI
+Imports velvatix.UsrMan
+Imports SWF = System.Windows.Forms
+
+Namespace UI.Start
+    ''' <summary>
+    ''' The start (the launcher opening ZennoDor.Main for the address's query string, its user logged
+    ''' on first) and the windows that host screens: a command typed in their command box, a
+    ''' screen opened by its code and its result handed back (entity UST).
+    ''' </summary>
+    Public Class StartTests
+        Implements IDisposable
+
+        Private Const Entity As String = "UST"
+        Private Shared _installed As Boolean
+        Private ReadOnly _context As New ClientContextScope("DTB", Entity, "_isWebClient_", False, "_Principal_", New GenericPrincipal(New GenericIdentity("TESTER"), {}))
+        Private ReadOnly _user As IPrincipal = Csla.ApplicationContext.User
+
+        Public Sub New()
+            If Not _installed Then DBO.VerifyAndRepair_CurrentEntity()
+            _installed = True
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            For Each window As SWF.Form In SWF.Application.OpenForms.Cast(Of SWF.Form)().ToList()
+                window.Close()
+            Next
+            VWGContext.Current.Arguments.Clear()
+            VWGContext.Current.IsLoggedOn = False
+            Csla.ApplicationContext.User = _user
+            _context.Dispose()
+        End Sub
+
+        <Fact>
+        Public Sub The_start_logs_the_user_on_and_the_licence_check_refuses_the_main_form()
+            If OD.KeyDuplicated("UST1") Then OD.DeleteOD("UST1")
+            OD.NewOD("UST1").Save()
+            OD.GetOD("UST1").ResetPassword("Ust-start1A")
+            Dim errors As New StringWriter()
+            Dim oldIn = Console.In, oldError = Console.Error
+            Console.SetIn(New StringReader("Ust-start1A" & vbLf))
+            Console.SetError(errors)
+            Dim result As Integer
+            Try
+                result = Gizmox.WebGUI.Hosting.Launcher.Main({"--user=UST1", "cmd=EMP&id=7"})
+            Finally
+                Console.SetIn(oldIn)
+                Console.SetError(oldError)
+            End Try
+
+            Assert.Equal(1, result)
+            Assert.Contains("System.Security.SecurityException", errors.ToString())
+            Assert.Equal("UST1", Context.velvatixContext.CurrentUserCode)
+            Assert.Equal("EMP", VWGContext.Current.Arguments("cmd"))
+            Assert.Equal("7", VWGContext.Current.Arguments("id"))
+            Assert.DoesNotContain(SWF.Application.OpenForms.Cast(Of SWF.Form)(), Function(w) w.Controls.OfType(Of Global.ZennoDor.Main)().Any())
+        End Sub
+
+        Private Shared Function PartIn(root As Control) As UIPart
+            For Each child As Control In root.Controls
+                If TypeOf child Is UIPart Then Return DirectCast(child, UIPart)
+                Dim found = PartIn(child)
+                If found IsNot Nothing Then Return found
+            Next
+            Return Nothing
+        End Function
+
+        <Fact>
+        Public Sub A_command_typed_in_a_windows_command_box_opens_its_screen_in_a_window_of_its_own()
+            Dim opened As UIPart = Nothing
+            DialogAnswer.Next(Of CommandBox)(
+                Sub(box)
+                    box._cmd = "LKU"
+                    box.Close()
+                End Sub)
+            DialogAnswer.Next(Of PartHostingForm)(
+                Sub(window)
+                    opened = PartIn(window)
+                    window.Close()
+                End Sub)
+
+            Using host As New PartHostingForm()
+                host.LaunchCmd("Cmd", Nothing)
+            End Using
+
+            Assert.IsType(Of LOOKUPUI)(opened)
+        End Sub
+
+        <Fact>
+        Public Sub A_screen_opened_by_its_code_hands_its_result_back_when_its_window_closes()
+            Dim closed As PartHostingForm = Nothing
+            DialogAnswer.Next(Of PartHostingForm)(
+                Sub(window)
+                    DirectCast(window, IPartHost).SetResult(DialogResult.OK, "LKU1")
+                    window.Close()
+                End Sub)
+
+            Using host As New PartHostingForm()
+                host.LaunchCmd("LKU", New velvatixCmdArgs("LKU"), Sub(sender, e) closed = DirectCast(sender, PartHostingForm))
+            End Using
+
+            Assert.Equal(DialogResult.OK, closed.DialogResult)
+            Assert.Equal("LKU1", closed._data)
+        End Sub
+    End Class
+End Namespace
