@@ -263,7 +263,7 @@ Namespace UI.Start
                     End Try
                 Next
             Next
-            Assert.Empty(wrong)
+            Assert.True(wrong.Count = 0, String.Join("; ", wrong))
         End Sub
 
         ''' <summary>What the window's status line keeps of its last message.</summary>
@@ -302,10 +302,10 @@ Namespace UI.Start
 
         <Fact>
         Public Sub A_list_type_gives_back_the_code_that_opens_its_screen()
-            Assert.Equal("EMP", UIPartFactory.Info2Cmd(GetType(BO.HR.EMPInfoList).ToString()))
+            Assert.Equal("EMP", UIPartFactory.Info2Cmd(GetType(Global.velvatix.BO.HR.EMPInfoList).ToString()))
             Assert.Equal("RD", UIPartFactory.Info2Cmd(GetType(List(Of RDInfo)).ToString()))
             Assert.Equal(String.Empty, UIPartFactory.Info2Cmd("velvatix.BO.NoSuchInfoList"))
-            Using part = UIPartFactory.GetPart(UIPartFactory.Info2Cmd(GetType(BO.LA.NCInfoList).ToString()), Nothing)
+            Using part = UIPartFactory.GetPart(UIPartFactory.Info2Cmd(GetType(Global.velvatix.BO.LA.NCInfoList).ToString()), Nothing)
                 Assert.IsType(Of Global.velvatix.UI.LA.NCUI)(part)
             End Using
         End Sub

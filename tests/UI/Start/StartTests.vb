@@ -40,7 +40,10 @@ Namespace UI.Start
         <Fact>
         Public Sub The_start_logs_the_user_on_and_the_licence_check_refuses_the_main_form()
             If OD.KeyDuplicated("UST1") Then OD.DeleteOD("UST1")
-            OD.NewOD("UST1").Save()
+            If Not OG.KeyDuplicated("USTG") Then OG.NewOG("USTG").Save()
+            Dim user = OD.NewOD("UST1")
+            user.RoleId = "USTG"
+            user.Save()
             OD.GetOD("UST1").ResetPassword("Ust-start1A")
             Dim errors As New StringWriter()
             Dim oldIn = Console.In, oldError = Console.Error
