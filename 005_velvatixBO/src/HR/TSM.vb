@@ -39,9 +39,13 @@ Public Class TSM
         End Get
     End Property
 
-    ''' <summary>An information line (its abbreviation has no quantity) does not count in the totals.</summary>
+    ''' <summary>
+    ''' An information line (its abbreviation has no quantity) does not count in the totals, nor does
+    ''' the total line, which holds them.
+    ''' </summary>
     Public ReadOnly Property IsInformation() As Boolean
         Get
+            If _isTotalLine Then Return True
             Dim abbreviation As ABBR = Nothing
             Return TSAbbreviation.GetReverseABBRDic.TryGetValue(_tsGroup, abbreviation) AndAlso abbreviation.Qty = 0
         End Get
