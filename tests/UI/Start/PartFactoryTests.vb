@@ -1,11 +1,7 @@
-Imports System.Reflection
-Imports System.Security.Principal
 Imports Gizmox.WebGUI.Forms
 Imports velvatix.BO
 Imports velvatix.Helper
-Imports velvatix.Tests.Helper
 Imports velvatix.UI
-Imports SWF = System.Windows.Forms
 
 Namespace UI.Start
     ''' <summary>
@@ -13,11 +9,7 @@ Namespace UI.Start
     ''' UIPartFactory (entity UST, on the SQL Server stand-in under Xvfb).
     ''' </summary>
     Public Class PartFactoryTests
-        Implements IDisposable
-
-        Private Const Entity As String = "UST"
-        Private Shared _installed As Boolean
-        Private ReadOnly _context As New ClientContextScope("DTB", Entity, "_Principal_", New GenericPrincipal(New GenericIdentity("TESTER"), {}))
+        Inherits PartScreens
 
         ''' <summary>Each screen of the factory's table: its codes and its class under velvatix.UI.</summary>
         Private Shared ReadOnly Table As String() = {
@@ -235,15 +227,7 @@ Namespace UI.Start
         }
 
         Public Sub New()
-            If Not _installed Then DBO.VerifyAndRepair_CurrentEntity()
-            _installed = True
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            For Each window As SWF.Form In SWF.Application.OpenForms.Cast(Of SWF.Form)().ToList()
-                window.Close()
-            Next
-            _context.Dispose()
+            MyBase.New("UST")
         End Sub
 
         <Fact>
@@ -266,12 +250,6 @@ Namespace UI.Start
             Assert.True(wrong.Count = 0, String.Join("; ", wrong))
         End Sub
 
-        ''' <summary>What the window's status line keeps of its last message.</summary>
-        Friend Shared Function Status(host As PartHostingForm) As String
-            Dim panel = GetType(PartHostingForm).GetProperty("StatusBarPanel1", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(host)
-            Return CStr(CallByName(panel, "Tag", CallType.Get))
-        End Function
-
         <Fact>
         Public Sub An_unknown_or_empty_code_makes_no_screen_and_the_host_says_so()
             Assert.Null(UIPartFactory.GetPart("NOSUCH", New velvatixCmdArgs("NOSUCH")))
@@ -280,7 +258,7 @@ Namespace UI.Start
 
             Using host As New PartHostingForm()
                 host.LaunchCmd("NOSUCH", Nothing)
-                Assert.Equal("Command NOSUCH is not accessible", Status(host))
+                Assert.Equal("Command NOSUCH is not accessible", CStr(DialogAnswer.Find(Of StatusBar)(host, "StatusStrip1").Panels(0).Tag))
             End Using
         End Sub
 

@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Security.Principal
 Imports Gizmox.WebGUI.Forms
 Imports velvatix.BO
 Imports velvatix.Helper
@@ -15,26 +14,22 @@ Namespace UI.Start
     ''' screen opened by its code and its result handed back (entity UST).
     ''' </summary>
     Public Class StartTests
-        Implements IDisposable
+        Inherits PartScreens
 
-        Private Const Entity As String = "UST"
-        Private Shared _installed As Boolean
-        Private ReadOnly _context As New ClientContextScope("DTB", Entity, "_isWebClient_", False, "_Principal_", New GenericPrincipal(New GenericIdentity("TESTER"), {}))
-        Private ReadOnly _user As IPrincipal = Csla.ApplicationContext.User
+        Private ReadOnly _session As New ClientContextScope("_isWebClient_", False, "_Principal_", Nothing)
 
         Public Sub New()
-            If Not _installed Then DBO.VerifyAndRepair_CurrentEntity()
-            _installed = True
+            MyBase.New("UST")
         End Sub
 
-        Public Sub Dispose() Implements IDisposable.Dispose
+        Public Overrides Sub Dispose()
             For Each window As SWF.Form In SWF.Application.OpenForms.Cast(Of SWF.Form)().ToList()
                 window.Close()
             Next
             VWGContext.Current.Arguments.Clear()
             VWGContext.Current.IsLoggedOn = False
-            Csla.ApplicationContext.User = _user
-            _context.Dispose()
+            _session.Dispose()
+            MyBase.Dispose()
         End Sub
 
         <Fact>
