@@ -148,6 +148,20 @@ Public Class CMDInfo
         End Get
     End Property
 
+    ''' <summary>Whether the command is live (neither closed nor suspended): the journal screen lists only these.</summary>
+    Public ReadOnly Property CL() As Boolean
+        Get
+            Return Not IsSuspended
+        End Get
+    End Property
+
+    ''' <summary>Whether the command has a button of its own (cmd_ButtonName) on the screen's toolbar: it names one.</summary>
+    Public ReadOnly Property ShowInToolBarConditionObjAJM() As Boolean
+        Get
+            Return _buttonName.Trim.Length > 0
+        End Get
+    End Property
+
 #Region " IInfo "
 
     Public ReadOnly Property Code() As String Implements IInfo.Code

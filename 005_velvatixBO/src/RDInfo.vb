@@ -46,6 +46,13 @@ Public Class RDInfo
         End Get
     End Property
 
+    ''' <summary>Whether the definition belongs to no layout type, so that any screen may offer it.</summary>
+    Public ReadOnly Property IsGlobal() As Boolean
+        Get
+            Return _layoutType.Trim.Length = 0
+        End Get
+    End Property
+
 #Region " IInfo "
 
     Public ReadOnly Property Code() As String Implements IInfo.Code

@@ -6,12 +6,14 @@ Imports velvatix.Helper
 Namespace PO
 ''' <summary>
 ''' Documents read from an import (a master table and its detail), each with the lines of its
-''' own, posted together: PostRevision saves them all, or none when one of them is invalid or,
-''' unless existing documents may be overwritten, already stored.
+''' own, that the import sheet shows (IQueryWorkSheet) and posts together: PostRevision saves
+''' them all, or none when one of them is invalid or, unless existing documents may be
+''' overwritten, already stored.
 ''' </summary>
 <Serializable()> _
 Public MustInherit Class HeaderList(Of T As BusinessBase(Of T))
     Inherits List(Of T)
+    Implements IQueryWorkSheet
 
     ''' <summary>The document's key, as PostRevision reports it.</summary>
     Protected MustOverride Function KeyOf(ByVal item As T) As String
@@ -38,6 +40,42 @@ Public MustInherit Class HeaderList(Of T As BusinessBase(Of T))
         Next
         Return posted
     End Function
+
+#Region " IQueryWorkSheet "
+
+    ''' <summary>The import sheet's posting: PostRevision, zPostOption overwriting stored documents.</summary>
+    Private Function PostSheet(Optional ByVal zPostOption As Boolean = False) As Object Implements IQueryWorkSheet.PostRevision
+        Return PostRevision(zPostOption)
+    End Function
+
+    Public Function CommandOf(ByVal shortcut As String) As String Implements IQueryWorkSheet.CommandOf
+        Return velvatix.Helper.Action.CommandOf(shortcut)
+    End Function
+
+    Public Function ExtendedDescriptn() As String Implements IQueryWorkSheet.ExtendedDescriptn
+        Return String.Empty
+    End Function
+
+    Public Function IconName() As String Implements IQueryWorkSheet.IconName
+        Return GetType(T).Name
+    End Function
+
+    Public Function IsolatedFileName() As String Implements IQueryWorkSheet.IsolatedFileName
+        Return GetType(T).Name & "_Import"
+    End Function
+
+    Public Function myCommands() As String() Implements IQueryWorkSheet.myCommands
+        Return {"ShowMarked", "Post"}
+    End Function
+
+    Public Function myFullName() As String Implements IQueryWorkSheet.myFullName
+        Return GetType(T).ToString
+    End Function
+
+    Public Sub UnlockAll() Implements IQueryWorkSheet.UnlockAll
+    End Sub
+
+#End Region
 End Class
 
 ''' <summary>

@@ -13,7 +13,8 @@ Public Module QDFactory
     Public ReadOnly Tables As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase) From {
         {"_ME", "velvatix_PI_ME"}, {"_IR", "velvatix_PB_IR"}, {"_PFD", "velvatix_PFD"}, {"_LEDGER", "velvatix_LA_LEDGER"},
         {"_EMP", "velvatix_EMP"}, {"_TSH", "velvatix_TSH"}, {"_RQH", "velvatix_RQH"}, {"_SOH", "velvatix_SOH"},
-        {"_SOD", "velvatix_SOD"}, {"_WO", "velvatix_CSM_WO"}, {"_POH", "velvatix_POH"}}
+        {"_SOD", "velvatix_SOD"}, {"_WO", "velvatix_CSM_WO"}, {"_POH", "velvatix_POH"}, {"_EEV", "velvatix_EEV"},
+        {"_EPR", "velvatix_EPR"}, {"_AR", "velvatix_FA_AR"}}
 
     Private Function FixedFilter(ByVal qd As QD, ByVal path As String, ByVal value As String) As QD
         Dim filter As Field = qd.AddFilter(path, String.Empty, value, String.Empty)
@@ -80,6 +81,16 @@ Public Module QDFactory
         Return FixedFilters(result, dic)
     End Function
 
+    ''' <summary>Every employee event, for the event inquiry's selection.</summary>
+    Public Function BuildEventInquiry() As QD
+        Return QD.NewSystemQD("EEV01", SatResourceProxy.ResStr("Employee Event Inquiry"), "_EEV")
+    End Function
+
+    ''' <summary>Every payroll entry, for the payroll inquiry's selection.</summary>
+    Public Function BuildPayrollInquiry() As QD
+        Return QD.NewSystemQD("EPR01", SatResourceProxy.ResStr("Payroll Inquiry"), "_EPR")
+    End Function
+
     ''' <summary>The requests for quotation a screen's dictionary selects (PrNo, SuppCode...).</summary>
     Public Function BuildRQH_QD(ByVal dic As Dictionary(Of String, String)) As QD
         Return FixedFilters(QD.NewSystemQD("RQH01", SatResourceProxy.ResStr("Request for Quotation Inquiry"), "_RQH"), dic)
@@ -101,6 +112,11 @@ Public Module QDFactory
     ''' <summary>The work orders a screen's dictionary selects (WoType, WorStatus...).</summary>
     Public Function BuildWorkOrderInquiryByDic(ByVal dic As Dictionary(Of String, String)) As QD
         Return FixedFilters(QD.NewSystemQD("WO01", SatResourceProxy.ResStr("Work Order Inquiry"), "_WO"), dic)
+    End Function
+
+    ''' <summary>The fixed assets, for the asset listing's selection.</summary>
+    Public Function BuildAssetListing() As QD
+        Return QD.NewSystemQD("SL01", SatResourceProxy.ResStr("Asset Listing"), "_AR")
     End Function
 
     ''' <summary>

@@ -27,6 +27,12 @@ Public Class SLSUI
         InitializeComponent()
         SecurityKey = GetType(velvatix.BO.FA.AR).ToString
         _ReportLayoutType = "SL"
+        ' A failure to build the query is only reported, so the part still opens.
+        Try
+            _QD = BO.SQLBuilder.QDFactory.BuildAssetListing()
+        Catch ex As Exception
+            SendMsg(ex)
+        End Try
         If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then _selectedID = args.ID
         _workingMode = BO.SQLBuilder.WorkingMode.StandAlone
     End Sub
