@@ -105,6 +105,24 @@ Namespace UI
                 End Sub)
         End Sub
 
+        ''' <summary>
+        ''' Answers the next file dialog (the browser's upload) with the file, as the user picks it:
+        ''' its name typed into the dialog's file name box, then Open.
+        ''' </summary>
+        Protected Shared Sub UploadNext(fileName As String)
+            Dim handler As EventHandler = Nothing
+            handler = Sub(s, e)
+                          For Each window As SWF.Form In SWF.Application.OpenForms.Cast(Of SWF.Form)().ToList()
+                              If Not window.GetType().Name.EndsWith("DialogForm") OrElse Not window.Visible Then Continue For
+                              RemoveHandler SWF.Application.Idle, handler
+                              window.Controls.OfType(Of SWF.ComboBox)().First(Function(c) c.DropDownStyle = SWF.ComboBoxStyle.DropDown).Text = fileName
+                              window.Controls.OfType(Of SWF.Button)().First(Function(b) b.Text = "Open").PerformClick()
+                              Return
+                          Next
+                      End Sub
+            AddHandler SWF.Application.Idle, handler
+        End Sub
+
         ''' <summary>Answers the next confirmation the part asks with OK.</summary>
         Protected Shared Sub ConfirmNext()
             DialogAnswer.Next(Of ConfirmDialog)(Sub(d) DialogAnswer.Find(Of Button)(d, "btnOK").PerformClick())

@@ -62,9 +62,15 @@ Namespace Gizmox.WebGUI.Forms
 
         Public Event FileOk As CancelEventHandler
 
+        ''' <summary>Files were picked: FileOk comes while the dialog is still open, before its result.</summary>
+        Protected Property Picked As Boolean
+
         Protected Sub New(objNative As SWF.FileDialog)
             MyBase.New(objNative)
-            AddHandler objNative.FileOk, Sub(s, e) RaiseEvent FileOk(Me, e)
+            AddHandler objNative.FileOk, Sub(s, e)
+                                             Picked = True
+                                             RaiseEvent FileOk(Me, e)
+                                         End Sub
         End Sub
 
         Private ReadOnly Property NativeFile As SWF.FileDialog
@@ -162,7 +168,7 @@ Namespace Gizmox.WebGUI.Forms
         ''' <summary>The files uploaded through the dialog: the picked files (Visual WebGUI).</summary>
         Public ReadOnly Property Files As List(Of HttpPostedFileHandle)
             Get
-                If DialogResult <> DialogResult.OK Then Return New List(Of HttpPostedFileHandle)()
+                If DialogResult <> DialogResult.OK AndAlso Not Picked Then Return New List(Of HttpPostedFileHandle)()
                 Return FileNames.Select(Function(f) New HttpPostedFileHandle(f)).ToList()
             End Get
         End Property

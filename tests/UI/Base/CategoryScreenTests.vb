@@ -1,11 +1,14 @@
+Imports System.IO
+Imports Gizmox.WebGUI.Forms
 Imports velvatix.BO
+Imports velvatix.Helper
 Imports velvatix.UI
 
 Namespace UI.Base
     ''' <summary>
     ''' The lookup categories' screen (CATEGORYUI, code CAT) through the commands every record
     ''' screen offers (UIGenPart): a category created, found in the list, changed, the change
-    ''' undone, deleted; exported and read back by the import.
+    ''' undone, deleted; exported (TODL) and read back by the import (TIDL).
     ''' </summary>
     Public Class CategoryScreenTests
         Inherits PartScreens
@@ -46,6 +49,32 @@ Namespace UI.Base
             Type(other, "LookupCategoryTextBox", "UBC")
             Commit(other)
             Assert.False(CATEGORY.Exists("UBC"))
+        End Sub
+
+        <Fact>
+        Public Sub A_category_exported_is_read_back_by_the_import()
+            Dim part = Open("CAT")
+            CreateRegions(part)
+            DialogAnswer.Next(Of TODL)(
+                Sub(d)
+                    DialogAnswer.Find(Of TextBox)(d, "FromTextBox").Text = "UBC"
+                    DialogAnswer.Find(Of TextBox)(d, "ToTextBox").Text = "UBC"
+                    DialogAnswer.Find(Of Button)(d, "ExportButton").PerformClick()
+                End Sub)
+            Command(part, "TransferOut")
+            Dim exported = Path.Combine(FileRepository.UserFolder, ".xml")
+            Assert.Contains("UBC", File.ReadAllText(exported))
+
+            CATEGORY.DeleteCATEGORY("UBC")
+            DialogAnswer.Next(Of TIDL(Of CATEGORY))(
+                Sub(d)
+                    UploadNext(exported)
+                    DialogAnswer.Find(Of Button)(d, "btnUploadFile").PerformClick()
+                    DialogAnswer.Find(Of Button)(d, "btnImport").PerformClick()
+                    d.Close()
+                End Sub)
+            Command(part, "TransferIn")
+            Assert.Equal("Regions", CATEGORY.GetCATEGORY("UBC").Descriptn)
         End Sub
 
         <Fact>
