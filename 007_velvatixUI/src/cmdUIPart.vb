@@ -1709,7 +1709,7 @@ Public Class cmdUIPart
                 End If
             Else
                 TextLogger.Log(SatResourceProxy.ResStr("Journal is not valid, run in visible mode"))
-                Dim jiwrapper = New BO.LA.JIWrapper
+                Dim jiwrapper = New LA.JIWrapper
                 jiwrapper._JI = _j
                 jiwrapper._Source = BO.LA.JISource.INFILE
                 SendCmd(New velvatixCmdArgs With {._shortCut = "JIUI", ._bo = jiwrapper, ._RelatedData = dic}, Nothing)

@@ -23,7 +23,8 @@ Namespace UI
         Protected ReadOnly Opened As New List(Of UIPart)
 
         Protected Sub New(entity As String)
-            _context = New ClientContextScope("DTB", entity)
+            ' The session's date format, as the entity's settings give it at login.
+            _context = New ClientContextScope("DTB", entity, "DF", "yyyy-MM-dd")
             Csla.ApplicationContext.User = New GenericPrincipal(New GenericIdentity("TESTER"), {})
             If _installed.Add(entity) Then Global.velvatix.BO.DBO.VerifyAndRepair_CurrentEntity()
         End Sub

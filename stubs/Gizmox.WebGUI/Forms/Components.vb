@@ -14,6 +14,26 @@ Namespace Gizmox.WebGUI.Forms
         Public Property Tag As Object
         ''' <summary>A slot the framework keeps for compatibility layers (Visual WebGUI).</summary>
         Public Property SystemTag As Object
+
+        ''' <summary>
+        ''' A control is one of the framework's components: here (the controls being Windows Forms
+        ''' ones) it is handed on as a component standing for it, with its tags.
+        ''' </summary>
+        Public Shared Widening Operator CType(objControl As Control) As Component
+            If objControl Is Nothing Then Return Nothing
+            Return New ControlComponent(objControl) With {.Tag = objControl.Tag, .SystemTag = objControl.SystemTag}
+        End Operator
+    End Class
+
+    ''' <summary>The component a control is taken as (Component's conversion).</summary>
+    Public Class ControlComponent
+        Inherits Component
+
+        Friend Sub New(objControl As Control)
+            Control = objControl
+        End Sub
+
+        Public ReadOnly Property Control As Control
     End Class
 
     ''' <summary>

@@ -390,7 +390,8 @@ Namespace Gizmox.WebGUI.Forms
         ''' <summary>Which keys raise key events here (Visual WebGUI); all keys do on the desktop.</summary>
         Public Overridable Property KeyFilter As KeyFilter
         Public Property AllowDrag As Boolean
-        Public Property DragTargets As Control()
+        ''' <summary>Where the browser lets the control be dropped (Visual WebGUI); kept, as the desktop drags are the control's own.</summary>
+        Public Property DragTargets As Component()
 
         ''' <summary>Visual WebGUI's Update(True) sends the control to the browser at once: here, repaint now.</summary>
         Public Overloads Sub Update(blnRedraw As Boolean)

@@ -539,68 +539,76 @@ Namespace Gizmox.WebGUI.Forms
 
     Public Class TextBox
         Inherits TextBoxBase
+        Private menmCasing As CharacterCasing
 
         Public Sub New()
             MyBase.New(New SWF.TextBox())
         End Sub
 
+        ''' <summary>A text box of the framework built on another desktop box (the masked box).</summary>
+        Protected Sub New(objNative As SWF.TextBoxBase)
+            MyBase.New(objNative)
+        End Sub
+
+        ''' <summary>The desktop text box, where this box is one (not a masked box).</summary>
         Private ReadOnly Property NativeTextBox As SWF.TextBox
             Get
-                Return DirectCast(Native, SWF.TextBox)
+                Return TryCast(Native, SWF.TextBox)
             End Get
         End Property
 
         Public Property CharacterCasing As CharacterCasing
             Get
-                Return CType(NativeTextBox.CharacterCasing, CharacterCasing)
+                Return If(NativeTextBox Is Nothing, menmCasing, CType(NativeTextBox.CharacterCasing, CharacterCasing))
             End Get
             Set(value As CharacterCasing)
-                NativeTextBox.CharacterCasing = CType(value, SWF.CharacterCasing)
+                menmCasing = value
+                If NativeTextBox IsNot Nothing Then NativeTextBox.CharacterCasing = CType(value, SWF.CharacterCasing)
             End Set
         End Property
 
         Public Property TextAlign As HorizontalAlignment
             Get
-                Return CType(NativeTextBox.TextAlign, HorizontalAlignment)
+                Return CType(CallByName(Native, "TextAlign", CallType.Get), HorizontalAlignment)
             End Get
             Set(value As HorizontalAlignment)
-                NativeTextBox.TextAlign = CType(value, SWF.HorizontalAlignment)
+                CallByName(Native, "TextAlign", CallType.Let, CType(value, SWF.HorizontalAlignment))
             End Set
         End Property
 
         Public Property ScrollBars As ScrollBars
             Get
-                Return CType(NativeTextBox.ScrollBars, ScrollBars)
+                Return If(NativeTextBox Is Nothing, ScrollBars.None, CType(NativeTextBox.ScrollBars, ScrollBars))
             End Get
             Set(value As ScrollBars)
-                NativeTextBox.ScrollBars = CType(value, SWF.ScrollBars)
+                If NativeTextBox IsNot Nothing Then NativeTextBox.ScrollBars = CType(value, SWF.ScrollBars)
             End Set
         End Property
 
         Public Property PasswordChar As Char
             Get
-                Return NativeTextBox.PasswordChar
+                Return CChar(CallByName(Native, "PasswordChar", CallType.Get))
             End Get
             Set(value As Char)
-                NativeTextBox.PasswordChar = value
+                CallByName(Native, "PasswordChar", CallType.Let, value)
             End Set
         End Property
 
         Public Property UseSystemPasswordChar As Boolean
             Get
-                Return NativeTextBox.UseSystemPasswordChar
+                Return CBool(CallByName(Native, "UseSystemPasswordChar", CallType.Get))
             End Get
             Set(value As Boolean)
-                NativeTextBox.UseSystemPasswordChar = value
+                CallByName(Native, "UseSystemPasswordChar", CallType.Let, value)
             End Set
         End Property
 
         Public Property AcceptsReturn As Boolean
             Get
-                Return NativeTextBox.AcceptsReturn
+                Return NativeTextBox IsNot Nothing AndAlso NativeTextBox.AcceptsReturn
             End Get
             Set(value As Boolean)
-                NativeTextBox.AcceptsReturn = value
+                If NativeTextBox IsNot Nothing Then NativeTextBox.AcceptsReturn = value
             End Set
         End Property
 
@@ -628,8 +636,9 @@ Namespace Gizmox.WebGUI.Forms
         End Sub
     End Class
 
+    ''' <summary>The framework's masked box is one of its text boxes.</summary>
     Public Class MaskedTextBox
-        Inherits TextBoxBase
+        Inherits TextBox
 
         Public Sub New()
             MyBase.New(New SWF.MaskedTextBox())
@@ -659,9 +668,7 @@ Namespace Gizmox.WebGUI.Forms
             End Set
         End Property
 
-        ''' <summary>Visual WebGUI's masked box changes the case of what is typed, as the text box does.</summary>
-        Public Property CharacterCasing As CharacterCasing
-
+        ''' <summary>The masked box changes the case of what is typed, as the text box does.</summary>
         Protected Overrides Sub OnKeyPress(e As KeyPressEventArgs)
             If CharacterCasing = CharacterCasing.Upper Then e.KeyChar = Char.ToUpper(e.KeyChar)
             If CharacterCasing = CharacterCasing.Lower Then e.KeyChar = Char.ToLower(e.KeyChar)
