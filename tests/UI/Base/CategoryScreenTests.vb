@@ -8,14 +8,16 @@ Namespace UI.Base
     ''' <summary>
     ''' The lookup categories' screen (CATEGORYUI, code CAT) through the commands every record
     ''' screen offers (UIGenPart): a category created, found in the list, changed, the change
-    ''' undone, deleted; exported (TODL) and read back by the import (TIDL).
+    ''' undone, deleted, copied, navigated to; exported (TODL) and read back by the import (TIDL).
     ''' </summary>
     Public Class CategoryScreenTests
         Inherits PartScreens
 
         Public Sub New()
             MyBase.New("UB2")
-            If CATEGORY.Exists("UBC") Then CATEGORY.DeleteCATEGORY("UBC")
+            For Each code In {"UBC", "UBD"}
+                If CATEGORY.KeyDuplicated(code) Then CATEGORY.DeleteCATEGORY(code)
+            Next
             CATEGORYInfoList.InvalidateCache()
         End Sub
 
@@ -75,6 +77,24 @@ Namespace UI.Base
                 End Sub)
             Command(part, "TransferIn")
             Assert.Equal("Regions", CATEGORY.GetCATEGORY("UBC").Descriptn)
+        End Sub
+
+        <Fact>
+        Public Sub A_category_copied_under_a_new_key_is_reached_by_navigating_the_list()
+            Dim part = Open("CAT")
+            CreateRegions(part)
+            Command(part, "Copy")
+            Type(part, "LookupCategoryTextBox", "UBD")
+            Commit(part)
+            Type(part, "HeaderKryptonTextBox", "Area")
+            Commit(part)
+            Assert.Equal("Regions", CATEGORY.GetCATEGORY("UBD").Descriptn)
+            Assert.Equal("Region", CATEGORY.GetCATEGORY("UBC").Header)
+
+            Command(part, "Previous")
+            Assert.Equal("UBC", Shown(part, "LookupCategoryTextBox"))
+            Command(part, "Next")
+            Assert.Equal("Area", Shown(part, "HeaderKryptonTextBox"))
         End Sub
 
         <Fact>

@@ -1,3 +1,4 @@
+Imports System.IO
 Imports velvatix.BO
 Imports velvatix.Helper
 Imports velvatix.UI
@@ -6,7 +7,8 @@ Namespace UI.Base
     ''' <summary>
     ''' The lookup lists' screen (LOOKUPUI, code LKU) and the field mappings' (CATMAPUI, code CATM):
     ''' the category or code picked in a selector comes back to the screen through DialogClosed,
-    ''' and the screen keeps its records under it; what the category's rules refuse is not saved.
+    ''' and the screen keeps its records under it; what the category's rules refuse is not saved;
+    ''' a list goes out to an Excel file the user receives.
     ''' Category UBL (codes of at most 3 characters) is made for them.
     ''' </summary>
     Public Class LookupScreenTests
@@ -62,6 +64,19 @@ Namespace UI.Base
             Assert.Equal(Refused("LOOKUP"), Told(part))
             Assert.Equal(String.Format(SatResourceProxy.ResStr("Maximum lenght is {0} characters"), 3), RuleOf(part, "CodeKryptonTextBox"))
             Assert.False(LOOKUP.KeyDuplicated("UBL", "ABCD"))
+        End Sub
+
+        <Fact>
+        Public Sub The_categories_go_out_to_an_Excel_file_the_user_receives()
+            Dim downloads = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "Downloads")
+            Dim since = Date.Now.AddSeconds(-1)
+            Dim part = Open("CAT")
+            Command(part, "Excel")
+            Dim received = New DirectoryInfo(downloads).GetFiles().Where(Function(f) f.LastWriteTime >= since).Single()
+            Dim xls As New FlexCel.XlsAdapter.XlsFile()
+            xls.Open(received.FullName)
+            Dim cells = From r In Enumerable.Range(1, xls.RowCount) From c In Enumerable.Range(1, xls.ColCount) Select Convert.ToString(xls.GetCellValue(1, r, c, 0))
+            Assert.Contains("Markets", cells)
         End Sub
 
         <Fact>
