@@ -48,6 +48,22 @@ Partial Public Class EADQUI
         Return "EADQUI"
     End Function
 
+    ''' <summary>The appraisal whose lines the screen lists.</summary>
+    Private _appraisalNo As Integer
+
+    ''' <summary>
+    ''' Lists the lines of the appraisal the arguments hand over (the appraisals list's Detail), else
+    ''' of the one they name.
+    ''' </summary>
+    Public Sub New(args As velvatixCmdArgs)
+        InitializeComponent()
+        If args IsNot Nothing AndAlso TypeOf args.BO Is EAHInfo Then
+            _appraisalNo = CType(args.BO, EAHInfo).AppraisalNo
+        ElseIf args IsNot Nothing Then
+            _appraisalNo = args.ID.ToInteger
+        End If
+    End Sub
+
     ''' <summary>
     ''' Tries the saved per-user layout first. If that fails, it rebuilds the default layout from
     ''' GridExCol_EADQ, localizes it and decorates it. A failure in that fallback is only logged, so
@@ -89,8 +105,8 @@ Partial Public Class EADQUI
     ''' that call returns.
     ''' </summary>
     Private Function GetCurrentEADInfo() As EADInfo
-        If GridEX1.CurrentRow IsNot Nothing AndAlso DataRow(GridEX1.CurrentRow) IsNot Nothing Then
-            Return CType(DataRow(GridEX1.CurrentRow), EADInfo)
+        If GridEX1.CurrentRow IsNot Nothing AndAlso DGVExtension.DataRow(GridEX1.CurrentRow) IsNot Nothing Then
+            Return CType(DGVExtension.DataRow(GridEX1.CurrentRow), EADInfo)
         Else
             ExceptionThower.BusinessRuleStop("Please select a row to work with")
         End If
@@ -104,8 +120,8 @@ Partial Public Class EADQUI
     Private Function GetSelectedEADEntries() As List(Of EADInfo)
         Dim rt As New List(Of EADInfo)
         For Each row As DataGridViewRow In GridEX1.GetCheckedRows
-            If row IsNot Nothing AndAlso DataRow(row) IsNot Nothing AndAlso TypeOf DataRow(row) Is EADInfo Then
-                rt.Add(CType(DataRow(row), EADInfo))
+            If row IsNot Nothing AndAlso DGVExtension.DataRow(row) IsNot Nothing AndAlso TypeOf DGVExtension.DataRow(row) Is EADInfo Then
+                rt.Add(CType(DGVExtension.DataRow(row), EADInfo))
             End If
         Next
         If rt.Count = 0 Then

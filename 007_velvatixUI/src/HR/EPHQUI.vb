@@ -44,7 +44,20 @@ Partial Public Class EPHQUI
         Return "EPHQUI"
     End Function
 
-    Private Sub EEVQUI_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    ''' <summary>The posting profile whose pending events the screen lists.</summary>
+    Private _ephCode As String = String.Empty
+
+    ''' <summary>The event type the columns were last labelled for.</summary>
+    Private oldType As String
+
+    ''' <summary>
+    ''' Lists the events that the first posting profile has yet to post; Query picks another.
+    ''' </summary>
+    Public Sub New(args As velvatixCmdArgs)
+        InitializeComponent()
+    End Sub
+
+    Private Sub EEVQUI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             Call DecorateActionBar()
 
@@ -233,8 +246,8 @@ Partial Public Class EPHQUI
         Me.Cursor = Cursors.Arrow
     End Sub
     Private Function GetCurrentEEVInfo() As EEVInfo
-        If Me.GridEX1.CurrentRow IsNot Nothing AndAlso DataRow(Me.GridEX1.CurrentRow) IsNot Nothing Then
-            Return DataRow(Me.GridEX1.CurrentRow)
+        If Me.GridEX1.CurrentRow IsNot Nothing AndAlso DGVExtension.DataRow(Me.GridEX1.CurrentRow) IsNot Nothing Then
+            Return DGVExtension.DataRow(Me.GridEX1.CurrentRow)
         End If
         ExceptionThower.BusinessRuleStop("Please select a row to work with")
         Return Nothing
@@ -244,8 +257,8 @@ Partial Public Class EPHQUI
         Dim eevis As New List(Of EEVInfo)
         For Each drw As DataGridViewRow In DGVExtension.GetCheckedRows(Me.GridEX1)
             ' Rows not bound to an EEVInfo are skipped.
-            If drw IsNot Nothing AndAlso DataRow(drw) IsNot Nothing AndAlso TypeOf DataRow(drw) Is EEVInfo Then
-                eevis.Add(DirectCast(DataRow(drw), EEVInfo))
+            If drw IsNot Nothing AndAlso DGVExtension.DataRow(drw) IsNot Nothing AndAlso TypeOf DGVExtension.DataRow(drw) Is EEVInfo Then
+                eevis.Add(DirectCast(DGVExtension.DataRow(drw), EEVInfo))
             End If
         Next
         ' With no checked rows, the current row is used, so Run works on a single highlighted row.
@@ -394,7 +407,7 @@ Partial Public Class EPHQUI
                         Dim eevis As List(Of EEVInfo) = CType(cd.GetAttachedData(), List(Of EEVInfo))
                         'Handle the processing list
                         Dim keys As List(Of String) = (From eev As EEVInfo In eevis
-                                                       Select eev.LineNo).ToList()
+                                                       Select CStr(eev.LineNo)).ToList()
                         Dim sResult As String = String.Empty
                         Me.Cursor = Cursors.WaitCursor
                         For Each eph As EPHInfo In EPHInfoList.GetEventProcessors(_ephCode)
