@@ -23,7 +23,8 @@ Namespace UI
         Protected ReadOnly Opened As New List(Of UIPart)
 
         Protected Sub New(entity As String)
-            _context = New ClientContextScope("DTB", entity)
+            ' The session's date format, as the entity's settings give it at login.
+            _context = New ClientContextScope("DTB", entity, "DF", "yyyy-MM-dd")
             Csla.ApplicationContext.User = New GenericPrincipal(New GenericIdentity("TESTER"), {})
             If _installed.Add(entity) Then Global.velvatix.BO.DBO.VerifyAndRepair_CurrentEntity()
         End Sub
@@ -103,6 +104,24 @@ Namespace UI
                         Function(i) i.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Any(Function(s) s.Text = code)).Selected = True
                     DialogAnswer.Find(Of Button)(d, "btnOK").PerformClick()
                 End Sub)
+        End Sub
+
+        ''' <summary>
+        ''' Answers the next file dialog (the browser's upload) with the file, as the user picks it:
+        ''' its name typed into the dialog's file name box, then Open.
+        ''' </summary>
+        Protected Shared Sub UploadNext(fileName As String)
+            Dim handler As EventHandler = Nothing
+            handler = Sub(s, e)
+                          For Each window As SWF.Form In SWF.Application.OpenForms.Cast(Of SWF.Form)().ToList()
+                              If Not window.GetType().Name.EndsWith("DialogForm") OrElse Not window.Visible Then Continue For
+                              RemoveHandler SWF.Application.Idle, handler
+                              window.Controls.OfType(Of SWF.ComboBox)().First(Function(c) c.DropDownStyle = SWF.ComboBoxStyle.DropDown).Text = fileName
+                              window.Controls.OfType(Of SWF.Button)().First(Function(b) b.Text = "Open").PerformClick()
+                              Return
+                          Next
+                      End Sub
+            AddHandler SWF.Application.Idle, handler
         End Sub
 
         ''' <summary>Answers the next confirmation the part asks with OK.</summary>
