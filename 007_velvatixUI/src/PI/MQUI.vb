@@ -60,6 +60,23 @@ Partial Public Class MQUI
      New GridExCol("AnalM8", "M8", True), _
      New GridExCol("AnalM9", "M9", True)}
 
+    ''' <summary>The layout under which the movement references' list keeps its columns.</summary>
+    Private Const STR_MINFOTABLE As String = "STR_MINFOTABLE"
+
+    ''' <summary>The movement reference shown; "_#MOV#_" until the user has picked one.</summary>
+    Private _movRef As String = "_#MOV#_"
+
+    ''' <summary>
+    ''' Opens on the movement reference the arguments name; without one, the references are
+    ''' offered first.
+    ''' </summary>
+    Public Sub New(ByVal args As velvatixCmdArgs)
+        InitializeComponent()
+        _args = args
+        SecurityKey = "velvatix.BO.PI.MQ"
+        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then _movRef = args.ID
+    End Sub
+
 
     Public Overrides ReadOnly Property IsolatedFileName() As String
         Get
@@ -89,7 +106,7 @@ Partial Public Class MQUI
         Return "MQUI"
     End Function
 
-    Private Sub MQUI_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub MQUI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' Hooked before the design-mode exit, so the format hook is attached even in the designer.
         Me.GridEX1.HookMovementDGVFormat
@@ -344,8 +361,8 @@ Partial Public Class MQUI
                 Case "PostReversal"
                     ' One distinct batch number reverses directly. Several ask the user, and the
                     ' choice comes back through DialogClosed under the name "PostReversal".
-                    If DirectCast(Me._List, IAList).Count = 0 Then Exit Sub
-                    Dim batchNos As List(Of String) = DirectCast(Me._List, IAList).Select(Function(line) line.BatchNo).Distinct().ToList()
+                    Dim batchNos As List(Of String) = DirectCast(Me._List, IAList).Where(Function(line) Not line.IsTotalLine).Select(Function(line) line.BatchNo).Distinct().ToList()
+                    If batchNos.Count = 0 Then Exit Sub
                     Dim batchNo As String = String.Empty
                     If batchNos.Count = 1 Then
                         batchNo = batchNos(0)
@@ -386,7 +403,11 @@ Partial Public Class MQUI
 
     End Sub
 
+    ''' <summary>Reverses the posted batch, then shows the reference again with the reversing lines.</summary>
     Private Sub Reverse(ByVal bn As String)
+        Dim reversal As Integer = M.Reverse(bn)
+        SendMsg(SatResourceProxy.ResStr("Batch {0} is reversed by batch {1}"), bn, reversal)
+        RefreshUIPart()
     End Sub
 
     ''' <summary>

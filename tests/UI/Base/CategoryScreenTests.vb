@@ -1,18 +1,23 @@
+Imports System.IO
+Imports Gizmox.WebGUI.Forms
 Imports velvatix.BO
+Imports velvatix.Helper
 Imports velvatix.UI
 
 Namespace UI.Base
     ''' <summary>
     ''' The lookup categories' screen (CATEGORYUI, code CAT) through the commands every record
     ''' screen offers (UIGenPart): a category created, found in the list, changed, the change
-    ''' undone, deleted; exported and read back by the import.
+    ''' undone, deleted, copied, navigated to; exported (TODL) and read back by the import (TIDL).
     ''' </summary>
     Public Class CategoryScreenTests
         Inherits PartScreens
 
         Public Sub New()
             MyBase.New("UB2")
-            If CATEGORY.Exists("UBC") Then CATEGORY.DeleteCATEGORY("UBC")
+            For Each code In {"UBC", "UBD"}
+                If CATEGORY.KeyDuplicated(code) Then CATEGORY.DeleteCATEGORY(code)
+            Next
             CATEGORYInfoList.InvalidateCache()
         End Sub
 
@@ -46,6 +51,50 @@ Namespace UI.Base
             Type(other, "LookupCategoryTextBox", "UBC")
             Commit(other)
             Assert.False(CATEGORY.Exists("UBC"))
+        End Sub
+
+        <Fact>
+        Public Sub A_category_exported_is_read_back_by_the_import()
+            Dim part = Open("CAT")
+            CreateRegions(part)
+            DialogAnswer.Next(Of TODL)(
+                Sub(d)
+                    DialogAnswer.Find(Of TextBox)(d, "FromTextBox").Text = "UBC"
+                    DialogAnswer.Find(Of TextBox)(d, "ToTextBox").Text = "UBC"
+                    DialogAnswer.Find(Of Button)(d, "ExportButton").PerformClick()
+                End Sub)
+            Command(part, "TransferOut")
+            Dim exported = Path.Combine(FileRepository.UserFolder, ".xml")
+            Assert.Contains("UBC", File.ReadAllText(exported))
+
+            CATEGORY.DeleteCATEGORY("UBC")
+            DialogAnswer.Next(Of TIDL(Of CATEGORY))(
+                Sub(d)
+                    UploadNext(exported)
+                    DialogAnswer.Find(Of Button)(d, "btnUploadFile").PerformClick()
+                    DialogAnswer.Find(Of Button)(d, "btnImport").PerformClick()
+                    d.Close()
+                End Sub)
+            Command(part, "TransferIn")
+            Assert.Equal("Regions", CATEGORY.GetCATEGORY("UBC").Descriptn)
+        End Sub
+
+        <Fact>
+        Public Sub A_category_copied_under_a_new_key_is_reached_by_navigating_the_list()
+            Dim part = Open("CAT")
+            CreateRegions(part)
+            Command(part, "Copy")
+            Type(part, "LookupCategoryTextBox", "UBD")
+            Commit(part)
+            Type(part, "HeaderKryptonTextBox", "Area")
+            Commit(part)
+            Assert.Equal("Regions", CATEGORY.GetCATEGORY("UBD").Descriptn)
+            Assert.Equal("Region", CATEGORY.GetCATEGORY("UBC").Header)
+
+            Command(part, "Previous")
+            Assert.Equal("UBC", Shown(part, "LookupCategoryTextBox"))
+            Command(part, "Next")
+            Assert.Equal("Area", Shown(part, "HeaderKryptonTextBox"))
         End Sub
 
         <Fact>
