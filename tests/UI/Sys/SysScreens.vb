@@ -5,8 +5,8 @@ Imports velvatix.UsrMan
 
 Namespace UI.Sys
     ''' <summary>
-    ''' What the system screens' tests share: their entity, a bound check box ticked as the user
-    ''' does, and a user of a group with a password.
+    ''' What the system screens' tests share: their entity; boxes ticked, grid cells edited and
+    ''' confirmations answered as the user does; password rules, the entity and users made ready.
     ''' </summary>
     Friend NotInheritable Class SysScreens
         Public Const Entity As String = "USY"
