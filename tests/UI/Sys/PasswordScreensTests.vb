@@ -45,6 +45,7 @@ Namespace UI.Sys
             SaveRules("6", True)
             SysScreens.MakeUser("TESTER", "USYG", "start12")
             ChangePassword("start12", "second", "second")
+            SysScreens.ConfirmOpen()
             Assert.False(velvatixPrincipal.Login("TESTER", "second"))
             ChangePassword("start12", "second2", "second2")
             Assert.True(velvatixPrincipal.Login("TESTER", "second2"))
@@ -57,6 +58,7 @@ Namespace UI.Sys
             ChangePassword("start12", "second2", "second3")
             Assert.True(velvatixPrincipal.Login("TESTER", "start12"))
             ChangePassword("wrong12", "second2", "second2")
+            SysScreens.ConfirmOpen()
             Assert.False(velvatixPrincipal.Login("TESTER", "second2"))
         End Sub
     End Class

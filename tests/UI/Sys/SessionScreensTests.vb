@@ -67,31 +67,46 @@ Namespace UI.Sys
             Assert.Equal("USZ", velvatixContext.CurrentBECode)
         End Sub
 
-        <Fact>
-        Public Sub A_backup_of_the_entitys_lookups_is_restored()
-            If LOOKUP.KeyDuplicated("USYB", "L1") Then LOOKUP.DeleteLOOKUP("USYB", "L1")
-            Dim item = LOOKUP.NewLOOKUP("USYB", "L1")
-            item.Descriptn = "kept"
-            item.Save()
-
+        ''' <summary>Backs up the entity's lookups (REF) on the backup screen; gives the backup file.</summary>
+        Private Function BackUpLookups() As String
             Dim backup = Open("BU")
             Type(backup, "DbIdTextBox", SysScreens.Entity)
             SysScreens.Tick(backup, "chkEverything", False)
             SysScreens.Tick(backup, "chkRef", True)
-            ConfirmNext()
+            SysScreens.ConfirmNextModal()
             Click(backup, "btnOK")
-            Dim file = Told(backup).Split({Environment.NewLine}, StringSplitOptions.None)(1)
-            Assert.EndsWith("_" & SysScreens.Entity & ".zip", file)
+            Return Told(backup).Split({Environment.NewLine}, StringSplitOptions.None)(1)
+        End Function
 
-            LOOKUP.DeleteLOOKUP("USYB", "L1")
+        ''' <summary>Restores the lookups of the backup file into an entity, on the restore screen.</summary>
+        Private Function RestoreLookups(file As String, entity As String) As UIPart
             Dim restore = Open("RS")
             PickNext(Of ValueSelector)(IO.Path.GetFileName(file))
             Click(restore, "btnPreview")
             Assert.Equal(SysScreens.Entity, Shown(restore, "DbIdTextBox"))
+            Type(restore, "DbIdTextBox", entity)
             SysScreens.Tick(restore, "chkEverything", False)
             SysScreens.Tick(restore, "chkRef", True)
             Click(restore, "btnOK")
             SysScreens.ConfirmOpen()
+            Return restore
+        End Function
+
+        <Fact>
+        Public Sub A_backup_of_the_entitys_lookups_is_restored_but_not_into_an_unknown_entity()
+            If LOOKUP.KeyDuplicated("USYB", "L1") Then LOOKUP.DeleteLOOKUP("USYB", "L1")
+            Dim item = LOOKUP.NewLOOKUP("USYB", "L1")
+            item.Descriptn = "kept"
+            item.Save()
+            Dim file = BackUpLookups()
+            Assert.EndsWith("_" & SysScreens.Entity & ".zip", file)
+
+            LOOKUP.DeleteLOOKUP("USYB", "L1")
+            Dim refused = RestoreLookups(file, "NOSUCH")
+            Assert.Equal(SatResourceProxy.ResStr("CDUIInvalidDTB"), Told(refused))
+            Assert.False(LOOKUP.KeyDuplicated("USYB", "L1"))
+
+            RestoreLookups(file, SysScreens.Entity)
             SysScreens.ConfirmOpen()
             LOOKUPInfoList.InvalidateCache()
             Assert.Equal("kept", LOOKUP.GetLOOKUP("USYB", "L1").Descriptn)
@@ -115,7 +130,7 @@ Namespace UI.Sys
             Next
             Dim part = Open("TIUI", Rows("T1", "North", "", "T2", "South", "", "T3", "West", "NOSUCHDAG"))
             Command(part, "TransferIn")
-            SysScreens.ConfirmNextWaiting()
+            SysScreens.ConfirmNextModal()
             SysScreens.ConfirmOpen()
             Assert.Equal("North", LOOKUP.GetLOOKUP("USYT", "T1").Descriptn)
             Assert.Equal("South", LOOKUP.GetLOOKUP("USYT", "T2").Descriptn)

@@ -62,10 +62,10 @@ Namespace UI.Sys
         End Function
 
         ''' <summary>
-        ''' Answers with OK the next confirmation the part waits for (ConfirmDialog.Confirm), while
-        ''' another one it left open is still closing.
+        ''' Answers with OK the next confirmation the part waits for (ConfirmDialog.Confirm, shown
+        ''' modally), leaving alone any other one still open or closing.
         ''' </summary>
-        Public Shared Sub ConfirmNextWaiting()
+        Public Shared Sub ConfirmNextModal()
             Dim handler As EventHandler = Nothing
             handler = Sub(s, e)
                           For Each window In SWF.Application.OpenForms.Cast(Of SWF.Form)().ToList()
