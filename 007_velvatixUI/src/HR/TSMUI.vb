@@ -357,7 +357,7 @@ Partial Public Class TSMUI
             End With
         Next
 
-        Dim appPath As String = Me.Context.HttpContext.Request.ApplicationPath
+        Dim appPath As String = VWGContext.Current.HttpContext.Request.ApplicationPath
         ' Avoids a double slash. An application path of "/" gives "/Resources/UserData/", and
         ' "/app" gives "/app/Resources/UserData/".
         If appPath.EndsWith("/") Then

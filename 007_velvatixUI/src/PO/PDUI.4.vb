@@ -38,7 +38,7 @@ Namespace PO
 
         Private Sub PDUI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
             ' The cached CD list is cleared each time the screen loads, so it is read fresh.
-            PB.CDInfoList.InvalidateCache()
+            BO.PB.CDInfoList.InvalidateCache()
 
             PDBindingSource.DataSource = _PD
             UIReset()
@@ -55,13 +55,13 @@ Namespace PO
         ''' keep their designer text but stay hidden.
         ''' </summary>
         Private Sub DecorateM()
-            Dim ndCache As LA.NDInfo
+            Dim ndCache As BO.LA.NDInfo
             Dim i As Boolean = False
 
             ndCache = Nothing
             ' The description is read only after a successful lookup, because ndCache starts as
             ' Nothing and is reused for every code.
-            i = LA.NDInfoList.ContainsCode("M0", ndCache)
+            i = BO.LA.NDInfoList.ContainsCode("M0", ndCache)
             M0.Visible = i
             DAnalM0CheckBox.Visible = i
             HAnalM0CheckBox.Visible = i
@@ -69,7 +69,7 @@ Namespace PO
                 M0.Text = ndCache.Description
             End If
 
-            i = LA.NDInfoList.ContainsCode("M1", ndCache)
+            i = BO.LA.NDInfoList.ContainsCode("M1", ndCache)
             M1.Visible = i
             DAnalM1CheckBox.Visible = i
             HAnalM1CheckBox.Visible = i
@@ -77,7 +77,7 @@ Namespace PO
                 M1.Text = ndCache.Description
             End If
 
-            i = LA.NDInfoList.ContainsCode("M2", ndCache)
+            i = BO.LA.NDInfoList.ContainsCode("M2", ndCache)
             M2.Visible = i
             DAnalM2CheckBox.Visible = i
             HAnalM2CheckBox.Visible = i
@@ -85,7 +85,7 @@ Namespace PO
                 M2.Text = ndCache.Description
             End If
 
-            i = LA.NDInfoList.ContainsCode("M3", ndCache)
+            i = BO.LA.NDInfoList.ContainsCode("M3", ndCache)
             M3.Visible = i
             DAnalM3CheckBox.Visible = i
             HAnalM3CheckBox.Visible = i
@@ -93,7 +93,7 @@ Namespace PO
                 M3.Text = ndCache.Description
             End If
 
-            i = LA.NDInfoList.ContainsCode("M4", ndCache)
+            i = BO.LA.NDInfoList.ContainsCode("M4", ndCache)
             M4.Visible = i
             DAnalM4CheckBox.Visible = i
             HAnalM4CheckBox.Visible = i
@@ -101,7 +101,7 @@ Namespace PO
                 M4.Text = ndCache.Description
             End If
 
-            i = LA.NDInfoList.ContainsCode("M5", ndCache)
+            i = BO.LA.NDInfoList.ContainsCode("M5", ndCache)
             M5.Visible = i
             DAnalM5CheckBox.Visible = i
             HAnalM5CheckBox.Visible = i
@@ -109,7 +109,7 @@ Namespace PO
                 M5.Text = ndCache.Description
             End If
 
-            i = LA.NDInfoList.ContainsCode("M6", ndCache)
+            i = BO.LA.NDInfoList.ContainsCode("M6", ndCache)
             M6.Visible = i
             DAnalM6CheckBox.Visible = i
             HAnalM6CheckBox.Visible = i
@@ -117,7 +117,7 @@ Namespace PO
                 M6.Text = ndCache.Description
             End If
 
-            i = LA.NDInfoList.ContainsCode("M7", ndCache)
+            i = BO.LA.NDInfoList.ContainsCode("M7", ndCache)
             M7.Visible = i
             DAnalM7CheckBox.Visible = i
             HAnalM7CheckBox.Visible = i
@@ -125,7 +125,7 @@ Namespace PO
                 M7.Text = ndCache.Description
             End If
 
-            i = LA.NDInfoList.ContainsCode("M8", ndCache)
+            i = BO.LA.NDInfoList.ContainsCode("M8", ndCache)
             M8.Visible = i
             DAnalM8CheckBox.Visible = i
             HAnalM8CheckBox.Visible = i
@@ -133,7 +133,7 @@ Namespace PO
                 M8.Text = ndCache.Description
             End If
 
-            i = LA.NDInfoList.ContainsCode("M9", ndCache)
+            i = BO.LA.NDInfoList.ContainsCode("M9", ndCache)
             M9.Visible = i
             DAnalM9CheckBox.Visible = i
             HAnalM9CheckBox.Visible = i
