@@ -40,7 +40,7 @@ Partial Public Class UIGenPart
     ' To do all the command listed, even if the formcontext will list out all the commands.
     ' The actual permission are defined by the formrightgroup and formrightrule
 
-    Friend WithEvents ActionBar1 As New ActionBar
+    Friend WithEvents ActionBar1 As New ActionBar With {.Name = "ActionBar1"}
 #End Region
 
 #Region "Properties"

@@ -42,7 +42,7 @@ Public Class UIListView
     Public Overrides Function isPermited() As Boolean
         Return velvatix.UsrMan.Permission.isPermited(Me.SecurityKey)
     End Function
-    Private Sub UISheet_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub UISheet_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         If Not DesignMode Then
             KeyFilter = KeyFilter.Enter + KeyFilter.Escape + KeyFilter.LeftArrow + KeyFilter.RightArrow + KeyFilter.Up + KeyFilter.Down
             ' A non-empty SecurityKey replaces the business object name given to the action bar.

@@ -253,7 +253,7 @@ Public Class UIQueryPart
                     FlexcelOuput(cmd)
 
                 Case "Extract"
-                    SendCmd("QDEX", _QD.Clone)
+                    ExtractData()
 
                 Case "Escape"
                     ActionBar1.FocusActionBox(False)

@@ -30,7 +30,7 @@ Public Class UISheetDGV
 #Region "vars"
     '---------------------------------------------------
 
-    Protected WithEvents miniQueryEditor As Button
+    Protected WithEvents miniQueryEditor As New Button
 
 #End Region
     '---------------------------------------------------
@@ -72,11 +72,11 @@ Public Class UISheetDGV
     '-----------------------------------------
     '
     '-----------------------------------------
-    Private Sub UISheet_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub UISheet_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         If Not DesignMode Then
 
             ' A non-empty SecurityKey replaces the list's full name as the action bar's identity.
-            If String.IsNullOrEmpty(SecurityKey) Then
+            If String.IsNullOrEmpty(SecurityKey) AndAlso _List IsNot Nothing Then
                 ActionBar1.BOFullName = _List.myFullName()
             Else
                 ActionBar1.BOFullName = SecurityKey

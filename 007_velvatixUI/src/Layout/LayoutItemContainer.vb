@@ -68,7 +68,7 @@ Namespace Layout
         End Sub
 
         Public Overrides Sub DisposeItem()
-            For Each child In _children
+            For Each child As BaseLayoutItem In _children
                 child.DisposeItem()
             Next
             _children.Clear()

@@ -62,6 +62,22 @@ Namespace Gizmox.WebGUI.Forms
         Public Sub New(dataSource As Object, dataMember As String)
             MyBase.New(dataSource, dataMember)
         End Sub
+
+        Private Shared ReadOnly mobjListPosition As Reflection.FieldInfo =
+            GetType(SWF.CurrencyManager).GetField("listposition", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+
+        ''' <summary>
+        ''' A new list (or none) brings the position within it before the bound controls hear of it:
+        ''' Mono's currency manager moves it only afterwards, and a grid showing the list meanwhile
+        ''' makes current a row the list no longer has ("list position").
+        ''' </summary>
+        Protected Overrides Sub OnListChanged(e As System.ComponentModel.ListChangedEventArgs)
+            If (e.ListChangedType = System.ComponentModel.ListChangedType.Reset OrElse e.ListChangedType = System.ComponentModel.ListChangedType.PropertyDescriptorChanged) AndAlso
+                    CurrencyManager IsNot Nothing AndAlso CurrencyManager.Position >= Count Then
+                mobjListPosition.SetValue(CurrencyManager, Count - 1)
+            End If
+            MyBase.OnListChanged(e)
+        End Sub
     End Class
 
     Public Class Binding

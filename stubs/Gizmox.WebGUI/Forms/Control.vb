@@ -48,6 +48,10 @@ Namespace Gizmox.WebGUI.Forms
         Public Sub New()
             ID = Threading.Interlocked.Increment(mlngLastID)
             SetStyle(SWF.ControlStyles.SupportsTransparentBackColor, True)
+            ' A control never disposed (a screen whose constructor failed) is let go as it is: Windows
+            ' Forms would run Dispose from the finalizer, where the designers' Dispose disposes the
+            ' children and lays them out away from the window's thread.
+            GC.SuppressFinalize(Me)
         End Sub
 
         ''' <summary>The number the browser knows the control by (Visual WebGUI).</summary>
@@ -420,11 +424,12 @@ Namespace Gizmox.WebGUI.Forms
 
         ''' <summary>
         ''' Bindings made before the control had a parent (as designers write them) find their data
-        ''' once it has one: Mono tells them only when a context changes, not when a parent comes.
+        ''' once it has one, its own and those of the controls within it (a panel placed after its
+        ''' boxes): Mono tells them only when a context changes, not when a parent comes.
         ''' </summary>
         Protected Overrides Sub OnParentChanged(e As EventArgs)
             MyBase.OnParentChanged(e)
-            If MyBase.DataBindings.Count > 0 AndAlso MyBase.Parent IsNot Nothing Then OnBindingContextChanged(EventArgs.Empty)
+            If MyBase.Parent IsNot Nothing Then OnBindingContextChanged(EventArgs.Empty)
         End Sub
 
 #End Region

@@ -259,7 +259,12 @@ Namespace Gizmox.WebGUI.Forms
 
         Public Shared Function Column(objNative As SWF.DataGridViewColumn) As DataGridViewColumn
             If objNative Is Nothing Then Return Nothing
-            Return mobjColumns.GetValue(objNative, Function(n) DataGridViewColumn.Wrap(n))
+            Dim objColumn As DataGridViewColumn = Nothing
+            If mobjColumns.TryGetValue(objNative, objColumn) Then Return objColumn
+            ' The twin registers itself as it is made (Mono's GetValue would add it a second time).
+            objColumn = DataGridViewColumn.Wrap(objNative)
+            Register(objNative, objColumn)
+            Return objColumn
         End Function
 
         Public Shared Function Row(objNative As SWF.DataGridViewRow) As DataGridViewRow
@@ -271,7 +276,11 @@ Namespace Gizmox.WebGUI.Forms
             If objNative Is Nothing Then Return Nothing
             Dim objBridge = TryCast(objNative, INativeCell)
             If objBridge IsNot Nothing AndAlso objBridge.Owner IsNot Nothing Then Return objBridge.Owner
-            Return mobjCells.GetValue(objNative, Function(n) DataGridViewCell.Wrap(n))
+            Dim objCell As DataGridViewCell = Nothing
+            If mobjCells.TryGetValue(objNative, objCell) Then Return objCell
+            objCell = DataGridViewCell.Wrap(objNative)
+            Register(objNative, objCell)
+            Return objCell
         End Function
     End Class
 
@@ -1437,9 +1446,31 @@ Namespace Gizmox.WebGUI.Forms
                 Return NativeGrid.DataSource
             End Get
             Set(value As Object)
+                Dim objOld = TryCast(NativeGrid.DataSource, SWF.BindingSource)
+                If objOld IsNot Nothing Then RemoveHandler objOld.ListChanged, AddressOf BindingSource_ListChanged
                 NativeGrid.DataSource = value
+                Dim objSource = TryCast(value, SWF.BindingSource)
+                If objSource IsNot Nothing Then AddHandler objSource.ListChanged, AddressOf BindingSource_ListChanged
             End Set
         End Property
+
+        Private mblnRebinding As Boolean
+
+        ''' <summary>
+        ''' A binding source that gets its list after the grid was bound to it gives the grid its
+        ''' columns: Mono's grid makes them only as it is bound, so it is bound again.
+        ''' </summary>
+        Private Sub BindingSource_ListChanged(sender As Object, e As System.ComponentModel.ListChangedEventArgs)
+            If mblnRebinding OrElse NativeGrid.Columns.Count > 0 OrElse Not NativeGrid.AutoGenerateColumns Then Return
+            If e.ListChangedType <> System.ComponentModel.ListChangedType.Reset AndAlso e.ListChangedType <> System.ComponentModel.ListChangedType.PropertyDescriptorChanged Then Return
+            mblnRebinding = True
+            Try
+                NativeGrid.DataSource = Nothing
+                NativeGrid.DataSource = sender
+            Finally
+                mblnRebinding = False
+            End Try
+        End Sub
 
         Public Property DataMember As String
             Get
@@ -1554,6 +1585,13 @@ Namespace Gizmox.WebGUI.Forms
                 Return CType(NativeGrid.SelectionMode, DataGridViewSelectionMode)
             End Get
             Set(value As DataGridViewSelectionMode)
+                ' Windows Forms refuses to select whole columns that sort on a click of their header: the
+                ' framework's grid sorts them no more, as the header's click selects.
+                If value = DataGridViewSelectionMode.FullColumnSelect OrElse value = DataGridViewSelectionMode.ColumnHeaderSelect Then
+                    For Each objColumn As SWF.DataGridViewColumn In NativeGrid.Columns
+                        If objColumn.SortMode = SWF.DataGridViewColumnSortMode.Automatic Then objColumn.SortMode = SWF.DataGridViewColumnSortMode.NotSortable
+                    Next
+                End If
                 NativeGrid.SelectionMode = CType(value, SWF.DataGridViewSelectionMode)
             End Set
         End Property

@@ -262,6 +262,12 @@ Namespace Gizmox.WebGUI.Forms
         End Sub
 
         Protected Overrides Sub Dispose(disposing As Boolean)
+            ' A form shown beside its caller (Show) stays open when the caller lets it go (the end of
+            ' a Using block), as the browser's window does: it is disposed once it is closed.
+            If disposing AndAlso Not mblnDisposing AndAlso mobjWindow.Visible AndAlso Not mobjWindow.Modal Then
+                AddHandler mobjWindow.FormClosed, Sub(s, e) Dispose()
+                Return
+            End If
             If disposing AndAlso Not mblnDisposing Then
                 mblnDisposing = True
                 If DirectCast(Me, SWF.Control).Parent Is mobjWindow Then mobjWindow.Controls.Remove(Me)
