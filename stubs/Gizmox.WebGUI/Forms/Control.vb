@@ -395,7 +395,7 @@ Namespace Gizmox.WebGUI.Forms
         Public Overridable Property KeyFilter As KeyFilter
         Public Property AllowDrag As Boolean
         ''' <summary>Where the browser lets the control be dropped (Visual WebGUI); kept, as the desktop drags are the control's own.</summary>
-        Public Property DragTargets As Component()
+        Public Property DragTargets As Control()
 
         ''' <summary>Visual WebGUI's Update(True) sends the control to the browser at once: here, repaint now.</summary>
         Public Overloads Sub Update(blnRedraw As Boolean)

@@ -38,7 +38,7 @@ Namespace UI.Forms
             Dim gadget = GadgetLoader.CreateGadget(GetType(GridGadget).ToString, "9301", <Gadget header="Items"><QD>UFMQ3</QD></Gadget>)
             Assert.IsType(Of GridGadget)(gadget)
             gadget.RefreshUI()
-            Dim rows = DirectCast(DirectCast(gadget, GridGadget).Grid.DataSource, DataTable)
+            Dim rows = DirectCast(DialogAnswer.Find(Of Gizmox.WebGUI.Forms.DataGridView)(DirectCast(gadget, GridGadget), "Grid").DataSource, DataTable)
             Assert.Equal(2, rows.Rows.Count)
             Assert.Equal("UFMQ3", GadgetInfoList.GetGadgetInfo("9301").Settings.<QD>.Value)
         End Sub

@@ -120,7 +120,7 @@ Namespace UI.Forms
             Dim listed = view.Field(Of Object)("_List")
             Assert.Contains(DirectCast(listed, TemplateInfoList), Function(f) f.Name = "UFMA.template.xls")
             Dim search As New GetUserInputValue With {.DialogResult = DialogResult.OK}
-            search.TextBox1.Text = "UFMB"
+            DialogAnswer.Find(Of TextBox)(search, "TextBox1").Text = "UFMB"
             view.Part.DialogClosed(search, New FormClosingEventArgs(CloseReason.UserClosing, False))
             Assert.Equal({"UFMB.template.xls"}, DirectCast(view.Field(Of Object)("_List"), TemplateInfoList).Select(Function(f) f.Name))
         End Sub

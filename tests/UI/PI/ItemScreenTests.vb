@@ -60,7 +60,7 @@ Namespace UI.PI
         <Fact>
         Public Sub Sales_definitions_are_kept_through_their_screen()
             Maintain(Open("SD"), {"TransTypeTextBox=US1"}, {"DescriptnTextBox=Counter sales"}, "Web sales",
-                     Function() If(SO.SD.Exists("US1"), SO.SD.GetSD("US1").Descriptn, Nothing))
+                     Function() If(Global.velvatix.BO.SO.SD.Exists("US1"), Global.velvatix.BO.SO.SD.GetSD("US1").Descriptn, Nothing))
         End Sub
 
         <Fact>
