@@ -155,9 +155,10 @@ Namespace UI.FA
             Assert.Single(Rows(Of LQ)(screen))
             Assert.Contains("Asset UFA-Q", screen.ExtendedDescriptn)
 
+            Dim journal As List(Of JILine) = Nothing
+            NextWindow(Of velvatix.UI.LA.JIUI)(Sub(part) journal = Rows(Of JILine)(part))
             DepreciateMarch()
             Run(screen, "CalculateDepn")
-            Dim journal = Rows(Of JILine)(Opened(Of velvatix.UI.LA.JIUI)())
             Assert.Equal({"6800", "1290"}, journal.Select(Function(line) line.AccntCode).ToArray)
             Assert.All(journal, Sub(line) Assert.Equal(300D, line.Amount))
         End Sub
@@ -173,15 +174,17 @@ Namespace UI.FA
             For Each row As DataGridViewRow In grid.Rows
                 row.Selected = False
             Next
+            Dim journal As List(Of JILine) = Nothing
+            NextWindow(Of velvatix.UI.LA.JIUI)(Sub(part) journal = Rows(Of JILine)(part))
             Run(screen, "CalculateDepn")
-            Assert.Null(Opened(Of velvatix.UI.LA.JIUI)())
+            Assert.Null(journal)
 
             For Each row As DataGridViewRow In grid.Rows
                 row.Selected = DirectCast(row.DataBoundItem, ARInfo).AssetCode = "UFA-C"
             Next
+            NextWindow(Of velvatix.UI.LA.JIUI)(Sub(part) journal = Rows(Of JILine)(part))
             DepreciateMarch()
             Run(screen, "CalculateDepn")
-            Dim journal = Rows(Of JILine)(Opened(Of velvatix.UI.LA.JIUI)())
             Assert.Equal(600D, journal.Sum(Function(line) line.Amount))
             Assert.All(journal.Where(Function(line) line.D_C = "C"), Sub(line) Assert.Equal("UFA-C", line.AssetCode))
         End Sub
@@ -199,9 +202,11 @@ Namespace UI.FA
                     d.Close()
                 End Sub)
             Dim screen = Open(New SQUI(Args("UFA-P")))
+            Dim journal As List(Of JILine) = Nothing
+            NextWindow(Of velvatix.UI.LA.JIUI)(Sub(part) journal = Rows(Of JILine)(part))
             Run(screen, "CalculateDepn")
             Assert.True(stayedOpen)
-            Assert.Null(Opened(Of velvatix.UI.LA.JIUI)())
+            Assert.Null(journal)
         End Sub
 
         <Fact>
@@ -220,9 +225,10 @@ Namespace UI.FA
                     Type(d, "PlDisposalAccountKryptonTextBox", "7900")
                     DialogAnswer.Find(Of Button)(d, "btnRun").PerformClick()
                 End Sub)
+            Dim journal As List(Of JILine) = Nothing
+            NextWindow(Of velvatix.UI.LA.JIUI)(Sub(part) journal = Rows(Of JILine)(part))
             Run(screen, "Dispose")
 
-            Dim journal = Rows(Of JILine)(Opened(Of velvatix.UI.LA.JIUI)())
             Assert.Equal({"1290", "1290", "7900"}, journal.Select(Function(line) line.AccntCode).ToArray)
             Assert.Equal({1200D, 300D, 900D}, journal.Select(Function(line) line.Amount).ToArray)
             Assert.Equal("Y", ARInfoList.GetARInfo("UFA-X").Disposed)

@@ -31,6 +31,7 @@ Namespace UI.FA
         End Sub
 
         Public Sub Dispose() Implements IDisposable.Dispose
+            RemoveHandler SWF.Application.Idle, _window
             For Each window As SWF.Form In SWF.Application.OpenForms.Cast(Of SWF.Form)().ToList()
                 window.Close()
             Next
@@ -80,16 +81,28 @@ Namespace UI.FA
             Return Nothing
         End Function
 
-        ''' <summary>The part of the type that a screen opened last, in a window of its own.</summary>
-        Protected Shared Function Opened(Of T As UIPart)() As T
-            For Each window As SWF.Form In SWF.Application.OpenForms.Cast(Of SWF.Form)().Reverse()
-                For Each host In window.Controls.OfType(Of PartHostingForm)()
-                    Dim part = Find(Of T)(host)
-                    If part IsNot Nothing Then Return part
-                Next
-            Next
-            Return Nothing
-        End Function
+        Private _window As EventHandler
+
+        ''' <summary>
+        ''' The part of type T in the next window a screen opens (a part launched from a host opens
+        ''' modal): look runs on it while the window waits for its user, then the window is closed.
+        ''' A window the test's end has not seen opened is not waited for any more.
+        ''' </summary>
+        Protected Sub NextWindow(Of T As UIPart)(look As Action(Of T))
+            RemoveHandler SWF.Application.Idle, _window
+            _window = Sub(s, e)
+                          For Each window As SWF.Form In SWF.Application.OpenForms.Cast(Of SWF.Form)().ToList()
+                              Dim host = window.Controls.OfType(Of PartHostingForm)().FirstOrDefault()
+                              Dim part = If(host Is Nothing OrElse Not window.Visible, Nothing, Find(Of T)(host))
+                              If part Is Nothing Then Continue For
+                              RemoveHandler SWF.Application.Idle, _window
+                              look(part)
+                              host.Close()
+                              Return
+                          Next
+                      End Sub
+            AddHandler SWF.Application.Idle, _window
+        End Sub
 
         ''' <summary>The rows of the part's sheet, as the business objects they show.</summary>
         Protected Shared Function Rows(Of T)(part As Control) As List(Of T)

@@ -47,13 +47,14 @@ Namespace UI.FA
         End Sub
 
         ''' <summary>The line screen a button of the order opens, with a new line of it to fill in and commit.</summary>
-        Private Shared Sub AddLine(Of T As UIPart)(order As UIPart, button As String, ParamArray data() As String)
+        Private Sub AddLine(Of T As UIPart)(order As UIPart, button As String, ParamArray data() As String)
+            NextWindow(Of T)(Sub(lines)
+                                 For i = 0 To data.Length - 1 Step 2
+                                     Type(lines, data(i), data(i + 1))
+                                 Next
+                                 Commit(lines)
+                             End Sub)
             DialogAnswer.Find(Of Button)(order, button).PerformClick()
-            Dim lines = Opened(Of T)()
-            For i = 0 To data.Length - 1 Step 2
-                Type(lines, data(i), data(i + 1))
-            Next
-            Commit(lines)
         End Sub
 
         <Fact>
@@ -106,14 +107,16 @@ Namespace UI.FA
         Public Sub TheSelectionListsTheOrdersItsFiltersFindAndNoneWithoutAFilter()
             OnlyType()
             SaveOrder("UFS-1")
+            Dim found As List(Of WOInfo) = Nothing
+            NextWindow(Of WOQUI)(Sub(part) found = Rows(Of WOInfo)(part))
             Dim unfiltered = Open(New WOQSUI(Args()))
             Run(unfiltered, "Extract")
-            Assert.Null(Opened(Of WOQUI)())
+            Assert.Null(found)
 
             Dim selection = Open(New WOQSUI(New velvatix.Helper.velvatixCmdArgs With {
                 ._RelatedData = New Dictionary(Of String, String) From {{"WoType", "SRV"}}}))
             Run(selection, "Extract")
-            Assert.Equal("UFS-1", Rows(Of WOInfo)(Opened(Of WOQUI)()).Single().ReferenceNo.Trim)
+            Assert.Equal("UFS-1", found.Single().ReferenceNo.Trim)
         End Sub
     End Class
 End Namespace
