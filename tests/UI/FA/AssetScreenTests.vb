@@ -152,7 +152,7 @@ Namespace UI.FA
             purchase.Post(False)
 
             Dim screen = Open(New SQUI(Args("UFA-Q")))
-            Assert.Single(Rows(Of LQ)(screen))
+            Assert.Single(Rows(Of LQ)(screen).Where(Function(line) Not line.IsTotalLine))
             Assert.Contains("Asset UFA-Q", screen.ExtendedDescriptn)
 
             Dim journal As List(Of JILine) = Nothing

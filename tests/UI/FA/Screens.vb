@@ -58,9 +58,14 @@ Namespace UI.FA
             SWF.Application.DoEvents()
         End Sub
 
-        ''' <summary>Text typed into the box of that name; the box is left, so its binding takes it.</summary>
+        ''' <summary>Text typed into the box of that name (its tab page brought up first); the box is left, so its binding takes it.</summary>
         Protected Shared Sub Type(part As Control, box As String, text As String)
             Dim target = DialogAnswer.Find(Of TextBox)(part, box)
+            Dim page = target.Parent
+            While page IsNot Nothing AndAlso Not TypeOf page Is TabPage
+                page = page.Parent
+            End While
+            If page IsNot Nothing Then DirectCast(page.Parent, TabControl).SelectedTab = DirectCast(page, TabPage)
             target.Text = text
             For Each binding As Binding In target.DataBindings
                 binding.WriteValue()
@@ -142,6 +147,13 @@ Namespace UI.FA
             DialogAnswer.Next(Of ConfirmDialog)(Sub(d) DialogAnswer.Find(Of Button)(d, "btnOK").PerformClick())
             Run(part, "Delete")
             Commit(part)
+        End Sub
+
+        ''' <summary>The confirmation a screen shows beside it (not modal), answered with OK as the user does.</summary>
+        Protected Shared Sub ConfirmShown()
+            Dim dialog = SWF.Application.OpenForms.Cast(Of SWF.Form)().SelectMany(Function(window) window.Controls.OfType(Of ConfirmDialog)()).Last()
+            DialogAnswer.Find(Of Button)(dialog, "btnOK").PerformClick()
+            SWF.Application.DoEvents()
         End Sub
 
         Protected Shared Function Args(Optional id As String = "") As velvatix.Helper.velvatixCmdArgs
