@@ -76,8 +76,17 @@ Namespace Gizmox.WebGUI.Forms
                     CurrencyManager IsNot Nothing AndAlso CurrencyManager.Position >= Count Then
                 mobjListPosition.SetValue(CurrencyManager, Count - 1)
             End If
-            MyBase.OnListChanged(e)
+            ' An empty list that gets its first items: Mono's currency manager makes the first row
+            ' current while a grid still shows only its new-item row, which would add a blank item.
+            mblnFirstItems = e.ListChangedType = System.ComponentModel.ListChangedType.Reset AndAlso
+                CurrencyManager IsNot Nothing AndAlso CurrencyManager.Position < 0 AndAlso Count > 0
+            Try
+                MyBase.OnListChanged(e)
+            Finally
+                mblnFirstItems = False
+            End Try
         End Sub
+        Private mblnFirstItems As Boolean
     End Class
 
     Public Class Binding

@@ -7,6 +7,7 @@ Namespace Gizmox.WebGUI.Forms
     Partial Public Class BindingSource
 
         Public Overrides Function AddNew() As Object
+            If mblnFirstItems Then Return Nothing
             Dim objItem As Object = MyBase.AddNew()
             Dim intIndex As Integer = List.IndexOf(objItem)
             If intIndex >= 0 Then Position = intIndex

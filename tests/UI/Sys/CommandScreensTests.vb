@@ -13,6 +13,8 @@ Namespace UI.Sys
 
         Public Sub New()
             MyBase.New(SysScreens.Entity)
+            ' The named connections' key that the setup makes (the commands screen lists them).
+            Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\SPC-Technology\Lanletec\Cons").Close()
             For Each id In {"USY.Notes", "USY.Title"}
                 If FTB.KeyDuplicated(id) Then FTB.DeleteFTB(id)
             Next
