@@ -13,6 +13,8 @@ Namespace UI.Sys
 
         Public Sub New()
             MyBase.New(SysScreens.Entity)
+            ' Only the rules the screen saves hold (another test may have left others on).
+            SysScreens.LooseRules()
         End Sub
 
         Private Sub SaveRules(minimumLength As String, mustHaveNumber As Boolean)
