@@ -1448,7 +1448,7 @@ Namespace Gizmox.WebGUI.Forms
             Set(value As Object)
                 Dim objOld = TryCast(NativeGrid.DataSource, SWF.BindingSource)
                 If objOld IsNot Nothing Then RemoveHandler objOld.ListChanged, AddressOf BindingSource_ListChanged
-                NativeGrid.DataSource = value
+                BindNative(value)
                 Dim objSource = TryCast(value, SWF.BindingSource)
                 If objSource IsNot Nothing Then AddHandler objSource.ListChanged, AddressOf BindingSource_ListChanged
             End Set
@@ -1466,9 +1466,25 @@ Namespace Gizmox.WebGUI.Forms
             mblnRebinding = True
             Try
                 NativeGrid.DataSource = Nothing
-                NativeGrid.DataSource = sender
+                BindNative(sender)
             Finally
                 mblnRebinding = False
+            End Try
+        End Sub
+
+        ''' <summary>
+        ''' Binds the framework's grid. Its columns made by binding sort on a click of their header,
+        ''' which it refuses while whole columns are selected: they are made under cell selection,
+        ''' and the column selection, set again, makes them sort no more.
+        ''' </summary>
+        Private Sub BindNative(objSource As Object)
+            Dim enmMode = SelectionMode
+            Dim blnColumns = enmMode = DataGridViewSelectionMode.FullColumnSelect OrElse enmMode = DataGridViewSelectionMode.ColumnHeaderSelect
+            If blnColumns Then NativeGrid.SelectionMode = SWF.DataGridViewSelectionMode.CellSelect
+            Try
+                NativeGrid.DataSource = objSource
+            Finally
+                If blnColumns Then SelectionMode = enmMode
             End Try
         End Sub
 
