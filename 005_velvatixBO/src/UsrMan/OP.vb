@@ -289,9 +289,13 @@ Public Class OP
                 End Using
             Next
         End Using
+        ' The list tells its grid once, not once a line.
+        _opdList.RaiseListChangedEvents = False
         For Each line As OPD In _opdList
             line.MarkSaved()
         Next
+        _opdList.RaiseListChangedEvents = True
+        _opdList.ResetBindings()
     End Sub
 
     Protected Overrides Sub DataPortal_Update()
