@@ -47,7 +47,7 @@ Public Class UIListView
             KeyFilter = KeyFilter.Enter + KeyFilter.Escape + KeyFilter.LeftArrow + KeyFilter.RightArrow + KeyFilter.Up + KeyFilter.Down
             ' A non-empty SecurityKey replaces the business object name given to the action bar.
             If String.IsNullOrEmpty(SecurityKey) Then
-                ActionBar1.BOFullName = _List.myFullName
+                ActionBar1.BOFullName = _List?.myFullName
             Else
                 ActionBar1.BOFullName = SecurityKey
             End If

@@ -79,6 +79,7 @@ Namespace UI.Forms
             Dim form = Screen.Open("USERFORM", "UFMF")
             Screen.Type(form.Find(Of TextBox)("s1_r2_c2"), "UFM-R1")
             Screen.Type(form.Find(Of TextBox)("s1_r3_c2"), "42")
+            Screen.Answer(True)
             form.Run("SaveForm")
             Dim saved = Documents().Single(Function(d) d.Reference = "UFM-R1")
             Assert.Equal(42D, saved.DocValue1)

@@ -47,7 +47,7 @@ Namespace UI.Forms
         Public Sub The_validation_range_gives_its_errors_and_warnings_and_no_range_gives_none()
             Dim rules = Workbook().ReadValidationRange("Checks")
             Assert.Equal({"Total too small", "Check the quantity"}, rules.Select(Function(r) r.Description))
-            Assert.Equal({Csla.Validation.RuleSeverity.Error, Csla.Validation.RuleSeverity.Warning}, rules.Select(Function(r) r.Severity))
+            Assert.Equal(New Csla.Validation.RuleSeverity() {Csla.Validation.RuleSeverity.Error, Csla.Validation.RuleSeverity.Warning}, rules.Select(Function(r) r.Severity).ToArray())
             Assert.Empty(Workbook().ReadValidationRange(""))
             Assert.Empty(Workbook().ReadValidationRange("NoSuchRange"))
         End Sub

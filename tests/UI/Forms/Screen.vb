@@ -66,12 +66,14 @@ Namespace UI.Forms
             Next
         End Sub
 
-        ''' <summary>A field of the screen's own class or of its bases.</summary>
+        ''' <summary>A field of the screen's own class or of its bases (a WithEvents field is a property).</summary>
         Public Function Field(Of T)(name As String) As T
             Dim type = Part.GetType()
             While type IsNot Nothing
                 Dim f = type.GetField(name, Hidden Or BindingFlags.DeclaredOnly)
                 If f IsNot Nothing Then Return CType(f.GetValue(Part), T)
+                Dim p = type.GetProperty(name, Hidden Or BindingFlags.DeclaredOnly)
+                If p IsNot Nothing Then Return CType(p.GetValue(Part), T)
                 type = type.BaseType
             End While
             Throw New MissingFieldException(Part.GetType().Name, name)
