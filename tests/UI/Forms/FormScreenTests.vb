@@ -32,6 +32,7 @@ Namespace UI.Forms
                 form.Save()
                 PBFInfoList.InvalidateCache()
                 SaveTemplate()
+                SaveLayout()
             End If
             _installed = True
         End Sub
@@ -68,6 +69,33 @@ Namespace UI.Forms
                 book.Write(fs)
             End Using
             FlexelReporter.InvalidateTemplateCached("UFMF")
+        End Sub
+
+        ''' <summary>The layout the form's designer saves: the root group holding the Reference cell's editor.</summary>
+        Private Shared Sub SaveLayout()
+            Dim items = <XtraSerializer version="1.0" application="DataLayoutControl">
+                            <property name="Items" iskey="true" value="2">
+                                <property name="Item1" isnull="true" iskey="true">
+                                    <property name="TypeName">LayoutGroup</property>
+                                    <property name="Name">Root</property>
+                                    <property name="Visibility">Always</property>
+                                    <property name="Location">0, 0</property>
+                                    <property name="Size">400, 60</property>
+                                </property>
+                                <property name="Item2" isnull="true" iskey="true">
+                                    <property name="TypeName">LayoutControlItem</property>
+                                    <property name="Name">lciReference</property>
+                                    <property name="ParentName">Root</property>
+                                    <property name="Visibility">Always</property>
+                                    <property name="Location">0, 0</property>
+                                    <property name="Size">400, 30</property>
+                                    <property name="TextVisible">false</property>
+                                </property>
+                            </property>
+                        </XtraSerializer>
+            Dim layouts As New LayoutRepository()
+            layouts.ResetLayout("PBF:UFMF")
+            layouts.UploadLayout("PBF:UFMF", <layout><form_layout><%= items.ToString() %></form_layout></layout>.ToString())
         End Sub
 
         Private Shared Function Documents() As List(Of PFDInfo)

@@ -92,5 +92,12 @@ Namespace UI.Forms
         Public Shared Sub Answer(ok As Boolean)
             DialogAnswer.Next(Of ConfirmDialog)(Sub(d) DialogAnswer.Find(Of Button)(d, If(ok, "btnOK", "btnCancel")).PerformClick())
         End Sub
+
+        ''' <summary>Answers the confirmation the screen shows beside itself (no modal loop) with its OK or Cancel button.</summary>
+        Public Shared Sub AnswerShown(ok As Boolean)
+            Dim dialog = SWF.Application.OpenForms.Cast(Of SWF.Form)().Where(Function(w) w.Visible).SelectMany(Function(w) w.Controls.OfType(Of ConfirmDialog)()).Last()
+            DialogAnswer.Find(Of Button)(dialog, If(ok, "btnOK", "btnCancel")).PerformClick()
+            SWF.Application.DoEvents()
+        End Sub
     End Class
 End Namespace
