@@ -11,6 +11,7 @@ Namespace PO
 <Serializable()> _
 Public Class RQHInfoList
     Inherits ReadOnlyListBase(Of RQHInfoList, RQHInfo)
+    Implements IQueryWorkSheet
 
     Private Shared _list As RQHInfoList
     Private Shared _DTB As String = String.Empty
@@ -104,6 +105,43 @@ Public Class RQHInfoList
         IsReadOnly = True
         RaiseListChangedEvents = True
     End Sub
+
+#Region " IQueryWorkSheet "
+    ''' <summary>The list is read-only: its records are changed on their own screens.</summary>
+    Public Function PostRevision(Optional ByVal zPostOption As Boolean = False) As Object Implements IQueryWorkSheet.PostRevision
+        Return 0
+    End Function
+
+    Public Function IsolatedFileName() As String Implements IQueryWorkSheet.IsolatedFileName
+        Return "RQHInfoList"
+    End Function
+
+    ''' <summary>The list takes no locks, so there is none to release.</summary>
+    Public Sub UnlockAll() Implements IQueryWorkSheet.UnlockAll
+    End Sub
+
+    Public Function ExtendedDescriptn() As String Implements IQueryWorkSheet.ExtendedDescriptn
+        Return String.Empty
+    End Function
+
+    Public Function IconName() As String Implements IQueryWorkSheet.IconName
+        Return "RQH"
+    End Function
+
+    ''' <summary>The records' name, which their permissions are keyed by.</summary>
+    Public Function myFullName() As String Implements IQueryWorkSheet.myFullName
+        Return GetType(RQH).ToString
+    End Function
+
+    ''' <summary>The quotations' list makes, opens and deletes quotations and reports them.</summary>
+    Public Function myCommands() As String() Implements IQueryWorkSheet.myCommands
+        Return {"Create", "Amend", "Select", "Delete", "|", "Report", "Excel", "|", "Refresh"}
+    End Function
+
+    Public Function CommandOf(ByVal shortcut As String) As String Implements IQueryWorkSheet.CommandOf
+        Return velvatix.Helper.Action.CommandOf(shortcut)
+    End Function
+#End Region
 
 End Class
 End Namespace

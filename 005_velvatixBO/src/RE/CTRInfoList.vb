@@ -11,6 +11,7 @@ Namespace RE
 <Serializable()> _
 Public Class CTRInfoList
     Inherits ReadOnlyListBase(Of CTRInfoList, CTRInfo)
+    Implements IQueryWorkSheet
 
     Private Shared _list As CTRInfoList
     Private Shared _DTB As String = String.Empty
@@ -76,6 +77,43 @@ Public Class CTRInfoList
         IsReadOnly = True
         RaiseListChangedEvents = True
     End Sub
+
+#Region " IQueryWorkSheet "
+    ''' <summary>The list is read-only: its records are changed on their own screens.</summary>
+    Public Function PostRevision(Optional ByVal zPostOption As Boolean = False) As Object Implements IQueryWorkSheet.PostRevision
+        Return 0
+    End Function
+
+    Public Function IsolatedFileName() As String Implements IQueryWorkSheet.IsolatedFileName
+        Return "CTRInfoList"
+    End Function
+
+    ''' <summary>The list takes no locks, so there is none to release.</summary>
+    Public Sub UnlockAll() Implements IQueryWorkSheet.UnlockAll
+    End Sub
+
+    Public Function ExtendedDescriptn() As String Implements IQueryWorkSheet.ExtendedDescriptn
+        Return String.Empty
+    End Function
+
+    Public Function IconName() As String Implements IQueryWorkSheet.IconName
+        Return "Contract"
+    End Function
+
+    ''' <summary>The records' name, which their permissions are keyed by.</summary>
+    Public Function myFullName() As String Implements IQueryWorkSheet.myFullName
+        Return GetType(CTR).ToString
+    End Function
+
+    ''' <summary>The contracts' list opens a contract, releases and issues it, makes or previews its payment plan and prints the list.</summary>
+    Public Function myCommands() As String() Implements IQueryWorkSheet.myCommands
+        Return {"Examine", "|", "Release", "Issue", "|", "PaymentPlan", "PreviewPlan", "|", "Print", "Excel", "|", "Refresh"}
+    End Function
+
+    Public Function CommandOf(ByVal shortcut As String) As String Implements IQueryWorkSheet.CommandOf
+        Return velvatix.Helper.Action.CommandOf(shortcut)
+    End Function
+#End Region
 
 End Class
 End Namespace

@@ -254,6 +254,8 @@ Partial Class SDUI
     Private Function SaveSD() As Boolean
         Dim ret As Boolean = False
         Try
+            ' ApplyEdit commits the edit level the binding opened; CSLA saves no object still in edit.
+            Me._SD.ApplyEdit()
             Me._SD.Save()
             ret = True
 

@@ -29,9 +29,10 @@ Partial Public Class CTRUI
                     ' Suspend and Recall only act on OK. A cancelled dialog changes nothing and is
                     ' not passed to the base handler.
                     If d.DialogResult = DialogResult.OK Then
-                        ' The status is saved before GetBO and RefreshUIPart, so the screen is
-                        ' rebuilt only after the change is stored.
+                        ' The status is saved (the binding's edit level applied first) before GetBO
+                        ' and RefreshUIPart, so the screen is rebuilt only after the change is stored.
                         _CTR.ContrStatus = BO.RE.CTRStatus.Suspend
+                        _CTR.ApplyEdit()
                         _CTR.Save()
                         GetBO()
                         RefreshUIPart()
@@ -40,6 +41,7 @@ Partial Public Class CTRUI
                 Case "Recall"
                     If d.DialogResult = DialogResult.OK Then
                         _CTR.ContrStatus = BO.RE.CTRStatus.Draft
+                        _CTR.ApplyEdit()
                         _CTR.Save()
                         GetBO()
                         RefreshUIPart()

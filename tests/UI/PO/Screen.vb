@@ -26,14 +26,25 @@ Namespace UI.PO
             Return New Screen(part)
         End Function
 
-        ''' <summary>A command of the action bar, as its BarCommand reaches the screen.</summary>
+        ''' <summary>A command of the action bar, as its BarCommand reaches the screen; then the user's turn (WaitForUser).</summary>
         Public Sub Run(command As String)
             Call Part.GetType().GetMethod("RouteCommand", Hidden, Nothing, {GetType(String)}, Nothing).Invoke(Part, {command})
+            WaitForUser()
         End Sub
 
-        ''' <summary>The OK button of a record screen.</summary>
+        ''' <summary>The OK button of a record screen; then the user's turn (WaitForUser).</summary>
         Public Sub Commit()
             Call GetType(UIGenPart).GetMethod("btnOK_Click", Hidden).Invoke(Part, {Nothing, EventArgs.Empty})
+            WaitForUser()
+        End Sub
+
+        ''' <summary>
+        ''' The screen's work is done and the application idles, waiting for the user: a question
+        ''' shown beside the screen (ConfirmDialog.Confirm1 shows it and returns) gets its answer.
+        ''' </summary>
+        Private Shared Sub WaitForUser()
+            SWF.Application.DoEvents()
+            SWF.Application.RaiseIdle(EventArgs.Empty)
         End Sub
 
         ''' <summary>Types into the field and leaves it: its binding takes the text, then Validated.</summary>
