@@ -495,6 +495,11 @@ Partial Public Class SODUI
                 ' command.
                 Case Is = miniSOH.Name, "Select"
                     UI.ValueSelector.SelectValue(BO.SO.SOHInfoList.GetSOHInfoList(), Me, String.Format(velvatix.Helper.SatResourceProxy.ResStr("SelectPromtItem"), velvatix.Helper.SatResourceProxy.ResStr("SOH")), "Select", Nothing, Nothing, "")
+                ' A new line takes its number as it is saved: the line shown last leaves its number
+                ' (a read-only key) behind, so that the new one is not taken for it.
+                Case Is = "Create"
+                    TransLineKryptonTextBox.Text = String.Empty
+                    MyBase.RouteCommand(cmd)
                 Case Else
                     MyBase.RouteCommand(cmd)
             End Select

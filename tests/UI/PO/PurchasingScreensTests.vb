@@ -90,7 +90,7 @@ Namespace UI.PO
             requisitions.Type("RequestedByKryptonTextBox", "Mai")
             requisitions.Type("ReqTypeKryptonTextBox", "NOPE")
             requisitions.Commit()
-            Assert.Contains("'NOPE' is not defined", requisitions.Message)
+            Assert.Contains("'NOPE' is not defined", requisitions.RuleOf("ReqTypeKryptonTextBox"))
             Assert.False(PRH.Exists("UPO-PR1"))
             requisitions.Type("ReqTypeKryptonTextBox", "UPOR")
             requisitions.Commit()

@@ -57,6 +57,12 @@ Namespace UI.PO
             Call GetType(SWF.Control).GetMethod("OnValidated", Hidden).Invoke(box, {EventArgs.Empty})
         End Sub
 
+        ''' <summary>The broken rule of the field's bound property, as the object tells it beside the field (IDataErrorInfo).</summary>
+        Public Function RuleOf(field As String) As String
+            Dim b As Binding = Find(Of Control)(field).DataBindings(0)
+            Return DirectCast(b.BindingManagerBase.Current, ComponentModel.IDataErrorInfo).Item(b.BindingMemberInfo.BindingField)
+        End Function
+
         Public Function Find(Of T As Control)(name As String) As T
             Return DialogAnswer.Find(Of T)(Part, name)
         End Function
