@@ -230,8 +230,10 @@ Public Class PQUI
                         ' that row must still be the confirmed PO.
                         Dim po = BO.PO.POH.GetPOH(Me.GetCurrentPO.OrderRef)
                         BO.PO.POStateMachine.ReleasePO(po)
-                        SendMsg(SatResourceProxy.ResStr("PO# {0} has been released"), po.OrderRef.Trim)
+                        ' The list is reloaded before the message is shown: reloading selects its
+                        ' first row, whose selection total would take the message's place.
                         RefreshUIPart()
+                        SendMsg(SatResourceProxy.ResStr("PO# {0} has been released"), po.OrderRef.Trim)
                     Else
                         'do nothing when cancel
                     End If
@@ -244,8 +246,8 @@ Public Class PQUI
                         Me._reporting_OrderRef = po.OrderRef
                         Me._reporting_TransTypeInfo = po.TransTypeInfo
                         FlexcelOuput(cd.Name)
-                        SendMsg(SatResourceProxy.ResStr("PO# {0} has been issued"), po.OrderRef.Trim)
                         RefreshUIPart()
+                        SendMsg(SatResourceProxy.ResStr("PO# {0} has been issued"), po.OrderRef.Trim)
                     Else
                         'do nothing when cancel
                     End If

@@ -83,13 +83,24 @@ Namespace UI.PO
             End Get
         End Property
 
-        ''' <summary>The screen of type T that a dialog host of the next modal window shows; the window is closed then.</summary>
+        ''' <summary>
+        ''' The screen of type T that the next modal window shows, once it waits for the user; its
+        ''' host is closed then. The windows of the screens opened before it are passed over.
+        ''' </summary>
         Public Shared Sub NextWindow(Of T As UIPart)(look As Action(Of T))
-            DialogAnswer.Next(Of PartHostingForm)(
-                Sub(host)
-                    look(FindPart(Of T)(host))
-                    host.Close()
-                End Sub)
+            Dim handler As EventHandler = Nothing
+            handler = Sub(s, e)
+                          For Each window As SWF.Form In SWF.Application.OpenForms.Cast(Of SWF.Form)().ToList()
+                              Dim host = window.Controls.OfType(Of PartHostingForm)().FirstOrDefault()
+                              Dim shown = If(host Is Nothing OrElse Not window.Visible, Nothing, FindPart(Of T)(host))
+                              If shown Is Nothing Then Continue For
+                              RemoveHandler SWF.Application.Idle, handler
+                              look(shown)
+                              host.Close()
+                              Return
+                          Next
+                      End Sub
+            AddHandler SWF.Application.Idle, handler
         End Sub
 
         Private Shared Function FindPart(Of T As UIPart)(root As Control) As T
