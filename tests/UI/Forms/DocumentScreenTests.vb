@@ -61,8 +61,8 @@ Namespace UI.Forms
 
             Dim view = links.Find(Of ListView)("ListView1")
             view.Items(0).Checked = True
+            Screen.Answer(True)
             links.Run("Delete")
-            Screen.AnswerShown(True)
             Assert.False(DOL.Exists(first.DocId, "UFM#1"))
             Assert.Empty(DirectCast(links.Field(Of Object)("_List"), DOLs))
         End Sub

@@ -30,7 +30,7 @@ Namespace UI.Forms
             Return New Screen(part)
         End Function
 
-        ''' <summary>A command of the action bar, as its BarCommand reaches the screen.</summary>
+        ''' <summary>A command of the action bar, as its BarCommand reaches the screen; then the application idles, waiting for the user (a question shown beside the screen gets its answer).</summary>
         Public Sub Run(command As String)
             Dim route As MethodInfo = Nothing
             Dim t = Part.GetType()
@@ -40,6 +40,7 @@ Namespace UI.Forms
             End While
             route.Invoke(Part, {command})
             SWF.Application.DoEvents()
+            SWF.Application.RaiseIdle(EventArgs.Empty)
         End Sub
 
         ''' <summary>Types into the box and leaves it: its Validated handlers run.</summary>
@@ -91,13 +92,6 @@ Namespace UI.Forms
         ''' <summary>Answers the next confirmation with its OK or Cancel button.</summary>
         Public Shared Sub Answer(ok As Boolean)
             DialogAnswer.Next(Of ConfirmDialog)(Sub(d) DialogAnswer.Find(Of Button)(d, If(ok, "btnOK", "btnCancel")).PerformClick())
-        End Sub
-
-        ''' <summary>Answers the confirmation the screen shows beside itself (no modal loop) with its OK or Cancel button.</summary>
-        Public Shared Sub AnswerShown(ok As Boolean)
-            Dim dialog = SWF.Application.OpenForms.Cast(Of SWF.Form)().Where(Function(w) w.Visible).SelectMany(Function(w) w.Controls.OfType(Of ConfirmDialog)()).Last()
-            DialogAnswer.Find(Of Button)(dialog, If(ok, "btnOK", "btnCancel")).PerformClick()
-            SWF.Application.DoEvents()
         End Sub
     End Class
 End Namespace
