@@ -378,11 +378,6 @@ Namespace Gizmox.WebGUI.Forms
             End Get
         End Property
 
-        ''' <summary>Its two panels are its controls.</summary>
-        Friend Overrides Function GetChildren() As List(Of Control)
-            Return New List(Of Control) From {mobjPanel1, mobjPanel2}
-        End Function
-
         Public ReadOnly Property Panel1 As SplitterPanel
             Get
                 Return mobjPanel1
