@@ -30,7 +30,7 @@ Namespace UI.Forms
             Return New Screen(part)
         End Function
 
-        ''' <summary>A command of the action bar, as its BarCommand reaches the screen.</summary>
+        ''' <summary>A command of the action bar, as its BarCommand reaches the screen; then the application idles, waiting for the user (a question shown beside the screen gets its answer).</summary>
         Public Sub Run(command As String)
             Dim route As MethodInfo = Nothing
             Dim t = Part.GetType()
@@ -40,6 +40,7 @@ Namespace UI.Forms
             End While
             route.Invoke(Part, {command})
             SWF.Application.DoEvents()
+            SWF.Application.RaiseIdle(EventArgs.Empty)
         End Sub
 
         ''' <summary>Types into the box and leaves it: its Validated handlers run.</summary>
@@ -66,12 +67,14 @@ Namespace UI.Forms
             Next
         End Sub
 
-        ''' <summary>A field of the screen's own class or of its bases.</summary>
+        ''' <summary>A field of the screen's own class or of its bases (a WithEvents field is a property).</summary>
         Public Function Field(Of T)(name As String) As T
             Dim type = Part.GetType()
             While type IsNot Nothing
                 Dim f = type.GetField(name, Hidden Or BindingFlags.DeclaredOnly)
                 If f IsNot Nothing Then Return CType(f.GetValue(Part), T)
+                Dim p = type.GetProperty(name, Hidden Or BindingFlags.DeclaredOnly)
+                If p IsNot Nothing Then Return CType(p.GetValue(Part), T)
                 type = type.BaseType
             End While
             Throw New MissingFieldException(Part.GetType().Name, name)
