@@ -1,4 +1,4 @@
-Imports Gizmox.WebGUI.Forms
+﻿Imports Gizmox.WebGUI.Forms
 Imports velvatix.BO
 Imports velvatix.Helper
 Imports velvatix.UI
@@ -236,8 +236,10 @@ Namespace UI.Start
             For Each entry In Table
                 Dim expected = "velvatix.UI." & entry.Split(":"c)(1).Trim()
                 For Each code In entry.Split(":"c)(0).Split(" "c)
+                    ' The journal grid is only opened on the payment or debit generation it shows.
+                    Dim args = If(code = "JEGRID", New velvatixCmdArgs(code, CObj(Global.velvatix.BO.LA.GP.NewGP())), New velvatixCmdArgs(code, String.Empty))
                     Try
-                        Using part = UIPartFactory.GetPart(code.ToLowerInvariant(), New velvatixCmdArgs(code, String.Empty))
+                        Using part = UIPartFactory.GetPart(code.ToLowerInvariant(), args)
                             If part Is Nothing OrElse part.GetType().FullName <> expected Then
                                 wrong.Add(String.Format("{0}: {1}", code, If(part Is Nothing, "Nothing", part.GetType().FullName)))
                             End If
