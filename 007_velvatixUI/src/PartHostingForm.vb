@@ -248,9 +248,9 @@ Public Class PartHostingForm
     End Sub
 
     Protected Sub SetResult(ByVal theResult As DialogResult, ByVal data As Object) Implements IPartHost.SetResult
-        Me.DialogResult = theResult
-
+        ' The data is set first: setting the result closes the window, and its closing handlers read it.
         Me._data = data
+        Me.DialogResult = theResult
 
     End Sub
 

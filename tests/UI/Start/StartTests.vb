@@ -1,4 +1,4 @@
-Imports System.IO
+﻿Imports System.IO
 Imports Gizmox.WebGUI.Forms
 Imports velvatix.BO
 Imports velvatix.Helper
@@ -92,19 +92,24 @@ Namespace UI.Start
 
         <Fact>
         Public Sub A_screen_opened_by_its_code_hands_its_result_back_when_its_window_closes()
-            Dim closed As PartHostingForm = Nothing
+            Dim result As DialogResult, data As Object = Nothing
             DialogAnswer.Next(Of PartHostingForm)(
                 Sub(window)
                     DirectCast(window, IPartHost).SetResult(DialogResult.OK, "LKU1")
                     window.Close()
                 End Sub)
 
+            ' The caller reads the result in its closing handler, as GDUI's DialogClosed does.
             Using host As New PartHostingForm()
-                host.LaunchCmd("LKU", New velvatixCmdArgs("LKU"), Sub(sender, e) closed = DirectCast(sender, PartHostingForm))
+                host.LaunchCmd("LKU", New velvatixCmdArgs("LKU"),
+                               Sub(sender, e)
+                                   result = DirectCast(sender, PartHostingForm).DialogResult
+                                   data = DirectCast(sender, PartHostingForm)._data
+                               End Sub)
             End Using
 
-            Assert.Equal(DialogResult.OK, closed.DialogResult)
-            Assert.Equal("LKU1", closed._data)
+            Assert.Equal(DialogResult.OK, result)
+            Assert.Equal("LKU1", data)
         End Sub
     End Class
 End Namespace
