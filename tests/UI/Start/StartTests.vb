@@ -95,8 +95,9 @@ Namespace UI.Start
             Dim result As DialogResult, data As Object = Nothing
             DialogAnswer.Next(Of PartHostingForm)(
                 Sub(window)
+                    ' As GenerateJrnalUI returns its line: the result, then the screen closes itself.
                     DirectCast(window, IPartHost).SetResult(DialogResult.OK, "LKU1")
-                    window.Close()
+                    PartIn(window).Close()
                 End Sub)
 
             ' The caller reads the result in its closing handler, as GDUI's DialogClosed does.
