@@ -390,6 +390,11 @@ Namespace Gizmox.WebGUI.Forms
             End Get
         End Property
 
+        ''' <summary>Its controls are its two panels.</summary>
+        Friend Overrides Function GetChildren() As List(Of Control)
+            Return New List(Of Control) From {mobjPanel1, mobjPanel2}
+        End Function
+
         Public Property Orientation As Orientation
             Get
                 Return CType(NativeSplit.Orientation, Orientation)
