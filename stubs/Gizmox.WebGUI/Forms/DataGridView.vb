@@ -1454,6 +1454,22 @@ Namespace Gizmox.WebGUI.Forms
             End Set
         End Property
 
+        ''' <summary>
+        ''' Visual WebGUI sends the grid to the browser again as its data source holds it now: the
+        ''' rows are read again from a list that tells no changes (items removed from a List).
+        ''' </summary>
+        Public Overloads Sub Update()
+            If Not mblnRebinding AndAlso NativeGrid.DataSource IsNot Nothing AndAlso NativeGrid.BindingContext IsNot Nothing AndAlso Not TypeOf NativeGrid.DataSource Is System.ComponentModel.IBindingList Then
+                mblnRebinding = True
+                Try
+                    DirectCast(NativeGrid.BindingContext(NativeGrid.DataSource, NativeGrid.DataMember), SWF.CurrencyManager).Refresh()
+                Finally
+                    mblnRebinding = False
+                End Try
+            End If
+            MyBase.Update()
+        End Sub
+
         Private mblnRebinding As Boolean
 
         ''' <summary>
