@@ -9,12 +9,14 @@ Namespace UI
         Private Sub New()
         End Sub
 
-        Public Shared Sub [Next](Of T As Gizmox.WebGUI.Forms.Form)(answer As Action(Of T))
+        ''' <param name="onlyNew">Leaves alone the dialogs of that type already open (a message left beside a screen).</param>
+        Public Shared Sub [Next](Of T As Gizmox.WebGUI.Forms.Form)(answer As Action(Of T), Optional onlyNew As Boolean = False)
+            Dim open = If(onlyNew, SWF.Application.OpenForms.Cast(Of SWF.Form)().ToList(), New List(Of SWF.Form))
             Dim handler As EventHandler = Nothing
             handler = Sub(s, e)
                           For Each window As SWF.Form In SWF.Application.OpenForms.Cast(Of SWF.Form)().ToList()
                               Dim dialog = window.Controls.OfType(Of T)().FirstOrDefault()
-                              If dialog Is Nothing OrElse Not window.Visible Then Continue For
+                              If dialog Is Nothing OrElse Not window.Visible OrElse open.Contains(window) Then Continue For
                               RemoveHandler SWF.Application.Idle, handler
                               answer(dialog)
                               Return

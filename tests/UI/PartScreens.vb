@@ -124,9 +124,9 @@ Namespace UI
             AddHandler SWF.Application.Idle, handler
         End Sub
 
-        ''' <summary>Answers the next confirmation the part asks with OK.</summary>
+        ''' <summary>Answers the next confirmation the part asks with OK (not a message still open from before).</summary>
         Protected Shared Sub ConfirmNext()
-            DialogAnswer.Next(Of ConfirmDialog)(Sub(d) DialogAnswer.Find(Of Button)(d, "btnOK").PerformClick())
+            DialogAnswer.Next(Of ConfirmDialog)(Sub(d) DialogAnswer.Find(Of Button)(d, "btnOK").PerformClick(), onlyNew:=True)
         End Sub
     End Class
 End Namespace
