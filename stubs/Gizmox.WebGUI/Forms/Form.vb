@@ -29,6 +29,8 @@ Namespace Gizmox.WebGUI.Forms
         Private mobjCancelButton As Button
         Private menmKeyFilter As KeyFilter
         Private mblnDisposing As Boolean
+        Private mblnInDialog As Boolean
+        Private mblnDisposeAfterDialog As Boolean
 
         Public Delegate Sub FormClosingEventHandler(sender As Object, e As FormClosingEventArgs)
         Public Event FormClosing As FormClosingEventHandler
@@ -231,12 +233,17 @@ Namespace Gizmox.WebGUI.Forms
 
         ''' <summary>Shows the form as a modal dialog and gives its result when it closes.</summary>
         Public Function ShowDialog() As DialogResult
-            Return CType(mobjWindow.ShowDialog(), DialogResult)
+            Return ShowDialog(Nothing)
         End Function
 
         Public Function ShowDialog(owner As Form) As DialogResult
-            If owner Is Nothing Then Return ShowDialog()
-            Return CType(mobjWindow.ShowDialog(owner.Window), DialogResult)
+            mblnInDialog = True
+            Try
+                Return CType(If(owner Is Nothing, mobjWindow.ShowDialog(), mobjWindow.ShowDialog(owner.Window)), DialogResult)
+            Finally
+                mblnInDialog = False
+                If mblnDisposeAfterDialog Then Dispose()
+            End Try
         End Function
 
         Public Sub Close()
@@ -264,6 +271,12 @@ Namespace Gizmox.WebGUI.Forms
         Protected Overrides Sub Dispose(disposing As Boolean)
             ' A form shown beside its caller (Show) stays open when the caller lets it go (the end of
             ' a Using block), as the browser's window does: it is disposed once it is closed.
+            ' A dialog that lets itself go while it is shown (its part closes as it loads) is disposed
+            ' once its dialog is over: Mono's modal loop can't go on with a disposed window.
+            If disposing AndAlso Not mblnDisposing AndAlso mblnInDialog Then
+                mblnDisposeAfterDialog = True
+                Return
+            End If
             If disposing AndAlso Not mblnDisposing AndAlso mobjWindow.Visible AndAlso Not mobjWindow.Modal Then
                 AddHandler mobjWindow.FormClosed, Sub(s, e) Dispose()
                 Return
