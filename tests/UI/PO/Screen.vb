@@ -26,14 +26,25 @@ Namespace UI.PO
             Return New Screen(part)
         End Function
 
-        ''' <summary>A command of the action bar, as its BarCommand reaches the screen.</summary>
+        ''' <summary>A command of the action bar, as its BarCommand reaches the screen; then the user's turn (WaitForUser).</summary>
         Public Sub Run(command As String)
             Call Part.GetType().GetMethod("RouteCommand", Hidden, Nothing, {GetType(String)}, Nothing).Invoke(Part, {command})
+            WaitForUser()
         End Sub
 
-        ''' <summary>The OK button of a record screen.</summary>
+        ''' <summary>The OK button of a record screen; then the user's turn (WaitForUser).</summary>
         Public Sub Commit()
             Call GetType(UIGenPart).GetMethod("btnOK_Click", Hidden).Invoke(Part, {Nothing, EventArgs.Empty})
+            WaitForUser()
+        End Sub
+
+        ''' <summary>
+        ''' The screen's work is done and the application idles, waiting for the user: a question
+        ''' shown beside the screen (ConfirmDialog.Confirm1 shows it and returns) gets its answer.
+        ''' </summary>
+        Private Shared Sub WaitForUser()
+            SWF.Application.DoEvents()
+            SWF.Application.RaiseIdle(EventArgs.Empty)
         End Sub
 
         ''' <summary>Types into the field and leaves it: its binding takes the text, then Validated.</summary>
@@ -45,6 +56,12 @@ Namespace UI.PO
             Next
             Call GetType(SWF.Control).GetMethod("OnValidated", Hidden).Invoke(box, {EventArgs.Empty})
         End Sub
+
+        ''' <summary>The broken rule of the field's bound property, as the object tells it beside the field (IDataErrorInfo).</summary>
+        Public Function RuleOf(field As String) As String
+            Dim b As Binding = Find(Of Control)(field).DataBindings(0)
+            Return DirectCast(b.BindingManagerBase.Current, ComponentModel.IDataErrorInfo).Item(b.BindingMemberInfo.BindingField)
+        End Function
 
         Public Function Find(Of T As Control)(name As String) As T
             Return DialogAnswer.Find(Of T)(Part, name)
@@ -66,13 +83,24 @@ Namespace UI.PO
             End Get
         End Property
 
-        ''' <summary>The screen of type T that a dialog host of the next modal window shows; the window is closed then.</summary>
+        ''' <summary>
+        ''' The screen of type T that the next modal window shows, once it waits for the user; its
+        ''' host is closed then. The windows of the screens opened before it are passed over.
+        ''' </summary>
         Public Shared Sub NextWindow(Of T As UIPart)(look As Action(Of T))
-            DialogAnswer.Next(Of PartHostingForm)(
-                Sub(host)
-                    look(FindPart(Of T)(host))
-                    host.Close()
-                End Sub)
+            Dim handler As EventHandler = Nothing
+            handler = Sub(s, e)
+                          For Each window As SWF.Form In SWF.Application.OpenForms.Cast(Of SWF.Form)().ToList()
+                              Dim host = window.Controls.OfType(Of PartHostingForm)().FirstOrDefault()
+                              Dim shown = If(host Is Nothing OrElse Not window.Visible, Nothing, FindPart(Of T)(host))
+                              If shown Is Nothing Then Continue For
+                              RemoveHandler SWF.Application.Idle, handler
+                              look(shown)
+                              host.Close()
+                              Return
+                          Next
+                      End Sub
+            AddHandler SWF.Application.Idle, handler
         End Sub
 
         Private Shared Function FindPart(Of T As UIPart)(root As Control) As T
