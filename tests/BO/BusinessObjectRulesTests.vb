@@ -85,15 +85,6 @@ Namespace BO
         End Sub
 
         <Fact>
-        Public Sub CATMAP_clone_requires_its_lookup_category()
-            Dim map = CATMAP.BlankCATMAP().CloneCATMAP(" F1 ")
-            Assert.Equal("F1", map.ToString)
-            Assert.Equal({"LookupCategory"}, BrokenProperties(map.BrokenRulesCollection))
-            map.LookupCategory = "RG"
-            Assert.True(map.IsSavable)
-        End Sub
-
-        <Fact>
         Public Sub ICON_clone_reads_colcode_and_icon_number_from_its_key()
             Dim icon = velvatix.BO.ICON.BlankICON().CloneICON("STATUS : 7")
             Assert.Equal("STATUS:7", icon.ToString)

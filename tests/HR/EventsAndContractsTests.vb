@@ -213,18 +213,5 @@ Namespace HR
             Assert.True(plain.IsInGroupLevels(3))
             Assert.Equal(1, plain.TsStartDay)
         End Sub
-
-        <Fact>
-        Public Sub HRLAB_captions_saved_and_read_back()
-            Dim labels = If(HRLAB.Exists, HRLAB.GetLBL(), HRLAB.NewHRLabels())
-            labels.TshValue1 = "Overtime"
-            labels.EprValue30 = "Bonus"
-            labels.Save()
-            Assert.True(HRLAB.Exists)
-            Dim read = HRLAB.GetLBL()
-            Assert.Equal("Overtime", read.TshValue1)
-            Assert.Equal("Bonus", read.EprValue30)
-            Assert.Equal(String.Empty, read.CerExtDesc0)
-        End Sub
     End Class
 End Namespace

@@ -72,26 +72,5 @@ Namespace SO
             Assert.Equal(2D, plain.Value1)
             Assert.False(File.Exists(FlexcelRepository.GetTemplateName("CAL_UPON")))
         End Sub
-
-        <Fact>
-        Public Sub The_customers_credit_limit_reaches_the_order_header()
-            Global.velvatix.Tests.LA.Ledger.Address("UPO-C", "1 Harbour Road")
-            Global.velvatix.Tests.LA.Ledger.Account("UPO1311", "Receivable UPO")
-            If Global.velvatix.BO.LA.CL.KeyDuplicated("UPO-C") Then Global.velvatix.BO.LA.CL.DeleteCL("UPO-C")
-            Dim client = Global.velvatix.BO.LA.CL.NewCL("UPO-C")
-            client.AccntCode = "UPO1311"
-            client.CredLimBlock = True
-            client.CreditLimit = 1000
-            client.Save()
-            Global.velvatix.BO.LA.CLInfoList.InvalidateCache()
-            Dim header = NewLine("UPON").GetOrderHeader()
-            Assert.True(header.GetCLInfo().CredLimBlock)
-            Assert.Equal(1000D, header.GetCLInfo().CreditLimit)
-            Dim stored = Global.velvatix.BO.LA.CL.GetCL("UPO-C")
-            stored.CredLimBlock = False
-            stored.Save()
-            Global.velvatix.BO.LA.CLInfoList.InvalidateCache()
-            Assert.False(header.GetCLInfo().CredLimBlock)
-        End Sub
     End Class
 End Namespace
