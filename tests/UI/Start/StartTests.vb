@@ -98,7 +98,7 @@ Namespace UI.Start
                     ' As GenerateJrnalUI returns its line: the result, then the screen closes itself.
                     DirectCast(window, IPartHost).SetResult(DialogResult.OK, "LKU1")
                     PartIn(window).Close()
-                End Sub)
+                End Sub, onlyNew:=True)
 
             ' The caller reads the result in its closing handler, as GDUI's DialogClosed does.
             Using host As New PartHostingForm()
