@@ -11,8 +11,8 @@ Partial Public Class TransImportUI
 
     ''' <summary>The import's name in the title and the layout key.</summary>
     Protected _customTitle As String = String.Empty
-    ''' <summary>"PreviewOnly" (no import), "Preview", "External_Data" or empty.</summary>
-    Protected _workingMode As String = String.Empty
+    ''' <summary>"PreviewOnly" (no import), "Preview" (data handed over) or "External_Data" (a file uploaded).</summary>
+    Protected _workingMode As String = "External_Data"
     ''' <summary>Data handed over by another screen instead of a file.</summary>
     Protected _dataset As MasterDetailSet
     ''' <summary>The full type name of the business object imported (commands, file attaching).</summary>

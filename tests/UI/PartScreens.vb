@@ -110,7 +110,7 @@ Namespace UI
         ''' Answers the next file dialog (the browser's upload) with the file, as the user picks it:
         ''' its name typed into the dialog's file name box, then Open.
         ''' </summary>
-        Protected Shared Sub UploadNext(fileName As String)
+        Friend Shared Sub UploadNext(fileName As String)
             Dim handler As EventHandler = Nothing
             handler = Sub(s, e)
                           For Each window As SWF.Form In SWF.Application.OpenForms.Cast(Of SWF.Form)().ToList()

@@ -37,6 +37,24 @@ Namespace UI.LA
             Assert.Equal("B", velvatixContext.CurrentLDG)
         End Sub
 
+        <Fact>
+        Public Sub A_client_is_set_up_for_the_address_picked_on_create()
+            Ledger.Address("UCL", "1 Quay")
+            If CL.KeyDuplicated("UCL") Then CL.DeleteCL("UCL")
+            CLInfoList.InvalidateCache()
+            Dim part = Open("CL")
+            DialogAnswer.Next(Of ValueSelector)(
+                Sub(d)
+                    DialogAnswer.Find(Of ListView)(d, "ListView1").Items.Cast(Of ListViewItem)().First(
+                        Function(i) i.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Any(Function(s) s.Text = "UCL")).Selected = True
+                    DialogAnswer.Find(Of Button)(d, "btnOK").PerformClick()
+                End Sub)
+            Command(part, "Create")
+            Type(part, "AccntCodeTextBox", "1111")
+            Commit(part)
+            Assert.Equal("1111", CL.GetCL("UCL").AccntCode)
+        End Sub
+
         Private Shared Function Lines(ParamArray rows()() As Object) As DataTable
             Dim data As New DataTable
             For Each name In {"AccntCode", "D_C", "Amount", "Treference", "JrnalType"}

@@ -58,6 +58,18 @@ Namespace UI.PI
         End Sub
 
         <Fact>
+        Public Sub Unit_codes_are_kept_through_the_screen_of_their_section()
+            If LOOKUP.Exists("UNIT_CODE", "UBX") Then LOOKUP.DeleteLOOKUP("UNIT_CODE", "UBX")
+            Dim units = Open("UNI")
+            Command(units, "Create")
+            TypeKeys(units, {"CodeKryptonTextBox=UBX"})
+            Commit(units)
+            Type(units, "LookupAltKryptonTextBox", "Dozen")
+            Commit(units)
+            Assert.Equal("Dozen", LOOKUP.GetLOOKUP("UNIT_CODE", "UBX").LookupAlt)
+        End Sub
+
+        <Fact>
         Public Sub Sales_definitions_are_kept_through_their_screen()
             Maintain(Open("SD"), {"TransTypeTextBox=US1"}, {"DescriptnTextBox=Counter sales"}, "Web sales",
                      Function() If(Global.velvatix.BO.SO.SD.Exists("US1"), Global.velvatix.BO.SO.SD.GetSD("US1").Descriptn, Nothing))

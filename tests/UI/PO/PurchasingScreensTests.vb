@@ -122,6 +122,30 @@ Namespace UI.PO
         End Sub
 
         <Fact>
+        Public Sub A_requisition_workbook_uploaded_on_the_import_is_posted_with_its_lines()
+            If PRH.Exists("UPO-PR9") Then PRH.DeletePRH("UPO-PR9")
+            If Not PRT.Exists("UPOR") Then PRT.NewPRT("UPOR").Save()
+            ' The user's workbook: a mapping name a column, a row a line of the requisition.
+            Dim book As New FlexCel.XlsAdapter.XlsFile(True)
+            Dim columns = {({"PrNo", "UPO-PR9", "UPO-PR9"}), ({"ReqType", "UPOR", "UPOR"}), ({"ItemCode", "NUT", "BOLT"})}
+            For c = 1 To columns.Length
+                For r = 2 To 3
+                    book.SetCellValue(1, r, c, columns(c - 1)(r - 1))
+                Next
+                book.SetNamedRange(New FlexCel.Core.TXlsNamedRange("map_" & columns(c - 1)(0), 1, 2, c, 3, c, String.Empty))
+            Next
+            Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "upo_requisitions.xls")
+            book.Save(file)
+
+            Dim importing = Screen.Open("PRHI")
+            PartScreens.UploadNext(file)
+            importing.Run("Import")
+            importing.Run("Post")
+            Assert.Equal("UPOR", PRH.GetPRH("UPO-PR9").ReqType)
+            Assert.Equal({"BOLT", "NUT"}, PRDInfoList.GetPRDInfoListByPrNo("UPO-PR9").Select(Function(l) l.ItemCode).OrderBy(Function(i) i))
+        End Sub
+
+        <Fact>
         Public Sub Lines_and_quotations_wait_for_their_requisition()
             Dim lines = Screen.Open("PRD")
             lines.Run("Query")

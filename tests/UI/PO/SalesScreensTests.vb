@@ -105,6 +105,21 @@ Namespace UI.PO
         End Sub
 
         <Fact>
+        Public Sub An_order_handed_to_the_import_is_posted_with_its_lines()
+            If SOH.Exists("UPO-SO9") Then SOH.DeleteSOH("UPO-SO9")
+            Dim lines As New DataTable("SOD")
+            For Each name In {"TransRef", "TransCode", "CustCode", "ItemCode"}
+                lines.Columns.Add(name)
+            Next
+            lines.Rows.Add("UPO-SO9", "UPOS", "UPO-A", "NUT")
+            lines.Rows.Add("UPO-SO9", "UPOS", "UPO-A", "BOLT")
+            Dim importing = Screen.Open("SOI", bo:=New MasterDetailSet With {._master = lines, ._detail = lines})
+            importing.Run("Post")
+            Assert.Equal("UPO-A", SOH.GetSOH("UPO-SO9").CustCode)
+            Assert.Equal({"BOLT", "NUT"}, SODInfoList.GetSODInfoList_ByRef("UPO-SO9").Select(Function(l) l.ItemCode).OrderBy(Function(i) i))
+        End Sub
+
+        <Fact>
         Public Sub The_sales_inquiry_selection_wants_a_filter_before_extracting()
             Dim selection = Screen.Open("SOS")
             selection.Run("Extract")
