@@ -107,6 +107,20 @@ Namespace UI.FA
             Assert.Equal("UR", LD.GetLD().RatioCode)
         End Sub
 
+        <Fact>
+        Public Sub TheAssetListingListsTheAssetsItsFilterSelects()
+            SaveAsset("UFA-L1", Sub(a) a.BaseMeth = "S")
+            SaveAsset("UFA-L2", Sub(a) a.BaseMeth = "S")
+            Dim screen = Open(New SLSUI(Args()))
+            DialogAnswer.Next(Of TreeSelector)(Sub(d) DialogAnswer.Find(Of TreeView)(d, "TreeView1").Nodes("_AR\ASSET_CODE").Checked = True)
+            Run(screen, "Create")
+            DialogAnswer.Find(Of DataGridView)(screen, "FiltersGrid").Rows(0).Cells("colFilterFrom").Value = "UFA-L1"
+            Dim listed As DataTable = Nothing
+            NextWindow(Of QDEX)(Sub(part) listed = DirectCast(DialogAnswer.Find(Of DataGridView)(part, "GridEx1").DataSource, DataTable))
+            Run(screen, "Extract")
+            Assert.Equal({"UFA-L1"}, listed.Rows.Cast(Of DataRow).Select(Function(row) CStr(row("ASSET_CODE")).Trim))
+        End Sub
+
         ''' <summary>A depreciable asset of 1200 over 2024 (100 a period), its accounts 6800 and 1290.</summary>
         Private Shared Sub DepreciableAsset(code As String)
             Ledger.Account("6800", "Depreciation")
