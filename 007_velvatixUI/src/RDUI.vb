@@ -11,12 +11,17 @@ Public Class RDUI
         End Set
     End Property
 
+    Public Sub New()
+        InitializeComponent()
+        Me._RD = BO.RD.BlankRD()
+    End Sub
+
     Private Sub RDUI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Me.BindBO()
         Me.UIReset()
     End Sub
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles MyBase.onCommandCommit
         Dim cmd As Object = Me.WP.Tag
         ' When accepting data, the command completes only if the save succeeds, so a failed save
         ' leaves the screen in its edit state.

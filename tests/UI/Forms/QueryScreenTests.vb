@@ -10,7 +10,8 @@ Namespace UI.Forms
     ''' <summary>
     ''' The query and report screens opened by their codes (entity UFM): a query designed on a
     ''' schema of the item master, saved, listed, run to a grid and to a report preview; the
-    ''' templates listed and searched.
+    ''' templates listed and searched; a report definition kept; a template stored in the
+    ''' database listed and deleted.
     ''' </summary>
     Public Class QueryScreenTests
         Implements IDisposable
@@ -123,6 +124,41 @@ Namespace UI.Forms
             DialogAnswer.Find(Of TextBox)(search, "TextBox1").Text = "UFMB"
             view.Part.DialogClosed(search, New FormClosingEventArgs(CloseReason.UserClosing, False))
             Assert.Equal({"UFMB.template.xls"}, DirectCast(view.Field(Of Object)("_List"), TemplateInfoList).Select(Function(f) f.Name))
+        End Sub
+
+        <Fact>
+        Public Sub A_report_definition_is_kept_through_its_screen()
+            If RD.KeyDuplicated("UFMRDK") Then RD.DeleteRD("UFMRDK")
+            Dim definition = Screen.Open("RD")
+            definition.Run("Create")
+            definition.Find(Of TextBox)("ReportDefinitionTextBox").Text = "UFMRDK"
+            definition.Find(Of Button)("btnOK").Focus()
+            For Each entry In {({"DescriptnTextBox", "Invoice"}), ({"LayoutTypeTextBox", "SL"}), ({"OutputFormatTextBox1", "X"})}
+                Dim box = definition.Find(Of TextBox)(entry(0))
+                box.Text = entry(1)
+                box.DataBindings(0).WriteValue()
+            Next
+            definition.Find(Of Button)("btnOK").Focus()
+            Dim kept = RD.GetRD("UFMRDK")
+            Assert.Equal({"Invoice", "SL", "X"}, {kept.Descriptn, kept.LayoutType, kept.OutputFormat})
+            Assert.Equal("SL", RDInfoList.GetRDInfo("UFMRDK").LayoutType)
+        End Sub
+
+        <Fact>
+        Public Sub The_report_templates_stored_are_listed_and_one_deleted_from_its_screen()
+            Dim folder = IO.Path.Combine(IO.Path.GetTempPath, "ufm-tvdb")
+            IO.Directory.CreateDirectory(folder)
+            Dim file = IO.Path.Combine(folder, "UFMTV.xls")
+            Call New FlexCel.XlsAdapter.XlsFile(True).Save(file)
+            Call New FlexcelRepository().UploadFile(file)
+
+            Dim templates = Screen.Open("TVDB")
+            Dim grid = templates.Find(Of DataGridView)("GridEX1")
+            Dim row = grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) DirectCast(r.DataBoundItem, TMPLInfo).TemplateCode = "UFMTV")
+            grid.CurrentCell = row.Cells(grid.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.Visible).Index)
+            templates.Run("Delete")
+            Assert.False(New FlexcelRepository().DataExists("UFMTV"))
+            Assert.DoesNotContain(DirectCast(templates.Field(Of Object)("_List"), TMPLInfoList), Function(t) t.TemplateCode = "UFMTV")
         End Sub
     End Class
 End Namespace
