@@ -115,6 +115,16 @@ Namespace UI.LA
             Dim definition = LI.NewLI("UT")
             definition.LookUp = "_LEDGER"
             definition.Save()
+            ' A line of the ledger in its current period (003/2024), the source's period to offer.
+            Dim entry = J.NewJ()
+            entry.JrnalType = "JV"
+            For Each side In {"D", "C"}
+                Dim line = CType(entry.Lines.AddNew(), JLine)
+                line.AccntCode = If(side = "D", "1111", "5111")
+                line.D_C = side
+                line.Amount = 10D
+            Next
+            entry.Post()
             Command(part, "Examine")
             Type(part, "LiCodeTextBox", "UT")
             Commit(part)
