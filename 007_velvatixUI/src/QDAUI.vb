@@ -26,6 +26,11 @@ Partial Public Class QDAUI
         End Set
     End Property
 
+    Public Sub New()
+        InitializeComponent()
+        _QDA = QDA.BlankQDA()
+    End Sub
+
     Private Sub QDAUI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
         BindBO()
@@ -87,7 +92,7 @@ Partial Public Class QDAUI
         gridSource.Update()
     End Sub
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles MyBase.onCommandCommit
         Dim cmd = Me.WP.Tag
         ' In DataAccept the schema is saved first, and the command completes only if the save
         ' succeeded. Other commands run directly.

@@ -42,6 +42,11 @@ Partial Public Class QDUI
         End Get
     End Property
 
+    Public Sub New()
+        InitializeComponent()
+        _QD = QD.BlankQD()
+    End Sub
+
 #Region " Form Events"
     Private Sub QDUI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 
@@ -114,7 +119,7 @@ Partial Public Class QDUI
         AddHandler osb.btnDown.Click, AddressOf btnDown_Click
         AddHandler osb.btnUDO.Click, AddressOf btnUDOutput_Click
     End Sub
-    Private WithEvents btnUDParameter As Gizmox.WebGUI.Forms.Button
+    Private WithEvents btnUDParameter As New Gizmox.WebGUI.Forms.Button
     Private Sub DecorateFilter()
         Dim f As Field
         For Each r As DataGridViewRow In Me.FiltersGrid.Rows
@@ -179,7 +184,7 @@ Partial Public Class QDUI
         Me.btnUDParameter.Visible = False
         Update()
     End Sub
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles MyBase.onCommandCommit
         Dim cmd = Me.WP.Tag
         If Me._state = State.DataAccept Then
             ' The owner check repeats at commit time, so a non-owner who reached DataAccept is
@@ -406,10 +411,10 @@ Partial Public Class QDUI
     Protected Overrides Sub BindBO()
 
         ' The child binding sources are pointed at the collections directly, so _QD must not be
-        ' Nothing here.
-        Me.QDBindingSource.DataSource = _QD
+        ' Nothing here. They come first: the query's change decorates the rows they show.
         Me.FiltersBindingSource.DataSource = _QD.Filters
         Me.SelectedBindingSource.DataSource = _QD.Selected
+        Me.QDBindingSource.DataSource = _QD
 
     End Sub
 

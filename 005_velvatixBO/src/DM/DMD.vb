@@ -16,6 +16,7 @@ Namespace DM
 <Serializable()> _
 Public Class DMD
     Inherits BusinessBase(Of DMD)
+    Implements IGenPartObject
 
     Private Shared _info As DMD
     Private Shared _infoDTB As String = String.Empty
@@ -179,6 +180,34 @@ Public Class DMD
         _info = Nothing
     End Function
 
+#End Region
+
+#Region " IGenPartObject "
+    ''' <summary>The entity has one set of settings: it is only amended.</summary>
+    Public Function myCommands() As String() Implements IGenPartObject.myCommands
+        Return {Action._Amend}
+    End Function
+
+    Public Function myName() As String Implements IGenPartObject.myName
+        Return "DMD"
+    End Function
+
+    Public Function myFullName() As String Implements IGenPartObject.myFullName
+        Return Me.GetType.ToString
+    End Function
+
+    Public Function myQueryList() As System.Collections.IList Implements IGenPartObject.myQueryList
+        Return Nothing
+    End Function
+
+    ''' <summary>The settings of the current entity whatever the id.</summary>
+    Private Function GetBOById(ByVal id As String) As Object Implements IGenPartObject.GetBO
+        Return GetDMD()
+    End Function
+
+    Private Function CloneBOById(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
+        Return Clone()
+    End Function
 #End Region
 
 #Region " Data Access "

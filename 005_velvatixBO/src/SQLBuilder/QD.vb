@@ -22,6 +22,7 @@ Namespace SQLBuilder
 <Serializable()> _
 Public Class QD
     Inherits QueryDefinition
+    Implements IGenPartObject
 
     Friend Const VELVATIX_TB As String = "QD"
     Public Const SYSTM As String = "SYSTM"
@@ -721,6 +722,11 @@ Public Class QD
     End Sub
 
     ''' <summary>A query the program builds (QDFactory): the screen's own, in group SYSTM, not saved.</summary>
+    ''' <summary>An empty query with no id, as the designer shows before one is chosen.</summary>
+    Public Shared Function BlankQD() As QD
+        Return New QD
+    End Function
+
     Friend Shared Function NewSystemQD(ByVal pQdId As String, ByVal pDescription As String, ByVal pSource As String) As QD
         Dim item As New QD
         item._qdId = pQdId
@@ -822,6 +828,32 @@ Public Class QD
         Return item.Save()
     End Function
 
+#End Region
+
+#Region " IGenPartObject "
+    Public Function myCommands() As String() Implements IGenPartObject.myCommands
+        Return Action.StandardReferenceCommands().Concat({"|", Action._Extract, Action._Excel, Action._Design, Action._TransferOut}).ToArray
+    End Function
+
+    Public Function myName() As String Implements IGenPartObject.myName
+        Return VELVATIX_TB
+    End Function
+
+    Public Function myFullName() As String Implements IGenPartObject.myFullName
+        Return Me.GetType.ToString
+    End Function
+
+    Public Function myQueryList() As System.Collections.IList Implements IGenPartObject.myQueryList
+        Return QDInfoList.GetQDInfoList()
+    End Function
+
+    Private Function GetBOById(ByVal id As String) As Object Implements IGenPartObject.GetBO
+        Return GetQD(id)
+    End Function
+
+    Private Function CloneBOById(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
+        Return CloneQD(newId)
+    End Function
 #End Region
 
 #Region " XML "

@@ -14,6 +14,7 @@ Namespace SQLBuilder
 <Serializable()> _
 Public Class QDA
     Inherits BusinessBase(Of QDA)
+    Implements IGenPartObject
 
 #Region " Business Properties "
 
@@ -231,6 +232,32 @@ Public Class QDA
         Return item
     End Function
 
+#End Region
+
+#Region " IGenPartObject "
+    Public Function myCommands() As String() Implements IGenPartObject.myCommands
+        Return Action.StandardReferenceCommands()
+    End Function
+
+    Public Function myName() As String Implements IGenPartObject.myName
+        Return "QDA"
+    End Function
+
+    Public Function myFullName() As String Implements IGenPartObject.myFullName
+        Return Me.GetType.ToString
+    End Function
+
+    Public Function myQueryList() As System.Collections.IList Implements IGenPartObject.myQueryList
+        Return QDAInfoList.GetQDAInfoList()
+    End Function
+
+    Private Function GetBOById(ByVal id As String) As Object Implements IGenPartObject.GetBO
+        Return GetQDA(id)
+    End Function
+
+    Private Function CloneBOById(ByVal newId As String) As Object Implements IGenPartObject.CloneBO
+        Return CloneQDA(newId)
+    End Function
 #End Region
 
 #Region " Data Access "

@@ -33,9 +33,14 @@ Public Class DMDUI
         End Get
     End Property
 
+    Public Sub New()
+        InitializeComponent()
+        _DMD = BO.DM.DMD.NewDMD
+    End Sub
+
     Private Sub DMDUI_Load(sender As Object, e As System.EventArgs) Handles Me.Load
-        ' When no definition exists, _DMD is left unset and the form binds to nothing until Amend
-        ' creates one.
+        ' When no definition exists, the form shows the blank one made with the screen until
+        ' Amend creates one.
         If BO.DM.DMD.Exists Then
             _DMD = BO.DM.DMD.GetDMD
         End If
@@ -43,7 +48,7 @@ Public Class DMDUI
         UIReset()
     End Sub
 
-    Private Sub CommitCommand()
+    Private Sub CommitCommand() Handles MyBase.onCommandCommit
         Dim cmd = WP.Tag
         ' In the DataAccept state the command completes only after a successful save. A failed
         ' save leaves the screen where it is.

@@ -79,5 +79,16 @@ Namespace UI.Forms
             links.Run("Delete")
             Assert.True(DOL.Exists(other.DocId, "UFM#3"))
         End Sub
+
+        <Fact>
+        Public Sub The_document_settings_amended_through_their_screen_are_kept()
+            Dim settings = Screen.Open("DMD")
+            settings.Run("Amend")
+            Dim box = settings.Find(Of TextBox)("MonitoringLocTextBox")
+            box.Text = Path.Combine(Folder, "inbox")
+            box.DataBindings(0).WriteValue()
+            settings.Find(Of Button)("btnOK").Focus()
+            Assert.Equal(Path.Combine(Folder, "inbox"), DMD.GetDMD().MonitoringLoc)
+        End Sub
     End Class
 End Namespace

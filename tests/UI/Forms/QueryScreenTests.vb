@@ -145,6 +145,37 @@ Namespace UI.Forms
         End Sub
 
         <Fact>
+        Public Sub A_query_amended_by_its_owner_in_the_designer_is_kept()
+            ItemQuery("UFMQ3", "U*")
+            Dim designer = Screen.Open("QD")
+            designer.Run("Examine")
+            designer.Find(Of TextBox)("QdIdTextBox").Text = "UFMQ3"
+            designer.Find(Of Button)("btnOK").Focus()
+            designer.Run("Amend")
+            Dim box = designer.Find(Of TextBox)("DescriptnTextBox")
+            box.Text = "Items amended"
+            box.DataBindings(0).WriteValue()
+            designer.Find(Of Button)("btnOK").Focus()
+            Assert.Equal("Items amended", QD.GetQD("UFMQ3").Descriptn)
+        End Sub
+
+        <Fact>
+        Public Sub A_query_schema_created_through_its_screen_is_kept()
+            If QDA.KeyDuplicated("UFMQDA") Then QDA.DeleteQDA("UFMQDA")
+            ' The named connections' key that the setup makes (the screen lists them).
+            Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\SPC-Technology\Lanletec\Cons").Close()
+            Dim schema = Screen.Open("QDADD")
+            schema.Run("Create")
+            schema.Find(Of TextBox)("SchemaIdKryptonTextBox").Text = "UFMQDA"
+            schema.Find(Of Button)("btnOK").Focus()
+            Dim box = schema.Find(Of TextBox)("DescriptnKryptonTextBox")
+            box.Text = "Items again"
+            box.DataBindings(0).WriteValue()
+            schema.Find(Of Button)("btnOK").Focus()
+            Assert.Equal("Items again", QDA.GetQDA("UFMQDA").Descriptn)
+        End Sub
+
+        <Fact>
         Public Sub The_report_templates_stored_are_listed_and_one_deleted_from_its_screen()
             Dim folder = IO.Path.Combine(IO.Path.GetTempPath, "ufm-tvdb")
             IO.Directory.CreateDirectory(folder)
