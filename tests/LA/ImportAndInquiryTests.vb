@@ -167,7 +167,7 @@ Namespace LA
 
         <Fact>
         Public Sub Ledger_lines_split_revised_totalled_and_exported()
-            Dim number = Posted("S" & Now.Ticks Mod 1000000, 100D)
+            Dim number = Posted("S" & Guid.NewGuid().ToString("N").Substring(0, 12), 100D)
             Dim lines = LQList.GetByTreference(J.GetJ(number, "A"c).Treference)
             Assert.Equal(2, lines.Count)
             Dim creditLine = lines(1)
@@ -200,7 +200,7 @@ Namespace LA
 
         <Fact>
         Public Sub A_journal_locked_by_another_user_is_not_revised_until_its_locks_are_cleared()
-            Dim number = Posted("K" & Now.Ticks Mod 1000000, 5D)
+            Dim number = Posted("K" & Guid.NewGuid().ToString("N").Substring(0, 12), 5D)
             Dim lines = LQList.GetByDic(New Dictionary(Of String, String) From {{"JrnalNo", number.ToString}})
             Csla.ApplicationContext.User = New GenericPrincipal(New GenericIdentity("OTHER"), {})
             Assert.True(LQ.LockJournal(number))
@@ -219,7 +219,7 @@ Namespace LA
 
         <Fact>
         Public Sub Ledger_lines_read_through_a_saved_query()
-            Dim number = Posted("Q" & Now.Ticks Mod 1000000, 9D)
+            Dim number = Posted("Q" & Guid.NewGuid().ToString("N").Substring(0, 12), 9D)
             Dim repo As New RFMSCRepository("QD")
             repo.SaveToRepository("LA1_TEST", "SELECT * FROM velvatix_LA_LEDGER WHERE JRNAL_NO = " & number & " AND LDG = 'A'")
             Dim lines = LQList.GetByQD(SQLBuilder.QD.GetQD("LA1_TEST"), Nothing)
@@ -235,7 +235,7 @@ Namespace LA
                 marked.Allocation = String.Empty
             Next
             earlier.PostRevision(True)
-            Dim numbers = {Posted("G" & Now.Ticks Mod 1000000, 100D), Posted("H" & Now.Ticks Mod 1000000, 50D)}
+            Dim numbers = {Posted("G" & Guid.NewGuid().ToString("N").Substring(0, 12), 100D), Posted("H" & Guid.NewGuid().ToString("N").Substring(0, 12), 50D)}
             For Each number In numbers
                 Dim lines = LQList.GetByDic(New Dictionary(Of String, String) From {{"JrnalNo", number.ToString}})
                 lines(0).Allocation = "P"

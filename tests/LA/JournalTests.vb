@@ -106,7 +106,7 @@ Namespace LA
             Assert.Throws(Of LanletecException)(Function() entry.Post())
             Csla.ApplicationContext.ClientContext("LDG") = "A"
             Ledger.JournalType("JU", "Unique", uniqueReference:=True)
-            Dim first = Journal("JU", {"1111", "D", 1D, "U" & Now.Ticks Mod 100000}, {"5111", "C", 1D, ""})
+            Dim first = Journal("JU", {"1111", "D", 1D, "U" & Guid.NewGuid().ToString("N").Substring(0, 12)}, {"5111", "C", 1D, ""})
             first.Lines(1).Treference = first.Lines(0).Treference
             first.Post()
             Dim again = Journal("JU", {"1111", "D", 1D, first.Lines(0).Treference}, {"5111", "C", 1D, first.Lines(0).Treference})
