@@ -87,6 +87,18 @@ Namespace Gizmox.WebGUI.Forms
             End Try
         End Sub
         Private mblnFirstItems As Boolean
+
+        ''' <summary>
+        ''' The new item becomes the current one (an entry adds a line and types its values into the
+        ''' current line); none is added while an empty list gets its first items (OnListChanged).
+        ''' </summary>
+        Public Overrides Function AddNew() As Object
+            If mblnFirstItems Then Return Nothing
+            Dim objItem As Object = MyBase.AddNew()
+            Dim intIndex As Integer = List.IndexOf(objItem)
+            If intIndex >= 0 Then Position = intIndex
+            Return objItem
+        End Function
     End Class
 
     Public Class Binding
