@@ -69,12 +69,21 @@ Public Class CDPlan
     End Function
 
     ''' <summary>
-    ''' The plan's depreciation up to the period given, less what is booked already (BaseDep): what a
-    ''' depreciation run for that period books. Never below zero.
+    ''' The depreciation the asset has had: what the ledger has booked for it (as UpdateValue sets
+    ''' BaseDep from it), or, with nothing booked, the record's BaseDep.
+    ''' </summary>
+    Friend Shared Function Depreciated(ByVal assetCode As String, ByVal baseDep As Decimal) As Decimal
+        Dim bookedLines As List(Of LA.LQ) = Booked(assetCode)
+        Return If(bookedLines.Count = 0, baseDep, -bookedLines.Sum(Function(line) line.SAmount))
+    End Function
+
+    ''' <summary>
+    ''' The plan's depreciation up to the period given, less what the asset has had already
+    ''' (Depreciated): what a depreciation run for that period books. Never below zero.
     ''' </summary>
     Friend Shared Function DueBy(ByVal asset As IAssetInfo, ByVal period As SmartPeriod) As Decimal
         Dim planned As Decimal = PlanOf(asset).Where(Function(line) SmartPeriod.StringToPeriod(line.Period) <= period).Sum(Function(line) line.PlanAmount)
-        Return Math.Max(0D, planned - asset.BaseDep)
+        Return Math.Max(0D, planned - Depreciated(asset.Code, asset.BaseDep))
     End Function
 
     ''' <summary>The (factor, amount) of each period of the plan, from the start period on.</summary>

@@ -319,10 +319,12 @@ Public Class DI
     ''' depreciation (D), so that both come to nothing, and the book value left is debited to the
     ''' P&L disposal account; the proceeds booked against the asset to the disposal suspense account
     ''' in the periods from DisposalPeriodFrom to DisposalPeriodTo (all where none is given) are
-    ''' moved from it to the P&L disposal account. The lines take the run's date, reference and T
-    ''' codes, in DisposalPeriodTo (else the ledger's current period), and each asset disposed of is
-    ''' marked Disposed in that period. An asset that can not be disposed of, or has no balance-sheet
-    ''' account, is told in msg, a line an asset, and the others go on.
+    ''' moved from it to the P&L disposal account. The depreciation is what the asset has had
+    ''' (CDPlan.Depreciated: what the ledger has booked for it, else its BaseDep). The lines take the
+    ''' run's date, reference and T codes, in DisposalPeriodTo (else the ledger's current period);
+    ''' once the journal is posted, each asset disposed of in it is marked Disposed in that period.
+    ''' An asset that can not be disposed of, or has no balance-sheet account, is told in msg, a line
+    ''' an asset, and the others go on.
     ''' </summary>
     Public Sub DisposeAssets(ByVal assetIds As List(Of String), ByVal ji As LA.JI, ByRef msg As String)
         If Not IsValid Then ExceptionThower.BusinessRuleStop(BrokenRulesCollection.ToString)
@@ -330,6 +332,7 @@ Public Class DI
         Dim toPerd As SmartPeriod = SmartPeriod.StringToPeriod(_disposalPeriodTo)
         Dim period As SmartPeriod = If(toPerd.IsEmpty, LA.LDInfo.CurrentPeriod, toPerd)
         Dim notes As New Text.StringBuilder(If(msg, String.Empty))
+        Dim disposed As New List(Of String)
         For Each id As String In assetIds
             Dim code As String = If(id, String.Empty).Trim
             Dim asset As Object = If(ji.LDG = "A", CObj(AR.GetAR(code)), AB.GetAB(code, ji.LDG))
@@ -343,20 +346,30 @@ Public Class DI
                 Continue For
             End If
             Dim gross As Decimal = asset.BaseGross
-            Dim depreciation As Decimal = asset.BaseDep
+            Dim depreciation As Decimal = CDPlan.Depreciated(code, asset.BaseDep)
             AddLine(ji, bsAccount, -gross, period, code, "V")
             AddLine(ji, bsAccount, depreciation, period, code, "D")
             AddLine(ji, _plDisposalAccount, gross - depreciation, period, code, Nothing)
             Dim proceeds As Decimal = -LA.LQList.GetByAsset(code).Where(Function(line) line.AccntCode.Trim = _disposalSuspenseAccount AndAlso InRange(line.Period, fromPerd, toPerd)).Sum(Function(line) line.SAmount)
             AddLine(ji, _disposalSuspenseAccount, proceeds, period, code, String.Empty)
             AddLine(ji, _plDisposalAccount, -proceeds, period, code, Nothing)
+            disposed.Add(code)
+        Next
+        Dim ledger As String = ji.LDG
+        ji.WhenPosted(Sub() MarkDisposed(disposed, ledger, period))
+        msg = notes.ToString
+    End Sub
+
+    ''' <summary>Marks the assets of the ledger Disposed in the period (their disposal journal is posted).</summary>
+    Private Shared Sub MarkDisposed(ByVal codes As List(Of String), ByVal ledger As String, ByVal period As SmartPeriod)
+        For Each code As String In codes
+            Dim asset As Object = If(ledger = "A", CObj(AR.GetAR(code)), AB.GetAB(code, ledger))
             asset.Disposed = "Y"
             asset.DispPerd = period.Text
             asset.Save()
         Next
         ARInfoList.InvalidateCache()
         ABInfoList.InvalidateCache()
-        msg = notes.ToString
     End Sub
 
     Private Shared Function InRange(ByVal text As String, ByVal fromPerd As SmartPeriod, ByVal toPerd As SmartPeriod) As Boolean

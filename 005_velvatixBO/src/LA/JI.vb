@@ -15,6 +15,8 @@ Public Class JI
 
     Private _ldg As String = String.Empty
     Private _systemType As String = String.Empty
+    ''' <summary>What is done once the journal is posted (a disposal marks its assets disposed).</summary>
+    <NonSerialized()> Private _whenPosted As System.Action
 
     ''' <summary>The ledger the journal is meant for; the current one unless the data names one.</summary>
     Public Property LDG() As String
@@ -157,8 +159,15 @@ Public Class JI
 
     Private Function PostJournal(ByVal rough As Boolean, ByVal audit As Boolean, ByVal checkPermission As Boolean, ByVal checkTarget As Boolean) As Integer
         If checkTarget Then CheckTargetBeforeHolding()
-        Return LedgerPosting.PostLines(Lines, _ldg, rough, audit, checkPermission, 0)
+        Dim number As Integer = LedgerPosting.PostLines(Lines, _ldg, rough, audit, checkPermission, 0)
+        If _whenPosted IsNot Nothing Then _whenPosted()
+        Return number
     End Function
+
+    ''' <summary>Adds to what is done once the journal is posted; nothing is done for a journal held or left unposted.</summary>
+    Friend Sub WhenPosted(ByVal action As System.Action)
+        _whenPosted = CType([Delegate].Combine(_whenPosted, action), System.Action)
+    End Sub
 
     Private Function Lines() As IList(Of JLine)
         Return Me.Cast(Of JLine).ToList

@@ -208,11 +208,12 @@ Public Class DIUI
                 If Not String.IsNullOrEmpty(msg) Then ConfirmDialog.ShowError(msg)
                 Me.Cursor = Cursors.Arrow
 
-                Me.RefreshUIPart()
                 If newJI.Count = 0 Then
                     Me.SendMsg(SatResourceProxy.ResStr("No transaction generated"))
                 Else
-                    Me.SendCmd("JI", New velvatix.UI.LA.JIWrapper With {._JI = newJI, ._Source = velvatix.BO.LA.JISource.Dispose_Assets})
+                    ' The assets are disposed of when the journal is posted: the list is read
+                    ' again when the journal's window closes.
+                    Me.SendCmd(New velvatixCmdArgs("JI", New velvatix.UI.LA.JIWrapper With {._JI = newJI, ._Source = velvatix.BO.LA.JISource.Dispose_Assets}), AddressOf Me.RefreshUICallBack)
                 End If
             Else
                 MyBase.DialogClosed(Sender, e)

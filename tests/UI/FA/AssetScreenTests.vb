@@ -121,10 +121,11 @@ Namespace UI.FA
             Assert.Equal({"UFA-L1"}, listed.Rows.Cast(Of DataRow).Select(Function(row) CStr(row("ASSET_CODE")).Trim))
         End Sub
 
-        ''' <summary>A depreciable asset of 1200 over 2024 (100 a period), its accounts 6800 and 1290.</summary>
+        ''' <summary>A depreciable asset of 1200 over 2024 (100 a period), its accounts 6800 and 1290; no lines booked against it.</summary>
         Private Shared Sub DepreciableAsset(code As String)
             Ledger.Account("6800", "Depreciation")
             Ledger.Account("1290", "Accumulated depreciation")
+            PB.ItemMasterTests.Execute("DELETE FROM velvatix_LA_LEDGER WHERE DTB=@p0 AND ASSET_CODE=@p1", Entity, code)
             SaveAsset(code, Sub(a)
                                 a.BaseGross = 1200
                                 a.BaseMeth = "S"
@@ -149,7 +150,6 @@ Namespace UI.FA
         <Fact>
         Public Sub TheAssetInquiryListsTheAssetsLinesAndDepreciatesIt()
             DepreciableAsset("UFA-Q")
-            PB.ItemMasterTests.Execute("DELETE FROM velvatix_LA_LEDGER WHERE DTB=@p0 AND ASSET_CODE='UFA-Q'", Entity)
             Ledger.Account("1200", "Plant")
             Ledger.JournalType("PURCH", "Purchase")
             Dim purchase = JI.NewJI()
@@ -196,11 +196,22 @@ Namespace UI.FA
             For Each row As DataGridViewRow In grid.Rows
                 row.Selected = DirectCast(row.DataBoundItem, ARInfo).AssetCode = "UFA-C"
             Next
-            NextWindow(Of velvatix.UI.LA.JIUI)(Sub(part) journal = Rows(Of JILine)(part))
+            Ledger.JournalType("DPRCN", "Depreciation")
+            NextWindow(Of velvatix.UI.LA.JIUI)(Sub(part)
+                                                   journal = Rows(Of JILine)(part)
+                                                   Run(part, "Post")
+                                               End Sub)
             DepreciateMarch()
             Run(screen, "CalculateDepn")
             Assert.Equal(600D, journal.Sum(Function(line) line.Amount))
             Assert.All(journal.Where(Function(line) line.D_C = "C"), Sub(line) Assert.Equal("UFA-C", line.AssetCode))
+
+            ' Posted, it is booked: the same run finds nothing more due, the asset's values not worked out again.
+            journal = Nothing
+            NextWindow(Of velvatix.UI.LA.JIUI)(Sub(part) journal = Rows(Of JILine)(part))
+            DepreciateMarch()
+            Run(screen, "CalculateDepn")
+            Assert.Null(journal)
         End Sub
 
         <Fact>
@@ -223,13 +234,8 @@ Namespace UI.FA
             Assert.Null(journal)
         End Sub
 
-        <Fact>
-        Public Sub TheSelectedAssetsAreDisposedOfIntoAJournal()
-            DepreciableAsset("UFA-X")
-            Dim asset = AR.GetAR("UFA-X")
-            asset.BaseDep = 300
-            asset.Save()
-            Dim screen = Open(New DIUI(Args("UFA-X")))
+        ''' <summary>The disposal dialog filled in and run on the asset listed first.</summary>
+        Private Shared Sub DisposeFirst(screen As DIUI)
             DialogAnswer.Find(Of DataGridView)(screen, "GridEX1").Rows(0).Selected = True
             DialogAnswer.Next(Of DisposeAsset)(
                 Sub(d)
@@ -239,12 +245,40 @@ Namespace UI.FA
                     Type(d, "PlDisposalAccountKryptonTextBox", "7900")
                     DialogAnswer.Find(Of Button)(d, "btnRun").PerformClick()
                 End Sub)
+            Run(screen, "Dispose")
+        End Sub
+
+        <Fact>
+        Public Sub TheSelectedAssetsAreDisposedOfIntoAJournalAndDisposedWhenItIsPosted()
+            DepreciableAsset("UFA-X")
+            Ledger.Account("7900", "Disposals")
+            Ledger.JournalType("DPRCN", "Depreciation")
+            Ledger.JournalType("DISPO", "Disposal")
+            Dim booked = JI.NewSystemGeneratedJI("DPRCN")
+            For Each side In {"D", "C"}
+                Dim line = booked.AddNew()
+                line.AccntCode = If(side = "D", "6800", "1290")
+                line.D_C = side
+                line.Amount = 300
+                If side = "C" Then
+                    line.AssetCode = "UFA-X"
+                    line.AssetInd = "D"
+                End If
+            Next
+            booked.Post(False)
+            Dim screen = Open(New DIUI(Args("UFA-X")))
             Dim journal As List(Of JILine) = Nothing
             NextWindow(Of velvatix.UI.LA.JIUI)(Sub(part) journal = Rows(Of JILine)(part))
-            Run(screen, "Dispose")
+            DisposeFirst(screen)
 
+            ' The depreciation booked comes off; closed unposted, the journal leaves the asset as it was.
             Assert.Equal({"1290", "1290", "7900"}, journal.Select(Function(line) line.AccntCode).ToArray)
             Assert.Equal({1200D, 300D, 900D}, journal.Select(Function(line) line.Amount).ToArray)
+            Assert.Equal(String.Empty, ARInfoList.GetARInfo("UFA-X").Disposed.Trim)
+            Assert.Single(Rows(Of ARInfo)(screen))
+
+            NextWindow(Of velvatix.UI.LA.JIUI)(Sub(part) Run(part, "Post"))
+            DisposeFirst(screen)
             Assert.Equal("Y", ARInfoList.GetARInfo("UFA-X").Disposed)
             Assert.Empty(Rows(Of ARInfo)(screen))
         End Sub
