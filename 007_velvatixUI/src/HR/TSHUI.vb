@@ -31,14 +31,19 @@ Partial Public Class TSHUI
     Private _emp As EMPInfo
 
     ''' <summary>
-    ''' Opens on the timesheet line the arguments name, else on a blank one, for the employee the
-    ''' arguments hand over, else for the line's own employee.
+    ''' Opens on the timesheet line the arguments hand over (a leaves request to enter, a line to
+    ''' amend) or name, else on a blank one, for the employee the arguments hand over, else for the
+    ''' line's own employee.
     ''' </summary>
     Public Sub New(args As velvatixCmdArgs)
         InitializeComponent()
         miniEmployee = New Gizmox.WebGUI.Forms.Button With {.Name = "miniEmployee"}
         _TSH = TSH.BlankTSH
-        If args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then _obj = _obj.GetBO(args.ID)
+        If args IsNot Nothing AndAlso TypeOf args.BO Is TSH Then
+            _TSH = args.BO
+        ElseIf args IsNot Nothing AndAlso Not String.IsNullOrEmpty(args.ID) Then
+            _obj = _obj.GetBO(args.ID)
+        End If
         If args IsNot Nothing AndAlso TypeOf args.BO Is EMPInfo Then
             _emp = args.BO
         ElseIf Not String.IsNullOrEmpty(_TSH.EmplCode) Then

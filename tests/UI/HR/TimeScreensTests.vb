@@ -42,6 +42,25 @@ Namespace UI.HR
             Assert.Equal("fine", line.ApprNotes)
         End Sub
 
+        <Fact>
+        Public Sub A_leaves_request_entered_from_the_leaves_approval_waits_there_to_be_approved()
+            Clear("velvatix_EMP", "velvatix_TSH")
+            Employee("U1", "Ann", "Lee")
+            Using New velvatix.Tests.Helper.ClientContextScope("EmplCode", "U1")
+                Dim sheet = Open("LVA", New velvatixCmdArgs("LVA", "U1"))
+                PO.Screen.NextWindow(Of velvatix.UI.HR.TSHUI)(
+                    Sub(request)
+                        TypeIn(request, "QtyKryptonTextBox", "8")
+                        Commit(request)
+                    End Sub)
+                Run(sheet, "Create")
+                Run(sheet, "Refresh")
+                Dim listed = Find(Of Gizmox.WebGUI.Forms.DataGridView)(sheet, "GridEX1").Rows.Cast(Of Gizmox.WebGUI.Forms.DataGridViewRow).Select(Function(r) CType(r.DataBoundItem, TSHInfo)).Single()
+                Assert.Equal({"U1", "Leaves Request"}, {listed.EmplCode, listed.TsStatus})
+                Assert.Equal(8D, listed.Qty)
+            End Using
+        End Sub
+
         Private Shared Sub Entry(emplCode As String, day As Date, qty As Decimal)
             Dim line = TSH.NewTSH("0")
             line.EmplCode = emplCode
