@@ -61,7 +61,7 @@ Public Class RestoreUI
     End Sub
 
     Private Sub DecorateLedgers()
-        ' "Actual" is greyed out rather than hidden when the backup has no "L" ledger. The other
+        ' "Actual" is greyed out rather than hidden when the backup has no "A" ledger. The other
         ' ledgers are hidden when their letter is absent.
         chkLDGA.Enabled = _ldgList.Contains("A")
 
@@ -293,7 +293,7 @@ Public Class RestoreUI
         Me.Cursor = Cursors.Arrow
     End Sub
 
-    Private _ldgList As New List(Of String)
+    Private _ldgList As String
 
     Private Sub btnUpload_Click(sender As Object, e As EventArgs) Handles btnUpload.Click
         Using ofd As New OpenFileDialog

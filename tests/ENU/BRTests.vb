@@ -52,7 +52,7 @@ Namespace ENU
             Dim file = result.Split({Environment.NewLine}, StringSplitOptions.None)(0)
             Assert.EndsWith("_USR.zip", file)
             Assert.Contains("REF velvatix_LOOKUP: 1", result, StringComparison.OrdinalIgnoreCase)
-            Assert.Equal({"A", "B"}, BR.GetLedgers(file).OrderBy(Function(l) l))
+            Assert.Equal({"A", "B"}, BR.GetLedgers(file).Split(","c).OrderBy(Function(l) l))
 
             LOOKUP.DeleteLOOKUP("BR", "L1")
             PutResource("second")

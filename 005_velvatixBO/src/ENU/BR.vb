@@ -80,14 +80,14 @@ Public Module BR
     End Function
 
     ''' <summary>
-    ''' The ledgers a backup holds (the keys of its ledger definitions). A backup holds one
-    ''' entity, so the entity it is restored into does not change them.
+    ''' The ledgers a backup holds (the keys of its ledger definitions), apart by commas: "A,B".
+    ''' A backup holds one entity, so the entity it is restored into does not change them.
     ''' </summary>
-    Public Function GetLedgers(ByVal pFile As String, Optional ByVal pDB As String = "") As List(Of String)
+    Public Function GetLedgers(ByVal pFile As String, Optional ByVal pDB As String = "") As String
         Dim data As DataSet = ReadBackup(pFile)
         Dim ledgers As DataTable = data.Tables("LDG|velvatix_RFMSC")
-        If ledgers Is Nothing Then Return New List(Of String)
-        Return ledgers.Rows.Cast(Of DataRow).Select(Function(row) CStr(row("KEY_FIELDS")).Trim).Distinct.ToList
+        If ledgers Is Nothing Then Return String.Empty
+        Return String.Join(",", ledgers.Rows.Cast(Of DataRow).Select(Function(row) CStr(row("KEY_FIELDS")).Trim).Distinct)
     End Function
 
     Private Function Selection(ByVal params As Dictionary(Of String, String), ByVal key As String) As List(Of String)

@@ -112,6 +112,23 @@ Namespace UI.Sys
             Assert.Equal("kept", LOOKUP.GetLOOKUP("USYB", "L1").Descriptn)
         End Sub
 
+        <Fact>
+        Public Sub The_restore_screen_offers_the_ledgers_the_backup_holds()
+            Global.velvatix.Tests.LA.Ledger.Define("B", "2024012")
+            Global.velvatix.Tests.LA.Ledger.Define("A", "2024012")
+            Dim file = Global.velvatix.BO.ENU.BR.Launch(New List(Of String) From {"DB=" & SysScreens.Entity, "B=LDG"}).Split({Environment.NewLine}, StringSplitOptions.None)(0)
+            Try
+                Dim restore = Open("RS")
+                PickNext(Of ValueSelector)(IO.Path.GetFileName(file))
+                Click(restore, "btnPreview")
+                Assert.True(DialogAnswer.Find(Of CheckBox)(restore, "chkLDGA").Enabled)
+                Assert.True(DialogAnswer.Find(Of CheckBox)(restore, "chkLDGB").Visible)
+                Assert.False(DialogAnswer.Find(Of CheckBox)(restore, "chkLDGD").Visible)
+            Finally
+                IO.File.Delete(file)
+            End Try
+        End Sub
+
         Private Shared Function Rows(ParamArray items As String()) As velvatixCmdArgs
             Dim table As New DataTable("LOOKUP")
             For Each column In {"LookupCategory", "Code", "Descriptn", "DataAccessGroup"}
