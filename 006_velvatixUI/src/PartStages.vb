@@ -7,34 +7,39 @@ Public Enum PartStages
     ''' Ready is 0, so an unset PartStages value reads as Ready.
     ''' </summary>
     Ready = 0
-    ' The stages the screens of 007 mark.
-    PartView = 3
-    ViewStage = 4
-    Normal = 5
-    View = 6
-    UIAmended = 7
-    Running = 8
-    StartEdit = 9
-    Dirty = 10
-    Amending = 11
-    TabShown = 12
-    Selecting = 13
-    Reset = 14
-    PartContent = 15
-    None = 16
+    ' The names the screens of 007 give these stages. Each UIReset override names the stage the
+    ' base UIReset calls Ready: the screen showing its record.
+    PartView = Ready
+    ViewStage = Ready
+    Normal = Ready
+    View = Ready
+    Reset = Ready
+    Selecting = Ready
+    None = Ready
+    ' The record being entered or amended, by the screen's own commands (Create, Amend, a split)
+    ' or by a user-defined Amend command (cmdUIPart's UIAmended, followed by UIAmend).
+    StartEdit = Amend
+    UIAmended = Amend
+    Amending = Amend
+    AmendStage = Amend
+    Edit = Amend
+    EditStage = Amend
+    Running = Amend
+    Dirty = Amend
+    Draft = Amend
+    DataEntry = Amend
+    Data_Entry = Amend
+    DataLoaded = Amend
+    BindedData = Amend
+    TabShown = Amend
+    PartContent = Amend
+    Filter = Amend
+    BO_EDITABLE = Amend
+    DtlDataBindingCompleted = Amend
+    ' The keys of a new record being entered.
+    NEW_BO_DEFINE_KEY = KeyEntry
+    ' Stages that no screen sets.
     [New] = 17
     Final = 18
-    Filter = 19
-    EditStage = 20
-    Edit = 21
-    DtlDataBindingCompleted = 22
-    Draft = 23
-    DataLoaded = 24
-    DataEntry = 25
-    Data_Entry = 26
     ContentLayoutChanging = 27
-    BindedData = 28
-    BO_EDITABLE = 29
-    AmendStage = 30
-    NEW_BO_DEFINE_KEY = 31
 End Enum
