@@ -281,7 +281,7 @@ Partial Public Class IRUI
 
     Private Sub TextBox_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles AnalI0TextBox.Enter, SalesAccTextBox.Enter, StdCostTextBox.Enter, TreeView1.Enter, UnitSaleTextBox.Enter
         ' Only during data entry does focusing a field bring its page forward.
-        If _uiStage = PartStages.DataEntry Then TabControlExtension.ShowPageContainsControl(CType(sender, Gizmox.WebGUI.Forms.Control))
+        If _uiStage = PartStages.Data_Entry Then TabControlExtension.ShowPageContainsControl(CType(sender, Gizmox.WebGUI.Forms.Control))
     End Sub
 
     Public Overrides Sub DialogClosed(Sender As Object, e As Gizmox.WebGUI.Forms.FormClosingEventArgs)
