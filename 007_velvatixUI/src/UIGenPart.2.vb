@@ -25,8 +25,11 @@ Partial Public Class UIGenPart
     ''' <summary>The record's place in the query list and the list's length, shown by the navigator.</summary>
     Protected _currentPos, _totalPos As Integer
 
-    ''' <summary>Set by Load where the start asked for a mode (i, u), which the first refresh then runs.</summary>
-    Protected _isFirstLoad As Boolean
+    ''' <summary>
+    ''' Until the first refresh: that refresh (the host's, once the part is loaded) leaves the
+    ''' record as Load put it, or runs the mode (i, u) the start asked for.
+    ''' </summary>
+    Protected _isFirstLoad As Boolean = True
 
     ''' <summary>The action box's short codes, each with the bar command it stands for.</summary>
     Private _shortCmdMap As New Dictionary(Of String, String)

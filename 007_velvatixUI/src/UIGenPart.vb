@@ -208,9 +208,7 @@ Partial Public Class UIGenPart
                     End If
                 End If
             End If
-        ElseIf _state <> State.DataAccept Then
-            ' A part that its Load put into edit (a new record opened for entry) stays in it; the
-            ' host refreshes every part once it is loaded.
+        Else
             MyBase.RefreshUIPart()
         End If
     End Sub
