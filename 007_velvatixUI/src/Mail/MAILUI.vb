@@ -26,6 +26,12 @@ Public Class MAILUI
         End Set
     End Property
 
+    ''' <summary>The entity's mail set-up is the screen's object before it loads, so the bar offers its commands.</summary>
+    Public Sub New()
+        InitializeComponent()
+        _mail = velvatix.BO.Mail.MailSetup.GetMailSetup
+    End Sub
+
     Private Sub REDUI_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         _mail = velvatix.BO.Mail.MailSetup.GetMailSetup
         BindBO()

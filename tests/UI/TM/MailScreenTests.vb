@@ -141,7 +141,7 @@ Namespace UI.TM
         Public Sub The_mail_setup_is_amended_and_its_smtp_server_tried()
             Using server As New MailServer
                 Dim setup = Open("MS")
-                Command(setup, "Amend")
+                Click(setup, "Amend")
                 Type(setup, "HostKryptonTextBox", "127.0.0.1")
                 Type(setup, "PortKryptonTextBox", CStr(server.Port))
                 Type(setup, "SenderEmailKryptonTextBox", "erp@example.com")
@@ -149,7 +149,7 @@ Namespace UI.TM
                 Assert.Equal(server.Port, MailSetup.GetMailSetup().SMTP.Port)
 
                 ConfirmNext()
-                Command(setup, "Test")
+                Click(setup, "Test")
                 Assert.Contains("Test SMTP connection", server.Messages.Single())
                 Assert.Contains("POP", Told(setup))
             End Using
