@@ -54,6 +54,10 @@ Partial Public Class MCDSUI
 
     Private Sub MCDSUI_Load(sender As Object, e As EventArgs) Handles Me.Load
         _MCDList = MCDInfoList.GetMCDInfoList
+        ' The bar offers Run, and R typed into its box runs it.
+        ActionBar1.ShortCmdMap = DefaultShortCmdMap
+        ActionBar1.AddCommand("Run")
+        ActionBar1.MakeupMyButtons()
 
         FiltersGrid.AllowUserToDeleteRows = False
         FiltersGrid.AllowUserToAddRows = False

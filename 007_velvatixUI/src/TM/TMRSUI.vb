@@ -48,6 +48,10 @@ Public Class TMRSUI
     ''' </summary>
     Private Sub TMRUNUI_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         _tmdList = velvatix.BO.TM.TMDInfoList.GetTMDInfoList
+        ' The bar offers Run, and R typed into its box runs it.
+        ActionBar1.ShortCmdMap = DefaultShortCmdMap
+        ActionBar1.AddCommand("Run")
+        ActionBar1.MakeupMyButtons()
         FiltersGrid.AllowUserToDeleteRows = False
         FiltersGrid.AllowUserToAddRows = False
         _specButtons.btnFirst.Visible = False

@@ -78,7 +78,7 @@ Namespace UI.TM
             DialogAnswer.Find(Of Gizmox.WebGUI.Forms.ListBox)(generation, "MCDListBox").SelectedIndex = 0
             Dim recipients As List(Of String) = Nothing
             Dim opened = InNext(Of UISheetDGV)(Sub(run) recipients = Rows(Of Receipient)(run).Select(Function(r) r.Key).ToList)
-            Command(generation, "Run")
+            Click(generation, "Run")
             opened()
             Assert.Equal({"C1", "C2"}, recipients)
         End Sub

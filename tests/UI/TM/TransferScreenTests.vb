@@ -74,7 +74,7 @@ Namespace UI.TM
             DialogAnswer.Find(Of Gizmox.WebGUI.Forms.ListBox)(selection, "TMDListBox").SelectedIndex = 0
             Dim rows As List(Of Integer) = Nothing
             Dim opened = InNext(Of TMRUNUI)(Sub(run) rows = SourceIds(run))
-            Command(selection, "Run")
+            Click(selection, "Run")
             opened()
             Assert.Equal({1, 2, 3}, rows)
         End Sub
