@@ -33,9 +33,7 @@ Public Class DownloadGateway
     End Sub
 
     Private Shared Sub Start(content As Byte(), fileName As String, owner As Control)
-        Using gateway As New DownloadGateway(content, fileName)
-            Link.Open(New GatewayReference(gateway, "Download"))
-        End Using
+        Link.Open(New GatewayReference(New DownloadGateway(content, fileName), "Download"))
     End Sub
 
     Protected Overrides Function ProcessGatewayRequest(objHostContext As Gizmox.WebGUI.Hosting.HostContext, strAction As String) As Gizmox.WebGUI.Common.Interfaces.IGatewayHandler
@@ -47,6 +45,8 @@ Public Class DownloadGateway
             .BinaryWrite(_content)
             .Flush()
         End With
+        ' The download is answered: the control has done its work.
+        Dispose()
         Return Nothing
     End Function
 End Class

@@ -56,12 +56,17 @@ Namespace UI
             Dim downloads = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "Downloads")
             Dim source = Path.Combine(Path.GetTempPath(), "UI1_report.csv")
             File.WriteAllText(source, "LKU;Lookup")
+            For Each received In {"UI1_report.csv", "UI1_sheet.xls"}
+                File.Delete(Path.Combine(downloads, received))
+            Next
             DownloadGateway.Start(source, New Panel())
+            System.Windows.Forms.Application.DoEvents()
             Assert.Equal("LKU;Lookup", File.ReadAllText(Path.Combine(downloads, "UI1_report.csv")))
 
             Using content As New MemoryStream(Text.Encoding.UTF8.GetBytes("CAT"))
                 DownloadGateway.Start(content, "UI1_sheet.xls", New Panel())
             End Using
+            System.Windows.Forms.Application.DoEvents()
             Assert.Equal("CAT", File.ReadAllText(Path.Combine(downloads, "UI1_sheet.xls")))
         End Sub
     End Class

@@ -442,7 +442,18 @@ Namespace Gizmox.WebGUI.Forms
             Trace.WriteLine("Link not opened: " & url)
         End Sub
 
+        ''' <summary>The browser asks for the gateway once the event that opened it is handled (the message loop's next pass).</summary>
         Public Shared Sub Open(reference As Gizmox.WebGUI.Common.Gateways.GatewayReference)
+            Dim objBrowser As New SWF.WindowsFormsSynchronizationContext()
+            objBrowser.Post(Sub(state) Request(reference), Nothing)
+        End Sub
+
+        ''' <summary>The gateway's request: a control disposed by then answers nothing.</summary>
+        Private Shared Sub Request(reference As Gizmox.WebGUI.Common.Gateways.GatewayReference)
+            If reference.Component.IsDisposed Then
+                Trace.WriteLine("Link not opened: " & reference.ToString())
+                Return
+            End If
             Dim objContext As New HostContext()
             reference.Component.RunGateway(objContext, reference.Action)
             Dim strDisposition = If(objContext.Response.Headers("Content-Disposition"), "")
