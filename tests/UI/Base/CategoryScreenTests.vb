@@ -98,6 +98,18 @@ Namespace UI.Base
         End Sub
 
         <Fact>
+        Public Sub A_category_without_a_code_is_refused()
+            If CATEGORY.KeyDuplicated("") Then CATEGORY.DeleteCATEGORY("")
+            Dim part = Open("CAT")
+            Command(part, "Create")
+            Commit(part)
+            Type(part, "DescriptnKryptonTextBox", "Nameless")
+            Commit(part)
+            Assert.Equal(String.Format(SatResourceProxy.ResStr("INVALID"), SatResourceProxy.ResStr("CATEGORY")), Told(part))
+            Assert.False(CATEGORY.KeyDuplicated(""))
+        End Sub
+
+        <Fact>
         Public Sub An_undone_change_leaves_the_category_as_saved()
             Dim part = Open("CAT")
             CreateRegions(part)
