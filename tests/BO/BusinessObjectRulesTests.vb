@@ -51,7 +51,7 @@ Namespace BO
         <Fact>
         Public Sub CATEGORY_len_and_flag_and_its_clone_under_a_trimmed_key()
             Dim cat = CATEGORY.BlankCATEGORY()
-            Assert.True(cat.IsValid)
+            Assert.False(cat.IsValid)
             cat.Len = "20"
             Assert.Equal("20", cat.Len)
             cat.Len = ""
