@@ -6,7 +6,8 @@ Imports Gizmox.WebGUI.VisualBasic.Compatibility.VB6.Extensions
 ''' The example of the VB6-compatibility library: three buttons in one control array share one
 ''' Click handler that tells them apart by their Index, and a list is filled by walking a
 ''' DataTable as a recordset (Sort, MoveFirst, EOF, CurrentRow, MoveNext) with each code kept
-''' as the item's ItemData. The title shows the start's "cmd" argument.
+''' as the item's ItemData. The title shows the start's "cmd" argument (its arguments are
+''' key=value pairs, as a query string's).
 ''' </summary>
 Public Class DemoForm
     Inherits Form
@@ -15,6 +16,15 @@ Public Class DemoForm
     Private WithEvents cmdPick As New ButtonArray(components)
     Private WithEvents lstStaff As New ListBox() With {.Location = New Point(10, 70), .Size = New Size(300, 120)}
     Private ReadOnly lblPicked As New Label() With {.Location = New Point(10, 42), .Size = New Size(300, 20), .Text = "Click a button."}
+
+    <STAThread()>
+    Public Shared Sub Main(arrArgs As String())
+        For Each strArg In arrArgs
+            Dim arrPair = strArg.Split(New Char() {"="c}, 2)
+            VWGContext.Current.Arguments(arrPair(0)) = arrPair(arrPair.Length - 1)
+        Next
+        Application.Run(New DemoForm())
+    End Sub
 
     Public Sub New()
         CType(cmdPick, ISupportInitialize).BeginInit()

@@ -2,8 +2,8 @@
 ' host would start a session and open the application's form for the address asked for; this
 ' launcher does that on the desktop: its arguments are the address's query string
 ' (Main.ashx?cmd=EMP&id=7 is "cmd=EMP id=7"), they become VWGContext.Current.Arguments, and the
-' form runs through Application.Run. The form is ZennoDor.Main unless --form=<type name> names
-' another; it is found by name in the assemblies beside the launcher.
+' main form, ZennoDor.Main, found by name in the assemblies beside the launcher, runs through
+' Application.Run.
 ' --user=<id> names the session's user: as Visual WebGUI's logon form does before the main form
 ' opens, the user logs on with the password (a line of the standard input) through the
 ' application's own logon, velvatix.UsrMan.velvatixPrincipal.Login; a refused logon opens nothing.
@@ -20,20 +20,17 @@ Namespace Gizmox.WebGUI.Hosting
 
         <STAThread()>
         Public Function Main(arrArgs As String()) As Integer
-            Dim strForm = DefaultForm
             Dim strUser As String = Nothing
             For Each strArg In arrArgs
-                If strArg.StartsWith("--form=", StringComparison.Ordinal) Then
-                    strForm = strArg.Substring("--form=".Length)
-                ElseIf strArg.StartsWith("--user=", StringComparison.Ordinal) Then
+                If strArg.StartsWith("--user=", StringComparison.Ordinal) Then
                     strUser = strArg.Substring("--user=".Length)
                 Else
                     AddQuery(VWGContext.Current.Arguments, strArg)
                 End If
             Next
-            Dim objType = FindType(strForm)
+            Dim objType = FindType(DefaultForm)
             If objType Is Nothing Then
-                Console.Error.WriteLine("No form {0} in the assemblies beside the launcher.", strForm)
+                Console.Error.WriteLine("No form {0} in the assemblies beside the launcher.", DefaultForm)
                 Return 2
             End If
             If strUser IsNot Nothing AndAlso Not LogOn(strUser, Console.In.ReadLine()) Then
