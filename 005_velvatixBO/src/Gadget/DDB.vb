@@ -316,10 +316,10 @@ Public Class DDB
             SetLazy("L1", value)
         End Set
     End Property
-    ''' <summary>The layout of the gadgets, as the dashboard screen writes it.</summary>
+    ''' <summary>The layout of the gadgets, as the dashboard screen writes it; one not laid out yet is an empty cell.</summary>
     Public Property Settings() As XElement
         Get
-            If _settings Is Nothing AndAlso _settingsText.Length > 0 Then _settings = XElement.Parse(_settingsText)
+            If _settings Is Nothing Then _settings = If(_settingsText.Length > 0, XElement.Parse(_settingsText), <Cell/>)
             Return _settings
         End Get
         Set(ByVal value As XElement)

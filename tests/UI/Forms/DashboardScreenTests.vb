@@ -44,6 +44,32 @@ Namespace UI.Forms
         End Sub
 
         <Fact>
+        Public Sub Home_opens_on_a_new_entity_defined_or_not()
+            Using session As New ClientContextScope()
+                ' The keys that the change of entity sets, put back when the test ends.
+                For Each key In {"DTBInfo", "DEC", "BDEC", "DF", "BUDGET", "CP", "MNP"}
+                    session.Set(key, Csla.ApplicationContext.ClientContext(key))
+                Next
+                If Global.velvatix.BO.PS.DB.KeyDuplicated("UFN") Then Global.velvatix.BO.PS.DB.DeleteDB("UFN")
+                Dim definition = Global.velvatix.BO.PS.DB.NewDB("UFN")
+                definition.Description = "New entity"
+                definition.Save()
+                Dim log = Global.velvatix.Helper.TextLogger.GetToDayLogFileName()
+                Dim logged = Function() If(IO.File.Exists(log), IO.File.ReadAllText(log), "")
+                For Each code In {"UFN", "UFZ"}
+                    CD.ChangeDB(code, False)
+                    Global.velvatix.Helper.TextLogger.Flush()
+                    Dim before = logged().Length
+                    ' As the main form's Home opens it: the dashboard of the home page.
+                    Dim home = Screen.Open("DDB", Global.velvatix.UI.Home.GetHomePage())
+                    Global.velvatix.Helper.TextLogger.Flush()
+                    Assert.Equal(Global.velvatix.Helper.SatResourceProxy.ResStr("Ready"), home.Message)
+                    Assert.DoesNotContain("Error load layout", logged().Substring(before))
+                Next
+            End Using
+        End Sub
+
+        <Fact>
         Public Sub A_gadget_of_an_unknown_id_is_shown_as_its_error()
             Dim gadget = GadgetLoader.LoadGadget(GetType(GridGadget).ToString, "UFM-none")
             Assert.IsType(Of ErrorGadget)(gadget)
