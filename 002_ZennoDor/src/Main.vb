@@ -562,9 +562,10 @@ Public Class Main : Implements velvatix.UI.IPartHost, velvatix.UI.IDialogClosing
                 Case "CloseUIPart", "CLOSEUI", "CLOSEPART"
                     CloseUIPart(cmdArgs.ID)
 
-                ' "Reset" comes from the "Refresh Reference Data" menu item. It clears the
+                ' "Reset" comes from the "Refresh Reference Data" menu item, "ReloadUDF" from the
+                ' business forms' screen once a form is created, copied or deleted. It clears the
                 ' database and report template caches and reloads settings.
-                Case "REFRESH", "Refresh", "Refresh", "Reset"
+                Case "REFRESH", "Refresh", "Refresh", "Reset", "ReloadUDF"
                     Me.Cursor = Cursors.WaitCursor
                     CD.InvalidateCache()
                     FlexelReporter.InvalidateTemplateCached()

@@ -314,8 +314,10 @@ Public Class PFA
         Return NewPFA(key(0), key(1))
     End Function
 
+    ''' <summary>An ID of the form code alone (the business forms' screen's FormActions) opens the form's first action.</summary>
     Public Shared Function GetBO(ByVal ID As String) As PFA
         Dim key As String() = SplitId(ID)
+        If key(1).Length = 0 Then key(1) = If(PFAInfoList.GetPFAInfoListByFormId(key(0)).Select(Function(a) a.ActionCode).FirstOrDefault, String.Empty)
         Return GetPFA(key(0), key(1))
     End Function
 

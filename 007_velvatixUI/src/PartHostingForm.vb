@@ -198,6 +198,10 @@ Public Class PartHostingForm
                     Me.Cursor = Cursors.WaitCursor
                     DisplayMsg(SatResourceProxy.ResStr("You don't have permission to edit help"))
                     HelpViewer.ShowTopic(cmdArgs.ID)
+                Case "ReloadUDF"
+                    ' The business forms' screen after a form is created, copied or deleted: the
+                    ' cached lists are read again, as the main form's Refresh does.
+                    CD.InvalidateCache()
                 Case Else
                     Me.Cursor = Cursors.WaitCursor
                     Dim part As UIPart = UIPartFactory.GetPart(cmdShortCut, cmdArgs)

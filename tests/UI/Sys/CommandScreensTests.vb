@@ -13,8 +13,6 @@ Namespace UI.Sys
 
         Public Sub New()
             MyBase.New(SysScreens.Entity)
-            ' The named connections' key that the setup makes (the commands screen lists them).
-            Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\SPC-Technology\Lanletec\Cons").Close()
             For Each id In {"USY.Notes", "USY.Title"}
                 If FTB.KeyDuplicated(id) Then FTB.DeleteFTB(id)
             Next
@@ -87,6 +85,24 @@ Namespace UI.Sys
             Assert.True(PFAInfoList.ContainsCode("USYF", "POST", action))
             Assert.Equal("Post it?", action.Confirmation)
             Assert.Single(PFAInfoList.GetPFAInfoListByFormId("USYF"))
+        End Sub
+
+        <Fact>
+        Public Sub A_business_form_created_shows_its_result_and_its_actions_open_from_its_screen()
+            Dim forms = Open("PBF")
+            Create(forms, {{"PbfCodeKryptonTextBox", "USYF"}}, {{"DescriptnKryptonTextBox", "Expense claim"}})
+            Assert.Equal(String.Format(SatResourceProxy.ResStr("Result_Created"), SatResourceProxy.ResStr("PBF") & " USYF"), Told(forms))
+            Dim action = PFA.NewPFA("USYF", "POST")
+            action.Descriptn = "Post the claim"
+            action.Save()
+            Dim opened As String = Nothing
+            DialogAnswer.Next(Of PartHostingForm)(
+                Sub(window)
+                    opened = Shown(window, "ActionCodeKryptonTextBox")
+                    window.Close()
+                End Sub, onlyNew:=True)
+            Command(forms, "FormActions")
+            Assert.Equal("POST", opened)
         End Sub
 
         <Fact>
