@@ -6,7 +6,9 @@
 '   mono SqlServer.exe [--port N] --mariadb <socket>
 '   mono SqlServer.exe --register "<connection string>"
 ' The second stores the connection string for the current user where the program reads it
-' (HKCU\Software\SPC-Technology\Lanletec, value C1VELVATIX, encrypted), as a setup would.
+' (HKCU\Software\SPC-Technology\Lanletec, value C1VELVATIX, encrypted) and makes the key of the
+' named connections beside it (Lanletec\Cons, which the query and command screens list), as a
+' setup would.
 ' services.sh starts and stops it with its MariaDB.
 Imports System.Net
 Imports System.Net.Sockets
@@ -24,6 +26,7 @@ Namespace SqlServer
                     Case "--mariadb" : mariaDbSocket = args(i + 1)
                     Case "--register"
                         Call New velvatix.Helper.RegRepository().SaveToRepository("C1VELVATIX", args(i + 1), True)
+                        Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\SPC-Technology\Lanletec\Cons").Close()
                         Return
                 End Select
             Next

@@ -1,7 +1,8 @@
 #!/bin/bash
 # Starts and stops the SQL Server stand-in: a private MariaDB instance (data in .run/mariadb, reached
 # only through its socket, never over the network) and stubs/SqlServer, which speaks TDS on
-# 127.0.0.1:$SQLSERVER_PORT (default 14330) and registers that address as the program's connection.
+# 127.0.0.1:$SQLSERVER_PORT (default 14330) and registers that address as the program's connection,
+# with the key of its named connections beside it, as a setup would.
 #   bash stubs/SqlServer/services.sh start|stop
 # Runs that overlap in one working tree share the services: the last stop ends them.
 cd "$(dirname "$0")/../.."

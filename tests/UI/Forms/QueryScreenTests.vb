@@ -162,8 +162,6 @@ Namespace UI.Forms
         <Fact>
         Public Sub A_query_schema_created_through_its_screen_is_kept()
             If QDA.KeyDuplicated("UFMQDA") Then QDA.DeleteQDA("UFMQDA")
-            ' The named connections' key that the setup makes (the screen lists them).
-            Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\SPC-Technology\Lanletec\Cons").Close()
             Dim schema = Screen.Open("QDADD")
             schema.Run("Create")
             schema.Find(Of TextBox)("SchemaIdKryptonTextBox").Text = "UFMQDA"
