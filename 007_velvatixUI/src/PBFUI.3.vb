@@ -200,7 +200,7 @@ Partial Public Class PBFUI
 
     Private Sub MarketKryptonTextBox_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles DocValue1NameKryptonTextBox.Enter, P1KryptonTextBox.Enter
         ' Only while editing is the tab holding this field brought into view.
-        If _uiStage = PartStages.StartEdit Then
+        If _uiStage = PartStages.Edit Then
             velvatix.UI.TabControlExtension.ShowPageContainsControl(DirectCast(sender, Gizmox.WebGUI.Forms.Control))
         End If
     End Sub
