@@ -659,8 +659,8 @@ Public Class QD
 
     ''' <summary>Drops the filters the user set, keeping the fixed ones and those forced to AND.</summary>
     Public Sub RemoveNoncriticalFilters()
-        For Each f As Field In _filters.Where(Function(x) Not x._IsFixFilter AndAlso Not x._forcedAND).ToList
-            _filters.Remove(f)
+        For i As Integer = _filters.Count - 1 To 0 Step -1
+            If Not _filters(i)._IsFixFilter AndAlso Not _filters(i)._forcedAND Then _filters.RemoveAt(i)
         Next
     End Sub
 
@@ -789,9 +789,9 @@ Public Class QD
         QDInfoList.InvalidateCache()
     End Function
 
-    ''' <summary>A copy of the query under another id, owned by the current user, to be inserted when saved.</summary>
+    ''' <summary>A copy of the query, owned by the current user, to be inserted when saved: under another id, which must be free, or under its own id (the user's copy a run works on).</summary>
     Public Function CloneQD(ByVal ID As String) As QD
-        If KeyDuplicated(ID) Then ExceptionThower.BusinessRuleStop(SatResourceProxy.ResStr("CreateAlreadyExists"), SatResourceProxy.ResStr("QD"))
+        If ID <> _qdId AndAlso KeyDuplicated(ID) Then ExceptionThower.BusinessRuleStop(SatResourceProxy.ResStr("CreateAlreadyExists"), SatResourceProxy.ResStr("QD"))
         Dim item As QD = Clone()
         item._qdId = If(ID, String.Empty).Trim
         item._DTB = velvatixContext.CurrentBECode
