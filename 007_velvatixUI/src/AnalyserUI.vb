@@ -349,16 +349,16 @@ Public Class AnalyserUI
         QueryChanged(pNode)
     End Sub
     ''' <summary>
-    ''' Ticking a node adds its field, unless the FType is "S", and then reloads. Unticking removes
-    ''' every selected field with the same MyCode, so duplicates go too. An "S" node that is
-    ''' unticked does not reload. A Tag that is not a Field throws, and the empty Catch drops the
+    ''' Ticking a node adds its field, unless the FType is "S" or the query holds it (MarkTree
+    ''' ticks those), and then reloads. Unticking removes every selected field with the same
+    ''' MyCode, so duplicates go too. An "S" node that is unticked does not reload. A Tag that is not a Field throws, and the empty Catch drops the
     ''' error.
     ''' </summary>
     Private Sub QueryChanged(ByVal pNode As TreeNode)
         Try
             If Not pNode Is Nothing Then
                 If pNode.Checked Then
-                    If CType(pNode.Tag, Field).FType <> "S" Then
+                    If CType(pNode.Tag, Field).FType <> "S" AndAlso Not _QD.Selected.Contains(pNode.Tag) Then
                         _QD.AddSelectedField(CType(pNode.Tag, Field))
                     End If
                     Reload()

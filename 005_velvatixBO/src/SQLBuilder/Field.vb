@@ -251,6 +251,15 @@ Public Class Field
         Return _myCode
     End Function
 
+    ''' <summary>Two fields are one column when their paths are the same (the analyser's tree ticks the outputs of its query so).</summary>
+    Public Overrides Function Equals(ByVal obj As Object) As Boolean
+        Return TypeOf obj Is Field AndAlso DirectCast(obj, Field)._myCode = _myCode
+    End Function
+
+    Public Overrides Function GetHashCode() As Integer
+        Return _myCode.GetHashCode()
+    End Function
+
 #End Region
 
 #Region " Methods "

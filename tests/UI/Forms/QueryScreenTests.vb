@@ -97,6 +97,35 @@ Namespace UI.Forms
         End Sub
 
         <Fact>
+        Public Sub A_query_picked_in_the_run_list_opens_its_selection_screen()
+            ItemQuery("UFMQ4", "U*")
+            QDInfoList.InvalidateCache()
+            Dim list = Screen.Open("RQ")
+            Dim grid = list.All(Of ListView)().Single()
+            grid.Items.Cast(Of ListViewItem).First(Function(i) i.SubItems.Cast(Of ListViewItem.ListViewSubItem).Any(Function(c) c.Text = "UFMQ4")).Selected = True
+            Dim asked As String = Nothing
+            DialogAnswer.Next(Of PartHostingForm)(Sub(window)
+                                                      asked = DirectCast(DialogAnswer.Find(Of Panel)(window, "WP").Controls(0), QDSUI).ExtendedDescriptn
+                                                      window.Close()
+                                                  End Sub, onlyNew:=True)
+            list.Run("Extract")
+            Assert.Equal("Items U*", asked)
+        End Sub
+
+        <Fact>
+        Public Sub The_analysers_tree_ticks_the_querys_fields_and_a_field_ticked_adds_its_column()
+            ItemQuery("UFMQ5", "U*")
+            Dim analyser = Screen.Open("ANALYSERUI", bo:=QD.GetQD("UFMQ5"))
+            Dim nodes = analyser.Find(Of TreeView)("TreeView1").Nodes.Cast(Of TreeNode).ToList()
+            Dim node = Function(code As String) nodes.First(Function(n) DirectCast(n.Tag, SQLBuilder.Field).Code = code)
+            Assert.True(node("ITEM_CODE").Checked)
+            Assert.False(node("DESCRIPTN").Checked)
+            node("DESCRIPTN").Checked = True
+            Dim columns = DirectCast(analyser.Find(Of ListView)("GridEx1").DataSource, DataTable).Columns
+            Assert.Equal({"ITEM_CODE", "DESCRIPTN"}, columns.Cast(Of DataColumn).Select(Function(c) c.ColumnName.ToUpper))
+        End Sub
+
+        <Fact>
         Public Sub A_report_of_data_handed_over_is_previewed_with_its_template_and_one_without_data_shows_nothing()
             Dim table As New DataTable("Lines")
             table.Columns.Add("Item")
