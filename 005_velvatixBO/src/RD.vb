@@ -272,7 +272,7 @@ Public Class RD
     End Function
 
     Public Function myCommands() As String() Implements IGenPartObject.myCommands
-        Return Action.StandardReferenceCommands()
+        Return Action.StandardReferenceCommands().Concat({"|", Action._Upload, Action._Download}).ToArray
     End Function
 
     Public Function myFullName() As String Implements IGenPartObject.myFullName

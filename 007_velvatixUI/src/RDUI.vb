@@ -48,6 +48,7 @@ Public Class RDUI
         Try
             Select Case cmd
                 Case "Upload"
+                    UI.Uploader.UploadReportTemplate(Me._RD.ReportDefinition)
 
                 Case "Download"
                     ' A blank key has no template to look up, so the download is skipped.
@@ -57,6 +58,7 @@ Public Class RDUI
                         ' The download starts only when a template was found for this key.
                         If xls IsNot Nothing Then
                             Dim tempfn As String = My.Computer.FileSystem.CombinePath(Helper.FileRepository.UserFolder, Me._RD.ReportDefinition & ".xls")
+                            xls.Save(tempfn)
                             UI.DownloadGateway.Start(tempfn, Me)
                         End If
                     End If

@@ -174,6 +174,35 @@ Namespace UI.Forms
         End Sub
 
         <Fact>
+        Public Sub A_report_definitions_template_is_uploaded_and_downloaded_through_its_screen()
+            If Not RD.KeyDuplicated("UFMRDT") Then RD.NewRD("UFMRDT").Save()
+            Dim source = IO.Path.Combine(IO.Path.GetTempPath, "UFMRDT.xls")
+            Dim sheet As New FlexCel.XlsAdapter.XlsFile(True)
+            sheet.SetCellValue(1, 1, 1, "Uploaded")
+            sheet.Save(source)
+            Dim definition = Screen.Open("RD")
+            definition.Run("Examine")
+            definition.Find(Of TextBox)("ReportDefinitionTextBox").Text = "UFMRDT"
+            definition.Find(Of Button)("btnOK").Focus()
+            Assert.Contains("Upload", definition.Find(Of ActionBar)("ActionBar1").Cmds)
+
+            Dim template = FlexcelRepository.GetTemplateName("UFMRDT")
+            IO.File.Delete(template)
+            PartScreens.UploadNext(source)
+            Screen.Answer(True)
+            definition.Run("Upload")
+            Assert.True(IO.File.Exists(template))
+
+            Call New FlexcelRepository().UploadFile(template)
+            Dim downloaded = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "Downloads", "UFMRDT.xls")
+            IO.File.Delete(downloaded)
+            definition.Run("Download")
+            Dim back As New FlexCel.XlsAdapter.XlsFile()
+            back.Open(downloaded)
+            Assert.Equal("Uploaded", back.GetCellValue(1, 1, 1, 0))
+        End Sub
+
+        <Fact>
         Public Sub A_query_amended_by_its_owner_in_the_designer_is_kept()
             ItemQuery("UFMQ3", "U*")
             Dim designer = Screen.Open("QD")
