@@ -21,6 +21,7 @@ Public Class GridGadget
 
     Public Sub New()
         MyBase.New()
+        _gadgetID = CStr(Guid.NewGuid.GetHashCode)
         GPanel.Controls.Add(Grid)
         _image = velvatixRes.ResImg("miniGrid", False, Nothing)
     End Sub

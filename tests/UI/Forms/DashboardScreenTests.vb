@@ -44,6 +44,30 @@ Namespace UI.Forms
         End Sub
 
         <Fact>
+        Public Sub Two_grid_gadgets_added_to_a_dashboard_keep_their_own_queries()
+            QueryScreenTests.ItemQuery("UFMQ3", "U*")
+            QueryScreenTests.ItemQuery("UFMQ6", "V*")
+            Dim board = Screen.Open("DDB")
+            Menu(board.All(Of Cell)().Single(), "mnuAddVertical").PerformClick()
+            Dim gadgets As New List(Of UIGadget)
+            For Each pair In board.All(Of Cell)().Skip(1).Zip({"UFMQ3", "UFMQ6"}, Function(c, q) Tuple.Create(c, q))
+                Menu(pair.Item1, "mnuGridGadget").PerformClick()
+                DialogAnswer.Next(Of GridGadgetSettings)(Sub(d)
+                                                             DialogAnswer.Find(Of Gizmox.WebGUI.Forms.TextBox)(d, "QdIdTextBox").Text = pair.Item2
+                                                             DialogAnswer.Find(Of Gizmox.WebGUI.Forms.Button)(d, "btnSave").PerformClick()
+                                                         End Sub)
+                pair.Item1.MyGadget().RouteCommand("Settings")
+                gadgets.Add(pair.Item1.MyGadget())
+            Next
+            Assert.Equal({"UFMQ3", "UFMQ6"}, gadgets.Select(Function(g) GadgetInfoList.GetGadgetInfo(g.GadgetID).Settings.<QD>.Value))
+        End Sub
+
+        ''' <summary>An item of the cell's menu, as the user picks it.</summary>
+        Private Shared Function Menu(cell As Cell, name As String) As Gizmox.WebGUI.Forms.MenuItem
+            Return DirectCast(GetType(Cell).GetProperty(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(cell), Gizmox.WebGUI.Forms.MenuItem)
+        End Function
+
+        <Fact>
         Public Sub A_gadget_of_an_unknown_id_is_shown_as_its_error()
             Dim gadget = GadgetLoader.LoadGadget(GetType(GridGadget).ToString, "UFM-none")
             Assert.IsType(Of ErrorGadget)(gadget)
