@@ -185,7 +185,8 @@ Public Class CellInfo
 
     ''' <summary>
     ''' The value to write back to the workbook: a formula as its text, a number or a date as
-    ''' such when the cell holds one, else the text.
+    ''' such when the cell holds one, a number typed into a blank or General cell (not a text
+    ''' cell, @) as a number, else the text.
     ''' </summary>
     Public Function CellValue() As Object
         If _value.StartsWith("=") OrElse _value.Length = 0 Then Return _value
@@ -193,6 +194,10 @@ Public Class CellInfo
             Case CellDataType.CELL_TYPE_NUMBER, CellDataType.CELL_TYPE_CURRENCY
                 Dim number As Double
                 If Double.TryParse(_value, number) Then Return number
+            Case CellDataType.CELL_TYPE_STRING
+                Dim number As Double
+                Dim general As Boolean = Format.Format.Length = 0 OrElse Format.Format.Equals("General", StringComparison.OrdinalIgnoreCase)
+                If Format.Format <> "@" AndAlso (general OrElse _originalValue.Length = 0) AndAlso Double.TryParse(_value, number) Then Return number
             Case CellDataType.CELL_TYPE_DATE
                 Dim day As Date
                 If Date.TryParse(_value, day) Then Return day

@@ -133,6 +133,15 @@ Namespace UI.Forms
         End Sub
 
         <Fact>
+        Public Sub A_number_typed_into_a_blank_cell_reaches_the_workbook_as_a_number_and_a_text_as_text()
+            Dim form = Screen.Open("USERFORM", "UFMF")
+            Screen.Type(form.Find(Of TextBox)("s1_r3_c2"), "5")
+            Screen.Type(form.Find(Of TextBox)("s1_r2_c2"), "UFM-R5")
+            Dim book = DirectCast(CallByName(form.Field(Of Object)("_xlsModel"), "GetXls", CallType.Method), FlexCel.XlsAdapter.XlsFile)
+            Assert.Equal({5.0, "UFM-R5"}, {book.GetCellValue(1, 3, 2, 0), book.GetCellValue(1, 2, 2, 0)})
+        End Sub
+
+        <Fact>
         Public Sub The_layout_form_shows_an_editor_for_each_named_cell()
             Dim form = Screen.Open("FORM45", "UFMF")
             Dim userForm = form.Field(Of UserForm)("_userform")
