@@ -452,7 +452,8 @@ Public Class PFD
     End Function
 
     ''' <summary>
-    ''' The document's workbook; a document with no workbook yet gets its form's report template.
+    ''' The document's workbook, named as its files are (form code#document id); a document with
+    ''' no workbook yet gets its form's report template.
     ''' </summary>
     Public Function GetXls() As XlsFile
         If String.IsNullOrEmpty(_data) Then Return New FlexcelRepository().LoadTemplate(GetPbfInfo.ReportTemplate)
@@ -460,6 +461,7 @@ Public Class PFD
         Using stream As New MemoryStream(Compressor.Decompress2Bytes(_data))
             xls.Open(stream)
         End Using
+        xls.ActiveFileName = String.Format("{0}#{1}", _pbfCode, _formDataId)
         Return xls
     End Function
 

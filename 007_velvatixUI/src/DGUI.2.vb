@@ -6,9 +6,9 @@ Partial Public Class DGUI
     Friend TemplateID As String = String.Empty
 
     ''' <summary>
-    ''' Previews what the arguments hand over as BO: a workbook as it is, a query (its report
-    ''' template its code), or a report's data (RD_ParamsBag: its template, tables and variables);
-    ''' the related data are the report's variables.
+    ''' Previews what the arguments hand over as BO: a workbook as it is (named after its file), a
+    ''' query (its report template its code), or a report's data (RD_ParamsBag: its template,
+    ''' tables and variables); the related data are the report's variables.
     ''' </summary>
     Public Sub New(ByVal args As velvatixCmdArgs)
         InitializeComponent()
@@ -18,6 +18,7 @@ Partial Public Class DGUI
         Select Case True
             Case TypeOf args.BO Is FlexCel.XlsAdapter.XlsFile
                 _xls = DirectCast(args.BO, FlexCel.XlsAdapter.XlsFile)
+                TemplateID = _xls.ActiveFileName.ShortFileName(True)
             Case TypeOf args.BO Is velvatix.BO.QueryDefinition
                 _QD = DirectCast(args.BO, velvatix.BO.QueryDefinition)
                 TemplateID = _QD.QdId

@@ -142,6 +142,24 @@ Namespace UI.Forms
         End Sub
 
         <Fact>
+        Public Sub A_document_printed_from_its_form_is_saved_as_a_pdf_of_its_own_name()
+            Dim form = Screen.Open("USERFORM", "UFMF")
+            Screen.Type(form.Find(Of TextBox)("s1_r2_c2"), "UFM-R6")
+            Screen.Answer(True)
+            form.Run("SaveForm")
+            Dim saved = Documents().Single(Function(d) d.Reference = "UFM-R6")
+            Dim pdf = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "Downloads", "UFMF#" & saved.FormDataId & ".pdf")
+            IO.File.Delete(pdf)
+            Dim again = Screen.Open("FORM", CStr(saved.FormDataId))
+            DialogAnswer.Next(Of Global.velvatix.UI.PartHostingForm)(Sub(window)
+                                                      DialogAnswer.Find(Of Global.velvatix.UI.ActionBar)(window, "ActionBar1").RunCommand("SaveAsPdf")
+                                                      window.Close()
+                                                  End Sub, onlyNew:=True)
+            again.Run("Print")
+            Assert.True(IO.File.Exists(pdf))
+        End Sub
+
+        <Fact>
         Public Sub The_layout_form_shows_an_editor_for_each_named_cell()
             Dim form = Screen.Open("FORM45", "UFMF")
             Dim userForm = form.Field(Of UserForm)("_userform")
