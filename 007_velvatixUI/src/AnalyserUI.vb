@@ -351,8 +351,8 @@ Public Class AnalyserUI
     ''' <summary>
     ''' Ticking a node adds its field, unless the FType is "S" or the query holds it (MarkTree
     ''' ticks those), and then reloads. Unticking removes every selected field with the same
-    ''' MyCode, so duplicates go too. An "S" node that is unticked does not reload. A Tag that is not a Field throws, and the empty Catch drops the
-    ''' error.
+    ''' MyCode, so duplicates go too. An "S" node that is unticked does not reload. A Tag that is
+    ''' not a Field throws, and the empty Catch drops the error.
     ''' </summary>
     Private Sub QueryChanged(ByVal pNode As TreeNode)
         Try
