@@ -97,6 +97,35 @@ Namespace UI.Forms
         End Sub
 
         <Fact>
+        Public Sub A_query_picked_in_the_run_list_opens_its_selection_screen()
+            ItemQuery("UFMQ4", "U*")
+            QDInfoList.InvalidateCache()
+            Dim list = Screen.Open("RQ")
+            Dim grid = list.All(Of ListView)().Single()
+            grid.Items.Cast(Of ListViewItem).First(Function(i) i.SubItems.Cast(Of ListViewItem.ListViewSubItem).Any(Function(c) c.Text = "UFMQ4")).Selected = True
+            Dim asked As String = Nothing
+            DialogAnswer.Next(Of PartHostingForm)(Sub(window)
+                                                      asked = DirectCast(DialogAnswer.Find(Of Panel)(window, "WP").Controls(0), QDSUI).ExtendedDescriptn
+                                                      window.Close()
+                                                  End Sub, onlyNew:=True)
+            list.Run("Extract")
+            Assert.Equal("Items U*", asked)
+        End Sub
+
+        <Fact>
+        Public Sub The_analysers_tree_ticks_the_querys_fields_and_a_field_ticked_adds_its_column()
+            ItemQuery("UFMQ5", "U*")
+            Dim analyser = Screen.Open("ANALYSERUI", bo:=QD.GetQD("UFMQ5"))
+            Dim nodes = analyser.Find(Of TreeView)("TreeView1").Nodes.Cast(Of TreeNode).ToList()
+            Dim node = Function(code As String) nodes.First(Function(n) DirectCast(n.Tag, SQLBuilder.Field).Code = code)
+            Assert.True(node("ITEM_CODE").Checked)
+            Assert.False(node("DESCRIPTN").Checked)
+            node("DESCRIPTN").Checked = True
+            Dim columns = DirectCast(analyser.Find(Of ListView)("GridEx1").DataSource, DataTable).Columns
+            Assert.Equal({"ITEM_CODE", "DESCRIPTN"}, columns.Cast(Of DataColumn).Select(Function(c) c.ColumnName.ToUpper))
+        End Sub
+
+        <Fact>
         Public Sub A_report_of_data_handed_over_is_previewed_with_its_template_and_one_without_data_shows_nothing()
             Dim table As New DataTable("Lines")
             table.Columns.Add("Item")
@@ -142,6 +171,35 @@ Namespace UI.Forms
             Dim kept = RD.GetRD("UFMRDK")
             Assert.Equal({"Invoice", "SL", "X"}, {kept.Descriptn, kept.LayoutType, kept.OutputFormat})
             Assert.Equal("SL", RDInfoList.GetRDInfo("UFMRDK").LayoutType)
+        End Sub
+
+        <Fact>
+        Public Sub A_report_definitions_template_is_uploaded_and_downloaded_through_its_screen()
+            If Not RD.KeyDuplicated("UFMRDT") Then RD.NewRD("UFMRDT").Save()
+            Dim source = IO.Path.Combine(IO.Path.GetTempPath, "UFMRDT.xls")
+            Dim sheet As New FlexCel.XlsAdapter.XlsFile(True)
+            sheet.SetCellValue(1, 1, 1, "Uploaded")
+            sheet.Save(source)
+            Dim definition = Screen.Open("RD")
+            definition.Run("Examine")
+            definition.Find(Of TextBox)("ReportDefinitionTextBox").Text = "UFMRDT"
+            definition.Find(Of Button)("btnOK").Focus()
+            Assert.Contains("Upload", definition.Find(Of ActionBar)("ActionBar1").Cmds)
+
+            Dim template = FlexcelRepository.GetTemplateName("UFMRDT")
+            IO.File.Delete(template)
+            PartScreens.UploadNext(source)
+            Screen.Answer(True)
+            definition.Run("Upload")
+            Assert.True(IO.File.Exists(template))
+
+            Call New FlexcelRepository().UploadFile(template)
+            Dim downloaded = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "Downloads", "UFMRDT.xls")
+            IO.File.Delete(downloaded)
+            definition.Run("Download")
+            Dim back As New FlexCel.XlsAdapter.XlsFile()
+            back.Open(downloaded)
+            Assert.Equal("Uploaded", back.GetCellValue(1, 1, 1, 0))
         End Sub
 
         <Fact>
