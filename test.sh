@@ -8,4 +8,4 @@ bash stubs/SqlServer/services.sh start
 trap 'bash stubs/SqlServer/services.sh stop' EXIT
 export MONO_IOMAP=all
 RUNNER="$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
-xvfb-run -a mono "$RUNNER" tests/bin/Debug/velvatix.Tests.dll -xml tests/bin/results.xml -parallel none "$@"
+xvfb-run -a mono "$RUNNER" tests/bin/Debug/velvatix.Tests.dll -xml tests/bin/results.xml -parallel none -noappdomain "$@"

@@ -81,7 +81,7 @@ Namespace Gizmox.WebGUI.Hosting
                 Dim objType = objAssembly.GetType(strName)
                 If objType IsNot Nothing Then Return objType
             Next
-            Dim strFolder = AppDomain.CurrentDomain.BaseDirectory
+            Dim strFolder = Path.GetDirectoryName(GetType(Launcher).Assembly.Location)
             For Each strFile In Directory.GetFiles(strFolder, "*.dll").Concat(Directory.GetFiles(strFolder, "*.exe"))
                 Try
                     Dim objType = Assembly.LoadFrom(strFile).GetType(strName)
