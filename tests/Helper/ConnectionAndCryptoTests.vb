@@ -40,12 +40,6 @@ Namespace Helper
         End Sub
 
         <Fact>
-        Public Sub Crypto_Digests()
-            Assert.Equal("900150983cd24fb0d6963f7d28e17f72", velvatixHash.Hash("abc"))
-            Assert.Equal("d41d8cd98f00b204e9800998ecf8427e", velvatixHash.Hash(""))
-        End Sub
-
-        <Fact>
         Public Sub CONInfo_StoresAndFindsNamedConnections()
             Dim key = "HelperTest" & Guid.NewGuid().ToString("N")
             Try

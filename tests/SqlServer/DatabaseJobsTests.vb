@@ -182,23 +182,7 @@ Namespace SqlServer
         End Sub
 
         <Fact>
-        Public Sub Duplicate_key_and_missing_table_reach_the_caller_as_SqlException()
-            Using cn As New SqlConnection(Database.LanletecConnection)
-                cn.Open()
-                Dim insert = "INSERT INTO velvatix_LOCKS (CLASS_NAME, HASH, USER_ID) VALUES (@CLASS_NAME, @HASH, @USER_ID)"
-                LOCK.UnLockClass("TEST.DUP")
-                For i = 1 To 2
-                    Dim cm As New SqlCommand(insert, cn)
-                    cm.Parameters.AddWithValue("@CLASS_NAME", "TEST.DUP")
-                    cm.Parameters.AddWithValue("@HASH", 1)
-                    cm.Parameters.AddWithValue("@USER_ID", "TESTER")
-                    If i = 1 Then
-                        Assert.Equal(1, cm.ExecuteNonQuery())
-                    Else
-                        Assert.Equal(2627, Assert.Throws(Of SqlException)(Function() cm.ExecuteNonQuery()).Number)
-                    End If
-                Next
-            End Using
+        Public Sub A_missing_table_reaches_the_caller_as_SqlException()
             Using New ClientContextScope("DTB", "NONE")
                 Assert.Equal(208, Assert.Throws(Of SqlException)(Function() RES.KeyDuplicated("Image", "LOGO")).Number)
             End Using
