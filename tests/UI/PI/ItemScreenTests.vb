@@ -77,16 +77,7 @@ Namespace UI.PI
 
         <Fact>
         Public Sub Item_inquiry_lists_the_movements_of_the_item_and_splits_a_row()
-            Dim receipt = M.NewM()
-            receipt.MvmntType = "RCV"
-            receipt.MvmntRef = "UQ1"
-            receipt.Period = Period
-            Dim line = CType(CType(receipt.Mlines, ComponentModel.IBindingList).AddNew(), MLine)
-            line.ItemCode = "PI-A"
-            line.Location = "L1"
-            line.Quantity = 10
-            line.Cost = 3
-            receipt.Post()
+            Receive("UQ1", "PI-A", 10, 3)
 
             Dim inquiry = DirectCast(Open("IQ", New velvatixCmdArgs("IQ", "PI-A")), UISheetDGV)
             Dim rows = RowsOf(Of IA)(inquiry.GridEX1).Where(Function(r) Not r.IsTotalLine).ToList()
@@ -128,11 +119,11 @@ Namespace UI.PI
             Command(locations, "Create")
             DialogAnswer.Find(Of TextBox)(locations, "LocationCodeTextBox").Text = "L1"
             Commit(locations)
-            AssertTold("CreateAlreadyExists", SatResourceProxy.ResStr("LO"))
+            AssertTold(locations, "CreateAlreadyExists", SatResourceProxy.ResStr("LO"))
             Command(locations, "Examine")
             DialogAnswer.Find(Of TextBox)(locations, "LocationCodeTextBox").Text = "UL9"
             Command(locations, "Amend")
-            AssertTold("NotExists", SatResourceProxy.ResStr("LO"), "Amend")
+            AssertTold(locations, "NotExists", SatResourceProxy.ResStr("LO"), "Amend")
         End Sub
 
         <Fact>

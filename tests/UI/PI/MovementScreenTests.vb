@@ -15,16 +15,17 @@ Namespace UI.PI
         Inherits PIScreens
 
         ''' <summary>
-        ''' The movement entry as a user starts it: the type, period and reference on "ME", then
-        ''' the lines on the screen it sends on ("MED").
+        ''' The movement entry as a user starts it: the type, period and reference on "ME", then the
+        ''' work on the lines on the screen it sends on ("MED"); false where that screen did not open.
         ''' </summary>
-        Private Function StartMovement(movementType As String, reference As String) As Global.velvatix.UI.PI.MEUI
+        Private Function StartMovement(movementType As String, reference As String, work As Action(Of Global.velvatix.UI.PI.MEUI)) As Boolean
             Dim start = Open("ME")
             Type(start, "MvmntTypeTextBox", movementType)
             Type(start, "PeriodTextBox", Period)
             Type(start, "MvmntRefKryptonTextBox", reference)
+            Dim opened = InNext(work)
             Click(start, "btnStartMovement")
-            Return Last(Of Global.velvatix.UI.PI.MEUI)()
+            Return opened()
         End Function
 
         Private Shared Sub AddLine(entry As UIPart, item As String, location As String, quantity As String, cost As String)
@@ -38,23 +39,29 @@ Namespace UI.PI
 
         <Fact>
         Public Sub Movement_is_entered_line_by_line_and_posted()
-            Dim entry = StartMovement("RCV", "UR1")
-            AddLine(entry, "PI-A", "L1", "10", "2")
-            AddLine(entry, "PI-C", "L2", "5", "4")
-            Command(entry, "Post")
+            Dim told As StatusBarPanel = Nothing
+            Assert.True(StartMovement("RCV", "UR1",
+                Sub(entry)
+                    AddLine(entry, "PI-A", "L1", "10", "2")
+                    AddLine(entry, "PI-C", "L2", "5", "4")
+                    told = DialogAnswer.Find(Of StatusBar)(entry.Form, "StatusStrip1").Panels(0)
+                    Command(entry, "Post")
+                    Assert.True(entry.IsDisposed)
+                End Sub))
             Dim rows = IAList.GetIAListByMvmntRef("UR1")
             Assert.Equal({10D, 5D}, rows.Select(Function(r) r.Quantity))
             Assert.Equal({20D, 20D}, rows.Select(Function(r) r.MvmntValue))
             Assert.Equal(10D, IB.GetIB("PI-A", "L1").Physical)
-            AssertTold("BPOSTED", rows(0).BatchNo)
-            Assert.Contains(entry, Closed)
+            Assert.Equal(String.Format(SatResourceProxy.ResStr("BPOSTED"), rows(0).BatchNo), told.Tag)
         End Sub
 
         <Fact>
         Public Sub Held_movement_is_listed_reopened_and_deleted()
-            Dim entry = StartMovement("RCV", "UH1")
-            AddLine(entry, "PI-A", "L1", "3", "1")
-            Command(entry, "Hold")
+            Assert.True(StartMovement("RCV", "UH1",
+                Sub(entry)
+                    AddLine(entry, "PI-A", "L1", "3", "1")
+                    Command(entry, "Hold")
+                End Sub))
             Dim held = Open("MH")
             Dim grid = DirectCast(held, UISheetDGV).GridEX1
             Dim rows = RowsOf(Of MInfo)(grid)
@@ -62,16 +69,17 @@ Namespace UI.PI
             Assert.Equal(1, rows(0).Lines)
 
             SelectRow(grid, 0)
+            Dim reopened = InNext(Of Global.velvatix.UI.PI.MEUI)(Sub(entry) Command(entry, "Post"))
             Command(held, "Select")
-            Dim reopened = Last(Of Global.velvatix.UI.PI.MEUI)()
-            Assert.NotSame(entry, reopened)
-            Command(reopened, "Post")
+            Assert.True(reopened())
             Assert.Equal(3D, IB.GetIB("PI-A", "L1").Physical)
             Assert.Empty(MInfoList.GetHeldMovements())
 
-            Dim other = StartMovement("RCV", "UH2")
-            AddLine(other, "PI-A", "L1", "1", "1")
-            Command(other, "Hold")
+            Assert.True(StartMovement("RCV", "UH2",
+                Sub(entry)
+                    AddLine(entry, "PI-A", "L1", "1", "1")
+                    Command(entry, "Hold")
+                End Sub))
             held = Open("MH")
             grid = DirectCast(held, UISheetDGV).GridEX1
             SelectRow(grid, 0)
@@ -82,10 +90,7 @@ Namespace UI.PI
 
         <Fact>
         Public Sub Movement_inquiry_shows_a_reference_renames_it_and_reverses_its_batch()
-            Dim entry = StartMovement("RCV", "UQ2")
-            AddLine(entry, "PI-B", "L1", "6", "1")
-            Command(entry, "Post")
-
+            Receive("UQ2", "PI-B", 6, 1)
             Dim inquiry = DirectCast(Open("MQ", New velvatixCmdArgs("MQ", "UQ2")), UISheetDGV)
             Dim rows = RowsOf(Of IA)(inquiry.GridEX1).Where(Function(r) Not r.IsTotalLine).ToList()
             Assert.Equal({6D}, rows.Select(Function(r) r.Quantity))
@@ -105,13 +110,11 @@ Namespace UI.PI
 
         <Fact>
         Public Sub Inventory_inquiry_shows_the_movements_the_selection_asks_for()
-            Dim entry = StartMovement("RCV", "UN1")
-            AddLine(entry, "PI-C", "L1", "2", "5")
-            Command(entry, "Post")
-            Dim selection = Open("NQ")
-            Command(selection, "Extract")
-            Dim inquiry = Last(Of Global.velvatix.UI.PI.NQUI)()
-            Dim rows = RowsOf(Of IA)(inquiry.GridEX1).Where(Function(r) Not r.IsTotalLine).ToList()
+            Receive("UN1", "PI-C", 2, 5)
+            Dim rows As List(Of IA) = Nothing
+            Dim shown = InNext(Of Global.velvatix.UI.PI.NQUI)(Sub(inquiry) rows = RowsOf(Of IA)(inquiry.GridEX1).Where(Function(r) Not r.IsTotalLine).ToList())
+            Command(Open("NQ"), "Extract")
+            Assert.True(shown())
             Assert.Contains(rows, Function(r) r.MvmntRef = "UN1" AndAlso r.Quantity = 2D)
         End Sub
 
@@ -119,9 +122,7 @@ Namespace UI.PI
         <InlineData("ML", "UL2", "UL2")>
         <InlineData("IL", "UL3", "PI-A")>
         Public Sub Listing_is_written_to_a_workbook_the_user_downloads(code As String, reference As String, expected As String)
-            Dim entry = StartMovement("RCV", reference)
-            AddLine(entry, "PI-A", "L1", "1", "1")
-            Command(entry, "Post")
+            Receive(reference, "PI-A", 1, 1)
             Dim downloaded = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "Downloads", code & ".xls")
             If File.Exists(downloaded) Then File.Delete(downloaded)
             Command(Open(code), "Excel")
@@ -162,7 +163,6 @@ Namespace UI.PI
             Type(settings, "CurrentPeriodTextBox", Period)
             Commit(settings)
             Assert.Equal(New SmartPeriod(Period).Text, BD.GetBD().CurrentPeriod)
-            Assert.Contains("Reset", Launched)
             BD.DeleteBD()
             BD.NewBD().Save()
         End Sub
@@ -170,12 +170,8 @@ Namespace UI.PI
 #Region " Rules "
         <Fact>
         Public Sub A_movement_of_an_unknown_type_is_not_started()
-            Dim start = Open("ME")
-            Type(start, "MvmntTypeTextBox", "UZZ")
-            Type(start, "PeriodTextBox", Period)
-            Type(start, "MvmntRefKryptonTextBox", "UX1")
-            Click(start, "btnStartMovement")
-            Assert.DoesNotContain("MED", Launched)
+            Assert.False(StartMovement("UZZ", "UX1", Sub(entry)
+                                                      End Sub))
         End Sub
 
         <Fact>
@@ -184,11 +180,13 @@ Namespace UI.PI
             settings.LockBalance = True
             settings.Save()
             Try
-                Dim entry = StartMovement("ISS", "UI1")
-                AddLine(entry, "PI-A", "L1", "4", "0")
-                Command(entry, "Post")
+                Assert.True(StartMovement("ISS", "UI1",
+                    Sub(entry)
+                        AddLine(entry, "PI-A", "L1", "4", "0")
+                        Command(entry, "Post")
+                        Assert.False(entry.IsDisposed)
+                    End Sub))
                 Assert.Empty(IAList.GetIAListByMvmntRef("UI1"))
-                Assert.DoesNotContain(entry, Closed)
             Finally
                 BD.DeleteBD()
                 BD.NewBD().Save()
@@ -197,10 +195,12 @@ Namespace UI.PI
 
         <Fact>
         Public Sub A_line_with_an_item_not_on_file_is_not_kept()
-            Dim entry = StartMovement("RCV", "UB1")
-            AddLine(entry, "UPI-NONE", "L1", "1", "1")
-            AssertTold("mLineInvalid")
-            Command(entry, "Post")
+            Assert.True(StartMovement("RCV", "UB1",
+                Sub(entry)
+                    AddLine(entry, "UPI-NONE", "L1", "1", "1")
+                    AssertTold(entry, "mLineInvalid")
+                    Command(entry, "Post")
+                End Sub))
             Assert.Empty(IAList.GetIAListByMvmntRef("UB1"))
         End Sub
 #End Region

@@ -5,23 +5,17 @@ Imports SWF = System.Windows.Forms
 
 Namespace UI.PI
     ''' <summary>
-    ''' The PI and PB screens on entity UPI, opened through the shared PartScreens. Each screen is
-    ''' wired to this class as its host, which keeps what it tells the user and opens, beside it,
-    ''' the screen of each command it sends (MEMD's "MED" with the movement, MHUI's held movement,
-    ''' NQSUI's query...). The master data of the PB tests (locations L1 and L2, items PI-A to
-    ''' PI-C, movement types RCV, ISS, TRF, ORD, the inventory settings) is made where missing, and
-    ''' each test starts without movements, balances, item templates or presets.
+    ''' The PI and PB screens on entity UPI, opened through the shared PartScreens. The master data
+    ''' of the PB tests (locations L1 and L2, items PI-A to PI-C, movement types RCV, ISS, TRF, ORD,
+    ''' the inventory settings) is made where missing, and each test starts without movements,
+    ''' balances, item templates or presets.
     ''' </summary>
     Public MustInherit Class PIScreens
         Inherits PartScreens
-        Implements IPartHost
 
         Protected Const Period As String = "2024005"
-        ''' <summary>What the screens told the user, in order.</summary>
-        Protected ReadOnly Messages As New List(Of String)
-        ''' <summary>The commands the screens sent to their host, and the screens that closed themselves.</summary>
-        Protected ReadOnly Launched As New List(Of String)
-        Protected ReadOnly Closed As New List(Of UIPart)
+        ''' <summary>The windows the screens' commands opened, closed but (as dialogs are) not disposed.</summary>
+        Private ReadOnly _dialogs As New List(Of SWF.Form)
 
         Protected Sub New()
             MyBase.New("UPI")
@@ -36,21 +30,73 @@ Namespace UI.PI
             Global.velvatix.BO.PI.MQSelector.InvalidateCache()
         End Sub
 
-        ''' <summary>Opens the screen of the code as the host does, wired to this class.</summary>
-        Protected Shadows Function Open(code As String, Optional args As velvatixCmdArgs = Nothing) As UIPart
-            Dim part = MyBase.Open(code, args)
-            part.WireUpTo(Me)
-            Return part
+        Public Overrides Sub Dispose()
+            MyBase.Dispose()
+            For Each window In _dialogs
+                window.Dispose()
+            Next
+        End Sub
+
+        ''' <summary>
+        ''' Works in the screen of type T that the next command opens (its host shows it modal, in a
+        ''' window of its own), as the user does there, then closes its window if the screen has not.
+        ''' The function given back, called once the command is done, tells whether the screen
+        ''' opened, and throws what failed in the work.
+        ''' </summary>
+        Protected Function InNext(Of T As UIPart)(work As Action(Of T)) As Func(Of Boolean)
+            Dim opened = False
+            Dim failure As Exception = Nothing
+            Dim handler As EventHandler = Nothing
+            handler = Sub(s, e)
+                          For Each window As SWF.Form In SWF.Application.OpenForms.Cast(Of SWF.Form)().Reverse().ToList()
+                              Dim part = If(window.Visible, PartIn(Of T)(window), Nothing)
+                              If part Is Nothing Then Continue For
+                              RemoveHandler SWF.Application.Idle, handler
+                              opened = True
+                              Try
+                                  work(part)
+                              Catch ex As Exception
+                                  failure = ex
+                              End Try
+                              If window.Visible Then window.Close()
+                              _dialogs.Add(window)
+                              Return
+                          Next
+                      End Sub
+            AddHandler SWF.Application.Idle, handler
+            Return Function()
+                       RemoveHandler SWF.Application.Idle, handler
+                       If failure IsNot Nothing Then Throw failure
+                       Return opened
+                   End Function
         End Function
 
-        ''' <summary>The screen of that type opened last.</summary>
-        Protected Function Last(Of T As UIPart)() As T
-            Return Opened.OfType(Of T)().Last()
+        Private Shared Function PartIn(Of T As UIPart)(root As SWF.Control) As T
+            For Each child As SWF.Control In root.Controls
+                If TypeOf child Is T Then Return DirectCast(child, T)
+                Dim found = PartIn(Of T)(child)
+                If found IsNot Nothing Then Return found
+            Next
+            Return Nothing
         End Function
 
-        ''' <summary>The screens told the user the resource's message, filled with the arguments.</summary>
-        Protected Sub AssertTold(resource As String, ParamArray args() As Object)
-            Assert.Contains(String.Format(SatResourceProxy.ResStr(resource), args), Messages)
+        ''' <summary>The part's host shows the resource's message, filled with the arguments, last.</summary>
+        Protected Shared Sub AssertTold(part As UIPart, resource As String, ParamArray args() As Object)
+            Assert.Equal(String.Format(SatResourceProxy.ResStr(resource), args), Told(part))
+        End Sub
+
+        ''' <summary>A receipt of the item into location L1, posted under the reference.</summary>
+        Protected Shared Sub Receive(reference As String, item As String, quantity As Decimal, cost As Decimal)
+            Dim receipt = Global.velvatix.BO.PI.M.NewM()
+            receipt.MvmntType = "RCV"
+            receipt.MvmntRef = reference
+            receipt.Period = Period
+            Dim line = CType(CType(receipt.Mlines, ComponentModel.IBindingList).AddNew(), Global.velvatix.BO.PI.MLine)
+            line.ItemCode = item
+            line.Location = "L1"
+            line.Quantity = quantity
+            line.Cost = cost
+            receipt.Post()
         End Sub
 
         ''' <summary>Answers with OK the question a screen shows beside itself (ConfirmDialog.Confirm1).</summary>
@@ -109,44 +155,5 @@ Namespace UI.PI
                 DialogAnswer.Find(Of TextBox)(part, pair.Split("="c)(0)).Text = pair.Split("="c)(1)
             Next
         End Sub
-
-#Region " IPartHost "
-        ''' <summary>A screen's command opens the screen of its code; one with none (Reset...) is only kept.</summary>
-        Public Sub LaunchCmd(cmdShortCut As String, cmdArgs As velvatixCmdArgs, Optional FormClosingHandler As Form.FormClosingEventHandler = Nothing) Implements IPartHost.LaunchCmd
-            Launched.Add(cmdShortCut)
-            If UIPartFactory.GetPart(cmdShortCut, cmdArgs) IsNot Nothing Then Open(cmdShortCut, cmdArgs)
-        End Sub
-
-        Public Sub DisplayMsg(msg As String) Implements IPartHost.DisplayMsg
-            Messages.Add(msg)
-        End Sub
-
-        Public Sub DisplayException(ex As Exception) Implements IPartHost.DisplayException
-            Messages.Add(ex.Message)
-        End Sub
-
-        Public Sub Alert(Args As velvatixCmdArgs) Implements IPartHost.Alert
-            Messages.Add(Args._AlertText)
-        End Sub
-
-        Public Sub PartClose(part As UIPart) Implements IPartHost.PartClose
-            Closed.Add(part)
-            part.UnWire()
-            If part.Form IsNot Nothing Then part.Form.Close()
-        End Sub
-
-        Public Sub PartContextMenu() Implements IPartHost.PartContextMenu
-        End Sub
-
-        Public Sub SetResult(theResult As DialogResult, data As Object) Implements IPartHost.SetResult
-        End Sub
-
-        Public Sub DialogClosed(Sender As Object, e As FormClosingEventArgs) Implements IPartHost.DialogClosed
-        End Sub
-
-        Public Function GetModality() As ModalityMode Implements IPartHost.GetModality
-            Return ModalityMode.Modeless
-        End Function
-#End Region
     End Class
 End Namespace
