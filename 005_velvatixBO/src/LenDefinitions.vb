@@ -7,26 +7,19 @@ Imports velvatix.Helper
 ''' </summary>
 Public NotInheritable Class LenDefinitions
 
-    Private Shared _dic As Dictionary(Of String, Integer)
-    Private Shared _loaded As Boolean
-
     Private Sub New()
     End Sub
 
-    ''' <summary>Field to length; Nothing when no lengths are set. Read once.</summary>
+    ''' <summary>Field to length, as stored when the screen asks; Nothing when no lengths are set.</summary>
     Public Shared Function GetDic() As Dictionary(Of String, Integer)
-        If Not _loaded Then
-            Dim text As String = New RFMSCRepository().LoadFromRepository("LenDefinitions", False)
-            If Compressor.IsCompressedString(text) Then text = Compressor.Decompress(text)
-            Dim result As New Dictionary(Of String, Integer)(StringComparer.OrdinalIgnoreCase)
-            For Each part In text.Split(New Char() {";"c, "&"c, ControlChars.Cr, ControlChars.Lf}, StringSplitOptions.RemoveEmptyEntries)
-                Dim pair = part.Split("="c)
-                Dim length As Integer
-                If pair.Length = 2 AndAlso Integer.TryParse(pair(1).Trim(), length) Then result(pair(0).Trim()) = length
-            Next
-            _dic = If(result.Count = 0, Nothing, result)
-            _loaded = True
-        End If
-        Return _dic
+        Dim text As String = New RFMSCRepository().LoadFromRepository("LenDefinitions", False)
+        If Compressor.IsCompressedString(text) Then text = Compressor.Decompress(text)
+        Dim result As New Dictionary(Of String, Integer)(StringComparer.OrdinalIgnoreCase)
+        For Each part In text.Split(New Char() {";"c, "&"c, ControlChars.Cr, ControlChars.Lf}, StringSplitOptions.RemoveEmptyEntries)
+            Dim pair = part.Split("="c)
+            Dim length As Integer
+            If pair.Length = 2 AndAlso Integer.TryParse(pair(1).Trim(), length) Then result(pair(0).Trim()) = length
+        Next
+        Return If(result.Count = 0, Nothing, result)
     End Function
 End Class

@@ -156,11 +156,12 @@ Namespace BO
         Public Sub Field_lengths_and_the_audit_switch_come_from_the_stored_settings()
             Dim settings As New RFMSCRepository()
             settings.SaveToRepository("LenDefinitions", "CA.AccntName=30;CA.Comments=20;Bad=x")
-            ' The lengths are read once a process: a screen of another test may have read them first.
-            GetType(LenDefinitions).GetField("_loaded", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).SetValue(Nothing, False)
             Dim lengths = LenDefinitions.GetDic()
+            ' The lengths serve every entity's screens: they go again before the other tests.
+            settings.DeleteItem("LenDefinitions")
             Assert.Equal(30, lengths("CA.AccntName"))
             Assert.Equal(2, lengths.Count)
+            Assert.Null(LenDefinitions.GetDic())
 
             settings.SaveToRepository("Auditing", Compressor.Compress("<Auditing><aud t=""VELVATIX.BO.CATEGORY"" a=""Y"" /></Auditing>"))
             Assert.True(AuditTrail.Audit(CATEGORY.BlankCATEGORY()))

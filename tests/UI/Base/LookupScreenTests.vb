@@ -68,11 +68,11 @@ Namespace UI.Base
 
         <Fact>
         Public Sub The_categories_go_out_to_an_Excel_file_the_user_receives()
-            Dim downloads = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "Downloads")
-            Dim since = Date.Now.AddSeconds(-1)
+            Dim downloads = Directory.CreateDirectory(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "Downloads"))
+            Dim before = downloads.GetFiles().ToDictionary(Function(f) f.Name, Function(f) f.LastWriteTimeUtc)
             Dim part = Open("CAT")
             Command(part, "Excel")
-            Dim received = New DirectoryInfo(downloads).GetFiles().Where(Function(f) f.LastWriteTime >= since).Single()
+            Dim received = downloads.GetFiles().Where(Function(f) Not before.ContainsKey(f.Name) OrElse before(f.Name) <> f.LastWriteTimeUtc).Single()
             Dim xls As New FlexCel.XlsAdapter.XlsFile()
             xls.Open(received.FullName)
             Dim cells = From r In Enumerable.Range(1, xls.RowCount) From c In Enumerable.Range(1, xls.ColCount) Select Convert.ToString(xls.GetCellValue(1, r, c, 0))
