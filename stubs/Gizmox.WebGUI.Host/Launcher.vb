@@ -81,7 +81,7 @@ Namespace Gizmox.WebGUI.Hosting
                 Dim objType = objAssembly.GetType(strName)
                 If objType IsNot Nothing Then Return objType
             Next
-            Dim strFolder = Path.GetDirectoryName(GetType(Launcher).Assembly.Location)
+            Dim strFolder = Path.GetDirectoryName(New Uri(GetType(Launcher).Assembly.CodeBase).LocalPath)
             For Each strFile In Directory.GetFiles(strFolder, "*.dll").Concat(Directory.GetFiles(strFolder, "*.exe"))
                 Try
                     Dim objType = Assembly.LoadFrom(strFile).GetType(strName)
