@@ -67,6 +67,9 @@ Namespace Gizmox.WebGUI.Forms
 
         Protected Sub New(objNative As SWF.FileDialog)
             MyBase.New(objNative)
+            ' The picker opens in the current folder, as Mono's does the first time: the folder it
+            ' keeps from its last use may be gone (it then falls back to a Desktop that may not exist).
+            objNative.InitialDirectory = Environment.CurrentDirectory
             AddHandler objNative.FileOk, Sub(s, e)
                                              Picked = True
                                              RaiseEvent FileOk(Me, e)
