@@ -21,6 +21,8 @@ Namespace UI
         Private ReadOnly _user As IPrincipal = Csla.ApplicationContext.User
         ''' <summary>The screens the test opened, closed when it ends.</summary>
         Protected ReadOnly Opened As New List(Of UIPart)
+        ''' <summary>The windows the screens' commands opened, closed but (as dialogs are) not disposed.</summary>
+        Private ReadOnly _dialogs As New List(Of SWF.Form)
 
         Protected Sub New(entity As String)
             ' The session's date format, as the entity's settings give it at login.
@@ -32,6 +34,9 @@ Namespace UI
         Public Overridable Sub Dispose() Implements IDisposable.Dispose
             For Each part In Opened
                 If part.Form IsNot Nothing AndAlso Not part.Form.IsDisposed Then part.Form.Close()
+            Next
+            For Each window In _dialogs
+                window.Dispose()
             Next
             Csla.ApplicationContext.User = _user
             _context.Dispose()
@@ -45,6 +50,50 @@ Namespace UI
             Opened.Add(part)
             SWF.Application.DoEvents()
             Return part
+        End Function
+
+        ''' <summary>
+        ''' Works in the screen of type T that the next command opens (its host shows it modal, in a
+        ''' window of its own), as the user does there, then closes its window if the screen has not.
+        ''' The function given back, called once the command is done, tells whether the screen
+        ''' opened, and throws what failed in the work.
+        ''' </summary>
+        Protected Function InNext(Of T As UIPart)(work As Action(Of T)) As Func(Of Boolean)
+            Dim opened = False
+            Dim failure As Exception = Nothing
+            Dim handler As EventHandler = Nothing
+            handler = Sub(s, e)
+                          For Each window As SWF.Form In SWF.Application.OpenForms.Cast(Of SWF.Form)().Reverse().ToList()
+                              Dim part = If(window.Visible, PartIn(Of T)(window), Nothing)
+                              If part Is Nothing Then Continue For
+                              RemoveHandler SWF.Application.Idle, handler
+                              opened = True
+                              Try
+                                  work(part)
+                              Catch ex As Exception
+                                  failure = ex
+                              End Try
+                              If window.Visible Then window.Close()
+                              _dialogs.Add(window)
+                              Return
+                          Next
+                      End Sub
+            AddHandler SWF.Application.Idle, handler
+            Return Function()
+                       RemoveHandler SWF.Application.Idle, handler
+                       If failure IsNot Nothing Then Throw failure
+                       Return opened
+                   End Function
+        End Function
+
+        ''' <summary>The screen of type T in the window (or control), Nothing where there is none.</summary>
+        Friend Shared Function PartIn(Of T As UIPart)(root As SWF.Control) As T
+            For Each child As SWF.Control In root.Controls
+                If TypeOf child Is T Then Return DirectCast(child, T)
+                Dim found = PartIn(Of T)(child)
+                If found IsNot Nothing Then Return found
+            Next
+            Return Nothing
         End Function
 
         ''' <summary>Runs a command of the screen's action bar, as its button does.</summary>

@@ -14,8 +14,6 @@ Namespace UI.PI
         Inherits PartScreens
 
         Protected Const Period As String = "2024005"
-        ''' <summary>The windows the screens' commands opened, closed but (as dialogs are) not disposed.</summary>
-        Private ReadOnly _dialogs As New List(Of SWF.Form)
 
         Protected Sub New()
             MyBase.New("UPI")
@@ -29,56 +27,6 @@ Namespace UI.PI
             Global.velvatix.BO.PI.MPInfoList.InvalidateCache()
             Global.velvatix.BO.PI.MQSelector.InvalidateCache()
         End Sub
-
-        Public Overrides Sub Dispose()
-            MyBase.Dispose()
-            For Each window In _dialogs
-                window.Dispose()
-            Next
-        End Sub
-
-        ''' <summary>
-        ''' Works in the screen of type T that the next command opens (its host shows it modal, in a
-        ''' window of its own), as the user does there, then closes its window if the screen has not.
-        ''' The function given back, called once the command is done, tells whether the screen
-        ''' opened, and throws what failed in the work.
-        ''' </summary>
-        Protected Function InNext(Of T As UIPart)(work As Action(Of T)) As Func(Of Boolean)
-            Dim opened = False
-            Dim failure As Exception = Nothing
-            Dim handler As EventHandler = Nothing
-            handler = Sub(s, e)
-                          For Each window As SWF.Form In SWF.Application.OpenForms.Cast(Of SWF.Form)().Reverse().ToList()
-                              Dim part = If(window.Visible, PartIn(Of T)(window), Nothing)
-                              If part Is Nothing Then Continue For
-                              RemoveHandler SWF.Application.Idle, handler
-                              opened = True
-                              Try
-                                  work(part)
-                              Catch ex As Exception
-                                  failure = ex
-                              End Try
-                              If window.Visible Then window.Close()
-                              _dialogs.Add(window)
-                              Return
-                          Next
-                      End Sub
-            AddHandler SWF.Application.Idle, handler
-            Return Function()
-                       RemoveHandler SWF.Application.Idle, handler
-                       If failure IsNot Nothing Then Throw failure
-                       Return opened
-                   End Function
-        End Function
-
-        Private Shared Function PartIn(Of T As UIPart)(root As SWF.Control) As T
-            For Each child As SWF.Control In root.Controls
-                If TypeOf child Is T Then Return DirectCast(child, T)
-                Dim found = PartIn(Of T)(child)
-                If found IsNot Nothing Then Return found
-            Next
-            Return Nothing
-        End Function
 
         ''' <summary>The part's host shows the resource's message, filled with the arguments, last.</summary>
         Protected Shared Sub AssertTold(part As UIPart, resource As String, ParamArray args() As Object)

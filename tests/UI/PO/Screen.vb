@@ -92,7 +92,7 @@ Namespace UI.PO
             handler = Sub(s, e)
                           For Each window As SWF.Form In SWF.Application.OpenForms.Cast(Of SWF.Form)().ToList()
                               Dim host = window.Controls.OfType(Of PartHostingForm)().FirstOrDefault()
-                              Dim shown = If(host Is Nothing OrElse Not window.Visible, Nothing, FindPart(Of T)(host))
+                              Dim shown = If(host Is Nothing OrElse Not window.Visible, Nothing, PartScreens.PartIn(Of T)(host))
                               If shown Is Nothing Then Continue For
                               RemoveHandler SWF.Application.Idle, handler
                               look(shown)
@@ -102,15 +102,6 @@ Namespace UI.PO
                       End Sub
             AddHandler SWF.Application.Idle, handler
         End Sub
-
-        Private Shared Function FindPart(Of T As UIPart)(root As Control) As T
-            For Each child As Control In root.Controls
-                If TypeOf child Is T Then Return DirectCast(child, T)
-                Dim found = FindPart(Of T)(child)
-                If found IsNot Nothing Then Return found
-            Next
-            Return Nothing
-        End Function
 
         ''' <summary>Answers the next confirmation with its OK or Cancel button.</summary>
         Public Shared Sub Answer(ok As Boolean)

@@ -60,15 +60,6 @@ Namespace UI.Start
             Assert.DoesNotContain(SWF.Application.OpenForms.Cast(Of SWF.Form)(), Function(w) w.Controls.OfType(Of Global.ZennoDor.Main)().Any())
         End Sub
 
-        Private Shared Function PartIn(root As Control) As UIPart
-            For Each child As Control In root.Controls
-                If TypeOf child Is UIPart Then Return DirectCast(child, UIPart)
-                Dim found = PartIn(child)
-                If found IsNot Nothing Then Return found
-            Next
-            Return Nothing
-        End Function
-
         <Fact>
         Public Sub A_command_typed_in_a_windows_command_box_opens_its_screen_in_a_window_of_its_own()
             Dim opened As UIPart = Nothing
@@ -79,7 +70,7 @@ Namespace UI.Start
                 End Sub)
             DialogAnswer.Next(Of PartHostingForm)(
                 Sub(window)
-                    opened = PartIn(window)
+                    opened = PartIn(Of UIPart)(window)
                     window.Close()
                 End Sub)
 
@@ -97,7 +88,7 @@ Namespace UI.Start
                 Sub(window)
                     ' As GenerateJrnalUI returns its line: the result, then the screen closes itself.
                     DirectCast(window, IPartHost).SetResult(DialogResult.OK, "LKU1")
-                    PartIn(window).Close()
+                    PartIn(Of UIPart)(window).Close()
                 End Sub, onlyNew:=True)
 
             ' The caller reads the result in its closing handler, as GDUI's DialogClosed does.

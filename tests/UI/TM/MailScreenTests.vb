@@ -79,7 +79,7 @@ Namespace UI.TM
             Dim recipients As List(Of String) = Nothing
             Dim opened = InNext(Of UISheetDGV)(Sub(run) recipients = Rows(Of Receipient)(run).Select(Function(r) r.Key).ToList)
             Click(generation, "Run")
-            opened()
+            Assert.True(opened())
             Assert.Equal({"C1", "C2"}, recipients)
         End Sub
 

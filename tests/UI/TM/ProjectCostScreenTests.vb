@@ -56,7 +56,7 @@ Namespace UI.TM
                     Commit(value)
                 End Sub)
             Command(budget, "Create")
-            opened()
+            Assert.True(opened())
             Assert.Equal(1200D, BIVInfoList.GetBIVInfoListByWbsId("1.1").Single.Amount)
             Command(budget, "Refresh")
             Assert.Equal({"B-1"}, Rows(Of BIVInfo)(budget).Select(Function(v) v.ReferenceNo))
@@ -102,7 +102,7 @@ Namespace UI.TM
             Dim opened = InNext(Of BIVUI)(Sub(v) locked = DialogAnswer.Find(Of Gizmox.WebGUI.Forms.TextBox)(v, "AmountKryptonTextBox").ReadOnly)
             Current(budget, 0)
             Command(budget, "Amend")
-            opened()
+            Assert.True(opened())
             Assert.True(locked)
         End Sub
 

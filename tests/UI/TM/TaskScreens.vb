@@ -17,18 +17,11 @@ Namespace UI.TM
             MyBase.New(Entity)
         End Sub
 
-        ''' <summary>The dialogs the test worked in, closed but (as dialogs are) not disposed.</summary>
-        Private Shared ReadOnly _dialogs As New List(Of SWF.Form)
-
         Public Overrides Sub Dispose()
             MyBase.Dispose()
             For Each window As SWF.Form In SWF.Application.OpenForms.Cast(Of SWF.Form)().ToList()
                 window.Close()
             Next
-            For Each window In _dialogs
-                window.Dispose()
-            Next
-            _dialogs.Clear()
         End Sub
 
         ''' <summary>Empties the tables of the entity.</summary>
@@ -43,46 +36,6 @@ Namespace UI.TM
                 Next
             End Using
         End Sub
-
-        ''' <summary>
-        ''' Works in the screen of the type that the next command opens (through its host, in a
-        ''' dialog of its own), as the user does there, then closes it; the action given back, called
-        ''' once the command is done, fails where the work failed or the screen did not open.
-        ''' </summary>
-        Protected Shared Function InNext(Of T As UIPart)(work As Action(Of T)) As Action
-            Dim failure As Exception = New Xunit.Sdk.XunitException(GetType(T).Name & " was not opened")
-            Dim handler As EventHandler = Nothing
-            handler = Sub(s, e)
-                          For Each window As SWF.Form In SWF.Application.OpenForms.Cast(Of SWF.Form)().Reverse().ToList()
-                              Dim part = FindPart(Of T)(window)
-                              If part Is Nothing OrElse Not window.Visible Then Continue For
-                              RemoveHandler SWF.Application.Idle, handler
-                              Try
-                                  work(part)
-                                  failure = Nothing
-                              Catch ex As Exception
-                                  failure = ex
-                              End Try
-                              window.Close()
-                              _dialogs.Add(window)
-                              Return
-                          Next
-                      End Sub
-            AddHandler SWF.Application.Idle, handler
-            Return Sub()
-                       RemoveHandler SWF.Application.Idle, handler
-                       If failure IsNot Nothing Then Throw failure
-                   End Sub
-        End Function
-
-        Private Shared Function FindPart(Of T As UIPart)(root As SWF.Control) As T
-            For Each child As SWF.Control In root.Controls
-                If TypeOf child Is T Then Return DirectCast(child, T)
-                Dim found = FindPart(Of T)(child)
-                If found IsNot Nothing Then Return found
-            Next
-            Return Nothing
-        End Function
 
         ''' <summary>The objects behind the rows of the sheet's grid (GridEX1).</summary>
         Protected Shared Function Rows(Of T)(part As Gizmox.WebGUI.Forms.Control) As List(Of T)

@@ -75,7 +75,7 @@ Namespace UI.TM
             Dim rows As List(Of Integer) = Nothing
             Dim opened = InNext(Of TMRUNUI)(Sub(run) rows = SourceIds(run))
             Click(selection, "Run")
-            opened()
+            Assert.True(opened())
             Assert.Equal({1, 2, 3}, rows)
         End Sub
 

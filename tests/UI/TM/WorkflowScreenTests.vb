@@ -92,7 +92,7 @@ Namespace UI.TM
                     Commit(steps)
                 End Sub)
             Command(header, "Detail")
-            opened()
+            Assert.True(opened())
             Assert.Equal("UHQ", WDT.GetWDT("UWF", "10").ProcessBy)
 
             Dim doc = Submit()
