@@ -81,9 +81,11 @@ Public Module BR
 
     ''' <summary>
     ''' The ledgers a backup holds (the keys of its ledger definitions), apart by commas: "A,B".
-    ''' A backup holds one entity, so the entity it is restored into does not change them.
+    ''' A backup holds one entity, so the entity it is restored into does not change them. With no
+    ''' backup chosen yet there are none.
     ''' </summary>
     Public Function GetLedgers(ByVal pFile As String, Optional ByVal pDB As String = "") As String
+        If String.IsNullOrEmpty(pFile) Then Return String.Empty
         Dim data As DataSet = ReadBackup(pFile)
         Dim ledgers As DataTable = data.Tables("LDG|velvatix_RFMSC")
         If ledgers Is Nothing Then Return String.Empty

@@ -360,6 +360,15 @@ Public Class DI
         msg = notes.ToString
     End Sub
 
+    ''' <summary>
+    ''' A held journal posted: where it is a disposal (journal type DISPO), the assets its lines are
+    ''' booked against are marked Disposed in the ledger it is posted to, in the period of its lines.
+    ''' </summary>
+    Friend Shared Sub HeldJournalPosted(ByVal lines As IList(Of LA.JLine), ByVal ledger As String)
+        Dim codes As List(Of String) = lines.Where(Function(line) line.JrnalType.Trim = "DISPO" AndAlso line.AssetCode.Trim.Length > 0).Select(Function(line) line.AssetCode.Trim).Distinct.ToList
+        If codes.Count > 0 Then MarkDisposed(codes, ledger, SmartPeriod.StringToPeriod(lines(0).Period))
+    End Sub
+
     ''' <summary>Marks the assets of the ledger Disposed in the period (their disposal journal is posted).</summary>
     Private Shared Sub MarkDisposed(ByVal codes As List(Of String), ByVal ledger As String, ByVal period As SmartPeriod)
         For Each code As String In codes

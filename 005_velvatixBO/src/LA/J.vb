@@ -671,7 +671,7 @@ Public Class J
 
     ''' <summary>
     ''' Posts the lines (see LedgerPosting), keeps their extended descriptions, removes a held
-    ''' journal from the hold ledger, releases a recalled journal and writes the audit entry. A
+    ''' journal from the hold ledger (a held disposal marks its assets disposed), releases a recalled journal and writes the audit entry. A
     ''' journal type that reverses in the next period posts the reversal too: for a new or recalled
     ''' journal only once the user has confirmed it.
     ''' </summary>
@@ -681,7 +681,10 @@ Public Class J
         If Not MyBase.IsValid Then ExceptionThower.BusinessRuleStop(BrokenRulesMsg)
         Dim confirmationAsked As Boolean = IsNew OrElse _recalledFrom <> 0
         Dim number As Integer = LedgerPosting.PostLines(_lines, mLDG, rough, audit, checkPermission, _recalledFrom)
-        If _isHeld Then DeleteHoldJournal(_jrnalNo)
+        If _isHeld Then
+            DeleteHoldJournal(_jrnalNo)
+            FA.DI.HeldJournalPosted(_lines, mLDG)
+        End If
         If _recalledFrom <> 0 Then LOCK.UnLockUser(Context.velvatixContext.CurrentUserCode, LedgerPosting.JournalLockClass)
         _jrnalNo = number
         _isHeld = False

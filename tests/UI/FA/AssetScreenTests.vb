@@ -284,6 +284,21 @@ Namespace UI.FA
         End Sub
 
         <Fact>
+        Public Sub AHeldDisposalJournalDisposesOfItsAssetsOnceItIsPostedFromHold()
+            DepreciableAsset("UFA-H")
+            Ledger.Account("7900", "Disposals")
+            Ledger.JournalType("DISPO", "Disposal")
+            Dim screen = Open(New DIUI(Args("UFA-H")))
+            NextWindow(Of velvatix.UI.LA.JIUI)(Sub(part) Run(part, "Hold"))
+            DisposeFirst(screen)
+            Assert.Equal(String.Empty, ARInfoList.GetARInfo("UFA-H").Disposed.Trim)
+
+            J.GetHoldJ(JInfoList.GetJInfoList().Last.JrnalNo).Post(False)
+            Assert.Equal("Y", ARInfoList.GetARInfo("UFA-H").Disposed)
+            Assert.Empty(Rows(Of ARInfo)(Open(New DIUI(Args("UFA-H")))))
+        End Sub
+
+        <Fact>
         Public Sub ADisposalWhosePeriodsAreOutOfOrderIsRefusedByTheDialog()
             DepreciableAsset("UFA-Y")
             Dim screen = Open(New DIUI(Args("UFA-Y")))

@@ -119,6 +119,10 @@ Namespace UI.Sys
             Dim file = Global.velvatix.BO.ENU.BR.Launch(New List(Of String) From {"DB=" & SysScreens.Entity, "B=LDG"}).Split({Environment.NewLine}, StringSplitOptions.None)(0)
             Try
                 Dim restore = Open("RS")
+                ' The target entity left before a backup is chosen: no ledgers to offer yet.
+                Type(restore, "DbIdTextBox", SysScreens.Entity)
+                GetType(Windows.Forms.Control).GetMethod("OnValidated", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(DialogAnswer.Find(Of TextBoxBase)(restore, "DbIdTextBox"), {EventArgs.Empty})
+                Assert.False(DialogAnswer.Find(Of CheckBox)(restore, "chkLDGA").Enabled)
                 PickNext(Of ValueSelector)(IO.Path.GetFileName(file))
                 Click(restore, "btnPreview")
                 Assert.True(DialogAnswer.Find(Of CheckBox)(restore, "chkLDGA").Enabled)
