@@ -1,6 +1,7 @@
 #!/bin/bash
 # Builds everything in the root build and runs the tests under Mono (and Xvfb, for the tests
-# that make controls). Results: tests/bin/results.xml; what Xvfb tells: tests/bin/xvfb.log.
+# that make controls). Results: tests/bin/results.xml; what the runner prints: tests/bin/runner.log;
+# what Xvfb tells: tests/bin/xvfb.log.
 set -e
 cd "$(dirname "$0")"
 dotnet build velvatix.sln -nologo -v q -clp:ErrorsOnly
