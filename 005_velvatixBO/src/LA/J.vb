@@ -671,9 +671,9 @@ Public Class J
 
     ''' <summary>
     ''' Posts the lines (see LedgerPosting), keeps their extended descriptions, removes a held
-    ''' journal from the hold ledger (a held disposal marks its assets disposed), releases a recalled journal and writes the audit entry. A
-    ''' journal type that reverses in the next period posts the reversal too: for a new or recalled
-    ''' journal only once the user has confirmed it.
+    ''' journal from the hold ledger (a held disposal marks its assets disposed), releases a
+    ''' recalled journal and writes the audit entry. A journal type that reverses in the next period
+    ''' posts the reversal too: for a new or recalled journal only once the user has confirmed it.
     ''' </summary>
     Private Function PostJournal(ByVal rough As Boolean, ByVal audit As Boolean, ByVal checkPermission As Boolean) As Integer
         ApplyEdit()

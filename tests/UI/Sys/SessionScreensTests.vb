@@ -120,8 +120,7 @@ Namespace UI.Sys
             Try
                 Dim restore = Open("RS")
                 ' The target entity left before a backup is chosen: no ledgers to offer yet.
-                Type(restore, "DbIdTextBox", SysScreens.Entity)
-                GetType(Windows.Forms.Control).GetMethod("OnValidated", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(DialogAnswer.Find(Of TextBoxBase)(restore, "DbIdTextBox"), {EventArgs.Empty})
+                Global.velvatix.Tests.UI.Forms.Screen.Type(DialogAnswer.Find(Of TextBox)(restore, "DbIdTextBox"), SysScreens.Entity)
                 Assert.False(DialogAnswer.Find(Of CheckBox)(restore, "chkLDGA").Enabled)
                 PickNext(Of ValueSelector)(IO.Path.GetFileName(file))
                 Click(restore, "btnPreview")
