@@ -70,9 +70,9 @@ Public Class CONInfo
         If HttpContext.Current Is Nothing Then
             Try
                 Dim strConnString As String = String.Empty
-                Dim reg As Microsoft.Win32.RegistryKey
-                reg = My.Computer.Registry.CurrentUser.OpenSubKey("Software\SPC-Technology\Lanletec", False)
-                strConnString = Crypto.DecryptBytes(CType(reg.GetValue("C1"), Byte()))
+                Using reg As Microsoft.Win32.RegistryKey = My.Computer.Registry.CurrentUser.OpenSubKey("Software\SPC-Technology\Lanletec", False)
+                    strConnString = Crypto.DecryptBytes(CType(reg.GetValue("C1"), Byte()))
+                End Using
                 Return strConnString
             Catch ex As Exception
                 ' A missing subkey also ends here, because reg is Nothing.
@@ -94,16 +94,16 @@ Public Class CONInfo
         If HttpContext.Current Is Nothing Then
             Try
                 Dim strConnString As String = String.Empty
-                Dim reg As Microsoft.Win32.RegistryKey
-                reg = My.Computer.Registry.CurrentUser.OpenSubKey("Software\SPC-Technology\Lanletec\Cons", False)
-                Dim connBytes As Object = reg.GetValue(Key)
-                If connBytes Is Nothing Then
-                    ExceptionThower.BusinessRuleStop("Connection '{0}' isn't defined yet", Key)
-                    Return Nothing
-                Else
-                    strConnString = Crypto.DecryptBytes(CType(connBytes, Byte()))
-                    Return strConnString
-                End If
+                Using reg As Microsoft.Win32.RegistryKey = My.Computer.Registry.CurrentUser.OpenSubKey("Software\SPC-Technology\Lanletec\Cons", False)
+                    Dim connBytes As Object = reg.GetValue(Key)
+                    If connBytes Is Nothing Then
+                        ExceptionThower.BusinessRuleStop("Connection '{0}' isn't defined yet", Key)
+                        Return Nothing
+                    Else
+                        strConnString = Crypto.DecryptBytes(CType(connBytes, Byte()))
+                        Return strConnString
+                    End If
+                End Using
             Catch ex As Exception
                 'if the connection is not in windows Registry 
                 'Check if dsn exists - Then return it (Key is dsn format)
@@ -160,16 +160,17 @@ Public Class CONInfo
             ' Only the desktop stores to the registry. The subkey is created when missing, and an
             ' existing value for Key is overwritten.
             If HttpContext.Current Is Nothing Then
-                Dim reg As RegistryKey = My.Computer.Registry.CurrentUser.CreateSubKey("Software\SPC-Technology\Lanletec\Cons", RegistryKeyPermissionCheck.ReadWriteSubTree)
-                reg.SetValue(Key, Crypto.EncryptStr(ConStr))
+                Using reg As RegistryKey = My.Computer.Registry.CurrentUser.CreateSubKey("Software\SPC-Technology\Lanletec\Cons", RegistryKeyPermissionCheck.ReadWriteSubTree)
+                    reg.SetValue(Key, Crypto.EncryptStr(ConStr))
+                End Using
             Else
                 ExceptionThower.BusinessRuleStop("Please edit connection string in web.config file via IIS management console")
             End If
 
         Catch ex As Exception
-            ' Every failure surfaces with this one message, without the original exception
-            ' attached.
-            Throw New Exception("Can not save string")
+            ' Every failure surfaces with this message followed by the original message, with the
+            ' original exception attached.
+            Throw New Exception("Can not save string. " & ex.Message, ex)
         End Try
     End Sub
 #End Region
