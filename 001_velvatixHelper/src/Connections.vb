@@ -15,13 +15,14 @@ Public Class Connections
         If System.Web.HttpContext.Current Is Nothing Then
             Try
                 ' get Registry-key for constr
-                Dim reg = My.Computer.Registry.CurrentUser.OpenSubKey("Software\SPC-Technology\Lanletec\Cons", False)
-                For Each k As String In reg.GetValueNames
-                    If Not String.IsNullOrEmpty(k) Then
-                        Dim con As New CONInfo(k, Crypto.DecryptBytes(DirectCast(reg.GetValue(k), Byte())), False)
-                        contr.Add(con)
-                    End If
-                Next
+                Using reg = My.Computer.Registry.CurrentUser.OpenSubKey("Software\SPC-Technology\Lanletec\Cons", False)
+                    For Each k As String In reg.GetValueNames
+                        If Not String.IsNullOrEmpty(k) Then
+                            Dim con As New CONInfo(k, Crypto.DecryptBytes(DirectCast(reg.GetValue(k), Byte())), False)
+                            contr.Add(con)
+                        End If
+                    Next
+                End Using
             Catch ex As Exception
                 Throw New Exception("Can not get Connection string. Please run setup")
             End Try
@@ -59,8 +60,8 @@ Public Class Connections
     ''' <param name="con"></param>
     ''' <remarks></remarks>
     Public Sub InsertUpdateConnection(ByVal con As CONInfo)
-        Dim c0 As CONInfo = Nothing
-        If ContainsConKey(con.ConKey, c0) Then
+        Dim c0 As CONInfo = Me.Find(Function(x) x.ConKey.Equals(con.ConKey))
+        If c0 IsNot Nothing Then
             c0._conString = con._conString
         Else
             Me.Add(con)
