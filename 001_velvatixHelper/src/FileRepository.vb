@@ -236,21 +236,19 @@ Public Class FileRepository
     Public Shared Function GetLayOutFolder() As String
 
 
-        ' The cache is rebuilt whenever the path no longer ends with the current
-        ' business-entity code, so switching entity moves layouts to a new folder. The built
-        ' name has "*" stripped, so a code such as "A*" gives "Layouts_A", which never ends
-        ' with "A*", and the folder is rebuilt on every call. An empty code always matches, so
-        ' the first cached path is kept.
-        If String.IsNullOrEmpty(_layoutFolder) OrElse Not _layoutFolder.EndsWith(velvatixContext.CurrentBECode) Then
-
-            Dim _appBase As String = GetAppFolder()
-            _layoutFolder = My.Computer.FileSystem.CombinePath(_appBase, "Layouts_" & StrUtilities.Nz(velvatixContext.CurrentBECode, String.Empty).Replace("*", String.Empty))
+        ' The path is built from the current business-entity code on every call, so switching
+        ' entity moves layouts to a new folder. The built name has "*" stripped, so a code such
+        ' as "A*" gives "Layouts_A". The folder is checked again whenever the path differs
+        ' from the last one built.
+        Dim _appBase As String = GetAppFolder()
+        Dim _folder As String = My.Computer.FileSystem.CombinePath(_appBase, "Layouts_" & StrUtilities.Nz(velvatixContext.CurrentBECode, String.Empty).Replace("*", String.Empty))
+        If Not _folder.Equals(_layoutFolder) Then
             With My.Computer.FileSystem
-                If Not .DirectoryExists(_layoutFolder) Then
+                If Not .DirectoryExists(_folder) Then
                     Try
-                        TextLogger.Log("Attempt to create Layout folder {0}", _layoutFolder)
-                        .CreateDirectory(_layoutFolder)
-                        TextLogger.Log("Create Layout folder {0}", _layoutFolder)
+                        TextLogger.Log("Attempt to create Layout folder {0}", _folder)
+                        .CreateDirectory(_folder)
+                        TextLogger.Log("Create Layout folder {0}", _folder)
                     Catch ex As Exception
                         TextLogger.Log(ex)
                         TextLogger.Flush()
@@ -258,8 +256,9 @@ Public Class FileRepository
                     End Try
                 End If
             End With
+            _layoutFolder = _folder
         End If
-        Return _layoutFolder
+        Return _folder
     End Function
 
     Public Shared Function GetFullFileName(ByVal key As String, subFolder As FileRepositorySubFolder) As String
@@ -366,8 +365,8 @@ Public Class FileRepository
 
             With My.Computer.FileSystem
                 Dim _target As String = Me.GetFullFileName(key)
-                ' A missing file and a read failure both return an empty string, so callers
-                ' cannot tell them apart.
+                ' A missing file returns an empty string; a read failure is logged and passed
+                ' on to the caller.
                 If Not .FileExists(_target) Then
                     Return String.Empty
                 End If
@@ -377,6 +376,7 @@ Public Class FileRepository
 
         Catch ex As Exception
             TextLogger.Log(ex)
+            Throw
         End Try
         Return String.Empty
     End Function
@@ -385,12 +385,13 @@ Public Class FileRepository
 
         Try
             With My.Computer.FileSystem
-                ' This overwrites the whole file. Failures, including a null value, are only
-                ' logged and never reach the caller.
+                ' This overwrites the whole file. Failures, including a null value, are
+                ' logged and passed on to the caller.
                 .WriteAllText(Me.GetFullFileName(Key), value.ToString, False)
             End With
         Catch ex As Exception
             TextLogger.Log(ex)
+            Throw
         End Try
     End Sub
 
@@ -460,10 +461,11 @@ Public Class FileRepository
                     Try
                         Dim image = System.Drawing.Image.FromStream(ms)
                         Return image
-                    Finally
+                    Catch
                         If Not ms Is Nothing Then
                             ms.Dispose()
                         End If
+                        Throw
                     End Try
                 Catch ex As Exception
                     ' nothing
@@ -603,11 +605,12 @@ Public Class FileRepository
         ' Tiles live under the current layout folder, so they follow the business-entity code.
         ' The path is rebuilt on every call, and creation errors are thrown without being
         ' logged.
-        _tileFolder = My.Computer.FileSystem.CombinePath(GetLayOutFolder(), RF_BaseCode)
-        If Not My.Computer.FileSystem.DirectoryExists(_tileFolder) Then
-            My.Computer.FileSystem.CreateDirectory(_tileFolder)
+        Dim _folder As String = My.Computer.FileSystem.CombinePath(GetLayOutFolder(), RF_BaseCode)
+        _tileFolder = _folder
+        If Not My.Computer.FileSystem.DirectoryExists(_folder) Then
+            My.Computer.FileSystem.CreateDirectory(_folder)
         End If
-        Return _tileFolder
+        Return _folder
     End Function
 
 
