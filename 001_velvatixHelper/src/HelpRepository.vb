@@ -120,6 +120,7 @@ Public Class HelpRepository
 
         Catch ex As Exception
             TextLogger.Log(ex)
+            Throw
         End Try
     End Sub
 
