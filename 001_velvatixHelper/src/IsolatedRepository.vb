@@ -27,10 +27,11 @@ Public Class IsolatedRepository
         Try
             ' The store is scoped to the current user and the calling assembly, so each user and
             ' assembly sees its own set of keys.
-            Dim fileStore As IsolatedStorageFile = IsolatedStorageFile.GetStore(IsolatedStorageScope.Assembly Or IsolatedStorageScope.User, Nothing, Nothing)
+            Using fileStore As IsolatedStorageFile = IsolatedStorageFile.GetStore(IsolatedStorageScope.Assembly Or IsolatedStorageScope.User, Nothing, Nothing)
             Dim portfioStream As IsolatedStorageFileStream = New IsolatedStorageFileStream(key, FileMode.Open, fileStore)
             Using reader As StreamReader = New StreamReader(portfioStream)
                 val_str = reader.ReadToEnd()
+            End Using
             End Using
         Catch ex As Exception
             TextLogger.Log(ex)
@@ -45,15 +46,16 @@ Public Class IsolatedRepository
 
     Public Sub SaveToRepository(ByVal Key As String, ByVal value As String, Optional ByVal Encrypt As Boolean = False) Implements IRepository.SaveToRepository
         Try
-            Dim fileStore As IsolatedStorageFile = IsolatedStorageFile.GetStore(IsolatedStorageScope.Assembly Or IsolatedStorageScope.User, Nothing, Nothing)
+            Using fileStore As IsolatedStorageFile = IsolatedStorageFile.GetStore(IsolatedStorageScope.Assembly Or IsolatedStorageScope.User, Nothing, Nothing)
             ' FileMode.Create truncates an existing file, so each save replaces the whole stored
             ' value.
             Dim portfioStream As IsolatedStorageFileStream = New IsolatedStorageFileStream(Key, FileMode.Create, FileAccess.Write, fileStore)
 
             Using writer As StreamWriter = New StreamWriter(portfioStream)
-                ' WriteLine appends a line terminator, so a later load returns the value followed
-                ' by a newline.
-                writer.WriteLine(value)
+                ' Write adds no line terminator, so a later load returns the value exactly as
+                ' saved.
+                writer.Write(value)
+            End Using
             End Using
         Catch ex As Exception
             TextLogger.Log(ex)
