@@ -68,7 +68,7 @@ Public Module MailExtensions
             displayName = Regex.Match(emailAddress, ".+(?=\<)").Value
             ' The match is not anchored, so the first address-shaped text anywhere in the entry is
             ' taken. The top-level domain must be one in the list or any two letters.
-            address = Regex.Match(emailAddress, "[A-Za-z0-9._%+-]+@[A-Za-z0-9.-]+\.(com|org|net|gov|mil|biz|info|mobi|name|aero|jobs|museum|[A-Za-z]{2})").Value
+            address = Regex.Match(emailAddress, "[A-Za-z0-9._%+-]+@[A-Za-z0-9.-]+\.(com|org|net|gov|mil|biz|info|mobi|name|aero|jobs|museum|[A-Za-z]{2})(?![A-Za-z0-9-]|\.[A-Za-z0-9])").Value
 
             ' Entries with no matching address are dropped silently, so the list can be empty but
             ' is not Nothing.
@@ -143,7 +143,7 @@ Public Module MailExtensions
         End If
 
         ' Unfold lines first.
-        RawHeaderText = Regex.Replace(RawHeaderText, "\r\n[\t|\b]+", " ")
+        RawHeaderText = Regex.Replace(RawHeaderText, "\r\n[ \t|\b]+", " ")
 
         ' Iterate through all message header lines.
         fieldLines = RawHeaderText.Split(New Char() {ControlChars.Lf})
@@ -160,7 +160,7 @@ Public Module MailExtensions
             fieldName = Regex.Match(fieldLine, "(?<=^)[^\:]+(?=\:)").Value
 
             ' Remove [field-name]: from the embed variable.
-            fieldValue = fieldLine.Replace(fieldName & ": ", String.Empty).Trim()
+            fieldValue = fieldLine.Substring(fieldName.Length + 1).Trim()
 
             If (String.IsNullOrEmpty(fieldValue)) Then
                 fieldValue = "N/A"
