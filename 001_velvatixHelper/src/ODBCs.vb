@@ -7,11 +7,17 @@ Public Class ODBCs
         Dim odbcInis As New Dictionary(Of String, String)
         Dim software As RegistryKey = Registry.LocalMachine.OpenSubKey("Software")
         If (software Is Nothing = False) Then
+            Dim parent As RegistryKey = software
             software = software.OpenSubKey("ODBC")
+            parent.Close()
             If (software Is Nothing = False) Then
+                parent = software
                 software = software.OpenSubKey("ODBC.INI")
+                parent.Close()
                 If (software Is Nothing = False) Then
+                    parent = software
                     software = software.OpenSubKey("ODBC Data Sources")
+                    parent.Close()
                     If (software Is Nothing = False) Then
                         For Each name As String In software.GetValueNames
                             odbcInis.Add(name, CStr(software.GetValue(name)))
@@ -31,11 +37,17 @@ Public Class ODBCs
         Dim odbcInis As New Dictionary(Of String, String)
         Dim software As RegistryKey = Registry.CurrentUser.OpenSubKey("Software")
         If (software Is Nothing = False) Then
+            Dim parent As RegistryKey = software
             software = software.OpenSubKey("ODBC")
+            parent.Close()
             If (software Is Nothing = False) Then
+                parent = software
                 software = software.OpenSubKey("ODBC.INI")
+                parent.Close()
                 If (software Is Nothing = False) Then
+                    parent = software
                     software = software.OpenSubKey("ODBC Data Sources")
+                    parent.Close()
                     If (software Is Nothing = False) Then
                         For Each name As String In software.GetValueNames
                             odbcInis.Add(name, CStr(software.GetValue(name)))
