@@ -28,7 +28,7 @@ Public Class RegRepository
         Try
             ' The value lives under the current user's hive, in the sub-key formed from _regHive
             ' plus ProductCode; changing ProductCode switches sub-key.
-            Dim myKey As RegistryKey = My.Computer.Registry.CurrentUser.OpenSubKey(_regHive & ProductCode, False)
+            Using myKey As RegistryKey = My.Computer.Registry.CurrentUser.OpenSubKey(_regHive & ProductCode, False)
             If decrypt Then
                 ' Encrypted values are stored as byte arrays, so the decrypt flag must match the
                 ' one used when saving.
@@ -36,6 +36,7 @@ Public Class RegRepository
             Else
                 valueStr = myKey.GetValue(key).ToString()
             End If
+            End Using
         Catch ex As Exception
             ' Any failure, including a missing sub-key or value, becomes a generic exception
             ' naming the key; the original is not attached.
@@ -50,12 +51,13 @@ Public Class RegRepository
         Try
             ' CreateSubKey opens the sub-key or creates it, so the first save works on a fresh
             ' profile.
-            Dim myKey As RegistryKey = My.Computer.Registry.CurrentUser.CreateSubKey(_regHive & ProductCode, RegistryKeyPermissionCheck.ReadWriteSubTree)
+            Using myKey As RegistryKey = My.Computer.Registry.CurrentUser.CreateSubKey(_regHive & ProductCode, RegistryKeyPermissionCheck.ReadWriteSubTree)
             If encrypt Then
                 myKey.SetValue(Key, Crypto.EncryptStr(value))
             Else
                 myKey.SetValue(Key, value.ToString())
             End If
+            End Using
         Catch ex As Exception
             Throw New Exception("Can not save string to registry")
         End Try
