@@ -421,7 +421,11 @@ Public Structure SmartDate
           End Select
       End Select
     Catch ex As Exception
-      Return System.DateTime.MinValue
+      If emptyValue = EmptyValue.MinDate Then
+        Return System.DateTime.MinValue
+      Else
+        Return System.DateTime.MaxValue
+      End If
     End Try
   End Function
 
