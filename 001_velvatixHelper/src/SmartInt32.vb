@@ -88,7 +88,7 @@ Public Structure SmartInt32
         ' The sections are positive; negative; zero. The "#" placeholders print no insignificant
         ' digits, so 0 shows as an empty string, the same as an empty value. 1234 shows as "1,234"
         ' with the current culture's group separator.
-        _format = "#,###.##;#,-###.##;"
+        _format = "#,###.##;-#,###.##;"
       End If
       Return _format
     End Get
@@ -157,6 +157,9 @@ Public Structure SmartInt32
   End Function
 
   Public Overrides Function GetHashCode() As Integer
+    If Me.Int = Int32.MaxValue Then
+      Return Int32.MinValue.GetHashCode
+    End If
     Return Me.Int.GetHashCode
   End Function
 
@@ -353,7 +356,8 @@ Public Structure SmartInt32
   End Operator
 
   Public Shared Operator -(ByVal start As SmartInt32, ByVal finish As SmartInt32) As Integer
-    ' An empty start returns its sentinel instead of a difference.
+    ' An empty start or finish returns the start's empty sentinel instead of a difference.
+    If finish.IsEmpty Then Return New SmartInt32(start.EmptyIsMin).Int
     Return start.Subtract(finish.Int)
   End Operator
 
