@@ -97,7 +97,7 @@ Imports Csla
             Dim sp As SmartPeriod = StringToPeriod(Value)
             ' Wir legen nur dann neue Werte fest, wenn wir heraus bekommen
             ' wirklich neue Werte haben, die nicht bereits in der Instanz stehen
-            If Not Me = sp Then
+            If _period <> sp._period OrElse _year <> sp._year Then
                 _period = sp._period
                 _year = sp._year
             End If
@@ -368,7 +368,7 @@ Imports Csla
             Dim otherDate As SmartPeriod = CType(obj, SmartPeriod)
             If Me.toSunPeriod > otherDate.toSunPeriod Then
                 Return 1
-            ElseIf Me.Equals(otherDate) Then
+            ElseIf Me.toSunPeriod = otherDate.toSunPeriod Then
                 Return 0
             Else
                 Return -1
