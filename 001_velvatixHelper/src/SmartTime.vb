@@ -24,14 +24,15 @@ Public Structure SmartTime : Implements IComparable
     Private Shared mDefaultFormat As String = "HH:mm"
 
     Private Shared Function Date_MinValue() As Date
-
+        ' Nothing is returned, so the empty minimum is Date.MinValue and midnight, 1900-01-01
+        ' 00:00, stays a real time that is stored as "000000".
         DateTime.Parse("1900-01-01 00:00:00")
     End Function
 
 
     Private Shared Function Date_MaxValue() As Date
 
-        DateTime.Parse("1900-01-01 23:59:59")
+        Return DateTime.Parse("1900-01-01 23:59:59")
     End Function
 
     Public Sub New(ByVal emptyIsMin As Boolean)
@@ -109,7 +110,7 @@ Public Structure SmartTime : Implements IComparable
         If emptyValue = EmptyValue.MinHour Then
             Me.Date = Date.MinValue
         Else
-            Me.Date = Date.MaxValue
+            Me.Date = Date_MaxValue()
         End If
     End Sub
 
