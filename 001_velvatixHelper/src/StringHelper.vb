@@ -345,7 +345,7 @@ Public Structure SmartDuration
 
     Public Function Subtract(ByVal value As SmartDuration) As SmartDuration
         If Me.IsEmpty Then
-            _timeSpan = value._timeSpan
+            _timeSpan = TimeSpan.Zero
         Else
             _timeSpan = _timeSpan.Subtract(value._timeSpan)
         End If
@@ -766,6 +766,8 @@ Public Structure SmartFloat
                 If Decimal.TryParse(CStr(evaluator.Parse(value).Value), dValue) Then ' handle Evaluator-Error: Bug #4196
                     Return dValue
                 End If
+            Else
+                Return CDec(val)
             End If
 
         Catch ex As ArgumentException
