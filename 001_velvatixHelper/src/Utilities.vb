@@ -68,11 +68,11 @@ Public Module StrUtilities
             ' The code is looked up as digits inside one long digit string, so the > 127 test
             ' keeps ASCII characters unchanged even when their digits occur somewhere in the
             ' table.
-            If InStr(TempS, AscW(Mid$(UnicodeString, PointAt, 1))) > 0 And AscW(Mid$(UnicodeString, PointAt, 1)) > 127 Then
+            If FindCode(TempS, AscW(Mid$(UnicodeString, PointAt, 1))) > 0 And AscW(Mid$(UnicodeString, PointAt, 1)) > 127 Then
                 ' Each entry in TempS is four digits wide, so the 1-based InStr position
                 ' divided by 4 gives the CharsList index: a match at position 1 gives 0, at
                 ' position 5 gives 1.
-                loc = InStr(TempS, AscW(Mid$(UnicodeString, PointAt, 1))) \ 4
+                loc = FindCode(TempS, AscW(Mid$(UnicodeString, PointAt, 1))) \ 4
                 strU2E = strU2E + CharsList(loc)
             Else
                 strU2E = strU2E + Mid(UnicodeString, PointAt, 1)
@@ -80,6 +80,16 @@ Public Module StrUtilities
         Next
 
         Return strU2E
+    End Function
+
+    Private Function FindCode(ByVal table As String, ByVal code As Integer) As Integer
+        Dim key As String = code.ToString("0000")
+        If key.Length <> 4 Then Return 0
+        Dim pos As Integer = InStr(table, key)
+        Do While pos > 0 AndAlso (pos - 1) Mod 4 <> 0
+            pos = InStr(pos + 1, table, key)
+        Loop
+        Return pos
     End Function
     Function Vni2Eng(ByVal str As String) As String
         Dim strU2E As String
@@ -220,10 +230,9 @@ Public Module StrUtilities
     Public Function Shorten(ByVal Str As String, ByVal len As Integer, Optional ByVal filler As String = "...") As String
         Dim Result As String = FitRight(Str, len, " "c).Trim
 
-        ' Trimming first means only text that reaches the limit with a non-space last
-        ' character gets the filler. That includes text exactly len long: "abc" with len 3
-        ' gives "abc...".
-        If Result.Length = len Then    'Too long, so, shorten it
+        ' Only text longer than len gets the filler, whatever its last kept character.
+        ' Text exactly len long is kept as is: "abc" with len 3 gives "abc".
+        If Str.Length > len Then    'Too long, so, shorten it
             Return Result & filler
         End If
 
@@ -262,12 +271,24 @@ End Module
 Public Class TextLogger
 
     ''' <summary>
-    ''' One shared buffer collects every message until Flush writes it out.
+    ''' Web clients get one buffer per session, other clients share one buffer; messages
+    ''' collect there until Flush writes them out.
     ''' </summary>
     Private Shared _content As StringBuilder = Nothing
     Private Shared _fileName As String = "Log.txt"
+    Private Shared ReadOnly _sync As New Object()
+    Private Const SessionKey As String = "TextLogger.Content"
 
     Private Shared Function Content() As StringBuilder
+        If velvatixContext.IsWebClient() Then
+            Dim sb As StringBuilder = TryCast(HttpContext.Current.Session(SessionKey), StringBuilder)
+            If sb Is Nothing Then
+                sb = New StringBuilder()
+                HttpContext.Current.Session(SessionKey) = sb
+            End If
+            Return sb
+        End If
+
         If _content Is Nothing Then
             _content = New StringBuilder()
         End If
@@ -298,7 +319,14 @@ Public Class TextLogger
         Return filePath
     End Function
 
+    Private Shared Sub AddLine(ByVal line As String)
+        SyncLock _sync
+            Content().AppendLine(line)
+        End SyncLock
+    End Sub
+
     Public Overloads Shared Sub Flush()
+        SyncLock _sync
         Dim txt As String = Content.ToString()
         If String.IsNullOrEmpty(txt) Then
             Return
@@ -324,14 +352,17 @@ Public Class TextLogger
             ' The file is appended to. The buffer is cleared only after a successful write, so
             ' on an IOException the text stays for the next Flush.
             fs.WriteAllText(filePath, txt, True)
-            _content = New StringBuilder()
+            Content.Length = 0
         Catch ex As IO.IOException
 
         End Try
+        End SyncLock
     End Sub
 
     Public Shared Function Text() As String
-        Return Content.ToString()
+        SyncLock _sync
+            Return Content.ToString()
+        End SyncLock
     End Function
 
     Public Overloads Shared Sub Log(ByVal msg As String)
@@ -339,11 +370,11 @@ Public Class TextLogger
             Return
         End If
 
-        Content.AppendLine(Now.ToString() & ": " & msg)
+        AddLine(Now.ToString() & ": " & msg)
     End Sub
 
     Public Overloads Shared Sub Log(ByVal dic As Dictionary(Of String, String))
-        Content.AppendLine(Now.ToString() & ": " & dic.DumpToString())
+        AddLine(Now.ToString() & ": " & dic.DumpToString())
     End Sub
 
     Public Overloads Shared Sub Debug(ByVal dic As Dictionary(Of String, String))
@@ -399,7 +430,7 @@ Public Class TextLogger
 
         ' String.Format throws a FormatException when the braces in format do not match
         ' params.
-        Content.AppendLine(Now.ToString() & ": " & String.Format(format, params))
+        AddLine(Now.ToString() & ": " & String.Format(format, params))
     End Sub
 
 
@@ -409,7 +440,7 @@ Public Class TextLogger
         End If
 
         If velvatixContext.DebugMode Then
-            Content.AppendLine(Now.ToString() & ": " & String.Format(format, params))
+            AddLine(Now.ToString() & ": " & String.Format(format, params))
         End If
     End Sub
 
@@ -418,8 +449,7 @@ Public Class TextLogger
         Dim rowExMessage As String = String.Empty
         ex.Dump(rowExMessage)
 
-        Content.Append(Now.ToString() & ": " & rowExMessage)
-        Content.AppendLine("Stack: " & ex.StackTrace)
+        AddLine(Now.ToString() & ": " & rowExMessage & "Stack: " & ex.StackTrace)
 
         ' Exceptions are written at once rather than waiting for a later Flush.
         Flush()
