@@ -31,6 +31,7 @@ Public Class XMLWriter
 
         ' Nothing as encoding writes UTF-8 and omits the encoding attribute.
         Dim xmlTextWriter As New XmlTextWriter(Xfile, Nothing)
+        Try
 
 
         xmlTextWriter.Formatting = Formatting.Indented
@@ -48,8 +49,8 @@ Public Class XMLWriter
                     ' DBNull gives an empty string here, so it becomes an empty attribute.
                     xmlTextWriter.WriteAttributeString(table.Columns(columnNumber).ColumnName, Row(columnNumber).ToString())
                 ElseIf Not String.IsNullOrEmpty(Row(columnNumber).ToString()) Then
-                    ' Only non-empty values reach CStr, so DBNull never does.
-                    xmlTextWriter.WriteAttributeString(table.Columns(columnNumber).ColumnName, CStr(Row(columnNumber)))
+                    ' Only non-empty values are written, so DBNull never is.
+                    xmlTextWriter.WriteAttributeString(table.Columns(columnNumber).ColumnName, Row(columnNumber).ToString())
                 End If
             Next
 
@@ -58,7 +59,9 @@ Public Class XMLWriter
 
         xmlTextWriter.WriteEndElement()
         xmlTextWriter.Flush()
-        xmlTextWriter.Close()
+        Finally
+            xmlTextWriter.Close()
+        End Try
     End Sub
 
 
