@@ -165,9 +165,9 @@ Public Module spcExtensions
     ''' <remarks>For FileName Importing, MsgBoxs etc.</remarks>
     <System.Runtime.CompilerServices.Extension()> _
     Public Function FolderName(fullName As String) As String
-        Dim fileName As String = Regex.Match(fullName, "[^\\|^\/]+", RegexOptions.RightToLeft).Value
+        Dim fileMatch As Match = Regex.Match(fullName, "[^\\|^\/]+", RegexOptions.RightToLeft)
 
-        Return fullName.Replace(fileName, String.Empty)
+        Return fullName.Remove(fileMatch.Index, fileMatch.Length)
     End Function
 
     ''' <summary>
@@ -237,7 +237,7 @@ Public Module spcExtensions
 
         For Each part As String In para.Split(";")
             If Compressor.IsCompressedString(part) Then
-                RN.Add(String.Empty, part)
+                If Not RN.ContainsKey(String.Empty) Then RN.Add(String.Empty, part)
 
             ElseIf Not part.Contains("=") Then
                 If Not RN.ContainsKey(String.Empty) Then RN.Add(String.Empty, part)
@@ -267,7 +267,7 @@ Public Module spcExtensions
                 If Not RN.ContainsKey(String.Empty) Then RN.Add(String.Empty, part.Trim)
 
             ElseIf Not part.Contains("=") Then
-                If Not RN.ContainsKey(part) Then RN.Add(part.Trim, String.Empty)
+                If Not RN.ContainsKey(part.Trim) Then RN.Add(part.Trim, String.Empty)
             Else
                 Dim k As String = Regex.Match(part, "[^\=]+").Value.Trim
                 Dim v As String = Regex.Match(part, "(?<=\=).+").Value.Trim
@@ -983,9 +983,8 @@ Public Module spcExtensions
 
             If Not String.IsNullOrEmpty(ImageBase64Str) Then
 
-                Using ms As New System.IO.MemoryStream(System.Convert.FromBase64String(ImageBase64Str))
-                    Rn = System.Drawing.Image.FromStream(ms)
-                End Using
+                Dim ms As New System.IO.MemoryStream(System.Convert.FromBase64String(ImageBase64Str))
+                Rn = System.Drawing.Image.FromStream(ms)
             End If
         Catch ex As Exception
             Rn = Nothing
@@ -1002,7 +1001,8 @@ Public Module spcExtensions
 
     <System.Runtime.CompilerServices.Extension()> _
     Public Function MakeSureLessThan(Value As Integer, maxValue As Integer) As Integer
-        Return MakeSureGreaterThan(maxValue, Value)
+        If Value > maxValue Then Return maxValue
+        Return Value
     End Function
     <System.Runtime.CompilerServices.Extension()> _
     Public Function MakeSureBetween(Value As Integer, minValue As Integer, maxValue As Integer) As Integer
@@ -1017,7 +1017,8 @@ Public Module spcExtensions
 
     <System.Runtime.CompilerServices.Extension()> _
     Public Function MakeSureLessThan(Value As Decimal, maxValue As Decimal) As Decimal
-        Return MakeSureGreaterThan(maxValue, Value)
+        If Value > maxValue Then Return maxValue
+        Return Value
     End Function
 
     <System.Runtime.CompilerServices.Extension()> _
