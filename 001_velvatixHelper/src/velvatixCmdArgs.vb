@@ -346,10 +346,12 @@ Public Class velvatixCmdArgs
         Dim d As String = UrlParams
         _shortCut = UrlCmd
         _urlArgs = UrlParams
-        ' Unlike the single-string constructor, compressed parameters are not decompressed here.
-        ' _urlArgs always keeps the text exactly as passed.
+        ' As in the single-string constructor, compressed parameters are decompressed and then
+        ' URL-decoded. _urlArgs always keeps the text exactly as passed.
         If Not Compressor.IsCompressedString(UrlParams) Then
             d = HttpUtility.UrlDecode(UrlParams)
+        Else
+            d = HttpUtility.UrlDecode(Compressor.Decompress(UrlParams))
         End If
         _RelatedData = d.SplitToParaDic(True)
         _bo = obj
@@ -508,17 +510,19 @@ Class velvatixSettings
     Shared Sub New()
         If System.Web.HttpContext.Current Is Nothing Then
             Try
-                Dim regKey = My.Computer.Registry.CurrentUser.OpenSubKey("Software\SPC-Technology", False)
-                Dim value = regKey.GetValue("SITE")
-                If value Is Nothing Then
-                    _site = String.Empty
-                    ' When the SITE value is absent, an empty one is written so the value exists
-                    ' next time. Any registry error leaves _site empty.
-                    Dim regKey2 = My.Computer.Registry.CurrentUser.CreateSubKey("Software\SPC-Technology", Microsoft.Win32.RegistryKeyPermissionCheck.ReadWriteSubTree)
-                    regKey2.SetValue("SITE", String.Empty)
-                Else
-                    _site = value.ToString
-                End If
+                Using regKey = My.Computer.Registry.CurrentUser.OpenSubKey("Software\SPC-Technology", False)
+                    Dim value = regKey.GetValue("SITE")
+                    If value Is Nothing Then
+                        _site = String.Empty
+                        ' When the SITE value is absent, an empty one is written so the value exists
+                        ' next time. Any registry error leaves _site empty.
+                        Using regKey2 = My.Computer.Registry.CurrentUser.CreateSubKey("Software\SPC-Technology", Microsoft.Win32.RegistryKeyPermissionCheck.ReadWriteSubTree)
+                            regKey2.SetValue("SITE", String.Empty)
+                        End Using
+                    Else
+                        _site = value.ToString
+                    End If
+                End Using
             Catch ex As Exception
                 _site = String.Empty
             End Try
@@ -531,6 +535,7 @@ Class velvatixSettings
                 If value Is Nothing Then ' For compatibility with Lanletec 1.6 or earlier
                     value = regKey.GetValue("C1")
                 End If
+                regKey.Close()
                 _ConStr = Crypto.DecryptBytes(CType(value, Byte()))
                 ' "Data Source=SQL01\INST,1433;Initial Catalog=Erp" gives server "SQL01\INST" and
                 ' host "SQL01". A port after the comma is dropped.
