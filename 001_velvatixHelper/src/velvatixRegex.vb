@@ -3,7 +3,7 @@ Public Class velvatixRegex
 #Region " Wildcard Definations "
    Public Const YesBlank As String = "^[Y,y]{1}$|^\s*$"          ' for Y only
    Public Const YesNoBlank As String = "^[Y,y,N,n]{1}$|^\s*$"    ' for Y and N and blank
-   Public Const YesNo As String = "[Y,y,N,n]"                    ' for Y or N 
+   Public Const YesNo As String = "^[Y,y,N,n]{1}$"               ' for Y or N 
    Public Const YesBlankMinus As String = "^[Y\-\s]$|^$"
 
    Public Const ACategory As String = "^[A][0-9]$|^\s*$"
@@ -46,7 +46,7 @@ Public Class velvatixRegex
 #End Region
 
    Public Const ConvTolerance As String = "^[0-9]{0,2}[\.\,][0-9]{1,3}$|^[0-9]{0,2}$|^$"
-   Public Const ConsolidateRate As String = "[0-9,\.,\,]$|^$"
+   Public Const ConsolidateRate As String = "^[0-9,\.,\,]+$|^$"
 
    Public Const Telephone As String = "^[0-9,\-,\(,\),\s,\.]*$"
 
