@@ -10,7 +10,7 @@ Public Class ArgsConverter
         If args.Count > 0 Then
             Dim name As String
             For Each name In args.AllKeys
-                If Not dic.ContainsKey(name) Then
+                If name IsNot Nothing AndAlso Not dic.ContainsKey(name) Then
                     dic.Add(name, args(name))
                 End If
             Next
