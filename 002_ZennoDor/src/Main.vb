@@ -294,8 +294,8 @@ Public Class Main : Implements velvatix.UI.IPartHost, velvatix.UI.IDialogClosing
                     RouteCommand("Home")
                 ElseIf dia.Name.StartsWith("API") Then
                     Dim CmdArgs As velvatixCmdArgs = CType(dia.GetAttachedData(), velvatixCmdArgs)
-                    If Not String.IsNullOrWhiteSpace(CmdArgs.GetConfirmationText) Then
-                        velvatix.UI.ConfirmDialog.Confirm1("API", CType(CmdArgs, Object), CType(Me, IDialogClosing), CmdArgs.GetConfirmationText)
+                    If dia.DialogResult <> Gizmox.WebGUI.Forms.DialogResult.OK Then
+                        Return
                     End If
                     velvatix.BO.LanletecAPI.CallAPI(CmdArgs)
                     ' Reporting order: the acknowledgement wins, then a string output, then an
@@ -330,7 +330,7 @@ Public Class Main : Implements velvatix.UI.IPartHost, velvatix.UI.IDialogClosing
                 Return
             End If
         Catch ex As Exception
-
+            DisplayException(ex)
         End Try
 
         'Post Processing
@@ -548,7 +548,12 @@ Public Class Main : Implements velvatix.UI.IPartHost, velvatix.UI.IDialogClosing
                     Else
                         ' Every cached part is unwired and dropped, so no part opened under the
                         ' previous entity stays reachable.
+                        Dim shownPart As velvatix.UI.UIPart = GetCurrentPart()
                         Me.WorkSpace.Controls.Clear()
+                        If shownPart IsNot Nothing AndAlso Not Me._parts.ContainsValue(shownPart) Then
+                            shownPart.UnWire()
+                            shownPart.Dispose()
+                        End If
                         For Each item As KeyValuePair(Of String, UIPart) In Me._parts
                             item.Value.UnWire()
                         Next
