@@ -163,10 +163,13 @@ Public Class ButtonArray
             AddHandler ctl.DragDrop, Me.DragDropEvent
         End If
         If (Not (Me.DragEnterEvent) Is Nothing) Then
+            AddHandler ctl.DragEnter, Me.DragEnterEvent
         End If
         If (Not (Me.DragLeaveEvent) Is Nothing) Then
+            AddHandler ctl.DragLeave, Me.DragLeaveEvent
         End If
         If (Not (Me.DragOverEvent) Is Nothing) Then
+            AddHandler ctl.DragOver, Me.DragOverEvent
         End If
         If (Not (Me.EnabledChangedEvent) Is Nothing) Then
             AddHandler ctl.EnabledChanged, Me.EnabledChangedEvent
@@ -207,12 +210,16 @@ Public Class ButtonArray
             AddHandler ctl.MouseDown, Me.MouseDownEvent
         End If
         If (Not (Me.MouseEnterEvent) Is Nothing) Then
+            AddHandler ctl.MouseEnter, Me.MouseEnterEvent
         End If
         If (Not (Me.MouseHoverEvent) Is Nothing) Then
+            AddHandler ctl.MouseHover, Me.MouseHoverEvent
         End If
         If (Not (Me.MouseLeaveEvent) Is Nothing) Then
+            AddHandler ctl.MouseLeave, Me.MouseLeaveEvent
         End If
         If (Not (Me.MouseMoveEvent) Is Nothing) Then
+            AddHandler ctl.MouseMove, Me.MouseMoveEvent
         End If
         If (Not (Me.MouseUpEvent) Is Nothing) Then
             AddHandler ctl.MouseUp, Me.MouseUpEvent
