@@ -12,8 +12,8 @@ Public Module ButtonExtension
         If Not objForm Is Nothing Then
             If booValue Then
                 objForm.AcceptButton = objButton
-            Else
-                ' Clearing sets AcceptButton to Nothing even when a different button is the
+            ElseIf objForm.AcceptButton Is objButton Then
+                ' Clearing sets AcceptButton to Nothing only when this button is the
                 ' default.
                 objForm.AcceptButton = Nothing
             End If
