@@ -1,21 +1,19 @@
 Namespace Extensions
 ''' <summary>
 ''' Per-combo item-data state kept in the combo's SystemTag. Unsorted combos use a Dictionary and
-''' sorted ones a SortedList, chosen by the Sorted flag of the combo last passed to
-''' GetComboBoxDefinitions.
+''' sorted ones a SortedList, chosen by the Sorted flag of the combo whose SystemTag holds the
+''' instance.
 ''' </summary>
 Public Class ComboBoxDefinitions
     Inherits ControlDefinitions
 
     Private mintIndex As Integer
     ''' <summary>
-    ''' Shared across all instances: every Sorted check reads the combo most recently passed to
-    ''' GetComboBoxDefinitions.
+    ''' Per instance: every Sorted check reads the combo whose SystemTag holds this instance.
     ''' </summary>
-    Private Shared mobjComboBox As Object
+    Private mobjComboBox As Object
 
     Public Shared Function GetComboBoxDefinitions(ByVal objComboBox As Gizmox.WebGUI.Forms.ComboBox) As ComboBoxDefinitions
-        mobjComboBox = objComboBox
         Dim objControlDefinitions As ComboBoxDefinitions
 
         If objComboBox.SystemTag Is Nothing Then
@@ -26,6 +24,7 @@ Public Class ComboBoxDefinitions
             ' was stored there first, this cast throws.
             objControlDefinitions = DirectCast(objComboBox.SystemTag, ComboBoxDefinitions)
         End If
+        objControlDefinitions.mobjComboBox = objComboBox
         Return objControlDefinitions
     End Function
 
@@ -70,7 +69,8 @@ Public Class ComboBoxDefinitions
         Set(ByVal value As Object)
             If CType(mobjComboBox, Gizmox.WebGUI.Forms.ComboBox).Sorted Then
                 If mobjSortedItemData.ContainsKey(objItem) Then
-                    mobjSortedItemData.Add(objItem & mobjSortedItemData.Count.ToString, value)
+                    objItem = objItem & mobjSortedItemData.Count.ToString
+                    mobjSortedItemData.Add(objItem, value)
                 Else
                     mobjSortedItemData.Add(objItem, value)
                 End If
