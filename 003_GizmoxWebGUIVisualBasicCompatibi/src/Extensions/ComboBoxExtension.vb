@@ -7,14 +7,14 @@ Public Module ComboBoxExtension
         Dim objComboBoxDefinitions As ComboBoxDefinitions = ComboBoxDefinitions.GetComboBoxDefinitions(objComboBox)
         ' objItem is an Object, so this uses the key-based Item setter, which also updates
         ' NewIndex.
-        objComboBoxDefinitions.Item(objItem) = objItem
+        objComboBoxDefinitions.Item(objItem) = 0
         Return objComboBox.Items.Add(objItem)
     End Function
 
     <Extension()>
     Public Sub AddItem(ByVal objComboBox As Gizmox.WebGUI.Forms.ComboBox, ByVal objItem As Object, ByVal intIndex As Integer)
         Dim objComboBoxDefinitions As ComboBoxDefinitions = ComboBoxDefinitions.GetComboBoxDefinitions(objComboBox)
-        objComboBoxDefinitions.Item(objItem) = objItem
+        objComboBoxDefinitions.Item(objItem) = 0
         objComboBox.Items.Insert(intIndex, objItem)
     End Sub
 
