@@ -43,8 +43,7 @@ Public Module DbConnectionExtension
       blnClose = True
     End If
     Dim objDefinitions As DbConnectionDefinitions = DbConnectionDefinitions.GetDbConnectionDefinitions(objDbConnection)
-    ' Only the SqlClient branch attaches the stored transaction. The ODBC and OLE DB adapters run
-    ' their select outside it.
+    ' Each provider branch attaches the stored transaction to its select command.
     If TypeOf objDbConnection Is System.Data.SqlClient.SqlConnection Then
       Dim objCommand As New System.Data.SqlClient.SqlCommand(strSelect, CType(objDbConnection, System.Data.SqlClient.SqlConnection))
       ' With no active transaction this is Nothing and the command runs without one. A transaction
@@ -58,15 +57,20 @@ Public Module DbConnectionExtension
       End If
     ElseIf TypeOf objDbConnection Is System.Data.Odbc.OdbcConnection Then
       objDataAdapter = New System.Data.Odbc.OdbcDataAdapter(strSelect, CType(objDbConnection, System.Data.Odbc.OdbcConnection))
+      CType(objDataAdapter, System.Data.Odbc.OdbcDataAdapter).SelectCommand.Transaction = CType(objDefinitions.Transaction, System.Data.Odbc.OdbcTransaction)
       If blnIsUpdatable Then
         Dim objCommandBuilder As New System.Data.Odbc.OdbcCommandBuilder(CType(objDataAdapter, System.Data.Odbc.OdbcDataAdapter))
       End If
     ElseIf TypeOf objDbConnection Is System.Data.OleDb.OleDbConnection Then
       objDataAdapter = New System.Data.OleDb.OleDbDataAdapter(strSelect, CType(objDbConnection, System.Data.OleDb.OleDbConnection))
+      CType(objDataAdapter, System.Data.OleDb.OleDbDataAdapter).SelectCommand.Transaction = CType(objDefinitions.Transaction, System.Data.OleDb.OleDbTransaction)
       If blnIsUpdatable Then
         Dim objCommandBuilder As New System.Data.OleDb.OleDbCommandBuilder(CType(objDataAdapter, System.Data.OleDb.OleDbDataAdapter))
       End If
     Else
+      If blnClose Then
+        objDbConnection.Close()
+      End If
       Throw New Exception("Unsupported connection type")
     End If
     Try
