@@ -56,19 +56,22 @@ Public Module GlobalExtension
     Get
       ' The dictionary is created once and refreshed on each read. Newly installed printers are
       ' added, but entries for printers that were removed stay.
-      If mobjPrinters Is Nothing Then
-        mobjPrinters = New Dictionary(Of String, PrinterHelper)
-      End If
-      For Each strPrinterName As String In Drawing.Printing.PrinterSettings.InstalledPrinters
-        If Not mobjPrinters.ContainsKey(strPrinterName) Then
-          ' Each name gets one helper, so later reads return the same instance.
-          mobjPrinters.Add(strPrinterName, New PrinterHelper(strPrinterName))
+      SyncLock mobjPrintersLock
+        If mobjPrinters Is Nothing Then
+          mobjPrinters = New Dictionary(Of String, PrinterHelper)
         End If
-      Next
-      Return mobjPrinters
+        For Each strPrinterName As String In Drawing.Printing.PrinterSettings.InstalledPrinters
+          If Not mobjPrinters.ContainsKey(strPrinterName) Then
+            ' Each name gets one helper, so later reads return the same instance.
+            mobjPrinters.Add(strPrinterName, New PrinterHelper(strPrinterName))
+          End If
+        Next
+        Return mobjPrinters
+      End SyncLock
     End Get
   End Property
   Private mobjPrinters As Dictionary(Of String, PrinterHelper)
+  Private ReadOnly mobjPrintersLock As New Object
   ''' <summary>
   ''' The default printer.
   ''' </summary>
