@@ -94,7 +94,7 @@ Public Module ListViewExtension
       Dim objListViewSorter As New ListViewColumnSorter
       objListView.ListViewItemSorter = objListViewSorter
       objListViewSorter.SortColumn = objDefinitions.SortKey
-      objListViewSorter.Order = objDefinitions.SortOrder
+      objListViewSorter.Order = If(objDefinitions.SortOrder = Forms.SortOrder.None, Forms.SortOrder.Ascending, objDefinitions.SortOrder)
       objListView.Sort()
     End If
   End Sub
