@@ -63,7 +63,7 @@ Public Class ADODCArray
     End Sub
 
     <EditorBrowsable(EditorBrowsableState.Never)> _
-    Public Sub SetIndex(o As ADODC, Index As Int16)
+    Public Sub SetIndex(o As ADODC, Index As Int32)
         BaseSetIndex(o, Index, False)
     End Sub
 
@@ -198,6 +198,9 @@ Public Class ADODCArray
         End If
         If (Not (WillChangeFieldEvent) Is Nothing) Then
             AddHandler ctl.WillChangeField, WillChangeFieldEvent
+        End If
+        If (Not (WillChangeRecordEvent) Is Nothing) Then
+            AddHandler ctl.WillChangeRecord, WillChangeRecordEvent
         End If
         If (Not (WillChangeRecordsetEvent) Is Nothing) Then
             AddHandler ctl.WillChangeRecordset, WillChangeRecordsetEvent
