@@ -48,9 +48,9 @@ Public Class RSWrapper
 
             ' Record current position in recordset and get handle for faster navigation
             If objRS.RecordCount > 0 Then
-                ' The bookmark is saved only when rows are reported, and restored under the same
-                ' test below.
-                objPos = objRS.Bookmark
+                ' The bookmark is saved only when rows are reported and the cursor sits on a row,
+                ' and restored below only if it was saved.
+                If Not objRS.EOF Then objPos = objRS.Bookmark
                 objRS.MoveFirst()
             End If
 
@@ -73,7 +73,7 @@ Public Class RSWrapper
             Loop
 
             ' Reset recordset
-            If objRS.RecordCount > 0 Then
+            If objRS.RecordCount > 0 AndAlso objPos IsNot Nothing Then
                 ' Puts the recordset back where the caller left it.
                 objRS.Bookmark = objPos
             End If
