@@ -385,10 +385,11 @@ Public Class ALOGInfo
         Dim CompareString As String = IDObject.ToString
         Dim RegExpr As String = "(?<=[\:])[^\:]*|^[^\:]*"
         Dim matches = Text.RegularExpressions.Regex.Matches(CompareString, RegExpr)
+        Dim n As Integer = matches.Count
         Dim p_source As String = matches(0).Value.Trim
-        Dim p_timestamp As Date = CDate(matches(1).Value)
-        Dim p_datakey As String = matches(2).Value.Trim
-        Dim p_operator As String = matches(3).Value.Trim
+        Dim p_timestamp As Date = CDate(String.Join(":", (From m As Text.RegularExpressions.Match In matches Select m.Value).ToArray(), 1, n - 3))
+        Dim p_datakey As String = matches(n - 2).Value.Trim
+        Dim p_operator As String = matches(n - 1).Value.Trim
 
         ' Fields are compared in id order, and the strings with VB's < and >, which follow
         ' Option Compare.
