@@ -51,7 +51,11 @@ Public Class ALOGInfoList
             ' attributes found only on later entries are dropped. With no matching entry, First
             ' throws, the outer catch logs it, and the table returns with the seven common columns
             ' and no rows.
-            Dim xitem As XElement = XElement.Parse(Compressor.Decompress(temp.First.AuditData))
+            Dim firstXml As String = temp.First.AuditData
+            If Compressor.IsCompressedString(firstXml) Then
+                firstXml = Compressor.Decompress(firstXml)
+            End If
+            Dim xitem As XElement = XElement.Parse(firstXml)
             Dim tempAttrib As List(Of XAttribute) =
              (From attr As XAttribute In xitem.Attributes
               Select attr).ToList
