@@ -434,7 +434,7 @@ Namespace Apps
 						 New XElement("Args", args.Base64Serializer) _
 							)
 				._data = DATAXml.ToString
-				.Save()
+				newp = .Save()
 			End With
 			Return newp
 		End Function
@@ -494,8 +494,8 @@ Namespace Apps
 		End Sub
 
 		Public Shared Function CreateAndSaveADAT(ByVal tileXml As XElement, ByVal pDataAccessGroup As String) As ADAT
-			' Only the first tile element is used. A missing or zero Code pins a new private tile;
-			' any other Code overwrites the Data of that existing record.
+			' Only the first tile element is used. A missing, zero or unknown Code pins a new
+			' private tile; the Code of a stored record overwrites the Data of that record.
 			Dim firstXel = tileXml.Descendants("tile").FirstOrDefault
 			If Not firstXel Is Nothing Then
 				Dim tileCode As Integer = StrUtilities.Nz(firstXel.@Code, CStr(0)).ToInteger
@@ -504,6 +504,9 @@ Namespace Apps
 					Return PinShortCmd(velvatixCmdArgs.NewArgsFromURLLink(AppCmd), False, pDataAccessGroup)
 				Else
 					Dim tADAT = GetADAT(tileCode)
+					If tADAT.IsNew Then
+						Return PinShortCmd(velvatixCmdArgs.NewArgsFromURLLink(AppCmd), False, pDataAccessGroup)
+					End If
 					' This replaces the whole Data block, so a stored TileGroup, Shared flag or
 					' layout is dropped.
 					Dim tileDat = New XElement("data", _
