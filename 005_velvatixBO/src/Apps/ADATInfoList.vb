@@ -188,13 +188,15 @@ Public Class ADATInfoList
     ''' Built lazily from the cached list. A repeated Code makes Add throw, so Codes must be unique.
     ''' </summary>
     Private Shared Function GetADATDic() As Dictionary(Of String, ADATInfo)
-        If _adatDic Is Nothing Then
-            _adatDic = New Dictionary(Of String, ADATInfo)
+        Dim dic As Dictionary(Of String, ADATInfo) = _adatDic
+        If dic Is Nothing Then
+            dic = New Dictionary(Of String, ADATInfo)
             For Each AIfromList As ADATInfo In GetADATInfoList()
-                _adatDic.Add(AIfromList.Code, AIfromList)
+                dic.Add(AIfromList.Code, AIfromList)
             Next
+            _adatDic = dic
         End If
-        Return _adatDic
+        Return dic
     End Function
 
 #End Region
