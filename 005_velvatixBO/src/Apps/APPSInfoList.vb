@@ -16,6 +16,7 @@ Public Class APPSInfoList
 
 #Region " Business Methods "
   Shared _lockObj As New Object
+  Private Shared _cacheLock As New Object
 #End Region
 
   Private Const _SUNTB As String = ""
@@ -112,16 +113,21 @@ Public Class APPSInfoList
 #If Not Silverlight Then
     ' Reloads when nothing is cached or CurrentBECode differs from the value the cache was loaded
     ' under.
-    If _list Is Nothing OrElse _DTB <> velvatixContext.CurrentBECode Then
-      _DTB = velvatixContext.CurrentBECode
-      _list = DataPortal.Fetch(Of APPSInfoList)(New FilterCriteria())
-    End If
+    SyncLock _cacheLock
+      If _list Is Nothing OrElse _DTB <> velvatixContext.CurrentBECode Then
+        _DTB = velvatixContext.CurrentBECode
+        _list = DataPortal.Fetch(Of APPSInfoList)(New FilterCriteria())
+      End If
+      Return _list
+    End SyncLock
 #End If
     Return _list
   End Function
 
   Public Shared Sub InvalidateCache()
-    _list = Nothing
+    SyncLock _cacheLock
+      _list = Nothing
+    End SyncLock
   End Sub
 
   Public Shared Function ContainsCode(ByVal pDeveloperId As String _
