@@ -167,15 +167,17 @@ Namespace Apps
 
 #Region "Cache manipulate Helpers"
     Private Shared Function GetDEVDic() As Dictionary(Of String, DEVInfo)
-      If _devDic Is Nothing Then
-        _devDic = New Dictionary(Of String, DEVInfo)
+      Dim dic As Dictionary(Of String, DEVInfo) = _devDic
+      If dic Is Nothing Then
+        dic = New Dictionary(Of String, DEVInfo)
         For Each ds As DEVInfo In GetDEVInfoList()
           ' Add throws on a duplicate or null Code, so codes in the table must be unique and
           ' present.
-          _devDic.Add(ds.Code, ds)
+          dic.Add(ds.Code, ds)
         Next
+        _devDic = dic
       End If
-      Return _devDic
+      Return dic
     End Function
 #End Region
 
