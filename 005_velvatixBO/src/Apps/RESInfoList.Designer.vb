@@ -92,6 +92,7 @@ Public Class RESInfoList
     Public Shared Function GetRESInfoList_Full() As RESInfoList
         If _list Is Nothing Or _DTB <> velvatixContext.CurrentBECode() Then
             _DTB = velvatixContext.CurrentBECode()
+            _resDic = Nothing
             _list = DataPortal.Fetch(Of RESInfoList)(New FilterCriteria())
         End If
         Return _list
@@ -168,10 +169,11 @@ Public Class RESInfoList
     Private Shared _lockObj As New Object
     Private Shared Function GetRESDic() As Dictionary(Of String, RESInfo)
         If _resDic Is Nothing OrElse _DTB <> velvatixContext.CurrentBECode() Then
-            _resDic = New Dictionary(Of String, RESInfo)
+            Dim dic As New Dictionary(Of String, RESInfo)
             For Each o As RESInfo In GetRESInfoList()
-                _resDic.Add(o.Code, o)
+                dic.Add(o.Code, o)
             Next
+            _resDic = dic
         End If
         Return _resDic
     End Function
