@@ -13,14 +13,13 @@ Namespace Apps
     ''' replaced by SaveSetting and cleared by InvalidateCached.
     ''' </summary>
     Private Shared _settings As Dictionary(Of String, Dictionary(Of String, String))
-    Private Shared _lock As Object
+    Private Shared ReadOnly _lock As New Object
 
     Public Shared Sub InvalidateCached()
       _settings = Nothing
     End Sub
 
     Public Shared Sub SaveSetting(ByVal SettingId As String, ByVal dic As Dictionary(Of String, String))
-      _lock = New Object
       SyncLock _lock
         If _settings Is Nothing Then _settings = New Dictionary(Of String, Dictionary(Of String, String))
 
