@@ -427,7 +427,7 @@ Public Class CATEGORY
         _linkTo = BusinessRules.ClassSchema(Of CATEGORY).GetSubData("_linkTo", PSM_DATA).Trim
         ' AddInsertParameters writes this field as CStr of a Byte, so a row saved by this
         ' class reads back as 0-255.
-        _len = CByte(BusinessRules.ClassSchema(Of CATEGORY).GetSubData("_len", PSM_DATA).Trim)
+        _len = CByte(StrUtilities.Nz(BusinessRules.ClassSchema(Of CATEGORY).GetSubData("_len", PSM_DATA).Trim, "0"))
         _nonValidated = BusinessRules.ClassSchema(Of CATEGORY).GetSubData("_nonValidated", PSM_DATA).Trim
 
         _infoQdId = BusinessRules.ClassSchema(Of CATEGORY).GetSubData("_infoQdId", PSM_DATA).Trim
@@ -815,7 +815,7 @@ Public Class CATEGORYInfo
         _header = BusinessRules.ClassSchema(Of CATEGORY).GetSubData("_header", PSM_DATA).Trim
         _linkTo = BusinessRules.ClassSchema(Of CATEGORY).GetSubData("_linkTo", PSM_DATA).Trim
         ' StringToInt is used here, while CATEGORY.FetchObject uses CByte for the same field.
-        _len = SmartInt32.StringToInt(BusinessRules.ClassSchema(Of CATEGORY).GetSubData("_len", PSM_DATA).Trim)
+        _len = SmartInt32.StringToInt(StrUtilities.Nz(BusinessRules.ClassSchema(Of CATEGORY).GetSubData("_len", PSM_DATA).Trim, "0"))
         _nonValidated = BusinessRules.ClassSchema(Of CATEGORY).GetSubData("_nonValidated", PSM_DATA).Trim
 
         ' info datas 
