@@ -16,7 +16,7 @@ Public Class ColumnSetRepository
             Try
                 ' LOOKUP receives the time and WriteUpdatedDate stores the date as yyyyMMdd,
                 ' so GetTimeStamp returns date digits followed by time digits.
-                SaveToRepositoryWithLookup(LayoutId, ColumnSetString, False, String.Format("{0:hhmmss}", Now))
+                SaveToRepositoryWithLookup(LayoutId, ColumnSetString, False, String.Format("{0:HHmmss}", Now))
                 WriteUpdatedDate(LayoutId)
             Catch ex As Exception
                 TextLogger.Log(ex)
