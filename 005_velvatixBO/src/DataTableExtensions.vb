@@ -127,7 +127,7 @@ Public Module DataTableExtensions
                             Else
                                 hash.Add(col.ColumnName, CType(dr(col.ColumnName), Date).ToSunDate)
                             End If
-                        ElseIf col.DataType.Name.MatchesRegExp("Decimal|Integer|Numeric", True) Then
+                        ElseIf col.DataType.Name.MatchesRegExp("Decimal|Integer|Int16|Int32|Int64|Double|Numeric", True) Then
                             hash.Add(col.ColumnName, DNz(dr(col.ColumnName), 0))
                         Else
                             hash.Add(col.ColumnName, DNz(dr(col.ColumnName), String.Empty).TrimEnd)
@@ -295,7 +295,7 @@ Public Class List2Table
         _hshPropNames = GetProperties(_obj.GetType)
         If _hshPropNames.Count > 0 Then
             For Each item As KeyValuePair(Of String, System.Reflection.PropertyInfo) In _hshPropNames
-                Dim col As New DataColumn(item.Key, item.Value.PropertyType)
+                Dim col As New DataColumn(item.Key, If(Nullable.GetUnderlyingType(item.Value.PropertyType), item.Value.PropertyType))
                 ' Property values become column defaults, so the row created below is filled with
                 ' them. The columns must be added before NewRow for this to work.
                 col.DefaultValue = item.Value.GetValue(_obj, Nothing)
@@ -325,7 +325,7 @@ Public Class List2Table
 
             ' create a column for each property found
             For Each item As KeyValuePair(Of String, System.Reflection.PropertyInfo) In _hshPropNames
-                tbl.Columns.Add(item.Key, item.Value.PropertyType)
+                tbl.Columns.Add(item.Key, If(Nullable.GetUnderlyingType(item.Value.PropertyType), item.Value.PropertyType))
             Next
             ' to retrieve property values
             For Each item As Object In list
