@@ -124,9 +124,9 @@ Public Class FlexcelRepository
                 WriteUpdatedDate(key)
 
             Catch ex As Exception
-                ' Errors are logged and swallowed, so the caller gets no sign that the save
-                ' failed.
+                ' Errors are logged and passed on to the caller.
                 TextLogger.Log(ex)
+                Throw
             End Try
 
         End Using
