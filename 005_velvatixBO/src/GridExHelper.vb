@@ -62,7 +62,8 @@ Public Class GridExCol
             Return _agregate.ToString
         End Get
         Set(ByVal value As String)
-            _agregate = value.Nz(0)
+            If String.IsNullOrEmpty(value) Then value = "0"
+            _agregate = CType([Enum].Parse(GetType(AggregateFunction), value), AggregateFunction)
         End Set
     End Property
 
