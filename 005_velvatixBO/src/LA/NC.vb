@@ -134,7 +134,7 @@ Public Class NC
             If value Is Nothing Then value = String.Empty
             If Not _data1.Equals(value) Then
                 _data1 = value
-                PropertyHasChanged("Data1")
+                PropertyHasChanged("DataAccessGroup")
             End If
         End Set
     End Property
@@ -161,10 +161,10 @@ Public Class NC
         ValidationRules.AddRule(AddressOf CommonRules.StringMaxLength, _
         New CommonRules.MaxLengthRuleArgs("Code", 15))
         ValidationRules.AddRule(AddressOf CommonRules.StringRequired, "Name")
-        ' The pattern has no anchors, so a value passes if it contains any of Y, N, C or a
-        ' whitespace character anywhere. An empty string passes through ^$.
+        ' The pattern is anchored, so a value passes only if it is a single Y, N, C or
+        ' whitespace character. An empty string passes through ^$.
         ValidationRules.AddRule(AddressOf CommonRules.RegExMatch, _
-              New CommonRules.RegExRuleArgs("BudgetCheck", "[YNC\s]|^$"))
+              New CommonRules.RegExRuleArgs("BudgetCheck", "^[YNC\s]$|^$"))
         ValidationRules.AddRule(AddressOf NDInfoList.ContainsCode, "Category")
     End Sub
     Protected Overrides Sub AddBusinessRules()
@@ -242,7 +242,7 @@ Public Class NC
         ' its save an insert instead of an update of the source row.
         If KeyDuplicated(Category, CloningCode) Then
             Dim Str As String = SatResourceProxy.ResStr("NOACCESS")
-            ExceptionThower.BusinessRuleStop(Str, code)
+            ExceptionThower.BusinessRuleStop(Str, CloningCode)
         End If
         CloneNC = MyBase.Clone
         CloneNC._category = Category
