@@ -95,6 +95,7 @@ Public Class NCInfoList
                 _DTB = Context.velvatixContext.CurrentBECode()
                 ' Empty criteria load every category for the entity.
                 _list = DataPortal.Fetch(Of NCInfoList)(New FilterCriteria())
+                _ncDic = New Dictionary(Of String, Dictionary(Of String, NCInfo))
             End SyncLock
         End If
 
@@ -252,6 +253,7 @@ Public Class NCInfoList
     ''' and "a1 " therefore get separate entries with the same codes. Code keys are case-sensitive.
     ''' </summary>
     Private Shared Function GetNCDicByCategory(ByVal pCategory As String) As Dictionary(Of String, NCInfo)
+        SyncLock _lockObj
         If _ncDic Is Nothing OrElse _DTB <> Context.velvatixContext.CurrentBECode() Then
             ' create the dictionary collection
             _ncDic = New Dictionary(Of String, Dictionary(Of String, NCInfo))
@@ -272,6 +274,7 @@ Public Class NCInfoList
         Else
             Return _ncDic(pCategory)
         End If
+        End SyncLock
     End Function
 #End Region
 
