@@ -298,6 +298,7 @@ Public Class ND
         '///// SubData//////////////////////////////
         _description = ClassSchema(Of ND).GetSubData("_description", sunData).Trim
         _shortDesc = ClassSchema(Of ND).GetSubData("_shortDesc", sunData).Trim
+        _mask = ClassSchema(Of ND).GetSubData("_mask", sunData).Trim
         _nonValidated = ClassSchema(Of ND).GetSubData("_nonValidated", sunData).Trim
         _amendable = ClassSchema(Of ND).GetSubData("_amendable", sunData).Trim
         ' UPDATED is kept untrimmed, unlike the other fields.
