@@ -61,11 +61,12 @@ Namespace LA
         End Class
 
         ''' <summary>
-        ''' These are shared for the whole process. The cache is keyed only by _DTB, and _lockObj
-        ''' serialises the fetch.
+        ''' These are shared for the whole process. The list is keyed by _DTB and the dictionary
+        ''' by _ndDicDTB, and _lockObj serialises the fetch.
         ''' </summary>
         Shared _list As NDInfoList
         Shared _ndDic As Dictionary(Of String, NDInfo)
+        Shared _ndDicDTB As String = String.Empty
         Shared _DTB As String = String.Empty
         Shared _lockObj As New Object
 
@@ -86,13 +87,13 @@ Namespace LA
         End Function
 
         Public Shared Function GetNDInfoList() As NDInfoList
-            If _list Is Nothing OrElse _DTB <> velvatix.Helper.Context.velvatixContext.CurrentBECode Then
-                SyncLock _lockObj
+            SyncLock _lockObj
+                If _list Is Nothing OrElse _DTB <> velvatix.Helper.Context.velvatixContext.CurrentBECode Then
                     _DTB = velvatix.Helper.Context.velvatixContext.CurrentBECode
                     _list = DataPortal.Fetch(Of NDInfoList)(New FilterCriteria)
-                End SyncLock
-            End If
-            Return _list
+                End If
+                Return _list
+            End SyncLock
         End Function
 
         Public Shared Function GetNDInfoListByCategory(Category As String) As NDInfoList
@@ -118,8 +119,10 @@ Namespace LA
 
         Public Shared Sub InvalidateCache()
             'Stop the list from caching, should only be called from processes that require amended lists
-            _list = Nothing
-            _ndDic = Nothing
+            SyncLock _lockObj
+                _list = Nothing
+                _ndDic = Nothing
+            End SyncLock
         End Sub
 
         Public Shared Function ContainsCode(Code As String) As Boolean
@@ -248,8 +251,9 @@ Namespace LA
         ''' <remarks></remarks>
         Private Shared Function GetNDDic() As Dictionary(Of String, NDInfo)
             ' When a category appears twice, the first row wins and later ones are skipped.
-            If _ndDic Is Nothing OrElse _DTB <> velvatix.Helper.Context.velvatixContext.CurrentBECode Then
+            If _ndDic Is Nothing OrElse _ndDicDTB <> velvatix.Helper.Context.velvatixContext.CurrentBECode Then
                 Dim list = GetNDInfoList()
+                _ndDicDTB = velvatix.Helper.Context.velvatixContext.CurrentBECode
                 _ndDic = New Dictionary(Of String, NDInfo)
                 For Each info As NDInfo In list
                     If Not _ndDic.ContainsKey(info.Category) Then
