@@ -88,7 +88,7 @@ Public Class LOCK
 
         ' Deletes the row whoever holds it. Returns -1 for Nothing.
         If pObj Is Nothing Then Return -1
-        Dim hc As Integer = pObj.GetHashCode
+        Dim hc As Integer = pObj.ToString.GetHashCode
         Dim className As String = pObj.GetType.ToString
         Dim sqlText = New XElement("Script", "DELETE [dbo].[velvatix_LOCKS] WHERE [HASH]=", hc, " AND [CLASS_NAME]='", If(className, String.Empty).Replace("'", "''"), "'").Value.Trim
 
