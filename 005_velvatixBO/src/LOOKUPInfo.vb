@@ -156,7 +156,7 @@ Public Function CompareTo(ByVal IDObject As Object) As Integer Implements ICompa
     ' ignored. Example: "A : 01" gives cat "A" and code "01".
     Dim mc As MatchCollection = System.Text.RegularExpressions.Regex.Matches(text1, "(?<=[\:])[^\:]*|^[^\:]*")
     Dim cat As String = mc(0).Value.Trim
-    Dim cod As String = mc(1).Value.Trim
+    Dim cod As String = If(mc.Count > 1, mc(1).Value.Trim, Nothing)
 
     ' 依序判斷 category->code.
     Result = _lookupCategory.Trim.CompareTo(cat)
@@ -392,6 +392,9 @@ Public Function GetDescription(ByVal pCode As String) As String
     End If
 End Function
 Public Shared Function GetLOOKUPInfoList() As LOOKUPInfoList
+    If _DTB <> Context.velvatixContext.CurrentBECode Then
+        InvalidateCache()
+    End If
     Dim list As New LOOKUPInfoList
     ' The list is unlocked and its change events are muted while it is filled, then it is
     ' locked again.
@@ -476,11 +479,11 @@ End Sub
 ''' <returns>如果有找到則返回該項目於listInfo，及functio返回true，否則返回Emptyinfo及function返回false</returns>
 ''' <remarks></remarks>
 Public Shared Function ContainsCode(ByVal pCategory As String, ByVal pCode As String, Optional ByRef RetInfo As LOOKUPInfo = Nothing) As Boolean
-    Dim EmptyInfo As LOOKUPInfo = LOOKUPInfo.EmptyLOOKUPInfo(pCategory.TrimEnd, pCode.TrimEnd)
     ' For an empty category RetInfo is left as passed and is not replaced by the empty info.
     If String.IsNullOrEmpty(pCategory) Then
         Return False
     End If
+    Dim EmptyInfo As LOOKUPInfo = LOOKUPInfo.EmptyLOOKUPInfo(pCategory.TrimEnd, pCode.TrimEnd)
     ' Only the code is trimmed before the lookup. The category is used as given.
     pCode = pCode.Trim
     If GetLUDicByCategory(pCategory).ContainsKey(pCode) Then
@@ -561,12 +564,12 @@ Protected Shared Function GetLUDicByCategory(ByVal pCategory As String) As Dicti
         If Not _luDic.ContainsKey(pCategory) Then
             Dim tInfoList As LOOKUPInfoList = GetLOOKUPInfoList_Full()
             Dim dic As New Dictionary(Of String, LOOKUPInfo)
-            _luDic.Add(pCategory, dic)
             ' Entries are matched by exact, case-sensitive category and added in code order. A
             ' repeated code within one category makes Add throw.
             For Each info As LOOKUPInfo In From tinfo As LOOKUPInfo In tInfoList Where tinfo.Group.Equals(pCategory) Order By tinfo.Code
                 dic.Add(info.Code, info)
             Next
+            _luDic(pCategory) = dic
             Return dic
         Else
             Return _luDic.Item(pCategory)
@@ -590,12 +593,6 @@ Private Shared Function GetLUDicByQueryId(ByVal CatInfo As CATEGORYInfo) As Dict
         ' A query ID that does not exist yields an empty dictionary, which is not cached.
         If QD.Exists(sQdId) Then
             Dim tQD As QD = QD.GetQD(sQdId)
-            ' A query whose filters hold context variables is never cached, so it is extracted
-            ' again on every call. Its dictionary is still returned.
-            If Not tQD.HavingContextVariableInFilters Then
-                ' 只有不含 Context Variable 的 QD 才緩存
-                _luQdDic.Add(sQdId, dic)
-            End If
             Dim dt As DataTable = tQD.Extract("", "")
             Dim cols As Dictionary(Of String, Integer) = dt.MyColumnHeaders()
             Dim leafName As String = String.Empty
@@ -634,6 +631,12 @@ Private Shared Function GetLUDicByQueryId(ByVal CatInfo As CATEGORYInfo) As Dict
                 ' where a duplicate code makes Add throw.
                 If Not dic.ContainsKey(info.Code) Then dic.Add(info.Code, info)
             Next
+            ' A query whose filters hold context variables is never cached, so it is extracted
+            ' again on every call. Its dictionary is still returned.
+            If Not tQD.HavingContextVariableInFilters Then
+                ' 只有不含 Context Variable 的 QD 才緩存
+                _luQdDic(sQdId) = dic
+            End If
         End If
         Return dic
     Else
