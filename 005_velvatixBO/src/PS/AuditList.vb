@@ -16,9 +16,10 @@ Namespace PS
         ''' </summary>
         Private Shared _DTB As String = String.Empty
         Private Shared _auditingDic As Dictionary(Of String, String) = Nothing
+        Private _listBE As String = String.Empty
         Private Sub New()
             ' The entity is recorded here so Save can refuse after the user has switched entity.
-            _DTB = velvatix.Helper.Context.velvatixContext.CurrentBECode
+            _listBE = velvatix.Helper.Context.velvatixContext.CurrentBECode
         End Sub
         Public Shared Function EmptyAuditList() As AuditList
             Return New AuditList()
@@ -81,8 +82,8 @@ Namespace PS
         ''' <returns>audit cnt</returns>
         Public Function Save() As Integer
             ' The setup may only be saved in the entity it was opened for.
-            If Not _DTB.Equals(velvatix.Helper.Context.velvatixContext.CurrentBECode) Then
-                velvatix.Helper.ExceptionThower.BusinessRuleStop(velvatix.Helper.SatResourceProxy.ResStr("Editing Audit trail setup is created for Business Entity {0}. You are in {1} now."), New Object() {_DTB, velvatix.Helper.Context.velvatixContext.CurrentBECode})
+            If Not _listBE.Equals(velvatix.Helper.Context.velvatixContext.CurrentBECode) Then
+                velvatix.Helper.ExceptionThower.BusinessRuleStop(velvatix.Helper.SatResourceProxy.ResStr("Editing Audit trail setup is created for Business Entity {0}. You are in {1} now."), New Object() {_listBE, velvatix.Helper.Context.velvatixContext.CurrentBECode})
             End If
             Dim rfmscRep As RFMSCRepository = New RFMSCRepository()
 
