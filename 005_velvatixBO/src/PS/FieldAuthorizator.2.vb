@@ -145,20 +145,22 @@ Public Class FieldAuthorizatorInfo
         If String.IsNullOrEmpty(Role) Then Role = ODInfoList.GetODInfo(velvatixContext.CurrentUserCode).RoleId
         Dim tmpROLE As Dictionary(Of String, String) = CType(ApplicationContext.ClientContext("__canReadDic_"), Dictionary(Of String, String))
         ' if _DTB is changed, cannot user previous DIC
-        If tmpROLE Is Nothing OrElse Not _DTB.Equals(velvatixContext.CurrentBECode) OrElse Not _og.Equals(Role) Then
+        If tmpROLE Is Nothing OrElse Not String.Equals(CStr(ApplicationContext.ClientContext("__faDTB_")), velvatixContext.CurrentBECode) OrElse Not String.Equals(CStr(ApplicationContext.ClientContext("__faOG_")), Role) Then
             _DTB = velvatixContext.CurrentBECode
             _og = Role
+            ApplicationContext.ClientContext("__faDTB_") = velvatixContext.CurrentBECode
+            ApplicationContext.ClientContext("__faOG_") = Role
             tmpROLE = New Dictionary(Of String, String)
 
             Dim lrms As New RFMSCRepository
-            ' OG was just set to Role, so the key is the role fitted to five characters followed
+            ' The key is the role fitted to five characters followed
             ' by _CanRead. The stored data is decompressed before it is parsed.
-            Dim zRaw As String = lrms.LoadFromRepository(velvatix.Helper.StrUtilities.FitRight(OG, 5, " "c) & "_" & "CanRead", False)
+            Dim zRaw As String = lrms.LoadFromRepository(velvatix.Helper.StrUtilities.FitRight(Role, 5, " "c) & "_" & "CanRead", False)
             FieldAuthorizatorInfo.fillDic(Compressor.Decompress(zRaw), tmpROLE)
             ApplicationContext.ClientContext("__canReadDic_") = tmpROLE
 
             Dim tmpWrite As New Dictionary(Of String, String)
-            Dim rawWrite As String = lrms.LoadFromRepository(velvatix.Helper.StrUtilities.FitRight(OG, 5, " "c) & "_" & "CanWrite", False)
+            Dim rawWrite As String = lrms.LoadFromRepository(velvatix.Helper.StrUtilities.FitRight(Role, 5, " "c) & "_" & "CanWrite", False)
             FieldAuthorizatorInfo.fillDic(Compressor.Decompress(rawWrite), tmpWrite)
             ApplicationContext.ClientContext("__canWriteDic_") = tmpWrite
 
@@ -169,22 +171,26 @@ Public Class FieldAuthorizatorInfo
     End Function
 
     ''' <summary>
-    ''' Reloads only the write dictionary, under the same conditions as GetCanReadDic.
+    ''' Reloads the write dictionary under the same conditions as GetCanReadDic, and drops the read
+    ''' dictionary so that it is reloaded for the same role and entity.
     ''' </summary>
     Private Shared Function GetCanWriteDic(Optional Role As String = "") As Dictionary(Of String, String)
         If String.IsNullOrEmpty(Role) Then Role = ODInfoList.GetODInfo(velvatixContext.CurrentUserCode).RoleId
         Dim tmpROLE As Dictionary(Of String, String) = CType(ApplicationContext.ClientContext("__canWriteDic_"), Dictionary(Of String, String))
 
         ' if _DTB is changed, cannot user previous DIC
-        If tmpROLE Is Nothing OrElse Not _DTB.Equals(velvatixContext.CurrentBECode) OrElse Not _og.Equals(Role) Then
+        If tmpROLE Is Nothing OrElse Not String.Equals(CStr(ApplicationContext.ClientContext("__faDTB_")), velvatixContext.CurrentBECode) OrElse Not String.Equals(CStr(ApplicationContext.ClientContext("__faOG_")), Role) Then
             _DTB = velvatixContext.CurrentBECode
             _og = Role
+            ApplicationContext.ClientContext("__faDTB_") = velvatixContext.CurrentBECode
+            ApplicationContext.ClientContext("__faOG_") = Role
             tmpROLE = New Dictionary(Of String, String)
 
             Dim lrms As New RFMSCRepository
-            Dim raw As String = lrms.LoadFromRepository(velvatix.Helper.StrUtilities.FitRight(OG, 5, " "c) & "_" & "CanWrite", False)
+            Dim raw As String = lrms.LoadFromRepository(velvatix.Helper.StrUtilities.FitRight(Role, 5, " "c) & "_" & "CanWrite", False)
             FieldAuthorizatorInfo.fillDic(Compressor.Decompress(raw), tmpROLE)
             ApplicationContext.ClientContext("__canWriteDic_") = tmpROLE
+            ApplicationContext.ClientContext("__canReadDic_") = Nothing
 
         End If
 
@@ -291,6 +297,7 @@ Public Class FieldAuthorizatorInfo
         Catch ex As Exception
             TextLogger.Log("Apply authorization to datatable failed")
             TextLogger.Log(ex)
+            Throw
 
         End Try
     End Sub
@@ -334,6 +341,7 @@ Public Class FieldAuthorizatorInfo
         Catch ex As Exception
             TextLogger.Log("Apply authorization to datatable failed")
             TextLogger.Log(ex)
+            Throw
 
         End Try
 
