@@ -53,7 +53,7 @@ Public Class UTRInfo
 
     Public ReadOnly Property LoginTime() As String
         Get
-            Return _loginTime.ToString("yyyy-MM-dd hh:mm:ss")
+            Return _loginTime.ToString("yyyy-MM-dd HH:mm:ss")
         End Get
     End Property
 
