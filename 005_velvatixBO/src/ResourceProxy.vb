@@ -22,8 +22,8 @@ Public Module ResourceProxy
         Dim EN_DB As String = Context.velvatixContext.CurrentBECode
         If Not (String.IsNullOrEmpty(EN_DB) OrElse EN_DB = "***") Then img = Apps.ResourceRepository.DownloadImage(key)
         If img IsNot Nothing Then Return img
-        img = ResourcesProxy.ResImg(key, default_img)
-        If img IsNot Nothing Then velvatix.Helper.FileRepository.SaveImage2LocalFolder(key, img)
+        img = ResourcesProxy.ResImg(key, Nothing)
+        If img IsNot Nothing Then velvatix.Helper.FileRepository.SaveImage2LocalFolder(key, img) Else img = default_img
         Return img
     End Function
   
