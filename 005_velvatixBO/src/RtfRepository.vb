@@ -87,6 +87,7 @@ Public Class RtfRepository
             ' Must run before the save, which replaces PSM_DATA for the same key.
             BackupTemplate(key)
             Me.SaveToRepositoryWithLookup(key, strData, False, StrUtilities.Nz(_fileTime, String.Format("{0:HHmmss}", Now)))
+            WriteUpdatedDate(key)
             ALOG.Log(GetType(TMPLInfo).ToString, "Uploaded", String.Format("User {0} has uploaded word template '{1}'", velvatixContext.CurrentUserCode, FileName), "Upload")
         Else
             ExceptionThower.BusinessRuleStop(SatResourceProxy.ResStr("File {0} doesn't exists"), FileName)
