@@ -189,7 +189,7 @@ Public Class TMPLInfo
             ' column 1 (LOOKUP) becomes the time in Description.
             sinfo._Code = dr(0).ToString.Trim
             sinfo._LookUp = velvatix.Helper.SmartDate.Parse(dr(2).ToString).ToString("yyyy-MM-dd")
-            sinfo._Description = SmartTime.Parse(dr(1).ToString).ToString("hh:mm:ss")
+            sinfo._Description = SmartTime.Parse(dr(1).ToString).ToString("HH:mm:ss")
             result.Add(sinfo)
         Next
 
