@@ -68,9 +68,11 @@ Public Class TMPLInfoList
     Private Const _RTF As String = "RTF"
 
     Private Shared _DTB As String = String.Empty
+    Private Shared _listDTB As String = String.Empty
+    Private Shared _dicDTB As String = String.Empty
     ''' <summary>
     ''' _DTB is shared, so creating any instance, including through EmptyTMPLInfoList, resets
-    ''' the entity code the caches are checked against.
+    ''' the entity code the fetch query uses.
     ''' </summary>
     Private Sub New()
         _DTB = velvatixContext.CurrentBECode
@@ -95,9 +97,10 @@ Public Class TMPLInfoList
     Public Shared Function GetTMPLInfoList() As TMPLInfoList
         ' The cached list is reloaded when missing or when the current business entity differs
         ' from the one it was loaded for.
-        If _list Is Nothing Or _DTB <> velvatixContext.CurrentBECode Then
+        If _list Is Nothing Or _listDTB <> velvatixContext.CurrentBECode Then
             _DTB = velvatixContext.CurrentBECode
             _list = DataPortal.Fetch(Of TMPLInfoList)(New FilterCriteria())
+            _listDTB = velvatixContext.CurrentBECode
         End If
         Return _list
     End Function
@@ -190,11 +193,12 @@ Public Class TMPLInfoList
     Private Shared Function GetTMPLDic() As System.Collections.Generic.Dictionary(Of String, TMPLInfo)
         ' The dictionary is rebuilt when cleared or when the business entity has changed. Add
         ' throws if a code occurs twice, for example under both FLX and RTF.
-        If _tmplDic Is Nothing OrElse _DTB <> velvatixContext.CurrentBECode Then
+        If _tmplDic Is Nothing OrElse _dicDTB <> velvatixContext.CurrentBECode Then
             _tmplDic = New Generic.Dictionary(Of String, TMPLInfo)
             For Each itm As TMPLInfo In TMPLInfoList.GetTMPLInfoList
                 _tmplDic.Add(itm.Code, itm)
             Next
+            _dicDTB = velvatixContext.CurrentBECode
         End If
         Return _tmplDic
     End Function
