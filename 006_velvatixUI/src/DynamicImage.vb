@@ -15,15 +15,14 @@ Public Class DynamicImage
     End Sub
 
     ''' <summary>
-    ''' The control is created only to build the gateway handle. The Using block disposes it as soon
-    ''' as the handle is returned.
+    ''' The control is created only to build the gateway handle. It is not disposed here, so it can
+    ''' still serve the gateway request made after the handle is returned.
     ''' </summary>
     Public Shared Function GetResourceHandlerOf(Img As Image) As ResourceHandle
 
-        Using dynI As New DynamicImage()
-            dynI._img = Img
-            Return dynI.GetFormImageResourceHandler
-        End Using
+        Dim dynI As New DynamicImage()
+        dynI._img = Img
+        Return dynI.GetFormImageResourceHandler
 
     End Function
 
