@@ -1141,11 +1141,13 @@ End Sub
   End Function
 
   ''' <summary>
-  ''' Disposes only the hosted chart. The components container and the base are released by
-  ''' Dispose(Boolean), which this overload does not call.
+  ''' Disposes the hosted chart. The components container and the base are then released by
+  ''' Dispose(Boolean), which this overload calls.
   ''' </summary>
   Public Overloads Sub Dispose()
     HostedChart.Dispose()
+    Dispose(True)
+    GC.SuppressFinalize(Me)
   End Sub
 
   ''' <summary>
@@ -1235,7 +1237,7 @@ End Sub
     RaiseEvent(ByVal sender As Object, ByVal e As Charting.ChartPaintEventArgs)
       If Events("PrePaint") IsNot Nothing Then
         For Each handler As System.Delegate In Events("PrePaint")
-          handler.DynamicInvoke()
+          handler.DynamicInvoke(sender, e)
         Next
       End If
     End RaiseEvent
@@ -1252,7 +1254,7 @@ End Sub
     RaiseEvent(ByVal sender As Object, ByVal e As Charting.ChartPaintEventArgs)
       If Events("PostPaint") IsNot Nothing Then
         For Each handler As System.Delegate In Events("PostPaint")
-          handler.DynamicInvoke()
+          handler.DynamicInvoke(sender, e)
         Next
       End If
     End RaiseEvent
@@ -1269,7 +1271,7 @@ End Sub
     RaiseEvent(ByVal sender As Object, ByVal e As Charting.CustomizeMapAreasEventArgs)
       If Events("CustomizeMapAreas") IsNot Nothing Then
         For Each handler As System.Delegate In Events("CustomizeMapAreas")
-          handler.DynamicInvoke()
+          handler.DynamicInvoke(sender, e)
         Next
       End If
     End RaiseEvent
@@ -1288,7 +1290,7 @@ End Sub
     RaiseEvent(ByVal sender As Object, ByVal e As System.EventArgs)
       If Events("Customize") IsNot Nothing Then
         For Each handler As System.Delegate In Events("Customize")
-          handler.DynamicInvoke()
+          handler.DynamicInvoke(sender, e)
         Next
       End If
     End RaiseEvent
@@ -1305,7 +1307,7 @@ End Sub
     RaiseEvent(ByVal sender As Object, ByVal e As Charting.CustomizeLegendEventArgs)
       If Events("CustomizeLegend") IsNot Nothing Then
         For Each handler As System.Delegate In Events("CustomizeLegend")
-          handler.DynamicInvoke()
+          handler.DynamicInvoke(sender, e)
         Next
       End If
     End RaiseEvent
@@ -1324,7 +1326,7 @@ End Sub
     RaiseEvent(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.ImageMapEventArgs)
       If Events("Click") IsNot Nothing Then
         For Each handler As System.Delegate In Events("Click")
-          handler.DynamicInvoke()
+          handler.DynamicInvoke(sender, e)
         Next
       End If
     End RaiseEvent
@@ -1341,7 +1343,7 @@ End Sub
     RaiseEvent(ByVal sender As Object, ByVal e As Charting.FormatNumberEventArgs)
       If Events("FormatNumber") IsNot Nothing Then
         For Each handler As System.Delegate In Events("FormatNumber")
-          handler.DynamicInvoke()
+          handler.DynamicInvoke(sender, e)
         Next
       End If
     End RaiseEvent
@@ -1358,7 +1360,7 @@ End Sub
     RaiseEvent(ByVal sender As Object, ByVal e As System.EventArgs)
       If Events("DataBound") IsNot Nothing Then
         For Each handler As System.Delegate In Events("DataBound")
-          handler.DynamicInvoke()
+          handler.DynamicInvoke(sender, e)
         Next
       End If
     End RaiseEvent
