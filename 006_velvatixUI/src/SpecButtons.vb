@@ -49,8 +49,9 @@ Public Class SpecButtons
         ' The tooltip text is looked up by the button's Name, so set Name before adding the
         ' button.
         _toolTips1.SetToolTip(Ctr, Helper.SatResourceProxy.ResStr(Ctr.Name))
-        ' The handler is attached on every call, even when the button was already present. Adding
-        ' the same button twice makes one click raise the command twice.
+        ' Any existing attachment of the handler is removed first, so adding the same button
+        ' twice still makes one click raise the command once.
+        RemoveHandler Ctr.Click, AddressOf Buttons_Click
         AddHandler Ctr.Click, AddressOf Buttons_Click
     End Sub
 
@@ -73,6 +74,7 @@ Public Class SpecButtons
         Ctr.FlatAppearance.BorderColor = Color.Transparent
 
         _toolTips1.SetToolTip(Ctr, Helper.SatResourceProxy.ResStr(Ctr.Name))
+        RemoveHandler Ctr.Click, AddressOf Buttons_Click
         AddHandler Ctr.Click, AddressOf Buttons_Click
     End Sub
 
