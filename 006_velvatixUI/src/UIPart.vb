@@ -504,13 +504,12 @@ Public Class UIPart
         ' "UIPart.Customer".
         Dim ID As String = Regex.Replace(labelSender.Name, "^btn|^cmn|^txt|^bts|^lb|^lab|^mnu|^mn|^tab|^img|^nav|Label[0-9]*$|KryptonLabel[0-9]*$", "", RegexOptions.IgnoreCase).Trim
         ResourceID = String.Format("{0}.{1}", GetIdValue.ToString, ID)
-        Using _dialog As New PS.TranslationDialog
-            _dialog._lb = labelSender
-            _dialog.OrgTextBox.Text = ResourceID
-            _dialog.TransTextBox.Text = tempOriginal
-            AddHandler _dialog.FormClosing, AddressOf DialogClosed
-            _dialog.Show()
-        End Using
+        Dim _dialog As New PS.TranslationDialog
+        _dialog._lb = labelSender
+        _dialog.OrgTextBox.Text = ResourceID
+        _dialog.TransTextBox.Text = tempOriginal
+        AddHandler _dialog.FormClosing, AddressOf DialogClosed
+        _dialog.Show()
     End Sub
 
     ''' <summary>
