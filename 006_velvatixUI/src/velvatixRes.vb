@@ -38,7 +38,7 @@ Public Class velvatixRes
         ' the address.
         Dim img_urlpart = ReportImagePath().Replace(Helper.FileRepository.RootFolder, String.Empty)
         ' Turns backslashes from the file system path into URL slashes.
-        Return String.Format("{0}/{1}", hostptr, img_urlpart).Replace("\", "/")
+        Return String.Format("{0}{1}", hostptr, img_urlpart.TrimStart("\"c, "/"c)).Replace("\", "/")
     End Function
     ''' <summary>
     ''' Returns Nothing when the file is missing and no image is given, or when saving a new file
@@ -49,14 +49,15 @@ Public Class velvatixRes
         Dim thekey = ImageID
         fn = My.Computer.FileSystem.CombinePath(ReportImagePath(), thekey & ".png")
         If My.Computer.FileSystem.FileExists(fn) Then
-            ' A failed delete or overwrite is silently ignored. The address is still returned for
-            ' whatever file is left on disk.
+            ' A failed delete or overwrite is logged and Nothing is returned.
             If img IsNot Nothing AndAlso ReplaceOldImage Then
                 Try
                     My.Computer.FileSystem.DeleteFile(fn)
                     img.Save(fn, System.Drawing.Imaging.ImageFormat.Png)
                 Catch ex As Exception
-
+                    Helper.TextLogger.Log(ex)
+                    Helper.TextLogger.Flush()
+                    Return Nothing
                 End Try
             End If
             Dim sUrl As String = String.Format("{0}/{1}.png", GetReportImagesURL, thekey)
