@@ -109,11 +109,17 @@ Public Class AnalyserUI
             End If
         End If
     End Sub
+    Private _suppressCheck As Boolean = False
     Private Sub MarkTree(ByVal pQD As QD)
         If pQD Is Nothing Then Return
-        For Each o As Object In TreeView1.Nodes
-            MarkTreeNode(o, pQD)
-        Next
+        _suppressCheck = True
+        Try
+            For Each o As Object In TreeView1.Nodes
+                MarkTreeNode(o, pQD)
+            Next
+        Finally
+            _suppressCheck = False
+        End Try
     End Sub
     ''' <summary>
     ''' Only nodes tagged with a Field change state. Every child node is visited at any depth.
@@ -140,6 +146,7 @@ Public Class AnalyserUI
     ''' </summary>
     Private Sub Reload()
         Try
+            _originalListView = Nothing
             LoadDataFromQD(_QD)
             ListViewExtension.RetrieveStructure(GridEx1)
             DecoratePreviewList(GridEx1)
@@ -323,6 +330,7 @@ Public Class AnalyserUI
     End Sub
 #Region "EventHandlerForTreeView"
     Private Sub TreeView1_AfterCheck(sender As Object, e As TreeViewEventArgs) Handles TreeView1.AfterCheck
+        If _suppressCheck Then Return
         QueryChanged(e.Node)
     End Sub
     Private Sub TreeView1_NodeMouseHover(sender As Object, e As TreeNodeMouseClickEventArgs) Handles TreeView1.NodeMouseClick
@@ -345,7 +353,12 @@ Public Class AnalyserUI
     Private Sub TreeView1_MouseDoubleClick(sender As Object, e As TreeNodeMouseClickEventArgs) Handles TreeView1.NodeMouseDoubleClick
         Dim pNode As TreeNode = e.Node
         ' The check is toggled in code, and QueryChanged is then called directly.
-        pNode.Checked = Not pNode.Checked
+        _suppressCheck = True
+        Try
+            pNode.Checked = Not pNode.Checked
+        Finally
+            _suppressCheck = False
+        End Try
         QueryChanged(pNode)
     End Sub
     ''' <summary>
