@@ -246,7 +246,7 @@ Partial Class BackUpUI
         Me.KryptonPanel1.Controls.Add(Me.btnDownload)
         Me.KryptonPanel1.Controls.Add(Me.btnOK)
         Me.KryptonPanel1.Controls.Add(Me.btnCancel)
-        Me.KryptonPanel1.Dock = Gizmox.WebGUI.Forms.DockStyle.Right
+        Me.KryptonPanel1.Dock = Gizmox.WebGUI.Forms.DockStyle.Bottom
         Me.KryptonPanel1.Location = New System.Drawing.Point(0, 472)
         Me.KryptonPanel1.Name = "KryptonPanel1"
         Me.KryptonPanel1.Size = New System.Drawing.Size(812, 37)
