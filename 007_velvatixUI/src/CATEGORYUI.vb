@@ -193,7 +193,7 @@ Partial Public Class CATEGORYUI
             ' ApplyEdit closes the open edit level first, because CSLA refuses to save a root
             ' object that is still being edited.
             Me._CATEGORY.ApplyEdit()
-            Me._CATEGORY.Save()
+            Me._CATEGORY = Me._CATEGORY.Save()
 
             Result = True
             ' Rebind so the screen shows the object as it stands after the save.
