@@ -8,6 +8,7 @@ Public Class WOPUI
 
 #Region "Fields"
     Private WithEvents miniWO As Gizmox.WebGUI.Forms.Button
+    Private _amountLabelText As String
 #End Region
 
 #Region "Properties"
@@ -119,8 +120,13 @@ Public Class WOPUI
             If dummy Then
                 Value5Label.Text = wot.PartsValue5
             End If
+            If _amountLabelText Is Nothing Then
+                _amountLabelText = AmountLabel.Text
+            End If
             If Not String.IsNullOrEmpty(wot.PartsAmtDesc) Then
                 AmountLabel.Text = wot.PartsAmtDesc
+            Else
+                AmountLabel.Text = _amountLabelText
             End If
             ' The currency panel (code, rate, amount) shows only for multi-currency work-order
             ' types.
@@ -249,7 +255,7 @@ Public Class WOPUI
         Try
             ' ApplyEdit closes the open edit before Save. BindBO runs only when both succeed.
             _WOP.ApplyEdit()
-            _WOP.Save()
+            _WOP = _WOP.Save()
             result = True
             BindBO()
         Catch ex As Exception
@@ -324,7 +330,7 @@ Public Class WOPUI
                 Dim sel As ValueSelector = CType(Sender, ValueSelector)
                 If sel.Name = "Create" Then
                     ' Creation resumes only on OK. If the code is empty, it still proceeds with
-                    ' the previous work order.
+                    ' the previous work order, if there is one.
                     If sel.DialogResult = Gizmox.WebGUI.Forms.DialogResult.OK Then
                         Dim obj As String = sel.Code
                         If Not String.IsNullOrEmpty(obj) Then
@@ -336,6 +342,7 @@ Public Class WOPUI
                             UpdateWO()
                         End If
                         'Command is Done after WO is Selected
+                        checkCurrentWO()
                         MyBase.RouteCommand("Create")
                     End If
                 ElseIf sel.Name = "Select" Then
