@@ -383,6 +383,7 @@ Partial Public Class WOQUI
                         Catch ex As Exception
                             msg += String.Format(SatResourceProxy.ResStr("Cannot mark WorkOrder '{0}' as 'Returned'."), cpi.ReferenceNo)
                             msg += ex.Message
+                            msg += Environment.NewLine
                         End Try
                     Next
                     ' {0} is the success count, {2} a line break, {1} the per-order details. For
