@@ -82,7 +82,7 @@ Partial Public Class ConfirmDialog
         If nonDialog Then
             Dlg.Show()
         Else
-            Dlg.Show() 'dialog
+            Dlg.ShowDialog() 'dialog
         End If
     End Sub
 

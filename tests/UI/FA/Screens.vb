@@ -149,13 +149,6 @@ Namespace UI.FA
             Commit(part)
         End Sub
 
-        ''' <summary>The confirmation a screen shows beside it (not modal), answered with OK as the user does.</summary>
-        Protected Shared Sub ConfirmShown()
-            Dim dialog = SWF.Application.OpenForms.Cast(Of SWF.Form)().SelectMany(Function(window) window.Controls.OfType(Of ConfirmDialog)()).Last()
-            DialogAnswer.Find(Of Button)(dialog, "btnOK").PerformClick()
-            SWF.Application.DoEvents()
-        End Sub
-
         Protected Shared Function Args(Optional id As String = "") As velvatix.Helper.velvatixCmdArgs
             Return New velvatix.Helper.velvatixCmdArgs With {.ID = id}
         End Function

@@ -92,8 +92,8 @@ Namespace UI.FA
             For Each row As DataGridViewRow In grid.Rows
                 row.Selected = DirectCast(row.DataBoundItem, WOInfo).WoId = first.WoId
             Next
+            DialogAnswer.Next(Of ConfirmDialog)(Sub(d) DialogAnswer.Find(Of Button)(d, "btnOK").PerformClick())
             Run(screen, "Finish")
-            ConfirmShown()
             Assert.Equal("Returned", WO.GetWO(first.WoId).WorStatus.Trim)
 
             Dim order = Open(New WOUI(Args(first.WoId.ToString)))

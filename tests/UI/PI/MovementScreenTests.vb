@@ -83,8 +83,8 @@ Namespace UI.PI
             held = Open("MH")
             grid = DirectCast(held, UISheetDGV).GridEX1
             SelectRow(grid, 0)
+            ConfirmNext()
             Command(held, "Delete")
-            ConfirmShown()
             Assert.Empty(MInfoList.GetHeldMovements())
         End Sub
 

@@ -47,14 +47,6 @@ Namespace UI.PI
             receipt.Post()
         End Sub
 
-        ''' <summary>Answers with OK the question a screen shows beside itself (ConfirmDialog.Confirm1).</summary>
-        Protected Shared Sub ConfirmShown()
-            SWF.Application.DoEvents()
-            Dim dialog = SWF.Application.OpenForms.Cast(Of SWF.Form)().Where(Function(w) w.Visible).SelectMany(Function(w) w.Controls.OfType(Of ConfirmDialog)()).First()
-            DialogAnswer.Find(Of Button)(dialog, "btnOK").PerformClick()
-            SWF.Application.DoEvents()
-        End Sub
-
         ''' <summary>Makes the row current, as the user clicks it.</summary>
         Protected Shared Sub SelectRow(grid As DataGridView, index As Integer)
             Dim column = grid.Columns.Cast(Of DataGridViewColumn)().First(Function(c) c.Visible)

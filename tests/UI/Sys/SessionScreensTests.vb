@@ -87,8 +87,8 @@ Namespace UI.Sys
             Type(restore, "DbIdTextBox", entity)
             SysScreens.Tick(restore, "chkEverything", False)
             SysScreens.Tick(restore, "chkRef", True)
+            SysScreens.ConfirmNextModal(thenAnother:=entity = SysScreens.Entity)
             Click(restore, "btnOK")
-            SysScreens.ConfirmOpen()
             Return restore
         End Function
 
@@ -107,7 +107,6 @@ Namespace UI.Sys
             Assert.False(LOOKUP.KeyDuplicated("USYB", "L1"))
 
             RestoreLookups(file, SysScreens.Entity)
-            SysScreens.ConfirmOpen()
             LOOKUPInfoList.InvalidateCache()
             Assert.Equal("kept", LOOKUP.GetLOOKUP("USYB", "L1").Descriptn)
         End Sub
@@ -149,9 +148,8 @@ Namespace UI.Sys
                 If LOOKUP.KeyDuplicated("USYT", code) Then LOOKUP.DeleteLOOKUP("USYT", code)
             Next
             Dim part = Open("TIUI", Rows("T1", "North", "", "T2", "South", "", "T3", "West", "NOSUCHDAG"))
+            SysScreens.ConfirmNextModal(thenAnother:=True)
             Command(part, "TransferIn")
-            SysScreens.ConfirmNextModal()
-            SysScreens.ConfirmOpen()
             Assert.Equal("North", LOOKUP.GetLOOKUP("USYT", "T1").Descriptn)
             Assert.Equal("South", LOOKUP.GetLOOKUP("USYT", "T2").Descriptn)
             Assert.False(LOOKUP.KeyDuplicated("USYT", "T3"))

@@ -63,15 +63,17 @@ Namespace UI.Sys
 
         ''' <summary>
         ''' Answers with OK the next confirmation the part waits for (ConfirmDialog.Confirm, shown
-        ''' modally), leaving alone any other one still open or closing.
+        ''' modally), leaving alone any other one still open or closing; thenAnother answers with OK
+        ''' the one its closing asks next as well.
         ''' </summary>
-        Public Shared Sub ConfirmNextModal()
+        Public Shared Sub ConfirmNextModal(Optional thenAnother As Boolean = False)
             Dim handler As EventHandler = Nothing
             handler = Sub(s, e)
                           For Each window In SWF.Application.OpenForms.Cast(Of SWF.Form)().ToList()
                               Dim dialog = window.Controls.OfType(Of ConfirmDialog)().FirstOrDefault()
                               If dialog Is Nothing OrElse Not window.Visible OrElse Not window.Modal Then Continue For
                               RemoveHandler SWF.Application.Idle, handler
+                              If thenAnother Then DialogAnswer.Next(Of ConfirmDialog)(Sub(d) DialogAnswer.Find(Of Button)(d, "btnOK").PerformClick(), onlyNew:=True)
                               DialogAnswer.Find(Of Button)(dialog, "btnOK").PerformClick()
                               Return
                           Next

@@ -45,14 +45,14 @@ Namespace UI.Sys
 
             Command(part, "Amend")
             SysScreens.EditCell(part, "GridEX1", Function(v) DirectCast(v, VOCA).VocaItem = Item, "English", "Hi")
+            SysScreens.ConfirmNextModal()
             Command(part, "Approve")
-            SysScreens.ConfirmOpen()
             VOCAs.InvalidateCache()
             Assert.Equal("Hi", Entry().English)
 
             SysScreens.PickRow(part, "GridEX1", Function(v) DirectCast(v, VOCA).VocaItem = Item)
+            SysScreens.ConfirmNextModal()
             Command(part, "Delete")
-            SysScreens.ConfirmOpen()
             VOCAs.InvalidateCache()
             Assert.Null(Entry())
         End Sub

@@ -107,8 +107,8 @@ Namespace UI.TM
                 Assert.Equal({MSGO.Approved}, Rows(Of MSGOInfo)(outbox).Select(Function(m) m.MsgStatus))
 
                 Current(outbox, 0)
+                ConfirmNext()
                 Command(outbox, "Send")
-                ConfirmShown()
                 Assert.Empty(Rows(Of MSGOInfo)(outbox))
                 Assert.Contains("Subject: Reminder for C1", server.Messages.Single())
                 Assert.Contains("C1 owes 10", server.Messages.Single())

@@ -85,8 +85,8 @@ Namespace UI.TM
 
             Dim budget = Open("BIVQ", New velvatix.Helper.velvatixCmdArgs("BIVQ", "1.1"))
             Current(budget, 0)
+            ConfirmNext()
             Command(budget, "Approve")
-            ConfirmShown()
             AnswerShown(Of ApprovalDlg)(
                 Sub(d)
                     DialogAnswer.Find(Of Gizmox.WebGUI.Forms.TextBox)(d, "ReasonKryptonTextBox").Text = "agreed"

@@ -69,11 +69,6 @@ Namespace UI.TM
             SWF.Application.DoEvents()
         End Sub
 
-        ''' <summary>Confirms the confirmation the last command showed beside the screen.</summary>
-        Protected Shared Sub ConfirmShown()
-            AnswerShown(Of ConfirmDialog)(Sub(d) DialogAnswer.Find(Of Gizmox.WebGUI.Forms.Button)(d, "btnOK").PerformClick())
-        End Sub
-
         ''' <summary>The texts a window shows, its own and those of every control in it.</summary>
         Protected Shared Function TextOf(window As SWF.Control) As String
             Return window.Text & " " & String.Join(" ", window.Controls.Cast(Of SWF.Control)().Select(Function(c) TextOf(c)))

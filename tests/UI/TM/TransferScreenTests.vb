@@ -85,8 +85,8 @@ Namespace UI.TM
             Dim run = Open("TMRUN", New velvatix.Helper.velvatixCmdArgs("TMRUN", TMDInfoList.GetTMDInfo("USALES")))
             Assert.Equal({1, 2, 3}, SourceIds(run))
             Current(run, 0)
+            ConfirmNext()
             Command(run, "MarkAsInterfaced")
-            ConfirmShown()
             Assert.Equal({2, 3}, SourceIds(run))
 
             Current(run, 0)
