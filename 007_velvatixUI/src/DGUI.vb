@@ -141,6 +141,7 @@ Public Class DGUI
                 ' filled.
                 If Not eBankingSheetDefined Then
                     ConfirmDialog.Confirm(ResStr("Template {0} doesn't have ''eBanking'' sheet defined"), Me.TemplateID)
+                    Cursor = Cursors.Arrow
                     Exit Sub
                 End If
             End If
