@@ -120,6 +120,7 @@ Module DGVExtension
                 Next
                 layoutName = StrUtilities.Nz(layoutName, DGV.DataSource.ToString)
             Else
+                If DGV.DataSource Is Nothing Then Exit Sub
                 layoutName = DGV.DataSource.ToString
             End If
         End If
@@ -144,6 +145,7 @@ Module DGVExtension
                 Next
                 layoutName = StrUtilities.Nz(layoutName, DGV.DataSource.ToString)
             Else
+                If DGV.DataSource Is Nothing Then Exit Sub
                 layoutName = DGV.DataSource.ToString
             End If
         End If
@@ -431,7 +433,7 @@ Module DGVExtension
 
                 ' Each column is handled inside its own Try, so a bad entry is logged with its
                 ' name and position and the remaining columns are still processed.
-                With GridEX1.Columns(ColSet(I)._Name)
+                With GridEX1.Columns(If(Not String.IsNullOrEmpty(ColSet(I)._CaptionKey) AndAlso GridEX1.Columns.Contains(ColSet(I)._CaptionKey), ColSet(I)._CaptionKey, ColSet(I)._Name))
                     If Not String.IsNullOrEmpty(ColSet(I)._FormatString) Then .DefaultCellStyle.Format = ColSet(I)._FormatString
 
                     If ColSet(I)._editable Then
