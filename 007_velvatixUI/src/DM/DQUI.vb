@@ -133,9 +133,9 @@ Partial Public Class DQUI
                         Dim docs As List(Of Integer) = theDocs.Distinct.ToList
                         For Each docid As Integer In docs
                             Dim docItem As DOC = DOC.GetDOC(docid)
-                            ' This is a text match on the whole comma list, so a keyword that
-                            ' already appears inside an existing one is not appended.
-                            If Not docItem.Keywords.Contains(_keyword) Then
+                            ' Each entry of the comma list is compared whole, so a keyword is
+                            ' appended unless it already stands as an entry of its own.
+                            If Array.IndexOf(docItem.Keywords.Split(","c), _keyword) < 0 Then
                                 ' Appending after a comma and then trimming one leading and one
                                 ' trailing comma keeps the list clean: "" becomes ",tax" and then
                                 ' "tax", while "a,b" becomes "a,b,tax".
