@@ -54,7 +54,7 @@ Partial Public Class DiscretSelector
 #Region " Properties "
 
     ''' <summary>
-    ''' Holds the selected row objects, not their codes. Select and SelectAll append to it before
+    ''' Holds the selected row objects, not their codes. Select and SelectAll fill it anew before
     ''' the dialog closes.
     ''' </summary>
     Public _returnList As New List(Of Object)
@@ -77,6 +77,7 @@ Partial Public Class DiscretSelector
             Select Case cmd
                 ' Takes every row, whether it is ticked or not.
                 Case "SelectAll"
+                    _returnList.Clear()
                     For Each ltm As ListViewItem In ListView1.Items
                         ' Rows with no data object behind them are skipped.
                         If ltm.DataRow(_list) IsNot Nothing Then
@@ -112,6 +113,7 @@ Partial Public Class DiscretSelector
                     ListView1.SaveLayout(GetMyLayoutCode)
                     Me.Close()
                 Case "Select"
+                    _returnList.Clear()
                     For Each ltm As ListViewItem In ListView1.GetCheckedRows
                         If ltm.DataRow(_list) IsNot Nothing Then
                             _returnList.Add(ltm.DataRow(_list))
