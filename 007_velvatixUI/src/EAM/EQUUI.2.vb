@@ -151,7 +151,7 @@ Partial Public Class EQUUI
             ' CSLA's Save rejects an object that still has an open edit level, so pending edits
             ' are committed first.
             _EQU.ApplyEdit()
-            _EQU.Save()
+            _EQU = _EQU.Save()
             ret = True
             BindBO()
         Catch ex As Exception
