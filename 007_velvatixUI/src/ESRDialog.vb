@@ -16,10 +16,17 @@ Partial Public Class ESRDialog
 
     Public _ESR As velvatix.BO.LA.ESR
     ''' <summary>
-    ''' Shared, so it outlives this dialog. A dot typed in any later dialog reads from whatever
-    ''' record was last saved here.
+    ''' Kept in the current user's session, so it outlives this dialog. A dot typed in a later dialog
+    ''' of the same session reads from whatever record was last saved here in that session.
     ''' </summary>
-    Private Shared _templateESR As velvatix.BO.LA.ESR
+    Private Shared Property _templateESR As velvatix.BO.LA.ESR
+        Get
+            Return TryCast(VWGContext.Current.HttpContext.Session("ESRDialog._templateESR"), velvatix.BO.LA.ESR)
+        End Get
+        Set(ByVal value As velvatix.BO.LA.ESR)
+            VWGContext.Current.HttpContext.Session("ESRDialog._templateESR") = value
+        End Set
+    End Property
     Public _SDDInfo As BO.LA.SDDInfo
 
     Friend Sub New(ByVal pESR As velvatix.BO.LA.ESR, ByVal pSDDCode As String)
