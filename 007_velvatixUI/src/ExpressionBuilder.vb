@@ -8,6 +8,7 @@ Public Class ExpressionBuilder
     Dim _dic As String = String.Empty
     Dim _fieldType As String = String.Empty
     Public _reportedFields As IEnumerable(Of Field)
+    Private _shownFields As IEnumerable(Of Field)
     ''' <summary>
     ''' This dialog sets _f only after every check in btnOK_Click passes.
     ''' </summary>
@@ -80,6 +81,7 @@ Public Class ExpressionBuilder
                 If rf.MyCode <> UDOName.Text Then filteredList.Add(rf)
             Next
             ListView1.DataSource = filteredList
+            _shownFields = filteredList
 
             For Each c As Gizmox.WebGUI.Forms.ColumnHeader In ListView1.Columns
                 If (c.Label.MatchesRegExp("^Code$", True)) Then
@@ -103,8 +105,8 @@ Public Class ExpressionBuilder
     End Sub
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
-        ' Only an empty name is rejected here. A name of spaces alone passes this check.
-        If (String.IsNullOrEmpty(UDOName.Text)) Then
+        ' An empty name, or a name of spaces alone, is rejected here.
+        If (String.IsNullOrEmpty(UDOName.Text) OrElse UDOName.Text.Trim.Length = 0) Then
             ErrorProvider1.SetError(UDOName, SatResourceProxy.ResStr("UDONameCannotbeEmpty"))
             Exit Sub
         Else
@@ -114,7 +116,7 @@ Public Class ExpressionBuilder
 
         ' Only the leading run of new fields is checked for a name clash. The loop stops at the
         ' first field that is not new, so later fields are never compared.
-        For Each fld As Field In _reportedFields
+        For Each fld As Field In If(_shownFields, _reportedFields)
             If Not fld.IsNew Then
                 Exit For
             End If
@@ -166,7 +168,7 @@ Public Class ExpressionBuilder
             Exit Sub
         End If
 
-        Dim f As Field = ListView1.CurrentRow.DataRow(_reportedFields)
+        Dim f As Field = ListView1.CurrentRow.DataRow(If(_shownFields, _reportedFields))
         ' A saved start of -1 means append. The clamp covers text that got shorter after the save:
         ' with 10 characters and a saved start of 15, the code goes in at 10.
         If start = -1 Then start = ExpressionTextBox.Text.Length
@@ -181,7 +183,7 @@ Public Class ExpressionBuilder
         Try
             ' The drag data is the source ListView, and its current row gives the field. Any
             ' failure is logged and the drop is ignored.
-            Dim fld As Field = CType(CType(e.Data.GetData(GetType(Gizmox.WebGUI.Forms.ListView)), Gizmox.WebGUI.Forms.ListView).CurrentRow.DataRow(_reportedFields), Field)
+            Dim fld As Field = CType(CType(e.Data.GetData(GetType(Gizmox.WebGUI.Forms.ListView)), Gizmox.WebGUI.Forms.ListView).CurrentRow.DataRow(If(_shownFields, _reportedFields)), Field)
 
             If start = -1 Then start = ExpressionTextBox.Text.Length
 
