@@ -162,7 +162,7 @@ Public Module FormControlExtrension
         pTextBox.Font = Appearance.Font
         pTextBox.BackColor = Appearance.BackColor
         pTextBox.TextAlign = Appearance.TextOptions.To_TextAligmnent()
-        pTextBox.WordWrap = Appearance.TextOptions.WordWrap
+        pTextBox.WordWrap = Appearance.TextOptions.WordWrap <> DevExpress.Utils.WordWrap.NoWrap
         ' Without an image the existing background image is kept; a present image is tiled.
         If Appearance.GetImage IsNot Nothing Then
             pTextBox.BackgroundImage = DynamicImage.GetResourceHandlerOf(Appearance.GetImage)
@@ -251,11 +251,13 @@ Public Module FormControlExtrension
         ' Nothing is measured as a single space so the result still has a line height.
         pText = Nz(pText, " ")
         Dim textSize As Size = Nothing
-        Using g As Graphics = Graphics.FromImage(New Bitmap(1, 1))
+        Using bmp As New Bitmap(1, 1)
+        Using g As Graphics = Graphics.FromImage(bmp)
             Dim tmpSize = g.MeasureString(pText, pFont).ToSize
             ' Four pixels of padding are added to the width only; for a measured 50x13 the result
             ' is 54x13.
             textSize = New Size(tmpSize.Width + 4, tmpSize.Height)
+        End Using
         End Using
         Return textSize
     End Function
