@@ -141,8 +141,9 @@ Public Class AAUI
             ' The cached list is cleared before importing; imported rows are matched on AssetCode
             ' and AssetSubCode.
             BO.FA.AAInfoList.InvalidateCache()
-            Dim uix = New UI.TIDL(Of BO.FA.AA)(New String() {"AssetCode", "AssetSubCode"}, BO.FA.AA.BlankAA(), SatResourceProxy.ResStr("TransferInPrompt"))
-            uix.ShowDialog()
+            Using uix = New UI.TIDL(Of BO.FA.AA)(New String() {"AssetCode", "AssetSubCode"}, BO.FA.AA.BlankAA(), SatResourceProxy.ResStr("TransferInPrompt"))
+                uix.ShowDialog()
+            End Using
         Catch ex As Exception
             SendMsg(ex)
         End Try
