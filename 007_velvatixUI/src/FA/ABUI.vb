@@ -124,7 +124,7 @@ Public Class ABUI
             ' CSLA will not save an object that still has an open edit level, so ApplyEdit has to
             ' run before Save.
             Me._AB.ApplyEdit()
-            Me._AB.Save()
+            Me._AB = Me._AB.Save()
             ret = True
             BindBO()
         Catch ex As Exception
