@@ -126,7 +126,7 @@ Partial Public Class ADUI
             ' ApplyEdit must precede Save; CSLA refuses to save an object still at an open edit
             ' level.
             Me._AD.ApplyEdit()
-            Me._AD.Save()
+            Me._AD = Me._AD.Save()
 
             savedOK = True
 
