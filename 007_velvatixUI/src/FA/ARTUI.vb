@@ -147,7 +147,7 @@ Public Class ARTUI
             ' ApplyEdit must come before Save, because CSLA refuses to save an object that is
             ' still being edited.
             _ART.ApplyEdit()
-            _ART.Save()
+            _ART = _ART.Save()
             SaveART = True
             BindBO()
         Catch ex As Exception
