@@ -128,7 +128,7 @@ Partial Public Class ARUI
         Try
             ' ApplyEdit commits the pending edit before saving.
             Me._AR.ApplyEdit()
-            Me._AR.Save()
+            Me._AR = Me._AR.Save()
             rtn = True
             Me.BindBO()
         Catch ex As Exception
