@@ -98,7 +98,7 @@ Partial Public Class RGUI
     Private Function SaveLD() As Boolean
         Dim ret As Boolean = False
         Try
-            _LD.Save()
+            _LD = DirectCast(_LD.Save(), velvatix.BO.LA.LD)
             ret = True
             BindBO()
         Catch ex As Exception
