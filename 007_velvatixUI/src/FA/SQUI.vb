@@ -210,23 +210,27 @@ Partial Public Class SQUI
 
         Me.Cursor = Cursors.WaitCursor
 
-        l_DataTable = DataSetFactory.GetSQDataset(_assetCode, "")
+        Try
+            l_DataTable = DataSetFactory.GetSQDataset(_assetCode, "")
 
-        If cmd = "Excel" Then
+            If cmd = "Excel" Then
 
-            Dim _xlsFullPath As String = FlexelReporter.CreateReport(l_DataTable,
-                                                                     _template,
-                                                                    Nothing)
-            Process_Start(_xlsFullPath)
+                Dim _xlsFullPath As String = FlexelReporter.CreateReport(l_DataTable,
+                                                                         _template,
+                                                                        Nothing)
+                Process_Start(_xlsFullPath)
 
-            SendMsg(SatResourceProxy.ResStr("Journal data has been report to the Excel file {0}.xls. Openning {0}.xls ..."), {_template})
+                SendMsg(SatResourceProxy.ResStr("Journal data has been report to the Excel file {0}.xls. Openning {0}.xls ..."), {_template})
 
-        ElseIf cmd = "Report" Then
+            ElseIf cmd = "Report" Then
 
-            ' Report sends the tables to the DGUI part instead of writing a file.
-            SendCmd("DGUI", New RD_ParamsBag() With {.RdCode = _template, .Data = l_DataTable})
+                ' Report sends the tables to the DGUI part instead of writing a file.
+                SendCmd("DGUI", New RD_ParamsBag() With {.RdCode = _template, .Data = l_DataTable})
 
-        End If
+            End If
+        Finally
+            Me.Cursor = Cursors.Arrow
+        End Try
 
     End Sub
 
