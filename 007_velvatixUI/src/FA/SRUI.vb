@@ -123,7 +123,7 @@ Public Class SRUI
         Try
             ' ApplyEdit must come before Save to commit the pending edit.
             _SR.ApplyEdit()
-            _SR.Save()
+            _SR = _SR.Save()
             bRtn = True
             BindBO()
         Catch ex As Exception
