@@ -132,7 +132,7 @@ Partial Public Class FTBUI
       ' ApplyEdit closes the open edit level first, because CSLA will not save an object that is
       ' still being edited.
       _FTB.ApplyEdit()
-      _FTB.Save()
+      _FTB = _FTB.Save()
       ok = True
       ' Rebinding shows values the save may have changed.
       BindBO()
@@ -190,8 +190,8 @@ Partial Public Class FTBUI
       ' Nothing is bound until a Create, Get or Copy has run, so there is no colour to edit yet.
       If _FTB Is Nothing Then Exit Sub
       Using cd = New System.Windows.Forms.ColorDialog()
-        ' FromHtml throws on text it cannot parse. The Catch below then leaves the handler without
-        ' any message.
+        ' FromHtml throws on text it cannot parse. The Catch below then reports the error and leaves
+        ' the handler.
         cd.Color = System.Drawing.ColorTranslator.FromHtml(_FTB.ForeColor)
         If cd.ShowDialog = System.Windows.Forms.DialogResult.OK Then
           _FTB.ForeColor = System.Drawing.ColorTranslator.ToHtml(cd.Color)
@@ -202,7 +202,7 @@ Partial Public Class FTBUI
         Me.BackGroundColorKryptonTextBox.ForeColor = cd.Color
       End Using
     Catch ex As Exception
-      Exit Sub
+      SendMsg(ex)
     End Try
   End Sub
 
@@ -220,7 +220,7 @@ Partial Public Class FTBUI
         End If
       End Using
     Catch ex As Exception
-      Exit Sub
+      SendMsg(ex)
     End Try
   End Sub
 
