@@ -995,7 +995,7 @@ Public Partial Class FORMUC
     Public Shared Sub CreateWorkFlowAlert(part As UIPart, pTaskid As Integer, info As PFDInfo)
         If part IsNot Nothing Then
             Dim url As String = String.Format("lanletec://WFTQ?id={0}&v45=1", pTaskid)
-            part.Alert(velvatixCmdArgs.LinkToData(url, ResStr("Workflow submition"), ResStr("Form '{0}' has been submitted to workflow. Task {1} created"), info.GetFormInfo.Descriptn, info.PbfCode, info.FormDataId, pTaskid))
+            part.Alert(velvatixCmdArgs.LinkToData(url, ResStr("Workflow submition"), ResStr("Form '{0}' has been submitted to workflow. Task {1} created"), info.GetFormInfo.Descriptn, pTaskid, info.PbfCode, info.FormDataId))
         End If
     End Sub
  ''**********************************
@@ -1027,6 +1027,7 @@ Public Partial Class FORMUC
 
         Catch ex As Exception
             TextLogger.Log(ex)
+            SendMsg(ex)
         End Try
 
 
