@@ -143,10 +143,10 @@ Partial Public Class FORMUI : Inherits cmdUIPart
             workflowList = MyCompany.MyWLOs_WorkFlow(False)
         End If
 
-        ' OrElse short-circuits, so WloId is read only in workflow mode with an unfinished task.
+        ' OrElse short-circuits, so WloId is read only in workflow mode with an existing, unfinished task.
         ' The buttons show only when the task's WloId is in the current user's workflow list.
-        miniRelease.Visible = If(Not IsWorkflowMode OrElse taskIsDone OrElse Not workflowList.Contains(GetWFTInfo().WloId), False, True)
-        miniReject.Visible = If(Not IsWorkflowMode OrElse taskIsDone OrElse Not workflowList.Contains(GetWFTInfo().WloId), False, True)
+        miniRelease.Visible = If(Not IsWorkflowMode OrElse taskIsDone OrElse GetWFTInfo() Is Nothing OrElse Not workflowList.Contains(GetWFTInfo().WloId), False, True)
+        miniReject.Visible = If(Not IsWorkflowMode OrElse taskIsDone OrElse GetWFTInfo() Is Nothing OrElse Not workflowList.Contains(GetWFTInfo().WloId), False, True)
 
         If IsWorkflowMode Then
             If taskIsDone Then
@@ -321,7 +321,6 @@ Partial Public Class FORMUI : Inherits cmdUIPart
         Catch ex As Exception
             SendMsg(ex)
         End Try
-        MyBase.velvatixKeyDownHandler(sender, e)
     End Sub
 
 #Region "Router Command"
