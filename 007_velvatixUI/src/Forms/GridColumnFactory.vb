@@ -83,8 +83,8 @@ Public Class GridColumnFactory
                 Dim aCol As New DataGridViewTextBoxColumn
                 DecorateColumnInfo(aCol, colInfo)
                 aCol.Width = 200
-                ' Label and text-box columns only display values and cannot be edited.
-                aCol.ReadOnly = True
+                ' Label columns only display values and cannot be edited.
+                aCol.ReadOnly = (info.ControlType = CtrlType.Labellable)
                 Return aCol
             Case Else
                 Return Nothing
