@@ -22,7 +22,7 @@ Namespace Forms
                 If info.ControlType = BO.Forms.CtrlType.ComboBox Then Return AddComboBox(info, pPanel, ValidatedHandler)
                 If info.ControlType = BO.Forms.CtrlType.RadioButton Then Return AddRadioButton(info, pPanel, ValidatedHandler)
                 If info.ControlType = BO.Forms.CtrlType.CheckBox Then Return AddCheckBox(info, pPanel, ValidatedHandler)
-                If info.ControlType = BO.Forms.CtrlType.Button Then AddButton(info, pPanel, ValidatedHandler) : Exit Function
+                If info.ControlType = BO.Forms.CtrlType.Button Then Return AddButton(info, pPanel, ValidatedHandler)
                 If info.ControlType = BO.Forms.CtrlType.Label Then Return AddLabel(info, pPanel)
                 If info.ControlType = BO.Forms.CtrlType.LinkLabel Then Return AddLinkLabel(info, pPanel, ClickEventHandler)
                 If info.ControlType = BO.Forms.CtrlType.ReadonlyBox Then Return AddReadOnlyTextBox(info, pPanel)
@@ -366,6 +366,10 @@ Namespace Forms
                     lbox.Width = lbox.Width - 1 - 18
 
                     Dim lnk As QueryLink = AddQueryLink(lbox, pCellInfo)
+                    If lnk Is Nothing Then
+                        lbox.Width = lbox.Width + 1 + 18
+                        Return Nothing
+                    End If
                     lnk._isMultiValue = pCellInfo.IsMultiValues
                     ' Single-value lookups also get a description label over the cell. Changes to
                     ' its text fire the caller's handler.
@@ -481,6 +485,7 @@ Namespace Forms
             If pCellInfo.ItemDic IsNot Nothing _
                 AndAlso pCellInfo.ItemDic().ContainsKey(sInitialValue) Then
                 lInitText = pCellInfo.ItemDic()(sInitialValue).Description
+                lCombo.Text = lInitText
             End If
 
 
