@@ -154,13 +154,14 @@ Public Class UserForm
                 SetEditablePropertyToFormControls()
 
             End If
-            FLC.EndUpdate()
         Catch ex As Exception
             TextLogger.Log(ex)
             Dim myPart As velvatix.UI.UIPart = ControlExtensions.GetParent(Of velvatix.UI.UIPart)(Me)
             If myPart IsNot Nothing Then
                 myPart.Alert(ex.CreateVelvatixCmdArg)
             End If
+        Finally
+            FLC.EndUpdate()
         End Try
     End Sub
 
