@@ -143,7 +143,7 @@ Public Class XlsUserForm
             TextLogger.Debug("Check if entered value '{0}' is valid at cell {1}", Info.CellValue(), Info.CellAddress)
             If Not Info.CheckCellValidation(Me.GetXLS(), NewValue) Then
                 ConfirmDialog.Confirm("{0}:{1}", Info.GetCellErrorMessageHeader, Info.GetCellErrorMessage)
-                NewValue = Info.Text
+                Me.UpdateUserForm_Editors()
                 Exit Sub
             End If
             TextLogger.Debug("Value '{0}' is valid at cell {1}", Info.CellValue(), Info.CellAddress)
