@@ -739,7 +739,7 @@ Partial Friend Class XlsModelView
         ElseIf TypeOf (sender) Is CheckBox Then
             Dim ctr As CheckBox = sender
             Dim cell As CellInfo = CType(ctr.Tag, CellInfo)
-            If ctr.Checked Then
+            If ctr.CheckState = CheckState.Checked Then
                 cell.Value = "Y"
             ElseIf ctr.CheckState = CheckState.Indeterminate Then
                 cell.Value = String.Empty
