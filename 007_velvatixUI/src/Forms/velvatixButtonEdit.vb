@@ -86,6 +86,7 @@ Public Class velvatixButtonEdit
             RemoveHandler mbtn.Click, AddressOf EditorButton_Clicked
             Me.Controls.Remove(mbtn)
         Next
+        RemoveHandler Me.TextBoxControl.KeyPress, AddressOf TextBoxControl_KeyPress
     End Sub
 
     Private Sub AddEditButtons()
@@ -102,7 +103,7 @@ Public Class velvatixButtonEdit
             Dim calbtn As New EditorButton(String.Empty)
             calbtn.Image = velvatixRes.ResImg("miniCalendar")
             mybtns.Add(calbtn)
-        ElseIf MyCellinfo.LookupCode.MatchesRegExp("Time") Then
+        ElseIf LookupCode.MatchesRegExp("Time") Then
             Dim hourbtn As New EditorButton(String.Empty)
             hourbtn.Image = velvatixRes.ResImg("miniHour")
             mybtns.Add(hourbtn)
@@ -391,8 +392,8 @@ Public Class velvatixButtonEdit
     End Sub
 
     ''' <summary>
-    ''' Must run after RestoreSettings and after MyCellinfo is set. AddEditButtons reads LookupCode,
-    ''' NewCommand and MyCellinfo.LookupCode without a null check.
+    ''' Must run after RestoreSettings and after MyCellinfo is set. AddEditButtons reads LookupCode
+    ''' (MyCellinfo.LookupCode where no code is set) and NewCommand without a null check.
     ''' </summary>
     Public Sub SettingsAfterRestoring() Implements IpbsEditor.SettingsAfterRestoring
         AddEditButtons()
