@@ -176,6 +176,7 @@ Public Class velvatixButtonEditCell
 
             If SampleInfo IsNot Nothing Then
                 _lookupCode = SampleInfo.LookupCode
+                Return StrUtilities.Nz(_lookupCode, String.Empty)
             End If
             Return String.Empty
         End Get
@@ -223,7 +224,7 @@ Public Class velvatixButtonEditCell
             Dim objResult As String = String.Empty
             Dim strCaption As String = String.Format(velvatix.Helper.SatResourceProxy.ResStr("Select from the list {0}"), velvatix.Helper.SatResourceProxy.ResStr(LookupCode))
 
-            If String.IsNullOrWhiteSpace(_lookupCode) AndAlso CType(SampleInfo.Items, Object()) IsNot Nothing Then
+            If String.IsNullOrWhiteSpace(_lookupCode) AndAlso SampleInfo IsNot Nothing AndAlso CType(SampleInfo.Items, Object()) IsNot Nothing Then
                 If IsMultiValues Then
                     objResult = UI.ModalDialog.MultiValueSelector.SelectValues(CType(SampleInfo.Items, Object()), strCaption, objTextBox.Text.TrimEnd())
                 Else
