@@ -61,7 +61,7 @@ Public Class velvatixLink
         Try
             Dim form As FORMUC = Me.GetParent(Of FORMUC)()
             If form Is Nothing Then Exit Sub
-            If Me.Value.StartsWith("http://") Then
+            If Me.Value.StartsWith("http://") OrElse Me.Value.StartsWith("https://") Then
 
                 form.Process_Start(Value)
             Else
