@@ -206,6 +206,8 @@ Namespace Gadget
             _series1 = Nz(_settings.Descendants(Series1).Value, String.Empty)
             _series2 = Nz(_settings.Descendants(Series2).Value, String.Empty)
             _series3 = Nz(_settings.Descendants(Series3).Value, String.Empty)
+            Dim autoupdate As XName = xmlns.GetName("AutoUpdate")
+            _autoUpdate = Nz(_settings.Descendants(autoupdate).Value, 0)
 
             SetupTimer()
         End Sub
@@ -329,14 +331,16 @@ Namespace Gadget
                     End If
                 End If
             Else
-                ' This path never sets _drillDictionary, so clicks keep whatever an earlier range
-                ' load stored.
+                ' This path clears _drillDictionary when it binds new data, so clicks do not run
+                ' commands from an earlier range load.
                 If Not String.IsNullOrEmpty(qdId) Then
-                    ' A missing query exits silently and leaves the previous data source bound.
-                    If Not QD.Exists(qdId) Then Exit Sub
+                    ' A missing or hidden query exits silently and leaves the previous data source bound.
+                    Dim qi As QDinfo = Nothing
+                    If Not QD.Exists(qdId) OrElse Not QDInfoList.ContainsCode(qdId, qi) Then Exit Sub
                     Dim query As QD = QD.GetQD(qdId)
                     query.DecorateFilters(MyDashboard.MyDDB.GetDashboardVariables)
                     Dim dt As DataTable = query.Extract("", "")
+                    _drillDictionary = Nothing
                     Chart1.DataSource = dt
                     Chart1.DataBind()
                 End If
@@ -364,7 +368,7 @@ Namespace Gadget
 
         ''' <summary>
         ''' This is keyed by series name, then by point index, and holds the command string run on
-        ''' drilldown. It is only assigned when data comes from a named range.
+        ''' drilldown. It is only filled when data comes from a named range.
         ''' </summary>
         Private _drillDictionary As Dictionary(Of String, Dictionary(Of Integer, String))
         Private Sub DrillDown(ByVal hit As String)
