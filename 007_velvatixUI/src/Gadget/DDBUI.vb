@@ -12,10 +12,10 @@ Namespace Gadget
         Private _DDB As BO.Gadget.DDB
         Private _isFirstLoad As Boolean
         ''' <summary>
-        ''' This field is Shared, so every DDBUI instance in the process sees one value, and an
-        ''' update made by one instance is seen by all.
+        ''' This field belongs to each DDBUI instance, so an update made by one instance is not
+        ''' seen by the others.
         ''' </summary>
-        Private Shared _DTB As String = String.Empty 'DataBase Code with ClearName retrieved from velvatixContext.CurrentBECode when Dashboard Loaded
+        Private _DTB As String = String.Empty 'DataBase Code with ClearName retrieved from velvatixContext.CurrentBECode when Dashboard Loaded
         Private _uploadedDashboardFileName As String
         Private root As Cell
         Private _cmdSession As New CommandSession
@@ -280,7 +280,7 @@ Namespace Gadget
                         ' The file name is "<BECode>_<DdbPage>_<Description>.dlf". For example,
                         ' "DB1", "P001" and "Sales" give "DB1_P001_Sales.dlf".
                         Dim fileName As String = My.Computer.FileSystem.CombinePath(dashboardRoot,
-                                                                                    $"{velvatixContext.CurrentBECode}_{_DDB.DdbPage}_{_DDB.Description}.dlf")
+                                                                                    String.Join("_", $"{velvatixContext.CurrentBECode}_{_DDB.DdbPage}_{_DDB.Description}.dlf".Split(System.IO.Path.GetInvalidFileNameChars())))
                         ' The export takes the layout on screen, not the saved Settings, so
                         ' unsaved changes are included.
                         Dim dashBoardLayout As XElement = Me.root.LayoutToXML()
@@ -762,8 +762,9 @@ Namespace Gadget
                 'Switching Dashboard
                 Dim dbp As String = velvatixContext.CurrentBECode
                 ' The link text is looked up first within the current business entity.
-                _DDB = BO.Gadget.DDBInfoList.GetDDB_ByLinkText(ddbName, dbp)
-                If _DDB IsNot Nothing Then
+                Dim linked As BO.Gadget.DDB = BO.Gadget.DDBInfoList.GetDDB_ByLinkText(ddbName, dbp)
+                If linked IsNot Nothing Then
+                    _DDB = linked
                     For Each p In dic
                         ' Matching keys are copied onto the dashboard property of the upper-cased
                         ' name. For example, "p3=EU" sets P3.
