@@ -593,6 +593,7 @@ exit_sub:
 
         Me.SendMsg(ResStr("File {0} has been created| Openning file ..."), filename)
         DownloadGateway.Start(filename, Me)
+        Me.Cursor = Cursors.Arrow
 
     End Sub
 
@@ -861,12 +862,12 @@ exit_sub:
     End Sub
 
     Private Sub ZoomIn()
-        _zoom = Math.Max(_zoom + 10, 40)
+        _zoom = Math.Min(_zoom + 10, 300)
         Zoom(_zoom)
     End Sub
 
     Private Sub ZoomOut()
-        _zoom = Math.Min(_zoom - 10, 300)
+        _zoom = Math.Max(_zoom - 10, 40)
         Zoom(_zoom)
     End Sub
 
@@ -1241,7 +1242,7 @@ exit_sub:
         ' and leaves out unchecked radio buttons and checkboxes.
         createScript.Add(New XElement(script, New XAttribute(language, "javascript"), New XAttribute(type, "text/javascript"), _
             vbLf & "                 " & vbLf & _
-            "            $(document).ready(function () {  " & vbLf & "            var objEvent = VWG.Events.CreateEvent('" & _pageId & "', 'GADGET_READY');" & vbLf & "            VWG.Events.SetEventAttribute(objEvent, cmd, args);              " & vbLf & "            VWG.Events.RaiseEvents(); });" & vbLf & vbLf & _
+            "            $(document).ready(function () {  " & vbLf & "            var objEvent = VWG.Events.CreateEvent('" & _pageId & "', 'GADGET_READY');" & vbLf & "            VWG.Events.SetEventAttribute(objEvent, 'Ready', 'true');              " & vbLf & "            VWG.Events.RaiseEvents(); });" & vbLf & vbLf & _
             "          function Lanletec_Link(cmd,args) {" & vbLf & vbLf & "            var objEvent = VWG.Events.CreateEvent('" & _pageId & "', 'LANLETEC_LINK');" & vbLf & vbLf & "            VWG.Events.SetEventAttribute(objEvent, cmd, args);" & vbLf & vbLf & "            VWG.Events.RaiseEvents(); }" & vbLf & vbLf & _
             "          function Input_Update(inputId) {" & vbLf & vbLf & "            var objEvent = VWG.Events.CreateEvent('" & _pageId & "', 'LANLETEC_UPDATE');" & vbLf & vbLf & "            VWG.Events.SetEventAttribute(objEvent, 'XlsUpdate', inputId + '=' + document.getElementById(inputId).value);" & vbLf & vbLf & "            VWG.Events.SetEventAttribute(objEvent, 'FieldUpdate', document.getElementById(inputId).name + '=' + document.getElementById(inputId).value);" & vbLf & vbLf & "            VWG.Events.SetEventAttribute(objEvent, 'Html', document.getElementById(inputId).outerHTML);" & vbLf & vbLf & "            VWG.Events.RaiseEvents(); }" & vbLf & vbLf & _
             "          function Form_Submit(formId,command) {" & vbLf & vbLf & "            var objEvent = VWG.Events.CreateEvent('" & _pageId & "', 'LANLETEC_FORM_SUBMIT');" & vbLf & "            var str = 'cmd=' + command + ""&"";" & vbLf & "            var elem = document.getElementById(formId).elements;" & vbLf & vbLf & "            for(var i = 0; i < elem.length; i++)" & vbLf & "                { " & vbLf & "                    if (elem[i].type=='radio' || elem[i].type=='checkbox') " & vbLf & "                        {" & vbLf & "                          if (elem[i].checked==true) {str += elem[i].name + ""="" + elem[i].value + ""&"";}  " & vbLf & "                        }" & vbLf & "                    else " & vbLf & "                        {" & vbLf & "                            str += elem[i].name + ""="" + elem[i].value + ""&"";" & vbLf & "                        }" & vbLf & "                } " & vbLf & vbLf & "            VWG.Events.SetEventAttribute(objEvent, 'Form_Submit', str);" & vbLf & vbLf & "            VWG.Events.RaiseEvents(); }" & vbLf & _
