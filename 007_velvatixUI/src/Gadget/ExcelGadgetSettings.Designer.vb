@@ -96,7 +96,7 @@ Partial Class ExcelGadgetSettings
         '
         Me.KryptonPanel.AutoScroll = True
         Me.KryptonPanel.Controls.Add(Me.btnSave)
-        Me.KryptonPanel.Dock = Gizmox.WebGUI.Forms.DockStyle.Right
+        Me.KryptonPanel.Dock = Gizmox.WebGUI.Forms.DockStyle.Bottom
         Me.KryptonPanel.Location = New System.Drawing.Point(0, 436)
         Me.KryptonPanel.Margin = New Gizmox.WebGUI.Forms.Padding(4)
         Me.KryptonPanel.Name = "KryptonPanel"
