@@ -138,8 +138,8 @@ Public Class HtmlGadget
 
                         RefreshUI(Nothing, True)
 
-                        SetupTimer()
                     End If
+                    SetupTimer()
                 Case Else
                     MyBase.DialogClosed(Sender, e)
             End Select
@@ -153,6 +153,7 @@ Public Class HtmlGadget
 
         _settings = XElement.Parse(strXML)
         _gadgetID = GadgetId
+        _autoUpdate = CInt(velvatix.Helper.StrUtilities.Nz(_settings.Descendants("AutoUpdate").Value, 0))
 
         SetupTimer()
     End Sub
