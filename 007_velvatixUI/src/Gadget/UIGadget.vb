@@ -386,10 +386,10 @@ Public Class UIGadget
         If Nz(_settings...<P10>.Value, False) = True Then result.Add("P10")
         If Nz(_settings...<L1>.Value, False) = True Then result.Add("L1")
 
-        ' An empty _monitoringVariables splits into one empty string, which is then added too.
-        ' Entries are not trimmed, so "P1, P2" yields " P2", which does not match "P2".
+        ' Entries are trimmed and empty entries are skipped, so "P1, P2" yields "P1" and "P2".
         For Each kvp As String In _monitoringVariables.Split(","c, ";"c, "|"c)
-            If Not result.Contains(kvp) Then result.Add(kvp)
+            Dim name As String = kvp.Trim()
+            If name.Length > 0 AndAlso Not result.Contains(name) Then result.Add(name)
         Next
 
         Return result
@@ -493,7 +493,7 @@ Public Class UIGadget
 
             End Select
         Catch ex As Exception
-            MyDashboard.SendMsg(ex)
+            If Not MyDashboard() Is Nothing Then MyDashboard.SendMsg(ex)
             ConfirmDialog.ShowError(ex)
         End Try
         ' The cursor is reset on both the success path and the caught-failure path.
@@ -519,7 +519,7 @@ Public Class UIGadget
             GPanel.Text = _title
 
         Catch ex As Exception
-
+            TextLogger.Log(ex)
         End Try
     End Sub
 
