@@ -120,10 +120,9 @@ Partial Public Class ABBRUI
 
     Public Overrides Sub velvatixKeyDownHandler(ByVal sender As Object, ByVal e As Gizmox.WebGUI.Forms.KeyPressEventArgs)
         Select Case e.KeyChar
-            ' Escape clicks OK first, which saves through "Exit", and then closes.
+            ' Escape clicks OK, which saves through "Exit" and closes only when saving succeeds.
             Case Chr(Keys.Escape)
                 btnOK.PerformClick()
-                Me.Close()
 
             Case Else
                 MyBase.velvatixKeyDownHandler(sender, e)
