@@ -693,7 +693,7 @@ Partial Class ADEUI
         '
         Me.key.Controls.Add(LineNoLabel)
         Me.key.Controls.Add(Me.LineNoKryptonTextBox)
-        Me.key.Dock = Gizmox.WebGUI.Forms.DockStyle.Bottom
+        Me.key.Dock = Gizmox.WebGUI.Forms.DockStyle.Top
         Me.key.Location = New System.Drawing.Point(0, 0)
         Me.key.Name = "key"
         Me.key.Size = New System.Drawing.Size(818, 53)
