@@ -305,7 +305,7 @@ Public Class ADEUI
                 MyBase.DialogClosed(Sender, e)
             End If
         Catch ex As Exception
-            ' Just skip
+            SendMsg(ex)
         End Try
     End Sub
 #End Region
