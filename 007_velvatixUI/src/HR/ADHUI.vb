@@ -300,7 +300,8 @@ Public Class ADHUI
             End If
 
         Catch ex As Exception
-
+            Me.SendMsg(ex)
+            Me.Cursor = Cursors.Arrow
         End Try
 
     End Sub
