@@ -145,11 +145,11 @@ Partial Public Class EADQUI
         Me.Cursor = Cursors.WaitCursor
 
 
-        ' Print sends the data to the report viewer, ExcelF opens a FlexCel workbook, and Word
-        ' offers the RTF file for download.
-        If cmd = "Print" Then
+        ' Print and Report send the data to the report viewer, ExcelF and Excel open a FlexCel
+        ' workbook, and Word offers the RTF file for download.
+        If cmd = "Print" OrElse cmd = "Report" Then
             SendCmd("DGUI", New RD_ParamsBag With {.RdCode = reportFileName, .Data = al})
-        ElseIf cmd = "ExcelF" Then
+        ElseIf cmd = "ExcelF" OrElse cmd = "Excel" Then
             Dim filename As String = BO.FlexelReporter.CreateReport(al, reportFileName, Nothing)
             Process_Start(filename)
             SendMsg(SatResourceProxy.ResStr("Data has been report to the Excel file {0}.xls. Openning {0}.xls ..."), reportFileName)
