@@ -195,7 +195,7 @@ Public Class EADUI
         Try
             ' Commits pending edits on the object before it is saved.
             _EAD.ApplyEdit()
-            _EAD.Save()
+            _EAD = _EAD.Save()
             result = True
             BindBO()
         Catch ex As Exception
