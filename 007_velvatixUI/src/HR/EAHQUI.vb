@@ -190,12 +190,12 @@ Public Class EAHQUI
         ' grid row.
         ds = eaph.GetMyReportDataset
 
-        If cmd = "Print" Then
+        If cmd = "Print" OrElse cmd = "Report" Then
             SendCmd("DGUI", New RD_ParamsBag With {.RdCode = templateName, .Data = ds})
             Return
         End If
 
-        If cmd = "ExcelF" Then
+        If cmd = "Excel" Then
             Dim temp As String = FlexelReporter.CreateReport(ds, templateName, Nothing)
             Process_Start(temp)
 
