@@ -225,7 +225,7 @@ Public Class ECVUI
         Dim ret As Boolean = False
         Try
             _ECV.ApplyEdit()
-            _ECV.Save()
+            _ECV = _ECV.Save()
             ret = True
             BindBO()
         Catch ex As Exception
