@@ -222,65 +222,55 @@ Partial Public Class EEVQUI
                     GridEX1.Columns("EvDesc5").HeaderText = oEvt.NameEvDesc5
 
                     '--decorate ncev name
-                    If Not GridEX1.Columns("NcEv0").Visible Then
-                        If Not String.IsNullOrEmpty(oEvt.EvAnalysis0) Then
-                            GridEX1.Columns("NcEv0").Visible = True
-                            GridEX1.Columns("NcEv0").HeaderText = CATEGORYInfoList.GetDescription(oEvt.EvAnalysis0)
-                        End If
+                    GridEX1.Columns("NcEv0").Visible = False
+                    If Not String.IsNullOrEmpty(oEvt.EvAnalysis0) Then
+                        GridEX1.Columns("NcEv0").Visible = True
+                        GridEX1.Columns("NcEv0").HeaderText = CATEGORYInfoList.GetDescription(oEvt.EvAnalysis0)
                     End If
-                    If Not GridEX1.Columns("NcEv1").Visible Then
-                        If Not String.IsNullOrEmpty(oEvt.EvAnalysis1) Then
-                            GridEX1.Columns("NcEv1").Visible = True
-                            GridEX1.Columns("NcEv1").HeaderText = CATEGORYInfoList.GetDescription(oEvt.EvAnalysis1)
-                        End If
+                    GridEX1.Columns("NcEv1").Visible = False
+                    If Not String.IsNullOrEmpty(oEvt.EvAnalysis1) Then
+                        GridEX1.Columns("NcEv1").Visible = True
+                        GridEX1.Columns("NcEv1").HeaderText = CATEGORYInfoList.GetDescription(oEvt.EvAnalysis1)
                     End If
-                    If Not GridEX1.Columns("NcEv2").Visible Then
-                        If Not String.IsNullOrEmpty(oEvt.EvAnalysis2) Then
-                            GridEX1.Columns("NcEv2").Visible = True
-                            GridEX1.Columns("NcEv2").HeaderText = CATEGORYInfoList.GetDescription(oEvt.EvAnalysis2)
-                        End If
+                    GridEX1.Columns("NcEv2").Visible = False
+                    If Not String.IsNullOrEmpty(oEvt.EvAnalysis2) Then
+                        GridEX1.Columns("NcEv2").Visible = True
+                        GridEX1.Columns("NcEv2").HeaderText = CATEGORYInfoList.GetDescription(oEvt.EvAnalysis2)
                     End If
-                    If Not GridEX1.Columns("NcEv3").Visible Then
-                        If Not String.IsNullOrEmpty(oEvt.EvAnalysis3) Then
-                            GridEX1.Columns("NcEv3").Visible = True
-                            GridEX1.Columns("NcEv3").HeaderText = CATEGORYInfoList.GetDescription(oEvt.EvAnalysis3)
-                        End If
+                    GridEX1.Columns("NcEv3").Visible = False
+                    If Not String.IsNullOrEmpty(oEvt.EvAnalysis3) Then
+                        GridEX1.Columns("NcEv3").Visible = True
+                        GridEX1.Columns("NcEv3").HeaderText = CATEGORYInfoList.GetDescription(oEvt.EvAnalysis3)
                     End If
-                    If Not GridEX1.Columns("NcEv4").Visible Then
-                        If Not String.IsNullOrEmpty(oEvt.EvAnalysis4) Then
-                            GridEX1.Columns("NcEv4").Visible = True
-                            GridEX1.Columns("NcEv4").HeaderText = CATEGORYInfoList.GetDescription(oEvt.EvAnalysis4)
-                        End If
+                    GridEX1.Columns("NcEv4").Visible = False
+                    If Not String.IsNullOrEmpty(oEvt.EvAnalysis4) Then
+                        GridEX1.Columns("NcEv4").Visible = True
+                        GridEX1.Columns("NcEv4").HeaderText = CATEGORYInfoList.GetDescription(oEvt.EvAnalysis4)
                     End If
-                    If Not GridEX1.Columns("NcEv5").Visible Then
-                        If Not String.IsNullOrEmpty(oEvt.EvAnalysis5) Then
-                            GridEX1.Columns("NcEv5").Visible = True
-                            GridEX1.Columns("NcEv5").HeaderText = CATEGORYInfoList.GetDescription(oEvt.EvAnalysis5)
-                        End If
+                    GridEX1.Columns("NcEv5").Visible = False
+                    If Not String.IsNullOrEmpty(oEvt.EvAnalysis5) Then
+                        GridEX1.Columns("NcEv5").Visible = True
+                        GridEX1.Columns("NcEv5").HeaderText = CATEGORYInfoList.GetDescription(oEvt.EvAnalysis5)
                     End If
-                    If Not GridEX1.Columns("NcEv6").Visible Then
-                        If Not String.IsNullOrEmpty(oEvt.EvAnalysis6) Then
-                            GridEX1.Columns("NcEv6").Visible = True
-                            GridEX1.Columns("NcEv6").HeaderText = CATEGORYInfoList.GetDescription(oEvt.EvAnalysis6)
-                        End If
+                    GridEX1.Columns("NcEv6").Visible = False
+                    If Not String.IsNullOrEmpty(oEvt.EvAnalysis6) Then
+                        GridEX1.Columns("NcEv6").Visible = True
+                        GridEX1.Columns("NcEv6").HeaderText = CATEGORYInfoList.GetDescription(oEvt.EvAnalysis6)
                     End If
-                    If Not GridEX1.Columns("NcEv7").Visible Then
-                        If Not String.IsNullOrEmpty(oEvt.EvAnalysis7) Then
-                            GridEX1.Columns("NcEv7").Visible = True
-                            GridEX1.Columns("NcEv7").HeaderText = CATEGORYInfoList.GetDescription(oEvt.EvAnalysis7)
-                        End If
+                    GridEX1.Columns("NcEv7").Visible = False
+                    If Not String.IsNullOrEmpty(oEvt.EvAnalysis7) Then
+                        GridEX1.Columns("NcEv7").Visible = True
+                        GridEX1.Columns("NcEv7").HeaderText = CATEGORYInfoList.GetDescription(oEvt.EvAnalysis7)
                     End If
-                    If Not GridEX1.Columns("NcEv8").Visible Then
-                        If Not String.IsNullOrEmpty(oEvt.EvAnalysis8) Then
-                            GridEX1.Columns("NcEv8").Visible = True
-                            GridEX1.Columns("NcEv8").HeaderText = CATEGORYInfoList.GetDescription(oEvt.EvAnalysis8)
-                        End If
+                    GridEX1.Columns("NcEv8").Visible = False
+                    If Not String.IsNullOrEmpty(oEvt.EvAnalysis8) Then
+                        GridEX1.Columns("NcEv8").Visible = True
+                        GridEX1.Columns("NcEv8").HeaderText = CATEGORYInfoList.GetDescription(oEvt.EvAnalysis8)
                     End If
-                    If Not GridEX1.Columns("NcEv9").Visible Then
-                        If Not String.IsNullOrEmpty(oEvt.EvAnalysis9) Then
-                            GridEX1.Columns("NcEv9").Visible = True
-                            GridEX1.Columns("NcEv9").HeaderText = CATEGORYInfoList.GetDescription(oEvt.EvAnalysis9)
-                        End If
+                    GridEX1.Columns("NcEv9").Visible = False
+                    If Not String.IsNullOrEmpty(oEvt.EvAnalysis9) Then
+                        GridEX1.Columns("NcEv9").Visible = True
+                        GridEX1.Columns("NcEv9").HeaderText = CATEGORYInfoList.GetDescription(oEvt.EvAnalysis9)
                     End If
 
                 End If
