@@ -166,7 +166,7 @@ Partial Public Class EEVUI
             ' CSLA refuses to save an object that still has an open edit level, so ApplyEdit must
             ' come first.
             Me._EEV.ApplyEdit()
-            Me._EEV.Save()
+            Me._EEV = Me._EEV.Save()
             success = True
             BindBO()
         Catch ex As Exception
