@@ -285,7 +285,7 @@ Public Class EHRUI
             ' ApplyEdit commits the pending edit level before Save. BindBO runs only after the
             ' save succeeds.
             Call _EHR.ApplyEdit()
-            Call _EHR.Save()
+            _EHR = _EHR.Save()
             result = True
             Call BindBO()
         Catch ex As Exception
