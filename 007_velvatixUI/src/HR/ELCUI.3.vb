@@ -27,7 +27,8 @@ Partial Public Class ELCUI
                     _ELC.SwitchSuspend()
                     RefreshUIPart()
                 Case "Release"
-                    If BOExists() AndAlso Not _ELC.IsReleased Then
+                    If Not BOExists() Then Exit Try
+                    If Not _ELC.IsReleased Then
                         Using aprv As New ApprovalDlg(Me)
                             ' The notes are prefilled as {2} user code, {0} version and {1}
                             ' today's date in dd/MM/yy format. The user can edit them before
@@ -170,7 +171,7 @@ Partial Public Class ELCUI
             ' ApplyEdit commits the pending bound edits before Save, so that the edits are part of
             ' what gets saved.
             _ELC.ApplyEdit()
-            _ELC.Save()
+            _ELC = _ELC.Save()
             result = True
             BindBO()
         Catch ex As Exception
