@@ -240,6 +240,7 @@ Partial Public Class EMPQUI
                 MyBase.DialogClosed(Sender, e)
             End If
         Catch ex As Exception
+            Cursor = Cursors.Arrow
             SendMsg(ex)
         End Try
     End Sub
