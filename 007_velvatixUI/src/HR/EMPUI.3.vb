@@ -135,7 +135,7 @@ Partial Public Class EMPUI
             ' CSLA requires pending edits to be committed before Save; otherwise Save throws while
             ' the object is still being edited.
             _EMP.ApplyEdit()
-            _EMP.Save()
+            _EMP = _EMP.Save()
             result = True
             BindBO()
             ' The candidate is saved only after the employee save succeeds; if that save throws,
