@@ -155,45 +155,55 @@ Partial Public Class EPHQUI
                 GridEX1.Columns.Item("EvDesc5").Visible = Not String.IsNullOrEmpty(evtInfo.NameEvDesc5)
                 GridEX1.Columns.Item("EvDesc5").HeaderText = evtInfo.NameEvDesc5
 
-                ' NcEv columns are only switched on here, never off, and one that is already
-                ' visible keeps its current header.
-                If GridEX1.Columns.Item("NcEv0").Visible = False AndAlso Not String.IsNullOrEmpty(evtInfo.EvAnalysis0) Then
+                ' Each NcEv column is hidden first and shown again, with a fresh header, only when
+                ' the event type names an analysis for it.
+                GridEX1.Columns.Item("NcEv0").Visible = False
+                If Not String.IsNullOrEmpty(evtInfo.EvAnalysis0) Then
                     GridEX1.Columns.Item("NcEv0").Visible = True
                     GridEX1.Columns.Item("NcEv0").HeaderText = CATEGORYInfoList.GetDescription(evtInfo.EvAnalysis0)
                 End If
-                If GridEX1.Columns.Item("NcEv1").Visible = False AndAlso Not String.IsNullOrEmpty(evtInfo.EvAnalysis1) Then
+                GridEX1.Columns.Item("NcEv1").Visible = False
+                If Not String.IsNullOrEmpty(evtInfo.EvAnalysis1) Then
                     GridEX1.Columns.Item("NcEv1").Visible = True
                     GridEX1.Columns.Item("NcEv1").HeaderText = CATEGORYInfoList.GetDescription(evtInfo.EvAnalysis1)
                 End If
-                If GridEX1.Columns.Item("NcEv2").Visible = False AndAlso Not String.IsNullOrEmpty(evtInfo.EvAnalysis2) Then
+                GridEX1.Columns.Item("NcEv2").Visible = False
+                If Not String.IsNullOrEmpty(evtInfo.EvAnalysis2) Then
                     GridEX1.Columns.Item("NcEv2").Visible = True
                     GridEX1.Columns.Item("NcEv2").HeaderText = CATEGORYInfoList.GetDescription(evtInfo.EvAnalysis2)
                 End If
-                If GridEX1.Columns.Item("NcEv3").Visible = False AndAlso Not String.IsNullOrEmpty(evtInfo.EvAnalysis3) Then
+                GridEX1.Columns.Item("NcEv3").Visible = False
+                If Not String.IsNullOrEmpty(evtInfo.EvAnalysis3) Then
                     GridEX1.Columns.Item("NcEv3").Visible = True
                     GridEX1.Columns.Item("NcEv3").HeaderText = CATEGORYInfoList.GetDescription(evtInfo.EvAnalysis3)
                 End If
-                If GridEX1.Columns.Item("NcEv4").Visible = False AndAlso Not String.IsNullOrEmpty(evtInfo.EvAnalysis4) Then
+                GridEX1.Columns.Item("NcEv4").Visible = False
+                If Not String.IsNullOrEmpty(evtInfo.EvAnalysis4) Then
                     GridEX1.Columns.Item("NcEv4").Visible = True
                     GridEX1.Columns.Item("NcEv4").HeaderText = CATEGORYInfoList.GetDescription(evtInfo.EvAnalysis4)
                 End If
-                If GridEX1.Columns.Item("NcEv5").Visible = False AndAlso Not String.IsNullOrEmpty(evtInfo.EvAnalysis5) Then
+                GridEX1.Columns.Item("NcEv5").Visible = False
+                If Not String.IsNullOrEmpty(evtInfo.EvAnalysis5) Then
                     GridEX1.Columns.Item("NcEv5").Visible = True
                     GridEX1.Columns.Item("NcEv5").HeaderText = CATEGORYInfoList.GetDescription(evtInfo.EvAnalysis5)
                 End If
-                If GridEX1.Columns.Item("NcEv6").Visible = False AndAlso Not String.IsNullOrEmpty(evtInfo.EvAnalysis6) Then
+                GridEX1.Columns.Item("NcEv6").Visible = False
+                If Not String.IsNullOrEmpty(evtInfo.EvAnalysis6) Then
                     GridEX1.Columns.Item("NcEv6").Visible = True
                     GridEX1.Columns.Item("NcEv6").HeaderText = CATEGORYInfoList.GetDescription(evtInfo.EvAnalysis6)
                 End If
-                If GridEX1.Columns.Item("NcEv7").Visible = False AndAlso Not String.IsNullOrEmpty(evtInfo.EvAnalysis7) Then
+                GridEX1.Columns.Item("NcEv7").Visible = False
+                If Not String.IsNullOrEmpty(evtInfo.EvAnalysis7) Then
                     GridEX1.Columns.Item("NcEv7").Visible = True
                     GridEX1.Columns.Item("NcEv7").HeaderText = CATEGORYInfoList.GetDescription(evtInfo.EvAnalysis7)
                 End If
-                If GridEX1.Columns.Item("NcEv8").Visible = False AndAlso Not String.IsNullOrEmpty(evtInfo.EvAnalysis8) Then
+                GridEX1.Columns.Item("NcEv8").Visible = False
+                If Not String.IsNullOrEmpty(evtInfo.EvAnalysis8) Then
                     GridEX1.Columns.Item("NcEv8").Visible = True
                     GridEX1.Columns.Item("NcEv8").HeaderText = CATEGORYInfoList.GetDescription(evtInfo.EvAnalysis8)
                 End If
-                If GridEX1.Columns.Item("NcEv9").Visible = False AndAlso Not String.IsNullOrEmpty(evtInfo.EvAnalysis9) Then
+                GridEX1.Columns.Item("NcEv9").Visible = False
+                If Not String.IsNullOrEmpty(evtInfo.EvAnalysis9) Then
                     GridEX1.Columns.Item("NcEv9").Visible = True
                     GridEX1.Columns.Item("NcEv9").HeaderText = CATEGORYInfoList.GetDescription(evtInfo.EvAnalysis9)
                 End If
@@ -292,7 +302,7 @@ Partial Public Class EPHQUI
         ' An empty template stops output with a message.
         If String.IsNullOrEmpty(_template) Then
             SendMsg(SatResourceProxy.ResStr("Event template is not defined"))
-
+            Me.Cursor = Cursors.Arrow
             Return
         End If
 
@@ -406,17 +416,17 @@ Partial Public Class EPHQUI
                     If cd.DialogResult = DialogResult.OK Then
                         Dim eevis As List(Of EEVInfo) = CType(cd.GetAttachedData(), List(Of EEVInfo))
                         'Handle the processing list
-                        Dim keys As List(Of String) = (From eev As EEVInfo In eevis
-                                                       Select CStr(eev.LineNo)).ToList()
                         Dim sResult As String = String.Empty
                         Me.Cursor = Cursors.WaitCursor
                         For Each eph As EPHInfo In EPHInfoList.GetEventProcessors(_ephCode)
+                            Dim done As New List(Of String)
                             For Each itm In eevis
 
                                 ' Each event has its own Try, so one failure does not stop the
                                 ' rest; every outcome is added to sResult.
                                 Try
                                     eph.Process(itm)
+                                    done.Add(itm.LineNo)
                                     sResult &= String.Format(SatResourceProxy.ResStr("Processed events {0} of {1} .{2}"), itm.LineNo, itm.EmplCode, Environment.NewLine)
                                 Catch ex As Exception
                                     ' The arguments are line, newline, message, but the text uses
@@ -426,8 +436,8 @@ Partial Public Class EPHQUI
                                 End Try
                             Next
                             ' Marking and commit happen once per processor, after all selected
-                            ' events have gone through it.
-                            velvatix.BO.TM.TMK.MarkKeysAsInterfaced(eph.EphId, keys, eph.TargetObj.Leaf)
+                            ' events have gone through it; only the events it processed are marked.
+                            velvatix.BO.TM.TMK.MarkKeysAsInterfaced(eph.EphId, done, eph.TargetObj.Leaf)
                             velvatix.BO.TM.TMK.CommitMarking(eph.EphId, eph.TargetObj.Leaf)
 
                         Next
