@@ -108,7 +108,7 @@ Public Class EPHUI
             ' CSLA will not save an object that still has an open edit level, so ApplyEdit must
             ' come first.
             Me._EPH.ApplyEdit()
-            Me._EPH.Save()
+            Me._EPH = Me._EPH.Save()
             valid = True
             Me.BindBO()
         Catch ex As Exception
