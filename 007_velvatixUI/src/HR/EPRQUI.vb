@@ -472,6 +472,7 @@ Partial Public Class EPRQUI
             DownloadGateway.Start(_filePath, Me)
             SendMsg(SatResourceProxy.ResStr("Data has been report to the Excel file {0}.doc. Openning {0}.doc ..."), _template)
         End If
+        Me.Cursor = Cursors.Arrow
         
     End Sub
     ''' <summary>
