@@ -160,8 +160,9 @@ Partial Public Class EPRUI
                         ' Any approve or save failure is turned into a business-rule stop that
                         ' carries the original message.
                         ExceptionThower.BusinessRuleStop(SatResourceProxy.ResStr("Cannot process payroll entry {0}-{1}: {2}."), _EPR.JrnalNo, _EPR.JrnalLine, ex.Message)
+                    Finally
+                        Me.Cursor = Cursors.Arrow
                     End Try
-                    Me.Cursor = Cursors.Arrow
                 End If
             Else
                 MyBase.DialogClosed(Sender, e)
