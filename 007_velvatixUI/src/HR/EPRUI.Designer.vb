@@ -1197,7 +1197,7 @@ Partial Class EPRUI
       Me.T9Link.BackColor = System.Drawing.Color.Transparent
       Me.T9Link.DescriptionLabel = Me.KryptonLabel10
       Me.T9Link.LinkLabel = Me.AnalY9Label
-      Me.T9Link.LinkSourceCode = "T9"
+      Me.T9Link.LinkSourceCode = "Y9"
       Me.T9Link.LinkTextBox = Me.AnalY9KryptonTextBox
       Me.T9Link.Location = New System.Drawing.Point(871, 378)
       Me.T9Link.Margin = New Gizmox.WebGUI.Forms.Padding(4)
@@ -1214,7 +1214,7 @@ Partial Class EPRUI
       Me.T8Link.BackColor = System.Drawing.Color.Transparent
       Me.T8Link.DescriptionLabel = Me.KryptonLabel9
       Me.T8Link.LinkLabel = Me.AnalY8Label
-      Me.T8Link.LinkSourceCode = "T8"
+      Me.T8Link.LinkSourceCode = "Y8"
       Me.T8Link.LinkTextBox = Me.AnalY8KryptonTextBox
       Me.T8Link.Location = New System.Drawing.Point(871, 348)
       Me.T8Link.Margin = New Gizmox.WebGUI.Forms.Padding(4)
