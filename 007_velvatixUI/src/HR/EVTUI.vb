@@ -116,7 +116,7 @@ Public Class EVTUI
             ' ApplyEdit closes the open edit level first, since CSLA will not save an object still
             ' being edited.
             _EVT.ApplyEdit()
-            _EVT.Save()
+            _EVT = _EVT.Save()
             flg = True 'to update infolist as well after save
             BindBO()
         Catch ex As Exception
