@@ -122,7 +122,7 @@ Namespace HR
                 ' ApplyEdit commits the pending edit before Save; any error is reported and the
                 ' result stays False.
                 _HRQ.ApplyEdit()
-                _HRQ.Save()
+                _HRQ = _HRQ.Save()
                 SaveHRQ = True
                 ' Rebind so the controls point at the object again after saving.
                 BindBO()
