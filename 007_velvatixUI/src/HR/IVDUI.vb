@@ -238,7 +238,7 @@ Public Class IVDUI
             ' CSLA will not save an object that is still inside an edit, so the binding edit is
             ' applied before Save.
             DirectCast(_IVD, Csla.Core.BusinessBase).ApplyEdit()
-            _IVD.Save()
+            _IVD = _IVD.Save()
             result = True
             Me.BindBO()
         Catch ex As Exception
@@ -279,7 +279,7 @@ Public Class IVDUI
         Dim result As List(Of DataTable)
         Dim rawData As IList = myQueryList()
         If rawData Is Nothing Then rawData = velvatix.BO.HR.IVDInfoList.EmptyIVDInfoList() '先确保Empty List可以提供FieldInfo
-        Dim shredder As New velvatix.BO.ObjectShredder(Of EMPInfo)()
+        Dim shredder As New velvatix.BO.ObjectShredder(Of IVDInfo)()
         result = New List(Of DataTable)
         result.Add(shredder.Shred(rawData, Nothing, LoadOption.OverwriteChanges))
         Return result
