@@ -231,7 +231,7 @@ Partial Public Class LVAUI
             ValueSelector.SelectValue(ListTp, Me, SatResourceProxy.ResStr("Please select one layout below"), _
                                       "FlexcelSelectTemplate", cmd)
         Else
-            _template = ListTp(0).Code
+            If ListTp.Count > 0 Then _template = ListTp(0).Code
             FlexcelOuput2(cmd, _template)
         End If
     End Sub
