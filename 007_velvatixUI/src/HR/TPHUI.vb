@@ -152,7 +152,7 @@ Partial Public Class TPHUI
             ' ApplyEdit closes the open edit level before Save, which CSLA refuses while the
             ' object is still being edited.
             _TPH.ApplyEdit()
-            _TPH.Save()
+            _TPH = _TPH.Save()
             rev = True
             BindBO()
         Catch ex As Exception
