@@ -226,6 +226,7 @@ Public Partial Class TSHQUI
 
         If String.IsNullOrEmpty(_template) Then
             Call SendMsg(SatResourceProxy.ResStr("Timesheet template is not defined"))
+            Me.Cursor = Cursors.Arrow
             Exit Sub
         End If
 
