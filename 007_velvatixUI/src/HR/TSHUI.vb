@@ -205,6 +205,7 @@ Partial Public Class TSHUI
                     Try
                         MyBase.RouteCommand(cmd)
                     Catch ex As Exception
+                        Me.SendMsg(ex)
                         Me.UIReset()
                     End Try
                 Case "Approve"
