@@ -117,7 +117,7 @@ End Sub
             ' CSLA refuses to save an object that still has an open edit level, so the edit must
             ' be applied before Save.
             _WLO.ApplyEdit()
-            _WLO.Save()
+            _WLO = _WLO.Save()
             ret = True
             BindBO()
         Catch ex As Exception
@@ -148,8 +148,9 @@ End Sub
 
     Protected Overrides Sub TransferIn()
         Try
-            Dim TI As New velvatix.UI.TIDL(Of velvatix.BO.HR.WLO)("WloId", velvatix.BO.HR.WLO.BlankWLO, Helper.SatResourceProxy.ResStr("TransferInPrompt"))
-            TI.ShowDialog()
+            Using TI As New velvatix.UI.TIDL(Of velvatix.BO.HR.WLO)("WloId", velvatix.BO.HR.WLO.BlankWLO, Helper.SatResourceProxy.ResStr("TransferInPrompt"))
+                TI.ShowDialog()
+            End Using
         Catch ex As Exception
             SendMsg(ex)
         End Try
