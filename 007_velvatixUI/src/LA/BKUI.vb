@@ -153,7 +153,7 @@ Public Class BKUI
         Try
             ' ApplyEdit commits the pending edit before Save.
             _BK.ApplyEdit()
-            _BK.Save()
+            _BK = CType(_BK.Save(), BK)
             result = True
             ' Rebind so the form shows the saved object.
             BindBO()
