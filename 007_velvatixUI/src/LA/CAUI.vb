@@ -200,8 +200,9 @@ Public Class CAUI
     Protected Overrides Sub TransferIn()
         Try
             velvatix.BO.LA.CAInfoList.InvalidateCache()
-            Dim tidl As New TIDL(Of velvatix.BO.LA.CA)("AccntCode", velvatix.BO.LA.CA.BlankCA(), velvatix.Helper.SatResourceProxy.ResStr("TransferInPrompt"))
-            tidl.ShowDialog()
+            Using tidl As New TIDL(Of velvatix.BO.LA.CA)("AccntCode", velvatix.BO.LA.CA.BlankCA(), velvatix.Helper.SatResourceProxy.ResStr("TransferInPrompt"))
+                tidl.ShowDialog()
+            End Using
         Catch ex As Exception
             SendMsg(ex)
         End Try
