@@ -153,7 +153,7 @@ Public Class CNTUI
             ' In CSLA, Save throws while an edit level is still open, so ApplyEdit must come
             ' first.
             _CNT.ApplyEdit()
-            _CNT.Save()
+            _CNT = _CNT.Save()
             ok = True
             ' Rebinding runs only after a successful save; on failure the form keeps the unsaved
             ' object.
