@@ -93,7 +93,7 @@ Public Class CVUI
             ' The clone takes the key typed in the key boxes; the form then rebinds and switches
             ' to amend mode.
             x = _CV.CloneCV( _
-                CodeTextBox.Text, PeriodTextBox.Text.Trim, FromAcctTextBox.Text.Trim, ToAcctTextBox.Text.Trim)
+                CodeTextBox.Text.Trim, PeriodTextBox.Text.Trim, FromAcctTextBox.Text.Trim, ToAcctTextBox.Text.Trim)
             _CV = CType(x, CV)
             BindBO()
             MyBase.UIAmend()
@@ -143,7 +143,7 @@ Public Class CVUI
             ' ApplyEdit commits the open edit level before Save; CSLA refuses to save a root
             ' object that is still being edited.
             _CV.ApplyEdit()
-            _CV.Save()
+            _CV = CType(_CV.Save(), CV)
             success = True
             BindBO()
         Catch ex As Exception
