@@ -136,7 +136,7 @@ Namespace LA
                 ' ApplyEdit commits the pending edit level first, because CSLA refuses to save an
                 ' object that is still being edited.
                 _DC.ApplyEdit()
-                _DC.Save()
+                _DC = CType(_DC.Save(), DC)
                 SaveDC = True
                 Me.BindBO()
             Catch ex As Exception
