@@ -149,6 +149,21 @@ Namespace UI.HR
             Dim rounds = Open("IVD", New velvatixCmdArgs("IVD", interview))
             Create(rounds, "LineNoKryptonTextBox", "0", "RoundNoKryptonTextBox", "2", "InterviewerKryptonTextBox", "Bob")
             Assert.Equal("Bob", IVDInfoList.GetIVDInfoListByItvNo(interview.LineNo).Cast(Of IVDInfo).Single().Interviewer)
+            ' The report of the rounds opens in the report viewer.
+            Dim viewed = False
+            Dim viewer As EventHandler = Sub(s, e)
+                                             For Each window In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().ToList()
+                                                 If window.Visible AndAlso PartScreens.PartIn(Of DGUI)(window) IsNot Nothing Then
+                                                     viewed = True
+                                                     window.Close()
+                                                 End If
+                                             Next
+                                         End Sub
+            AddHandler System.Windows.Forms.Application.Idle, viewer
+            Run(rounds, "Report")
+            System.Windows.Forms.Application.DoEvents()
+            RemoveHandler System.Windows.Forms.Application.Idle, viewer
+            Assert.True(viewed)
         End Sub
 
         <Fact>
