@@ -60,9 +60,9 @@ Namespace Helper
             Dim key = "HelperTest"
             repo.SaveToRepository(key, "stored")
             Assert.True(repo.DataExists(key))
-            Assert.Equal("stored" & Environment.NewLine, repo.LoadFromRepository(key))
+            Assert.Equal("stored", repo.LoadFromRepository(key))
             repo.SaveToRepository(key, "again")
-            Assert.Equal("again" & Environment.NewLine, repo.LoadFromRepository(key))
+            Assert.Equal("again", repo.LoadFromRepository(key))
         End Sub
 
         <Fact>
