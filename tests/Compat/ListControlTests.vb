@@ -11,6 +11,7 @@ Namespace Compat
         Public Sub ComboBoxKeepsItemDataByPosition()
             Dim cboStaff As New ComboBox()
             cboStaff.AddItem("Anh")
+            Assert.Equal(0, cboStaff.ItemData(0))
             cboStaff.ItemData(cboStaff.GetNewIndex(), 10)
             cboStaff.AddItem("Binh")
             cboStaff.ItemData(cboStaff.GetNewIndex(), 20)

@@ -30,5 +30,23 @@ Namespace Compat
             Assert.Equal("Binh", rs.Fields("Name").Value)
             Assert.Null(RSWrapper.GetWrapper(Nothing))
         End Sub
+
+        <Fact>
+        Public Sub CopiesARecordsetLeftAtItsEnd()
+            Dim rs As New ADODB.Recordset()
+            rs.Fields.Append("Name", GetType(String))
+            rs.AddNew(New Object() {"Name"}, New Object() {"Anh"})
+            rs.AddNew(New Object() {"Name"}, New Object() {"Binh"})
+            rs.MoveFirst()
+            Do While Not rs.EOF
+                rs.MoveNext()
+            Loop
+
+            Dim wrapper = RSWrapper.GetWrapper(rs)
+
+            Assert.Equal(2, wrapper.Count)
+            Assert.Equal("Binh", RSWrapper.GetValue(wrapper(1), "Name"))
+            Assert.True(rs.EOF)
+        End Sub
     End Class
 End Namespace

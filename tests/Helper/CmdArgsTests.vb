@@ -28,6 +28,7 @@ Namespace Helper
             Assert.Equal("EMP", packed.ShortCut)
             Assert.Equal("E 01", packed.ID)
             Assert.True(packed.ShowInSeperateWindow())
+            Assert.Equal("E 01", New velvatixCmdArgs("EMP", Compressor.Compress("id=E%2001"), "", Nothing).ID)
         End Sub
 
         <Fact>

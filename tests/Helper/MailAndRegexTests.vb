@@ -39,6 +39,15 @@ Namespace Helper
         End Sub
 
         <Fact>
+        Public Sub ParsesFoldedAndUnspacedFields()
+            Dim mail As RxMailMessage = Nothing
+            Dim header = "To:bob@example.org," & vbCrLf & " carl@example.net" & vbCrLf & "Subject:Plan" & vbCrLf
+            header.ParseMailHeader(mail)
+            Assert.Equal({"bob@example.org", "carl@example.net"}, mail.To.Select(Function(a) a.Address).ToArray())
+            Assert.Equal("Plan", mail.Subject)
+        End Sub
+
+        <Fact>
         Public Sub ReadsAddressesAndDates()
             Assert.Null("no address here".ToMailAddress())
             Assert.Empty("".ToMailAddresses())

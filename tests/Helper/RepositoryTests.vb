@@ -37,6 +37,15 @@ Namespace Helper
         End Sub
 
         <Fact>
+        Public Sub FileRepository_LayoutFolderFollowsTheEntity()
+            Using scope As New ClientContextScope("DTB", "HQ2")
+                Assert.EndsWith("Layouts_HQ2", FileRepository.GetLayOutFolder())
+                scope.Set("DTB", "Q2")
+                Assert.EndsWith("Layouts_Q2", FileRepository.GetLayOutFolder())
+            End Using
+        End Sub
+
+        <Fact>
         Public Sub RegRepository_SavesLoadsAndTellsWhatExists()
             Dim repo As New RegRepository() With {.ProductCode = "VelvatixTests"}
             Dim key = "K" & Guid.NewGuid().ToString("N")

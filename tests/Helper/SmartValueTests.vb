@@ -59,6 +59,7 @@ Namespace Helper
             Assert.Equal("093000", New SmartTime("0930").DBValue)
             Assert.Equal("093015", New SmartTime("9:30:15").DBValue)
             Assert.Equal("140000", New SmartTime("14").DBValue)
+            Assert.Equal("000000", New SmartTime("00:00").DBValue)
             Assert.Equal("", New SmartTime("").DBValue)
         End Sub
 
@@ -78,6 +79,7 @@ Namespace Helper
             Assert.Equal("", New SmartInt32("").DBValue)
             Assert.True(New SmartInt32("", False).IsEmpty)
             Assert.Equal(Int32.MaxValue, New SmartInt32("", False).Int)
+            Assert.Equal((-1234).ToString("#,###"), New SmartInt32(-1234).Text)
         End Sub
 
         <Fact>
