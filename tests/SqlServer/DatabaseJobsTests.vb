@@ -115,6 +115,12 @@ Namespace SqlServer
             Assert.Equal("TESTER", lockedBy)
             Assert.Equal(1, LOCK.UnLockUser("TESTER", "TEST.CLASS"))
             Assert.False(LOCK.IsLockedByID("R1", "TEST.CLASS", lockedBy))
+            ' A record locked through LockObject is released by ForceUnLockObject, whoever holds it.
+            Dim record = CATEGORY.BlankCATEGORY().CloneCATEGORY("LOCKED")
+            LOCK.UnLockClass(record.GetType.ToString)
+            Assert.True(LOCK.LockObject(record, lockedBy))
+            Assert.Equal(1, LOCK.ForceUnLockObject(record))
+            Assert.False(LOCK.IsLocked(record, lockedBy))
         End Sub
 
         <Fact>
@@ -157,6 +163,21 @@ Namespace SqlServer
             Assert.Equal("Pinned", ADAT.GetADAT(lineNo).Annotation)
             ADAT.DeleteADAT(lineNo)
             Assert.False(ADAT.KeyDuplicated(lineNo))
+        End Sub
+
+        <Fact>
+        Public Sub ND_keeps_its_mask_when_fetched_and_saved_again()
+            If ND.KeyDuplicated("M1", "") Then ND.DeleteND("M1", "")
+            Dim dimension = ND.NewND("M1", "")
+            dimension.ShortDesc = "Masked"
+            dimension.Mask = "AA-99"
+            dimension.Save()
+            Dim fetched = ND.GetND("M1", "")
+            Assert.Equal("AA-99", fetched.Mask)
+            fetched.ShortDesc = "Still masked"
+            fetched.Save()
+            Assert.Equal("AA-99", ND.GetND("M1", "").Mask)
+            ND.DeleteND("M1", "")
         End Sub
 
         <Fact>
