@@ -90,5 +90,21 @@ Namespace UI.Forms
             settings.Find(Of Button)("btnOK").Focus()
             Assert.Equal(Path.Combine(Folder, "inbox"), DMD.GetDMD().MonitoringLoc)
         End Sub
+
+        <Fact>
+        Public Sub A_keyword_added_to_a_ticked_document_is_kept_beside_a_longer_one()
+            Dim link = Upload("UFM#4")
+            Dim document = DOC.GetDOC(link.DocId)
+            document.Keywords = "taxes"
+            document.Save()
+            Dim links = Screen.Open("DQUI", bo:=New DQ_ParamsBag With {.Reference = "UFM#4", .TransType = "JE"})
+            links.Find(Of ListView)("ListView1").Items(0).Checked = True
+            DialogAnswer.Next(Of velvatix.UI.GetUserInputValue)(Sub(d)
+                                                                    DialogAnswer.Find(Of TextBox)(d, "TextBox1").Text = "tax"
+                                                                    DialogAnswer.Find(Of Button)(d, "btnOK").PerformClick()
+                                                                End Sub)
+            links.Run("AddKeyWord")
+            Assert.Equal("taxes,tax", DOC.GetDOC(link.DocId).Keywords)
+        End Sub
     End Class
 End Namespace
