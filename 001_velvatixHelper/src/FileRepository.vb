@@ -599,14 +599,11 @@ Public Class FileRepository
 
 #Region "Tiles folder"
 
-    Private Shared _tileFolder As String = String.Empty
-
     Public Shared Function GetTilesFolder() As String
         ' Tiles live under the current layout folder, so they follow the business-entity code.
         ' The path is rebuilt on every call, and creation errors are thrown without being
         ' logged.
         Dim _folder As String = My.Computer.FileSystem.CombinePath(GetLayOutFolder(), RF_BaseCode)
-        _tileFolder = _folder
         If Not My.Computer.FileSystem.DirectoryExists(_folder) Then
             My.Computer.FileSystem.CreateDirectory(_folder)
         End If

@@ -106,7 +106,7 @@ Public Class ExpressionBuilder
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
         ' An empty name, or a name of spaces alone, is rejected here.
-        If (String.IsNullOrEmpty(UDOName.Text) OrElse UDOName.Text.Trim.Length = 0) Then
+        If String.IsNullOrWhiteSpace(UDOName.Text) Then
             ErrorProvider1.SetError(UDOName, SatResourceProxy.ResStr("UDONameCannotbeEmpty"))
             Exit Sub
         Else

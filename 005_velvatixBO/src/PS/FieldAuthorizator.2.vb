@@ -105,10 +105,9 @@ End Class
 
 Public Class FieldAuthorizatorInfo
     ''' <summary>
-    ''' These are Shared for the whole process, while the dictionaries are kept per client in
-    ''' ClientContext.
+    ''' This is Shared for the whole process, while the dictionaries, with the entity and role they
+    ''' were loaded for, are kept per client in ClientContext.
     ''' </summary>
-    Private Shared _DTB As String = String.Empty
     Private Shared _og As String = String.Empty
     ''' <summary>
     ''' Changing the role drops both cached dictionaries, so the next check reloads them.
@@ -144,9 +143,8 @@ Public Class FieldAuthorizatorInfo
 
         If String.IsNullOrEmpty(Role) Then Role = ODInfoList.GetODInfo(velvatixContext.CurrentUserCode).RoleId
         Dim tmpROLE As Dictionary(Of String, String) = CType(ApplicationContext.ClientContext("__canReadDic_"), Dictionary(Of String, String))
-        ' if _DTB is changed, cannot user previous DIC
+        ' if the entity or role is changed, cannot use previous DIC
         If tmpROLE Is Nothing OrElse Not String.Equals(CStr(ApplicationContext.ClientContext("__faDTB_")), velvatixContext.CurrentBECode) OrElse Not String.Equals(CStr(ApplicationContext.ClientContext("__faOG_")), Role) Then
-            _DTB = velvatixContext.CurrentBECode
             _og = Role
             ApplicationContext.ClientContext("__faDTB_") = velvatixContext.CurrentBECode
             ApplicationContext.ClientContext("__faOG_") = Role
@@ -178,9 +176,8 @@ Public Class FieldAuthorizatorInfo
         If String.IsNullOrEmpty(Role) Then Role = ODInfoList.GetODInfo(velvatixContext.CurrentUserCode).RoleId
         Dim tmpROLE As Dictionary(Of String, String) = CType(ApplicationContext.ClientContext("__canWriteDic_"), Dictionary(Of String, String))
 
-        ' if _DTB is changed, cannot user previous DIC
+        ' if the entity or role is changed, cannot use previous DIC
         If tmpROLE Is Nothing OrElse Not String.Equals(CStr(ApplicationContext.ClientContext("__faDTB_")), velvatixContext.CurrentBECode) OrElse Not String.Equals(CStr(ApplicationContext.ClientContext("__faOG_")), Role) Then
-            _DTB = velvatixContext.CurrentBECode
             _og = Role
             ApplicationContext.ClientContext("__faDTB_") = velvatixContext.CurrentBECode
             ApplicationContext.ClientContext("__faOG_") = Role
