@@ -200,7 +200,7 @@ Public Class ESRUI
             ' ApplyEdit must come first: CSLA refuses to save an object that still has an open
             ' edit level.
             _ESR.ApplyEdit()
-            _ESR.Save()
+            _ESR = _ESR.Save()
             ok = True
             BindBO()
         Catch ex As Exception
