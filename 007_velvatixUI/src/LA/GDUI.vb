@@ -148,6 +148,7 @@ Public Class GDUI
                             ' adjustment dialog returns OK.
                             PartHostingForm.ShowPartForm(mypart, True, "", AddressOf DialogClosed)
                         Else
+                            RemoveHandler DirectCast(_GP, System.ComponentModel.INotifyPropertyChanged).PropertyChanged, AddressOf ErrorProviderHandlesNotifyPropertyChanged
                             Me.Close()
                             SendCmd("JEGRID", _GP)
                         End If
@@ -192,6 +193,7 @@ Public Class GDUI
                     If tmp IsNot Nothing Then
                         _GP.AddSimpleTrans(tmp)
                     End If
+                    RemoveHandler DirectCast(_GP, System.ComponentModel.INotifyPropertyChanged).PropertyChanged, AddressOf ErrorProviderHandlesNotifyPropertyChanged
                     Me.Close()
                     SendCmd("JEGRID", _GP)
                 End If
