@@ -119,7 +119,7 @@ Public Class JDUI
             ' Commit the pending edit before saving, because CSLA will not save a root object that
             ' still has an open edit level.
             _JD.ApplyEdit()
-            _JD.Save()
+            _JD = _JD.Save()
             aOK = True
             Me.BindBO()
         Catch ex As Exception
