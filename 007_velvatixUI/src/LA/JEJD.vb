@@ -122,6 +122,7 @@ Public Class JEJD
     Private Sub DecorateExtInfo(template As String)
         If String.IsNullOrEmpty(template) Then
             Panel1.Visible = False
+            _currentTemplate = Nothing
             Return
         End If
         ' If the template matches the last one applied, labels and visibility are left as they are
