@@ -24,10 +24,9 @@ Partial Public Class JEUI
                     Dim line As JLine = LinesBindingSource.Current
                     Dim myESR As ESR = line.GetMyESR
                     Dim myESRTemplate As String = line.GetMyESRTemplateCode
-                    Using diag As New ESRDialog(myESR.Clone(), myESRTemplate.Clone())
-                        AddHandler diag.FormClosing, AddressOf DialogClosed
-                        diag.Show()
-                    End Using
+                    Dim diag As New ESRDialog(myESR.Clone(), myESRTemplate.Clone())
+                    AddHandler diag.FormClosing, AddressOf DialogClosed
+                    diag.Show()
 
                 Case "ZView"
                     SendCmd("DTVIEWER", LedgerPosting.GetTemporaryTable)
