@@ -179,6 +179,7 @@ Partial Public Class JEUIGRID : Inherits UIPart
                             Dim _template = vs.Code
                             Dim pJ = vs.GetAttachedData
                             FlexcelOuput(vs.Name, _template, pJ)
+                            Me.Cursor = Gizmox.WebGUI.Forms.Cursors.Arrow
                         End If
                     Case Else
                         MyBase.DialogClosed(Sender, e)
@@ -194,6 +195,7 @@ Partial Public Class JEUIGRID : Inherits UIPart
                 MyBase.DialogClosed(Sender, e)
             End If
         Catch ex As Exception
+            Me.Cursor = Gizmox.WebGUI.Forms.Cursors.Arrow
             SendMsg(ex)
         End Try
     End Sub
@@ -206,6 +208,7 @@ Partial Public Class JEUIGRID : Inherits UIPart
     Private Sub CalculateSum(sender As Object, e As EventArgs) Handles GridEX1.SelectionChanged
         Dim aTotal As Decimal
         For Each cell As Gizmox.WebGUI.Forms.DataGridViewCell In GridEX1.SelectedCells
+            If cell.Value Is Nothing OrElse IsDBNull(cell.Value) Then Continue For
             If cell.ValueType.ToString.MatchesRegExp("Decimal|Float|Integer", True) Then
                 aTotal += CDec(cell.Value)
             Else
