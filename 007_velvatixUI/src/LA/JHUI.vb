@@ -174,7 +174,7 @@ Partial Public Class JHUI
 
                     Dim pJInfo As JInfo = DGVExtension.DataRow(GridEX1.CurrentRow)
                     ' The lock is taken before the confirmation. DialogClosed acts on the
-                    ' confirmation named Delete.
+                    ' confirmation named Clear or Delete.
                     If pJInfo.LockMe Then
                         ConfirmDialog.Confirm1(cmd, pJInfo, Me _
                         , String.Format(SatResourceProxy.ResStr("PromptDeleteHold"), pJInfo.JrnalNo))
@@ -226,7 +226,7 @@ Partial Public Class JHUI
             ElseIf Sender IsNot Nothing AndAlso TypeOf Sender Is ConfirmDialog Then
                 Dim cd As ConfirmDialog = Sender
                 Select Case cd.Name
-                    Case "Delete"
+                    Case "Clear", "Delete"
                         If cd.DialogResult = Gizmox.WebGUI.Forms.DialogResult.OK Then
 
                             Dim prj As JInfo = cd.GetAttachedData
