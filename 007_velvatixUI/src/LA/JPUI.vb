@@ -135,7 +135,7 @@ Public Class JPUI
             ' ApplyEdit closes the open edit level first, because CSLA will not save a root object
             ' while an edit is still open.
             _JP.ApplyEdit()
-            _JP.Save()
+            _JP = _JP.Save()
             SaveJP = True
             BindBO()
         Catch ex As Exception
