@@ -129,7 +129,7 @@ Public Class LDUI
     Private Function SaveLD() As Boolean
         Dim result As Boolean = False
         Try
-            _LD.Save()
+            _LD = _LD.Save()
             result = True
             ' Rebinding before Reset makes the reset screen show the object just saved.
             BindBO()
