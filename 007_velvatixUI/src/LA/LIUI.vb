@@ -94,14 +94,13 @@ Public Class LIUI
                     info = _LI.Test(fromDate, toDate)
                     ' The preview opens only when the test produced at least one journal entry.
                     If info.Count > 0 Then
-                        Using myListSelector As New velvatix.UI.ListSelector With {
+                        Dim myListSelector As New velvatix.UI.ListSelector With {
                             .IconID = "JEUI",
                             ._theList = info,
                             .LayoutCode = "JE_PREVIEW",
                             .GridExCol_Layout = Global.velvatix.UI.LA.JQUI.GridExCol_JQ,
                             .ListTitle = SatResourceProxy.ResStr("Generated Ledger Journal")}
                             myListSelector.Show()
-                        End Using
                     End If
                 End If
             Else
