@@ -308,7 +308,7 @@ Public Class LQUI
 
     Protected Sub SaveGridLayout()
         If Not String.IsNullOrEmpty(_layoutCode) Then
-            velvatix.UI.DGVExtension.LoadLayout(GridEX1, _layoutCode)
+            velvatix.UI.DGVExtension.SaveLayout(GridEX1, _layoutCode)
             Return
         End If
         ' This uses the same per-query and IsolatedFileName keys as LoadLayout.
