@@ -261,7 +261,7 @@ Public Partial Class LTNQUI
                 End With
             ElseIf TypeOf Sender Is ApprovalDlg Then
                 Dim aApproveDlg As ApprovalDlg = DirectCast(Sender, ApprovalDlg)
-                If aApproveDlg.ShowDialog() = Gizmox.WebGUI.Forms.DialogResult.OK Then
+                If aApproveDlg.DialogResult = Gizmox.WebGUI.Forms.DialogResult.OK Then
                     Dim retMsg As String = String.Empty
                     Dim lstApproveData As List(Of LTNInfo) = DirectCast(aApproveDlg.GetAttachedData(), List(Of LTNInfo))
                     For Each aLTNInfo As LTNInfo In lstApproveData
