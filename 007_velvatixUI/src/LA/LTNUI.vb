@@ -273,7 +273,7 @@ Partial Public Class LTNUI
             ' ApplyEdit closes the open edit level first, because CSLA refuses to save a root
             ' object that is still being edited.
             _LTN.ApplyEdit()
-            _LTN.Save()
+            _LTN = _LTN.Save()
             ' The result is True once Save returns. If the following BindBO fails, the error is
             ' reported but True is still returned.
             rtn = True
@@ -419,9 +419,7 @@ Partial Public Class LTNUI
                             ' An empty return id means no contract was picked, so the user is
                             ' asked about showing every contract.
                             ConfirmDialog.Confirm1(vsf.Name, Nothing, Me, SatResourceProxy.ResStr("Show transactions for all contracts ?"))
-                            ' _ctr is cleared before the user answers. An OK on the confirm then
-                            ' only refreshes the caption.
-                            _ctr = CTRInfo.EmptyCTRInfo("")
+                            ' _ctr is cleared only when the user answers OK on the confirm.
                         End If
 
                     Case Else
