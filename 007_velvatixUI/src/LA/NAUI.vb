@@ -167,7 +167,7 @@ Public Class NAUI
             ' The pending edit is committed before Save. The record is then rebound so the fields
             ' show the saved record.
             Call _NA.ApplyEdit()
-            _NA.Save()
+            _NA = _NA.Save()
             mgrOK = True
             BindBO()
         Catch ex As Exception
