@@ -135,7 +135,7 @@ Public Class NCUI
             ' CSLA's Save refuses an object that still has an open edit level, so the pending edit
             ' is committed first.
             _NC.ApplyEdit()
-            _NC.Save()
+            _NC = _NC.Save()
             ok = True
             Me.BindBO()
         Catch ex As Exception
