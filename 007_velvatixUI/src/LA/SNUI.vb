@@ -134,7 +134,7 @@ Partial Public Class SNUI
         Try
             ' ApplyEdit commits the pending binding edit before Save.
             _SN.ApplyEdit()
-            _SN.Save()
+            _SN = _SN.Save()
             result = True
             BindBO()
         Catch ex As Exception
