@@ -245,7 +245,7 @@ Public Class LOOKUPUI
 
             ' ApplyEdit closes the open CSLA edit before Save writes the object.
             _LOOKUP.ApplyEdit()
-            _LOOKUP.Save()
+            _LOOKUP = DirectCast(_LOOKUP.Save(), LOOKUP)
 
             up = True
             BindBO()
