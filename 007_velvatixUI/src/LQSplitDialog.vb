@@ -27,8 +27,10 @@ Public Class LQSplitDialog
         Return Math.Round(value, Helper.Context.velvatixContext.DecimalPlaces())
     End Function
 
-    ''' <summary>An amount in another currency (convCode) rounded as other amounts show: two places.</summary>
+    ''' <summary>An amount in another currency (convCode) rounded to that currency's decimal places (two for an unknown one).</summary>
     Private Shared Function RoundOA(value As Decimal, convCode As String) As Decimal
+        Dim info As BO.LA.CNInfo = Nothing
+        If BO.LA.CNInfoList.ContainsCode(convCode, info) Then Return Math.Round(value, Math.Max(0, Math.Min(info.DecPlaces, 5)))
         Return Math.Round(value, 2)
     End Function
     ''' <summary>
@@ -101,21 +103,38 @@ Public Class LQSplitDialog
     Private Sub txtOtherAmt_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtOtherAmt.LostFocus
         ' Runs on LostFocus; setting the other amount to zero switches input to the base amount
         ' box.
-        If SmartFloat.Parse(Me.txtOtherAmt.Text).Float = 0 Then SplitAmountUI()
+        Try
+            If SmartFloat.Parse(Me.txtOtherAmt.Text).Float = 0 Then SplitAmountUI()
+        Catch ex As Exception
+            ErrorProvider1.SetError(Me.txtOtherAmt, SatResourceProxy.ResStr("MustBeNumeric"))
+        End Try
     End Sub
 
     Private Sub txtDescription_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDescription.GotFocus
         ' Reformats both boxes when focus moves to the description, so OK reads the rounded
-        ' values.
-        txtAmount.Text = SmartFloat.Parse(txtAmount.Text).Float.ToFinancialAmountStr
-        txtOtherAmt.Text = RoundOA(SmartFloat.Parse(txtOtherAmt.Text).Float, _LQ.ConvCode).ToFormatedStr(2)
+        ' values. A box that is not a number keeps its text, and OK then shows the error.
+        Try
+            txtAmount.Text = SmartFloat.Parse(txtAmount.Text).Float.ToFinancialAmountStr
+            txtOtherAmt.Text = String.Format("{0:" & BO.LA.CNInfo.getFormatString(_LQ.ConvCode) & "}", RoundOA(SmartFloat.Parse(txtOtherAmt.Text).Float, _LQ.ConvCode))
+        Catch ex As Exception
+        End Try
     End Sub
 
     Private Sub Split_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
         Dim amount As New SmartFloat(0)
         Dim otherAmt As New SmartFloat(0)
-        amount.Text = Me.txtAmount.Text
-        otherAmt.Text = Me.txtOtherAmt.Text
+        Try
+            amount.Text = Me.txtAmount.Text
+        Catch ex As Exception
+            ErrorProvider1.SetError(Me.txtAmount, SatResourceProxy.ResStr("MustBeNumeric"))
+            Return
+        End Try
+        Try
+            otherAmt.Text = Me.txtOtherAmt.Text
+        Catch ex As Exception
+            ErrorProvider1.SetError(Me.txtOtherAmt, SatResourceProxy.ResStr("MustBeNumeric"))
+            Return
+        End Try
         ' The base amount wins when both are nonzero; if both are zero, OK does nothing and the
         ' dialog stays open.
         If amount.Float <> 0 Then
