@@ -239,7 +239,7 @@ Namespace Layout
             Set(value As Boolean)
                 If Not _groupBordersVisible = value Then
                     _groupBordersVisible = value
-                    PropertyHasChanged("GroupBorderVisible")
+                    PropertyHasChanged("GroupBordersVisible")
                 End If
             End Set
             Get
@@ -396,14 +396,14 @@ Namespace Layout
 
         ''' <summary>
         ''' Loads saved designer values straight into the backing fields, so none of the setters'
-        ''' change notifications or Nz handling run.
+        ''' change notifications run; only Name and Text are passed through Nz here.
         ''' </summary>
         Public Overridable Sub ApplyXtraPropertyInfo(Info As XtraPropertyInfo)
-            _name = Info.GetValueByKey(Of String)("Name")
+            _name = Nz(Info.GetValueByKey(Of String)("Name"), String.Empty)
             _parentName = Info.GetValueByKey(Of String)("ParentName")
 
             _customizationFormText = Info.GetValueByKey(Of String)("CustomizationFormText")
-            _text = Info.GetValueByKey(Of String)("Text")
+            _text = Nz(Info.GetValueByKey(Of String)("Text"), String.Empty)
 
             Me._size = Info.GetValueByKey(Of System.Drawing.Size)("Size")
 
@@ -415,7 +415,7 @@ Namespace Layout
 
             ' The item is visible only when the saved visibility is "Always", in any letter case.
             ' Every other value hides it.
-            Me._visible = Info.GetValueByKey(Of String)("Visibility").Equals("Always", StringComparison.OrdinalIgnoreCase)
+            Me._visible = String.Equals(Info.GetValueByKey(Of String)("Visibility"), "Always", StringComparison.OrdinalIgnoreCase)
 
             Me._isTextVisible = Info.GetValueByKey(Of Boolean)("TextVisible")
 
