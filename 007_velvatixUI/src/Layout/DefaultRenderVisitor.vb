@@ -364,7 +364,7 @@ Namespace Layout
             labelImage.Image = itm.CaptionImage
             labelImage.ImageAlign = itm.AppearanceItemCaption.TextOptions.VAlignment.To_TextAlignment(DevExpress.Utils.HorzAlignment.Default)
             labelImage.Width = itm.GetCaptionImageWithOffset
-            labelImage.SetBounds(controlArea.X + paddingLeft, controlArea.Y + paddingTop, controlArea.Width, controlArea.Height)
+            labelImage.SetBounds(controlArea.X + paddingLeft, controlArea.Y + paddingTop, labelImage.Width, controlArea.Height)
             _container.Controls.Add(labelImage)
         End Sub
 
