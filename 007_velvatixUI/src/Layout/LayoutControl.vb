@@ -73,12 +73,13 @@ Namespace Layout
         End Sub
 
         ''' <summary>
-        ''' Only the name map is emptied; the list that GetMyEditors reads and the caption image map
-        ''' keep their entries.
+        ''' The name map and the list that GetMyEditors reads are emptied; the caption image map
+        ''' keeps its entries.
         ''' </summary>
         Public Sub Clear()
             _root.DisposeItem()
             _items.Clear()
+            _myLayoutControlItems.Clear()
         End Sub
 
         Private _itemHierarchy As GroupLayoutItem
