@@ -67,7 +67,7 @@ Namespace Layout
             End Get
             Set(value As Control)
                 Try
-                    If Not _control Is Nothing AndAlso _control.Equals(value) Then
+                    If Not _control Is Nothing AndAlso Not _control.Equals(value) Then
                         RemoveControl()
                     End If
                     _control = value
@@ -107,7 +107,7 @@ Namespace Layout
             Dim ro As Boolean = status = DefaultBoolean.False
             Dim textBox = TryCast(_control, TextBoxBase)
             If Not textBox Is Nothing AndAlso textBox.ReadOnly <> ro Then
-                textBox.ReadOnly = True
+                textBox.ReadOnly = ro
             End If
         End Sub
 #End Region
