@@ -232,7 +232,7 @@ Public Class SLookupLayoutItem
             End If
 
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
 
