@@ -49,6 +49,9 @@ Friend Class LayoutParser
     ''' there is none.
     ''' </summary>
     Private Shared Function GetItems(pLayoutString As String, AppName As String) As IXtraPropertyCollection
+        If String.IsNullOrWhiteSpace(pLayoutString) Then
+            Return Nothing
+        End If
         Dim vXml As XElement = XElement.Parse(pLayoutString)
 
         Dim vItemsName As String = "Items"
@@ -68,6 +71,9 @@ Friend Class LayoutParser
 
     Friend Shared Function GetLayoutItemHierarchy(pLayoutString As String, pOwner As LayoutControl) As GroupLayoutItem
         Dim itemsXtraPropertyCollection As IXtraPropertyCollection = GetItems(pLayoutString, "DataLayoutControl")
+        If itemsXtraPropertyCollection Is Nothing Then
+            Return Nothing
+        End If
         ' The root is found by the Name "Root". Without it the whole hierarchy is Nothing.
         Dim rootItem As DevExpress.Utils.Serializing.Helpers.XtraPropertyInfo = _
             (From itm As XtraPropertyInfo In itemsXtraPropertyCollection Where itm.GetValueByKey("Name") = "Root").FirstOrDefault
