@@ -103,6 +103,7 @@ Public Class ContainsItemVisitor
     End Sub
 
     Public Overrides Sub Visit(item As SLookupLayoutItem)
+        VisitItem(item)
 
     End Sub
 End Class
