@@ -90,7 +90,7 @@ Public Class ListSelector
                 ' GridExCol_Layout arrangement is used instead.
                 If Not String.IsNullOrEmpty(_layoutCode) Then
                     Try
-                        CmsListView1.LoadLayout(_layoutCode)
+                        Me.ListView1.LoadLayout(_layoutCode)
                     Catch exx As Exception
                         ListView1.DecoratePreviewList()
                         If GridExCol_Layout IsNot Nothing Then
