@@ -12,9 +12,8 @@ Public Module ListViewExtension
     Friend clrAlternate As Color = Color.AliceBlue
 
     ''' <summary>
-    ''' Column name-to-index maps are cached per layout name for the whole module. Every list view
-    ''' that resolves to the same layout name shares one map, so those lists must keep their columns
-    ''' in the same order.
+    ''' Column name-to-index maps are cached per layout name for the whole module. A list view whose
+    ''' columns do not match the cached map of its layout name gets the map rebuilt.
     ''' </summary>
     Dim lvDic As New Dictionary(Of String, System.Collections.Generic.Dictionary(Of String, Integer))
 
@@ -41,6 +40,7 @@ Public Module ListViewExtension
             Dim dt As DataTable = CType(ds, DataTable)
             Dim dc As DataColumnCollection = dt.Columns
             For Each dcx As DataColumn In dc
+                If Not dic.ContainsKey(dcx.ColumnName) Then Continue For
                 ' see if currencies
                 If dcx.DataType.ToString.MatchesRegExp("Decimal|Number|Integer", True) Then
                     matchColName = dcx.ColumnName
@@ -92,9 +92,10 @@ Public Module ListViewExtension
     Friend Function MyColumnHeaders(lv As ListView) As Dictionary(Of String, Integer)
         If lv.DataSource IsNot Nothing Then
             Dim LayoutName As String = GetLayoutName(lv)
-            ' A cached map with one entry or none is rebuilt on every call. A larger map is reused
-            ' even if the columns change later.
-            If Not lvDic.ContainsKey(LayoutName) OrElse lvDic(LayoutName).Count <= 1 Then
+            ' A cached map with one entry or none, or one that does not match this list's columns,
+            ' is rebuilt.
+            SyncLock lvDic
+            If Not lvDic.ContainsKey(LayoutName) OrElse lvDic(LayoutName).Count <= 1 OrElse Not ColumnMapMatches(lv, lvDic(LayoutName)) Then
                 If lv IsNot Nothing AndAlso lv.Columns IsNot Nothing Then
                     Dim dic As New Dictionary(Of String, Integer)
                     For Each ch As ColumnHeader In lv.Columns
@@ -111,6 +112,7 @@ Public Module ListViewExtension
                 End If
             End If
             Return lvDic(LayoutName)
+            End SyncLock
         End If
         ' Without a data source nothing is cached and the map is built again on each call. A
         ' repeated name keeps the index of its first column.
@@ -124,6 +126,18 @@ Public Module ListViewExtension
             Next
         End If
         Return dicx
+    End Function
+
+    Private Function ColumnMapMatches(lv As ListView, map As Dictionary(Of String, Integer)) As Boolean
+        If lv Is Nothing OrElse lv.Columns Is Nothing Then Return True
+        For Each kvp In map
+            If kvp.Value < 0 OrElse kvp.Value >= lv.Columns.Count Then Return False
+            If Nz(lv.Columns(kvp.Value).Name, lv.Columns(kvp.Value).Label) <> kvp.Key Then Return False
+        Next
+        For Each ch As ColumnHeader In lv.Columns
+            If Not map.ContainsKey(Nz(ch.Name, ch.Label)) Then Return False
+        Next
+        Return True
     End Function
 
     <Extension()>
@@ -219,7 +233,7 @@ Public Module ListViewExtension
                 lvs.BackColor = col._ColorBG
 
                 ' format 
-                If lvs.GetType().ToString.MatchesRegExp("Decimal|Double|Integer", True) AndAlso Not String.IsNullOrEmpty(col._FormatString) Then
+                If IsNumeric(lvs.Text) AndAlso Not String.IsNullOrEmpty(col._FormatString) Then
                     lvs.Text = String.Format("{0:" & col._FormatString & "}", CDec(lvs.Text))
                 End If
             End If
@@ -227,6 +241,7 @@ Public Module ListViewExtension
 
     End Sub
     Friend Sub HookClosedItemFormat(ByRef lv As ListView)
+        RemoveHandler lv.ItemFormatting, AddressOf ListView_ItemFormat
         AddHandler lv.ItemFormatting, AddressOf ListView_ItemFormat
     End Sub
 
@@ -251,16 +266,16 @@ Public Module ListViewExtension
         ' there is variable set first
 
         For i As Integer = 0 To ColSet.Count - 1
-            ' A failing entry is skipped silently, and the loop goes on with the next one.
+            ' A failing entry is logged and skipped, and the loop goes on with the next one.
             Try
                 ' arrange controls the right Order
                 If dic.ContainsKey(ColSet.ElementAtOrDefault(i)._Name) Then
                     With lv.Columns.Item(dic(ColSet.ElementAtOrDefault(i)._Name))
                         ' set properties
                         .Visible = Not ColSet.ElementAtOrDefault(i)._hide
-                        ' Display positions start at 1, so three entries take positions 1, 2 and
-                        ' 3.
-                        .DisplayIndex = i + 1
+                        ' Display positions start at 0, so three entries take positions 0, 1 and
+                        ' 2.
+                        .DisplayIndex = i
                         ' set caption
                         If Not String.IsNullOrEmpty(ColSet.ElementAtOrDefault(i)._CaptionKey) Then
                             ' The key text itself becomes the caption here. DecorateMeWithLayout
@@ -286,7 +301,7 @@ Public Module ListViewExtension
                     End With
                 End If
             Catch ex As Exception
-
+                TextLogger.Log(ex)
             End Try
 
         Next
@@ -473,7 +488,7 @@ Public Module ListViewExtension
         lv.GridLines = False
         Dim dic As New Dictionary(Of String, ListViewGroup)
         For Each lvi As ListViewItem In lv.Items
-            Dim valStr = lvi.SubItems(idx).ToString
+            Dim valStr = lvi.SubItems(idx).Text
             If dic.ContainsKey(valStr) Then
                 dic(valStr).Items.Add(lvi)
             Else
