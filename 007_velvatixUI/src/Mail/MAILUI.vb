@@ -61,9 +61,12 @@ Public Class MAILUI
             Dim pop As velvatix.Helper.Mail.Pop3MailClient = _mail.POP3
             ' Trace output goes to the text logger only while the test runs.
             AddHandler pop.Trace, AddressOf Helper.TextLogger.Log
-            pop.Connect()
-            pop.Disconnect()
-            RemoveHandler pop.Trace, AddressOf Helper.TextLogger.Log
+            Try
+                pop.Connect()
+                pop.Disconnect()
+            Finally
+                RemoveHandler pop.Trace, AddressOf Helper.TextLogger.Log
+            End Try
             Me.Cursor = Cursors.Arrow
             ConfirmDialog.Confirm(velvatix.Helper.SatResourceProxy.ResStr("Connection to POP3 server {0} is OK"), pop.PopServer)
         Catch ex As Exception
@@ -87,7 +90,7 @@ Public Class MAILUI
         senderEmail = senderEmail.Nz(_mail.SMTP.UserName)
         Dim msg As String = "Test Email From Lanletec Management Suite from " + My.Computer.Name + " at " + Now.ToLongDateString + ":" + Now.ToLongTimeString
         Dim cc As String = _mail.CcEmail.Nz("support@vendor.example")
-        If _mail.SMTP.SendASCII(senderEmail, cc, _mail.SMTP.UserName + " Test SMTP connection", msg, New Guid().ToString) Then
+        If _mail.SMTP.SendASCII(senderEmail, cc, _mail.SMTP.UserName + " Test SMTP connection", msg, Guid.NewGuid().ToString) Then
             Me.Cursor = Cursors.Arrow
             ConfirmDialog.Confirm(velvatix.Helper.SatResourceProxy.ResStr("SMTP is OK, a test mail has been sent to: {0}"), _mail.SMTP.UserName)
         Else
