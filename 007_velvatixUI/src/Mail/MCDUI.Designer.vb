@@ -907,10 +907,10 @@ Partial Class MCDUI
         'TextBox1
         '
         Me.TextBox1.CharacterCasing = Gizmox.WebGUI.Forms.CharacterCasing.Upper
-        Me.TextBox1.DataBindings.Add(New Gizmox.WebGUI.Forms.Binding("Text", Me.MCDBindingSource, "AttachmentType", True, Gizmox.WebGUI.Forms.DataSourceUpdateMode.OnValidation))
+        Me.TextBox1.DataBindings.Add(New Gizmox.WebGUI.Forms.Binding("Text", Me.MCDBindingSource, "AttachmentType", True, Gizmox.WebGUI.Forms.DataSourceUpdateMode.Never))
         Me.TextBox1.Location = New System.Drawing.Point(745, 82)
         Me.TextBox1.MaxLength = 1
-        Me.TextBox1.Name = "AttachmentTypeKryptonTextBox"
+        Me.TextBox1.Name = "TextBox1"
         Me.TextBox1.Size = New System.Drawing.Size(50, 22)
         Me.TextBox1.TabIndex = 5
         '
