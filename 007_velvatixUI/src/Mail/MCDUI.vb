@@ -176,7 +176,7 @@ Public Class MCDUI
         Try
             ' CSLA needs the edit level closed by ApplyEdit before Save.
             Me._MCD.ApplyEdit()
-            Me._MCD.Save()
+            Me._MCD = Me._MCD.Save()
             ok = True
             Me.BindBO()
         Catch ex As Exception
