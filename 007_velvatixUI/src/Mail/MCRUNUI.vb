@@ -235,8 +235,14 @@ Partial Class MCRUNUI
                         ' An empty code or the same code as before is ignored, so the grid is not
                         ' reloaded.
                         If Not String.IsNullOrEmpty(newCode) AndAlso Not newCode.Equals(_currentMCDCode) Then
+                            Dim oldCode As String = _currentMCDCode
                             _currentMCDCode = newCode
-                            LoadExtData()
+                            Try
+                                LoadExtData()
+                            Catch loadEx As Exception
+                                _currentMCDCode = oldCode
+                                SendMsg(loadEx)
+                            End Try
                         End If
                     End If
                 Else
