@@ -156,7 +156,7 @@ Partial Class MSGOUI
         Me.readonly1.Controls.Add(Me.MsgTypeKryptonTextBox)
         Me.readonly1.Controls.Add(Me.MsgIdLabel)
         Me.readonly1.Controls.Add(Me.MsgIdKryptonTextBox)
-        Me.readonly1.Dock = Gizmox.WebGUI.Forms.DockStyle.Bottom
+        Me.readonly1.Dock = Gizmox.WebGUI.Forms.DockStyle.Top
         Me.readonly1.Location = New System.Drawing.Point(0, 0)
         Me.readonly1.Name = "readonly1"
         Me.readonly1.Size = New System.Drawing.Size(912, 51)
