@@ -158,7 +158,7 @@ Public Class MSGOUI
             _MSGO.Body = BodyTextBox1.Html
 
             _MSGO.ApplyEdit()
-            _MSGO.Save()
+            _MSGO = _MSGO.Save()
             result = True
             BindBO()
         Catch ex As Exception
