@@ -114,13 +114,13 @@ Partial Public Class MSGOUTBOXUI
         ' The cache is dropped first so the fetch below shows the sends, deletes and approvals
         ' just made.
         velvatix.BO.Mail.MSGOInfoList.InvalidateCache()
-        ' Only the All and Sent button names pick their lists; any other value, including the
-        ' plain "All" and "Sent" commands, loads the pending list.
+        ' The All and Sent button names and the plain "All" and "Sent" commands pick their
+        ' lists; any other value loads the pending list.
         Dim mode As String = Me._currentList
 
-        If mode = btsAll.Name Then
+        If mode = btsAll.Name OrElse mode = "All" Then
             _List = velvatix.BO.Mail.MSGOInfoList.GetMSGOInfoList_All
-        ElseIf mode = btsSent.Name Then
+        ElseIf mode = btsSent.Name OrElse mode = "Sent" Then
             _List = velvatix.BO.Mail.MSGOInfoList.GetMSGOInfoList_Sent
         Else
             _List = velvatix.BO.Mail.MSGOInfoList.GetMSGOInfoList
@@ -216,7 +216,7 @@ Partial Public Class MSGOUTBOXUI
                     If list.Count <= 0 Then
                         Exit Select
                     End If
-                    Using dlg As New velvatix.UI.ApprovalDlg(Me)
+                    Dim dlg As New velvatix.UI.ApprovalDlg(Me)
                         ' The approval handler reads the attached list back when the dialog
                         ' closes.
                         dlg.Name = cmd
@@ -224,7 +224,6 @@ Partial Public Class MSGOUTBOXUI
                         dlg._attachedData = list
                         dlg.Show()
 
-                    End Using
                 Case Else
                     MyBase.RouteCommand(cmd)
 
@@ -297,17 +296,20 @@ Partial Public Class MSGOUTBOXUI
                                     Dim error_msg As String = String.Empty
                                     Dim count As Integer = 0
                                     For Each item In arr
-                                        ' An exception from one send ends the loop: later items
-                                        ' are not sent, the list is not refreshed, and the outer
-                                        ' handler only logs it.
-                                        item.Send(False)
-                                        count += 1
+                                        ' Each send is tried on its own, so one failure adds its
+                                        ' reason to the report and the remaining mails are still
+                                        ' sent.
+                                        Try
+                                            item.Send(False)
+                                            count += 1
+                                        Catch ex As Exception
+                                            error_msg = error_msg & item.MsgId & ": " & ex.Message & Environment.NewLine
+                                        End Try
                                     Next
 
                                     RefreshUIPart()
                                     Me.Cursor = Cursors.Arrow
-                                    ' The count covers every attached message, because the loop
-                                    ' only finishes when no send threw.
+                                    ' The count covers the messages whose send did not throw.
                                     SendMsg(SatResourceProxy.ResStr("{0} mails has been sent.{1}{2}"), count, Environment.NewLine, error_msg)
                                 End If
 
