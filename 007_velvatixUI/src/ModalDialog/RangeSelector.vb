@@ -32,6 +32,7 @@ Public Class RangeSelector
         ' This call is required by the Windows Form Designer.
         InitializeComponent()
         _List = list
+        _prompt = prompt
         If Not String.IsNullOrEmpty(filter) Then filterCode = filter
         Me.AcceptButton = btnOK
         Me.CancelButton = btnCancel
@@ -157,7 +158,9 @@ Public Class RangeSelector
                 RouteCommand("Exit")
             ' Only a lowercase t triggers a refresh.
             Case "t"c
-                RouteCommand("Refresh")
+                If Not SearchTextBox1.Focused Then
+                    RouteCommand("Refresh")
+                End If
         End Select
     End Sub
 
