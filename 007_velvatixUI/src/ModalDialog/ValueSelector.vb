@@ -37,6 +37,7 @@ Public Class ValueSelector
     Private _infoListShortCommand As String = String.Empty
 
     Private _commandParam As String = String.Empty
+    Private _filters As Dictionary(Of String, String) = Nothing
 
 #Region "MO Property"
 #End Region
@@ -331,7 +332,9 @@ Public Class ValueSelector
             Case Chr(Keys.Escape)
                 RouteCommand("Exit")
             Case "t"c
-                RouteCommand("Refresh")
+                If Not SearchTextBox1.Focused Then
+                    RouteCommand("Refresh")
+                End If
         End Select
     End Sub
 
@@ -359,16 +362,22 @@ Public Class ValueSelector
     Public Shared Function SelectForm(ByVal prompt As String, Optional ByVal pStartingValue As String = "", Optional ByVal filters As Dictionary(Of String, String) = Nothing, Optional ByVal Shortcommand As String = "") As ValueSelector
         Dim se As New ValueSelector()
         se.oldValue = pStartingValue
+        se.Text = prompt
+        se._filters = filters
+        If Not String.IsNullOrEmpty(Shortcommand) Then
+            se.InfoListShortCommand = Shortcommand
+        End If
         Return se
     End Function
 
     ''' <summary>
-    ''' Unlike the constructor, the list is kept as given and not copied. DialogResult is reset so
+    ''' Unlike the constructor, the list is not copied; it is kept as given unless filters were passed
+    ''' to SelectForm. DialogResult is reset so
     ''' the form can be shown again.
     ''' </summary>
     Public Sub SetSelectDataSource(ByVal theList As System.Collections.IEnumerable)
         Me.DialogResult = DialogResult.None
-        _list = theList
+        _list = FilterInfoList(theList, _filters)
     End Sub
 
 
@@ -542,6 +551,7 @@ Public Class ValueSelector
                         Dim value As String = DNz(CallByName(info, pn.Key, CallType.Get), String.Empty)
                         If value.MatchesRegExp(pn.Value, True) Then
                             filteredList.Add(info)
+                            Exit For
                         End If
                     Next
                 Next
