@@ -76,7 +76,7 @@ Partial Class NPUI
 		Me.labCurrentPeriod.Name = "lbCurrentPeriod"
 		Me.labCurrentPeriod.Size = New System.Drawing.Size(85, 23)
 		Me.labCurrentPeriod.TabIndex = 1
-		Me.labCurrentPeriod.Text = "New Period"
+		Me.labCurrentPeriod.Text = "Current Period"
 		'
 		'Warning
 		'
