@@ -43,7 +43,7 @@ Public Class NPUI
 			Try
 				BO.PO.POBD.NewPeriod(TextNP.Text)
 			Catch Ex As Exception
-
+				Throw
 			End Try
 			' The message reads the period back from the ledger rather than echoing the typed
 			' text.
