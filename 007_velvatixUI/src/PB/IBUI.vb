@@ -150,7 +150,7 @@ Public Class IBUI
             ' ApplyEdit commits the pending edit level before Save; without it a later CancelEdit
             ' could roll the saved values back.
             _IB.ApplyEdit()
-            _IB.Save()
+            _IB = _IB.Save()
             success = True
             BindBO()
         Catch ex As Exception
