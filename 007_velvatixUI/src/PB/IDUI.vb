@@ -153,7 +153,7 @@ Partial Public Class IDUI
             ' ApplyEdit closes the open edit level first, because CSLA refuses to save an object
             ' that is still being edited.
             _ID.ApplyEdit()
-            _ID.Save()
+            _ID = _ID.Save()
             Success = True
             BindBO()
         Catch ex As Exception
