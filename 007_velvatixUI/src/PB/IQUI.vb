@@ -179,7 +179,7 @@ Public Class IQUI
         ' analysis codes get no filter field.
         If NDInfoList.ContainsCode("M0") Then
           Dim F As Field = New Field(String.Empty, _
-                                     "ME\ANAL_M0", _
+                                     "_ME\ANAL_M0", _
                                      NDInfoList.GetDescription("M0"))
           F.FilterFrom = "<ALL>"
           _qd.AddFilter(F)
@@ -301,6 +301,7 @@ Public Class IQUI
       DownloadGateway.Start(pathname, Me)
       SendMsg(SatResourceProxy.ResStr("Movement data has been report to the Excel file {0}.doc. Openning {0}.doc ..."), _template)
     End If
+    Me.Cursor = Cursors.Arrow
   End Sub
 
   ''' <summary>
