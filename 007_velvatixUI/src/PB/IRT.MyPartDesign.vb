@@ -165,7 +165,7 @@ Namespace PB
         ' CSLA refuses to save an object whose edit is still open, so ApplyEdit must come before
         ' Save.
         _IRT.ApplyEdit()
-        _IRT.Save()
+        _IRT = DirectCast(_IRT.Save(), IRT)
         flag = True
         ' Rebind only after a successful save. If the save throws, the form keeps the unsaved
         ' object.
@@ -200,8 +200,9 @@ Namespace PB
 
     Protected Overrides Sub TransferIn()
       Try
-        Dim d As New TIDL(Of IRT)("ItemTemplate", IRT.BlankIRT, SatResourceProxy.ResStr("TransferInPrompt"))
-        d.ShowDialog()
+        Using d As New TIDL(Of IRT)("ItemTemplate", IRT.BlankIRT, SatResourceProxy.ResStr("TransferInPrompt"))
+          d.ShowDialog()
+        End Using
       Catch ex As Exception
         SendMsg(ex)
       End Try
