@@ -328,7 +328,7 @@ Partial Class IRTUI
         Me.DescriptnKryptonLabel.Name = "DescriptnKryptonLabel"
         Me.DescriptnKryptonLabel.Size = New System.Drawing.Size(122, 20)
         Me.DescriptnKryptonLabel.TabIndex = 13
-        Me.DescriptnKryptonLabel.Text = "Commodity Code"
+        Me.DescriptnKryptonLabel.Text = "Description"
         '
         'COMMCODE
         '
