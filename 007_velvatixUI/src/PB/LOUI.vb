@@ -110,7 +110,7 @@ Public Class LOUI
             ' ApplyEdit commits the pending edit level before Save. Any exception is reported and
             ' returns False.
             _LO.ApplyEdit()
-            _LO.Save()
+            _LO = _LO.Save()
 
             ok = True
             BindBO()
@@ -156,8 +156,9 @@ Public Class LOUI
             ' The list is cleared before import so lookups afterwards see transferred locations.
             velvatix.BO.PB.LOInfoList.InvalidateCache()
 
-            Dim tfr As New TIDL(Of BO.PB.LO)("LocationCode", velvatix.BO.PB.LO.BlankLO, velvatix.Helper.SatResourceProxy.ResStr("TransferInPrompt"))
-            tfr.ShowDialog()
+            Using tfr As New TIDL(Of BO.PB.LO)("LocationCode", velvatix.BO.PB.LO.BlankLO, velvatix.Helper.SatResourceProxy.ResStr("TransferInPrompt"))
+                tfr.ShowDialog()
+            End Using
         Catch ex As Exception
             SendMsg(ex)
         End Try
