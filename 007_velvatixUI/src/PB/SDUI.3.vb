@@ -256,7 +256,7 @@ Partial Class SDUI
         Try
             ' ApplyEdit commits the edit level the binding opened; CSLA saves no object still in edit.
             Me._SD.ApplyEdit()
-            Me._SD.Save()
+            Me._SD = CType(Me._SD.Save(), BO.SO.SD)
             ret = True
 
             Me.BindBO()
