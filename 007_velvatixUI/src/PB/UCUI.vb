@@ -130,7 +130,7 @@ Public Class UCUI
             ' ApplyEdit closes the open CSLA edit level first, because Save refuses an object that
             ' is still being edited.
             _UC.ApplyEdit()
-            _UC.Save()
+            _UC = _UC.Save()
             SaveUC = True
             BindBO()
         Catch ex As Exception
@@ -176,8 +176,9 @@ Public Class UCUI
     Protected Overrides Sub TransferIn()
         Try
             UCInfoList.InvalidateCache()
-            Dim f As New TIDL(Of UC)("ConvertFrom", "ConvertTo", UC.BlankUC(), SatResourceProxy.ResStr("TransferInPrompt"))
-            f.ShowDialog()
+            Using f As New TIDL(Of UC)("ConvertFrom", "ConvertTo", UC.BlankUC(), SatResourceProxy.ResStr("TransferInPrompt"))
+                f.ShowDialog()
+            End Using
         Catch ex As Exception
             SendMsg(ex)
         End Try
