@@ -163,7 +163,7 @@ Public Class UNIUI
             ' ApplyEdit commits the pending edits before Save writes them; rebinding afterwards
             ' shows the saved entry.
             _LOOKUP.ApplyEdit()
-            _LOOKUP.Save()
+            _LOOKUP = _LOOKUP.Save()
             result = True
             BindBO()
         Catch ex As Exception
