@@ -414,7 +414,7 @@ Public Class BIVQUI
                     RefreshUIPart()
                 ElseIf cd.Name = "Approve" AndAlso cd.DialogResult = Gizmox.WebGUI.Forms.DialogResult.OK Then
                     Dim boList = cd.GetAttachedData()
-                    Using aprDlg As New ApprovalDlg(Me)
+                    Dim aprDlg As New ApprovalDlg(Me)
                         With aprDlg
                             .NotesTextBox.Text = "Approve:"
                             ' Closing the approval dialog comes back here and is handled by the
@@ -423,7 +423,6 @@ Public Class BIVQUI
                             ._attachedData = boList
                             .Show()
                         End With
-                    End Using
                 Else
                     MyBase.DialogClosed(Sender, e)
                 End If
