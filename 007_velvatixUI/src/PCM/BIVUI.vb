@@ -23,7 +23,7 @@ Public Class BIVUI
         End Set
     End Property
 
-    ''' <summary>Set where the screen is opened with a value to amend; a save (or its failure) clears it.</summary>
+    ''' <summary>Set where the screen is opened with a value to amend; a successful save clears it.</summary>
     Private _OpenInAmendMode As Boolean
 
     ''' <summary>
@@ -102,9 +102,11 @@ Public Class BIVUI
     Private Sub CommitCommand() Handles Me.onCommandCommit
         Dim mode = CStr(WP.Tag)
         If _state = State.DataAccept Then
-            If SaveBIV() Then Me.Complete(mode)
-            ' The amend flag is cleared whether or not the save succeeded.
-            _OpenInAmendMode = False
+            If SaveBIV() Then
+                Me.Complete(mode)
+                ' The amend flag is cleared only once the save succeeded.
+                _OpenInAmendMode = False
+            End If
         Else
             Me.Execute(mode)
         End If
@@ -229,7 +231,7 @@ Public Class BIVUI
 
             ' ApplyEdit comes before Save so the bound edits are committed first.
             _BIV.ApplyEdit()
-            _BIV.Save()
+            _BIV = _BIV.Save()
             ret = True
 
             BindBO()
@@ -289,6 +291,7 @@ Public Class BIVUI
                     End If
                 Else
                     If ValueSelector.Name = "Copy" Then '/copy 
+                        If ValueSelector.DialogResult <> Gizmox.WebGUI.Forms.DialogResult.OK Then Exit Sub
                         Dim id As String = ValueSelector.ReturnID
                         If Not String.IsNullOrEmpty(id) Then
                             ' With a chosen budget item the copy is made for that item; without
