@@ -31,7 +31,7 @@ Public Class CMMUI
     End Set
   End Property
 
-  ''' <summary>Set where the screen is opened with a commitment to amend; a save (or its failure) clears it.</summary>
+  ''' <summary>Set where the screen is opened with a commitment to amend; a successful save clears it.</summary>
   Private _OpenInAmendMode As Boolean
 
   ''' <summary>
@@ -137,11 +137,14 @@ Public Class CMMUI
 #Region " = = = == CMD = = = == "
 
   Private Sub CommitCommand() Handles Me.onCommandCommit
-    ' RouteCommand keeps the last command in WP.Tag. Committing completes that same command.
+    ' RouteCommand keeps the last command but the WBS lookup in WP.Tag. Committing completes that
+    ' same command.
     Dim cmd = WP.Tag
     If _state = State.DataAccept Then
-      If SaveCMM() Then Complete(CStr(cmd))
-      _OpenInAmendMode = False
+      If SaveCMM() Then
+        Complete(CStr(cmd))
+        _OpenInAmendMode = False
+      End If
     Else
       Execute(CStr(cmd))
     End If
@@ -156,7 +159,7 @@ Public Class CMMUI
   End Sub
 
   Protected Overrides Sub RouteCommand(ByVal cmd As String)
-    WP.Tag = cmd   '--changes the command
+    If cmd <> "WBSSelect" Then WP.Tag = cmd   '--changes the command
 
     Try
       Select Case cmd
@@ -314,7 +317,7 @@ Public Class CMMUI
       ' ApplyEdit commits the pending edit before Save, so the values typed on the form are the
       ' ones persisted.
       _CMM.ApplyEdit()
-      _CMM.Save()
+      _CMM = _CMM.Save()
       ok = True
       BindBO()
     Catch ex As Exception
