@@ -42,7 +42,7 @@ Public Class FCAUI
         End Set
     End Property
 
-    ''' <summary>Set where the screen is opened with a adjustment to amend; a save (or its failure) clears it.</summary>
+    ''' <summary>Set where the screen is opened with a adjustment to amend; a successful save clears it.</summary>
     Private _OpenInAmendMode As Boolean
 
     ''' <summary>
@@ -154,13 +154,13 @@ Public Class FCAUI
 
     Private Sub CommitCommand() Handles Me.onCommandCommit
         Dim cmd As Object = WP.Tag
-        ' On accept, the command completes only if the save succeeded. Amend mode is cleared
-        ' whether or not the save worked.
+        ' On accept, the command completes only if the save succeeded, and only then is amend
+        ' mode cleared.
         If _state = State.DataAccept Then
             If SaveFCA() Then
                 Complete(cmd)
+                _OpenInAmendMode = False
             End If
-            _OpenInAmendMode = False
         Else
             Execute(cmd)
         End If
@@ -298,7 +298,7 @@ Public Class FCAUI
             End If
             ' Pending edits are applied before saving.
             _FCA.ApplyEdit()
-            _FCA.Save()
+            _FCA = _FCA.Save()
             ok = True
             BindBO()
         Catch ex As Exception
