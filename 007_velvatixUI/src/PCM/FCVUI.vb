@@ -26,7 +26,7 @@ Public Class FCVUI
         End Set
     End Property
 
-    ''' <summary>Set where the screen is opened with a forecast to amend; a save (or its failure) clears it.</summary>
+    ''' <summary>Set where the screen is opened with a forecast to amend; a successful save clears it.</summary>
     Private _OpenInAmendMode As Boolean
 
     ''' <summary>
@@ -128,8 +128,10 @@ Public Class FCVUI
         ' In DataAccept state the record is saved and the pending command completed; in any other
         ' state the stored command is executed.
         If Me._state = State.DataAccept Then
-            If SaveFCV() Then Complete(cmd)
-            Me._OpenInAmendMode = False
+            If SaveFCV() Then
+                Complete(cmd)
+                Me._OpenInAmendMode = False
+            End If
         Else
             Execute(cmd)
         End If
@@ -266,7 +268,7 @@ Public Class FCVUI
 
             ' Pending edits are committed before Save is called.
             Me._FCV.ApplyEdit()
-            Me._FCV.Save()
+            Me._FCV = Me._FCV.Save()
             sts = True
             Me.BindBO()
 
@@ -322,6 +324,7 @@ Public Class FCVUI
                     End If
 
                 ElseIf selector.Name = "Copy" Then
+                    If selector.DialogResult <> Gizmox.WebGUI.Forms.DialogResult.OK Then Exit Sub
                     Dim id As String = selector.ReturnID
                     ' With no element chosen the copy keeps the source's WBS element; otherwise it
                     ' is copied onto the chosen one.
