@@ -107,7 +107,7 @@ Public Class LABUI
             ' CSLA refuses to save an object while an edit level is still open, so ApplyEdit must
             ' come before Save.
             _Labels.ApplyEdit()
-            _Labels.Save()
+            _Labels = _Labels.Save()
             ok = True
             BindBO()
         Catch ex As Exception
