@@ -22,7 +22,7 @@ Public Class WBIUI
         End Set
     End Property
 
-    ''' <summary>Set where the screen is opened with a item to amend; a save (or its failure) clears it.</summary>
+    ''' <summary>Set where the screen is opened with a item to amend; a successful save clears it.</summary>
     Private _OpenInAmendMode As Boolean
 
     ''' <summary>
@@ -89,10 +89,10 @@ Public Class WBIUI
         If _state = State.DataAccept Then
             If SaveWBI() Then
                 Complete(cmd)
+                ' This is reset only after a successful save, so RefreshUIPart reloads the item
+                ' again.
+                _OpenInAmendMode = False
             End If
-            ' This is reset whether or not the save succeeded, so RefreshUIPart reloads the item
-            ' again.
-            _OpenInAmendMode = False
         Else
             Execute(cmd)
             Select Case cmd
@@ -222,7 +222,7 @@ Public Class WBIUI
         Dim res As Boolean = False
         Try
             _WBI.ApplyEdit()
-            _WBI.Save()
+            _WBI = _WBI.Save()
             res = True
             BindBO()
         Catch ex As Exception
@@ -266,8 +266,9 @@ Public Class WBIUI
     Protected Overrides Sub TransferIn()
         Try
             ' Imported rows are keyed on "WbsId".
-            Dim transferDialog As New TIDL(Of WBI)("WbsId", WBI.BlankWBI, SatResourceProxy.ResStr("TransferInPrompt"))
-            transferDialog.ShowDialog()
+            Using transferDialog As New TIDL(Of WBI)("WbsId", WBI.BlankWBI, SatResourceProxy.ResStr("TransferInPrompt"))
+                transferDialog.ShowDialog()
+            End Using
         Catch ex As Exception
             SendMsg(ex)
         End Try
