@@ -453,7 +453,7 @@ Partial Class PFAUI
         Me.QueryLink3.AutoSizeMode = Gizmox.WebGUI.Forms.AutoSizeMode.GrowAndShrink
         Me.QueryLink3.AutoValidate = Gizmox.WebGUI.Forms.AutoValidate.EnablePreventFocusChange
         Me.QueryLink3.BackColor = System.Drawing.Color.Transparent
-        Me.QueryLink3.DescriptionLabel = Me.KryptonLabel2
+        Me.QueryLink3.DescriptionLabel = Nothing
         Me.QueryLink3.DescriptionTextBox = Nothing
         Me.QueryLink3.Filters = Nothing
         Me.QueryLink3.LinkLabel = Nothing
