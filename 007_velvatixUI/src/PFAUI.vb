@@ -122,7 +122,7 @@ Partial Public Class PFAUI
         Try
             ' ApplyEdit commits the pending edit before Save persists it.
             _PFA.ApplyEdit()
-            _PFA.Save()
+            _PFA = _PFA.Save()
 
             rv = True
             BindBO()
