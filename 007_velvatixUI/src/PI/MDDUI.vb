@@ -136,7 +136,7 @@ Public Class MDDUI
             ' ApplyEdit commits the pending edit before saving, so a later CancelEdit cannot roll
             ' it back.
             _MDD.ApplyEdit()
-            _MDD.Save()
+            _MDD = _MDD.Save()
             SaveMDD = True
             Me.BindBO()
         Catch ex As Exception
@@ -180,9 +180,10 @@ Public Class MDDUI
         Try
             MDDInfoList.InvalidateCache()
             ' Import matches rows on MddCode and uses a blank MDD as the template for new rows.
-            Dim TransferInDialog As TIDL(Of MDD) = _
+            Using TransferInDialog As TIDL(Of MDD) = _
                 New TIDL(Of MDD)("MddCode", MDD.BlankMDD, velvatix.Helper.SatResourceProxy.ResStr("TransferInPrompt"))
-            TransferInDialog.ShowDialog()
+                TransferInDialog.ShowDialog()
+            End Using
         Catch ex As Exception
             Me.SendMsg(ex)
         End Try
