@@ -141,7 +141,7 @@ Public Class MDUI
             ' CSLA refuses to save an object that still has an open edit level, so the pending
             ' edit is applied before Save.
             Me._MD.ApplyEdit()
-            Me._MD.Save()
+            Me._MD = Me._MD.Save()
             ok = True
             Call Me.BindBO()
         Catch ex As Exception
@@ -186,8 +186,9 @@ Public Class MDUI
     Protected Overrides Sub TransferIn()
         Try
             Call MDInfoList.InvalidateCache()
-            Dim m As New TIDL(Of velvatix.BO.PI.MD)("MovementType", CType(MD.BlankMD(), velvatix.BO.PI.MD), SatResourceProxy.ResStr("TransferInPrompt"))
-            m.ShowDialog()
+            Using m As New TIDL(Of velvatix.BO.PI.MD)("MovementType", CType(MD.BlankMD(), velvatix.BO.PI.MD), SatResourceProxy.ResStr("TransferInPrompt"))
+                m.ShowDialog()
+            End Using
         Catch ex As Exception
             Call Me.SendMsg(ex)
         End Try
