@@ -726,7 +726,7 @@ Partial Class MEMD
         '
         'btnStartMovement
         '
-        Me.btnStartMovement.Dock = Gizmox.WebGUI.Forms.DockStyle.Left
+        Me.btnStartMovement.Dock = Gizmox.WebGUI.Forms.DockStyle.Right
         Me.btnStartMovement.Location = New System.Drawing.Point(724, 0)
         Me.btnStartMovement.Name = "btnStartMovement"
         Me.btnStartMovement.Size = New System.Drawing.Size(160, 31)
@@ -762,7 +762,7 @@ Partial Class MEMD
         'KryptonPanel1
         '
         Me.KryptonPanel1.Controls.Add(Me.btnStartMovement)
-        Me.KryptonPanel1.Dock = Gizmox.WebGUI.Forms.DockStyle.Right
+        Me.KryptonPanel1.Dock = Gizmox.WebGUI.Forms.DockStyle.Bottom
         Me.KryptonPanel1.Location = New System.Drawing.Point(0, 513)
         Me.KryptonPanel1.Name = "KryptonPanel1"
         Me.KryptonPanel1.Size = New System.Drawing.Size(884, 31)
