@@ -31,6 +31,8 @@ Public Class MEMD
         Return "MEMD"
     End Function
 
+    Private _decoratedMType As String
+
     Private Sub MEMD_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The designer sets only the bound type; the actual object is attached here at load.
         MBindingSource.DataSource = _m
@@ -89,6 +91,7 @@ Public Class MEMD
     Private Sub DecorateMBoxes(ByVal MType As String)
         Dim mddinfo As MDInfo = GetMDinfo(MType)
         Dim myddInfo As MDDInfo = mddinfo.GetMddInfo()
+        _decoratedMType = MType
         ' Only the lookups above sit outside this Try. An exception inside it stops the decoration
         ' partway, so earlier boxes are updated and later ones keep their previous state.
         Try
@@ -247,9 +250,9 @@ Public Class MEMD
     End Sub
 
     Private Sub MvmntTypeTextBox_Validated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MvmntTypeTextBox.LostFocus
-        ' The boxes are redecorated only when the typed type differs from the bound value. Focus
+        ' The boxes are redecorated only when the typed type differs from the type last decorated. Focus
         ' moves on to the date either way.
-        If _m.MvmntType <> MvmntTypeTextBox.Text Then
+        If _decoratedMType <> MvmntTypeTextBox.Text Then
             DecorateMBoxes(MvmntTypeTextBox.Text)
         End If
         MvmntDateKryptonTextBox.Focus()
@@ -312,6 +315,7 @@ Public Class MEMD
         If (TypeOf bs.Current Is ComponentModel.INotifyPropertyChanged) Then
             'we ask to listen to the change of the current object if that event is exposed
             Dim myObject As ComponentModel.INotifyPropertyChanged = CType(bs.Current, ComponentModel.INotifyPropertyChanged)
+            RemoveHandler myObject.PropertyChanged, AddressOf ErrorProviderHandlesNotifyPropertyChanged
             AddHandler myObject.PropertyChanged, AddressOf ErrorProviderHandlesNotifyPropertyChanged
         End If
 
