@@ -466,7 +466,7 @@ Partial Public Class MEUI
         labTransAmt.Visible = labTransAmt.Visible Or bv
 
         bv2 = aMDInfo.isCost3Input
-        Val05TextBox.ReadOnly = Not bv
+        Val05TextBox.ReadOnly = Not bv2
     End Sub
 
 
