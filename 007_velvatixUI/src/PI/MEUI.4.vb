@@ -74,6 +74,7 @@ Partial Class MEUI
         If (ed.Current Is Nothing) Then Return
         If TypeOf (ed.Current) Is System.ComponentModel.INotifyPropertyChanged Then
             Dim n As System.ComponentModel.INotifyPropertyChanged = ed.Current
+            RemoveHandler n.PropertyChanged, AddressOf ErrorProviderHandlesNotifyPropertyChanged
             AddHandler n.PropertyChanged, AddressOf ErrorProviderHandlesNotifyPropertyChanged
         End If
     End Sub
