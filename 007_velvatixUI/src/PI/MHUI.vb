@@ -93,7 +93,7 @@ Public Class MHUI
                 _template = availableTemplates(0).ReportDefinition
                 FlexcelOuput_Asked(cmd, pM, _template)
             ElseIf availableTemplates.Count > 1 Then
-                ValueSelector.SelectValue(availableTemplates, Me, SatResourceProxy.ResStr("Movement doesn't have a default layout. Please select one layout below"), "FlexcelTemplate", pM)
+                ValueSelector.SelectValue(availableTemplates, Me, SatResourceProxy.ResStr("Movement doesn't have a default layout. Please select one layout below"), cmd, pM)
             Else
                 SendMsg(SatResourceProxy.ResStr("No movement listing template defined"))
             End If
