@@ -150,7 +150,7 @@ Public Class MPUI
             ' CSLA will not save an object that is still in an edit level, so the pending edit is
             ' committed first.
             _MP.ApplyEdit()
-            _MP.Save()
+            _MP = _MP.Save()
             result = True
             ' The form is rebound so it shows the object after the save.
             BindBO()
@@ -202,8 +202,9 @@ Public Class MPUI
         Try
             ' The cache is cleared before import, so later lookups re-read the presets.
             MPInfoList.InvalidateCache()
-            Dim dlg As New TIDL(Of MP)("MvmntType", MP.BlankMP, SatResourceProxy.ResStr("TransferInPrompt"))
-            dlg.ShowDialog()
+            Using dlg As New TIDL(Of MP)("MvmntType", MP.BlankMP, SatResourceProxy.ResStr("TransferInPrompt"))
+                dlg.ShowDialog()
+            End Using
 
         Catch ex As Exception
             SendMsg(ex)
