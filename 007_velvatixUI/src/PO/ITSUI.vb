@@ -133,7 +133,7 @@ Public Class ITSUI
             ' CSLA will not save an object that still has an open edit level, so ApplyEdit must
             ' come before Save.
             _ITS.ApplyEdit()
-            _ITS.Save()
+            _ITS = CType(_ITS.Save(), BO.PO.ITS)
             result = True
             BindBO()
         Catch ex As Exception
