@@ -139,6 +139,7 @@ Public Class PQUI
             ' cmd attached so the same kind of output is produced.
             ValueSelector.SelectValue(list, Me, SatResourceProxy.ResStr("PO doesn't have a default layout. Please select one layout below"), "FlexcelSelectTemplate", cmd, _
                                       Nothing, "")
+            Return
         End If
         If String.IsNullOrEmpty(reportLayoutID) Then
             Me.SendMsg(SatResourceProxy.ResStr("Cancel preview report"))
