@@ -198,10 +198,11 @@ Public Class PRDUI
         Try
             'force user reselect PRH
             checkCurrentPRH()
+            If _prh Is Nothing OrElse String.IsNullOrEmpty(_prh.PrNo) Then
+                Return ret
+            End If
             'Ready me BO
             _PRD = PRD.NewPRD(0)
-            ' With no PR chosen, _prh is Nothing here, so this throws. The Catch reports it and
-            ' NewBO returns False.
             _PRD.PrNo = _prh.PrNo
             ret = True
             BindBO()
@@ -248,7 +249,7 @@ Public Class PRDUI
         Try
             ' Commits the binding edit before saving. CancelEdit reverts it instead.
             _PRD.ApplyEdit()
-            _PRD.Save()
+            _PRD = _PRD.Save()
             ret = True
             BindBO()
         Catch ex As Exception
