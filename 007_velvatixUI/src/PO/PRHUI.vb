@@ -171,7 +171,7 @@ Public Class PRHUI
         Try
             ' ApplyEdit commits the open CSLA edit level before Save.
             _PRH.ApplyEdit()
-            _PRH.Save()
+            _PRH = CType(_PRH.Save(), BO.PO.PRH)
             done = True
 
             'Bind BO
@@ -216,9 +216,9 @@ Public Class PRHUI
     Protected Overrides Sub TransferIn()
         Try
             'TI
-            Dim ui As New TIDL(Of BO.PO.PRH)("PrNo", BO.PO.PRH.BlankPRH(), SatResourceProxy.ResStr("TransferInPrompt"))
-
-            ui.ShowDialog()
+            Using ui As New TIDL(Of BO.PO.PRH)("PrNo", BO.PO.PRH.BlankPRH(), SatResourceProxy.ResStr("TransferInPrompt"))
+                ui.ShowDialog()
+            End Using
 
         Catch ex As Exception
             Me.SendMsg(ex)
