@@ -120,7 +120,7 @@ Public Class PRTUI
             ' ApplyEdit commits the pending edit level before Save; any exception is reported and
             ' False is returned.
             _PRT.ApplyEdit()
-            _PRT.Save()
+            _PRT = _PRT.Save()
             ok = True
             BindBO()
         Catch ex As Exception
