@@ -180,6 +180,10 @@ Public Class RQHUI
         Try
             checkCurrentPRH()
 
+            If _prh Is Nothing OrElse String.IsNullOrEmpty(_prh.PrNo) Then
+                Return bRet
+            End If
+
             _RQH = velvatix.BO.PO.RQH.NewRQH(RfqNoKryptonTextBox.Text.Trim)
 
             _RQH.PrNo = _prh.PrNo
@@ -232,7 +236,7 @@ Public Class RQHUI
         Try
 
             DirectCast(_RQH, Csla.Core.BusinessBase).ApplyEdit()
-            _RQH.Save()
+            _RQH = _RQH.Save()
             bRet = True
 
             BindBO()
