@@ -74,6 +74,7 @@ Partial Public Class PRINTUI
             Dim ghtml As GatewayReference = New GatewayReference(Me, TemplateID)
             Me.HtmlBox1.Resource = New Gizmox.WebGUI.Common.Resources.GatewayResourceHandle(ghtml)
             Me.HtmlBox1.Update()
+            Me.Cursor = Gizmox.WebGUI.Forms.Cursors.Arrow
 
         Catch ex As Exception
             Me.Cursor = Gizmox.WebGUI.Forms.Cursors.Arrow
