@@ -114,7 +114,7 @@ Namespace PS
                 ' ApplyEdit closes the open edit level before saving, so CancelEdit cannot roll
                 ' these changes back.
                 _DB.ApplyEdit()
-                _DB.Save()
+                _DB = _DB.Save()
                 SaveDB = True
                 ' Rebinding refreshes the controls from the record after saving.
                 BindBO()
