@@ -157,9 +157,9 @@ Partial Public Class FLDAUI
                         Dim searchText As String = .TextBox1.Text
                         Select Case True
                             Case Not String.IsNullOrEmpty(searchText)
-                                ' Keeps the list shown before filtering so that a later empty
-                                ' search can put it back.
-                                _originalList = DirectCast(_List, FieldAuthorizators)
+                                ' Keeps the list shown before the first search so that a later
+                                ' empty search can put it back.
+                                If _originalList Is Nothing Then _originalList = DirectCast(_List, FieldAuthorizators)
                                 _List = _originalList.SearchFor(searchText)
                                 Call RefreshUIPart()
                             ' Empty search text restores the stored list only if a search was made
