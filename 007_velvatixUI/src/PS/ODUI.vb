@@ -127,7 +127,7 @@ Partial Public Class ODUI
             ' user.
             Dim IsNew As Boolean = Me._OD.IsNew
             Me._OD.ApplyEdit()
-            Me._OD.Save()
+            Me._OD = Me._OD.Save()
             Res = True
             BindBO()
             If IsNew Then
