@@ -108,7 +108,7 @@ Public Class OGUI
             ' CSLA refuses to save an object that is still inside an edit, so the pending edit is
             ' committed before Save.
             _OG.ApplyEdit()
-            _OG.Save()
+            _OG = _OG.Save()
             res = True
             BindBO()
         Catch ex As Exception
