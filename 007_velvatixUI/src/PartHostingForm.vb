@@ -330,6 +330,7 @@ Public Class PartHostingForm
                         For Each ctrl In WP.Controls
                             If TypeOf ctrl Is UIPart Then
                                 PartClose(CType(ctrl, UIPart))
+                                Exit For
                             End If
                         Next
                     End If
