@@ -170,6 +170,7 @@ Partial Public Class PreviewList
 						Next
 					ElseIf CType(ListView1.CurrentRow, ListViewItem) IsNot Nothing Then
                         Dim obj As Object = CType(ListView1.CurrentRow, ListViewItem).DataRow(_list)
+						If TypeOf obj Is DataRowView Then obj = obj.Row
 						If obj Is Nothing Then
 						Else
 							If TypeOf obj Is DataRow Then
@@ -190,6 +191,8 @@ Partial Public Class PreviewList
 											Next
 										End If
 									Catch ex As Exception
+										_ReturnID = String.Empty
+										Throw
 									End Try
 									_ReturnID = Regex.Replace(_ReturnID, "^\:", String.Empty)
 									_ReturnBO = obj
