@@ -10,13 +10,12 @@ Public Class PropertiesDialog
     Public Shared Sub ShowPropertiesOf(ByRef _object As Object, ByVal Header As String)
         ' No object means no dialog is shown.
         If _object Is Nothing Then Exit Sub
-        Using dlg As New PropertiesDialog
+        Dim dlg As New PropertiesDialog
             dlg.Text = Header
             dlg.PropertyGrid1.SelectedObject = _object
             ' Collapse after assigning SelectedObject, so the items built from it start collapsed.
             dlg.PropertyGrid1.CollapseAllGridItems()
             dlg.Show()
-        End Using
     End Sub
 
 End Class
