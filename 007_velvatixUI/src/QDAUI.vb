@@ -391,10 +391,9 @@ Partial Public Class QDAUI
                                 If Not String.IsNullOrEmpty(cmd) Then
                                     ' The editor works on a fresh parse of FieldText, not on the
                                     ' grid's bound list. Its result returns through DialogClosed.
-                                    Using editor As New LinkEditorDlg(QDAFields.Parse(Me._QDA.FieldText), cmd, String.Empty)
-                                        AddHandler editor.FormClosing, AddressOf DialogClosed
-                                        editor.Show()
-                                    End Using
+                                    Dim editor As New LinkEditorDlg(QDAFields.Parse(Me._QDA.FieldText), cmd, String.Empty)
+                                    AddHandler editor.FormClosing, AddressOf DialogClosed
+                                    editor.Show()
                                 End If
                             End If
 
@@ -418,10 +417,9 @@ Partial Public Class QDAUI
                                     Else
                                         Me.QDAFieldsBindingSource.Add(fld)
                                     End If
-                                    Using editor As New LinkEditorDlg(QDAFields.Parse(Me._QDA.FieldText), cmd, String.Empty)
-                                        AddHandler editor.FormClosing, AddressOf DialogClosed
-                                        editor.Show()
-                                    End Using
+                                    Dim editor As New LinkEditorDlg(QDAFields.Parse(Me._QDA.FieldText), cmd, String.Empty)
+                                    AddHandler editor.FormClosing, AddressOf DialogClosed
+                                    editor.Show()
                                 End If
                             End If
 
@@ -472,6 +470,7 @@ Partial Public Class QDAUI
                                     Dim utd As BO.TM.UTDInfo = BO.TM.UTDInfoList.GetUTDInfo(cmd)
                                     ' A user table also replaces both the field and source XML.
                                     Me._QDA.FieldText = utd.MySchemaText(Me._QDA.SchemaId)
+                                    Me.QDAFieldsBindingSource.DataSource = QDAFields.Parse(Me._QDA.FieldText)
                                     Me._QDA.FromText = utd.MySourceText(Me._QDA.SchemaId)
                                     Me.QDASourcesBindingSource.DataSource = QDASources.Parse(Me._QDA.FromText)
                                 End If
@@ -501,8 +500,9 @@ Partial Public Class QDAUI
                 MyBase.DialogClosed(Sender, e)
             End If
         Catch ex As Exception
-            ' Errors from closing dialogs are only logged; the user sees no message.
+            ' Errors from closing dialogs are logged and shown to the user.
             TextLogger.Log(ex)
+            ConfirmDialog.ShowError(ex)
         End Try
     End Sub
 
