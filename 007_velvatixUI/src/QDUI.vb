@@ -798,7 +798,7 @@ Partial Public Class QDUI
                         If eb.DialogResult = DialogResult.OK Then
                             If eb.Name = "New" Then
                                 Dim f As Field = eb._f
-                                Dim fcur As Field = OutputGrid.CurrentRow.DataBoundItem
+                                Dim fcur As Field = If(OutputGrid.CurrentRow Is Nothing, Nothing, OutputGrid.CurrentRow.DataBoundItem)
                                 If f IsNot Nothing Then _QD.Selected.AddField(f)
                             Else
                                 Dim f As Field = eb._f
@@ -852,7 +852,7 @@ Partial Public Class QDUI
             Dim uFolder As String = String.Empty
             If Not fName.EndsWith(".xml", StringComparison.OrdinalIgnoreCase) Then
                 Try
-                    Dim zp As Ionic.Zip.ZipFile = Ionic.Zip.ZipFile.Read(fName)
+                    Using zp As Ionic.Zip.ZipFile = Ionic.Zip.ZipFile.Read(fName)
                     Dim shortName As String = fName.ShortFileName(True)
                     If String.IsNullOrEmpty(shortName) Then Exit Sub
                     uFolder = My.Computer.FileSystem.CombinePath(FileRepository.UserFolder, shortName)
@@ -887,6 +887,7 @@ Partial Public Class QDUI
                             End If
                         End If
                     Next
+                    End Using
                 Catch ex As Exception
                     ' Any failure reading the zip is only recorded, and the import below still
                     ' runs with fName as it stands at that point.
