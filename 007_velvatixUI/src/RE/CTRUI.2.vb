@@ -115,6 +115,7 @@ Partial Public Class CTRUI
                         lRdCode = lReportInfoList(0).Code
                     Else
                         ValueSelector.SelectValue(lReportInfoList, Me, SatResourceProxy.ResStr("Select report template for contract list from the list below"), cmd, Nothing, Nothing, "")
+                        Exit Select
                     End If
                     Me.FlexcelOutput(cmd, lRdCode)
 
@@ -310,7 +311,7 @@ Partial Public Class CTRUI
             ' ApplyEdit commits the pending edit before Save. Any failure leaves lSaved False and
             ' is reported below.
             _CTR.ApplyEdit()
-            _CTR.Save()
+            _CTR = _CTR.Save()
             lSaved = True
             BindBO()
         Catch ex As Exception
