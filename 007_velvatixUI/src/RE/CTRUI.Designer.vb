@@ -1121,7 +1121,7 @@ Partial Class CTRUI
         Me.lnkPRO.BackColor = System.Drawing.Color.Transparent
         Me.lnkPRO.DescriptionLabel = Me.KryptonLabel6
         Me.lnkPRO.LinkLabel = Nothing
-        Me.lnkPRO.LinkSourceCode = "CTR"
+        Me.lnkPRO.LinkSourceCode = "PRO"
         Me.lnkPRO.LinkTextBox = Me.PropertyIdKryptonTextBox
         Me.lnkPRO.Location = New System.Drawing.Point(767, 14)
         Me.lnkPRO.Margin = New Gizmox.WebGUI.Forms.Padding(4)
