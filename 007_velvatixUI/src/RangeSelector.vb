@@ -138,7 +138,9 @@ Public Class RangeSelector
                 RouteCommand("Exit")
             ' Only lowercase t triggers a refresh.
             Case "t"c
-                RouteCommand("Refresh")
+                If Not Me.SearchTextBox1.Focused Then
+                    RouteCommand("Refresh")
+                End If
 
         End Select
     End Sub
