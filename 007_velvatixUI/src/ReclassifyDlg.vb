@@ -32,10 +32,10 @@ Public Class ReclassifyDlg
 
     End Sub
     ''' <summary>
-    ''' Runs when the button gains focus. On a failed check the dialog stays open and only the
+    ''' Runs when the button is clicked. On a failed check the dialog stays open and only the
     ''' message is shown.
     ''' </summary>
-    Private Sub btnOK_Enter(sender As Object, e As EventArgs) Handles btnOK.Enter
+    Private Sub btnOK_Enter(sender As Object, e As EventArgs) Handles btnOK.Click
         If IsValid() Then
             DialogResult = DialogResult.OK
             Close()
