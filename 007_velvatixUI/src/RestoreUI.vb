@@ -81,10 +81,10 @@ Public Class RestoreUI
 
     Private Function DetectedDBFromBackupFile() As String
         Dim result As String
-        Dim fName As String = _IFileName
-        ' The search runs right to left over the full path, so this takes the text after the last
+        Dim fName As String = Path.GetFileName(_IFileName)
+        ' The search runs right to left over the file name, so this takes the text after the last
         ' underscore. The second match then cuts it at the first dot, so "daily_ABC.zip" gives
-        ' "ABC". A path with no underscore falls back to its whole text up to the first dot.
+        ' "ABC". A name with no underscore falls back to its whole text up to the first dot.
         result = Regex.Match(fName, "[^_]+", RegexOptions.RightToLeft).Value
         result = Regex.Match(result, "[^\.]+").Value
         Return result
