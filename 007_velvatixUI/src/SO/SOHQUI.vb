@@ -361,6 +361,7 @@ Partial Public Class SOHQUI
                 MyBase.DialogClosed(Sender, e)
             End If
         Catch ex As Exception
+            Me.Cursor = Gizmox.WebGUI.Forms.Cursors.Arrow
             SendMsg(ex)
         End Try
     End Sub
