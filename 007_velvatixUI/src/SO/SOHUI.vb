@@ -425,7 +425,7 @@ Partial Public Class SOHUI
             ' Pending edits are committed before saving. The form is rebound only after a
             ' successful save.
             _SOH.ApplyEdit()
-            _SOH.Save()
+            _SOH = _SOH.Save()
             ok = True
             BindBO()
         Catch ex As Exception
