@@ -47,11 +47,14 @@ Partial Public Class SOSUI
 
         Me.Cursor = Cursors.WaitCursor
 
-        Dim _lst As List(Of DataTable) = DataSetFactory.GetSOHDataset(_QD)
-        FlexcelOuput_WithData(_lst, cmd, _templateID)
+        Try
+            Dim _lst As List(Of DataTable) = DataSetFactory.GetSOHDataset(_QD)
+            FlexcelOuput_WithData(_lst, cmd, _templateID)
 
 
-        Me.Cursor = Cursors.Arrow
+        Finally
+            Me.Cursor = Cursors.Arrow
+        End Try
     End Sub
 
     Protected Overrides Sub ExtractData()
