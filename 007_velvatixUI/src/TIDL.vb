@@ -281,7 +281,9 @@ Public Class TIDL(Of T As Csla.BusinessBase(Of T))
                 Dim bo As T = Nothing
                 'update
                 If dic.ContainsKey(_autoIndexColumn) AndAlso CInt(StrUtilities.DNz(rw.Item(dic(_autoIndexColumn)), 0)) <= 0 Then
-                    bo = CType(velvatixMethodCaller.CallMethod(_sampleObj, "NewBO", key), T)
+                    If chkInsert.Checked Then
+                        bo = CType(velvatixMethodCaller.CallMethod(_sampleObj, "NewBO", key), T)
+                    End If
                 ElseIf CBool(velvatixMethodCaller.CallMethod(_sampleObj, "Exists", key)) Then
                     If chkUpdate.Checked Then
                         bo = CType(velvatixMethodCaller.CallMethod(_sampleObj, "GetBO", key), T)
@@ -323,6 +325,7 @@ Public Class TIDL(Of T As Csla.BusinessBase(Of T))
                                         End If
                                     End If
                                 Catch ex As Exception
+                                    Throw
                                 End Try
                             End If
                         Next
