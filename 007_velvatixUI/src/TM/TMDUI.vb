@@ -160,7 +160,7 @@ Public Class TMDUI
         Try
             ' ApplyEdit commits the pending edit level before Save.
             Me._TMD.ApplyEdit()
-            Me._TMD.Save()
+            Me._TMD = Me._TMD.Save()
             li = True
             Me.BindBO()
         Catch ex As Exception
@@ -263,6 +263,7 @@ Public Class TMDUI
                 End If
             End If
         Catch ex As Exception
+            Me.Cursor = Gizmox.WebGUI.Forms.Cursors.Arrow
             Me.SendMsg(ex)
         End Try
     End Sub
