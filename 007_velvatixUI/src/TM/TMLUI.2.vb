@@ -392,7 +392,7 @@ Partial Public Class TMLUI
             ' ApplyEdit commits pending edits before the save, so a later CancelEdit cannot roll
             ' them back.
             _TML.ApplyEdit()
-            _TML.Save()
+            _TML = _TML.Save()
             returnValue = True
             ' The form is rebound after saving so that the link sources follow the saved TMD code.
             BindBO()
@@ -556,6 +556,7 @@ Partial Public Class TMLUI
             End If
 
         Catch ex As Exception
+            Me.Cursor = Cursors.Arrow
             SendMsg(ex)
         End Try
     End Sub
