@@ -192,15 +192,15 @@ Public Class TMRUNUI
                     ConfirmDialog.Confirm1(cmd, lstKeys, Me, SatResourceProxy.ResStr("Mark selected external data as interface-processed ?"))
                 Case "ShowMarked"
 
-                    _data = CurrentTMDInfo().GetMyInterfaced
-                    Using showm As ListSelector = New ListSelector With {.IconID = "LI", .ListTitle = SatResourceProxy.ResStr("Marked Items"), .LayoutCode = IsolatedFileName, ._theList = _data}
+                    Dim markedRows As DataTable = CurrentTMDInfo().GetMyInterfaced
+                    Using showm As ListSelector = New ListSelector With {.IconID = "LI", .ListTitle = SatResourceProxy.ResStr("Marked Items"), .LayoutCode = IsolatedFileName, ._theList = markedRows}
                         showm.ShowDialog()
                     End Using
                 Case "UnLock"
                     ActionBar1.RunCommand("UnMarkAsInterfaced")
                 Case "UnMarkAsInterfaced"
-                    _data = CurrentTMDInfo().GetMyInterfaced
-                    Dim removeMarking As ListSelector = New ListSelector With {.IconID = "LI", .ListTitle = SatResourceProxy.ResStr("Marked Items"), .LayoutCode = IsolatedFileName, ._theList = _data}
+                    Dim markedRows As DataTable = CurrentTMDInfo().GetMyInterfaced
+                    Dim removeMarking As ListSelector = New ListSelector With {.IconID = "LI", .ListTitle = SatResourceProxy.ResStr("Marked Items"), .LayoutCode = IsolatedFileName, ._theList = markedRows}
 
                     ' The name set here selects the branch taken in DialogClosed when the dialog
                     ' closes.
@@ -366,7 +366,7 @@ Public Class TMRUNUI
         Next
 
         If lstKeys.Count = 0 AndAlso GridEX1.CurrentRow IsNot Nothing AndAlso DGVExtension.DataRow(GridEX1.CurrentRow) IsNot Nothing AndAlso TypeOf (DGVExtension.DataRow(GridEX1.CurrentRow)) Is DataRowView Then
-            lstKeys.Add(DGVExtension.DataRow(GridEX1.CurrentRow).Row(CurrentTMDInfo().KeyCols))
+            lstKeys.Add(DGVExtension.DataRow(GridEX1.CurrentRow).Row(CurrentTMDInfo().KeyCols).ToString.Trim)
         End If
 
         If lstKeys.Count = 0 Then
@@ -436,6 +436,7 @@ Public Class TMRUNUI
                             ' This check runs before the keys are marked, so keys already being
                             ' posted are caught before this journal touches them.
                             TMK.DetectPostingInProgress(CurrentTMDInfo.TmdCode, attachedKeys)
+                            TMK.ClearTempMarking(CurrentTMDInfo.TmdCode)
                             TMK.MarkKeysAsInterfaced(CurrentTMDInfo.TmdCode, attachedKeys, jout.LDG)
                             ' The commit reference is the journal ledger followed by the number
                             ' returned here. For example, ledger "A" and 57 give "A57". That is
@@ -450,6 +451,7 @@ Public Class TMRUNUI
                             Dim jout As JI = lst._theList
                             Dim attachedKeys As List(Of String) = lst._attachedData
                             TMK.DetectPostingInProgress(CurrentTMDInfo.TmdCode, attachedKeys)
+                            TMK.ClearTempMarking(CurrentTMDInfo.TmdCode)
                             TMK.MarkKeysAsInterfaced(CurrentTMDInfo.TmdCode, attachedKeys, jout.LDG)
                             Dim postedNo As Integer = jout.PostRough()
                             SendMsg(String.Format(SatResourceProxy.ResStr("JPOSTED"), postedNo))
@@ -459,6 +461,7 @@ Public Class TMRUNUI
                             Dim jout As JI = lst._theList
                             Dim attachedKeys As List(Of String) = lst._attachedData
                             TMK.DetectPostingInProgress(CurrentTMDInfo.TmdCode, attachedKeys)
+                            TMK.ClearTempMarking(CurrentTMDInfo.TmdCode)
                             TMK.MarkKeysAsInterfaced(CurrentTMDInfo.TmdCode, attachedKeys, jout.LDG)
                             Dim postedNo As Integer = jout.Post()
                             SendMsg(String.Format(SatResourceProxy.ResStr("JPOSTED"), postedNo))
@@ -473,9 +476,10 @@ Public Class TMRUNUI
             End If
 
         Catch ex As Exception
-            ' Errors from these follow-up steps are only logged and are not shown to the user. A
+            ' Errors from these follow-up steps are logged and shown to the user. A
             ' failure part way through leaves the earlier steps done and skips the commit.
             TextLogger.Log(ex)
+            SendMsg(ex)
         End Try
     End Sub
 
