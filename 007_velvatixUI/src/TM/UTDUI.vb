@@ -163,7 +163,7 @@ Public Class UTDUI
             ' CSLA refuses to save an object that is still inside an edit level, so the pending
             ' edit is applied first.
             _UTD.ApplyEdit()
-            _UTD.Save()
+            _UTD = _UTD.Save()
             success = True
             ' Rebinding after the save keeps the controls pointed at the current object.
             BindBO()
