@@ -637,7 +637,7 @@ Partial Public Class UTEUI
                             Dim KeyString = msg.GetAttachedDataAsString()
                             velvatix.BO.TM.UTE.DeleteUTE(_utdCode, KeyString)
                             Me.SendMsg(ResStr("{0} records has been deleted"), 1)
-                            Me.GridEX1.Update()
+                            Me.Reload()
                         End If
 
                     Case "DeleteRows"
