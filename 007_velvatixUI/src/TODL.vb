@@ -11,6 +11,7 @@ Partial Public Class TODL
 
         ' Add any initialization after the InitializeComponent() call.
         Me.Text = prompt
+        Me.CancelButton = CloseButton
         Me.Icon = velvatixRes.ResIco("TransferOut", False)
     End Sub
 
