@@ -110,7 +110,7 @@ Public Class TVQUI
   Private Shared Sub UploadReportTemplates()
     Using ofd As OpenFileDialog = New OpenFileDialog()
       ofd.Multiselect = True
-      ofd.DefaultExt = "*.xls,*.xlsx,*.rtf"
+      ofd.Filter = "Templates (*.xls;*.xlsx;*.rtf)|*.xls;*.xlsx;*.rtf"
       ofd.CheckFileExists = True
       ofd.SupportMultiDottedExtensions = True
       ofd.ValidateNames = True
@@ -164,11 +164,10 @@ Public Class TVQUI
             FlexelReporter.InvalidateTemplateCached(FlexcelRepository.FileNameToTemplateID(fName))
           End If
 
-          ' The list holds saved paths and error messages alike; both are shown in the closing
-          ' dialog.
+          ' The list holds the saved paths; they are shown in the closing dialog.
           errList.Add(fName)
         Catch ex As Exception
-          errList.Add(ex.Message)
+          ConfirmDialog.ShowError(ex.Message)
         End Try
       Next i
       If errList.Count > 0 Then
