@@ -197,7 +197,10 @@ Partial Public Class TransferInUI
                 Case "Print"
                 Case "Report"
                 Case "TransferIn"
-                    If _isPreviewOnly Then SendMsg("Preview only")
+                    If _isPreviewOnly Then
+                        SendMsg("Preview only")
+                        Exit Sub
+                    End If
                     ' The object list is preferred over the raw table. With both empty no dialog
                     ' appears and nothing is imported. A Yes reply returns through DialogClosed as
                     ' TransferIn_Confirmed.
@@ -425,9 +428,9 @@ Partial Public Class TransferInUI
                             If _id > 0 Then
                                 TextLogger.Log(SatResourceProxy.ResStr("File {0} has been submitted to storage location"), UploadedFileName)
                             End If
-                            ' The document is linked only when Refs is given. Otherwise it is just
-                            ' submitted.
-                            If Not String.IsNullOrEmpty(Refs) Then
+                            ' The document is linked only when Refs is given and submission returned
+                            ' an id. Otherwise it is just submitted.
+                            If Not String.IsNullOrEmpty(Refs) AndAlso _id > 0 Then
                                 Dim _dol As DOL = DOL.NewDOL(True)
                                 _dol.Reference = Refs
                                 _dol.TransType = DocType
