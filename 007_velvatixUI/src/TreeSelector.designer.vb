@@ -23,6 +23,7 @@ Partial Class TreeSelector
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.TreeView1 = New Gizmox.WebGUI.Forms.TreeView
+        Me.Panel1 = New Gizmox.WebGUI.Forms.Panel
         Me.btnOK = New Gizmox.WebGUI.Forms.Button
         Me.btnCancel = New Gizmox.WebGUI.Forms.Button
         Me.SuspendLayout()
@@ -34,6 +35,14 @@ Partial Class TreeSelector
         Me.TreeView1.Name = "TreeView1"
         Me.TreeView1.Size = New System.Drawing.Size(306, 415)
         Me.TreeView1.TabIndex = 0
+        '
+        'Panel1
+        '
+        Me.Panel1.Controls.Add(Me.btnOK)
+        Me.Panel1.Controls.Add(Me.btnCancel)
+        Me.Panel1.Dock = Gizmox.WebGUI.Forms.DockStyle.Bottom
+        Me.Panel1.Name = "Panel1"
+        Me.Panel1.Size = New System.Drawing.Size(306, 33)
         '
         'btnOK
         '
@@ -61,12 +70,14 @@ Partial Class TreeSelector
         Me.CancelButton = Me.btnCancel
         Me.ClientSize = New System.Drawing.Size(306, 448)
         Me.Controls.Add(Me.TreeView1)
+        Me.Controls.Add(Me.Panel1)
         Me.Name = "TreeSelector"
         Me.Text = "Select Node"
         Me.ResumeLayout(False)
 
     End Sub
     Friend WithEvents TreeView1 As Gizmox.WebGUI.Forms.TreeView
+    Friend WithEvents Panel1 As Gizmox.WebGUI.Forms.Panel
     Friend WithEvents btnCancel As Gizmox.WebGUI.Forms.Button
     Friend WithEvents btnOK As Gizmox.WebGUI.Forms.Button
 End Class
