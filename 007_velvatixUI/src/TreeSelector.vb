@@ -16,6 +16,7 @@ Public Class TreeSelector
     End Function
 
     Private _tableCode As String = String.Empty
+    Private _prompt As String = String.Empty
     Public oldValue As String = String.Empty
     Public Shared Sub SelectField(ByVal DlgId As String, ByVal TargetControl As Gizmox.WebGUI.Forms.Control, ByVal tableCode As String, Optional ByVal prompt As String = "")
         ' No dialog opens for a missing or disabled target.
@@ -26,6 +27,7 @@ Public Class TreeSelector
             dlg.FillTree(tableCode)
             dlg.Name = DlgId 'control TargetContainer passed in Dlgid parameter
             dlg._tableCode = tableCode
+            dlg._prompt = prompt
             dlg.Text = StrUtilities.Nz(prompt, SatResourceProxy.ResStr("Select Node from the tree"))
 
 
@@ -44,19 +46,20 @@ Public Class TreeSelector
         Localization.Localize(Me)
         ' Check boxes are switched on here so that checking a node acts as the pick.
         TreeView1.CheckBoxes = True
-        ' This replaces the title set from the prompt in SelectField with the resource text for
+        ' When no prompt was given to SelectField, the title becomes the resource text for
         ' the table code.
-        Me.Text = SatResourceProxy.ResStr(_tableCode)
+        If String.IsNullOrEmpty(_prompt) Then Me.Text = SatResourceProxy.ResStr(_tableCode)
     End Sub
     Private Sub FillTree(ByVal TreeCode As String)
         Dim DlgType As String = TreeCode
         Dim ti As TableInfo = Nothing
         ' The tree stays empty for a table code not in TableInfoList, and load errors are
-        ' swallowed.
+        ' shown to the user.
         If TableInfoList.ContainsCode(DlgType, ti) Then
             Try
                 TreeViewLoader.doLoad(TreeView1, TreeCode)
             Catch ex As Exception
+                ConfirmDialog.ShowError(ex)
             End Try
 
 
