@@ -41,6 +41,7 @@ Public Class TemplateView
 
   Public Overrides Sub RefreshUIPart()
     _List = TemplateInfoList.GetInfoList
+    _originalList = Nothing
     Me.BindBO()
   End Sub
 
@@ -99,9 +100,9 @@ Public Class TemplateView
           Dim template As String = utf.TextBox1.Text
           If Not String.IsNullOrEmpty(template) Then
             '================ filter required
-            _originalList = _List
-            ' The saved list is whatever is shown now, so a second search narrows the previous
-            ' result rather than the full list.
+            If _originalList Is Nothing Then _originalList = _List
+            ' The saved list is the full list kept from before the first search, so each search
+            ' filters the full list rather than the previous result.
             _List = _originalList.SearchFor(template)
             Me.BindBO()
           ElseIf _originalList IsNot Nothing Then
