@@ -272,7 +272,7 @@ Public Class UIPartFactory
                         Case "USERFORM", "PBSFORM", "FORM"
                             ' The "v45" flag defaults to False, so these codes open FORMUI unless
                             ' the caller asks for FORMUC.
-                            If CmdArgs.GetValueByKey("v45", False).ToBoolean Then
+                            If CmdArgs IsNot Nothing AndAlso CmdArgs.GetValueByKey("v45", False).ToBoolean Then
                                 ui = New velvatix.UI.Forms.FORMUC(CmdArgs)
                             Else
                                 ui = New velvatix.UI.Forms.FORMUI(CmdArgs)
