@@ -73,7 +73,7 @@ Public Class Uploader
                     openDialog.Files(i).SaveAs(upFileName)
                     msg.Add(upFileName)
                 Catch ex As Exception
-                    msg.Add(ex.Message)
+                    ConfirmDialog.ShowError(ex.Message)
                 Finally
                 End Try
                 i += 1
@@ -124,7 +124,7 @@ Public Class Uploader
                     End If
                     msg.Add(upFileName)
                 Catch ex As Exception
-                    msg.Add(ex.Message)
+                    ConfirmDialog.ShowError(ex.Message)
                 Finally
                 End Try
                 i += 1
@@ -179,7 +179,7 @@ Public Class Uploader
                     If Not My.Computer.FileSystem.DirectoryExists(folder) Then
                         My.Computer.FileSystem.CreateDirectory(folder)
                     End If
-                    Dim upFileName As String = String.Format("{0}\{1}_{2}_{3}", folder, openDialog.Title, Now.ToDateTimeString, DirectCast(openDialog.Files(i), HttpPostedFileHandle).PostedFileName.FileName)
+                    Dim upFileName As String = String.Format("{0}\{1}_{2}_{3}", folder, String.Join("_", If(openDialog.Title, String.Empty).Split(System.IO.Path.GetInvalidFileNameChars())), Now.ToDateTimeString, DirectCast(openDialog.Files(i), HttpPostedFileHandle).PostedFileName.FileName)
                     EnsureWithinFolder(folder, upFileName)
                     If My.Computer.FileSystem.FileExists(upFileName) Then
                         My.Computer.FileSystem.RenameFile(upFileName, upFileName.ShortFileName(True) & Now.ToDateTimeString & ".old")
