@@ -227,6 +227,10 @@ Public Class ValueSelector
             Next
         End If
 
+        If (_list Is Nothing) Then
+            Return String.Empty
+        End If
+
         Return _list.GetType.ToClassSchemaName
     End Function
 
@@ -396,7 +400,9 @@ Public Class ValueSelector
                 RouteCommand("Exit")
             ' Only a lower-case "t" refreshes.
             Case "t"c
-                RouteCommand("Refresh")
+                If (Not SearchTextBox1.Focused) Then
+                    RouteCommand("Refresh")
+                End If
         End Select
     End Sub
 
@@ -482,6 +488,7 @@ Public Class ValueSelector
                         Dim value As String = StrUtilities.DNz(CallByName(rec, filter.Key, CallType.Get), String.Empty)
                         If value.MatchesRegExp(filter.Value, True) Then
                             ret.Add(rec)
+                            Exit For
                         End If
                     Next
                 Next
