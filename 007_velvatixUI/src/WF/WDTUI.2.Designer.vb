@@ -510,6 +510,7 @@ Partial Public Class WDTUI
         'txtGoTo9
         '
         Me.txtGoTo9.AllowDrag = False
+        Me.txtGoTo9.DataBindings.Add(New Gizmox.WebGUI.Forms.Binding("Text", Me.WDTBindingSource, "Goto9", True, Gizmox.WebGUI.Forms.DataSourceUpdateMode.OnValidation))
         Me.txtGoTo9.Location = New System.Drawing.Point(546, 393)
         Me.txtGoTo9.Name = "txtGoTo9"
         Me.txtGoTo9.Size = New System.Drawing.Size(100, 22)
