@@ -167,7 +167,7 @@ Partial Public Class WDTUI
             ' Otherwise the save would not include the open edit. The form is rebound only when
             ' the save succeeds.
             _WDT.ApplyEdit()
-            _WDT.Save()
+            _WDT = _WDT.Save()
             b = True
             BindBO()
         Catch ex As Exception
@@ -279,10 +279,11 @@ Partial Public Class WDTUI
     End Function
     Protected Overrides Sub TransferIn()
         Try
-            Dim Transferer As New TIDL(Of WDT)("WfCode", "WfStep", _
-                                                WDT.BlankWDT, _
-                                                SatResourceProxy.ResStr("TransferInPrompt"))
-            Transferer.ShowDialog
+            Using Transferer As New TIDL(Of WDT)("WfCode", "WfStep", _
+                                                  WDT.BlankWDT, _
+                                                  SatResourceProxy.ResStr("TransferInPrompt"))
+                Transferer.ShowDialog
+            End Using
         Catch ex As Exception
             SendMsg(ex)
         End Try
@@ -308,12 +309,9 @@ Partial Public Class WDTUI
                             Dim result As String = vs.Code
                             If Not String.IsNullOrEmpty(result) Then
                                 _whdCode = result
-                                UpdateWHD()
-                                If _whd Is Nothing Then
-                                    _whd = WHDInfoList.GetWHDInfo(result)
-                                ElseIf Not _whd.Code.Equals(result) Then
-                                    _whd = WHDInfoList.GetWHDInfo(result)
-                                End If
+                                _whd = WHDInfoList.GetWHDInfo(_whdCode)
+                                DecorateLinks()
+                                miniWorkFlowHeader.Text = String.Format("{0}({1})", _whd.Descriptn, _whd.Code)
                             End If
                         Case Else
                             MyBase.DialogClosed(Sender, e)
