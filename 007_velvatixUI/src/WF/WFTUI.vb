@@ -122,7 +122,7 @@ Public Class WFTUI
             ' Pending edits are committed before saving, because CSLA rejects Save while an edit
             ' is still open.
             _WFT.ApplyEdit()
-            _WFT.Save()
+            _WFT = _WFT.Save()
             ax = True
             BindBO()
         Catch e As Exception
@@ -159,11 +159,12 @@ Public Class WFTUI
 
     Protected Overrides Sub TransferIn()
         Try
-            Dim ax As New velvatix.UI.TIDL(Of velvatix.BO.WF.WFT)("TaskId", velvatix.BO.WF.WFT.BlankWFT(), velvatix.Helper.SatResourceProxy.ResStr("TransferInPrompt"))
-            ax._start = -1
-            ax._seed = -1
-            ax._autoIndexColumn = "TaskId"
-            ax.ShowDialog()
+            Using ax As New velvatix.UI.TIDL(Of velvatix.BO.WF.WFT)("TaskId", velvatix.BO.WF.WFT.BlankWFT(), velvatix.Helper.SatResourceProxy.ResStr("TransferInPrompt"))
+                ax._start = -1
+                ax._seed = -1
+                ax._autoIndexColumn = "TaskId"
+                ax.ShowDialog()
+            End Using
         Catch e As Exception
             SendMsg(e)
         End Try
