@@ -131,7 +131,7 @@ Public Class WHDUI
             ' Commits the pending edit first, because CSLA refuses to save a root object that is
             ' still in an edit level.
             _WHD.ApplyEdit()
-            _WHD.Save()
+            _WHD = _WHD.Save()
             SaveWHD = True
             BindBO()
         Catch ex As Exception
@@ -162,8 +162,9 @@ Public Class WHDUI
 
     Protected Overrides Sub TransferIn()
         Try
-            Dim tidl As New TIDL(Of BO.WF.WHD)("Code", WHD.BlankWHD, SatResourceProxy.ResStr("TransferInPrompt"))
-            tidl.ShowDialog()
+            Using tidl As New TIDL(Of BO.WF.WHD)("Code", WHD.BlankWHD, SatResourceProxy.ResStr("TransferInPrompt"))
+                tidl.ShowDialog()
+            End Using
         Catch ex As Exception
             SendMsg(ex)
         End Try
