@@ -156,8 +156,11 @@ Public Class cmdUIPart
             _uiStage = UI.PartStages.UIAmended
             UIAmend()
         ElseIf (Info.MyCommand).MatchesRegExp("^Delete$", True) Then
-            For ix = _journal.Lines.Count - 1 To 1 Step -1
-                _journal.Lines.RemoveAt(ix)
+            For ix = _journal.Lines.Count - 1 To 0 Step -1
+                If _journal.Lines(ix) Is _jline Then
+                    _journal.Lines.RemoveAt(ix)
+                    Exit For
+                End If
             Next
         ElseIf Info.MyCommand.MatchesRegExp("^Mail$", True) Then
             GenerateMailJournal(Info, _journal, _jline)
@@ -508,9 +511,8 @@ Public Class cmdUIPart
 
             If String.IsNullOrEmpty(Info.CmdText) Then
 
-                Using dlg = New PreviewList(_translatedData)
-                    dlg.Show()
-                End Using
+                Dim dlg = New PreviewList(_translatedData)
+                dlg.Show()
             Else
                 'Running the pharse command which need to be launch after the template.
                 'Running this datatable through Lanletec code
@@ -1035,7 +1037,7 @@ Public Class cmdUIPart
     End Sub
     Protected Sub Validate_UpdateBO_Asked(ByVal info As BO.CMDInfo, ByVal SourceData As List(Of DataTable), ByVal TargetObject As Object, ByVal UserInputs As Dictionary(Of String, String))
         If TargetObject Is Nothing Then Exit Sub
-        If TypeOf TargetObject Is BO.LA.J OrElse TypeOf TargetObject Is BO.PI.M OrElse _uiStage = PartStages.UIAmended Then
+        If TypeOf TargetObject Is BO.LA.J OrElse TypeOf TargetObject Is BO.LA.JI OrElse TypeOf TargetObject Is BO.PI.M OrElse TypeOf TargetObject Is BO.PI.MI OrElse _uiStage = PartStages.UIAmended Then
             If UserInputs Is Nothing Then UserInputs = New Dictionary(Of String, String)
             If String.IsNullOrEmpty(info.Template) Then
                 SendMsg("Template is required for command {0} because it's used for validation", info.Descriptn)
@@ -1655,7 +1657,7 @@ Public Class cmdUIPart
     End Sub
     Protected Sub LaunchARJImport(ByVal obj As Object, ByVal triggerRefresh As Boolean)
         If triggerRefresh Then
-            SendCmd(New velvatixCmdArgs With {._shortCut = "ARJI", ._bo = obj}, AddressOf RefreshUICallBack)
+            SendCmd(New velvatixCmdArgs With {._shortCut = "ARJIUI", ._bo = obj}, AddressOf RefreshUICallBack)
         Else
             SendCmd(New velvatixCmdArgs With {._shortCut = "ARJIUI", ._bo = obj}, Nothing)
         End If
@@ -1773,6 +1775,7 @@ Public Class cmdUIPart
                             RunFormFlaggingAfterPosting(dic)
                             msg = String.Format(SatResourceProxy.ResStr("Movement posted with batch# {0}"), holdNumber)
                     End Select
+                    If triggerRefresh Then RefreshUIPart()
                     DisplayImportResult(msg)
                 End If
             Else
@@ -1839,6 +1842,7 @@ Public Class cmdUIPart
                     Dim msg = String.Format(SatResourceProxy.ResStr("PO {0} has been posted"), String.Join(",", r.ToArray))
                     DisplayImportResult(msg)
                     RunFormFlaggingAfterPosting(dic)
+                    If triggerRefresh Then RefreshUIPart()
                 End If
             End If
         Else
@@ -1883,6 +1887,7 @@ Public Class cmdUIPart
                 Else
                     Dim r As List(Of String) = _sos.PostRevision(False)
                     RunFormFlaggingAfterPosting(dic)
+                    If triggerRefresh Then RefreshUIPart()
                     Dim msg = String.Format(SatResourceProxy.ResStr("SO {0} has been posted"), String.Join(",", r.ToArray))
                     DisplayImportResult(msg)
                 End If
@@ -1929,6 +1934,7 @@ Public Class cmdUIPart
                 Else
                     Dim r As List(Of String) = _pos.PostRevision(False)
                     RunFormFlaggingAfterPosting(dic)
+                    If triggerRefresh Then RefreshUIPart()
                     Dim msg = String.Format(SatResourceProxy.ResStr("PR {0} has been posted"), String.Join(",", r.ToArray))
                     DisplayImportResult(msg)
                 End If
