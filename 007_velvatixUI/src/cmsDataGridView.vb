@@ -63,9 +63,8 @@ Partial Public Class cmsDataGridView
                 RaiseEvent MenuItemSelected(_lv, "cmnResetLayout")
             Case cmnColumns.Text
                 If TargetDGV Is Nothing Then Exit Sub
-                Using ColDlg As New ColumnDlg(TargetDGV)
-                    ColDlg.Show()
-                End Using
+                Dim ColDlg As New ColumnDlg(TargetDGV)
+                ColDlg.Show()
             Case cmnListProperties.Text
                 PropertiesDialog.ShowPropertiesOf(_lv, String.Format("List Property"))
 
