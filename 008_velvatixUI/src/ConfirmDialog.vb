@@ -69,7 +69,7 @@ Public Class ConfirmDialog
         If nonDialog Then
             myDlg.Show()
         Else
-            myDlg.Show()
+            myDlg.ShowDialog()
         End If
 
     End Sub
