@@ -186,6 +186,7 @@ Partial Public Class SQUI
         ElseIf cmd = "Report" Then
             SendCmd("DGUI", New velvatix.UI.RD_ParamsBag With {.RdCode = _template, .Data = ds})
         End If
+        Me.Cursor = Cursors.Arrow
 
     End Sub
 
