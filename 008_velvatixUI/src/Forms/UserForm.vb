@@ -222,7 +222,6 @@ Public Class UserForm
                 ' settings left.
                 SetEditablePropertyToFormControls()
             End If
-            FLC.EndUpdate()
         Catch ex As Exception
             ' Errors are logged. They are shown to the user only when the form sits inside a
             ' UIPart.
@@ -231,6 +230,8 @@ Public Class UserForm
             If myForm IsNot Nothing Then
                 myForm.Alert(ex.CreateVelvatixCmdArg)
             End If
+        Finally
+            FLC.EndUpdate()
         End Try
     End Sub
 
@@ -436,14 +437,16 @@ Public Class UserForm
         Dim rtn As XElement = Nothing
         Dim fr As New LayoutRepository
         Dim layout As String = fr.GetLayout(GetRFMSCKey())
-        ' An empty layout returns Nothing. A parse error is swallowed and also returns Nothing,
-        ' leaving _convertedControls as it was.
+        ' An empty layout returns Nothing. A parse error is logged and also returns Nothing,
+        ' and any error while reading the layout leaves _convertedControls empty.
         If Not String.IsNullOrEmpty(layout) Then
 
             Try
                 rtn = XElement.Parse(layout)
                 BuildConvertedControlList(rtn)
             Catch ex As Exception
+                TextLogger.Log(ex)
+                _convertedControls.Clear()
             End Try
 
         End If
