@@ -130,6 +130,7 @@ Partial Public Class XlsUserForm
             If Not Info.CheckCellValidation(GetXLS(False), NewValue) Then
                 ConfirmDialog.Confirm("{0}:{1}", Info.GetCellErrorMessageHeader, Info.GetCellErrorMessage)
                 NewValue = Info.Text
+                UpdateUserForm_Editors()
                 Exit Sub
             Else
                 TextLogger.Debug("Value '{0}' is valid at cell {1}", Info.CellValue, Info.CellAddress)
