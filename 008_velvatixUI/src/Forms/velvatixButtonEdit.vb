@@ -174,7 +174,7 @@ Partial Public Class velvatixButtonEdit
             Dim btnDate As New EditorButton(String.Empty)
             btnDate.Image = velvatixRes.ResImg("miniCalendar")
             buttonList.Add(btnDate)
-        ElseIf MyCellinfo.LookupCode.MatchesRegExp("Time") Then
+        ElseIf LookupCode.MatchesRegExp("Time") Then
             Dim btnTime As New EditorButton(String.Empty)
             btnTime.Image = velvatixRes.ResImg("miniHour")
             buttonList.Add(btnTime)
@@ -399,7 +399,7 @@ Partial Public Class velvatixButtonEdit
         End Get
         Set(value As BO.Forms.CellInfo)
             If value IsNot Nothing Then
-                Dim templateFormula As String = String.Empty
+                Dim templateFormula As String = value.TemplateFormula
                 If _myCellInfo IsNot Nothing Then
                     templateFormula = _myCellInfo.TemplateFormula
                 End If
