@@ -274,7 +274,7 @@ Public Class DDBUI
                     Dim dblFolder As String = FlexcelRepository.GetReportFolder
                     ' The export name is "{BE}_{page}_{description}.dlf", for example
                     ' "BE1_D05_Sales.dlf". An existing file with that name is overwritten.
-                    Dim fn As String = My.Computer.FileSystem.CombinePath(dblFolder, String.Format("{0}_{1}_{2}.dlf", velvatixContext.CurrentBECode, _DDB.DdbPage, _DDB.Description))
+                    Dim fn As String = My.Computer.FileSystem.CombinePath(dblFolder, String.Format("{0}_{1}_{2}.dlf", velvatixContext.CurrentBECode, _DDB.DdbPage, String.Join("_", (_DDB.Description & String.Empty).Split(Path.GetInvalidFileNameChars))))
                     Dim x As XElement = Me.root.LayoutToXML
                     My.Computer.FileSystem.WriteAllText(fn, x.ToString, False)
                     DownloadGateway.Start(fn, Me)
@@ -898,8 +898,9 @@ Public Class DDBUI
             ' This local _DTB hides the field of the same name. The "db" key changes only this
             ' lookup, never the part's entity.
             Dim _DTB As String = velvatixContext.CurrentBECode
-            _DDB = DDBInfoList.GetDDB_ByLinkText(_ddbCode, _DTB)
-            If _DDB IsNot Nothing Then
+            Dim linkDdb As DDB = DDBInfoList.GetDDB_ByLinkText(_ddbCode, _DTB)
+            If linkDdb IsNot Nothing Then
+                _DDB = linkDdb
                 For Each kv As KeyValuePair(Of String, String) In dic
                     If SpcExtensions.MatchesRegExp(kv.Key, "^P10$|^[P,L][0-9]$", True) Then
                         ' Keys are uppercased so "p3" sets property P3. The values are applied
