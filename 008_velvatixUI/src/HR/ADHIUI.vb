@@ -211,9 +211,8 @@ Partial Public Class ADHIUI
             SendMsg(SatResourceProxy.ResStr("ImportingFromFile - not implemented yet"))
         End If
         BindBO()
-        ' For a file that is not Excel, _List is not replaced, so the count reported is that of
-        ' the previous list.
-        msg &= String.Format(SatResourceProxy.ResStr("Result_Transfer_In"), CType(_List, BO.HR.ADHList).Count, _IFileName)
+        ' For a file that is not Excel, _List is not replaced, so the count reported is zero.
+        msg &= String.Format(SatResourceProxy.ResStr("Result_Transfer_In"), If(_IFileName.MatchesRegExp("xls$|xlsx$", True), CType(_List, BO.HR.ADHList).Count, 0), _IFileName)
         Me.Cursor = Cursors.Arrow
     End Sub
 End Class
