@@ -122,8 +122,8 @@ Partial Public Class EADQUI
 
 
     ''' <summary>
-    ''' cmd picks the output: "Print" sends the data to the report viewer, "ExcelF" builds a FlexCel
-    ''' workbook, and "Word" builds an RTF document for download.
+    ''' cmd picks the output: "Print" and "Report" send the data to the report viewer, "ExcelF" and
+    ''' "Excel" build a FlexCel workbook, and "Word" builds an RTF document for download.
     ''' </summary>
     Private Sub FlexcelOuput(ByVal cmd As String)
         Dim xls As String
@@ -139,9 +139,9 @@ Partial Public Class EADQUI
             appname = "AppraisalForm_" & Context.velvatixContext.CurrentBECode
         End If
         Cursor = Gizmox.WebGUI.Forms.Cursors.WaitCursor
-        If cmd = "Print" Then
+        If cmd = "Print" OrElse cmd = "Report" Then
             SendCmd("DGUI", New RD_ParamsBag With {.RdCode = appname, .Data = flexeldatas})
-        ElseIf cmd = "ExcelF" Then
+        ElseIf cmd = "ExcelF" OrElse cmd = "Excel" Then
             xls = FlexelReporter.CreateReport(flexeldatas, appname, Nothing)
             Process_Start(xls)
             SendMsg(SatResourceProxy.ResStr("Data has been report to the Excel file {0}.xls. Openning {0}.xls ..."), appname)
