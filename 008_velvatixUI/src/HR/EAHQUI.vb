@@ -176,9 +176,9 @@ Partial Public Class EAHQUI
         ' Report data comes from the stored appraisal reloaded by number, not from the grid row.
         l = EAH.GetEAH(info.AppraisalNo).GetMyReportDataset
         Select Case cmd
-            Case "Print"
+            Case "Print", "Report"
                 SendCmd("DGUI", New RD_ParamsBag With {.RdCode = rptName, .Data = l})
-            Case "ExcelF"
+            Case "ExcelF", "Excel"
                 Dim result As String = FlexelReporter.CreateReport(l, rptName)
                 Process_Start(result)
                 SendMsg(SatResourceProxy.ResStr("Data has been report to the Excel file {0}.xls. Openning {0}.xls ..."), rptName)
