@@ -331,6 +331,7 @@ Public Class EEVQUI
         ' An empty template code from the selector is reported and nothing is exported.
         If String.IsNullOrEmpty(_template) Then
             Me.SendMsg(SatResourceProxy.ResStr("Event template is not defined"))
+            Me.Cursor = Cursors.Arrow
             Return
         End If
         Me.Cursor = Cursors.WaitCursor
