@@ -117,7 +117,7 @@ Partial Public Class EMPQUI
         Dim ls As String = String.Empty
         Dim lsdata As List(Of DataTable) = EMPInfoList.GetMyReportDataset()
 
-        If cmd = "Print" Then
+        If cmd = "Report" Then
             Me.SendCmd("DGUI", New RD_ParamsBag With {.RdCode = TemplateName, .Data = lsdata})
         ElseIf cmd = "Excel" Then
             ls = BO.FlexelReporter.CreateReport(lsdata, TemplateName)
