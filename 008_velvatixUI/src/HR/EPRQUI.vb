@@ -311,7 +311,7 @@ Public Class EPRQUI : Inherits UISheetDGV
 
 
         Catch ex As Exception
-
+            Helper.TextLogger.Log(ex)
         End Try
     End Sub
 
@@ -586,7 +586,7 @@ Public Class EPRQUI : Inherits UISheetDGV
                         For Each _line As BO.HR.EPR In _list
                             Try
                                 _line.Approve(msgbox1.NotesTextBox.Text)
-                                msgbox = [String].Concat(msgbox, String.Format(velvatix.Helper.SatResourceProxy.ResStr("Payroll entry {0}-{1} has been approved.{2}"), _line.Treference, _line.JrnalLine, Environment.NewLine))
+                                msgbox = [String].Concat(msgbox, String.Format(velvatix.Helper.SatResourceProxy.ResStr("Payroll entry {0}-{1} has been approved.{2}"), _line.JrnalNo, _line.JrnalLine, Environment.NewLine))
                             Catch ex As Exception
                                 msgbox = [String].Concat(msgbox, [String].Format(velvatix.Helper.SatResourceProxy.ResStr("Cannot process payroll entry {0}-{1}: {2}.{3}"), _line.JrnalNo, _line.JrnalLine, ex.Message, Environment.NewLine))
                             End Try
