@@ -189,7 +189,7 @@ Partial Public Class LVAUI
         DTTable.Add(TSHTable)
 
         ' Print and Preview share the popup, and the layout code decides what is rendered.
-        If cmd = "Print" OrElse cmd = "Preview" Then
+        If cmd = "Print" OrElse cmd = "Preview" OrElse cmd = "Report" Then
             Me.PopUp("DGUI", New RD_ParamsBag With {.RdCode = _template, .Data = DTTable})
         ElseIf cmd = "Excel" Then
             Dim filepath As String = BO.FlexelReporter.CreateReport(DTTable, _template)
@@ -372,7 +372,7 @@ Partial Public Class LVAUI
                     If approvalDlg.DialogResult = Gizmox.WebGUI.Forms.DialogResult.OK Then
                         Me.Cursor = Cursors.WaitCursor
                         Dim listEntries As List(Of BO.HR.TSHInfo) = Me.GetSelectedTSHEntries()
-                        Dim listApprovable As List(Of BO.HR.TSHInfo) = listEntries.Where(Function(info As BO.HR.TSHInfo) Not info.TsStatus.Equals("Approved", StringComparison.OrdinalIgnoreCase)).ToList
+                        Dim listApprovable As List(Of BO.HR.TSHInfo) = listEntries.Where(Function(info As BO.HR.TSHInfo) Not info.TsStatus.Equals("Approved", StringComparison.OrdinalIgnoreCase) AndAlso Not info.TsStatus.Equals("Reject", StringComparison.OrdinalIgnoreCase)).ToList
                         Dim strMessage As String = String.Empty
                         For Each item As BO.HR.TSHInfo In listApprovable
                             Try
