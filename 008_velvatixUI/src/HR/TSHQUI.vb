@@ -175,6 +175,7 @@ Partial Public Class TSHQUI
         Me.Cursor = Cursors.WaitCursor
         If String.IsNullOrEmpty(_template) Then
             SendMsg(SatResourceProxy.ResStr("Timesheet template is not defined"))
+            Me.Cursor = Cursors.Arrow
             Exit Sub
         End If
 
@@ -297,13 +298,16 @@ Partial Public Class TSHQUI
                     Dim objlist = objSender.GetAttachedData
                     Me.Cursor = Cursors.WaitCursor
                     ' Each line is deleted and then logged. An exception stops the loop, so
-                    ' earlier lines stay deleted and the grid is not refreshed.
-                    For Each obj In objlist
-                        TSH.DeleteTSH(obj.LineNo)
-                        BO.ALOG.Log(obj, "Delete")
-                    Next
-                    RefreshUIPart()
-                    Me.Cursor = Cursors.Arrow
+                    ' earlier lines stay deleted and the grid is still refreshed.
+                    Try
+                        For Each obj In objlist
+                            TSH.DeleteTSH(obj.LineNo)
+                            BO.ALOG.Log(obj, "Delete")
+                        Next
+                    Finally
+                        RefreshUIPart()
+                        Me.Cursor = Cursors.Arrow
+                    End Try
                     Exit Sub
                 ElseIf objSender.Name = "Reset" AndAlso objSender.DialogResult = Gizmox.WebGUI.Forms.DialogResult.OK Then
                     Dim objlist As List(Of TSHInfo) = objSender.GetAttachedData
