@@ -399,7 +399,7 @@ Partial Public Class JIUI
 
                     Dim parameters As New Dictionary(Of String, String)
                     parameters.Add("PostTarget", postTarget)
-                    RunTemplateBaseCommand(_cmd, _ds, Nothing, False)
+                    RunTemplateBaseCommand(_cmd, _ds, parameters, False)
                 End If
             Next
         Catch ex As Exception
