@@ -147,6 +147,7 @@ Partial Public Class JQUI
 
     Private Sub FlexcelOuput_2(ByVal cmd As String, ByVal _template As String)
         Me.Cursor = Cursors.WaitCursor
+        Try
         ' CInt expects _jrnalNo to hold an integer string by this point.
         Dim datasetList As List(Of System.Data.DataTable) = DataSetFactory.GetJQDataset(CInt(_jrnalNo), Integer.MaxValue)
 
@@ -163,6 +164,9 @@ Partial Public Class JQUI
             Process_Start(v)
             SendMsg(SatResourceProxy.ResStr("Journal data has been report to the Word file {0}.doc. Openning {0}.doc ..."), _template)
         End If
+        Finally
+            Me.Cursor = Cursors.Arrow
+        End Try
 
     End Sub
 
