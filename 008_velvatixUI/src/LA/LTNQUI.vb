@@ -281,7 +281,7 @@ Public Class LTNQUI
                 Return
             ElseIf TypeOf (Sender) Is ApprovalDlg Then
                 Dim dlg As ApprovalDlg = Sender
-                If dlg.ShowDialog() = Gizmox.WebGUI.Forms.DialogResult.OK Then
+                If dlg.DialogResult = Gizmox.WebGUI.Forms.DialogResult.OK Then
                     Dim msg As String = String.Empty
                     Dim ltnli As List(Of BO.LA.LTNInfo) = dlg.GetAttachedData
                     ' Each transaction is reloaded and approved on its own. A failure adds its
