@@ -300,7 +300,7 @@ Public Class BaseLayoutItem
             End If
 
             _groupBordersVisible = value
-            PropertyHasChanged("GroupBorderVisible")
+            PropertyHasChanged("GroupBordersVisible")
         End Set
     End Property
 
@@ -451,12 +451,12 @@ Public Class BaseLayoutItem
     ''' <param name="Info">xtra property info</param>
     Public Overridable Sub ApplyXtraPropertyInfo(Info As XtraPropertyInfo)
         ' Fields are written directly and bypass the setters, so no PropertyHasChanged is raised
-        ' while loading. A missing key yields the default of its type, so these strings can be
-        ' Nothing here, unlike values set through the properties.
-        _name = LayoutEngineExtension.GetValueByKey(Of String)(Info, "Name")
+        ' while loading. A missing key yields the default of its type, so strings not passed
+        ' through Nz can be Nothing here, unlike values set through the properties.
+        _name = Nz(LayoutEngineExtension.GetValueByKey(Of String)(Info, "Name"), String.Empty)
         _parentName = LayoutEngineExtension.GetValueByKey(Of String)(Info, "ParentName")
         _customizationFormText = LayoutEngineExtension.GetValueByKey(Of String)(Info, "CustomizationFormText")
-        _text = LayoutEngineExtension.GetValueByKey(Of String)(Info, "Text")
+        _text = Nz(LayoutEngineExtension.GetValueByKey(Of String)(Info, "Text"), String.Empty)
         _size = LayoutEngineExtension.GetValueByKey(Of Size)(Info, "Size")
         _minSize = LayoutEngineExtension.GetValueByKey(Of Size)(Info, "MinSize")
         _maxSize = LayoutEngineExtension.GetValueByKey(Of Size)(Info, "MaxSize")
@@ -464,7 +464,7 @@ Public Class BaseLayoutItem
 
         ' Visible only when the saved Visibility equals "Always", ignoring case. Any other value
         ' hides the item.
-        _visible = LayoutEngineExtension.GetValueByKey(Of String)(Info, "Visibility").Equals("Always", StringComparison.OrdinalIgnoreCase)
+        _visible = String.Equals(LayoutEngineExtension.GetValueByKey(Of String)(Info, "Visibility"), "Always", StringComparison.OrdinalIgnoreCase)
         _isTextVisible = LayoutEngineExtension.GetValueByKey(Of Boolean)(Info, "TextVisible")
         _textToControlDistance = LayoutEngineExtension.GetValueByKey(Of Integer)(Info, "TextToControlDistance")
         ' Parsed from the enum name. A missing key gives the default Locations value.
