@@ -252,7 +252,7 @@ Public Class DefaultRenderVisitor
 
     Public Sub RenderTabPageLayoutItem(ByVal itm As TabPageLayoutItem)
         Dim pg As TabPage = itm.MyTabPage
-        pg.Padding = New Gizmox.WebGUI.Forms.Padding(itm.Padding.Left, itm.Padding.Left, itm.Padding.Top, itm.Padding.Bottom)
+        pg.Padding = New Gizmox.WebGUI.Forms.Padding(itm.Padding.Left, itm.Padding.Top, itm.Padding.Right, itm.Padding.Bottom)
         pg.Text = itm.CustomizationFormText
         ' The page is attached only when the current container is a TabControl. Otherwise it is
         ' set up but never added.
