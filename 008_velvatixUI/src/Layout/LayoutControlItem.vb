@@ -28,7 +28,7 @@ Namespace Layout
       Dim tb As Gizmox.WebGUI.Forms.TextBoxBase = TryCast(_control, Gizmox.WebGUI.Forms.TextBoxBase)
       If tb IsNot Nothing Then
         If tb.ReadOnly <> value Then
-          tb.ReadOnly = True
+          tb.ReadOnly = value
         End If
       End If
     End Sub
@@ -74,7 +74,7 @@ Namespace Layout
       End Get
       Set(value As Gizmox.WebGUI.Forms.Control)
         Try
-          If Not _control Is Nothing AndAlso _control.Equals(value) Then
+          If Not _control Is Nothing AndAlso Not _control.Equals(value) Then
             RemoveControl()
           End If
           _control = value
