@@ -106,6 +106,7 @@ Public Module ListViewExtension
         If TypeOf (lvds) Is DataTable Then
             For Each col As DataColumn In CType(lvds, DataTable).Columns
                 Dim idx As Integer
+                If Not ColDic.ContainsKey(col.ColumnName) Then Continue For
                 ' The match is on the data type's full name string, for example "System.Decimal".
                 If col.DataType.ToString.MatchesRegExp("Decimal|Number|Integer", True) Then
                     If ColDic.ContainsKey(col.ColumnName) Then
@@ -160,10 +161,12 @@ Public Module ListViewExtension
 
         If Not lv.DataSource Is Nothing Then
             Dim lvName = GetLayoutName(lv)
-            ' The cached map is rebuilt when it is missing or holds at most one column. With a
+            ' The cached map is rebuilt when it is missing, holds at most one column, or does not
+            ' match this list's columns. With a
             ' data source the map is cached; without one a fresh map is built on every call. On
             ' duplicate names the first column wins.
-            If Not lvDic.ContainsKey(lvName) OrElse lvDic(lvName).Count <= 1 Then
+            SyncLock lvDic
+            If Not lvDic.ContainsKey(lvName) OrElse lvDic(lvName).Count <= 1 OrElse Not ColumnMapMatches(lv, lvDic(lvName)) Then
                 If (Not lv Is Nothing) AndAlso (Not lv.Columns Is Nothing) Then
                     Dim ColDic As New Dictionary(Of String, Integer)
                     For Each ch As Gizmox.WebGUI.Forms.ColumnHeader In lv.Columns
@@ -178,6 +181,7 @@ Public Module ListViewExtension
                 End If
             End If
             Return lvDic(lvName)
+            End SyncLock
         Else
             Dim ColDic As New Dictionary(Of String, Integer)
             If (Not lv Is Nothing) AndAlso (Not lv.Columns Is Nothing) Then
@@ -189,6 +193,20 @@ Public Module ListViewExtension
             Return ColDic
         End If
 
+    End Function
+
+    Private Function ColumnMapMatches(ByVal lv As Gizmox.WebGUI.Forms.ListView, ByVal map As Dictionary(Of String, Integer)) As Boolean
+        If lv Is Nothing OrElse lv.Columns Is Nothing Then Return True
+        For Each kvp In map
+            If kvp.Value < 0 OrElse kvp.Value >= lv.Columns.Count Then Return False
+            Dim nm As String = Nz(lv.Columns(kvp.Value).Name, lv.Columns(kvp.Value).Label)
+            If nm <> kvp.Key Then Return False
+        Next
+        For Each ch As Gizmox.WebGUI.Forms.ColumnHeader In lv.Columns
+            Dim nam As String = Nz(ch.Name, ch.Label)
+            If Not map.ContainsKey(nam) Then Return False
+        Next
+        Return True
     End Function
 
     <System.Runtime.CompilerServices.Extension()> _
@@ -300,7 +318,7 @@ Public Module ListViewExtension
                 Dim gec = CType(ch.Tag, GridExCol)
                 Dim lvsi = lv.Items(e.Index).SubItems(ch.Index)
                 lvsi.BackColor = gec._ColorBG
-                If lvsi.GetType.ToString.MatchesRegExp("Decimal|Double|Integer", True) Then
+                If IsNumeric(lvsi.Text) Then
                     If Not String.IsNullOrEmpty(gec._FormatString) Then
                         lvsi.Text = String.Format("{0:" & gec._FormatString & "}", CDec(lvsi.Text))
                     End If
@@ -311,6 +329,7 @@ Public Module ListViewExtension
 
     <System.Runtime.CompilerServices.Extension()> _
     Friend Sub HookClosedItemFormat(ByRef lv As Gizmox.WebGUI.Forms.ListView)
+        RemoveHandler lv.ItemFormatting, AddressOf ListView_ItemFormat
         AddHandler lv.ItemFormatting, AddressOf ListView_ItemFormat
     End Sub
 
@@ -329,14 +348,14 @@ Public Module ListViewExtension
                 dic.Add(ch.Name, ch.Index)
             Next
             For i = 0 To ColSet.Count - 1
-                ' A failure on one entry is swallowed, so the remaining columns are still
+                ' A failure on one entry is logged, and the remaining columns are still
                 ' arranged.
                 Try
                     If dic.ContainsKey(ColSet(i)._Name) Then
                         With lv.Columns(dic(ColSet(i)._Name))
                             .Visible = Not ColSet(i)._hide
-                            ' Display positions start at 1 for the first ColSet entry.
-                            .DisplayIndex = i + 1
+                            ' Display positions start at 0 for the first ColSet entry.
+                            .DisplayIndex = i
                             If Not String.IsNullOrEmpty(ColSet(i)._CaptionKey) Then
                                 ' _CaptionKey is used here as the literal header text, not looked
                                 ' up through ResStr.
@@ -361,7 +380,7 @@ Public Module ListViewExtension
                         End With
                     End If
                 Catch ex As Exception
-
+                    TextLogger.Log(ex)
                 End Try
             Next
 
@@ -556,9 +575,9 @@ Public Module ListViewExtension
 
         Dim alvGrp As New Dictionary(Of String, ListViewGroup)
         For Each lvi As Gizmox.WebGUI.Forms.ListViewItem In lv.Items
-            ' Rows are grouped on the sub-item's ToString value. Groups keep the order in which
-            ' each value first appears.
-            Dim trager As String = lvi.SubItems(idx).ToString
+            ' Rows are grouped on the sub-item's text. Groups keep the order in which each value
+            ' first appears.
+            Dim trager As String = lvi.SubItems(idx).Text
             If alvGrp.ContainsKey(trager) Then
                 alvGrp(trager).Items.Add(lvi)
             Else
@@ -710,7 +729,7 @@ Public Module ListViewExtension
                                  _agregate=<%= CInt(gec._agregate) %>
                                  _Caption=<%= gec._Caption %>
                                  _CaptionKey=<%= gec._CaptionKey %>
-                                 _ColorBG=<%= gec._ColorBG %>
+                                 _ColorBG=<%= gec._ColorBG.Name %>
                                  _ComboCode=<%= gec._ComboCode %>
                                  _editable=<%= gec._editable %>
                                  _Far=<%= gec._Far %>
