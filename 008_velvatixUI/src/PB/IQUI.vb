@@ -150,7 +150,7 @@ Namespace PB
                 ' Each analysis filter is added only if its code exists in NDInfoList, and it
                 ' starts from "<ALL>".
                 If NDInfoList.ContainsCode("M0") Then
-                    Dim M0Field As New Field("", "ME\ANAL_M0", NDInfoList.GetDescription("M0"), "", False)
+                    Dim M0Field As New Field("", "_ME\ANAL_M0", NDInfoList.GetDescription("M0"), "", False)
                     M0Field.FilterFrom = "<ALL>"
 
                     _qd.AddFilter(M0Field)
@@ -268,6 +268,7 @@ Namespace PB
 
                 SendMsg(SatResourceProxy.ResStr("Movement data has been report to the Excel file {0}.doc. Openning {0}.doc ..."), _template)
             End If
+            Me.Cursor = Cursors.Arrow
         End Sub
 
         ''' <summary>
