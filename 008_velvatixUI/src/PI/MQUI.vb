@@ -216,7 +216,11 @@ Public Class MQUI
     Public Overrides Sub RefreshUIPart()
         Cursor = Cursors.WaitCursor
         ' The marker reference opens the movement selector instead of being looked up.
-        If _movRef = "_#MOV#_" Then RouteCommand("Query")
+        If _movRef = "_#MOV#_" Then
+            RouteCommand("Query")
+            If _movRef <> "_#MOV#_" Then Exit Sub
+            _movRef = String.Empty
+        End If
 
         ' An empty reference binds an empty new list rather than querying.
         If Not String.IsNullOrEmpty(_movRef) Then
