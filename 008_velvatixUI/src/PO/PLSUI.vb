@@ -23,7 +23,7 @@ Partial Public Class PLSUI : Inherits UIQueryPart
         End Get
     End Property
 
-    Private Sub PQSUI_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PQSUI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         _specButtons.btnQuery.Visible = True
     End Sub
 
