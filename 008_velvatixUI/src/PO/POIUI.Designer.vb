@@ -25,6 +25,7 @@ Partial Class POIUI
         'POIUI
         '
         Me.Name = "POIUI"
+        Me.ResumeLayout(False)
         Me.PerformLayout()
 
     End Sub
