@@ -114,6 +114,7 @@ Partial Public Class PQUI : Inherits UISheetDGV
             Dim ril As BO.RDInfoList = BO.RDInfoList.GetRDInfoList_ByLayoutType("PO")
             ValueSelector.SelectValue(ril, Me, velvatix.Helper.SatResourceProxy.ResStr("PO doesn't have a default layout. Please select one layout below"), _
                 "FlexcelSelectTemplate", cmd, Nothing, "")
+            Return
         End If
         If String.IsNullOrEmpty(rd) Then
             SendMsg(velvatix.Helper.SatResourceProxy.ResStr("Cancel preview report"))
