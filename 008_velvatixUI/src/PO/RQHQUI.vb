@@ -113,7 +113,7 @@ Public Class RQHQUI
         Me.Cursor = Cursors.WaitCursor
         ds = BO.PO.RQHInfoList.GetMyReportDataset()
 
-        If cmd = "Print" Then
+        If cmd = "Print" OrElse cmd = "Report" Then
             Me.SendCmd("DGUI", New RD_ParamsBag With {.RdCode = Title, .Data = ds})
         ElseIf cmd = "Excel" Then
             Dim xls As String = BO.FlexelReporter.CreateReport(ds, Title, Nothing)
@@ -180,6 +180,7 @@ Public Class RQHQUI
         Catch ex As Exception
             SendMsg(ex)
         End Try
+        Me.Cursor = Cursors.Arrow
     End Sub
     ''' <summary>
     ''' One column set drives both the default layout and the decoration of a saved layout.
