@@ -172,9 +172,11 @@ Namespace PS
                         Dim searchText As String = inputDialog.TextBox1.Text
                         If Not String.IsNullOrEmpty(searchText) Then
                             ' The current list is kept so that an empty search can bring it back.
-                            ' Searching again keeps the already filtered list as the one to
-                            ' restore.
-                            _originalList = CType(_List, FieldAuthorizators)
+                            ' Searching again keeps the list saved before the first search as the
+                            ' one to restore.
+                            If _originalList Is Nothing Then
+                                _originalList = CType(_List, FieldAuthorizators)
+                            End If
                             _List = _originalList.SearchFor(searchText)
                             RefreshUIPart()
                             Exit Sub
