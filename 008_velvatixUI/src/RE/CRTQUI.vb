@@ -260,7 +260,7 @@ Partial Public Class CRTQUI
 
                     ' The list is reloaded after handing over the plan, because building plans may
                     ' change contract state.
-                    SendCmd("ARJE", ARJT)
+                    If ARJT IsNot Nothing Then SendCmd("ARJE", ARJT)
                     RefreshUIPart()
                 Case "PreviewPlan"
                     Dim ci As BO.RE.CTRInfo = GetCurrentContract()
