@@ -20,6 +20,8 @@ Namespace RE
                     Else
                         MyBase.DialogClosed(Sender, e)
                     End If
+                ElseIf selector.Name <> "Excel" AndAlso selector.Name <> "Report" Then
+                    MyBase.DialogClosed(Sender, e)
                 End If
             ElseIf Sender IsNot Nothing AndAlso TypeOf Sender Is velvatix.UI.ConfirmDialog Then
                 Dim dialog As UI.ConfirmDialog = Sender
