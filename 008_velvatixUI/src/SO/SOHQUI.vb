@@ -360,6 +360,7 @@ Partial Public Class SOHQUI
                 MyBase.DialogClosed(Sender, e)
             End If
         Catch ex As Exception
+            Me.Cursor = Cursors.Arrow
             SendMsg(ex)
         End Try
     End Sub
