@@ -5,7 +5,8 @@ Imports velvatix.UI
 Namespace UI
     ''' <summary>
     ''' The dialogs of the base layer: a choice coming back to the caller through DialogClosed,
-    ''' the input rule refusing a value, and a file handed to the user's browser as a download.
+    ''' the input rule refusing a value, a file handed to the user's browser as a download, a row
+    ''' picked from a preview list, and the lists of a selector decorated by their own columns.
     ''' </summary>
     Public Class DialogTests
         Private Class Caller
@@ -68,6 +69,56 @@ Namespace UI
             End Using
             System.Windows.Forms.Application.DoEvents()
             Assert.Equal("CAT", File.ReadAllText(Path.Combine(downloads, "UI1_sheet.xls")))
+        End Sub
+
+        <Fact>
+        Public Sub TheRowPickedFromAViewOfATableComesBackByItsKey()
+            Dim table As New DataTable("Table")
+            table.Columns.Add("MVMNT_REF")
+            table.Columns.Add("DESCRIPTN")
+            table.Rows.Add("UI1-A", "First")
+            table.Rows.Add("UI1-B", "Second")
+            DialogAnswer.Next(Of PreviewList)(
+                Sub(d)
+                    DialogAnswer.Find(Of ListView)(d, "ListView1").Items(1).Selected = True
+                    DialogAnswer.Find(Of Button)(d, "btnOK").PerformClick()
+                End Sub)
+            Using preview As New PreviewList(table.DefaultView, "", "")
+                preview.KeyColumns = {"MVMNT_REF"}
+                preview.ShowDialog()
+
+                Assert.Equal(DialogResult.OK, preview.DialogResult)
+                Assert.Equal("UI1-B", preview._ReturnID)
+                Assert.Same(table.Rows(1), preview._ReturnBO)
+            End Using
+        End Sub
+
+        <Fact>
+        Public Sub EachTableOfTheSameNameIsDecoratedByItsOwnColumns()
+            Dim first As New DataTable("Table")
+            first.Columns.Add("UI1_CODE")
+            first.Columns.Add("UI1_NAME")
+            first.Rows.Add("A", "First")
+            Dim second As New DataTable("Table")
+            second.Columns.Add("UI1_REF")
+            second.Columns.Add("UI1_NOTE")
+            second.Columns.Add("UI1_QTY", GetType(Decimal))
+            second.Rows.Add("R1", "Note", 5D)
+            Dim quantity As ColumnHeader = Nothing
+            For Each shown In {first, second}
+                DialogAnswer.Next(Of ListSelector)(
+                    Sub(d)
+                        Dim list = DialogAnswer.Find(Of ListView)(d, "GridEX1")
+                        If list.Columns.Count = 3 Then quantity = list.Columns(2)
+                        DialogAnswer.Find(Of Button)(d, "btnCancel").PerformClick()
+                    End Sub)
+                Using selector As New ListSelector() With {._theList = shown,
+                    .GridExCol_Layout = {New GridExCol("UI1_NAME", False), New GridExCol("UI1_QTY", "", "", velvatix.BO.AggregateFunction.Sum)}}
+                    selector.ShowDialog()
+                End Using
+            Next
+
+            Assert.Equal(HorizontalAlignment.Right, quantity.TextAlign)
         End Sub
     End Class
 End Namespace
