@@ -975,7 +975,7 @@ Partial Public Class TSMUI
                         Exit Select
                     Else
                         Dim defaultAbbr As String = dataitem.GetDefaultEntry
-                        Using dlg As New LookupDlg
+                        Dim dlg As New LookupDlg
                             dlg.Text = SatResourceProxy.ResStr("Add TimeSheet Entries")
                             dlg.InputLabel.Text = SatResourceProxy.ResStr("Enter TimeSheet Value:")
                             dlg.InputTextBox.Text = defaultAbbr
@@ -985,7 +985,6 @@ Partial Public Class TSMUI
                             dlg._lookupList = TSAbbreviation.GetAbbrList
                             AddHandler dlg.FormClosing, AddressOf DialogClosed
                             dlg.Show()
-                        End Using
 
                     End If
 
@@ -1066,7 +1065,7 @@ Partial Public Class TSMUI
                     Dim desc As String = TSMs.GetCommonValue("Descriptn", lists)
                     Dim reference As String = TSMs.GetCommonValue("Reference", lists)
 
-                    Using dlg As New ReclassifyDlg
+                    Dim dlg As New ReclassifyDlg
                         dlg.Ts0KryptonTextBox.Text = ts0
                         dlg.Ts1KryptonTextBox.Text = ts1
                         dlg.Ts2KryptonTextBox.Text = ts2
@@ -1097,7 +1096,6 @@ Partial Public Class TSMUI
                         dlg.Name = cmd
                         AddHandler dlg.FormClosing, AddressOf DialogClosed
                         dlg.Show()
-                    End Using
 
                 Case "Approve"
                     CheckLock()
