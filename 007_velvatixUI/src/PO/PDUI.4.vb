@@ -148,7 +148,7 @@ Namespace PO
             Try
                 ' ApplyEdit runs before Save so that pending edits are included in what is saved.
                 _PD.ApplyEdit()
-                _PD.Save()
+                _PD = _PD.Save()
                 ret = True
 
                 ' Rebinding makes the controls show the object as it stands after the save. Any

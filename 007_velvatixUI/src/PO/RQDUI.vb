@@ -297,7 +297,7 @@ Public Class RQDUI
             ' ApplyEdit commits the pending edit before Save. Either step failing is reported and
             ' returns False.
             _RQD.ApplyEdit()
-            _RQD.Save()
+            _RQD = _RQD.Save()
             ret = True
             BindBO()
         Catch ex As Exception

@@ -588,7 +588,7 @@ Partial Public Class SODUI
             ' ApplyEdit closes the pending CSLA edit level before Save, so the edited values are
             ' the ones saved.
             Me._SOD.ApplyEdit()
-            Me._SOD.Save()
+            Me._SOD = Me._SOD.Save()
             bRet = True
             ' Rebinding after the save refreshes the header and runs DecorateForm again.
             BindBO()
