@@ -24,6 +24,7 @@ Partial Class POIUI
         'POIUI
         '
         Me.Name = "POIUI"
+        Me.ResumeLayout(False)
         Me.PerformLayout()
 
     End Sub
