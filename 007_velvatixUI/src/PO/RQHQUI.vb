@@ -207,6 +207,7 @@ Partial Public Class RQHQUI
         Catch ex As Exception
             SendMsg(ex)
         End Try
+        Me.Cursor = Gizmox.WebGUI.Forms.Cursors.Arrow
     End Sub
 
 End Class
