@@ -287,13 +287,13 @@ Partial Public Class CRTQUI
 
                     Next
 
-                    ' Collected errors are shown before the combined plan is sent, whether or not
-                    ' any contract succeeded.
+                    ' Collected errors are shown before the combined plan is sent; with no contract
+                    ' planned, no plan is sent.
                     If Not String.IsNullOrEmpty(msg) Then
                         Call ConfirmDialog.ShowError(msg)
                     End If
 
-                    SendCmd("ARJE", month)
+                    If month IsNot Nothing Then SendCmd("ARJE", month)
                     RefreshUIPart()
                 Case "PreviewPlan"
                     ' Only the current contract is previewed, and its plan lines are shown in a
