@@ -56,6 +56,24 @@ Namespace UI.PO
         End Sub
 
         <Fact>
+        Public Sub The_property_lookup_of_a_new_contract_offers_no_contracts()
+            Dim contracts = NewContract(Screen.Open("CTR"), "UPO-C3")
+            contracts.Run("Create")
+            contracts.Type("ContractIdKryptonTextBox", "UPO-C4")
+            contracts.Commit()
+            Dim offered As String() = Nothing
+            DialogAnswer.Next(Of Global.velvatix.UI.ModalDialog.ValueSelector)(
+                Sub(d)
+                    offered = DialogAnswer.Find(Of Gizmox.WebGUI.Forms.ListView)(d, "ListView1").Items.Cast(Of Gizmox.WebGUI.Forms.ListViewItem)().SelectMany(Function(i) i.SubItems.Cast(Of Gizmox.WebGUI.Forms.ListViewItem.ListViewSubItem)().Select(Function(c) c.Text)).ToArray
+                    DialogAnswer.Find(Of Gizmox.WebGUI.Forms.Button)(d, "btnCancel").PerformClick()
+                End Sub)
+            Dim lookup = contracts.Find(Of QueryLink)("lnkPRO")
+            Call GetType(QueryLink).GetMethod("RouteCommand", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(lookup, {"Query"})
+            Assert.NotNull(offered)
+            Assert.DoesNotContain("UPO-C3", offered)
+        End Sub
+
+        <Fact>
         Public Sub The_contract_list_releases_and_issues_a_contract_and_shows_its_payment_plan()
             Dim contracts = NewContract(Screen.Open("CTR"), "UPO-C2")
             contracts.Run("PaymentPlan")

@@ -77,5 +77,29 @@ Namespace UI.Sys
             Assert.True(DialogAnswer.Find(Of Control)(screen, "BackGroundColorKryptonTextBox").Visible)
 
         End Sub
+
+        ''' <summary>The fields the FLDA sheet lists after the search for the text (an empty text brings back what the search started from).</summary>
+        Private Shared Function SearchFor(part As UIPart, text As String) As List(Of FieldAuthorizator)
+            DialogAnswer.Next(Of GetUserInputValue)(
+                Sub(d)
+                    DialogAnswer.Find(Of TextBox)(d, "TextBox1").Text = text
+                    DialogAnswer.Find(Of Button)(d, "btnOK").PerformClick()
+                End Sub)
+            Command(part, "Search")
+            Return Listed(part)
+        End Function
+
+        Private Shared Function Listed(part As UIPart) As List(Of FieldAuthorizator)
+            Return DialogAnswer.Find(Of DataGridView)(part, "GridEX1").Rows.Cast(Of DataGridViewRow)().Select(Function(r) TryCast(r.DataBoundItem, FieldAuthorizator)).Where(Function(f) f IsNot Nothing).ToList()
+        End Function
+
+        <Fact>
+        Public Sub A_second_search_looks_through_every_field_and_an_empty_one_lists_them_all_again()
+            Dim part = Open("FLDA", New velvatixCmdArgs("FLDA", "USYG"))
+            Dim all = Listed(part).Count
+            Assert.Contains(SearchFor(part, "ForeColor"), AddressOf FtbForeColor)
+            Assert.Contains(SearchFor(part, "BackGroundColor"), Function(f) f.CheckingClass Is GetType(Global.velvatix.BO.FTB) AndAlso f.FieldName = "BackGroundColor")
+            Assert.Equal(all, SearchFor(part, String.Empty).Count)
+        End Sub
     End Class
 End Namespace
