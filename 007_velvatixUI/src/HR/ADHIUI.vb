@@ -224,7 +224,7 @@ Partial Public Class ADHIUI
         End If
         BindBO()
         ' msg is ByRef, so the caller receives the count appended to whatever it already held.
-        msg += String.Format(SatResourceProxy.ResStr("Result_Transfer_In"), CType(_List, List(Of ADH)).Count, _IFileName)
+        msg += String.Format(SatResourceProxy.ResStr("Result_Transfer_In"), If(_IFileName.MatchesRegExp("xls$|xlsx$"), CType(_List, List(Of ADH)).Count, 0), _IFileName)
         Me.Cursor = Cursors.Arrow
     End Sub
 End Class
