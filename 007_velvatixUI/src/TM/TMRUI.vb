@@ -242,7 +242,7 @@ Public Class TMRUI
             ' Pending edits are committed before saving. Any failure is reported, and the function
             ' returns False.
             Me._TMR.ApplyEdit()
-            Me._TMR.Save()
+            Me._TMR = Me._TMR.Save()
             bReturn = True
             ' The form is rebound after the save so the links reflect the saved code.
             Call BindBO()
