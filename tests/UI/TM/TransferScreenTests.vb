@@ -98,6 +98,42 @@ Namespace UI.TM
         End Sub
 
         <Fact>
+        Public Sub Showing_the_marked_rows_leaves_the_rows_a_journal_is_built_from()
+            SaveTransfer()
+            Dim run = Open("TMRUN", New velvatix.Helper.velvatixCmdArgs("TMRUN", TMDInfoList.GetTMDInfo("USALES")))
+            Current(run, 0)
+            ConfirmNext()
+            Command(run, "MarkAsInterfaced")
+            DialogAnswer.Next(Of ListSelector)(Sub(d) DialogAnswer.Find(Of Gizmox.WebGUI.Forms.Button)(d, "btnCancel").PerformClick())
+            Command(run, "ShowMarked")
+
+            Current(run, 0)
+            Dim lines As Integer = -1
+            DialogAnswer.Next(Of ListSelector)(
+                Sub(d)
+                    lines = CType(d._theList, velvatix.BO.LA.JI).Count
+                    DialogAnswer.Find(Of Gizmox.WebGUI.Forms.Button)(d, "btnCancel").PerformClick()
+                End Sub)
+            Command(run, "Preview")
+            Assert.Equal(1, lines)
+        End Sub
+
+        <Fact>
+        Public Sub A_held_journal_commits_only_its_own_rows_and_not_a_mark_left_by_an_earlier_run()
+            SaveTransfer()
+            TMK.MarkKeysAsInterfaced("USALES", {"3"}, "A")
+            Dim run = Open("TMRUN", New velvatix.Helper.velvatixCmdArgs("TMRUN", TMDInfoList.GetTMDInfo("USALES")))
+            Assert.Equal({1, 2}, SourceIds(run))
+
+            Current(run, 1)
+            DialogAnswer.Next(Of ListSelector)(Sub(d) DialogAnswer.Find(Of Gizmox.WebGUI.Forms.Button)(d, "btnOK").PerformClick())
+            Command(run, "Hold")
+            Settle()
+            Assert.Equal({2}, TMDInfoList.GetTMDInfo("USALES").GetMyInterfaced().Rows.Cast(Of DataRow).Select(Function(r) CInt(r("ID"))))
+            Assert.Equal({1, 3}, SourceIds(run))
+        End Sub
+
+        <Fact>
         Public Sub A_run_without_a_row_to_process_is_refused()
             SaveTransfer()
             Dim run = Open("TMRUN", New velvatix.Helper.velvatixCmdArgs("TMRUN", "USALES"))
