@@ -114,7 +114,7 @@ Public Class CMBDUI
             ' ApplyEdit commits the pending edit before Save, so the edits typed into the bound
             ' boxes are part of what is saved.
             _CMBD.ApplyEdit()
-            _CMBD.Save()
+            _CMBD = _CMBD.Save()
             bRet = True
             BindBO()
         Catch ex As Exception

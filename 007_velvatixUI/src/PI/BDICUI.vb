@@ -137,7 +137,7 @@ Public Class BDICUI
     Private Function SaveBD() As Boolean
         Dim bSaved As Boolean = False
         Try
-            _BDIC.Save()
+            _BDIC = _BDIC.Save()
             bSaved = True
             BindBO()
             SendCmd("Reset")

@@ -135,7 +135,7 @@ Public Class WDEUI
             ' ApplyEdit commits the pending edit level before Save, and BindBO then rebinds the
             ' form to the saved object.
             _WDE.ApplyEdit()
-            _WDE.Save()
+            _WDE = _WDE.Save()
             ret = True
             BindBO()
         Catch ex As Exception
