@@ -163,8 +163,9 @@ Public Class WDEUI
 
     Protected Overrides Sub TransferIn()
         Try
-            Dim tf As New TIDL(Of velvatix.BO.WF.WDE)("WdeCode", velvatix.BO.WF.WDE.BlankWDE, SatResourceProxy.ResStr("TransferInPrompt"))
-            tf.ShowDialog()
+            Using tf As New TIDL(Of velvatix.BO.WF.WDE)("WdeCode", velvatix.BO.WF.WDE.BlankWDE, SatResourceProxy.ResStr("TransferInPrompt"))
+                tf.ShowDialog()
+            End Using
         Catch ex As Exception
             SendMsg(ex)
         End Try
