@@ -63,7 +63,7 @@ Partial Public Class MQUI
     ''' <summary>The layout under which the movement references' list keeps its columns.</summary>
     Private Const STR_MINFOTABLE As String = "STR_MINFOTABLE"
 
-    ''' <summary>The movement reference shown; "_#MOV#_" until the user has picked one.</summary>
+    ''' <summary>The movement reference shown; "_#MOV#_" until the references are first offered.</summary>
     Private _movRef As String = "_#MOV#_"
 
     ''' <summary>
@@ -239,6 +239,8 @@ Partial Public Class MQUI
         ' reference and calls RefreshUIPart again.
         If _movRef = "_#MOV#_" Then
             RouteCommand("Query")
+            If _movRef <> "_#MOV#_" Then Exit Sub
+            _movRef = String.Empty
         End If
 
         ' An empty reference binds an empty new list, so the grid shows no lines.
