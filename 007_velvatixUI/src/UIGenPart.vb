@@ -1824,6 +1824,7 @@ Partial Public Class UIGenPart
             Dim iNfy As System.ComponentModel.INotifyPropertyChanged
             iNfy = CType(oBinding.Current, System.ComponentModel.INotifyPropertyChanged)
 
+            RemoveHandler iNfy.PropertyChanged, AddressOf ErrorProviderHandlesNotifyPropertyChanged
             AddHandler iNfy.PropertyChanged, AddressOf ErrorProviderHandlesNotifyPropertyChanged
         End If
     End Sub
