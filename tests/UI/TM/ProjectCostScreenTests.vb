@@ -107,6 +107,25 @@ Namespace UI.TM
         End Sub
 
         <Fact>
+        Public Sub A_copy_cancelled_in_its_selector_leaves_the_budget_value_as_shown()
+            Dim item = WBI.NewChildWBI("1")
+            item.WbsCode = "UP1-A"
+            item.IsBdgItem = True
+            item.Save()
+            Dim value = BIV.NewBudgetItemValue("1.1")
+            value.ReferenceNo = "B-1"
+            value.Amount = 500
+            value.EffectiveDate = New velvatix.Helper.SmartDate(Today).Text
+            value = value.Save()
+
+            Dim screen = Open("BIV", New velvatix.Helper.velvatixCmdArgs("BIV", CStr(value.Id)))
+            DialogAnswer.Next(Of ValueSelector)(Sub(d) DialogAnswer.Find(Of Gizmox.WebGUI.Forms.Button)(d, "btnCancel").PerformClick())
+            Command(screen, "Copy")
+            Assert.True(DialogAnswer.Find(Of Gizmox.WebGUI.Forms.TextBox)(screen, "AmountKryptonTextBox").ReadOnly)
+            Assert.Equal(CStr(value.Id), Shown(screen, "IdKryptonTextBox").Trim)
+        End Sub
+
+        <Fact>
         Public Sub An_estimate_adjustment_is_entered_for_a_budget_item()
             Dim item = WBI.NewChildWBI("1")
             item.WbsCode = "UP1-A"

@@ -112,6 +112,33 @@ Namespace UI.TM
         End Sub
 
         <Fact>
+        Public Sub A_steps_last_goto_is_kept()
+            SaveWorkflow()
+            Dim steps = Open("WDT", New velvatixCmdArgs("WDT", "UWF:10"))
+            Command(steps, "Amend")
+            Type(steps, "txtGoTo9", "10")
+            Commit(steps)
+            Assert.Equal("10", WDT.GetWDT("UWF", "10").Goto9)
+        End Sub
+
+        <Fact>
+        Public Sub A_step_is_entered_under_the_workflow_picked_in_the_header()
+            SaveWorkflow()
+            Dim other = WHD.NewWHD("UWF2")
+            other.PbfCode = "ULEAVE"
+            other.Save()
+            Dim steps = Open("WDT", New velvatixCmdArgs("WDT", "UWF:10"))
+            PickNext(Of ValueSelector)("UWF2")
+            Command(steps, "WorkflowHeader")
+            Command(steps, "Create")
+            Type(steps, "WfStepKryptonTextBox", "20")
+            Commit(steps)
+            Type(steps, "DescriptnKryptonTextBox", "Review")
+            Commit(steps)
+            Assert.Equal({"20"}, WDTInfoList.GetWDTInfoListByWHD("UWF2").Select(Function(s) s.WfStep.Trim))
+        End Sub
+
+        <Fact>
         Public Sub A_condition_is_kept_for_its_workflow()
             SaveWorkflow()
             Dim condition = Open("WDE")
