@@ -252,10 +252,10 @@ Namespace Forms
             End Get
             Set(value As CellInfo)
                 ' The TemplateFormula of the previous cell info is carried over to the new one. If
-                ' there was no previous info, it becomes an empty string. Assigning Nothing drops
+                ' there was no previous info, the new one keeps its own. Assigning Nothing drops
                 ' the info without copying anything.
                 If value IsNot Nothing Then
-                    Dim templateFormula As String = String.Empty
+                    Dim templateFormula As String = value.TemplateFormula
                     If _myCellInfo IsNot Nothing Then
                         templateFormula = _myCellInfo.TemplateFormula
                     End If
