@@ -72,7 +72,7 @@ Namespace UI.Forms
         End Sub
 
         ''' <summary>The layout the form's designer saves: the root group holding the Reference cell's editor.</summary>
-        Private Shared Sub SaveLayout()
+        Private Shared Sub SaveLayout(Optional change As Action(Of XElement) = Nothing)
             Dim items = <XtraSerializer version="1.0" application="DataLayoutControl">
                             <property name="Items" iskey="true" value="2">
                                 <property name="Item1" isnull="true" iskey="true">
@@ -93,6 +93,7 @@ Namespace UI.Forms
                                 </property>
                             </property>
                         </XtraSerializer>
+            If change IsNot Nothing Then change(items)
             Dim layouts As New LayoutRepository()
             layouts.ResetLayout("PBF:UFMF")
             layouts.UploadLayout("PBF:UFMF", <layout><form_layout><%= items.ToString() %></form_layout></layout>.ToString())
@@ -166,6 +167,41 @@ Namespace UI.Forms
             Assert.IsType(Of XlsUserForm)(userForm)
             Assert.Contains(form.All(Of Control)().OfType(Of IpbsEditor)(), Function(e) e.GetValueID() = "Reference")
             Assert.Equal("FORM45:UFMF", form.Part.GetIdValue())
+        End Sub
+
+        <Fact>
+        Public Sub A_layout_saved_without_the_items_visibility_still_shows_their_editors()
+            Try
+                SaveLayout(Sub(items) items...<property>.Where(Function(p) p.@name = "Visibility").Remove())
+                Dim form = Screen.Open("FORM45", "UFMF")
+                Assert.Contains(form.All(Of Control)().OfType(Of IpbsEditor)(), Function(e) e.GetValueID() = "Reference")
+            Finally
+                SaveLayout()
+            End Try
+        End Sub
+
+        <Fact>
+        Public Sub A_captions_icon_takes_its_own_width_and_leaves_the_caption_beside_it()
+            Dim icon As String
+            Using bmp As New Drawing.Bitmap(16, 16), ms As New IO.MemoryStream()
+                bmp.Save(ms, Drawing.Imaging.ImageFormat.Png)
+                icon = Convert.ToBase64String(ms.ToArray())
+            End Using
+            Try
+                SaveLayout(Sub(items)
+                               Dim item = items...<property>.Single(Function(p) p.@name = "Item2")
+                               item.Elements().Single(Function(p) p.@name = "TextVisible").Value = "true"
+                               item.Add(<property name="Text">Reference</property>,
+                                        <property name="Image"><%= icon %></property>, <property name="ImageToTextDistance">4</property>)
+                           End Sub)
+                Dim form = Screen.Open("FORM45", "UFMF")
+                Dim image = form.Find(Of Label)("labelImage__lciReference")
+                Dim caption = form.Find(Of Label)("label__lciReference")
+                Assert.Equal(20, image.Width)
+                Assert.True(image.Right <= caption.Left)
+            Finally
+                SaveLayout()
+            End Try
         End Sub
     End Class
 End Namespace
