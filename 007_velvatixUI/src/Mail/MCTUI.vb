@@ -144,7 +144,7 @@ Public Class MCTUI
       ' Save, or the edited HTML is lost.
       _MCT.SetBody(HtmlEditor1.Html)
       _MCT.ApplyEdit()
-      _MCT.Save()
+      _MCT = _MCT.Save()
       SaveMCT = True
       BindBO()
     Catch ex As Exception

@@ -188,7 +188,7 @@ Partial Public Class IRUI
             ' Pending edits are applied before saving; the rebind afterwards reloads the component
             ' tree.
             _IR.ApplyEdit()
-            _IR.Save()
+            _IR = _IR.Save()
             ret = True
             BindBO()
         Catch ex As Exception
