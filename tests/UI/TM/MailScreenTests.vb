@@ -137,6 +137,48 @@ Namespace UI.TM
             Assert.Equal(approved.Notes, MSGO.GetMSGO(message.MsgId).Notes)
         End Sub
 
+        Private Shared Function Queued(receipient As String) As MSGO
+            Dim message = MSGO.NewMSGO(0)
+            message.MsgType = "Manual"
+            message.Receipient = receipient
+            message.Title = "Figures"
+            message.Body = "<b>All good</b>"
+            Return message.Save()
+        End Function
+
+        <Fact>
+        Public Sub A_mail_that_can_not_be_sent_is_told_with_its_reason()
+            Using server As New MailServer
+                UseServer(server)
+                Dim unsendable = Queued("buyer@example.com")
+                unsendable.Attachment = IO.Path.Combine(_folder, "moved-away.xls")
+                unsendable = unsendable.Save()
+
+                Dim outbox = Open("OBX")
+                Current(outbox, 0)
+                ConfirmNext()
+                Command(outbox, "Send")
+                Assert.Empty(server.Messages)
+                Assert.Equal(MSGO.Pending, MSGO.GetMSGO(unsendable.MsgId).MsgStatus)
+                Assert.Contains(unsendable.MsgId & ": ", Told(outbox))
+            End Using
+        End Sub
+
+        <Fact>
+        Public Sub The_outbox_lists_the_sent_mails_on_the_All_and_Sent_commands()
+            Dim sent = Queued("boss@example.com")
+            sent.MsgStatus = MSGO.Sent
+            sent = sent.Save()
+            Dim pending = Queued("clerk@example.com")
+
+            Dim outbox = Open("OBX")
+            Assert.Equal({pending.MsgId}, Rows(Of MSGOInfo)(outbox).Select(Function(m) m.MsgId))
+            Command(outbox, "All")
+            Assert.Equal({pending.MsgId, sent.MsgId}, Rows(Of MSGOInfo)(outbox).Select(Function(m) m.MsgId))
+            Command(outbox, "Sent")
+            Assert.Equal({sent.MsgId}, Rows(Of MSGOInfo)(outbox).Select(Function(m) m.MsgId))
+        End Sub
+
         <Fact>
         Public Sub The_mail_setup_is_amended_and_its_smtp_server_tried()
             Using server As New MailServer
