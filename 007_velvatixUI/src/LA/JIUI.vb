@@ -351,7 +351,7 @@ Partial Public Class JIUI
                     tables.Add(t)
                     Dim pd = New Dictionary(Of String, String)
                     pd.Add("PostTarget", postTarget)
-                    RunTemplateBaseCommand(info, tables)
+                    RunTemplateBaseCommand(info, tables, pd)
                 End If
             Next
         Catch ex As Exception
