@@ -364,6 +364,7 @@ Partial Class JQUI
                         Dim _id As String = _vs.ReturnID
                         Dim _out As String = _vs.GetAttachedDataAsString
                         FlexcelOuput(_out, _id)
+                        Me.Cursor = Cursors.Arrow
                     ElseIf _vs.Name = "SelectUser" Then
                         Dim _selectedUser As String = _vs.ReturnID
                         velvatix.BO.LA.LQList.UnlockTransForUser(_selectedUser)
