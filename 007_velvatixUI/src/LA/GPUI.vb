@@ -83,6 +83,7 @@ Public Class GPUI
                             _GP.GenerateByBaseAmt(True, False)
                         End If
                         ' The screen is closed before the journal is handed to the grid.
+                        RemoveHandler DirectCast(_GP, INotifyPropertyChanged).PropertyChanged, AddressOf ErrorProviderHandlesNotifyPropertyChanged
                         Me.Close()
                         SendCmd("JEGRID", _GP)
                     Else
