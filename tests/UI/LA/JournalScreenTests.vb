@@ -6,8 +6,8 @@ Imports velvatix.UI
 Namespace UI.LA
     ''' <summary>
     ''' Journal entry (JE, JED, JEHOLD) and the held journals (JH): the journal type chosen, lines
-    ''' entered one by one, the journal held, taken up from the held list and posted to the ledger;
-    ''' the rules that keep a line open or refuse a post.
+    ''' entered one by one, the journal held, taken up from the held list and posted to the ledger
+    ''' or cleared from that list; the rules that keep a line open or refuse a post.
     ''' </summary>
     Public Class JournalScreenTests
         Inherits LedgerScreens
@@ -62,6 +62,25 @@ Namespace UI.LA
             Dim takenUp = Open("JEHOLD", New velvatixCmdArgs("JEHOLD", held.JrnalNo))
             Command(takenUp, "Post")
             Assert.Equal({"1111 D 80", "5111 C 80"}, LastPosted())
+            JInfoList.InvalidateCache()
+            Assert.DoesNotContain(JInfoList.GetJInfoList.Cast(Of JInfo), Function(h) h.JrnalNo = held.JrnalNo)
+        End Sub
+
+        <Fact>
+        Public Sub A_held_journal_is_cleared_from_the_held_list()
+            Dim part = NewJournal()
+            Line(part, "1111", "D", "40")
+            Line(part, "5111", "C", "40")
+            Command(part, "Hold")
+            JInfoList.InvalidateCache()
+            Dim held = JInfoList.GetJInfoList.Cast(Of JInfo).Last
+
+            Dim list = Open("JH")
+            Dim grid = DialogAnswer.Find(Of DataGridView)(list, "GridEX1")
+            Dim row = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CType(r.DataBoundItem, JInfo).JrnalNo = held.JrnalNo)
+            grid.CurrentCell = row.Cells(grid.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.Visible).Index)
+            ConfirmNext()
+            Command(list, "Clear")
             JInfoList.InvalidateCache()
             Assert.DoesNotContain(JInfoList.GetJInfoList.Cast(Of JInfo), Function(h) h.JrnalNo = held.JrnalNo)
         End Sub

@@ -9,7 +9,8 @@ Namespace UI.LA
     ''' <summary>
     ''' The ledger's definition (LD) amended, the budget (ledger) changed (CB), a journal imported
     ''' and posted (JI) or only looked at (its preview), a loan's transaction entered from its
-    ''' contract's inquiry (LTNQ, LTN), a ledger interface asked to test its source's periods (LI).
+    ''' contract's inquiry (LTNQ, LTN) and locked there, a ledger interface asked to test its source's
+    ''' periods (LI).
     ''' </summary>
     Public Class SetupScreenTests
         Inherits LedgerScreens
@@ -103,6 +104,31 @@ Namespace UI.LA
             LTNInfoList.InvalidateCache()
             Dim entered = LTNInfoList.GetLTNInfoListByContract("UL1").Cast(Of LTNInfo).Single
             Assert.Equal(500D, entered.TransAmount)
+        End Sub
+
+        <Fact>
+        Public Sub A_loan_transaction_is_locked_from_its_contracts_inquiry()
+            If Not velvatix.BO.RE.CTR.Exists("UL2") Then velvatix.BO.RE.CTR.NewCTR("UL2").Save()
+            For Each earlier As LTNInfo In LTNInfoList.GetLTNInfoListByContract("UL2").ToList
+                LTN.DeleteLTN(earlier.LineId)
+            Next
+            Dim loan = LTN.NewLTN(0)
+            loan.CtrNo = "UL2"
+            loan.TransDate = "2024-03-15"
+            loan.TransAmount = 300D
+            loan.Save()
+            LTNInfoList.InvalidateCache()
+            Dim entered = LTNInfoList.GetLTNInfoListByContract("UL2").Cast(Of LTNInfo).Single
+
+            Dim inquiry = Open("LTNQ", New velvatixCmdArgs("LTNQ", "UL2"))
+            Dim grid = DialogAnswer.Find(Of DataGridView)(inquiry, "GridEX1")
+            grid.CurrentCell = grid.Rows(0).Cells(grid.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.Visible).Index)
+            ConfirmNext()
+            Command(inquiry, "Lock")
+            Dim approval = System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().
+                SelectMany(Function(w) w.Controls.OfType(Of ApprovalDlg)()).Single
+            DialogAnswer.Find(Of Button)(approval, "btnOK").PerformClick()
+            Assert.Equal("L", LTN.GetLTN(entered.LineId).Status)
         End Sub
 
         <Fact>
