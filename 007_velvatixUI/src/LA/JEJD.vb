@@ -267,6 +267,7 @@ Public Class JEJD
         End If
         If TypeOf bs.Current Is System.ComponentModel.INotifyPropertyChanged Then
             Dim myObject As System.ComponentModel.INotifyPropertyChanged = CType(bs.Current, System.ComponentModel.INotifyPropertyChanged)
+            RemoveHandler myObject.PropertyChanged, AddressOf ErrorProviderHandlesNotifyPropertyChanged
             AddHandler myObject.PropertyChanged, AddressOf ErrorProviderHandlesNotifyPropertyChanged
         End If
 
