@@ -321,7 +321,6 @@ Partial Class ReclassifyDlg
         '
         'btnOK
         '
-        Me.btnOK.DialogResult = Gizmox.WebGUI.Forms.DialogResult.OK
         Me.btnOK.Location = New System.Drawing.Point(389, 6)
         Me.btnOK.Name = "btnOK"
         Me.btnOK.Size = New System.Drawing.Size(104, 31)
