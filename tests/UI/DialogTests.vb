@@ -52,6 +52,33 @@ Namespace UI
             Assert.Equal(DialogResult.Cancel, target.Closed.DialogResult)
         End Sub
 
+        Private Class Host
+            Inherits Panel
+            Implements IDialogClosing
+
+            Public Sub DialogClosed(Sender As Object, e As FormClosingEventArgs) Implements IDialogClosing.DialogClosed
+            End Sub
+        End Class
+
+        <Fact>
+        Public Sub AnEntryMatchingTwoFiltersIsListedOnceInTheSelector()
+            Dim host As New Host()
+            Dim box As New TextBox()
+            host.Controls.Add(box)
+            Dim listed As List(Of String) = Nothing
+            DialogAnswer.Next(Of ValueSelector)(
+                Sub(d)
+                    listed = DirectCast(DialogAnswer.Find(Of ListView)(d, "ListView1").DataSource, IEnumerable).Cast(Of velvatix.Helper.IInfo)().Select(Function(i) i.Code).ToList()
+                    DialogAnswer.Find(Of Button)(d, "btnCancel").PerformClick()
+                End Sub)
+            Dim items As New List(Of velvatix.BO.SimpleInfo) From {
+                New velvatix.BO.SimpleInfo With {._Code = "U1", ._Description = "Item U1"},
+                New velvatix.BO.SimpleInfo With {._Code = "V1", ._Description = "Item V1"}}
+            ValueSelector.SelectValue(items, box, "Items", "Items", Nothing, New Dictionary(Of String, String) From {{"code", "^U"}, {"description", "^Item"}})
+
+            Assert.Equal({"U1", "V1"}, listed)
+        End Sub
+
         <Fact>
         Public Sub ADownloadReachesTheUser()
             Dim downloads = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "Downloads")

@@ -156,6 +156,22 @@ Namespace UI.Forms
         End Sub
 
         <Fact>
+        Public Sub A_second_search_of_the_templates_looks_through_them_all()
+            Dim folder = FlexcelRepository.GetTemplateFolder()
+            IO.Directory.CreateDirectory(folder)
+            For Each name In {"UFMC", "UFMD"}
+                Call New FlexCel.XlsAdapter.XlsFile(True).Save(IO.Path.Combine(folder, name & ".template.xls"))
+            Next
+            Dim view = Screen.Open("TV")
+            For Each wanted In {"UFMC", "UFMD"}
+                Dim search As New GetUserInputValue With {.DialogResult = DialogResult.OK}
+                DialogAnswer.Find(Of TextBox)(search, "TextBox1").Text = wanted
+                view.Part.DialogClosed(search, New FormClosingEventArgs(CloseReason.UserClosing, False))
+            Next
+            Assert.Equal({"UFMD.template.xls"}, DirectCast(view.Field(Of Object)("_List"), TemplateInfoList).Select(Function(f) f.Name))
+        End Sub
+
+        <Fact>
         Public Sub A_report_definition_is_kept_through_its_screen()
             If RD.KeyDuplicated("UFMRDK") Then RD.DeleteRD("UFMRDK")
             Dim definition = Screen.Open("RD")
