@@ -336,9 +336,9 @@ Public Class velvatixButtonEdit
         End Get
         Set(value As CellInfo)
             ' The previous cell's TemplateFormula is carried into the new cell, overwriting the
-            ' new cell's own. The first assignment sets it to an empty string.
+            ' new cell's own. The first assignment keeps the new cell's own.
             If value IsNot Nothing Then
-                Dim myTemplateformula As String = String.Empty
+                Dim myTemplateformula As String = value.TemplateFormula
                 If _myCellInfo IsNot Nothing Then myTemplateformula = _myCellInfo.TemplateFormula
 
                 _myCellInfo = value
