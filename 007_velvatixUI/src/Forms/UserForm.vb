@@ -382,9 +382,12 @@ Public Class UserForm
             Try
                 res = XElement.Parse(me_layout)
                 ' If building the control list throws, the parsed layout is still returned. Only a
-                ' parse failure yields Nothing, and then no layout is restored.
+                ' parse failure yields Nothing, and then no layout is restored. Either error is
+                ' logged and leaves the control list empty.
                 BuildConvertedControlList(res)
             Catch ex As Exception
+                TextLogger.Log(ex)
+                _convertedControls.Clear()
             End Try
         End If
         Return res
