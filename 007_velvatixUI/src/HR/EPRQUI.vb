@@ -189,9 +189,9 @@ Partial Public Class EPRQUI
     ''' keep their hidden state.
     ''' </summary>
     Private Sub DecorateColLabel()
-        ' One Try covers every slot and the Catch is empty. The first failing column lookup
-        ' silently ends labelling for all later slots and the ExtDate headers, and the screen
-        ' opens with default headers for them.
+        ' One Try covers every slot and the Catch logs the error. The first failing column lookup
+        ' ends labelling for all later slots and the ExtDate headers, and the screen opens with
+        ' default headers for them.
         Try
             Dim lbl As BO.HR.HRLAB = BO.HR.HRLAB.GetLBL
             If Not String.IsNullOrEmpty(lbl.EprValue01) Then
@@ -394,7 +394,7 @@ Partial Public Class EPRQUI
             End If
 
         Catch ex As Exception
-
+            TextLogger.Log(ex)
         End Try
     End Sub
     ''' <summary>
@@ -648,7 +648,7 @@ Partial Public Class EPRQUI
                             Try
                                 _epr.Approve(_dlg.NotesTextBox.Text)
                                 _msg &= String.Format(SatResourceProxy.ResStr("Payroll entry {0}-{1} has been approved.{2}"),
-                                                      _epr.Treference, _epr.JrnalLine, Environment.NewLine)
+                                                      _epr.JrnalNo, _epr.JrnalLine, Environment.NewLine)
                             Catch ex As Exception
                                 _msg &= String.Format(SatResourceProxy.ResStr("Cannot process payroll entry {0}-{1}: {2}.{3}"), _epr.JrnalNo, _epr.JrnalLine, ex.Message, Environment.NewLine)
                             End Try
