@@ -259,9 +259,9 @@ Partial Public Class LVAUI
             ltb.Add(dt)
 
             ''--- report preview & printing
-            If cmd = "Print" OrElse cmd = "Preview" Then
-                ' Print and Preview both open the same report popup with the template code and the
-                ' data tables.
+            If cmd = "Print" OrElse cmd = "Preview" OrElse cmd = "Report" Then
+                ' Print, Preview and Report open the same report popup with the template code and
+                ' the data tables.
                 PopUp("DGUI", New RD_ParamsBag With {.RdCode = _template, .Data = ltb})
                 ''--- open Excel 
             ElseIf cmd = "Excel" Then
@@ -477,6 +477,8 @@ Partial Public Class LVAUI
                     '--- Double checking 
                     Dim listTshInfoFiltered = (From info As TSHInfo In list_selected _
                                               Where Not info.TsStatus.Equals("Approved", _
+                                                StringComparison.OrdinalIgnoreCase) AndAlso _
+                                              Not info.TsStatus.Equals("Reject", _
                                                 StringComparison.OrdinalIgnoreCase)).ToList
                     Dim _reason As String = String.Empty
                     For Each info As TSHInfo In listTshInfoFiltered
