@@ -369,16 +369,18 @@ Public Partial Class TSHQUI
 
 
                         ' Entries are deleted one at a time and each is logged after its delete.
-                        ' An error stops the loop, keeps earlier deletes, skips the refresh and is
+                        ' An error stops the loop, keeps earlier deletes, still refreshes and is
                         ' shown as a message.
-                        For Each row In CType(dt, IEnumerable)
-                            Call TSH.DeleteTSH(CInt(row.LineNo))
-                            BO.ALOG.Log(row, "Delete", "", Nothing)
-                        Next
+                        Try
+                            For Each row In CType(dt, IEnumerable)
+                                Call TSH.DeleteTSH(CInt(row.LineNo))
+                                BO.ALOG.Log(row, "Delete", "", Nothing)
+                            Next
+                        Finally
+                            Call Me.RefreshUIPart()
 
-                        Call Me.RefreshUIPart()
-
-                        Me.Cursor = Cursors.Arrow
+                            Me.Cursor = Cursors.Arrow
+                        End Try
                         Exit Sub
 
                     ElseIf cfmd.Name = "Reset" AndAlso cfmd.DialogResult = Gizmox.WebGUI.Forms.DialogResult.OK Then
