@@ -255,9 +255,10 @@ Public Class RQDUI
         Dim ret As Boolean = False
         Try
             checkCurrentRQH()
+            If _rqh Is Nothing OrElse String.IsNullOrEmpty(_rqh.RfqNo) Then
+                Return ret
+            End If
             _RQD = velvatix.BO.PO.RQD.NewRQD(0)
-            ' If _rqh is still Nothing here, this line throws. The catch reports it and NewBO
-            ' returns False.
             _RQD.RfqNo = _rqh.RfqNo
             ret = True
             BindBO()
