@@ -367,6 +367,7 @@ Partial Public Class EEVQUI
         Me.Cursor = Gizmox.WebGUI.Forms.Cursors.WaitCursor
         If String.IsNullOrEmpty(_template) Then
             SendMsg(SatResourceProxy.ResStr("Event template is not defined"))
+            Me.Cursor = Gizmox.WebGUI.Forms.Cursors.Arrow
             Exit Sub
         End If
         Me.Cursor = Gizmox.WebGUI.Forms.Cursors.WaitCursor
