@@ -9,7 +9,8 @@ Imports velvatix.UI.Forms
 Namespace UI.Forms
     ''' <summary>
     ''' The user forms opened by their codes (entity UFM): form UFMF's workbook (cells Reference and
-    ''' DocValue1 the user fills, a check refusing a document without a reference) filled on
+    ''' DocValue1 the user fills, Twice a formula the user may overwrite, a check refusing a
+    ''' document without a reference) filled on
     ''' FORMUI and saved as a document, listed, opened again; the same form on FORMUC.
     ''' </summary>
     Public Class FormScreenTests
@@ -41,7 +42,7 @@ Namespace UI.Forms
             _context.Dispose()
         End Sub
 
-        ''' <summary>B2 Reference and B3 DocValue1 open to the user; Checks (A5:B6) flags E while B2 is empty.</summary>
+        ''' <summary>B2 Reference, B3 DocValue1 and B4 Twice (=B3*2) open to the user; Checks (A5:B6) flags E while B2 is empty.</summary>
         Private Shared Sub SaveTemplate()
             Dim book As New HSSFWorkbook()
             Dim sheet = book.CreateSheet("Form")
@@ -54,11 +55,14 @@ Namespace UI.Forms
             sheet.GetRow(1).CreateCell(1).CellStyle = open
             sheet.GetRow(2).CreateCell(0).SetCellValue("Amount")
             sheet.GetRow(2).CreateCell(1).CellStyle = open
+            sheet.GetRow(3).CreateCell(0).SetCellValue("Twice")
+            sheet.GetRow(3).CreateCell(1).SetCellFormula("B3*2")
+            sheet.GetRow(3).GetCell(1).CellStyle = open
             sheet.GetRow(4).CreateCell(0).SetCellValue("Flag")
             sheet.GetRow(4).CreateCell(1).SetCellValue("Message")
             sheet.GetRow(5).CreateCell(0).SetCellFormula("IF(B2="""",""E"","""")")
             sheet.GetRow(5).CreateCell(1).SetCellValue("A claim needs its reference")
-            For Each name In {New String() {"Reference", "Form!$B$2"}, New String() {"DocValue1", "Form!$B$3"}, New String() {"Checks", "Form!$A$5:$B$6"}}
+            For Each name In {New String() {"Reference", "Form!$B$2"}, New String() {"DocValue1", "Form!$B$3"}, New String() {"Twice", "Form!$B$4"}, New String() {"Checks", "Form!$A$5:$B$6"}}
                 Dim defined = book.CreateName()
                 defined.NameName = name(0)
                 defined.RefersToFormula = name(1)
@@ -167,6 +171,29 @@ Namespace UI.Forms
             Assert.IsType(Of XlsUserForm)(userForm)
             Assert.Contains(form.All(Of Control)().OfType(Of IpbsEditor)(), Function(e) e.GetValueID() = "Reference")
             Assert.Equal("FORM45:UFMF", form.Part.GetIdValue())
+        End Sub
+
+        <Fact>
+        Public Sub A_formula_cell_the_user_clears_takes_its_formula_back()
+            Try
+                SaveLayout(Sub(items)
+                               Dim list = items.Elements().Single(Function(p) p.@name = "Items")
+                               list.@value = "4"
+                               For Each cell In {"DocValue1", "Twice"}
+                                   Dim item = New XElement(list.Elements().Single(Function(p) p.@name = "Item2"))
+                                   item.@name = "Item" & (list.Elements().Count() + 1)
+                                   item.Elements().Single(Function(p) p.@name = "Name").Value = "lci" & cell
+                                   list.Add(item)
+                               Next
+                           End Sub)
+                Dim form = Screen.Open("FORM45", "UFMF")
+                Dim editors = form.All(Of velvatixButtonEdit)()
+                editors.Single(Function(e) e.GetValueID() = "Twice").Text = String.Empty
+                editors.Single(Function(e) e.GetValueID() = "DocValue1").Text = "4"
+                Assert.Equal("8", Global.velvatix.UI.XlsExtensions.ReadCell(form.Field(Of XlsUserForm)("_userform").GetXLS(), 1, 2, 4))
+            Finally
+                SaveLayout()
+            End Try
         End Sub
 
         <Fact>

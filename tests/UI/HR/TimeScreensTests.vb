@@ -5,7 +5,7 @@ Imports velvatix.UI
 Namespace UI.HR
     ''' <summary>
     ''' Time: timesheet lines entered for an employee and approved, the month's timesheets approved
-    ''' on the approval sheet, the employee's monthly timesheet.
+    ''' on the approval sheet, the employee's monthly timesheet, the leaves approval's report.
     ''' </summary>
     Public Class TimeScreensTests
         Inherits HRScreenTest
@@ -58,6 +58,35 @@ Namespace UI.HR
                 Dim listed = Find(Of Gizmox.WebGUI.Forms.DataGridView)(sheet, "GridEX1").Rows.Cast(Of Gizmox.WebGUI.Forms.DataGridViewRow).Select(Function(r) CType(r.DataBoundItem, TSHInfo)).Single()
                 Assert.Equal({"U1", "Leaves Request"}, {listed.EmplCode, listed.TsStatus})
                 Assert.Equal(8D, listed.Qty)
+            End Using
+        End Sub
+
+        <Fact>
+        Public Sub The_leaves_approval_reports_its_requests_in_the_report_viewer()
+            Clear("velvatix_EMP", "velvatix_TSH", "velvatix_RD")
+            Employee("U1", "Ann", "Lee")
+            Dim layout = velvatix.BO.RD.NewRD("LEAVES")
+            layout.LayoutType = "TSH"
+            layout.Save()
+            Using New velvatix.Tests.Helper.ClientContextScope("EmplCode", "U1")
+                Dim request = TSH.NewTSM()
+                request.Qty = 8D
+                request.Save()
+                Dim sheet = Open("LVA", New velvatixCmdArgs("LVA", "U1"))
+                Dim viewed = False
+                Dim viewer As EventHandler = Sub(s, e)
+                                                 For Each window In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().ToList()
+                                                     If window.Visible AndAlso PartScreens.PartIn(Of DGUI)(window) IsNot Nothing Then
+                                                         viewed = True
+                                                         window.Close()
+                                                     End If
+                                                 Next
+                                             End Sub
+                AddHandler System.Windows.Forms.Application.Idle, viewer
+                Run(sheet, "Report")
+                System.Windows.Forms.Application.DoEvents()
+                RemoveHandler System.Windows.Forms.Application.Idle, viewer
+                Assert.True(viewed)
             End Using
         End Sub
 
