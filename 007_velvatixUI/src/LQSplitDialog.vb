@@ -29,9 +29,7 @@ Public Class LQSplitDialog
 
     ''' <summary>An amount in another currency (convCode) rounded to that currency's decimal places (two for an unknown one).</summary>
     Private Shared Function RoundOA(value As Decimal, convCode As String) As Decimal
-        Dim info As BO.LA.CNInfo = Nothing
-        If BO.LA.CNInfoList.ContainsCode(convCode, info) Then Return Math.Round(value, Math.Max(0, Math.Min(info.DecPlaces, 5)))
-        Return Math.Round(value, 2)
+        Return Math.Round(value, BO.LA.CNInfo.DecimalPlaces(convCode))
     End Function
     ''' <summary>
     ''' Bound to txtAmount; shows the absolute base amount rounded by RoundBA, and blank for zero.

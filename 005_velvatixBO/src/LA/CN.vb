@@ -563,14 +563,19 @@ Public Class CNInfo
         End Get
     End Property
 
+    ''' <summary>The decimals a currency has: two for a code that is not defined, at most five.</summary>
+    Public Shared Function DecimalPlaces(ByVal convCode As String) As Integer
+        Dim info As CNInfo = Nothing
+        If CNInfoList.ContainsCode(convCode, info) Then Return Math.Max(0, Math.Min(info.DecPlaces, 5))
+        Return 2
+    End Function
+
     ''' <summary>
-    ''' The display format of an amount in this currency: as many decimals as the currency has
-    ''' (two for a code that is not defined, at most five), e.g. "#,##0.00".
+    ''' The display format of an amount in this currency: as many decimals as DecimalPlaces
+    ''' gives, e.g. "#,##0.00".
     ''' </summary>
     Public Shared Function getFormatString(ByVal convCode As String) As String
-        Dim places As Integer = 2
-        Dim info As CNInfo = Nothing
-        If CNInfoList.ContainsCode(convCode, info) Then places = Math.Max(0, Math.Min(info.DecPlaces, 5))
+        Dim places As Integer = DecimalPlaces(convCode)
         If places = 0 Then Return "#,##0"
         Return "#,##0." & New String("0"c, places)
     End Function
