@@ -40,7 +40,7 @@ Partial Public Class TransImportUI : Inherits UIListView
     End Function
 #End Region
 
-    Private Sub TransImportUI_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TransImportUI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         If Me.DesignMode Then Exit Sub
 
         ' The layout is saved under IsolatedFileName, so each custom title keeps its own column
