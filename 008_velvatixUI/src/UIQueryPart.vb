@@ -24,7 +24,7 @@ Public Class UIQueryPart
         End If
 
         ' The snapshot is taken before InsertAdhocParameters and before any filter edit, so Reset
-        ' returns the query exactly as it arrived.
+        ' starts again from the query exactly as it arrived.
         _originalQD = _QD.Clone
         _QD.InsertAdhocParameters()
         FiltersBindingSource.DataSource = _QD.Filters
@@ -212,6 +212,8 @@ Public Class UIQueryPart
                 Case "ResetRdCode", "ClearDown"
                     Dim q0 As QDinfo = GetSelectedQD()
                     _QD = QD.GetQD(q0.QdId)
+                    _QD.InsertAdhocParameters()
+                    BindQD()
                     If _QD.SetDefaultRDCode(String.Empty) > 0 Then
                         LoadUserQDList()
                     End If
@@ -246,6 +248,7 @@ Public Class UIQueryPart
                     ' Reset clones the snapshot again, so it stays untouched and can be restored
                     ' any number of times.
                     _QD = _originalQD.Clone
+                    _QD.InsertAdhocParameters()
                     BindQD()
                     RefreshUIPart()
                 Case "Excel", "Word", "Report", "Print"
@@ -257,7 +260,7 @@ Public Class UIQueryPart
                     FlexcelOuput(cmd)
 
                 Case "Extract"
-                    SendCmd("QDEX", _QD.Clone)
+                    ExtractData()
 
                 Case "Escape"
                     ActionBar1.FocusActionBox(False)
