@@ -316,7 +316,9 @@ Partial Public Class ValueSelector
                 Shortcommand = DetectPartCommand(infoList)
             End If
 
-            infoList = FilterInfoList(DirectCast(infoList, IEnumerable), filters)
+            If Not TypeOf infoList Is DataTable Then
+                infoList = FilterInfoList(DirectCast(infoList, IEnumerable), filters)
+            End If
 
             Dim dialogHandler As IDialogClosing
             Dim selector As ValueSelector
@@ -354,7 +356,9 @@ Partial Public Class ValueSelector
                 Shortcommand = DetectPartCommand(infoList)
             End If
 
-            infoList = FilterInfoList(DirectCast(infoList, IEnumerable), filters)
+            If Not TypeOf infoList Is DataTable Then
+                infoList = FilterInfoList(DirectCast(infoList, IEnumerable), filters)
+            End If
 
             Dim dialogHandler As IDialogClosing
             Dim selector As ValueSelector
@@ -419,7 +423,7 @@ Partial Public Class ValueSelector
 
     Private Sub CreateNewDialog_Closing(ByVal sender As Object, ByVal e As Gizmox.WebGUI.Forms.FormClosingEventArgs)
         Try
-            ' A Nothing return object leaves the selector open. Any exception is swallowed.
+            ' A Nothing return object leaves the selector open. Any exception is logged.
             If sender IsNot Nothing AndAlso TypeOf sender Is PartHostingForm Then
                 Dim hostForm As PartHostingForm = DirectCast(sender, PartHostingForm)
                 Dim retValue As Object = hostForm._retObject
@@ -435,6 +439,8 @@ Partial Public Class ValueSelector
                 End If
             End If
         Catch ex As Exception
+            TextLogger.Log("Error when the value selector returned the created value")
+            TextLogger.Log(ex)
         End Try
     End Sub
 
@@ -482,6 +488,7 @@ Partial Public Class ValueSelector
                         Dim propValue As String = DNz(CallByName(item, kv.Key, CallType.Get), String.Empty)
                         If propValue.MatchesRegExp(kv.Value, True) Then
                             filtered.Add(DirectCast(item, IInfo))
+                            Exit For
                         End If
                     Next
                 Next
