@@ -50,8 +50,8 @@ Public Class UIQueryPart
             Close()
             Exit Sub
         End If
-        ' The snapshot for Reset is taken before the adhoc parameters are inserted. Reset restores
-        ' it without inserting them again.
+        ' The snapshot for Reset is taken before the adhoc parameters are inserted. Reset starts
+        ' again from it and inserts them again.
         _originalQD = _QD.Clone
         _QD.InsertAdhocParameters()
         FiltersBindingSource.DataSource = _QD.Filters
@@ -200,6 +200,8 @@ Public Class UIQueryPart
                 Case "ResetRdCode", "ClearDown"
                     Dim qdInfo As QDinfo = GetSelectedQD()
                     _QD = QD.GetQD(qdInfo.QdId)
+                    _QD.InsertAdhocParameters()
+                    BindQD()
                     ' _QD is replaced by a fresh copy of the selected query, so unsaved filter
                     ' edits on screen are lost. The local DefaultRdCode is cleared whether or not
                     ' the store changed a row.
@@ -242,6 +244,7 @@ Public Class UIQueryPart
                     If _originalQD Is Nothing Then Exit Select
                     ' Bind a clone so the snapshot stays untouched for later resets.
                     _QD = _originalQD.Clone
+                    _QD.InsertAdhocParameters()
                     BindQD()
                     RefreshUIPart()
 
