@@ -530,7 +530,7 @@ Public Class ValueSelector
         End If
 
         'filter the infoList first
-        infoList = FilterInfoList(infoList, filters)
+        If Not TypeOf infoList Is DataTable Then infoList = FilterInfoList(infoList, filters)
 
         'old value
         Dim oldValue As String = If(TypeOf TargetControl Is TextBox, TargetControl.Text, String.Empty)
@@ -591,7 +591,7 @@ Public Class ValueSelector
         End If
 
         'filter the infoList first
-        infoList = FilterInfoList(infoList, filters)
+        If Not TypeOf infoList Is DataTable Then infoList = FilterInfoList(infoList, filters)
 
         'old value
         Dim oldValue As String = String.Empty
@@ -700,7 +700,8 @@ Public Class ValueSelector
                 End If
             End If
         Catch ex As Exception
-
+            TextLogger.Log("Error when the value selector returned the created value")
+            TextLogger.Log(ex)
         End Try
     End Sub
 
