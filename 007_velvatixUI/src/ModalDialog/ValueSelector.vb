@@ -486,7 +486,7 @@ Public Class ValueSelector
 
     ''' <summary>
     ''' When the create form returns an object, its ToString becomes ReturnID, Code is derived from
-    ''' that, and this dialog closes with OK. Errors are ignored and the selector stays open.
+    ''' that, and this dialog closes with OK. Errors are logged and the selector stays open.
     ''' </summary>
     Private Sub CreateNewDialog_Closing(sender As Object, e As Gizmox.WebGUI.Forms.FormClosingEventArgs)
         Try
@@ -502,7 +502,8 @@ Public Class ValueSelector
                 End If
             End If
         Catch ex As Exception
-
+            TextLogger.Log("Error when the value selector returned the created value")
+            TextLogger.Log(ex)
         End Try
     End Sub
 
