@@ -97,6 +97,15 @@ Namespace UI.Forms
         End Sub
 
         <Fact>
+        Public Sub A_reset_of_a_query_written_in_SQL_asks_its_parameters_again()
+            Dim query = QD.NewQD("UFMQ9")
+            query.SQLText = "SELECT ITEM_CODE FROM velvatix_PB_IR WHERE DTB = @DTB AND ITEM_CODE >= @FROM"
+            Dim selection = Screen.Open("QDSUI", bo:=query)
+            selection.Run("Reset")
+            Assert.Equal({"##\FROM"}, selection.Field(Of QD)("_QD").Filters.Select(Function(f) f.MyCode))
+        End Sub
+
+        <Fact>
         Public Sub A_query_picked_in_the_run_list_opens_its_selection_screen()
             ItemQuery("UFMQ4", "U*")
             QDInfoList.InvalidateCache()
