@@ -121,6 +121,8 @@ Namespace Gizmox.WebGUI.Forms
     ''' <summary>The data of a drag and drop, over the Windows Forms data object.</summary>
     Public Interface IDataObject
         Function GetData(format As String) As Object
+        ''' <summary>Dragged data read by the type of the object dragged.</summary>
+        Function GetData(format As Type) As Object
         Function GetDataPresent(format As String) As Boolean
     End Interface
 
@@ -141,6 +143,10 @@ Namespace Gizmox.WebGUI.Forms
         End Sub
 
         Public Function GetData(format As String) As Object Implements IDataObject.GetData
+            Return mobjData.GetData(format)
+        End Function
+
+        Public Function GetData(format As Type) As Object Implements IDataObject.GetData
             Return mobjData.GetData(format)
         End Function
 
