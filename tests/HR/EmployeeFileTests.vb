@@ -5,7 +5,7 @@ Imports velvatix.Helper
 
 Namespace HR
     ''' <summary>
-    ''' The employee file (issue 11): employees and the records kept on each of them, saved through
+    ''' The employee file: employees and the records kept on each of them, saved through
     ''' their procedures, fetched, changed, deleted and read back through their cached lists.
     ''' </summary>
     <Collection("HR")>

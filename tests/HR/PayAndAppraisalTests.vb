@@ -5,7 +5,7 @@ Imports System.Xml.Linq
 
 Namespace HR
     ''' <summary>
-    ''' Issue 12 besides the timesheets: payroll entries and their journals, advances with their
+    ''' Payroll entries and their journals, advances with their
     ''' expense lines, appraisals with their topics, allowances, assignments to working locations and
     ''' timesheet presets.
     ''' </summary>

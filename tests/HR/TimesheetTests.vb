@@ -7,7 +7,7 @@ Imports velvatix.Tests.Helper
 
 Namespace HR
     ''' <summary>
-    ''' Timesheets (issue 12): entries (TSH) and their statuses, abbreviations, the monthly timesheet
+    ''' Timesheets: entries (TSH) and their statuses, abbreviations, the monthly timesheet
     ''' (TSMs) that writes its cells back as entries, and the approval sheet (TSAInfoList).
     ''' </summary>
     <Collection("HR")>
