@@ -11,7 +11,7 @@ Namespace BO
     ''' entity XC2: the user's staff (timesheets, leaves), the event, payroll and asset inquiries'
     ''' queries, and the journal screen's commands and report definitions.
     ''' </summary>
-    Public Class ScreenGapsTests
+    Public Class ScreenDataTests
         Implements IDisposable
 
         Private Const Entity As String = "XC2"
