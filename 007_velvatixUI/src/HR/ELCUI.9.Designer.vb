@@ -1,4 +1,0 @@
-Namespace HR
-Partial Class ELCUI
-End Class
-End Namespace

@@ -1,5 +1,0 @@
-Namespace HR
-Partial Class EPRUI
-    Inherits velvatix.UI.UIGenPart
-End Class
-End Namespace

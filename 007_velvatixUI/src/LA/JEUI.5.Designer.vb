@@ -1,6 +1,0 @@
-Namespace LA
-    Partial Class JEUI
-        Inherits cmdUIPart
-
-    End Class
-End Namespace

@@ -1,6 +1,0 @@
-Namespace LA
-Partial Class LILineUI
-    Inherits velvatix.UI.UIGenPart
-
-End Class
-End Namespace

@@ -1,5 +1,0 @@
-Namespace PO
-Partial Class PDUI
-
-End Class
-End Namespace

@@ -1,6 +1,0 @@
-Namespace TM
-Partial Class TMLUI
-    Inherits velvatix.UI.UIGenPart
-
-End Class
-End Namespace
