@@ -3,319 +3,349 @@ Imports velvatix.Helper.Context
 Imports DForm
 Imports DForm.DataManager
 Imports velvatix.Helper.Action
+Imports System.Text.RegularExpressions
 Imports System.Data.SqlClient
+Imports System.Xml.Linq
+Imports System.Collections.Generic
 Imports Csla
-Imports Csla.Data
 Imports Csla.Serialization
 Imports velvatix.FMS
 Imports velvatix.UsrMan
 
 Namespace PS
-<Serializable()> _
-Public Class UTRInfo
-    Inherits ReadOnlyBase(Of UTRInfo)
-    Implements IComparable
-    Implements IInfo
 
-    ''' <summary>The item's key (its ToString); it belongs to no group.</summary>
-    Public Function Key() As String Implements IInfo.Key
-        Return ToString()
-    End Function
-    Private ReadOnly Property Group As String = String.Empty Implements IInfo.Group
-    Private ReadOnly Property GroupName As String = String.Empty Implements IInfo.GroupName
-    Private Property URLCommand As String Implements IInfo.URLCommand
-
-#Region " Business Methods "
-
-    Private _odCode As String = String.Empty
-    ''' <summary>
-    ''' Nothing here means DateTime.MinValue, which is the login time an empty info reports.
-    ''' </summary>
-    Private _loginTime As System.DateTime = Nothing
-    Private _loginAttempt As String = String.Empty
-
-    Private _workStation As String = String.Empty
-    Private _currentActivity As String = String.Empty
-    Private _currentModule As String = String.Empty
-    Private _currentApps As String = String.Empty
-
-    Public ReadOnly Property OdCode() As String
-        Get
-            Return _odCode
-        End Get
-    End Property
-
-    Public ReadOnly Property Name() As String
-        Get
-            Return ODInfoList.GetName(_odCode)
-        End Get
-    End Property
-
-    Public ReadOnly Property LoginTime() As String
-        Get
-            Return _loginTime.ToString("yyyy-MM-dd HH:mm:ss")
-        End Get
-    End Property
-
-    Public ReadOnly Property LoginAttempt() As String
-        Get
-            Return _loginAttempt
-        End Get
-    End Property
+Public Class FieldAuthorizator
+    Inherits ReadOnlyBase(Of FieldAuthorizator)
 
 
-    Public ReadOnly Property WorkStation() As String
-        Get
-            Return _workStation
-        End Get
-    End Property
+    Private _typeName As Type
+    Private _fieldName As String = String.Empty
+    Private _canRead As String = String.Empty
+    Private _canWrite As String = String.Empty
 
-    Public ReadOnly Property CurrentActivity() As String
-        Get
-            Return _currentActivity
-        End Get
-    End Property
-
-    Public ReadOnly Property CurrentModule() As String
-        Get
-            Return _currentModule
-        End Get
-    End Property
-
-    Public ReadOnly Property CurrentApps() As String
-        Get
-            Return _currentApps
-        End Get
-    End Property
-
-
-#End Region
-
-#Region " Base Overrides "
-
-    ''' <summary>
-    ''' Returns the code of this Od.
-    ''' </summary>
-    ''' <returns>The code of the Od.</returns>
     Protected Overrides Function GetIdValue() As Object
-        Return _odCode
+        Return String.Format("{0}.{1}", _typeName.ToClassSchemaName, _fieldName)
     End Function
 
-#End Region
-
-#Region " IComparable "
-    ''' <summary>
-    ''' Takes any object and compares the trimmed text of its ToString with the trimmed code, so
-    ''' callers pass a code string rather than another UTRInfo. A Nothing argument throws.
-    ''' </summary>
-    Public Function CompareTo(ByVal IDObject As Object) As Integer Implements IComparable.CompareTo
-        Dim Info As String = IDObject.ToString()
-        Dim key As String = Info.ToString().Trim
-
-        If _odCode.Trim < key Then Return -1
-        If _odCode.Trim > key Then Return 1
-        Return 0
+    Public Function FieldId() As String
+        Return GetIdValue.ToString
     End Function
 
-    Public ReadOnly Property Code() As String Implements IInfo.Code
-        Get
-            Return _odCode
-        End Get
-    End Property
-
-    Public ReadOnly Property LookUp() As String Implements IInfo.LookUp
-        Get
-            ' Uses the default culture-dependent format, unlike LoginTime.
-            Return _loginTime.ToString
-        End Get
-    End Property
-
-    Public ReadOnly Property Description() As String Implements IInfo.Description
-        Get
-            Return _currentActivity
-        End Get
-    End Property
-
-    Public Shadows Sub InvalidateCache() Implements IInfo.InvalidateCache
-        UTRInfoList.InvalidateCache()
-    End Sub
-
-#End Region
-
-
-#Region " Data Access "
-
-    ''' <summary>
-    ''' The reader must already be positioned on a row, and only that row is copied.
-    ''' </summary>
-    Friend Shared Function GetUTRInfo(ByVal dr As SafeDataReader) As UTRInfo
-        Return New UTRInfo(dr)
+    Public Overrides Function GetHashCode() As Integer
+        Return GetIdValue.GetHashCode
     End Function
-    ''' <summary>
-    ''' Stands for an unknown user: every string is empty and the login time is DateTime.MinValue.
-    ''' </summary>
-    Friend Shared Function EmptyUTRInfo() As UTRInfo
-        Dim retInfo As UTRInfo
-        retInfo = New UTRInfo
-        Return retInfo
-    End Function
-    ''' <summary>
-    ''' Loads a UTRInfo object from the database row.
-    ''' </summary>
-    ''' <param name="dr">The SafeDataReader to use.</param>
-    Private Sub New(ByVal dr As SafeDataReader)
-        ' Trailing spaces are dropped so codes match values given without padding. SafeDataReader
-        ' turns null strings into empty ones.
-        _odCode = dr.GetString("OD_CODE").TrimEnd
-        ' SafeDataReader returns DateTime.MinValue for a null login time.
-        _loginTime = dr.GetDateTime("LOGIN_TIME")
-        _workStation = dr.GetString("WORK_STATION").TrimEnd
-        _currentActivity = dr.GetString("CURRENT_ACTIVITY").TrimEnd
-        _currentModule = dr.GetString("CURRENT_MODULE").TrimEnd
-        _currentApps = dr.GetString("CURRENT_APPS").TrimEnd
-    End Sub
-
-#End Region
     Private Sub New()
-        ' require use of factory method
+        ' Blocks creation without a class, because the id is built from it.
+        ExceptionThower.BusinessRuleStop("no use empty constructor")
     End Sub
+
+    Public Sub New(pCheckingClass As Type, pFieldName As String, pCanWrite As Boolean)
+        _typeName = pCheckingClass
+        _fieldName = pFieldName
+        ' R marks the field read-only, and the CanWrite setter will not replace it.
+        If Not pCanWrite Then _canWrite = "R"
+    End Sub
+    Public ReadOnly Property TypeName As String
+        Get
+            Return SatResourceProxy.ResStr(TypeCode.Leaf)
+        End Get
+    End Property
+
+    Public ReadOnly Property TypeCode As String
+        Get
+            Return _typeName.ToClassSchemaName
+        End Get
+    End Property
+    Public ReadOnly Property CheckingClass As Type
+        Get
+            Return _typeName
+        End Get
+    End Property
+    Public ReadOnly Property FieldName As String
+        Get
+            Return _fieldName
+        End Get
+    End Property
+    Friend ReadOnly Property FieldDescription As String
+        Get
+            Return SatResourceProxy.ResStr(_fieldName)
+        End Get
+    End Property
+    Public ReadOnly Property Hash() As Integer
+        Get
+            Return GetHashCode()
+        End Get
+    End Property
+
+    Public Property CanRead() As String
+        Get
+            Return _canRead
+        End Get
+        Set(value As String)
+            ' Null becomes empty, and values are stored trimmed and upper-cased.
+            value = Nz(value, String.Empty).ToUpper.Trim
+            If Not _canRead.Equals(value) Then _canRead = value
+        End Set
+    End Property
+
+    Public Property CanWrite() As String
+        Get
+            Return _canWrite
+        End Get
+        Set(value As String)
+            ' Once the field is read-only, later assignments here are ignored.
+            If _canWrite = "R" Then Return
+            value = Nz(value, String.Empty).ToUpper.Trim
+            If Not _canWrite.Equals(value) Then _canWrite = value
+
+        End Set
+    End Property
 
 End Class
 
-<Serializable()> _
-Public Class UTRInfoList
-    Inherits ReadOnlyListBase(Of UTRInfoList, UTRInfo)
-    Implements IQueryWorkSheet
-
-#Region " Factory Methods "
-    Private Sub New()
-        ' require use of factory methods
-    End Sub
-
+Public Class FieldAuthorizatorInfo
     ''' <summary>
-    ''' Never returns Nothing. An unknown code gives the empty info.
+    ''' This is Shared for the whole process, while the dictionaries, with the entity and role they
+    ''' were loaded for, are kept per client in ClientContext.
     ''' </summary>
-    Public Shared Function GetUTRInfo(ByVal pOdCode As String) As UTRInfo
-        Dim Ret As UTRInfo = UTRInfo.EmptyUTRInfo
-        ContainsCode(pOdCode, Ret)
-        Return Ret
+    Private Shared _og As String = String.Empty
+    ''' <summary>
+    ''' Changing the role drops both cached dictionaries, so the next check reloads them.
+    ''' </summary>
+    Public Shared Property OG As String
+        Get
+            Return _og
+        End Get
+        Set(value As String)
+            value = Nz(value, String.Empty)
+            If Not _og.Equals(value) Then
+                _og = value
+                InvalidateCache()
+            End If
 
-    End Function
+        End Set
+    End Property
+    ''' <summary>
+    ''' True when the current role has neither read nor write rules, which includes stored data that
+    ''' is missing or cannot be parsed.
+    ''' </summary>
+    Public Shared Function NoAuthorizationRequired() As Boolean
+        Return ((GetCanReadDic().Count = 0) AndAlso (GetCanWriteDic().Count = 0))
 
-    Public Shared Function GetDescription(ByVal pOdCode As String) As String
-        Return GetUTRInfo(pOdCode).Description
-
-    End Function
-
-    Public Shared Function EmptyUTRInfoList() As UTRInfoList
-        Return New UTRInfoList()
-    End Function
-
-    Public Shared Function GetUTRInfoList() As UTRInfoList
-            Return DataPortal.Fetch(Of UTRInfoList)(New FilterCriteria)
     End Function
 
     ''' <summary>
-    ''' The list is fetched fresh on every request, so nothing is held here to clear.
+    ''' Reloads when nothing is cached, the business entity has changed, or the role differs from
+    ''' the last one loaded. It also reloads the write dictionary, so both belong to the same role
+    ''' and entity.
+    ''' </summary>
+    Private Shared Function GetCanReadDic(Optional Role As String = "") As Dictionary(Of String, String)
+
+        If String.IsNullOrEmpty(Role) Then Role = ODInfoList.GetODInfo(velvatixContext.CurrentUserCode).RoleId
+        Dim tmpROLE As Dictionary(Of String, String) = CType(ApplicationContext.ClientContext("__canReadDic_"), Dictionary(Of String, String))
+        ' if the entity or role is changed, cannot use previous DIC
+        If tmpROLE Is Nothing OrElse Not String.Equals(CStr(ApplicationContext.ClientContext("__faDTB_")), velvatixContext.CurrentBECode) OrElse Not String.Equals(CStr(ApplicationContext.ClientContext("__faOG_")), Role) Then
+            _og = Role
+            ApplicationContext.ClientContext("__faDTB_") = velvatixContext.CurrentBECode
+            ApplicationContext.ClientContext("__faOG_") = Role
+            tmpROLE = New Dictionary(Of String, String)
+
+            Dim lrms As New RFMSCRepository
+            ' The key is the role fitted to five characters followed
+            ' by _CanRead. The stored data is decompressed before it is parsed.
+            Dim zRaw As String = lrms.LoadFromRepository(velvatix.Helper.StrUtilities.FitRight(Role, 5, " "c) & "_" & "CanRead", False)
+            FieldAuthorizatorInfo.fillDic(Compressor.Decompress(zRaw), tmpROLE)
+            ApplicationContext.ClientContext("__canReadDic_") = tmpROLE
+
+            Dim tmpWrite As New Dictionary(Of String, String)
+            Dim rawWrite As String = lrms.LoadFromRepository(velvatix.Helper.StrUtilities.FitRight(Role, 5, " "c) & "_" & "CanWrite", False)
+            FieldAuthorizatorInfo.fillDic(Compressor.Decompress(rawWrite), tmpWrite)
+            ApplicationContext.ClientContext("__canWriteDic_") = tmpWrite
+
+        End If
+
+        Return tmpROLE
+
+    End Function
+
+    ''' <summary>
+    ''' Reloads the write dictionary under the same conditions as GetCanReadDic, and drops the read
+    ''' dictionary so that it is reloaded for the same role and entity.
+    ''' </summary>
+    Private Shared Function GetCanWriteDic(Optional Role As String = "") As Dictionary(Of String, String)
+        If String.IsNullOrEmpty(Role) Then Role = ODInfoList.GetODInfo(velvatixContext.CurrentUserCode).RoleId
+        Dim tmpROLE As Dictionary(Of String, String) = CType(ApplicationContext.ClientContext("__canWriteDic_"), Dictionary(Of String, String))
+
+        ' if the entity or role is changed, cannot use previous DIC
+        If tmpROLE Is Nothing OrElse Not String.Equals(CStr(ApplicationContext.ClientContext("__faDTB_")), velvatixContext.CurrentBECode) OrElse Not String.Equals(CStr(ApplicationContext.ClientContext("__faOG_")), Role) Then
+            _og = Role
+            ApplicationContext.ClientContext("__faDTB_") = velvatixContext.CurrentBECode
+            ApplicationContext.ClientContext("__faOG_") = Role
+            tmpROLE = New Dictionary(Of String, String)
+
+            Dim lrms As New RFMSCRepository
+            Dim raw As String = lrms.LoadFromRepository(velvatix.Helper.StrUtilities.FitRight(Role, 5, " "c) & "_" & "CanWrite", False)
+            FieldAuthorizatorInfo.fillDic(Compressor.Decompress(raw), tmpROLE)
+            ApplicationContext.ClientContext("__canWriteDic_") = tmpROLE
+            ApplicationContext.ClientContext("__canReadDic_") = Nothing
+
+        End If
+
+        Return tmpROLE
+
+    End Function
+
+    ''' <summary>
+    ''' Reads every fa element at any depth, with k as the field key and v as the rule. Empty keys
+    ''' are skipped and the first value for a key wins. On a parse error the failure is logged and
+    ''' entries already added are kept, so any rule not yet read falls back to allowing.
+    ''' </summary>
+    Private Shared Sub fillDic(rawData As String, ByVal pDic As Dictionary(Of String, String))
+        Try
+            If String.IsNullOrEmpty(rawData) Then Return
+            Dim xdoc As XElement = XElement.Parse(rawData)
+            For Each item As XElement In xdoc...<fa>
+                Dim k As String = DNz(item.@k, String.Empty)
+                Dim v As String = DNz(item.@v, String.Empty)
+                If (Not String.IsNullOrEmpty(k)) AndAlso Not pDic.ContainsKey(k) Then
+                    pDic.Add(k, v)
+                End If
+            Next
+        Catch ex As Exception
+            TextLogger.Log("Error when parsing field CanRead data.")
+            TextLogger.Log(ex.Message)
+            TextLogger.Log(rawData)
+
+        End Try
+
+    End Sub
+    Public Shared Function CanRead(pClass As Type, pPropertyName As String, Optional pOG As String = "") As Boolean
+        If String.IsNullOrEmpty(pOG) Then pOG = ODInfoList.GetODInfo(velvatixContext.CurrentUserCode).RoleId
+        ' Type.ToString gives the namespace-qualified name, which is the form the rule keys use.
+        Return FieldAuthorizatorInfo.CanRead(pClass.ToString, pPropertyName, pOG)
+
+    End Function
+
+    Public Shared Function CanWrite(pClass As Type, pPropertyName As String, Optional pOG As String = "") As Boolean
+        If String.IsNullOrEmpty(pOG) Then pOG = ODInfoList.GetODInfo(velvatixContext.CurrentUserCode).RoleId
+        Return FieldAuthorizatorInfo.CanWrite(pClass.ToString, pPropertyName, pOG)
+
+    End Function
+
+    Public Shared Function CanRead(pClassFullName As String, pPropertyName As String, Optional pOG As String = "") As Boolean
+        ' Keys are the class name in upper case with any trailing Info removed, a dot, then the
+        ' property name in its own case. For example, velvatix.BO.PS.UTRInfo and Name give
+        ' VELVATIX.BO.PS.UTR.Name, so a class and its Info class share the same rules.
+        pClassFullName = Regex.Replace(pClassFullName, "Info$", String.Empty, RegexOptions.IgnoreCase).ToUpper
+        Dim fullname As String = String.Format("{0}.{1}", pClassFullName, pPropertyName)
+        If String.IsNullOrEmpty(pOG) Then pOG = ODInfoList.GetODInfo(velvatixContext.CurrentUserCode).RoleId
+        ' A field with no entry is allowed, so rules can only restrict access.
+        If Not GetCanReadDic(pOG).ContainsKey(fullname) Then Return True
+        Return Not GetCanReadDic(pOG).Item(fullname).MatchesRegExp("N", True)
+
+    End Function
+
+    Public Shared Function CanWrite(pClassFullName As String, pPropertyName As String, Optional pOG As String = "") As Boolean
+        pClassFullName = Regex.Replace(pClassFullName, "Info$", String.Empty, RegexOptions.IgnoreCase).ToUpper
+        Dim fullname As String = String.Format("{0}.{1}", pClassFullName, pPropertyName)
+        If String.IsNullOrEmpty(pOG) Then pOG = ODInfoList.GetODInfo(velvatixContext.CurrentUserCode).RoleId
+        If Not GetCanWriteDic(pOG).ContainsKey(fullname) Then Return True
+        ' Both N and R deny writing, so a field marked read-only stays readable but is never
+        ' written.
+        Return Not GetCanWriteDic(pOG).Item(fullname).MatchesRegExp("N|R", True)
+
+
+    End Function
+
+    ''' <summary>
+    ''' The next check reloads both dictionaries from the repository.
     ''' </summary>
     Public Shared Sub InvalidateCache()
-
+        ApplicationContext.ClientContext("__canReadDic_") = Nothing
+        ApplicationContext.ClientContext("__canWriteDic_") = Nothing
     End Sub
-
     ''' <summary>
-    ''' Each call fetches the whole table again through the data portal. When nothing matches,
-    ''' RetInfo gets an empty info, never Nothing.
+    ''' For Post
     ''' </summary>
-    Public Shared Function ContainsCode(ByVal pOdCode As String, Optional ByRef RetInfo As UTRInfo = Nothing) As Boolean
+    Public Shared Sub ApplyToDataTableBeforeWrite(pDt As DataTable, pClassName As String)
+        Try
+            If pDt Is Nothing Then Return
+            If String.IsNullOrEmpty(pClassName) Then Return
 
-        Dim emptyInfo As UTRInfo = UTRInfo.EmptyUTRInfo
-        ' Matching goes through CompareTo on trimmed text. The first matching row wins and later
-        ' duplicates are ignored.
-        For Each found As UTRInfo In UTRInfoList.GetUTRInfoList.Where(Function(info) info.CompareTo(pOdCode) = 0)
-            RetInfo = found
-            Return True
-        Next
-        RetInfo = emptyInfo
-        Return False
+            Dim tmpList As New List(Of Integer)
+            Dim dic As Dictionary(Of String, Integer) = pDt.MyColumns
 
-    End Function
+            For Each kvp As KeyValuePair(Of String, Integer) In dic
 
-#End Region
+                ' A column is kept only if the current role may both read and write it.
+                If CanRead(pClassName, kvp.Key, String.Empty) AndAlso CanWrite(pClassName, kvp.Key, String.Empty) Then Continue For
 
-#Region " Criteria & Data Access "
+                '' not Can read or Write
+                tmpList.Add(kvp.Value)
+                TextLogger.Debug("Field authorization do not allow importing to property {0}.{1}. Exclude column {1} from importing datatable", pClassName, kvp.Key)
 
-    <Serializable()> _
-    Private Class FilterCriteria
-        Public Sub New()
+            Next
+            ' Columns are removed from the highest index down, so earlier removals do not shift
+            ' the indexes still to be removed.
+            For Each i As Integer In tmpList.OrderByDescending(Function(x) x)
+                pDt.Columns.RemoveAt(i)
+            Next
 
-        End Sub
+        Catch ex As Exception
+            TextLogger.Log("Apply authorization to datatable failed")
+            TextLogger.Log(ex)
+            Throw
 
-    End Class
+        End Try
+    End Sub
+    ''' <summary>
+    ''' Columns the current role may not read are deleted, or else masked: String columns get the
+    ''' hidden_content text and Decimal columns get 0. Columns of other types keep their values
+    ''' unless they are deleted.
+    ''' </summary>
+    Public Shared Sub ApplyToDataTableAfterReading(pDt As DataTable, pClassName As String, Optional DeleteProhibitedCols As Boolean = False)
+        Try
+            If pDt Is Nothing Then Return
+            If String.IsNullOrEmpty(pClassName) Then Return
 
-    Private Sub DataPortal_Fetch(ByVal criteria As FilterCriteria)
-        ' The list is read-only once built. It is opened for Add, and list-change events are held
-        ' back until all rows are loaded.
-        Me.RaiseListChangedEvents = False
-        Me.IsReadOnly = False
-        Using cn As New SqlConnection(Database.LanletecConnection)
-            cn.Open()
-            Using cm As SqlCommand = cn.CreateCommand
-                cm.CommandType = CommandType.Text
-                ' Columns are read by name in the UTRInfo constructor, so their order in the
-                ' result does not matter.
-                cm.CommandText = <SqlText>
-                                     SELECT * FROM velvatix_UTR
-                                 </SqlText>.Value.Trim
+            Dim hiddencontent As String = SatResourceProxy.ResStr("hidden_content")
+            Dim tmpList As New List(Of Integer)
+            Dim dic As Dictionary(Of String, Integer) = pDt.MyColumns
+            For Each kvp As KeyValuePair(Of String, Integer) In dic
 
-                Using dr As New SafeDataReader(cm.ExecuteReader)
-                    While dr.Read
-                        Dim Info As UTRInfo = UTRInfo.GetUTRInfo(dr)
-                        Me.Add(Info)
+                If CanRead(pClassName, kvp.Key, String.Empty) Then Continue For
 
-                    End While
+                '' Can not read
+                tmpList.Add(kvp.Value)
 
-                End Using
+            Next
+            ' Highest index first, so RemoveAt does not shift the indexes still to come.
+            For Each i As Integer In tmpList.OrderByDescending(Function(x) x)
+                If DeleteProhibitedCols Then
+                    pDt.Columns.RemoveAt(i)
+                ElseIf pDt.Columns(i).DataType Is GetType(String) Then
+                    For Each r As DataRow In pDt.Rows
+                        r(i) = hiddencontent
+                    Next
 
-            End Using
+                ElseIf pDt.Columns(i).DataType Is GetType(Decimal) Then
+                    For Each r As DataRow In pDt.Rows
+                        r(i) = 0
+                    Next
+                End If
+            Next
 
-        End Using
-        Me.IsReadOnly = True
-        Me.RaiseListChangedEvents = True
+        Catch ex As Exception
+            TextLogger.Log("Apply authorization to datatable failed")
+            TextLogger.Log(ex)
+            Throw
+
+        End Try
+
 
     End Sub
 
-#End Region
 
-    Public Function CommandOf(shortcut As String) As String Implements IQueryWorkSheet.CommandOf
-        Return Helper.Action.CommandOf(shortcut)
-    End Function
-
-    Public Function ExtendedDescriptn() As String Implements IQueryWorkSheet.ExtendedDescriptn
-        Return String.Empty
-    End Function
-
-
-    Public Function IconName() As String Implements IQueryWorkSheet.IconName
-        Return "ODUI"
-    End Function
-
-    Public Function IsolatedFileName() As String Implements IQueryWorkSheet.IsolatedFileName
-        Return "UTR"
-    End Function
-
-    Public Function myCommands() As String() Implements IQueryWorkSheet.myCommands
-        Return New String() {"Clear"}
-    End Function
-
-    Public Function myFullName() As String Implements IQueryWorkSheet.myFullName
-        Return GetType(OD).ToString
-    End Function
-
-    Public Function PostRevision(Optional zPostOption As Boolean = False) As Object Implements IQueryWorkSheet.PostRevision
-        Return 0
-    End Function
-
-    Public Sub UnlockAll() Implements IQueryWorkSheet.UnlockAll
-    End Sub
 End Class
+
 End Namespace
