@@ -7,7 +7,7 @@ Imports velvatix.UI.FA
 
 Namespace UI.FA
     ''' <summary>
-    ''' The fixed asset screens (jobs.md 3.3): the asset register and the records kept beside it,
+    ''' The fixed asset screens: the asset register and the records kept beside it,
     ''' the ledger's asset settings, the asset inquiry, and the depreciation and disposal runs
     ''' through their dialogs into a journal.
     ''' </summary>

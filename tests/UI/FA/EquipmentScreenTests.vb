@@ -2,7 +2,7 @@ Imports velvatix.BO.EAM
 Imports velvatix.UI.EAM
 
 Namespace UI.FA
-    ''' <summary>The equipment screens (jobs.md 3.13): the equipment record and its certificates.</summary>
+    ''' <summary>The equipment screens: the equipment record and its certificates.</summary>
     Public Class EquipmentScreenTests
         Inherits Screens
 

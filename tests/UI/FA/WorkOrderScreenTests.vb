@@ -5,7 +5,7 @@ Imports velvatix.UI.CSM
 
 Namespace UI.FA
     ''' <summary>
-    ''' The service screens (jobs.md 3.10): work-order types and presets, a work order with its
+    ''' The service screens: work-order types and presets, a work order with its
     ''' events, labour and parts lines, the work order inquiry with its selection, and an order
     ''' returned to its client that is not changed any more.
     ''' </summary>

@@ -7,7 +7,7 @@ Imports velvatix.UI
 
 Namespace UI.PI
     ''' <summary>
-    ''' The item master screens of PB (jobs.md 3.4): locations, items, item templates, descriptions,
+    ''' The item master screens of PB: locations, items, item templates, descriptions,
     ''' balances, unit conversions, the lookup lists, the sales definitions and the item inquiry.
     ''' </summary>
     Public Class ItemScreenTests

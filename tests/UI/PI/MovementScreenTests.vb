@@ -8,7 +8,7 @@ Imports velvatix.UI
 
 Namespace UI.PI
     ''' <summary>
-    ''' The inventory screens of PI (jobs.md 3.5): movements entered, held, posted, listed and
+    ''' The inventory screens of PI: movements entered, held, posted, listed and
     ''' inquired into, and the definitions, presets and settings they follow.
     ''' </summary>
     Public Class MovementScreenTests

@@ -8,7 +8,7 @@ Imports MailServer = velvatix.Tests.Mail.MailServer
 
 Namespace UI.TM
     ''' <summary>
-    ''' The mail screens (jobs.md 3.15, and the mail generation of 3.8): a template and a mailing
+    ''' The mail screens and the mail generation: a template and a mailing
     ''' definition kept (MCT, MCD), the mailing picked and run (MCS, MCR), its mails queued in the
     ''' outbox, approved and sent (OBX) to the tests' own SMTP server; one message sent from its own
     ''' screen (MSGO); the mail set-up amended and its servers tried (MS).

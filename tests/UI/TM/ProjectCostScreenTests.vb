@@ -4,7 +4,7 @@ Imports velvatix.UI.PCM
 
 Namespace UI.TM
     ''' <summary>
-    ''' The project cost screens (jobs.md 3.11): the labels amended, a work-breakdown item made under
+    ''' The project cost screens: the labels amended, a work-breakdown item made under
     ''' its project, its budget and forecast values entered through their screens, approved and
     ''' kept from change.
     ''' </summary>

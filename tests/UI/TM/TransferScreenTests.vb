@@ -5,7 +5,7 @@ Imports velvatix.UI.TM
 
 Namespace UI.TM
     ''' <summary>
-    ''' The transfer screens (jobs.md 3.8): a ledger transfer defined (TMD, TML), picked in the run
+    ''' The transfer screens: a ledger transfer defined (TMD, TML), picked in the run
     ''' selection and run (TM, TMRUN: a source row marked as transferred, the others held as a
     ''' journal); a transfer ratio kept (TMR); a user table defined and its entries changed in its grid
     ''' (UTD, UTE), a value that breaks its field refused.

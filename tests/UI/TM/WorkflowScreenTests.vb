@@ -7,7 +7,7 @@ Imports velvatix.UI.WF
 
 Namespace UI.TM
     ''' <summary>
-    ''' The workflow screens (jobs.md 3.9): a workflow defined for a business form (WHD), its step
+    ''' The workflow screens: a workflow defined for a business form (WHD), its step
     ''' entered from it (WDT) and a condition (WDE); a document submitted to it and its task released
     ''' from the task list (WFTQ) by a user of the step's working location; a release its condition
     ''' refuses; a document's tasks viewed without release.
