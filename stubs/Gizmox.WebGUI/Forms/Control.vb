@@ -152,7 +152,7 @@ Namespace Gizmox.WebGUI.Forms
         ''' <summary>The Gizmox children in their native order.</summary>
         Friend Overridable Function GetChildren() As List(Of Control)
             Dim colChildren As New List(Of Control)
-            For Each objChild As SWF.Control In DirectCast(ChildHost, SWF.Control).Controls
+            For Each objChild As SWF.Control In ChildHost.Controls
                 Dim objGizmox = TryCast(objChild, Control)
                 If objGizmox IsNot Nothing Then colChildren.Add(objGizmox)
             Next
@@ -160,15 +160,15 @@ Namespace Gizmox.WebGUI.Forms
         End Function
 
         Friend Overridable Sub AddChild(objChild As Control)
-            DirectCast(ChildHost, SWF.Control).Controls.Add(objChild)
+            ChildHost.Controls.Add(objChild)
         End Sub
 
         Friend Overridable Sub RemoveChild(objChild As Control)
-            DirectCast(ChildHost, SWF.Control).Controls.Remove(objChild)
+            ChildHost.Controls.Remove(objChild)
         End Sub
 
         Friend Overridable Sub SetChildIndex(objChild As Control, intIndex As Integer)
-            DirectCast(ChildHost, SWF.Control).Controls.SetChildIndex(objChild, intIndex)
+            ChildHost.Controls.SetChildIndex(objChild, intIndex)
         End Sub
 
         Public Shadows Property Parent As Control
