@@ -213,7 +213,7 @@ Namespace SqlServer
             _reply.EnvChangeBytes(7, TdsWriter.Collation, New Byte() {})
             _reply.EnvChange(2, "us_english", "")
             _reply.LoginAck()
-            _reply.EnvChange(4, packetSize.ToString, "4096")
+            _reply.EnvChange(4, packetSize.ToString, PACKET_SIZE.ToString)
             _reply.Done(DONE, 0, 0, 0)
             Return True
         End Function
