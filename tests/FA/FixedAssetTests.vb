@@ -176,7 +176,7 @@ Namespace FA
                 budget.Save()
             Next
             Assert.Equal(3, ABInfoList.GetDisposableListByLedgerCode("B", ids).Count)
-            Dim codes As List(Of String) = ABInfoList.GetDisposableListByLedgerCode("B", ids).Select(Function(info) DirectCast(info, IAssetInfo).Code).ToList
+            Dim codes As List(Of String) = ABInfoList.GetDisposableListByLedgerCode("B", ids).Select(Function(info) info.Code).ToList
             Assert.DoesNotContain("FT-D2", codes)
         End Sub
 

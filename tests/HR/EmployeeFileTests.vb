@@ -102,7 +102,7 @@ Namespace HR
             queries.SaveToRepository("HRTEST", "SELECT EMPL_CODE FROM velvatix_EMP WHERE DTB='HR1' AND LAST_NAME='Brown'")
             Dim selected = EMPInfoList.GetEMPInfoListByQD(SQLBuilder.QD.GetQD("HRTEST"))
             Assert.Equal("E2", selected.Single.EmplCode)
-            Assert.Equal("velvatix.BO.HR.EMP", CType(selected, IQueryWorkSheet).myFullName)
+            Assert.Equal("velvatix.BO.HR.EMP", selected.myFullName)
             queries.DeleteItem("HRTEST")
         End Sub
 

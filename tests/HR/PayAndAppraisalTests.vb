@@ -80,7 +80,7 @@ Namespace HR
             Assert.Single(saved.Select(Function(e) e.JrnalNo).Distinct)
             Assert.Equal({1, 2}, saved.Select(Function(e) e.JrnalLine).OrderBy(Function(l) l))
             Assert.Equal(1200D, CDec(EPRList.GetByEmpl("E2").BO2Table.Rows(0)("BaseSalary")))
-            Assert.Equal("velvatix.BO.HR.EPR", CType(list, IQueryWorkSheet).myFullName)
+            Assert.Equal("velvatix.BO.HR.EPR", list.myFullName)
         End Sub
 
         <Fact>

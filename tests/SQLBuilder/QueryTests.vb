@@ -76,8 +76,7 @@ Namespace Queries
 
         Private Shared Function Column(ByVal path As String, Optional ByVal agregate As String = "", Optional ByVal sort As String = "") As SQLBuilder.Field
             Dim f = QDLocalizer.GetDecorateTableByCode("ITM").First(Function(x) x.MyCode = path)
-            Dim copy As New SQLBuilder.Field("", f.MyCode, f.Description, f.FType) With {.Agregate = agregate, .Sort = sort}
-            Return copy
+            Return New SQLBuilder.Field("", f.MyCode, f.Description, f.FType) With {.Agregate = agregate, .Sort = sort}
         End Function
 
         Private Shared Function NewQuery(ByVal id As String) As QD

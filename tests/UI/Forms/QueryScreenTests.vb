@@ -156,8 +156,7 @@ Namespace UI.Forms
                 xls.Save(IO.Path.Combine(folder, name & ".template.xls"))
             Next
             Dim view = Screen.Open("TV")
-            Dim listed = view.Field(Of Object)("_List")
-            Assert.Contains(DirectCast(listed, TemplateInfoList), Function(f) f.Name = "UFMA.template.xls")
+            Assert.Contains(DirectCast(view.Field(Of Object)("_List"), TemplateInfoList), Function(f) f.Name = "UFMA.template.xls")
             Dim search As New GetUserInputValue With {.DialogResult = DialogResult.OK}
             DialogAnswer.Find(Of TextBox)(search, "TextBox1").Text = "UFMB"
             view.Part.DialogClosed(search, New FormClosingEventArgs(CloseReason.UserClosing, False))

@@ -47,7 +47,7 @@ Namespace UI.LA
             Assert.Equal("You need to specify filter criteria first", Told(selection))
 
             Dim query = QDFactory.BuildLQByDic(New Dictionary(Of String, String) From {{"AccntCode", "1311"}})
-            Dim sheet = Open("LQUI", New velvatixCmdArgs("LQUI", CObj(query)))
+            Dim sheet = Open("LQUI", New velvatixCmdArgs("LQUI", query))
             Assert.NotEmpty(Lines(sheet))
             Assert.All(Lines(sheet), Sub(l) Assert.Equal("1311", l.AccntCode))
         End Sub

@@ -16,7 +16,7 @@ Namespace UI.LA
         Private Shared Function NewJournal() As UIPart
             Dim header = J.NewJ()
             header.JrnalType = "JV"
-            Return Open("JED", New velvatixCmdArgs("JED", CObj(header)))
+            Return Open("JED", New velvatixCmdArgs("JED", header))
         End Function
 
         Private Shared Sub Line(part As UIPart, account As String, side As String, amount As String)

@@ -96,7 +96,7 @@ Namespace UI.LA
             generation.PaymentAccnt = "1121"
             generation.Treference = "UP3"
             generation.GenerateByBaseAmt(True, False)
-            Dim grid = Open("JEGRID", New velvatixCmdArgs("JEGRID", CObj(generation)))
+            Dim grid = Open("JEGRID", New velvatixCmdArgs("JEGRID", generation))
             Command(grid, "Post")
             Assert.Equal("A", Allocation(sale, "C"))
         End Sub

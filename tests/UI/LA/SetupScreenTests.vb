@@ -80,7 +80,7 @@ Namespace UI.LA
             Command(preview, "Post")
             Assert.Equal(before, Highest())
 
-            Dim import = Open("JI", New velvatixCmdArgs("JI", CObj(data)))
+            Dim import = Open("JI", New velvatixCmdArgs("JI", data))
             Assert.Equal(2, CType(DialogAnswer.Find(Of DataGridView)(import, "GridEX1").DataSource, BindingSource).List.OfType(Of JILine).Count)
             Command(import, "Post")
             Dim posted = Highest()

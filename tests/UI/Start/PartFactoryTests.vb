@@ -237,7 +237,7 @@ Namespace UI.Start
                 Dim expected = "velvatix.UI." & entry.Split(":"c)(1).Trim()
                 For Each code In entry.Split(":"c)(0).Split(" "c)
                     ' The journal grid is only opened on the payment or debit generation it shows.
-                    Dim args = If(code = "JEGRID", New velvatixCmdArgs(code, CObj(Global.velvatix.BO.LA.GP.NewGP())), New velvatixCmdArgs(code, String.Empty))
+                    Dim args = If(code = "JEGRID", New velvatixCmdArgs(code, Global.velvatix.BO.LA.GP.NewGP()), New velvatixCmdArgs(code, String.Empty))
                     Try
                         Using part = UIPartFactory.GetPart(code.ToLowerInvariant(), args)
                             If part Is Nothing OrElse part.GetType().FullName <> expected Then
