@@ -640,7 +640,7 @@ Public Class GP
     End Function
 
     Private Function NewLine(ByVal accntCode As String, ByVal side As String, ByVal amount As Decimal, ByVal description As String) As JLine
-        Dim line As JLine = CType(_journal.Lines.AddNew(), JLine)
+        Dim line As JLine = _journal.Lines.AddNew()
         line.JrnalType = _code
         line.JrnalSrce = If(String.IsNullOrEmpty(_gainAccount & _lossAccount), Database.GPSource, Database.GPFOREX)
         line.AccntCode = accntCode

@@ -74,7 +74,7 @@ Public Class JI
             If p.CanWrite AndAlso p.GetIndexParameters.Length = 0 Then settable(p.Name) = p
         Next
         For Each row As DataRow In table.Rows
-            Dim line As JILine = CType(journal.AddNew(), JILine)
+            Dim line As JILine = journal.AddNew()
             For Each column As DataColumn In table.Columns
                 Dim value As Object = row(column)
                 If value Is DBNull.Value Then Continue For

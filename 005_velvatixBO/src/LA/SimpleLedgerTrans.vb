@@ -295,7 +295,7 @@ Public Class SimpleLedgerTrans
 
     ''' <summary>Adds the transaction to a journal as its last line.</summary>
     Friend Function ToLine(ByVal lines As JLines) As JLine
-        Dim line As JLine = CType(lines.AddNew(), JLine)
+        Dim line As JLine = lines.AddNew()
         line.JrnalType = _jrnalType
         line.AccntCode = _accntCode
         line.Treference = _treference

@@ -30,7 +30,7 @@ Public Class MI
                 values(column.ColumnName) = row(column)
             Next
             If row Is table.Rows(0) Then Csla.Data.DataMapper.Map(values, result._m, True)
-            Dim line As MLine = CType(CType(result._m.Mlines, ComponentModel.IBindingList).AddNew(), MLine)
+            Dim line As MLine = result._m.Mlines.AddNew()
             Csla.Data.DataMapper.Map(values, line, True)
         Next
         Return result
