@@ -91,8 +91,7 @@ Public Class DBTable
         Dim names = Columns(_info.Code, _connection).Select(Function(c) c.Key.ToUpper).ToList
         Dim conditions = {"DTB", "LDG"}.Where(Function(c) names.Contains(c)).Select(Function(c) String.Format("{0} = @{0}", c)).ToList
         If conditions.Count > 0 Then lookup = String.Format("SELECT * FROM {0} WHERE {1}", _info.Code, String.Join(" AND ", conditions))
-        Dim sources As New QDASources From {New QDASource With {.FromCode = schemaId, .Lookup = lookup}}
-        Return sources.BuildXML.ToString
+        Return New QDASources From {New QDASource With {.FromCode = schemaId, .Lookup = lookup}}.BuildXML.ToString
     End Function
 End Class
 
