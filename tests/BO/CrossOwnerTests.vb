@@ -1,4 +1,3 @@
-Imports System.ComponentModel
 Imports System.IO
 Imports System.Security.Principal
 Imports FlexCel.XlsAdapter
@@ -55,7 +54,7 @@ Namespace BO
             movement.MvmntRef = "XC1-R1"
             movement.Period = "2024005"
             For Each item In {"PI-A", "PI-C"}
-                Dim line = CType(CType(movement.Mlines, IBindingList).AddNew(), MLine)
+                Dim line = movement.Mlines.AddNew()
                 line.ItemCode = item
                 line.Location = "L1"
                 line.Quantity = 4

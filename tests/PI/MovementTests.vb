@@ -1,4 +1,3 @@
-Imports System.ComponentModel
 Imports System.Security.Principal
 Imports velvatix.BO
 Imports velvatix.BO.PB
@@ -48,7 +47,7 @@ Namespace PI
         End Function
 
         Private Shared Function AddLine(movement As M, item As String, location As String, quantity As Decimal, Optional cost As Decimal = 0, Optional toLocation As String = "") As MLine
-            Dim line = CType(CType(movement.Mlines, IBindingList).AddNew(), MLine)
+            Dim line = movement.Mlines.AddNew()
             line.ItemCode = item
             line.Location = location
             line.ToLocation = toLocation
@@ -176,7 +175,7 @@ Namespace PI
             movement.AnalM2 = "A2"
             Dim first = AddLine(movement, "PI-A", "L1", 4, 0, "L2")
             movement.Mlines.PrevLine = first
-            Dim second = CType(CType(movement.Mlines, IBindingList).AddNew(), MLine)
+            Dim second = movement.Mlines.AddNew()
             Assert.Equal(2, second.BatchLine)
             Assert.Equal("N1", second.MvmntRef)
             Assert.Equal("A2", second.AnalM2)

@@ -39,7 +39,7 @@ Namespace UI.PI
             receipt.MvmntType = "RCV"
             receipt.MvmntRef = reference
             receipt.Period = Period
-            Dim line = CType(CType(receipt.Mlines, ComponentModel.IBindingList).AddNew(), Global.velvatix.BO.PI.MLine)
+            Dim line = receipt.Mlines.AddNew()
             line.ItemCode = item
             line.Location = "L1"
             line.Quantity = quantity
