@@ -28,6 +28,19 @@ Namespace Compat
         End Sub
 
         <Fact>
+        Public Sub ComboBoxInsertKeepsItemDataWithItsItem()
+            Dim cboStaff As New ComboBox()
+            cboStaff.AddItem("Anh")
+            cboStaff.ItemData(cboStaff.GetNewIndex(), 10)
+            cboStaff.AddItem("Binh", 0)
+            Assert.Equal(0, cboStaff.GetNewIndex())
+            cboStaff.ItemData(cboStaff.GetNewIndex(), 20)
+            Assert.Equal("Binh", cboStaff.Items(0))
+            Assert.Equal(20, cboStaff.ItemData(0))
+            Assert.Equal(10, cboStaff.ItemData(1))
+        End Sub
+
+        <Fact>
         Public Sub ListBoxKeepsItemDataAndSelection()
             Dim lstStaff As New ListBox() With {.SelectionMode = SelectionMode.MultiExtended, .Width = 250}
             lstStaff.Items.AddRange(New Object() {"Anh", "Binh", "Cuong"})

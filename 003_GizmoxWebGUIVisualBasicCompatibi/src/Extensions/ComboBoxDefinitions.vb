@@ -7,7 +7,7 @@ Namespace Extensions
 Public Class ComboBoxDefinitions
     Inherits ControlDefinitions
 
-    Private mintIndex As Integer
+    Friend mintIndex As Integer
     ''' <summary>
     ''' Per instance: every Sorted check reads the combo whose SystemTag holds this instance.
     ''' </summary>

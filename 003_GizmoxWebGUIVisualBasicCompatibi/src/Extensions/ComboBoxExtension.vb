@@ -16,6 +16,14 @@ Public Module ComboBoxExtension
         Dim objComboBoxDefinitions As ComboBoxDefinitions = ComboBoxDefinitions.GetComboBoxDefinitions(objComboBox)
         objComboBoxDefinitions.Item(objItem) = 0
         objComboBox.Items.Insert(intIndex, objItem)
+        If Not objComboBox.Sorted Then
+            ' The store appends the new entry, so the values from intIndex on move up one place.
+            For intPosition As Integer = objComboBoxDefinitions.Length - 1 To intIndex + 1 Step -1
+                objComboBoxDefinitions(intPosition) = objComboBoxDefinitions(intPosition - 1)
+            Next
+            objComboBoxDefinitions(intIndex) = 0
+            objComboBoxDefinitions.mintIndex = intIndex
+        End If
     End Sub
 
     ''' <summary>
