@@ -321,11 +321,8 @@ Public Class PanelArray
     ''' <param name="Index"></param>
     <EditorBrowsable(EditorBrowsableState.Never)> _
             Public Sub SetIndex(ByVal o As Panel, ByVal Index As Integer)
-        ' SetIndex does nothing in design mode, so the designer cannot change a panel's index
-        ' through this method.
-        If Not Me.DesignMode Then
-            MyBase.BaseSetIndex(o, Index, False)
-        End If
+        ' The designer's index is stored too, so ShouldSerializeIndex writes it into the form.
+        MyBase.BaseSetIndex(o, Index, False)
     End Sub
 
     ''' <summary>

@@ -298,11 +298,8 @@ Public Class PictureBoxArray
 	''' -----------------------------------------------------------------------------
 	<EditorBrowsable(EditorBrowsableState.Never)> _
 	Public Sub SetIndex(ByVal o As PictureBox, ByVal Index As Integer)
-		' In design mode this call does nothing, so the control is not registered under the
-		' index until run time.
-		If (Not (Me.DesignMode)) Then
-			Me.BaseSetIndex(o, Index, False)
-		End If
+		' The designer's index is stored too, so ShouldSerializeIndex writes it into the form.
+		Me.BaseSetIndex(o, Index, False)
 
 	End Sub
 

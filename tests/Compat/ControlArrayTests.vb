@@ -42,5 +42,31 @@ Namespace Compat
             Assert.False(chkOption.ShouldSerializeIndex(first))
             Assert.False(chkOption.CanExtend(New Button()))
         End Sub
+
+        <Fact>
+        Public Sub AnIndexSetInTheDesignerIsKeptForTheFormCode()
+            Dim pnlPage As New PanelArray() With {.Site = New DesignSite()}
+            Dim picLogo As New PictureBoxArray() With {.Site = New DesignSite()}
+            Dim page As New Panel(), logo As New PictureBox()
+            pnlPage.SetIndex(page, 1)
+            picLogo.SetIndex(logo, 2)
+
+            Assert.True(pnlPage.ShouldSerializeIndex(page))
+            Assert.Same(page, pnlPage(1))
+            Assert.True(picLogo.ShouldSerializeIndex(logo))
+            Assert.Equal(2, picLogo.GetIndex(logo))
+        End Sub
+
+        ''' <summary>The site the forms designer gives a component it hosts.</summary>
+        Private Class DesignSite
+            Implements ComponentModel.ISite
+            Public ReadOnly Property Component As ComponentModel.IComponent Implements ComponentModel.ISite.Component
+            Public ReadOnly Property Container As ComponentModel.IContainer Implements ComponentModel.ISite.Container
+            Public ReadOnly Property DesignMode As Boolean = True Implements ComponentModel.ISite.DesignMode
+            Public Property Name As String Implements ComponentModel.ISite.Name
+            Public Function GetService(serviceType As Type) As Object Implements IServiceProvider.GetService
+                Return Nothing
+            End Function
+        End Class
     End Class
 End Namespace
