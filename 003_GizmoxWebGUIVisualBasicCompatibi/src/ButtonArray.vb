@@ -274,11 +274,8 @@ Public Class ButtonArray
 
     <EditorBrowsable(EditorBrowsableState.Never)> _
     Public Overloads Sub SetIndex(ByVal o As Gizmox.WebGUI.Forms.Button, ByVal Index As Integer)
-        ' Not binds to DesignMode before the comparison, so this reads "when not in design
-        ' mode". In the designer, assigning Index changes nothing here.
-        If (Not (MyBase.DesignMode) = True) Then
-            Me.BaseSetIndex(o, Index, False)
-        End If
+        ' The designer's index is stored too, so ShouldSerializeIndex writes it into the form.
+        Me.BaseSetIndex(o, Index, False)
     End Sub
 
     ''' <summary>

@@ -48,11 +48,8 @@ Public Class CheckBoxArray
 
        <EditorBrowsable(EditorBrowsableState.Never)> _
        Public Sub SetIndex(ByVal o As CheckBox, ByVal Index As Integer)
-           ' At design time this call does nothing here. Outside design mode the index is stored
-           ' through the base class.
-           If Not Me.DesignMode Then
-               BaseSetIndex(o, Index, False)
-           End If
+           ' The designer's index is stored too, so ShouldSerializeIndex writes it into the form.
+           BaseSetIndex(o, Index, False)
        End Sub 'SetIndex
 
        <EditorBrowsable(EditorBrowsableState.Never)> _

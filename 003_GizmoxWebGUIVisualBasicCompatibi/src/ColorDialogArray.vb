@@ -73,10 +73,8 @@ Public Class ColorDialogArray
 	<EditorBrowsable(EditorBrowsableState.Never)> _
 	Public Sub SetIndex(ByVal o As ColorDialog, ByVal Index As Integer)
 
-		' Outside design mode only; in the designer, SetIndex records nothing.
-		If Not Me.DesignMode Then
-			BaseSetIndex(o, Index, False)
-		End If
+		' The designer's index is stored too, so ShouldSerializeIndex writes it into the form.
+		BaseSetIndex(o, Index, False)
 
 	End Sub
 

@@ -91,8 +91,8 @@ Public Class GroupBoxArray : Inherits BaseControlArray
 
 	<EditorBrowsable(EditorBrowsableState.Never)> _
 	Public Sub SetIndex(ByVal o As GroupBox, ByVal Index As Integer)
-		' In design mode a new index is ignored, so the index is only applied at run time.
-		If Not DesignMode Then BaseSetIndex(o, Index, False)
+		' The designer's index is stored too, so ShouldSerializeIndex writes it into the form.
+		BaseSetIndex(o, Index, False)
 	End Sub
 
 	<EditorBrowsable(EditorBrowsableState.Never)> _

@@ -44,11 +44,8 @@ Imports Gizmox.WebGUI.Forms
 
     <EditorBrowsable(EditorBrowsableState.Never)> _
     Public Sub SetIndex(ByVal o As ImageList, ByVal Index As Integer)
-        ' Index assignments take effect only outside design mode; in the designer this call
-        ' does nothing.
-        If Not MyBase.DesignMode Then
-            Me.BaseSetIndex(o, Index, False)
-        End If
+        ' The designer's index is stored too, so ShouldSerializeIndex writes it into the form.
+        Me.BaseSetIndex(o, Index, False)
     End Sub
 
     <EditorBrowsable(EditorBrowsableState.Never)> _

@@ -54,11 +54,8 @@ Public Class ListViewArray
     <EditorBrowsable(EditorBrowsableState.Never)> _
     Public Sub SetIndex(ByVal o As ListView, ByVal Index As Integer)
 
-        ' In design mode the call is ignored, so an index set in the designer is not passed to
-        ' the base array here.
-        If (Not MyBase.DesignMode) Then
-            MyBase.BaseSetIndex(o, Index, False)
-        End If
+        ' The designer's index is stored too, so ShouldSerializeIndex writes it into the form.
+        MyBase.BaseSetIndex(o, Index, False)
 
     End Sub
 

@@ -166,11 +166,8 @@ Public Class ProgressBarArray
 	'''***************************************************************************
 	<EditorBrowsable(EditorBrowsableState.Never)> _
 	Public Sub SetIndex(ByVal o As ProgressBar, ByVal Index As Integer)
-		' This only runs outside design mode. In design mode the call leaves the index
-		' untouched.
-		If Not MyBase.DesignMode Then
-			MyBase.BaseSetIndex(o, Index, False)
-		End If
+		' The designer's index is stored too, so ShouldSerializeIndex writes it into the form.
+		MyBase.BaseSetIndex(o, Index, False)
 	End Sub
 
 	'''***************************************************************************

@@ -157,10 +157,8 @@ Public Class StatusBarArray
 	''' <param name="Index"></param>
 	<EditorBrowsable(EditorBrowsableState.Never)>  _
 	Public Sub SetIndex(ByVal o As StatusBar, ByVal Index As Integer)
-		' While in design mode the call does nothing, so no index is recorded.
-		If Not Me.DesignMode Then
-			BaseSetIndex(o, Index, False)
-		End If
+		' The designer's index is stored too, so ShouldSerializeIndex writes it into the form.
+		BaseSetIndex(o, Index, False)
 	End Sub
 
 	''' <summary>

@@ -64,10 +64,8 @@ Public Class TimerArray
 	''' </summary>
 	<EditorBrowsable(EditorBrowsableState.Never)> _
 	Shadows Sub SetIndex(ByVal o As Gizmox.WebGUI.Forms.Timer, ByVal Index As Integer)
-	' In design mode the index is not stored through this call.
-	If (Not Me.DesignMode) Then
-		MyBase.BaseSetIndex(o, Index, False)
-	End If
+	' The designer's index is stored too, so ShouldSerializeIndex writes it into the form.
+	MyBase.BaseSetIndex(o, Index, False)
 	End Sub
 
 	<EditorBrowsable(EditorBrowsableState.Never)> _

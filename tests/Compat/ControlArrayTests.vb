@@ -55,6 +55,14 @@ Namespace Compat
             Assert.Same(page, pnlPage(1))
             Assert.True(picLogo.ShouldSerializeIndex(logo))
             Assert.Equal(2, picLogo.GetIndex(logo))
+
+            Dim arrays As Object() = {New ButtonArray(), New CheckBoxArray(), New GroupBoxArray(), New ListViewArray(), New ProgressBarArray(), New StatusBarArray(), New TimerArray(), New ImageListArray(), New ColorDialogArray()}
+            Dim members As Object() = {New Button(), New CheckBox(), New GroupBox(), New ListView(), New ProgressBar(), New StatusBar(), New Gizmox.WebGUI.Forms.Timer(), New ImageList(), New ColorDialog()}
+            For i = 0 To arrays.Length - 1
+                arrays(i).Site = New DesignSite()
+                arrays(i).SetIndex(members(i), 3)
+                Assert.True(arrays(i).ShouldSerializeIndex(members(i)), arrays(i).GetType().Name)
+            Next
         End Sub
 
         ''' <summary>The site the forms designer gives a component it hosts.</summary>
