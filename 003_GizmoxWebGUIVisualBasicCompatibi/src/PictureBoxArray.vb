@@ -17,7 +17,8 @@ Public Class PictureBoxArray
 
 	''' <summary>
 	''' These events are shared by every control in the array. HookUpControlEvents copies their
-	''' current handlers onto each PictureBox, so one handler serves all the controls.
+	''' current handlers onto each PictureBox, so one handler serves all the controls. The
+	''' PictureBox has no LoadCompleted, LoadProgressChanged or SizeModeChanged to attach to.
 	''' </summary>
 	Public Event BackColorChanged As System.EventHandler
 
@@ -208,6 +209,18 @@ Public Class PictureBoxArray
 			AddHandler ctl.Click, Me.ClickEvent
 		End If
 
+		If (Not (Me.ClientSizeChangedEvent) Is Nothing) Then
+			AddHandler ctl.ClientSizeChanged, Me.ClientSizeChangedEvent
+		End If
+
+		If (Not (Me.ContextMenuChangedEvent) Is Nothing) Then
+			AddHandler ctl.ContextMenuChanged, Me.ContextMenuChangedEvent
+		End If
+
+		If (Not (Me.ContextMenuStripChangedEvent) Is Nothing) Then
+			AddHandler ctl.ContextMenuStripChanged, Me.ContextMenuStripChangedEvent
+		End If
+
 		If (Not (Me.ControlAddedEvent) Is Nothing) Then
 			AddHandler ctl.ControlAdded, Me.ControlAddedEvent
 		End If
@@ -220,12 +233,28 @@ Public Class PictureBoxArray
 			AddHandler ctl.CursorChanged, Me.CursorChangedEvent
 		End If
 
+		If (Not (Me.DockChangedEvent) Is Nothing) Then
+			AddHandler ctl.DockChanged, Me.DockChangedEvent
+		End If
+
 		If (Not (Me.DoubleClickEvent) Is Nothing) Then
 			AddHandler ctl.DoubleClick, Me.DoubleClickEvent
 		End If
 
 		If (Not (Me.DragDropEvent) Is Nothing) Then
 			AddHandler ctl.DragDrop, Me.DragDropEvent
+		End If
+
+		If (Not (Me.DragEnterEvent) Is Nothing) Then
+			AddHandler ctl.DragEnter, Me.DragEnterEvent
+		End If
+
+		If (Not (Me.DragLeaveEvent) Is Nothing) Then
+			AddHandler ctl.DragLeave, Me.DragLeaveEvent
+		End If
+
+		If (Not (Me.DragOverEvent) Is Nothing) Then
+			AddHandler ctl.DragOver, Me.DragOverEvent
 		End If
 
 		If (Not (Me.EnabledChangedEvent) Is Nothing) Then
@@ -240,16 +269,48 @@ Public Class PictureBoxArray
 			AddHandler ctl.LocationChanged, Me.LocationChangedEvent
 		End If
 
+		If (Not (Me.MarginChangedEvent) Is Nothing) Then
+			AddHandler ctl.MarginChanged, Me.MarginChangedEvent
+		End If
+
+		If (Not (Me.MouseCaptureChangedEvent) Is Nothing) Then
+			AddHandler ctl.MouseCaptureChanged, Me.MouseCaptureChangedEvent
+		End If
+
 		If (Not (Me.MouseClickEvent) Is Nothing) Then
 			AddHandler ctl.MouseClick, Me.MouseClickEvent
+		End If
+
+		If (Not (Me.MouseDoubleClickEvent) Is Nothing) Then
+			AddHandler ctl.MouseDoubleClick, Me.MouseDoubleClickEvent
 		End If
 
 		If (Not (Me.MouseDownEvent) Is Nothing) Then
 			AddHandler ctl.MouseDown, Me.MouseDownEvent
 		End If
 
+		If (Not (Me.MouseEnterEvent) Is Nothing) Then
+			AddHandler ctl.MouseEnter, Me.MouseEnterEvent
+		End If
+
+		If (Not (Me.MouseHoverEvent) Is Nothing) Then
+			AddHandler ctl.MouseHover, Me.MouseHoverEvent
+		End If
+
+		If (Not (Me.MouseLeaveEvent) Is Nothing) Then
+			AddHandler ctl.MouseLeave, Me.MouseLeaveEvent
+		End If
+
+		If (Not (Me.MouseMoveEvent) Is Nothing) Then
+			AddHandler ctl.MouseMove, Me.MouseMoveEvent
+		End If
+
 		If (Not (Me.MouseUpEvent) Is Nothing) Then
 			AddHandler ctl.MouseUp, Me.MouseUpEvent
+		End If
+
+		If (Not (Me.MoveEvent) Is Nothing) Then
+			AddHandler ctl.Move, Me.MoveEvent
 		End If
 
 		If (Not (Me.PaddingChangedEvent) Is Nothing) Then
@@ -260,8 +321,24 @@ Public Class PictureBoxArray
 			AddHandler ctl.ParentChanged, Me.ParentChangedEvent
 		End If
 
+		If (Not (Me.RegionChangedEvent) Is Nothing) Then
+			AddHandler ctl.RegionChanged, Me.RegionChangedEvent
+		End If
+
 		If (Not (Me.ResizeEvent) Is Nothing) Then
 			AddHandler ctl.Resize, Me.ResizeEvent
+		End If
+
+		If (Not (Me.SizeChangedEvent) Is Nothing) Then
+			AddHandler ctl.SizeChanged, Me.SizeChangedEvent
+		End If
+
+		If (Not (Me.StyleChangedEvent) Is Nothing) Then
+			AddHandler ctl.StyleChanged, Me.StyleChangedEvent
+		End If
+
+		If (Not (Me.SystemColorsChangedEvent) Is Nothing) Then
+			AddHandler ctl.SystemColorsChanged, Me.SystemColorsChangedEvent
 		End If
 
 		If (Not (Me.ValidatedEvent) Is Nothing) Then

@@ -65,6 +65,27 @@ Namespace Compat
             Next
         End Sub
 
+        <Fact>
+        Public Sub MouseMoveSizeAndDragHandlersOfTheArrayHearItsControls()
+            Dim picPhoto As New PictureBoxArray()
+            Dim heard As New List(Of String)
+            AddHandler picPhoto.MouseMove, Sub(sender, e) heard.Add("MouseMove " & picPhoto.GetIndex(sender))
+            AddHandler picPhoto.SizeChanged, Sub(sender, e) heard.Add("SizeChanged " & picPhoto.GetIndex(sender))
+            AddHandler picPhoto.DragOver, Sub(sender, e) heard.Add("DragOver " & picPhoto.GetIndex(sender))
+            Dim photo As New PictureBox()
+            picPhoto.SetIndex(photo, 4)
+
+            photo.Size = New Drawing.Size(40, 30)
+            Raise(photo, "OnMouseMove", New System.Windows.Forms.MouseEventArgs(System.Windows.Forms.MouseButtons.None, 0, 5, 5, 0))
+            Raise(photo, "OnDragOver", New System.Windows.Forms.DragEventArgs(Nothing, 0, 5, 5, System.Windows.Forms.DragDropEffects.Move, System.Windows.Forms.DragDropEffects.None))
+
+            Assert.Equal({"SizeChanged 4", "MouseMove 4", "DragOver 4"}, heard)
+        End Sub
+
+        Private Shared Sub Raise(control As Control, strOn As String, e As EventArgs)
+            GetType(System.Windows.Forms.Control).GetMethod(strOn, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(control, {e})
+        End Sub
+
         ''' <summary>The site the forms designer gives a component it hosts.</summary>
         Private Class DesignSite
             Implements ComponentModel.ISite
