@@ -143,10 +143,13 @@ Public Class ButtonArray
             AddHandler ctl.LostFocus, Me.LostFocusEvent
         End If
         If (Not (Me.ClientSizeChangedEvent) Is Nothing) Then
+            AddHandler ctl.ClientSizeChanged, Me.ClientSizeChangedEvent
         End If
         If (Not (Me.ContextMenuChangedEvent) Is Nothing) Then
+            AddHandler ctl.ContextMenuChanged, Me.ContextMenuChangedEvent
         End If
         If (Not (Me.ContextMenuStripChangedEvent) Is Nothing) Then
+            AddHandler ctl.ContextMenuStripChanged, Me.ContextMenuStripChangedEvent
         End If
         If (Not (Me.ControlAddedEvent) Is Nothing) Then
             AddHandler ctl.ControlAdded, Me.ControlAddedEvent
@@ -158,6 +161,7 @@ Public Class ButtonArray
             AddHandler ctl.CursorChanged, Me.CursorChangedEvent
         End If
         If (Not (Me.DockChangedEvent) Is Nothing) Then
+            AddHandler ctl.DockChanged, Me.DockChangedEvent
         End If
         If (Not (Me.DragDropEvent) Is Nothing) Then
             AddHandler ctl.DragDrop, Me.DragDropEvent
@@ -202,6 +206,10 @@ Public Class ButtonArray
             AddHandler ctl.LocationChanged, Me.LocationChangedEvent
         End If
         If (Not (Me.MarginChangedEvent) Is Nothing) Then
+            AddHandler ctl.MarginChanged, Me.MarginChangedEvent
+        End If
+        If (Not (Me.MouseCaptureChangedEvent) Is Nothing) Then
+            AddHandler ctl.MouseCaptureChanged, Me.MouseCaptureChangedEvent
         End If
         If (Not (Me.MouseClickEvent) Is Nothing) Then
             AddHandler ctl.MouseClick, Me.MouseClickEvent
@@ -225,6 +233,7 @@ Public Class ButtonArray
             AddHandler ctl.MouseUp, Me.MouseUpEvent
         End If
         If (Not (Me.MoveEvent) Is Nothing) Then
+            AddHandler ctl.Move, Me.MoveEvent
         End If
         If (Not (Me.PaddingChangedEvent) Is Nothing) Then
             AddHandler ctl.PaddingChanged, Me.PaddingChangedEvent
@@ -233,21 +242,28 @@ Public Class ButtonArray
             AddHandler ctl.ParentChanged, Me.ParentChangedEvent
         End If
         If (Not (Me.RegionChangedEvent) Is Nothing) Then
+            AddHandler ctl.RegionChanged, Me.RegionChangedEvent
         End If
         If (Not (Me.ResizeEvent) Is Nothing) Then
             AddHandler ctl.Resize, Me.ResizeEvent
         End If
         If (Not (Me.RightToLeftChangedEvent) Is Nothing) Then
+            AddHandler ctl.RightToLeftChanged, Me.RightToLeftChangedEvent
         End If
         If (Not (Me.SizeChangedEvent) Is Nothing) Then
+            AddHandler ctl.SizeChanged, Me.SizeChangedEvent
         End If
         If (Not (Me.StyleChangedEvent) Is Nothing) Then
+            AddHandler ctl.StyleChanged, Me.StyleChangedEvent
         End If
         If (Not (Me.SystemColorsChangedEvent) Is Nothing) Then
+            AddHandler ctl.SystemColorsChanged, Me.SystemColorsChangedEvent
         End If
         If (Not (Me.TabIndexChangedEvent) Is Nothing) Then
+            AddHandler ctl.TabIndexChanged, Me.TabIndexChangedEvent
         End If
         If (Not (Me.TabStopChangedEvent) Is Nothing) Then
+            AddHandler ctl.TabStopChanged, Me.TabStopChangedEvent
         End If
         If (Not (Me.TextChangedEvent) Is Nothing) Then
             AddHandler ctl.TextChanged, Me.TextChangedEvent

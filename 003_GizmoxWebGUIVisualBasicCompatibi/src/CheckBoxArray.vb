@@ -125,10 +125,13 @@ Public Class CheckBoxArray
 			AddHandler CType(ctl, Control).Click, Me.ClickEvent
 		End If
 		If Me.ClientSizeChangedEvent IsNot Nothing Then
+			AddHandler CType(ctl, Control).ClientSizeChanged, Me.ClientSizeChangedEvent
 		End If
 		If Me.ContextMenuChangedEvent IsNot Nothing Then
+			AddHandler CType(ctl, Control).ContextMenuChanged, Me.ContextMenuChangedEvent
 		End If
 		If Me.ContextMenuStripChangedEvent IsNot Nothing Then
+			AddHandler CType(ctl, Control).ContextMenuStripChanged, Me.ContextMenuStripChangedEvent
 		End If
 		If Me.ControlAddedEvent IsNot Nothing Then
 			AddHandler CType(ctl, Control).ControlAdded, Me.ControlAddedEvent
@@ -140,9 +143,19 @@ Public Class CheckBoxArray
 			AddHandler CType(ctl, Control).CursorChanged, Me.CursorChangedEvent
 		End If
 		If Me.DockChangedEvent IsNot Nothing Then
+			AddHandler CType(ctl, Control).DockChanged, Me.DockChangedEvent
 		End If
 		If Me.DragDropEvent IsNot Nothing Then
 			AddHandler ctl.DragDrop, Me.DragDropEvent
+		End If
+		If Me.DragEnterEvent IsNot Nothing Then
+			AddHandler CType(ctl, Control).DragEnter, Me.DragEnterEvent
+		End If
+		If Me.DragLeaveEvent IsNot Nothing Then
+			AddHandler CType(ctl, Control).DragLeave, Me.DragLeaveEvent
+		End If
+		If Me.DragOverEvent IsNot Nothing Then
+			AddHandler CType(ctl, Control).DragOver, Me.DragOverEvent
 		End If
 		If Me.EnabledChangedEvent IsNot Nothing Then
 			AddHandler CType(ctl, Control).EnabledChanged, Me.EnabledChangedEvent
@@ -174,16 +187,35 @@ Public Class CheckBoxArray
 		If Me.LocationChangedEvent IsNot Nothing Then
 			AddHandler CType(ctl, Control).LocationChanged, Me.LocationChangedEvent
 		End If
+		If Me.MarginChangedEvent IsNot Nothing Then
+			AddHandler CType(ctl, Control).MarginChanged, Me.MarginChangedEvent
+		End If
+		If Me.MouseCaptureChangedEvent IsNot Nothing Then
+			AddHandler CType(ctl, Control).MouseCaptureChanged, Me.MouseCaptureChangedEvent
+		End If
 		If Me.MouseClickEvent IsNot Nothing Then
 			AddHandler CType(ctl, Control).MouseClick, Me.MouseClickEvent
 		End If
 		If Me.MouseDownEvent IsNot Nothing Then
 			AddHandler CType(ctl, Control).MouseDown, Me.MouseDownEvent
 		End If
+		If Me.MouseEnterEvent IsNot Nothing Then
+			AddHandler CType(ctl, Control).MouseEnter, Me.MouseEnterEvent
+		End If
+		If Me.MouseHoverEvent IsNot Nothing Then
+			AddHandler CType(ctl, Control).MouseHover, Me.MouseHoverEvent
+		End If
+		If Me.MouseLeaveEvent IsNot Nothing Then
+			AddHandler CType(ctl, Control).MouseLeave, Me.MouseLeaveEvent
+		End If
+		If Me.MouseMoveEvent IsNot Nothing Then
+			AddHandler CType(ctl, Control).MouseMove, Me.MouseMoveEvent
+		End If
 		If Me.MouseUpEvent IsNot Nothing Then
 			AddHandler CType(ctl, Control).MouseUp, Me.MouseUpEvent
 		End If
 		If Me.MoveEvent IsNot Nothing Then
+			AddHandler CType(ctl, Control).Move, Me.MoveEvent
 		End If
 		If Me.PaddingChangedEvent IsNot Nothing Then
 			AddHandler CType(ctl, Control).PaddingChanged, Me.PaddingChangedEvent
@@ -191,12 +223,29 @@ Public Class CheckBoxArray
 		If Me.ParentChangedEvent IsNot Nothing Then
 			AddHandler CType(ctl, Control).ParentChanged, Me.ParentChangedEvent
 		End If
+		If Me.RegionChangedEvent IsNot Nothing Then
+			AddHandler CType(ctl, Control).RegionChanged, Me.RegionChangedEvent
+		End If
 		If Me.ResizeEvent IsNot Nothing Then
 			AddHandler CType(ctl, Control).Resize, Me.ResizeEvent
 		End If
 		If Me.RightToLeftChangedEvent IsNot Nothing Then
+			AddHandler CType(ctl, Control).RightToLeftChanged, Me.RightToLeftChangedEvent
 		End If
 		If Me.SizeChangedEvent IsNot Nothing Then
+			AddHandler CType(ctl, Control).SizeChanged, Me.SizeChangedEvent
+		End If
+		If Me.StyleChangedEvent IsNot Nothing Then
+			AddHandler CType(ctl, Control).StyleChanged, Me.StyleChangedEvent
+		End If
+		If Me.SystemColorsChangedEvent IsNot Nothing Then
+			AddHandler CType(ctl, Control).SystemColorsChanged, Me.SystemColorsChangedEvent
+		End If
+		If Me.TabIndexChangedEvent IsNot Nothing Then
+			AddHandler CType(ctl, Control).TabIndexChanged, Me.TabIndexChangedEvent
+		End If
+		If Me.TabStopChangedEvent IsNot Nothing Then
+			AddHandler CType(ctl, Control).TabStopChanged, Me.TabStopChangedEvent
 		End If
 		If Me.TextChangedEvent IsNot Nothing Then
 			AddHandler CType(ctl, Control).TextChanged, Me.TextChangedEvent

@@ -122,20 +122,38 @@ Public Class GroupBoxArray : Inherits BaseControlArray
 		If Not BackgroundImageLayoutChangedEvent Is Nothing Then AddHandler Ctl.BackgroundImageLayoutChanged, BackgroundImageLayoutChangedEvent
 		If Not BindingContextChangedEvent Is Nothing Then AddHandler Ctl.BindingContextChanged, BindingContextChangedEvent
 		If Not CausesValidationChangedEvent Is Nothing Then AddHandler Ctl.CausesValidationChanged, CausesValidationChangedEvent
+		If Not ClientSizeChangedEvent Is Nothing Then AddHandler Ctl.ClientSizeChanged, ClientSizeChangedEvent
+		If Not ContextMenuChangedEvent Is Nothing Then AddHandler Ctl.ContextMenuChanged, ContextMenuChangedEvent
+		If Not ContextMenuStripChangedEvent Is Nothing Then AddHandler Ctl.ContextMenuStripChanged, ContextMenuStripChangedEvent
 		If Not ControlAddedEvent Is Nothing Then AddHandler Ctl.ControlAdded, ControlAddedEvent
 		If Not ControlRemovedEvent Is Nothing Then AddHandler Ctl.ControlRemoved, ControlRemovedEvent
 		If Not CursorChangedEvent Is Nothing Then AddHandler Ctl.CursorChanged, CursorChangedEvent
+		If Not DockChangedEvent Is Nothing Then AddHandler Ctl.DockChanged, DockChangedEvent
 		If Not DragDropEvent Is Nothing Then AddHandler Ctl.DragDrop, DragDropEvent
+		If Not DragEnterEvent Is Nothing Then AddHandler Ctl.DragEnter, DragEnterEvent
+		If Not DragLeaveEvent Is Nothing Then AddHandler Ctl.DragLeave, DragLeaveEvent
+		If Not DragOverEvent Is Nothing Then AddHandler Ctl.DragOver, DragOverEvent
 		If Not EnabledChangedEvent Is Nothing Then AddHandler Ctl.EnabledChanged, EnabledChangedEvent
 		If Not EnterEvent Is Nothing Then AddHandler Ctl.Enter, EnterEvent
 		If Not FontChangedEvent Is Nothing Then AddHandler Ctl.FontChanged, FontChangedEvent
 		If Not ForeColorChangedEvent Is Nothing Then AddHandler Ctl.ForeColorChanged, ForeColorChangedEvent
 		If Not HelpRequestedEvent Is Nothing Then AddHandler Ctl.HelpRequested, HelpRequestedEvent
+		If Not ImeModeChangedEvent Is Nothing Then AddHandler Ctl.ImeModeChanged, ImeModeChangedEvent
 		If Not LeaveEvent Is Nothing Then AddHandler Ctl.Leave, LeaveEvent
 		If Not LocationChangedEvent Is Nothing Then AddHandler Ctl.LocationChanged, LocationChangedEvent
+		If Not MarginChangedEvent Is Nothing Then AddHandler Ctl.MarginChanged, MarginChangedEvent
+		If Not MouseCaptureChangedEvent Is Nothing Then AddHandler Ctl.MouseCaptureChanged, MouseCaptureChangedEvent
+		If Not MouseHoverEvent Is Nothing Then AddHandler Ctl.MouseHover, MouseHoverEvent
+		If Not MoveEvent Is Nothing Then AddHandler Ctl.Move, MoveEvent
 		If Not PaddingChangedEvent Is Nothing Then AddHandler Ctl.PaddingChanged, PaddingChangedEvent
 		If Not ParentChangedEvent Is Nothing Then AddHandler Ctl.ParentChanged, ParentChangedEvent
+		If Not RegionChangedEvent Is Nothing Then AddHandler Ctl.RegionChanged, RegionChangedEvent
 		If Not ResizeEvent Is Nothing Then AddHandler Ctl.Resize, ResizeEvent
+		If Not RightToLeftChangedEvent Is Nothing Then AddHandler Ctl.RightToLeftChanged, RightToLeftChangedEvent
+		If Not SizeChangedEvent Is Nothing Then AddHandler Ctl.SizeChanged, SizeChangedEvent
+		If Not StyleChangedEvent Is Nothing Then AddHandler Ctl.StyleChanged, StyleChangedEvent
+		If Not SystemColorsChangedEvent Is Nothing Then AddHandler Ctl.SystemColorsChanged, SystemColorsChangedEvent
+		If Not TabIndexChangedEvent Is Nothing Then AddHandler Ctl.TabIndexChanged, TabIndexChangedEvent
 		If Not TextChangedEvent Is Nothing Then AddHandler Ctl.TextChanged, TextChangedEvent
 		If Not ValidatedEvent Is Nothing Then AddHandler Ctl.Validated, ValidatedEvent
 		If Not ValidatingEvent Is Nothing Then AddHandler Ctl.Validating, ValidatingEvent

@@ -162,32 +162,55 @@ Public Class ListViewArray
         If Not BindingContextChangedEvent Is Nothing Then AddHandler ctl.BindingContextChanged, BindingContextChangedEvent
         If Not CausesValidationChangedEvent Is Nothing Then AddHandler ctl.CausesValidationChanged, CausesValidationChangedEvent
         If Not ClickEvent Is Nothing Then AddHandler ctl.Click, ClickEvent
+        If Not ClientSizeChangedEvent Is Nothing Then AddHandler ctl.ClientSizeChanged, ClientSizeChangedEvent
         If Not ColumnClickEvent Is Nothing Then AddHandler ctl.ColumnClick, ColumnClickEvent
         If ColumnReorderedEvent IsNot Nothing Then AddHandler ctl.ColumnReordered, ColumnReorderedEvent
         If ColumnWidthChangedEvent IsNot Nothing Then AddHandler ctl.ColumnWidthChanged, ColumnWidthChangedEvent
+        If Not ContextMenuChangedEvent Is Nothing Then AddHandler ctl.ContextMenuChanged, ContextMenuChangedEvent
+        If Not ContextMenuStripChangedEvent Is Nothing Then AddHandler ctl.ContextMenuStripChanged, ContextMenuStripChangedEvent
         If Not ControlAddedEvent Is Nothing Then AddHandler ctl.ControlAdded, ControlAddedEvent
         If Not ControlRemovedEvent Is Nothing Then AddHandler ctl.ControlRemoved, ControlRemovedEvent
         If Not CursorChangedEvent Is Nothing Then AddHandler ctl.CursorChanged, CursorChangedEvent
+        If Not DockChangedEvent Is Nothing Then AddHandler ctl.DockChanged, DockChangedEvent
         If Not DoubleClickEvent Is Nothing Then AddHandler ctl.DoubleClick, DoubleClickEvent
         If Not DragDropEvent Is Nothing Then AddHandler ctl.DragDrop, DragDropEvent
+        If Not DragEnterEvent Is Nothing Then AddHandler ctl.DragEnter, DragEnterEvent
+        If Not DragLeaveEvent Is Nothing Then AddHandler ctl.DragLeave, DragLeaveEvent
+        If Not DragOverEvent Is Nothing Then AddHandler ctl.DragOver, DragOverEvent
         If Not EnabledChangedEvent Is Nothing Then AddHandler ctl.EnabledChanged, EnabledChangedEvent
         If Not EnterEvent Is Nothing Then AddHandler ctl.Enter, EnterEvent
         If Not FontChangedEvent Is Nothing Then AddHandler ctl.FontChanged, FontChangedEvent
         If Not ForeColorChangedEvent Is Nothing Then AddHandler ctl.ForeColorChanged, ForeColorChangedEvent
         If Not HelpRequestedEvent Is Nothing Then AddHandler ctl.HelpRequested, HelpRequestedEvent
+        If Not ImeModeChangedEvent Is Nothing Then AddHandler ctl.ImeModeChanged, ImeModeChangedEvent
         If Not ItemActivateEvent Is Nothing Then AddHandler ctl.ItemActivate, ItemActivateEvent
         If Not KeyDownEvent Is Nothing Then AddHandler ctl.KeyDown, KeyDownEvent
         If Not KeyPressEvent Is Nothing Then AddHandler ctl.KeyPress, KeyPressEvent
         If Not KeyUpEvent Is Nothing Then AddHandler ctl.KeyUp, KeyUpEvent
         If Not LeaveEvent Is Nothing Then AddHandler ctl.Leave, LeaveEvent
         If Not LocationChangedEvent Is Nothing Then AddHandler ctl.LocationChanged, LocationChangedEvent
+        If Not MarginChangedEvent Is Nothing Then AddHandler ctl.MarginChanged, MarginChangedEvent
+        If Not MouseCaptureChangedEvent Is Nothing Then AddHandler ctl.MouseCaptureChanged, MouseCaptureChangedEvent
         If Not MouseClickEvent Is Nothing Then AddHandler ctl.MouseClick, MouseClickEvent
+        If Not MouseDoubleClickEvent Is Nothing Then AddHandler ctl.MouseDoubleClick, MouseDoubleClickEvent
         If Not MouseDownEvent Is Nothing Then AddHandler ctl.MouseDown, MouseDownEvent
+        If Not MouseEnterEvent Is Nothing Then AddHandler ctl.MouseEnter, MouseEnterEvent
+        If Not MouseHoverEvent Is Nothing Then AddHandler ctl.MouseHover, MouseHoverEvent
+        If Not MouseLeaveEvent Is Nothing Then AddHandler ctl.MouseLeave, MouseLeaveEvent
+        If Not MouseMoveEvent Is Nothing Then AddHandler ctl.MouseMove, MouseMoveEvent
         If Not MouseUpEvent Is Nothing Then AddHandler ctl.MouseUp, MouseUpEvent
+        If Not MoveEvent Is Nothing Then AddHandler ctl.Move, MoveEvent
         If Not PaddingChangedEvent Is Nothing Then AddHandler ctl.PaddingChanged, PaddingChangedEvent
         If Not ParentChangedEvent Is Nothing Then AddHandler ctl.ParentChanged, ParentChangedEvent
+        If Not RegionChangedEvent Is Nothing Then AddHandler ctl.RegionChanged, RegionChangedEvent
         If Not ResizeEvent Is Nothing Then AddHandler ctl.Resize, ResizeEvent
+        If Not RightToLeftChangedEvent Is Nothing Then AddHandler ctl.RightToLeftChanged, RightToLeftChangedEvent
         If Not SelectedIndexChangedEvent Is Nothing Then AddHandler ctl.SelectedIndexChanged, SelectedIndexChangedEvent
+        If Not SizeChangedEvent Is Nothing Then AddHandler ctl.SizeChanged, SizeChangedEvent
+        If Not StyleChangedEvent Is Nothing Then AddHandler ctl.StyleChanged, StyleChangedEvent
+        If Not SystemColorsChangedEvent Is Nothing Then AddHandler ctl.SystemColorsChanged, SystemColorsChangedEvent
+        If Not TabIndexChangedEvent Is Nothing Then AddHandler ctl.TabIndexChanged, TabIndexChangedEvent
+        If Not TabStopChangedEvent Is Nothing Then AddHandler ctl.TabStopChanged, TabStopChangedEvent
         If Not ValidatedEvent Is Nothing Then AddHandler ctl.Validated, ValidatedEvent
         If Not ValidatingEvent Is Nothing Then AddHandler ctl.Validating, ValidatingEvent
         If Not VisibleChangedEvent Is Nothing Then AddHandler ctl.VisibleChanged, VisibleChangedEvent

@@ -208,9 +208,15 @@ Public Class PanelArray
         If Not (Me.ClickEvent Is Nothing) Then
             AddHandler ctl.Click, Me.ClickEvent
         End If
-        'Event ClientSizeChanged is not handled by this control.
-        'Event ContextMenuChanged is not handled by this control.
-        'Event ContextMenuStripChanged is not handled by this control.
+        If Not (Me.ClientSizeChangedEvent Is Nothing) Then
+            AddHandler ctl.ClientSizeChanged, Me.ClientSizeChangedEvent
+        End If
+        If Not (Me.ContextMenuChangedEvent Is Nothing) Then
+            AddHandler ctl.ContextMenuChanged, Me.ContextMenuChangedEvent
+        End If
+        If Not (Me.ContextMenuStripChangedEvent Is Nothing) Then
+            AddHandler ctl.ContextMenuStripChanged, Me.ContextMenuStripChangedEvent
+        End If
         If Not (Me.ControlAddedEvent Is Nothing) Then
             AddHandler ctl.ControlAdded, Me.ControlAddedEvent
         End If
@@ -220,16 +226,24 @@ Public Class PanelArray
         If Not (Me.CursorChangedEvent Is Nothing) Then
             AddHandler ctl.CursorChanged, Me.CursorChangedEvent
         End If
-        'Event DockChanged is not handled by this control.
+        If Not (Me.DockChangedEvent Is Nothing) Then
+            AddHandler ctl.DockChanged, Me.DockChangedEvent
+        End If
         If Not (Me.DoubleClickEvent Is Nothing) Then
             AddHandler ctl.DoubleClick, Me.DoubleClickEvent
         End If
         If Not (Me.DragDropEvent Is Nothing) Then
             AddHandler ctl.DragDrop, Me.DragDropEvent
         End If
-        'Event DragEnter is not handled by this control.
-        'Event DragLeave is not handled by this control.
-        'Event DragOver is not handled by this control.
+        If Not (Me.DragEnterEvent Is Nothing) Then
+            AddHandler ctl.DragEnter, Me.DragEnterEvent
+        End If
+        If Not (Me.DragLeaveEvent Is Nothing) Then
+            AddHandler ctl.DragLeave, Me.DragLeaveEvent
+        End If
+        If Not (Me.DragOverEvent Is Nothing) Then
+            AddHandler ctl.DragOver, Me.DragOverEvent
+        End If
         If Not (Me.EnabledChangedEvent Is Nothing) Then
             AddHandler ctl.EnabledChanged, Me.EnabledChangedEvent
         End If
@@ -245,46 +259,78 @@ Public Class PanelArray
         If Not (Me.HelpRequestedEvent Is Nothing) Then
             AddHandler ctl.HelpRequested, Me.HelpRequestedEvent
         End If
-        'Event ImeModeChanged is not handled by this control.
+        If Not (Me.ImeModeChangedEvent Is Nothing) Then
+            AddHandler ctl.ImeModeChanged, Me.ImeModeChangedEvent
+        End If
         If Not (Me.LeaveEvent Is Nothing) Then
             AddHandler ctl.Leave, Me.LeaveEvent
         End If
         If Not (Me.LocationChangedEvent Is Nothing) Then
             AddHandler ctl.LocationChanged, Me.LocationChangedEvent
         End If
-        'Event MarginChanged is not handled by this control.
-        'Event MouseCaptureChanged is not handled by this control.
+        If Not (Me.MarginChangedEvent Is Nothing) Then
+            AddHandler ctl.MarginChanged, Me.MarginChangedEvent
+        End If
+        If Not (Me.MouseCaptureChangedEvent Is Nothing) Then
+            AddHandler ctl.MouseCaptureChanged, Me.MouseCaptureChangedEvent
+        End If
         If Not (Me.MouseClickEvent Is Nothing) Then
             AddHandler ctl.MouseClick, Me.MouseClickEvent
         End If
-        'Event MouseDoubleClick is not handled by this control.
+        If Not (Me.MouseDoubleClickEvent Is Nothing) Then
+            AddHandler ctl.MouseDoubleClick, Me.MouseDoubleClickEvent
+        End If
         If Not (Me.MouseDownEvent Is Nothing) Then
             AddHandler ctl.MouseDown, Me.MouseDownEvent
         End If
-        'Event MouseEnter is not handled by this control.
-        'Event MouseHover is not handled by this control.
-        'Event MouseLeave is not handled by this control.
-        'Event MouseMove is not handled by this control.
+        If Not (Me.MouseEnterEvent Is Nothing) Then
+            AddHandler ctl.MouseEnter, Me.MouseEnterEvent
+        End If
+        If Not (Me.MouseHoverEvent Is Nothing) Then
+            AddHandler ctl.MouseHover, Me.MouseHoverEvent
+        End If
+        If Not (Me.MouseLeaveEvent Is Nothing) Then
+            AddHandler ctl.MouseLeave, Me.MouseLeaveEvent
+        End If
+        If Not (Me.MouseMoveEvent Is Nothing) Then
+            AddHandler ctl.MouseMove, Me.MouseMoveEvent
+        End If
         If Not (Me.MouseUpEvent Is Nothing) Then
             AddHandler ctl.MouseUp, Me.MouseUpEvent
         End If
-        'Event Move is not handled by this control.
+        If Not (Me.MoveEvent Is Nothing) Then
+            AddHandler ctl.Move, Me.MoveEvent
+        End If
         If Not (Me.PaddingChangedEvent Is Nothing) Then
             AddHandler ctl.PaddingChanged, Me.PaddingChangedEvent
         End If
         If Not (Me.ParentChangedEvent Is Nothing) Then
             AddHandler ctl.ParentChanged, Me.ParentChangedEvent
         End If
-        'Event RegionChanged is not handled by this control.
+        If Not (Me.RegionChangedEvent Is Nothing) Then
+            AddHandler ctl.RegionChanged, Me.RegionChangedEvent
+        End If
         If Not (Me.ResizeEvent Is Nothing) Then
             AddHandler ctl.Resize, Me.ResizeEvent
         End If
-        'Event RightToLeftChanged is not handled by this control.
-        'Event SizeChanged is not handled by this control.
-        'Event StyleChanged is not handled by this control.
-        'Event SystemColorsChanged is not handled by this control.
-        'Event TabIndexChanged is not handled by this control.
-        'Event TabStopChanged is not handled by this control.
+        If Not (Me.RightToLeftChangedEvent Is Nothing) Then
+            AddHandler ctl.RightToLeftChanged, Me.RightToLeftChangedEvent
+        End If
+        If Not (Me.SizeChangedEvent Is Nothing) Then
+            AddHandler ctl.SizeChanged, Me.SizeChangedEvent
+        End If
+        If Not (Me.StyleChangedEvent Is Nothing) Then
+            AddHandler ctl.StyleChanged, Me.StyleChangedEvent
+        End If
+        If Not (Me.SystemColorsChangedEvent Is Nothing) Then
+            AddHandler ctl.SystemColorsChanged, Me.SystemColorsChangedEvent
+        End If
+        If Not (Me.TabIndexChangedEvent Is Nothing) Then
+            AddHandler ctl.TabIndexChanged, Me.TabIndexChangedEvent
+        End If
+        If Not (Me.TabStopChangedEvent Is Nothing) Then
+            AddHandler ctl.TabStopChanged, Me.TabStopChangedEvent
+        End If
         If Not (Me.ValidatedEvent Is Nothing) Then
             AddHandler ctl.Validated, Me.ValidatedEvent
         End If

@@ -87,10 +87,13 @@ Public Class ProgressBarArray
 			AddHandler ctl.Click, ClickEvent
 		End If
 		If Not (ClientSizeChangedEvent Is Nothing) Then
+			AddHandler ctl.ClientSizeChanged, ClientSizeChangedEvent
 		End If
 		If Not (ContextMenuChangedEvent Is Nothing) Then
+			AddHandler ctl.ContextMenuChanged, ContextMenuChangedEvent
 		End If
 		If Not (ContextMenuStripChangedEvent Is Nothing) Then
+			AddHandler ctl.ContextMenuStripChanged, ContextMenuStripChangedEvent
 		End If
 		If Not (ControlAddedEvent Is Nothing) Then
 			AddHandler ctl.ControlAdded, ControlAddedEvent
@@ -102,9 +105,19 @@ Public Class ProgressBarArray
 			AddHandler ctl.CursorChanged, CursorChangedEvent
 		End If
 		If Not (DockChangedEvent Is Nothing) Then
+			AddHandler ctl.DockChanged, DockChangedEvent
 		End If
 		If Not (DragDropEvent Is Nothing) Then
 			AddHandler ctl.DragDrop, DragDropEvent
+		End If
+		If Not (DragEnterEvent Is Nothing) Then
+			AddHandler ctl.DragEnter, DragEnterEvent
+		End If
+		If Not (DragLeaveEvent Is Nothing) Then
+			AddHandler ctl.DragLeave, DragLeaveEvent
+		End If
+		If Not (DragOverEvent Is Nothing) Then
+			AddHandler ctl.DragOver, DragOverEvent
 		End If
 		If Not (EnabledChangedEvent Is Nothing) Then
 			AddHandler ctl.EnabledChanged, EnabledChangedEvent
@@ -119,8 +132,10 @@ Public Class ProgressBarArray
 			AddHandler ctl.LocationChanged, LocationChangedEvent
 		End If
 		If Not (MarginChangedEvent Is Nothing) Then
+			AddHandler ctl.MarginChanged, MarginChangedEvent
 		End If
 		If Not (MouseCaptureChangedEvent Is Nothing) Then
+			AddHandler ctl.MouseCaptureChanged, MouseCaptureChangedEvent
 		End If
 		If Not (MouseClickEvent Is Nothing) Then
 			AddHandler ctl.MouseClick, MouseClickEvent
@@ -128,8 +143,23 @@ Public Class ProgressBarArray
 		If Not (MouseDownEvent Is Nothing) Then
 			AddHandler ctl.MouseDown, MouseDownEvent
 		End If
+		If Not (MouseEnterEvent Is Nothing) Then
+			AddHandler ctl.MouseEnter, MouseEnterEvent
+		End If
+		If Not (MouseHoverEvent Is Nothing) Then
+			AddHandler ctl.MouseHover, MouseHoverEvent
+		End If
+		If Not (MouseLeaveEvent Is Nothing) Then
+			AddHandler ctl.MouseLeave, MouseLeaveEvent
+		End If
+		If Not (MouseMoveEvent Is Nothing) Then
+			AddHandler ctl.MouseMove, MouseMoveEvent
+		End If
 		If Not (MouseUpEvent Is Nothing) Then
 			AddHandler ctl.MouseUp, MouseUpEvent
+		End If
+		If Not (MoveEvent Is Nothing) Then
+			AddHandler ctl.Move, MoveEvent
 		End If
 		If Not (PaddingChangedEvent Is Nothing) Then
 			AddHandler ctl.PaddingChanged, PaddingChangedEvent
@@ -137,8 +167,26 @@ Public Class ProgressBarArray
 		If Not (ParentChangedEvent Is Nothing) Then
 			AddHandler ctl.ParentChanged, ParentChangedEvent
 		End If
+		If Not (RegionChangedEvent Is Nothing) Then
+			AddHandler ctl.RegionChanged, RegionChangedEvent
+		End If
 		If Not (ResizeEvent Is Nothing) Then
 			AddHandler ctl.Resize, ResizeEvent
+		End If
+		If Not (RightToLeftChangedEvent Is Nothing) Then
+			AddHandler ctl.RightToLeftChanged, RightToLeftChangedEvent
+		End If
+		If Not (SizeChangedEvent Is Nothing) Then
+			AddHandler ctl.SizeChanged, SizeChangedEvent
+		End If
+		If Not (StyleChangedEvent Is Nothing) Then
+			AddHandler ctl.StyleChanged, StyleChangedEvent
+		End If
+		If Not (SystemColorsChangedEvent Is Nothing) Then
+			AddHandler ctl.SystemColorsChanged, SystemColorsChangedEvent
+		End If
+		If Not (TabIndexChangedEvent Is Nothing) Then
+			AddHandler ctl.TabIndexChanged, TabIndexChangedEvent
 		End If
 		If Not (ValidatedEvent Is Nothing) Then
 			AddHandler ctl.Validated, ValidatedEvent

@@ -108,6 +108,9 @@ Public Class ADODCArray
         If (Not (ClickEvent) Is Nothing) Then
             AddHandler ctl.Click, ClickEvent
         End If
+        If (Not (ContextMenuChangedEvent) Is Nothing) Then
+            AddHandler ctl.ContextMenuChanged, ContextMenuChangedEvent
+        End If
         ' The array's CtlLoad event carries the control's Load event.
         If (Not (CtlLoadEvent) Is Nothing) Then
             AddHandler ctl.Load, CtlLoadEvent
@@ -115,11 +118,23 @@ Public Class ADODCArray
         If (Not (CursorChangedEvent) Is Nothing) Then
             AddHandler ctl.CursorChanged, CursorChangedEvent
         End If
+        If (Not (DockChangedEvent) Is Nothing) Then
+            AddHandler ctl.DockChanged, DockChangedEvent
+        End If
         If (Not (DoubleClickEvent) Is Nothing) Then
             AddHandler ctl.DoubleClick, DoubleClickEvent
         End If
         If (Not (DragDropEvent) Is Nothing) Then
             AddHandler ctl.DragDrop, DragDropEvent
+        End If
+        If (Not (DragEnterEvent) Is Nothing) Then
+            AddHandler ctl.DragEnter, DragEnterEvent
+        End If
+        If (Not (DragLeaveEvent) Is Nothing) Then
+            AddHandler ctl.DragLeave, DragLeaveEvent
+        End If
+        If (Not (DragOverEvent) Is Nothing) Then
+            AddHandler ctl.DragOver, DragOverEvent
         End If
         If (Not (EnabledChangedEvent) Is Nothing) Then
             AddHandler ctl.EnabledChanged, EnabledChangedEvent
@@ -151,6 +166,9 @@ Public Class ADODCArray
         If (Not (HelpRequestedEvent) Is Nothing) Then
             AddHandler ctl.HelpRequested, HelpRequestedEvent
         End If
+        If (Not (ImeModeChangedEvent) Is Nothing) Then
+            AddHandler ctl.ImeModeChanged, ImeModeChangedEvent
+        End If
         If (Not (KeyDownEvent) Is Nothing) Then
             AddHandler ctl.KeyDown, KeyDownEvent
         End If
@@ -169,8 +187,23 @@ Public Class ADODCArray
         If (Not (MouseDownEvent) Is Nothing) Then
             AddHandler ctl.MouseDown, MouseDownEvent
         End If
+        If (Not (MouseEnterEvent) Is Nothing) Then
+            AddHandler ctl.MouseEnter, MouseEnterEvent
+        End If
+        If (Not (MouseHoverEvent) Is Nothing) Then
+            AddHandler ctl.MouseHover, MouseHoverEvent
+        End If
+        If (Not (MouseLeaveEvent) Is Nothing) Then
+            AddHandler ctl.MouseLeave, MouseLeaveEvent
+        End If
+        If (Not (MouseMoveEvent) Is Nothing) Then
+            AddHandler ctl.MouseMove, MouseMoveEvent
+        End If
         If (Not (MouseUpEvent) Is Nothing) Then
             AddHandler ctl.MouseUp, MouseUpEvent
+        End If
+        If (Not (MoveEvent) Is Nothing) Then
+            AddHandler ctl.Move, MoveEvent
         End If
         If (Not (MoveCompleteEvent) Is Nothing) Then
             AddHandler ctl.MoveComplete, MoveCompleteEvent
@@ -186,6 +219,24 @@ Public Class ADODCArray
         End If
         If (Not (ResizeEvent) Is Nothing) Then
             AddHandler ctl.Resize, ResizeEvent
+        End If
+        If (Not (RightToLeftChangedEvent) Is Nothing) Then
+            AddHandler ctl.RightToLeftChanged, RightToLeftChangedEvent
+        End If
+        If (Not (SizeChangedEvent) Is Nothing) Then
+            AddHandler ctl.SizeChanged, SizeChangedEvent
+        End If
+        If (Not (StyleChangedEvent) Is Nothing) Then
+            AddHandler ctl.StyleChanged, StyleChangedEvent
+        End If
+        If (Not (SystemColorsChangedEvent) Is Nothing) Then
+            AddHandler ctl.SystemColorsChanged, SystemColorsChangedEvent
+        End If
+        If (Not (TabIndexChangedEvent) Is Nothing) Then
+            AddHandler ctl.TabIndexChanged, TabIndexChangedEvent
+        End If
+        If (Not (TabStopChangedEvent) Is Nothing) Then
+            AddHandler ctl.TabStopChanged, TabStopChangedEvent
         End If
         If (Not (ValidatedEvent) Is Nothing) Then
             AddHandler ctl.Validated, ValidatedEvent

@@ -80,6 +80,16 @@ Namespace Compat
             Raise(photo, "OnDragOver", New System.Windows.Forms.DragEventArgs(Nothing, 0, 5, 5, System.Windows.Forms.DragDropEffects.Move, System.Windows.Forms.DragDropEffects.None))
 
             Assert.Equal({"SizeChanged 4", "MouseMove 4", "DragOver 4"}, heard)
+
+            Dim arrays As Object() = {New PanelArray(), New ButtonArray(), New CheckBoxArray(), New GroupBoxArray(), New ListViewArray(), New ProgressBarArray(), New StatusBarArray(), New Gizmox.WebGUI.VisualBasic.Compatibility.Data.VB6.ADODCArray()}
+            Dim members As Control() = {New Panel(), New Button(), New CheckBox(), New GroupBox(), New ListView(), New ProgressBar(), New StatusBar(), New Gizmox.WebGUI.VisualBasic.Compatibility.Data.VB6.ADODC()}
+            For i = 0 To arrays.Length - 1
+                Dim resized As New List(Of Object)
+                arrays(i).GetType().GetEvent("SizeChanged").AddEventHandler(arrays(i), New EventHandler(Sub(sender, e) resized.Add(sender)))
+                arrays(i).SetIndex(members(i), 0)
+                members(i).Size = New Drawing.Size(61, 23)
+                Assert.True(resized.Contains(members(i)), arrays(i).GetType().Name)
+            Next
         End Sub
 
         Private Shared Sub Raise(control As Control, strOn As String, e As EventArgs)
