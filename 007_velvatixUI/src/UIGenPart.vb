@@ -1937,9 +1937,10 @@ Partial Public Class UIGenPart
         End Try
     End Sub
     ''' <summary>
-    ''' Here only the dialog result is set; the host's return object is not.
+    ''' Here only the dialog result is set; the host's return object is not. The button's click is
+    ''' handled by btnCloseFunction_Click alone, so the commit runs once.
     ''' </summary>
-    Private Sub btnOKAndClose_Click(sender As Object, e As EventArgs) Handles btnOKAndClose.Click
+    Private Sub btnOKAndClose_Click(sender As Object, e As EventArgs)
         Try
             CommandCommit()
 

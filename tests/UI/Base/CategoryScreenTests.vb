@@ -110,6 +110,29 @@ Namespace UI.Base
         End Sub
 
         <Fact>
+        Public Sub OK_and_Close_in_a_dialog_commits_the_category_once_and_hands_it_back()
+            Dim part = DirectCast(UIPartFactory.GetPart("CAT", Nothing), CATEGORYUI)
+            Dim commits = 0
+            AddHandler part.onCommandCommit, Sub() commits += 1
+            Dim host As PartHostingForm = Nothing
+            Dim opened = InNext(Of CATEGORYUI)(
+                Sub(dialog)
+                    Command(dialog, "Create")
+                    Type(dialog, "LookupCategoryTextBox", "UBC")
+                    Commit(dialog)
+                    Type(dialog, "DescriptnKryptonTextBox", "Regions")
+                    commits = 0
+                    host = DirectCast(dialog.Form, PartHostingForm)
+                    Click(dialog, "btnOKAndClose")
+                End Sub)
+            PartHostingForm.ShowPartForm(part, True)
+            Assert.True(opened())
+            Assert.Equal(1, commits)
+            Assert.Equal("Regions", CATEGORY.GetCATEGORY("UBC").Descriptn)
+            Assert.Equal("UBC", host._retObject.ToString())
+        End Sub
+
+        <Fact>
         Public Sub An_undone_change_leaves_the_category_as_saved()
             Dim part = Open("CAT")
             CreateRegions(part)
