@@ -65,12 +65,19 @@ Public Class TVQUI
         Case "Download"
           Dim fr As New FlexcelRepository
           Dim Code As String = GetCurrentLine.TemplateCode
-          Dim fileRef As FlexCel.XlsAdapter.XlsFile = fr.LoadTemplate(Code)
-          Dim templateFileName As String = FlexcelRepository.GetTemplateName(Code)
+          ' As in Delete, only "RTF" comes from the RTF store.
+          If GetCurrentLine.LookUp = "RTF" Then
+            Dim rtf As New RtfRepository
+            rtf.DownLoadTemplate(Code)
+            Process_Start(RtfRepository.GetTemplateName(Code))
+          Else
+            Dim fileRef As FlexCel.XlsAdapter.XlsFile = fr.LoadTemplate(Code)
+            Dim templateFileName As String = FlexcelRepository.GetTemplateName(Code)
 
-          ' Saved in the format it was read in, so an xls template is written back as xls.
-          fileRef.Save(templateFileName, fileRef.FileFormatWhenOpened)
-          Process_Start(templateFileName)
+            ' Saved in the format it was read in, so an xls template is written back as xls.
+            fileRef.Save(templateFileName, fileRef.FileFormatWhenOpened)
+            Process_Start(templateFileName)
+          End If
 
         Case "Version"
 

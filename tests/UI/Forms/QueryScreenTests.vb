@@ -271,5 +271,23 @@ Namespace UI.Forms
             Assert.False(New FlexcelRepository().DataExists("UFMTV"))
             Assert.DoesNotContain(DirectCast(templates.Field(Of Object)("_List"), TMPLInfoList), Function(t) t.TemplateCode = "UFMTV")
         End Sub
+
+        <Fact>
+        Public Sub A_word_template_stored_is_downloaded_from_the_templates_screen()
+            Dim folder = IO.Path.Combine(IO.Path.GetTempPath, "ufm-tvdb")
+            IO.Directory.CreateDirectory(folder)
+            Dim file = IO.Path.Combine(folder, "UFMTW.rtf")
+            IO.File.WriteAllText(file, "{\rtf1\ansi Stored\par}")
+            Call New RtfRepository().UploadFile(file)
+
+            Dim templates = Screen.Open("TVDB")
+            Dim grid = templates.Find(Of DataGridView)("GridEX1")
+            Dim row = grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) DirectCast(r.DataBoundItem, TMPLInfo).TemplateCode = "UFMTW")
+            grid.CurrentCell = row.Cells(grid.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.Visible).Index)
+            Dim downloaded = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "Downloads", "UFMTW.rtf")
+            IO.File.Delete(downloaded)
+            templates.Run("Download")
+            Assert.Equal("{\rtf1\ansi Stored\par}", IO.File.ReadAllText(downloaded))
+        End Sub
     End Class
 End Namespace
