@@ -272,7 +272,7 @@ Public Class UIListView
         Dim obj As Object
         Dim lockableObj As BO.ILockable
 
-        If e.Index > 0 Then
+        If e.Index >= 0 Then
             obj = ListView1.Items(e.Index).Tag
             If obj IsNot Nothing Then
                 SendMsg(obj.ToString)

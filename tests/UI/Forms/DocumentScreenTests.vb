@@ -68,6 +68,15 @@ Namespace UI.Forms
         End Sub
 
         <Fact>
+        Public Sub The_first_link_ticked_is_told_as_any_other()
+            Upload("UFM#5")
+            Dim links = Screen.Open("DQUI", bo:=New DQ_ParamsBag With {.Reference = "UFM#5", .TransType = "JE"})
+            Dim first = links.Find(Of ListView)("ListView1").Items(0)
+            first.Checked = True
+            Assert.Equal(first.Tag.ToString, links.Message)
+        End Sub
+
+        <Fact>
         Public Sub Every_link_of_the_entity_is_listed_without_a_reference_but_none_deleted_there()
             Dim other = Upload("UFM#3")
             Dim links = Screen.Open("DLUI")
