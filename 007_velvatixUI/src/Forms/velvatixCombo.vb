@@ -355,9 +355,6 @@ Namespace Forms
 
         Sub UpdateControlValue() Implements velvatix.UI.Forms.IpbsEditor.UpdateControlValue
             Me.SetVisibilityBaseOnConditionalFormat(MyCellinfo)
-            ' The value is assigned before any reload below, so it is matched against the list
-            ' that is currently bound.
-            Me.Value = Me.MyCellinfo.Text
             ' The list is reloaded only when the tag is non-empty and differs from the last one
             ' loaded. An empty tag keeps the previous list.
             If Not String.IsNullOrEmpty(Me.MyCellinfo.CurrentLookupTag) AndAlso Me.MyCellinfo.CurrentLookupTag <> _currentLookupTag Then
@@ -366,6 +363,9 @@ Namespace Forms
                 velvatixCombo.TrimColumn(dt, Me.ValueMember)
                 Me.DataSource = dt
             End If
+            ' The value is assigned after any reload above, so it is matched against the list
+            ' that is now bound.
+            Me.Value = Me.MyCellinfo.Text
 
             If Me.MyCellinfo.HavingNewConditionalFormat Then
                 Me.ForeColor = Me.MyCellinfo.ForeColor
