@@ -31,6 +31,7 @@ Public Class IsolatedRepository
             Dim portfioStream As IsolatedStorageFileStream = New IsolatedStorageFileStream(key, FileMode.Open, fileStore)
             Using reader As StreamReader = New StreamReader(portfioStream)
                 val_str = reader.ReadToEnd()
+                If Decrypt Then val_str = Crypto.DecryptBytes(Convert.FromBase64String(val_str))
             End Using
             End Using
         Catch ex As Exception
@@ -54,7 +55,7 @@ Public Class IsolatedRepository
             Using writer As StreamWriter = New StreamWriter(portfioStream)
                 ' Write adds no line terminator, so a later load returns the value exactly as
                 ' saved.
-                writer.Write(value)
+                writer.Write(If(Encrypt, Convert.ToBase64String(Crypto.EncryptStr(value)), value))
             End Using
             End Using
         Catch ex As Exception

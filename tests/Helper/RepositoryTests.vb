@@ -75,6 +75,15 @@ Namespace Helper
         End Sub
 
         <Fact>
+        Public Sub IsolatedRepository_KeepsAnEncryptedValueUnreadable()
+            Dim repo As New IsolatedRepository()
+            Dim key = "HelperTest.Secret"
+            repo.SaveToRepository(key, "Mật khẩu p@ss", True)
+            Assert.DoesNotContain("p@ss", repo.LoadFromRepository(key))
+            Assert.Equal("Mật khẩu p@ss", repo.LoadFromRepository(key, True))
+        End Sub
+
+        <Fact>
         Public Sub HelpRepository_SavesAndFindsTopics()
             Dim name = "HelperTest"
             File.Delete(Path.Combine(FileRepository.GetAppFolder(), "Help", name & ".help"))
