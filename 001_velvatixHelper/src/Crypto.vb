@@ -1,6 +1,8 @@
 Imports System.Security.Cryptography
 Imports System.Text
 
+<Assembly: System.Runtime.CompilerServices.InternalsVisibleTo("velvatix.BO")>
+
 ''' <summary>
 ''' Hash digests, and the symmetric encryption of the values the program keeps in the registry
 ''' and in the database (connection strings, serial entries). EncryptStr and DecryptBytes are a

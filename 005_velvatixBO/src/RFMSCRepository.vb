@@ -67,7 +67,15 @@ Public Class RFMSCRepository
         Else
             strSql = <Script>SELECT [PSM_DATA] FROM [dbo].velvatix_RFMSC WHERE [VELVATIX_DB]='<%= _DTB %>' AND [VELVATIX_TB]='<%= TBL %>' AND [KEY_FIELDS]='<%= SqlStr(key) %>'</Script>.Value
         End If
-        Return SQLCommander.GetScalarString(strSql, "")
+        Dim stored As String = SQLCommander.GetScalarString(strSql, "")
+        If Decrypt Then
+            Try
+                Return Crypto.DecryptBytes(Convert.FromBase64String(stored))
+            Catch ex As FormatException
+                ' Text that is not Base64 was saved in plain text, and is returned as it is.
+            End Try
+        End If
+        Return stored
 
     End Function
 
@@ -87,6 +95,7 @@ Public Class RFMSCRepository
     ''' </summary>
     Public Sub SaveToRepositoryWithLookup(Key As String, value As String, Optional Encrypt As Boolean = False, Optional Lookup As String = "")
 
+        If Encrypt Then value = Convert.ToBase64String(Crypto.EncryptStr(value))
         ' PSM_DATA is written as an N'' literal so Unicode text is kept.
         Dim strSql As String = <Script>
 IF EXISTS(SELECT [VELVATIX_DB], [VELVATIX_TB], [KEY_FIELDS] FROM [dbo].[velvatix_RFMSC] WHERE [VELVATIX_DB] = '<%= _DTB %>' AND [VELVATIX_TB] = '<%= TBL %>' AND [KEY_FIELDS] = '<%= SqlStr(Key) %>')

@@ -137,6 +137,18 @@ Namespace SqlServer
         End Sub
 
         <Fact>
+        Public Sub RFMSCRepository_keeps_an_encrypted_value_unreadable_in_the_table()
+            Dim repo As New RFMSCRepository("TST")
+            repo.SaveToRepository("K2", "<a p='Mật khẩu p@ss'/>", True)
+            Assert.DoesNotContain("p@ss", repo.LoadFromRepository("K2"))
+            Assert.Equal("<a p='Mật khẩu p@ss'/>", repo.LoadFromRepository("K2", True))
+            ' A value kept in plain text is read as it is.
+            repo.SaveToRepository("K2", "<a/>")
+            Assert.Equal("<a/>", repo.LoadFromRepository("K2", True))
+            repo.DeleteItem("K2")
+        End Sub
+
+        <Fact>
         Public Sub INSTALRepository_saved_loaded_and_changed()
             Dim repo As New INSTALRepository
             repo.SaveToRepository("DefaultDB:TESTER", "T01")
