@@ -139,6 +139,8 @@ Public Structure SmartDuration
             End If
         ElseIf TypeOf obj Is TimeSpan Then
             Return _timeSpan.Equals(DirectCast(obj, TimeSpan))
+        ElseIf TypeOf obj Is Date Then
+            Return _timeSpan.Equals(DirectCast(obj, Date).TimeOfDay)
         ElseIf TypeOf obj Is String Then
             ' The text is parsed with StringToTimeSpan before comparing, so '90' equals 01:30
             ' and unparsable text equals an empty duration.
@@ -292,6 +294,8 @@ Public Structure SmartDuration
     Public Function CompareTo(ByVal obj As Object) As Integer Implements IComparable.CompareTo
         If TypeOf obj Is SmartDuration Then
             Return Me.CompareTo(DirectCast(obj, SmartDuration))
+        ElseIf TypeOf obj Is Date Then
+            Return _timeSpan.CompareTo(DirectCast(obj, Date).TimeOfDay)
         Else
             Throw New ArgumentException(SatResourceProxy.ResStr("ERRORCOMPARE"))
         End If

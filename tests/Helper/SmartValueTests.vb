@@ -2,7 +2,8 @@ Imports velvatix.Helper
 
 Namespace Helper
     ''' <summary>
-    ''' SmartDate, SmartTime, SmartInt32, SmartPeriod and SmartFloat reading what a user types.
+    ''' SmartDate, SmartTime, SmartDuration, SmartInt32, SmartPeriod and SmartFloat reading what a user
+    ''' types.
     ''' </summary>
     Public Class SmartValueTests
         <Fact>
@@ -107,6 +108,14 @@ Namespace Helper
                 scope.Set("CP", Nothing)
                 Assert.Equal(Today.Year * 1000 + Today.Month, SmartPeriod.CurrentPeriod().DBValue)
             End Using
+        End Sub
+
+        <Fact>
+        Public Sub SmartDuration_IsOrderedAgainstATimeOfDay()
+            Dim d As New SmartDuration("01:30")
+            Assert.True(d > New SmartTime("0100").Date)
+            Assert.True(d < #2:00:00 AM#)
+            Assert.True(d >= #1:30:00 AM# AndAlso d <= #1:30:00 AM# AndAlso d = #1:30:00 AM#)
         End Sub
 
         <Fact>
