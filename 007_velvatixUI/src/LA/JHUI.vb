@@ -237,6 +237,8 @@ Partial Public Class JHUI
 
                             SendMsg(String.Format(SatResourceProxy.ResStr("Result_DeletedHoldJournal"), prj.JrnalNo))
                         End If
+                        ' The lock taken for the confirmation goes with either answer.
+                        JInfoList.UnlockTransForUser(Context.velvatixContext.CurrentUserCode)
 
                     Case Else
                         MyBase.DialogClosed(Sender, e)

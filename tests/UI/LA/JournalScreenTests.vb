@@ -86,6 +86,29 @@ Namespace UI.LA
         End Sub
 
         <Fact>
+        Public Sub A_held_journal_is_not_left_locked_once_its_clearing_is_answered()
+            JInfoList.UnlockTransForUser("TESTER")
+            Dim part = NewJournal()
+            Line(part, "1111", "D", "30")
+            Line(part, "5111", "C", "30")
+            Command(part, "Hold")
+            JInfoList.InvalidateCache()
+            Dim held = JInfoList.GetJInfoList.Cast(Of JInfo).Last
+
+            Dim list = Open("JH")
+            Dim grid = DialogAnswer.Find(Of DataGridView)(list, "GridEX1")
+            Dim row = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CType(r.DataBoundItem, JInfo).JrnalNo = held.JrnalNo)
+            grid.CurrentCell = row.Cells(grid.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.Visible).Index)
+            DialogAnswer.Next(Of ConfirmDialog)(Sub(d) DialogAnswer.Find(Of Button)(d, "btnCancel").PerformClick())
+            Command(list, "Clear")
+            Assert.Equal("", held.isLockedBy)
+
+            ConfirmNext()
+            Command(list, "Clear")
+            Assert.Equal("", held.isLockedBy)
+        End Sub
+
+        <Fact>
         Public Sub A_line_on_an_unknown_account_stays_open_and_an_unbalanced_journal_is_not_posted()
             Dim part = NewJournal()
             Line(part, "9999", "D", "50")
