@@ -135,7 +135,7 @@ Partial Class UDParamDialog
         'btnSave
         '
         Me.btnSave.Anchor = Gizmox.WebGUI.Forms.AnchorStyles.Bottom Or Gizmox.WebGUI.Forms.AnchorStyles.Right
-        Me.btnSave.DialogResult = Gizmox.WebGUI.Forms.DialogResult.OK
+        Me.btnSave.DialogResult = Gizmox.WebGUI.Forms.DialogResult.None
         Me.btnSave.Location = New System.Drawing.Point(500, 188)
         Me.btnSave.Margin = New Gizmox.WebGUI.Forms.Padding(4)
         Me.btnSave.Name = "btnSave"

@@ -52,6 +52,24 @@ Namespace UI
             Assert.Equal(DialogResult.Cancel, target.Closed.DialogResult)
         End Sub
 
+        <Fact>
+        Public Sub AParameterWithoutACodeIsNotSaved()
+            ' The click of the button itself, as the user's: the button's own result goes to the dialog.
+            Dim save = Sub(d As UDParamDialog) DirectCast(DialogAnswer.Find(Of Button)(d, "btnSave"), System.Windows.Forms.Control).Controls.OfType(Of System.Windows.Forms.Button)().Single().PerformClick()
+            DialogAnswer.Next(Of UDParamDialog)(
+                Sub(d)
+                    DialogAnswer.Find(Of TextBox)(d, "ParameterCodeKryptonTextBox").Text = ""
+                    save(d)
+                    DialogAnswer.Next(Of UDParamDialog)(
+                        Sub(still)
+                            DialogAnswer.Find(Of TextBox)(still, "ParameterCodeKryptonTextBox").Text = "MONTH"
+                            save(still)
+                        End Sub)
+                End Sub)
+
+            Assert.Equal("MONTH", UDParamDialog.Edit(New velvatix.BO.SQLBuilder.Field("", "#UI1#\YEAR", "Year")).Code)
+        End Sub
+
         Private Class Host
             Inherits Panel
             Implements IDialogClosing
