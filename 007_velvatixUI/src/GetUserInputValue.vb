@@ -50,28 +50,27 @@ Public Class GetUserInputValue
         ' DlgId goes into both Name and Tag so the closing handler can identify the request. The
         ' closing handler is the explicit target, else the main form if it is an IPartHost, else
         ' none.
-        Using p = New GetUserInputValue
+        Dim p = New GetUserInputValue
 
-            p.Name = DlgId
-            p.Tag = DlgId
+        p.Name = DlgId
+        p.Tag = DlgId
 
-            p._question = question
-            p._regex = RegexRule
-            p._tips = Tips
+        p._question = question
+        p._regex = RegexRule
+        p._tips = Tips
 
-            p.TextBox1.Text = defaultValue
+        p.TextBox1.Text = defaultValue
 
-            If Not (target Is Nothing) Then
-                AddHandler p.FormClosing, AddressOf target.DialogClosed
-            Else
-                Dim mt = VWGContext.Current.MainForm
-                If TypeOf mt Is IPartHost Then
-                    AddHandler p.FormClosing, AddressOf DirectCast(mt, IPartHost).DialogClosed
-                End If
+        If Not (target Is Nothing) Then
+            AddHandler p.FormClosing, AddressOf target.DialogClosed
+        Else
+            Dim mt = VWGContext.Current.MainForm
+            If TypeOf mt Is IPartHost Then
+                AddHandler p.FormClosing, AddressOf DirectCast(mt, IPartHost).DialogClosed
             End If
+        End If
 
-            p.ShowDialog()
-        End Using
+        p.ShowDialog()
     End Sub
 
     ''' <summary>
