@@ -64,12 +64,10 @@ Public Class UDParamDialog
     End Sub
 
     Public Shared Sub Build(ByVal Target As IDialogClosing)
-        Using dlg = New UDParamDialog
-            ' The handler is attached before showing, so the target sees the close before the
-            ' dialog is disposed.
-            AddHandler dlg.FormClosing, AddressOf Target.DialogClosed
-            dlg.ShowDialog()
-        End Using
+        Dim dlg = New UDParamDialog
+        ' The handler is attached before showing, so the target sees the close.
+        AddHandler dlg.FormClosing, AddressOf Target.DialogClosed
+        dlg.ShowDialog()
     End Sub
     ''' <summary>
     ''' Returns Nothing when the dialog is cancelled. A type other than "SD" or "SP" opens as Text.
