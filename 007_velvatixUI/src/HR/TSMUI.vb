@@ -123,11 +123,12 @@ Partial Public Class TSMUI
         BindBO()
         UpdateBrowser()
         Dim myStaff As List(Of String) = BO.MyCompany.MyStaff(True)
-        ' Employees outside the current user's staff list open read-only, with a message.
+        ' Employees outside the current user's staff list open read-only, with a message. An
+        ' approved timesheet stays read-only as BindBO left it.
         If Not myStaff.Contains(_emp.EmplCode) Then
             DGV1.ReadOnly = True
             SendMsg(SatResourceProxy.ResStr("You can not edit timesheet of other staff"))
-        Else
+        ElseIf Not _tsms.TsStatus.MatchesRegExp("Approved", 1) Then
             DGV1.ReadOnly = False
         End If
 

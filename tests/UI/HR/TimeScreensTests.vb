@@ -138,5 +138,30 @@ Namespace UI.HR
             Assert.Equal("Approved", TSMs.GetTSMs("U1", "2024003").TsStatus)
             Assert.True(grid.ReadOnly)
         End Sub
+
+        <Fact>
+        Public Sub The_monthly_timesheet_of_the_users_own_staff_stays_read_only_once_approved()
+            Clear("velvatix_EMP", "velvatix_TSH", "velvatix_WLO", "velvatix_EAW")
+            Employee("U1", "Ann", "Lee")
+            Dim location = WLO.NewWLO("W1")
+            location.Descriptn = "Office"
+            location.Save()
+            Dim assignment = EAW.NewEAW("0")
+            assignment.EmplCode = "U1"
+            assignment.WloId = "W1"
+            assignment.EffectiveDate = New SmartDate(Today.AddDays(-1)).Text
+            assignment.Save()
+            Entry("U1", New Date(2024, 3, 4), 8D)
+            Using New velvatix.Tests.Helper.ClientContextScope("EmplCode", "U1")
+                Dim month = Open("TSM", New velvatixCmdArgs("TSM") With {._RelatedData = New Dictionary(Of String, String) From {{"emplcode", "U1"}, {"period", "2024003"}}})
+                Dim grid = Find(Of Gizmox.WebGUI.Forms.DataGridView)(month, "DGV1")
+                Assert.False(grid.ReadOnly)
+
+                Approve("ok")
+                Run(month, "Approve")
+                Assert.Equal("Approved", TSMs.GetTSMs("U1", "2024003").TsStatus)
+                Assert.True(grid.ReadOnly)
+            End Using
+        End Sub
     End Class
 End Namespace
