@@ -310,9 +310,9 @@ Partial Public Class EPHQUI
         ' The whole loaded list is exported, not only the checked rows.
         Dim lst As List(Of DataTable) = CType(Me._List, EEVInfoList).GetDataset()
         'Select the file template
-        If cmd = "Print" Then
-            ' Print hands the data to the "DGUI" command, Excel opens the created file, and Word
-            ' sends the file for download.
+        If cmd = "Print" OrElse cmd = "Report" Then
+            ' Print and Report hand the data to the "DGUI" command, Excel opens the created file,
+            ' and Word sends the file for download.
             SendCmd("DGUI", New RD_ParamsBag() With {.RdCode = _template, .Data = lst})
         ElseIf cmd = "Excel" Then
             'Render the output 
@@ -363,7 +363,7 @@ Partial Public Class EPHQUI
                         ConfirmDialog.Confirm1(cmd, eevis, Me, SatResourceProxy.ResStr("Process selected events ?"))
                     End If
                     Exit Try
-                ' FlexcelOuput_Asked acts on "Print", "Excel" and "Word" only.
+                ' FlexcelOuput_Asked acts on "Report", "Print", "Excel" and "Word" only.
                 Case "Report", "Excel"
                     FlexcelOuput(cmd)
                     Exit Try

@@ -50,6 +50,42 @@ Namespace UI.HR
         End Sub
 
         <Fact>
+        Public Sub The_event_processing_sheet_reports_its_events_in_the_report_viewer()
+            Clear("velvatix_EMP", "velvatix_EVT", "velvatix_EEV", "velvatix_EPH", "velvatix_RD")
+            Employee("U1", "Ann", "Lee")
+            Dim raise = EVT.NewEVT("RAISE")
+            raise.Descriptn = "Salary raise"
+            raise.Save()
+            Dim processor = EPH.NewEPH("TOESN", String.Empty)
+            processor.EventType = "RAISE"
+            processor.TargetObj = "velvatix.BO.HR.ESN"
+            processor.Save()
+            Dim item = EEV.NewEEV("0")
+            item.EmplCode = "U1"
+            item.EventType = "RAISE"
+            item.Save()
+            Dim layout = velvatix.BO.RD.NewRD("EVENTS")
+            layout.LayoutType = "EEV"
+            layout.Save()
+            Dim sheet = Open("EPHQ")
+            Assert.Equal({"U1"}, Rows(Of EEVInfo)(sheet).Select(Function(i) i.EmplCode))
+            Dim viewed = False
+            Dim viewer As EventHandler = Sub(s, e)
+                                             For Each window In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().ToList()
+                                                 If window.Visible AndAlso PartScreens.PartIn(Of DGUI)(window) IsNot Nothing Then
+                                                     viewed = True
+                                                     window.Close()
+                                                 End If
+                                             Next
+                                         End Sub
+            AddHandler System.Windows.Forms.Application.Idle, viewer
+            Run(sheet, "Report")
+            System.Windows.Forms.Application.DoEvents()
+            RemoveHandler System.Windows.Forms.Application.Idle, viewer
+            Assert.True(viewed)
+        End Sub
+
+        <Fact>
         Public Sub The_payroll_sheet_approves_the_entry_chosen()
             Clear("velvatix_EMP", "velvatix_EPR")
             Employee("U1", "Ann", "Lee")
