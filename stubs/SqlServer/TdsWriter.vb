@@ -255,7 +255,9 @@ Namespace SqlServer
         Public Sub ColMetadata(cols As IList(Of TdsType))
             _w.Write(CByte(&H81)) : _w.Write(CUShort(cols.Count))
             For Each c In cols
-                _w.Write(0UI) : _w.Write(CUShort(1))
+                ' Flags: nullable, and updatability unknown (not read-only), as SQL Server tells
+                ' of a query's columns.
+                _w.Write(0UI) : _w.Write(CUShort(9))
                 c.WriteTypeInfo(_w)
                 WriteBVarChar(c.Name)
             Next
