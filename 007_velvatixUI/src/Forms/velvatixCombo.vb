@@ -361,7 +361,11 @@ Namespace Forms
                 _currentLookupTag = Me.MyCellinfo.CurrentLookupTag
                 Dim dt As DataTable = velvatixCombo.ReadDataTableFrom_XLB_EB_Tag(Me.MyCellinfo.CurrentLookupTag)
                 velvatixCombo.TrimColumn(dt, Me.ValueMember)
+                ' Binding selects the list's first item; the flag keeps that from being submitted
+                ' to the form in place of the cell's value.
+                _isInitializing = True
                 Me.DataSource = dt
+                _isInitializing = False
             End If
             ' The value is assigned after any reload above, so it is matched against the list
             ' that is now bound.
