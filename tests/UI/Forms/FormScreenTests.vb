@@ -43,7 +43,7 @@ Namespace UI.Forms
         End Sub
 
         ''' <summary>B2 Reference, B3 DocValue1 and B4 Twice (=B3*2) open to the user; Checks (A5:B6) flags E while B2 is empty.</summary>
-        Private Shared Sub SaveTemplate()
+        Private Shared Sub SaveTemplate(Optional change As Action(Of HSSFWorkbook) = Nothing)
             Dim book As New HSSFWorkbook()
             Dim sheet = book.CreateSheet("Form")
             Dim open = book.CreateCellStyle()
@@ -67,6 +67,7 @@ Namespace UI.Forms
                 defined.NameName = name(0)
                 defined.RefersToFormula = name(1)
             Next
+            If change IsNot Nothing Then change(book)
             Dim folder = FlexcelRepository.GetTemplateFolder()
             IO.Directory.CreateDirectory(folder)
             Using fs As New IO.FileStream(IO.Path.Combine(folder, "UFMF.template.xls"), IO.FileMode.Create)
@@ -192,6 +193,48 @@ Namespace UI.Forms
                 editors.Single(Function(e) e.GetValueID() = "DocValue1").Text = "4"
                 Assert.Equal("8", Global.velvatix.UI.XlsExtensions.ReadCell(form.Field(Of XlsUserForm)("_userform").GetXLS(), 1, 2, 4))
             Finally
+                SaveLayout()
+            End Try
+        End Sub
+
+        <Fact>
+        Public Sub A_combo_whose_lookup_tag_changes_shows_its_cells_value_in_the_list_it_loads()
+            For Each q In {New String() {"UFMFL1", "SELECT 'B2' AS CODE"}, New String() {"UFMFL2", "SELECT 'B1' AS CODE UNION ALL SELECT 'B2'"}}
+                If QD.KeyDuplicated(q(0)) Then QD.DeleteQD(q(0))
+                Dim query = QD.NewQD(q(0))
+                query.SQLText = q(1)
+                query.Save()
+            Next
+            Try
+                SaveTemplate(Sub(book)
+                                 Dim sheet = book.GetSheet("Form")
+                                 sheet.GetRow(6).CreateCell(1).SetCellValue("UFMFL1")
+                                 sheet.CreateRow(7).CreateCell(1).SetCellValue("B2")
+                                 Dim note = sheet.CreateDrawingPatriarch().CreateCellComment(New HSSFClientAnchor())
+                                 note.String = New HSSFRichTextString("lanletec:ComboBox?tag=[Query]")
+                                 sheet.GetRow(7).GetCell(1).CellComment = note
+                                 For Each cell In {sheet.GetRow(6).GetCell(1), sheet.GetRow(7).GetCell(1)}
+                                     cell.CellStyle = sheet.GetRow(1).GetCell(1).CellStyle
+                                     Dim defined = book.CreateName()
+                                     defined.NameName = If(cell.RowIndex = 6, "Query", "Account")
+                                     defined.RefersToFormula = "Form!$B$" & (cell.RowIndex + 1)
+                                 Next
+                             End Sub)
+                SaveLayout(Sub(items)
+                               Dim list = items.Elements().Single(Function(p) p.@name = "Items")
+                               list.@value = "4"
+                               For Each cell In {"Query", "Account"}
+                                   Dim item = New XElement(list.Elements().Single(Function(p) p.@name = "Item2"))
+                                   item.@name = "Item" & (list.Elements().Count() + 1)
+                                   item.Elements().Single(Function(p) p.@name = "Name").Value = "lci" & cell
+                                   list.Add(item)
+                               Next
+                           End Sub)
+                Dim form = Screen.Open("FORM45", "UFMF")
+                form.All(Of velvatixButtonEdit)().Single(Function(e) e.GetValueID() = "Query").Text = "UFMFL2"
+                Assert.Equal("B2", form.All(Of velvatixCombo)().Single().Value)
+            Finally
+                SaveTemplate()
                 SaveLayout()
             End Try
         End Sub
