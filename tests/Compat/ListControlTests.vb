@@ -25,6 +25,8 @@ Namespace Compat
             cboSorted.ItemData(0, 10)
             Assert.Equal("Anh", cboSorted.Items(0))
             Assert.Equal(10, cboSorted.ItemData(0))
+            cboSorted.ItemData(New Integer() {5, 6})
+            Assert.Equal(6, cboSorted.ItemData(1))
         End Sub
 
         <Fact>

@@ -89,13 +89,17 @@ Public Class ComboBoxDefinitions
     End Property
 
     ''' <summary>
-    ''' Always fills the unsorted dictionary with keys 0 to n-1. Nothing adds no entries.
+    ''' Fills the store of the combo's Sorted flag with keys 0 to n-1. Nothing adds no entries.
     ''' </summary>
     Friend Sub AddRange(ByVal arrValues() As Integer)
 
         If Not arrValues Is Nothing Then
             For i As Integer = 0 To arrValues.Length - 1
-                mobjItemData.Add(i, arrValues(i))
+                If CType(mobjComboBox, Gizmox.WebGUI.Forms.ComboBox).Sorted Then
+                    mobjSortedItemData.Add(i, arrValues(i))
+                Else
+                    mobjItemData.Add(i, arrValues(i))
+                End If
             Next
         End If
     End Sub
