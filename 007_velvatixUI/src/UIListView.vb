@@ -172,8 +172,8 @@ Public Class UIListView
                 Case "Search"
                     ' The first search snapshots every row, and later searches restore that
                     ' snapshot before filtering. Each search therefore runs against the full list,
-                    ' not the previous result. The snapshot is taken only once, on the first
-                    ' search.
+                    ' not the previous result. The snapshot is taken on the first search after
+                    ' the list is bound.
                     If _originalListView Is Nothing Then
                         _originalListView = New List(Of ListViewItem)()
                         For Each item As Object In ListView1.Items
@@ -188,8 +188,8 @@ Public Class UIListView
 
                     ListView1.Search(ActionBar1.actTextBox.Text)
                 Case "ClearSearch"
-                    ' If no search has run yet there is no snapshot to restore, so this does
-                    ' nothing.
+                    ' If no search has run since the list was bound there is no snapshot to
+                    ' restore, so this does nothing.
                     If _originalListView Is Nothing Then Exit Sub
                     ListView1.Items.Clear()
                     For Each item As ListViewItem In _originalListView
@@ -218,6 +218,7 @@ Public Class UIListView
             'build listview column from _List
             layoutData = ListView1.MyLayout()
             ListView1.DataSource = _List
+            _originalListView = Nothing
             ListView1.LoadLayoutFromString(layoutData)
 
             Localize(Me)

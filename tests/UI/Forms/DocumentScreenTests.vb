@@ -115,5 +115,22 @@ Namespace UI.Forms
             links.Run("AddKeyWord")
             Assert.Equal("taxes,tax", DOC.GetDOC(link.DocId).Keywords)
         End Sub
+
+        ''' <summary>The links the list shows, by id.</summary>
+        Private Shared Function Listed(links As Screen) As List(Of Integer)
+            Return links.Find(Of ListView)("ListView1").Items.Cast(Of ListViewItem)().Select(Function(i) DirectCast(i.Tag, DOL).Id).ToList()
+        End Function
+
+        <Fact>
+        Public Sub A_link_added_after_a_search_is_listed_once_the_search_is_cleared_after_a_refresh()
+            Upload("UFM#6")
+            Dim links = Screen.Open("DLUI")
+            links.Find(Of SearchTextBox)("actTextBox").Text = "UFM#6"
+            links.Run("Search")
+            Dim added = Upload("UFM#7")
+            links.Run("Refresh")
+            links.Run("ClearSearch")
+            Assert.Contains(added.Id, Listed(links))
+        End Sub
     End Class
 End Namespace
