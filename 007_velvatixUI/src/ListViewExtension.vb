@@ -170,15 +170,14 @@ Public Module ListViewExtension
 
     <Extension()>
     Sub Search(lv As ListView, searchingText As String)
-        ' Only visible columns take part. Their texts are joined with spaces, so a pattern can
+        ' Only visible columns take part. Their texts are joined with spaces, so the text can
         ' match across two adjacent cells.
         Dim cols As New List(Of Integer)
         For Each col As ColumnHeader In lv.Columns
             If col.Visible Then cols.Add(col.Index)
         Next
-        ' The search text is used as a regular expression pattern, so characters such as . or (
-        ' keep their regex meaning.
-        Dim searchString = searchingText
+        ' The search text is escaped, so characters such as . or ( match themselves.
+        Dim searchString = Regex.Escape(searchingText)
         Dim l_undsc_itms As New List(Of ListViewItem)
         For Each itm As ListViewItem In lv.Items
             Dim row As String() = (From i As Integer In cols Select itm.SubItems(i).Text).ToArray

@@ -252,17 +252,16 @@ Public Module ListViewExtension
             End If
         Next
 
-        ' The search text is used as a regular expression, so characters such as "(" or "." act as
-        ' pattern syntax, not literal text.
-        Dim src = searchingText
+        ' The search text is escaped, so characters such as "(" or "." match as literal text.
+        Dim src = Regex.Escape(searchingText)
 
         Dim LVIDeleted As New List(Of Gizmox.WebGUI.Forms.ListViewItem)
 
         For Each LVI As Gizmox.WebGUI.Forms.ListViewItem In lv.Items
             Dim subI = From indx As Integer In idxs
                        Select LVI.SubItems(indx).Text
-            ' Only visible columns are searched. The values are joined with single spaces, so a
-            ' pattern can match across two adjacent columns.
+            ' Only visible columns are searched. The values are joined with single spaces, so the
+            ' text can match across two adjacent columns.
             Dim LVItem As String = String.Join(" ", subI.ToArray)
             If Not LVItem.MatchesRegExp(src, True) Then
                 LVIDeleted.Add(LVI)

@@ -132,5 +132,14 @@ Namespace UI.Forms
             links.Run("ClearSearch")
             Assert.Contains(added.Id, Listed(links))
         End Sub
+
+        <Fact>
+        Public Sub A_search_for_a_reference_with_a_bracket_lists_its_link()
+            Dim link = Upload("UFM#8(")
+            Dim links = Screen.Open("DLUI")
+            links.Find(Of SearchTextBox)("actTextBox").Text = "UFM#8("
+            links.Run("Search")
+            Assert.Equal({link.Id}, Listed(links))
+        End Sub
     End Class
 End Namespace
