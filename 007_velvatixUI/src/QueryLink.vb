@@ -406,7 +406,7 @@ Public Class QueryLink
                         If Me._isMultiValue Then
                             Me._linkTextBox.Text = ModalDialog.ValueSelector.SelectValue(_linkSourceCode, Me._prompt, Me._linkTextBox.Text, _filters, _shortCommandForNew)
                         Else
-                            Me._linkTextBox.Text = ModalDialog.ValueSelector.SelectValue(Me._linkSourceCode, Me._prompt, Me._linkTextBox.Text, _filters, _shortCommandForNew)
+                            Me._linkTextBox.Text = ModalDialog.ValueSelector.SelectValue(_linkSourceCode, Me._prompt, Me._linkTextBox.Text, _filters, _shortCommandForNew)
                         End If
                     End If
             End Select

@@ -55,12 +55,8 @@ Namespace UI.PO
             Assert.Equal(CTRStatus.Draft, CTRInfoList.GetCTRInfo("UPO-C1").ContrStatus)
         End Sub
 
-        <Fact>
-        Public Sub The_property_lookup_of_a_new_contract_offers_no_contracts()
-            Dim contracts = NewContract(Screen.Open("CTR"), "UPO-C3")
-            contracts.Run("Create")
-            contracts.Type("ContractIdKryptonTextBox", "UPO-C4")
-            contracts.Commit()
+        ''' <summary>What the property lookup (its link lnkPRO) offers, the selector cancelled.</summary>
+        Private Shared Function PropertyLookupOffers(ByVal contracts As Screen) As String()
             Dim offered As String() = Nothing
             DialogAnswer.Next(Of Global.velvatix.UI.ModalDialog.ValueSelector)(
                 Sub(d)
@@ -70,7 +66,35 @@ Namespace UI.PO
             Dim lookup = contracts.Find(Of QueryLink)("lnkPRO")
             Call GetType(QueryLink).GetMethod("RouteCommand", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(lookup, {"Query"})
             Assert.NotNull(offered)
-            Assert.DoesNotContain("UPO-C3", offered)
+            Return offered
+        End Function
+
+        <Fact>
+        Public Sub The_property_lookup_of_a_new_contract_offers_no_contracts()
+            Dim contracts = NewContract(Screen.Open("CTR"), "UPO-C3")
+            contracts.Run("Create")
+            contracts.Type("ContractIdKryptonTextBox", "UPO-C4")
+            contracts.Commit()
+            Assert.DoesNotContain("UPO-C3", PropertyLookupOffers(contracts))
+        End Sub
+
+        <Fact>
+        Public Sub The_property_lookup_mapped_to_the_contracts_offers_the_contracts()
+            If CATMAP.Exists("CTR.PropertyId") Then CATMAP.DeleteCATMAP("CTR.PropertyId")
+            Dim map = CATMAP.NewCATMAP("CTR.PropertyId")
+            map.LookupCategory = "CTR"
+            map.Save()
+            CATMAPInfoList.InvalidateCache()
+            Try
+                Dim contracts = NewContract(Screen.Open("CTR"), "UPO-C5")
+                contracts.Run("Create")
+                contracts.Type("ContractIdKryptonTextBox", "UPO-C6")
+                contracts.Commit()
+                Assert.Contains("UPO-C5", PropertyLookupOffers(contracts))
+            Finally
+                CATMAP.DeleteCATMAP("CTR.PropertyId")
+                CATMAPInfoList.InvalidateCache()
+            End Try
         End Sub
 
         <Fact>
