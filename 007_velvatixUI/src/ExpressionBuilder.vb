@@ -99,6 +99,7 @@ Public Class ExpressionBuilder
             Next
         End If
 
+        btnHelp.Text = SatResourceProxy.ResStr("Help")
         Expression.Header = btnHelp
 
         Localization.Localize(Me)
@@ -197,7 +198,7 @@ Public Class ExpressionBuilder
     End Sub
 #End Region
 
-    Private WithEvents btnHelp As Gizmox.WebGUI.Forms.Button
+    Private WithEvents btnHelp As New Gizmox.WebGUI.Forms.Button
 
     Private Sub btnHelp_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnHelp.Click
         ' XML literal; Value returns its text content without the tags.

@@ -242,6 +242,32 @@ Namespace UI.Forms
         End Sub
 
         <Fact>
+        Public Sub The_expression_builders_help_button_shows_the_expression_syntax()
+            ItemQuery("UFMQ6", "U*")
+            Dim designer = Screen.Open("QD")
+            designer.Run("Examine")
+            designer.Find(Of TextBox)("QdIdTextBox").Text = "UFMQ6"
+            designer.Find(Of Button)("btnOK").Focus()
+            designer.Run("Amend")
+            Dim help As String = Nothing
+            DialogAnswer.Next(Of ExpressionBuilder)(
+                Sub(builder)
+                    Dim helpButton = TryCast(DialogAnswer.Find(Of HeaderedPanel)(builder, "Expression").Header, Button)
+                    If helpButton IsNot Nothing Then
+                        DialogAnswer.Next(Of ConfirmDialog)(
+                            Sub(d)
+                                help = DialogAnswer.Find(Of TextBox)(d, "Caption").Text
+                                DialogAnswer.Find(Of Button)(d, "btnOK").PerformClick()
+                            End Sub)
+                        helpButton.PerformClick()
+                    End If
+                    builder.Close()
+                End Sub)
+            designer.Find(Of Button)("btnUDO").PerformClick()
+            Assert.Contains("If(condition,TrueValue,FalseValue)", help)
+        End Sub
+
+        <Fact>
         Public Sub A_query_schema_created_through_its_screen_is_kept()
             If QDA.KeyDuplicated("UFMQDA") Then QDA.DeleteQDA("UFMQDA")
             Dim schema = Screen.Open("QDADD")
