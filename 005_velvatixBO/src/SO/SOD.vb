@@ -808,9 +808,9 @@ Public Class SOD
 
 #Region " Data Access "
     ''' <summary>
-    ''' A line is a row of velvatix_SOD and, for its values 1 to 19, a row of record type O (the
+    ''' A line is a row of velvatix_SOD and, for its values 1 to 20, a row of record type O (the
     ''' order) in the entity's velvatix_SO_DET, whose values the credit limit check of the order
-    ''' lines adds up.
+    ''' lines adds up. Value 20 is read from velvatix_SOD, which holds it too.
     ''' </summary>
     <Serializable()> _
     Private Class Criteria
@@ -946,8 +946,8 @@ Public Class SOD
             End Using
             DeleteValues(cn, _transRef, _transLine)
             Using cm As SqlCommand = cn.Connection.CreateCommand
-                cm.CommandText = "INSERT INTO velvatix_SO_DET" & _DTB & " (TRANS_REF, TRANS_LINE, REC_TYPE, VALUE_1, VALUE_2, VALUE_3, VALUE_4, VALUE_5, VALUE_6, VALUE_7, VALUE_8, VALUE_9, VALUE_10, VALUE_11, VALUE_12, VALUE_13, VALUE_14, VALUE_15, VALUE_16, VALUE_17, VALUE_18, VALUE_19) " & _
-                    "VALUES (@TRANS_REF, @TRANS_LINE, @REC_TYPE, @VALUE_1, @VALUE_2, @VALUE_3, @VALUE_4, @VALUE_5, @VALUE_6, @VALUE_7, @VALUE_8, @VALUE_9, @VALUE_10, @VALUE_11, @VALUE_12, @VALUE_13, @VALUE_14, @VALUE_15, @VALUE_16, @VALUE_17, @VALUE_18, @VALUE_19)"
+                cm.CommandText = "INSERT INTO velvatix_SO_DET" & _DTB & " (TRANS_REF, TRANS_LINE, REC_TYPE, VALUE_1, VALUE_2, VALUE_3, VALUE_4, VALUE_5, VALUE_6, VALUE_7, VALUE_8, VALUE_9, VALUE_10, VALUE_11, VALUE_12, VALUE_13, VALUE_14, VALUE_15, VALUE_16, VALUE_17, VALUE_18, VALUE_19, VALUE_20) " & _
+                    "VALUES (@TRANS_REF, @TRANS_LINE, @REC_TYPE, @VALUE_1, @VALUE_2, @VALUE_3, @VALUE_4, @VALUE_5, @VALUE_6, @VALUE_7, @VALUE_8, @VALUE_9, @VALUE_10, @VALUE_11, @VALUE_12, @VALUE_13, @VALUE_14, @VALUE_15, @VALUE_16, @VALUE_17, @VALUE_18, @VALUE_19, @VALUE_20)"
                 AddKeyParameters(cm, _DTB, _transRef, _transLine)
                     cm.Parameters.AddWithValue("@VALUE_1", _value1)
                     cm.Parameters.AddWithValue("@VALUE_2", _value2)
@@ -968,6 +968,7 @@ Public Class SOD
                     cm.Parameters.AddWithValue("@VALUE_17", _value17)
                     cm.Parameters.AddWithValue("@VALUE_18", _value18)
                     cm.Parameters.AddWithValue("@VALUE_19", _value19)
+                    cm.Parameters.AddWithValue("@VALUE_20", _value20)
                 cm.ExecuteNonQuery()
             End Using
         End Using

@@ -26,7 +26,7 @@ CREATE TABLE velvatix_SO_DET<%= entity %> (
     TRANS_REF nvarchar(20) NOT NULL,
     TRANS_LINE nvarchar(10) NOT NULL,
     REC_TYPE nvarchar(1) NOT NULL,
-    <%= String.Join(", ", Enumerable.Range(1, 19).Select(Function(i) String.Format("VALUE_{0} decimal(18,3) NULL", i))) %>,
+    <%= String.Join(", ", Enumerable.Range(1, 20).Select(Function(i) String.Format("VALUE_{0} decimal(18,3) NULL", i))) %>,
     CONSTRAINT PK_velvatix_SO_DET<%= entity %> PRIMARY KEY (TRANS_REF, TRANS_LINE, REC_TYPE)
 )</Script>.Value}
             }

@@ -2,8 +2,8 @@ Namespace Schema
 
     ''' <summary>
     ''' The tables and stored procedures of sales (velvatix.BO.SO), shared by the business entities:
-    ''' each row carries its entity code in DTB. A line's values 1 to 19 are its order record (REC_TYPE
-    ''' O) in the entity's own velvatix_SO_DET (see EntityObjects); velvatix_SOD holds the rest.
+    ''' each row carries its entity code in DTB. A line's values 1 to 20 are its order record (REC_TYPE
+    ''' O) in the entity's own velvatix_SO_DET (see EntityObjects); velvatix_SOD holds the rest and value 20.
     ''' </summary>
     Friend Module SOObjects
 

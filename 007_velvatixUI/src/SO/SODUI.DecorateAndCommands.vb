@@ -412,9 +412,9 @@ Partial Public Class SODUI
 
         '检查本单销售金额限额
         Dim vIndex As Integer = _SOD.GetTransType().SalesVolumeCode
-        ' Only columns VALUE_1 to VALUE_19 are checked. A code of 0, a negative code, or any code
-        ' of 20 or more skips the check.
-        If vIndex <= 0 OrElse vIndex >= 20 Then Return True
+        ' Only columns VALUE_1 to VALUE_20 are checked. A code of 0, a negative code, or any code
+        ' over 20 skips the check.
+        If vIndex <= 0 OrElse vIndex > 20 Then Return True
         ' Sums the chosen VALUE column over rows with REC_TYPE 'O' in the table of the current
         ' business entity. This line's own row is left out. Single quotes in the key are doubled
         ' so the values stay inside the SQL string literals.

@@ -30,9 +30,9 @@ Namespace UI.PO
             _context.Dispose()
         End Sub
 
-        Private Shared Function NewOrder(customer As String) As String
+        Private Shared Function NewOrder(customer As String, Optional type As String = "UPOS") As String
             Dim order = SOH.NewSOH(String.Empty)
-            order.TransCode = "UPOS"
+            order.TransCode = type
             order.CustCode = customer
             Return order.Save().TransRef
         End Function
@@ -102,6 +102,33 @@ Namespace UI.PO
             lines.Commit()
             Assert.Equal(2, SODInfoList.GetSODInfoList_ByRef(transRef).Count)
             SOH.DeleteSOH(transRef)
+        End Sub
+
+        <Fact>
+        Public Sub A_line_over_the_credit_limit_on_the_twentieth_value_asks_for_the_override()
+            If Not SD.Exists("UPOT") Then
+                Dim definition = SD.NewSD("UPOT")
+                definition.SalesVolumeCode = 20
+                definition.Save()
+            End If
+            Client("UPO-C", True, 200)
+            Dim transRef = NewOrder("UPO-C", "UPOT")
+            Try
+                Dim lines = Screen.Open("SOD", transRef)
+                For Each value In {"150", "100"}
+                    lines.Run("Create")
+                    lines.Commit()
+                    lines.Type("ItemCodeKryptonTextBox", "NUT")
+                    lines.Type("Value20KryptonTextBox", value)
+                    If value = "100" Then Screen.Answer(False)
+                    lines.Commit()
+                Next
+                ' The saved 150 and the new 100 make 250, over the limit of 200.
+                Assert.Contains("Over Credit Limit", lines.Message)
+                Assert.Equal(150D, SODInfoList.GetSODInfoList_ByRef(transRef).Single.Value20)
+            Finally
+                SOH.DeleteSOH(transRef)
+            End Try
         End Sub
 
         <Fact>
