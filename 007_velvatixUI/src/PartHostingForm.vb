@@ -193,11 +193,12 @@ Public Class PartHostingForm
                     End Using
                 Case "Help"
                     Me.Cursor = Cursors.WaitCursor
-                    HelpViewer.ShowTopic(cmdArgs.ID)
+                    ' Typed in the command box (no arguments), the help is the hosted part's.
+                    HelpViewer.ShowTopic(If(cmdArgs Is Nothing, _part.GetIdValue.ToString, cmdArgs.ID))
                 Case "HelpWriter"
                     Me.Cursor = Cursors.WaitCursor
                     DisplayMsg(SatResourceProxy.ResStr("You don't have permission to edit help"))
-                    HelpViewer.ShowTopic(cmdArgs.ID)
+                    HelpViewer.ShowTopic(If(cmdArgs Is Nothing, _part.GetIdValue.ToString, cmdArgs.ID))
                 Case "ReloadUDF"
                     ' The business forms' screen after a form is created, copied or deleted: the
                     ' cached lists are read again, as the main form's Refresh does.

@@ -82,6 +82,20 @@ Namespace UI.Start
         End Sub
 
         <Fact>
+        Public Sub Help_typed_in_a_screens_command_box_opens_the_help_on_that_screen()
+            Dim part = Open("LKU")
+            DialogAnswer.Next(Of CommandBox)(
+                Sub(box)
+                    box._cmd = "Help"
+                    box.Close()
+                End Sub)
+            Click(part, "btnCmd")
+
+            Dim help = SWF.Application.OpenForms.Cast(Of SWF.Form)().SelectMany(Function(w) w.Controls.OfType(Of HelpViewer)()).Single()
+            Assert.Equal($"{Context.velvatixContext.HelpFileName}-{SatResourceProxy.ResStr("LOOKUPUI")}", help.Text)
+        End Sub
+
+        <Fact>
         Public Sub A_screen_opened_by_its_code_hands_its_result_back_when_its_window_closes()
             Dim result As DialogResult, data As Object = Nothing
             DialogAnswer.Next(Of PartHostingForm)(
