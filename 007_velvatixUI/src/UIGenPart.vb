@@ -1147,9 +1147,9 @@ Partial Public Class UIGenPart
 
 #Region "Handling UICommmitted"
     ''' <summary>
-    ''' This is attached to the button's Enter event, as the Handles clause shows.
+    ''' This is attached to the button's Click event, as the Handles clause shows.
     ''' </summary>
-    Private Sub btnOK_Click(sender As Object, e As EventArgs) Handles btnOK.Enter
+    Private Sub btnOK_Click(sender As Object, e As EventArgs) Handles btnOK.Click
         Try
             CommandCommit()
         Catch ex As Exception

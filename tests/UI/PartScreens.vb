@@ -118,9 +118,11 @@ Namespace UI
             Return DialogAnswer.Find(Of Control)(part, box).Text
         End Function
 
-        ''' <summary>Confirms what the screen asks, as the user's click on its OK button does (the click gives the button the focus, which commits).</summary>
+        ''' <summary>Confirms what the screen asks, as the user's click on its OK button does (the button takes the focus, then the click).</summary>
         Protected Shared Sub Commit(part As Control)
-            DialogAnswer.Find(Of Button)(part, "btnOK").Focus()
+            Dim ok = DialogAnswer.Find(Of Button)(part, "btnOK")
+            ok.Focus()
+            ok.PerformClick()
             SWF.Application.DoEvents()
         End Sub
 

@@ -50,6 +50,22 @@ Namespace UI.Base
         End Sub
 
         <Fact>
+        Public Sub An_entry_is_kept_when_OK_is_clicked_and_not_when_the_focus_lands_on_it()
+            Dim part = Open("LKU")
+            PickNext(Of ValueSelector)("UBL")
+            Click(part, "miniCategory")
+            Command(part, "Create")
+            Type(part, "CodeKryptonTextBox", "N1")
+            Commit(part)
+            Type(part, "LookupAltKryptonTextBox", "North")
+            DialogAnswer.Find(Of Gizmox.WebGUI.Forms.Button)(part, "btnOK").Focus()
+            System.Windows.Forms.Application.DoEvents()
+            Assert.False(LOOKUP.KeyDuplicated("UBL", "N1"))
+            Commit(part)
+            Assert.True(LOOKUP.KeyDuplicated("UBL", "N1"))
+        End Sub
+
+        <Fact>
         Public Sub Entries_wait_for_a_category_and_keep_to_its_length()
             Dim part = Open("LKU")
             Command(part, "Create")

@@ -97,6 +97,7 @@ Namespace UI.Forms
             box.Text = Path.Combine(Folder, "inbox")
             box.DataBindings(0).WriteValue()
             settings.Find(Of Button)("btnOK").Focus()
+            settings.Find(Of Button)("btnOK").PerformClick()
             Assert.Equal(Path.Combine(Folder, "inbox"), DMD.GetDMD().MonitoringLoc)
         End Sub
 

@@ -186,12 +186,14 @@ Namespace UI.Forms
             definition.Run("Create")
             definition.Find(Of TextBox)("ReportDefinitionTextBox").Text = "UFMRDK"
             definition.Find(Of Button)("btnOK").Focus()
+            definition.Find(Of Button)("btnOK").PerformClick()
             For Each entry In {({"DescriptnTextBox", "Invoice"}), ({"LayoutTypeTextBox", "SL"}), ({"OutputFormatTextBox1", "X"})}
                 Dim box = definition.Find(Of TextBox)(entry(0))
                 box.Text = entry(1)
                 box.DataBindings(0).WriteValue()
             Next
             definition.Find(Of Button)("btnOK").Focus()
+            definition.Find(Of Button)("btnOK").PerformClick()
             Dim kept = RD.GetRD("UFMRDK")
             Assert.Equal({"Invoice", "SL", "X"}, {kept.Descriptn, kept.LayoutType, kept.OutputFormat})
             Assert.Equal("SL", RDInfoList.GetRDInfo("UFMRDK").LayoutType)
@@ -208,6 +210,7 @@ Namespace UI.Forms
             definition.Run("Examine")
             definition.Find(Of TextBox)("ReportDefinitionTextBox").Text = "UFMRDT"
             definition.Find(Of Button)("btnOK").Focus()
+            definition.Find(Of Button)("btnOK").PerformClick()
             Assert.Contains("Upload", definition.Find(Of ActionBar)("ActionBar1").Cmds)
 
             Dim template = FlexcelRepository.GetTemplateName("UFMRDT")
@@ -233,11 +236,13 @@ Namespace UI.Forms
             designer.Run("Examine")
             designer.Find(Of TextBox)("QdIdTextBox").Text = "UFMQ3"
             designer.Find(Of Button)("btnOK").Focus()
+            designer.Find(Of Button)("btnOK").PerformClick()
             designer.Run("Amend")
             Dim box = designer.Find(Of TextBox)("DescriptnTextBox")
             box.Text = "Items amended"
             box.DataBindings(0).WriteValue()
             designer.Find(Of Button)("btnOK").Focus()
+            designer.Find(Of Button)("btnOK").PerformClick()
             Assert.Equal("Items amended", QD.GetQD("UFMQ3").Descriptn)
         End Sub
 
@@ -274,10 +279,12 @@ Namespace UI.Forms
             schema.Run("Create")
             schema.Find(Of TextBox)("SchemaIdKryptonTextBox").Text = "UFMQDA"
             schema.Find(Of Button)("btnOK").Focus()
+            schema.Find(Of Button)("btnOK").PerformClick()
             Dim box = schema.Find(Of TextBox)("DescriptnKryptonTextBox")
             box.Text = "Items again"
             box.DataBindings(0).WriteValue()
             schema.Find(Of Button)("btnOK").Focus()
+            schema.Find(Of Button)("btnOK").PerformClick()
             Assert.Equal("Items again", QDA.GetQDA("UFMQDA").Descriptn)
         End Sub
 
