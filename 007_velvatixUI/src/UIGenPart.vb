@@ -1263,7 +1263,7 @@ Partial Public Class UIGenPart
 
                         If DirectCast(_obj, Csla.Core.BusinessBase).IsSavable Then
                             If TypeOf (_obj) Is Csla.Core.ISavable Then
-                                DirectCast(_obj, Csla.Core.ISavable).Save()
+                                _obj = DirectCast(_obj, Csla.Core.ISavable).Save()
                                 sample.UpdateCurrentNo()
                             End If
                         End If
