@@ -245,7 +245,7 @@ Partial Public Class MEUI
     ''' one, and RefreshUIPart runs even after an error, which also puts the screen back into view
     ''' stage.
     ''' </summary>
-    Private Sub CommitEntry(sender As Object, e As EventArgs) Handles btnOK.Enter
+    Private Sub CommitEntry(sender As Object, e As EventArgs) Handles btnOK.Click
         Try
             ' refresh data entered into the business object behind the grid
             Select Case btnOK.Tag

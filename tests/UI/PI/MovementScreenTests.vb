@@ -28,12 +28,13 @@ Namespace UI.PI
             Return opened()
         End Function
 
-        Private Shared Sub AddLine(entry As UIPart, item As String, location As String, quantity As String, cost As String)
+        Private Shared Sub AddLine(entry As UIPart, item As String, location As String, quantity As String, cost As String, Optional beforeOK As System.Action = Nothing)
             Command(entry, "Create")
             Type(entry, "ItemCodeTextBox", item)
             Type(entry, "LocationTextBox", location)
             Type(entry, "QuantityTextBox", quantity)
             Type(entry, "CostTextBox", cost)
+            beforeOK?.Invoke()
             Commit(entry)
         End Sub
 
@@ -43,7 +44,12 @@ Namespace UI.PI
             Assert.True(StartMovement("RCV", "UR1",
                 Sub(entry)
                     AddLine(entry, "PI-A", "L1", "10", "2")
-                    AddLine(entry, "PI-C", "L2", "5", "4")
+                    AddLine(entry, "PI-C", "L2", "5", "4", Sub()
+                                                              ' The focus landing on OK leaves the line in entry.
+                                                              DialogAnswer.Find(Of Button)(entry, "btnOK").Focus()
+                                                              System.Windows.Forms.Application.DoEvents()
+                                                              Assert.False(DialogAnswer.Find(Of TextBox)(entry, "ItemCodeTextBox").ReadOnly)
+                                                          End Sub)
                     told = DialogAnswer.Find(Of StatusBar)(entry.Form, "StatusStrip1").Panels(0)
                     Command(entry, "Post")
                     Assert.True(entry.IsDisposed)
