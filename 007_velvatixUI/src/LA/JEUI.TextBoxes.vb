@@ -307,7 +307,7 @@ Namespace LA
             End Try
         End Sub
 
-        Private Sub EndEntry(sender As Object, e As EventArgs) Handles btnOK.Click, btnOK.Enter
+        Private Sub EndEntry(sender As Object, e As EventArgs) Handles btnOK.Click
             Try
                 Me.CommitEntry()
             Catch ex As Exception
