@@ -253,6 +253,7 @@ Namespace UI.Forms
             designer.Run("Examine")
             designer.Find(Of TextBox)("QdIdTextBox").Text = "UFMQ6"
             designer.Find(Of Button)("btnOK").Focus()
+            designer.Find(Of Button)("btnOK").PerformClick()
             designer.Run("Amend")
             Dim help As String = Nothing
             DialogAnswer.Next(Of ExpressionBuilder)(
