@@ -45,24 +45,12 @@ Namespace UI.Base
             Type(part, "CodeKryptonTextBox", "N1")
             Commit(part)
             Type(part, "LookupAltKryptonTextBox", "North")
-            Commit(part)
-            Assert.Equal("North", LOOKUP.GetLOOKUP("UBL", "N1").LookupAlt)
-        End Sub
-
-        <Fact>
-        Public Sub An_entry_is_kept_when_OK_is_clicked_and_not_when_the_focus_lands_on_it()
-            Dim part = Open("LKU")
-            PickNext(Of ValueSelector)("UBL")
-            Click(part, "miniCategory")
-            Command(part, "Create")
-            Type(part, "CodeKryptonTextBox", "N1")
-            Commit(part)
-            Type(part, "LookupAltKryptonTextBox", "North")
+            ' The focus landing on OK keeps nothing; the click does.
             DialogAnswer.Find(Of Gizmox.WebGUI.Forms.Button)(part, "btnOK").Focus()
             System.Windows.Forms.Application.DoEvents()
             Assert.False(LOOKUP.KeyDuplicated("UBL", "N1"))
             Commit(part)
-            Assert.True(LOOKUP.KeyDuplicated("UBL", "N1"))
+            Assert.Equal("North", LOOKUP.GetLOOKUP("UBL", "N1").LookupAlt)
         End Sub
 
         <Fact>
